@@ -1,0 +1,12 @@
+namespace BelbeLia
+{
+    using System.Diagnostics.CodeAnalysis;
+    using System.Runtime.InteropServices;
+
+    /// <param name="Button">_DDSlideEvents（MouseDown 事件）中的参数。</param>
+    /// <param name="Shift">_DDSlideEvents（MouseDown 事件）中的参数。</param>
+    /// <param name="x">_DDSlideEvents（MouseDown 事件）中的参数。</param>
+    /// <param name="y">_DDSlideEvents（MouseDown 事件）中的参数。</param>
+    [ComVisible(false)]
+    public delegate void _DDSlideEvents_MouseDownEventHandler(short Button, short Shift, [ComAliasName("stdole.OLE_XPOS_PIXELS")] int x, [ComAliasName("stdole.OLE_YPOS_PIXELS")] int y);
+}

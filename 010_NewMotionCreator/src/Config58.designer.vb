@@ -1,0 +1,41 @@
+Partial Class Config58
+    Inherits System.Windows.Forms.Form
+
+#Region "Windows Form 디자이너에서 필요합니다."
+    Public WithEvents grp_PLS_outmode_0 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_Feedback_Src As System.Windows.Forms.GroupBox
+    Public WithEvents txt_move_ratio As System.Windows.Forms.TextBox
+    Public WithEvents grp_Feedback_Src_1 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_Feedback_Src_0 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_PLS_logic As System.Windows.Forms.GroupBox
+    Public WithEvents grp_PLS_logic_1 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_PLS_logic_0 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_PLS_Iptmode As System.Windows.Forms.GroupBox
+    Public WithEvents grp_PLS_Iptmode_3 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_PLS_Iptmode_2 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_PLS_Iptmode_1 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_PLS_Iptmode_0 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_chk_int_factor As System.Windows.Forms.GroupBox
+    Public WithEvents grp_chk_int_factor_0 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_1 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_2 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_3 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_4 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_5 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_6 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_7 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_8 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_9 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_10 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_11 As System.Windows.Forms.CheckBox
+    Public WithEvents grp_chk_int_factor_12 As System.Windows.Forms.CheckBox
+    Public WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Public WithEvents set_soft_NEG_Limit As System.Windows.Forms.TextBox
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents set_soft_PLUS_Limit As System.Windows.Forms.TextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents grp_el_enable As System.Windows.Forms.GroupBox
+    Public WithEvents grp_el_enable_1 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_el_enable_0 As System.Windows.Forms.RadioButton
+#End Region
+End Class

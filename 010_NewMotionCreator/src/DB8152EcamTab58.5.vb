@@ -1,0 +1,71 @@
+Imports System.Math
+
+Partial Friend Class DB8152EcamTab58
+    Inherits Form
+
+    ''' <summary>
+    ''' Sorts this card's cam table by master position with forward and backward bubble passes, then
+    ''' removes repeated master positions. It runs at most 129 rounds.
+    ''' </summary>
+    Private Sub DataCompositor()
+        Dim i As Integer
+        Dim j As Integer
+        Dim count As Integer
+        Dim AxisY_temp As Integer, AxisY_temp1 As Integer
+        count = 0
+        For j = 0 To 128
+            '------从小到大排序
+            For i = 1 To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2
+                ' Comparisons start at index 1, so point 0 never moves while sorting.
+                If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
+                    count = 0
+                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = AxisY_temp1
+                    ' The slave value is swapped with its master so each pair stays together.
+                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i)
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = AxisY_temp1
+                Else
+                    count = count + 1
+                End If
+            Next i
+            '------反向遍历排序
+            For i = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2 To 1 Step -1
+                If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
+                    count = 0
+                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = AxisY_temp1
+                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i)
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = AxisY_temp1
+                Else
+                    count = count + 1
+                End If
+            Next i
+            '------删除重复的点
+            For i = 0 To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2
+                ' The earlier point is overwritten by the later one, so the later point's slave
+                ' value is kept.
+                If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
+                    DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+                    For AxisY_temp = i To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+                        DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, AxisY_temp) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, AxisY_temp + 1)
+                        DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, AxisY_temp) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, AxisY_temp + 1)
+                    Next AxisY_temp
+
+                    ' Zeroes the slot freed at the old end of the table.
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
+                End If
+            Next i
+            ' count resets on every swap and carries across rounds, so the loop ends after 2*Count
+            ' in-order comparisons in a row. With Count 10, each pass makes 8 compares and each
+            ' round 16, so the second swap-free round reaches 32 >= 20.
+            If (count >= (DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) * 2)) Then Exit For
+        Next j
+    End Sub
+
+
+End Class

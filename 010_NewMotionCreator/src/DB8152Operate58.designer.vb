@@ -1,0 +1,67 @@
+Partial Friend Class DB8152Operate58
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents _Label3_1 As System.Windows.Forms.Label
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents _Label2_8 As System.Windows.Forms.Label
+    Public WithEvents _Label2_7 As System.Windows.Forms.Label
+    Public WithEvents _Label2_6 As System.Windows.Forms.Label
+    Public WithEvents _Frame6_1 As System.Windows.Forms.GroupBox
+    Public WithEvents DBoolean2 As AxADUILib.AxDBoolean
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents Play_Key2 As System.Windows.Forms.Label
+    Public WithEvents Play_Key1 As System.Windows.Forms.Label
+    Public WithEvents DBoolean3 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean1 As AxADUILib.AxDBoolean
+    Public WithEvents Distance As System.Windows.Forms.TextBox
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Operate_Card_Label As System.Windows.Forms.Label
+    Public WithEvents _Frame5_1 As System.Windows.Forms.GroupBox
+    Public WithEvents labTimeOut_ms As System.Windows.Forms.Label
+    Public WithEvents INT_S As AxADUILib.AxDBoolean
+    Public WithEvents INT_B As AxADUILib.AxDBoolean
+    Public WithEvents INT_E As AxADUILib.AxDBoolean
+    Public WithEvents _Label1_10 As System.Windows.Forms.Label
+    Public WithEvents Timer1 As System.Windows.Forms.Timer
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Public WithEvents Next_Card As System.Windows.Forms.Button
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents DChart1 As AxDBGRAPHLib.AxDChart
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents Set_ECAM_Tab_Bn As System.Windows.Forms.Button
+    Public WithEvents Velocity As System.Windows.Forms.TextBox
+    Public WithEvents Set_Slave_Comm_Bn As System.Windows.Forms.Button
+    Public WithEvents Set_Slave_Position_Bn As System.Windows.Forms.Button
+    Public WithEvents Set_Slave_Comm As System.Windows.Forms.TextBox
+    Public WithEvents Set_Slave_Position As System.Windows.Forms.TextBox
+    Public WithEvents Set_Master_Position As System.Windows.Forms.TextBox
+    Public WithEvents Set_Master_Position_Bn As System.Windows.Forms.Button
+    Public WithEvents SRST_Point As System.Windows.Forms.TextBox
+    Public WithEvents Set_Comp_data_Bn As System.Windows.Forms.Button
+    Public WithEvents grp_Erc_logic As System.Windows.Forms.GroupBox
+    Public WithEvents grp_Erc_logic_1 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_Erc_logic_0 As System.Windows.Forms.RadioButton
+    Public WithEvents Int_timeout As System.Windows.Forms.TextBox
+    Public WithEvents txtint_factor4 As System.Windows.Forms.TextBox
+    Public WithEvents txtint_factor3 As System.Windows.Forms.TextBox
+    Public WithEvents txtint_factor2 As System.Windows.Forms.TextBox
+    Friend WithEvents Int_Stop_Bn As System.Windows.Forms.Button
+    Friend WithEvents Int_Start_Bn As System.Windows.Forms.Button
+    Public WithEvents txtint_factor1 As System.Windows.Forms.TextBox
+    Public WithEvents Get_Slave_Comm As System.Windows.Forms.TextBox
+#End Region 
+End Class

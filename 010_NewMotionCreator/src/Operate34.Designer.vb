@@ -1,0 +1,60 @@
+Partial Class Operate34
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents Label21 As System.Windows.Forms.Label
+	Public WithEvents Label22 As System.Windows.Forms.Label
+	Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+	Public WithEvents Close_Renamed As System.Windows.Forms.Button
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents Command_Position As System.Windows.Forms.Label
+	Public WithEvents Actual_Position As System.Windows.Forms.Label
+	Public WithEvents Error_Position As System.Windows.Forms.Label
+	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+	Public WithEvents Set_Position_1 As System.Windows.Forms.TextBox
+	Public WithEvents Set_Position_Bn As System.Windows.Forms.Button
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+	Public WithEvents Pos_Err As System.Windows.Forms.TextBox
+	Public WithEvents Clear_INT As System.Windows.Forms.Button
+	Public WithEvents Label9 As System.Windows.Forms.Label
+	Public WithEvents In_Position_Label As System.Windows.Forms.Label
+	Public WithEvents Label10 As System.Windows.Forms.Label
+	Public WithEvents Label11 As System.Windows.Forms.Label
+	Public WithEvents In_Motion_Label As System.Windows.Forms.Label
+	Public WithEvents Label12 As System.Windows.Forms.Label
+	Public WithEvents Motion_Done_Status As System.Windows.Forms.Label
+	Public WithEvents Label13 As System.Windows.Forms.Label
+	Public WithEvents Int_Occur_Lab As System.Windows.Forms.Label
+	Public WithEvents Label14 As System.Windows.Forms.Label
+	Public WithEvents Int_Status As System.Windows.Forms.Label
+	Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+	Public WithEvents SVON_High As System.Windows.Forms.RadioButton
+	Public WithEvents SVON_Low As System.Windows.Forms.RadioButton
+	Public WithEvents Label23 As System.Windows.Forms.Label
+	Public WithEvents Frame7 As System.Windows.Forms.GroupBox
+	Public WithEvents DBoolean2 As AxADUILib.AxDBoolean
+	Public WithEvents DBoolean3 As AxADUILib.AxDBoolean
+	Public WithEvents Play_Key1 As System.Windows.Forms.Label
+	Public WithEvents Play_Key2 As System.Windows.Forms.Label
+	Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+	Public WithEvents Start_Velocity As System.Windows.Forms.TextBox
+	Public WithEvents Maximum_Velocity As System.Windows.Forms.TextBox
+	Public WithEvents Acceleration As System.Windows.Forms.TextBox
+	Public WithEvents Move_Delay As System.Windows.Forms.TextBox
+	Public WithEvents Deceleration As System.Windows.Forms.TextBox
+	Public WithEvents S_Deceleration As System.Windows.Forms.TextBox
+	Public WithEvents S_Acceleration As System.Windows.Forms.TextBox
+	Public WithEvents Label24 As System.Windows.Forms.Label
+	Public WithEvents Label25 As System.Windows.Forms.Label
+	Public WithEvents Accel_Label As System.Windows.Forms.Label
+	Public WithEvents Label27 As System.Windows.Forms.Label
+	Public WithEvents Decel_Label As System.Windows.Forms.Label
+	Public WithEvents S_Decel_Label As System.Windows.Forms.Label
+	Public WithEvents S_Accel_Label As System.Windows.Forms.Label
+	Public WithEvents Frame8 As System.Windows.Forms.GroupBox
+	Public WithEvents IO_Status_PEL As System.Windows.Forms.PictureBox
+	Public WithEvents IO_Status_MEL As System.Windows.Forms.PictureBox
+#End Region 
+End Class

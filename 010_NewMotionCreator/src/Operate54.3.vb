@@ -1,0 +1,615 @@
+Option Strict Off
+Option Explicit On
+Partial Friend Class Operate54
+    Inherits System.Windows.Forms.Form
+    ''' <summary>
+    ''' Writes the system versions and the settings of every present card's four axes to two INI
+    ''' files in the folder held in WinDir. The wait cursor is shown for the whole save and the
+    ''' previous cursor is put back at the end.
+    ''' </summary>
+    Sub Save_Config54()
+        Dim SavedCursor As System.Windows.Forms.Cursor = Cursor
+        Dim k As Integer
+        Dim Firmware_Version As Integer
+        Dim Driver_Version As Integer
+        Dim DLL_Version As Integer
+        Dim ret As Long
+        Dim Title, Str1, Str2 As String
+        Dim i As Integer
+
+        Cursor = System.Windows.Forms.Cursors.WaitCursor
+
+        DesFile = WinDir + "\8154.ini"
+
+        ' The versions come from the chosen card only, and that one firmware number is written
+        ' under every present card's section below.
+        PCI_8154.B_8154_get_version(intChoiceCardNo, Firmware_Version, Driver_Version, DLL_Version)
+
+        ret = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
+
+        Str1 = CStr(Driver_Version)
+        ret = WritePrivateProfileString("System", "DRVIER_Ver", Str1, DesFile)
+
+        Str1 = CStr(DLL_Version)
+        ret = WritePrivateProfileString("System", "DLL_Ver", Str1, DesFile)
+
+        For i = 0 To MAX_CARDS_PCI_8154 - 1
+            ' Only cards flagged present are written. WritePrivateProfileString adds or replaces
+            ' single keys, so sections of cards not written here keep whatever the file already
+            ' held.
+            If CARDS_PCI_8154_Status(i) Then
+
+                Title = "Card" + CStr(i)
+
+                Str1 = CStr(Firmware_Version)
+                ret = WritePrivateProfileString(Title, "FIRMWARE_Ver", Str1, DesFile)
+
+                ' Axis numbers are global across cards: card i owns axes 4*i to 4*i+3, e.g. card 2
+                ' writes sections Axis8 to Axis11.
+                For k = 4 * i To 4 * i + 3
+
+                    Str2 = "Axis" + CStr(k)
+
+                    Str1 = CStr(alm_logic(k))
+                    ret = WritePrivateProfileString(Str2, "ALM_logic", Str1, DesFile)
+
+                    Str1 = CStr(alm_mode(k))
+                    ret = WritePrivateProfileString(Str2, "ALM_Mode", Str1, DesFile)
+
+                    Str1 = CStr(inp_enable(k))
+                    ret = WritePrivateProfileString(Str2, "INP_Enable", Str1, DesFile)
+
+                    Str1 = CStr(inp_logic(k))
+                    ret = WritePrivateProfileString(Str2, "INP_Logic", Str1, DesFile)
+
+                    Str1 = CStr(LIMIT_Logic(k))
+                    ret = WritePrivateProfileString(Str2, "LIMIT_Logic", Str1, DesFile)
+
+                    Str1 = CStr(pcs_logic(k))
+                    ret = WritePrivateProfileString(Str2, "PCS_Logic", Str1, DesFile)
+
+                    Str1 = CStr(ltc_logic(k))
+                    ret = WritePrivateProfileString(Str2, "LTC_Logic", Str1, DesFile)
+
+                    Str1 = CStr(erc_logic(k))
+                    ret = WritePrivateProfileString(Str2, "ERC_Logic", Str1, DesFile)
+
+                    Str1 = CStr(ERC_Pulse_Width(k))
+                    ret = WritePrivateProfileString(Str2, "ERC_Pulse_Width", Str1, DesFile)
+
+                    Str1 = CStr(erc_mode(k))
+                    ret = WritePrivateProfileString(Str2, "ERC_Mode", Str1, DesFile)
+
+                    Str1 = CStr(PLS_Iptmode(k))
+                    ret = WritePrivateProfileString(Str2, "PLS_Iptmode", Str1, DesFile)
+
+                    Str1 = CStr(PLS_logic(k))
+                    ret = WritePrivateProfileString(Str2, "PLS_logic", Str1, DesFile)
+
+                    Str1 = CStr(PLS_outmode(k))
+                    ret = WritePrivateProfileString(Str2, "PLS_outmode", Str1, DesFile)
+
+                    Str1 = CStr(move_ratio(k))
+                    ret = WritePrivateProfileString(Str2, "Move_Ratio", Str1, DesFile)
+
+                    Str1 = CStr(ltc_src(k))
+                    ret = WritePrivateProfileString(Str2, "LTC_Src", Str1, DesFile)
+
+                    Str1 = CStr(Feedback_Src(k))
+                    ret = WritePrivateProfileString(Str2, "Feedback_Src", Str1, DesFile)
+
+                    Str1 = CStr(Home_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Home_mode", Str1, DesFile)
+
+                    Str1 = CStr(org_logic(k))
+                    ret = WritePrivateProfileString(Str2, "ORG_Logic", Str1, DesFile)
+
+                    Str1 = CStr(ez_logic(k))
+                    ret = WritePrivateProfileString(Str2, "EZ_Logic", Str1, DesFile)
+
+                    Str1 = CStr(ez_count(k))
+                    ret = WritePrivateProfileString(Str2, "EZ_Count", Str1, DesFile)
+
+                    Str1 = CStr(ERC_Out(k))
+                    ret = WritePrivateProfileString(Str2, "ERC_Out", Str1, DesFile)
+
+                    Str1 = CStr(PLUS_Limit(k))
+                    ret = WritePrivateProfileString(Str2, "PLUS_Limit", Str1, DesFile)
+
+                    Str1 = CStr(NEG_Limit(k))
+                    ret = WritePrivateProfileString(Str2, "NEG_Limit", Str1, DesFile)
+
+                    Str1 = CStr(FA_Speed(k))
+                    ret = WritePrivateProfileString(Str2, "FA_Speed", Str1, DesFile)
+
+                    Str1 = CStr(sd_mode(k))
+                    ret = WritePrivateProfileString(Str2, "SD_Mode", Str1, DesFile)
+
+                    Str1 = CStr(sd_logic(k))
+                    ret = WritePrivateProfileString(Str2, "SD_Logic", Str1, DesFile)
+
+                    Str1 = CStr(sd_latch(k))
+                    ret = WritePrivateProfileString(Str2, "SD_Latch", Str1, DesFile)
+
+                    Str1 = CStr(SVON_logic(k))
+                    ret = WritePrivateProfileString(Str2, "SVON_logic", Str1, DesFile)
+
+                    Str1 = CStr(Limit_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Limit_mode", Str1, DesFile)
+
+                Next k
+
+            End If
+        Next i
+
+
+        ' The second file takes the move settings for the same present cards and axes, using the
+        ' same Axis sections as the first.
+        DesFile = WinDir + "\8154MC.ini"
+
+        For i = 0 To MAX_CARDS_PCI_8154 - 1
+            If CARDS_PCI_8154_Status(i) Then
+                Title = "Card" + CStr(i)
+
+
+                For k = 4 * i To 4 * i + 3
+
+                    Str2 = "Axis" + CStr(k)
+
+                    Str1 = CStr(int_factor(k))
+                    ret = WritePrivateProfileString(Str2, "int_factor", Str1, DesFile)
+
+                    Str1 = CStr(Soft_Limit_enable(k))
+                    ret = WritePrivateProfileString(Str2, "Soft_Limit_enable", Str1, DesFile)
+
+                    Str1 = CStr(Soft_Limit_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Soft_Limit_mode", Str1, DesFile)
+
+                    Str1 = CStr(sd_enable(k))
+                    ret = WritePrivateProfileString(Str2, "sd_enable", Str1, DesFile)
+
+                    Str1 = CStr(Speed_range(k))
+                    ret = WritePrivateProfileString(Str2, "Speed_range", Str1, DesFile)
+
+                    Str1 = CStr(Fix_speed_flag(k))
+                    ret = WritePrivateProfileString(Str2, "Fix_speed_flag", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_profile(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_profile", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_mode", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_repeat_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_repeat_mode", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_position_abs1(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_position_abs1", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_position_abs2(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_position_abs2", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_position_rel(k))
+                    ret = WritePrivateProfileString(Str2, " Single_axis_move_position_rel", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_speed_min(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_speed_min", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_speed_max(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_speed_max", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_time_acc(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_time_acc", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_time_dec(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_time_dec", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_s_vsacc(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_s_vsacc", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_s_vsdec(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_s_vsdec", Str1, DesFile)
+
+                    Str1 = CStr(Single_axis_move_delay(k))
+                    ret = WritePrivateProfileString(Str2, "Single_axis_move_delay", Str1, DesFile)
+
+                    Str1 = CStr(Manual_Pulser_move_input_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Manual_Pulser_move_input_mode", Str1, DesFile)
+
+                    Str1 = CStr(Manual_Pulser_move_input_inverse(k))
+                    ret = WritePrivateProfileString(Str2, "Manual_Pulser_move_input_inverse", Str1, DesFile)
+
+                    ' Home_mode is written to both files, so both copies hold the same value at
+                    ' save time.
+                    Str1 = CStr(Home_mode(k))
+                    ret = WritePrivateProfileString(Str2, "Home_mode", Str1, DesFile)
+
+                Next k
+
+
+            End If
+
+        Next i
+
+        Cursor = SavedCursor
+
+    End Sub
+    ''' <summary>
+    ''' Shows the chosen axis's stored settings. It can also rewrite Single_axis_move_mode for that
+    ''' axis from the switch state, so calling it is not free of side effects.
+    ''' </summary>
+    Private Sub DisplayData()
+
+
+        DBoolean1.InternalTest(144020276)
+        DBoolean2.InternalTest(144020276)
+        DBoolean3.InternalTest(144020276)
+        DBoolean4.InternalTest(144020276)
+
+        ' The switch index runs opposite to the mode: mode 4 selects state 0 and mode 0 selects
+        ' state 4, e.g. mode 1 gives 4 - 1 = 3. A mode outside 0 to 4 matches no case, so no state
+        ' is set here.
+        Select Case 4 - Single_axis_move_mode(intChoiceAxisNo)
+            Case 0
+                DBoolean1.SetState(0, True)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+                DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+            Case 1
+                DBoolean1.SetState(1, True)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+                DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+            Case 2
+                DBoolean1.SetState(2, True)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+                DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+
+            Case 3
+                DBoolean1.SetState(3, True)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+                DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+
+            Case 4
+                DBoolean1.SetState(4, True)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+                DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+
+        End Select
+
+        Dim a1, a2, a3, a4, a5 As Boolean
+
+        a1 = DBoolean1.GetState(0)
+        a2 = DBoolean1.GetState(1)
+        a3 = DBoolean1.GetState(2)
+        a4 = DBoolean1.GetState(3)
+        a5 = DBoolean1.GetState(4)
+
+        ' The mode is read back from the switch, so the array follows whatever single state the
+        ' switch holds. Only a pattern with exactly one state set changes the mode; any other
+        ' pattern leaves the mode, the key captions and the speed profile command as they were.
+        If a1 = True And a2 = False And a3 = False And a4 = False And a5 = False Then
+            Play_Key2.Text = "Home Move"
+            Play_Key1.Text = "Home Move"
+            Single_axis_move_mode(intChoiceAxisNo) = 4
+            CMD_Speed_Profile.Enabled = False
+
+        ElseIf a1 = False And a2 = True And a3 = False And a4 = False And a5 = False Then
+            ' Mode 3 sets no captions, so Play_Key1 and Play_Key2 keep the text from the mode
+            ' shown before.
+            Single_axis_move_mode(intChoiceAxisNo) = 3
+            CMD_Speed_Profile.Enabled = False
+
+        ElseIf a1 = False And a2 = False And a3 = True And a4 = False And a5 = False Then
+            Single_axis_move_mode(intChoiceAxisNo) = 2
+            Play_Key2.Text = "Backward Move"
+            Play_Key1.Text = "Forward Move"
+            CMD_Speed_Profile.Enabled = False
+
+        ElseIf a1 = False And a2 = False And a3 = False And a4 = True And a5 = False Then
+            Play_Key2.Text = "Backward Move"
+            Play_Key1.Text = "Forward Move"
+            Single_axis_move_mode(intChoiceAxisNo) = 1
+            ' The speed profile command is enabled only for modes 1 and 0; the other three modes
+            ' disable it.
+            CMD_Speed_Profile.Enabled = True
+        ElseIf a1 = False And a2 = False And a3 = False And a4 = False And a5 = True Then
+            Play_Key2.Text = "Move to Position2"
+            Play_Key1.Text = "Move to Position1"
+            Single_axis_move_mode(intChoiceAxisNo) = 0
+            CMD_Speed_Profile.Enabled = True
+
+        End If
+        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+
+        DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+        DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+
+        DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
+        DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
+
+        ' Any nonzero value selects option 1, and the paired button always gets the opposite, so
+        ' exactly one of the pair is checked.
+        grp_Single_axis_move_repeat_mode_1.Checked = (Single_axis_move_repeat_mode(intChoiceAxisNo) <> 0)
+        grp_Single_axis_move_repeat_mode_0.Checked = Not (Single_axis_move_repeat_mode(intChoiceAxisNo) <> 0)
+
+        grp_Single_axis_move_profile_1.Checked = (Single_axis_move_profile(intChoiceAxisNo) <> 0)
+        grp_Single_axis_move_profile_0.Checked = Not (Single_axis_move_profile(intChoiceAxisNo) <> 0)
+
+        grp_SVON_logic_1.Checked = (SVON_logic(intChoiceAxisNo) <> 0)
+        grp_SVON_logic_0.Checked = Not (SVON_logic(intChoiceAxisNo) <> 0)
+
+        ' Str puts a leading space before a non-negative number, e.g. Str(100) gives " 100";
+        ' IsNumeric and CDbl in the edit handlers accept that form.
+        Position1.Text = Str(Single_axis_move_position_abs1(intChoiceAxisNo))
+        Position2.Text = Str(Single_axis_move_position_abs2(intChoiceAxisNo))
+
+        Distance.Text = Str(Single_axis_move_position_rel(intChoiceAxisNo))
+
+        Start_Velocity.Text = Str(Single_axis_move_speed_min(intChoiceAxisNo))
+        Maximum_Velocity.Text = Str(Single_axis_move_speed_max(intChoiceAxisNo))
+
+        T_Acceleration.Text = Str(Single_axis_move_time_acc(intChoiceAxisNo))
+        T_Deceleration.Text = Str(Single_axis_move_time_dec(intChoiceAxisNo))
+
+        S_Acceleration.Text = Str(Single_axis_move_s_vsacc(intChoiceAxisNo))
+        S_Deceleration.Text = Str(Single_axis_move_s_vsdec(intChoiceAxisNo))
+
+        ' The delay is stored at 1000 times the shown value: a stored 1500 shows as 1.5.
+        ' Move_Delay_TextChanged converts back the other way.
+        Move_Delay.Text = Str(Single_axis_move_delay(intChoiceAxisNo) / 1000)
+
+        ' This is an implicit conversion, not Str, so no leading space is added, unlike the fields
+        ' above.
+        Set_FA_Speed.Text = (FA_Speed(intChoiceAxisNo))
+
+        ' The two S fields can be edited only when the profile is nonzero.
+        If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
+            S_Acceleration.Enabled = False
+            S_Deceleration.Enabled = False
+        Else
+            S_Acceleration.Enabled = True
+            S_Deceleration.Enabled = True
+        End If
+
+        ' Both states of DBoolean2 are cleared every time the data is shown.
+        DBoolean2.SetState(0, 0)
+        DBoolean2.SetState(1, 0)
+
+
+        Operate_Card_Label.Text = "Card no : Card " + Str(intChoiceCardNo)
+        Operate_Axis_Label.Text = "Axis no : Axis " + Str(intChoiceAxisNo)
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Copies a numeric edit into the chosen axis's first absolute position. The other edit
+    ''' handlers below follow the same pattern for their own array.
+    ''' </summary>
+    Private Sub Position1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        ' When para_flag is 1 the text stays in the box but is not copied to the array.
+        If para_flag = 1 Then Exit Sub
+
+        ' Empty or non-numeric text puts the stored value back in the box. That assignment raises
+        ' TextChanged again, and the restored text is then numeric, so the second pass just stores
+        ' the same value. IsNumeric and CDbl both follow the current culture's number format.
+        If IsNumeric(Position1.Text) Then
+            temp = CDbl(Position1.Text)
+            Single_axis_move_position_abs1(intChoiceAxisNo) = temp
+        Else
+            Position1.Text = Single_axis_move_position_abs1(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+' An error raised by the conversion or the store lands here, and the array keeps its previous
+' value.
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub Position2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(Position2.Text) Then
+            temp = CDbl(Position2.Text)
+            Single_axis_move_position_abs2(intChoiceAxisNo) = temp
+        Else
+            Position2.Text = Single_axis_move_position_abs2(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub Distance_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(Distance.Text) Then
+            temp = CDbl(Distance.Text)
+            Single_axis_move_position_rel(intChoiceAxisNo) = temp
+        Else
+            Distance.Text = Single_axis_move_position_rel(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub Start_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(Start_Velocity.Text) Then
+            temp = CDbl(Start_Velocity.Text)
+            Single_axis_move_speed_min(intChoiceAxisNo) = temp
+        Else
+            Start_Velocity.Text = Single_axis_move_speed_min(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(Maximum_Velocity.Text) Then
+            temp = CDbl(Maximum_Velocity.Text)
+            Single_axis_move_speed_max(intChoiceAxisNo) = temp
+        Else
+            Maximum_Velocity.Text = Single_axis_move_speed_max(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(T_Acceleration.Text) Then
+            temp = CDbl(T_Acceleration.Text)
+            Single_axis_move_time_acc(intChoiceAxisNo) = temp
+        Else
+            T_Acceleration.Text = Single_axis_move_time_acc(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+    End Sub
+    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(T_Deceleration.Text) Then
+            temp = CDbl(T_Deceleration.Text)
+            Single_axis_move_time_dec(intChoiceAxisNo) = temp
+        Else
+            T_Deceleration.Text = Single_axis_move_time_dec(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(S_Acceleration.Text) Then
+            temp = CDbl(S_Acceleration.Text)
+            Single_axis_move_s_vsacc(intChoiceAxisNo) = temp
+        Else
+            S_Acceleration.Text = Single_axis_move_s_vsacc(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(S_Deceleration.Text) Then
+            temp = CDbl(S_Deceleration.Text)
+            Single_axis_move_s_vsdec(intChoiceAxisNo) = temp
+        Else
+            S_Deceleration.Text = Single_axis_move_s_vsdec(intChoiceAxisNo)
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If Not Me.IsInitializing Then Exit Sub
+        On Error GoTo err_ndow
+
+        Dim temp As Double
+
+        If para_flag = 1 Then Exit Sub
+
+        If IsNumeric(Move_Delay.Text) Then
+            ' The shown value is multiplied by 1000 before storing, e.g. 0.25 is stored as 250.
+            temp = CDbl(Move_Delay.Text) * 1000
+            Single_axis_move_delay(intChoiceAxisNo) = temp
+        Else
+            ' Dividing by 1000 restores the shown unit, e.g. a stored 250 goes back into the box
+            ' as 0.25.
+            Move_Delay.Text = Single_axis_move_delay(intChoiceAxisNo) / 1000
+        End If
+
+        Exit Sub
+
+err_ndow:
+        MsgBox("Float Number required ")
+
+    End Sub
+
+
+
+End Class

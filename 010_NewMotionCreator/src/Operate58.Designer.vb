@@ -1,0 +1,61 @@
+Partial Friend Class Operate58
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents _Label1_5 As System.Windows.Forms.Label
+    Public WithEvents _Label1_6 As System.Windows.Forms.Label
+    Public WithEvents _Label1_7 As System.Windows.Forms.Label
+    Public WithEvents _Label1_8 As System.Windows.Forms.Label
+    Public WithEvents _Label1_9 As System.Windows.Forms.Label
+    Public WithEvents _Label3_1 As System.Windows.Forms.Label
+    Public WithEvents Frame9 As System.Windows.Forms.GroupBox
+    Public WithEvents _Label1_12 As System.Windows.Forms.Label
+    Public WithEvents _Label1_13 As System.Windows.Forms.Label
+    Public WithEvents Decel_Label As System.Windows.Forms.Label
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents Accel_Label As System.Windows.Forms.Label
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents Frame8 As System.Windows.Forms.GroupBox
+    Public WithEvents Play_Key2 As System.Windows.Forms.Label
+    Public WithEvents Play_Key1 As System.Windows.Forms.Label
+    Public WithEvents _Frame6_1 As System.Windows.Forms.GroupBox
+    Public WithEvents Check1 As System.Windows.Forms.CheckBox
+    Public WithEvents _Label2_0 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents _Frame4_0 As System.Windows.Forms.GroupBox
+    Public WithEvents Timer1 As System.Windows.Forms.Timer
+    Public WithEvents _Label1_10 As System.Windows.Forms.Label
+    Public WithEvents DBoolean3 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean4 As AxADUILib.AxDBoolean
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents Next_Card As System.Windows.Forms.Button
+    Public WithEvents Next_Axis As System.Windows.Forms.Button
+    Public WithEvents Close_Renamed As System.Windows.Forms.Button
+    Public WithEvents Save_Config As System.Windows.Forms.Button
+    Public WithEvents Operate_Card_Label As System.Windows.Forms.Label
+    Public WithEvents Operate_Axis_Label As System.Windows.Forms.Label
+    Public WithEvents Move_Delay As System.Windows.Forms.TextBox
+    Public WithEvents S_Deceleration As System.Windows.Forms.TextBox
+    Public WithEvents S_Acceleration As System.Windows.Forms.TextBox
+    Public WithEvents T_Deceleration As System.Windows.Forms.TextBox
+    Public WithEvents T_Acceleration As System.Windows.Forms.TextBox
+    Public WithEvents Maximum_Velocity As System.Windows.Forms.TextBox
+    Public WithEvents Distance As System.Windows.Forms.TextBox
+    Public WithEvents Position1 As System.Windows.Forms.TextBox
+    Public WithEvents Position2 As System.Windows.Forms.TextBox
+    Public WithEvents Text5_3 As System.Windows.Forms.TextBox
+    Public WithEvents Text5_2 As System.Windows.Forms.TextBox
+    Public WithEvents Text5_1 As System.Windows.Forms.TextBox
+    Public WithEvents Command_Position As System.Windows.Forms.TextBox
+    Public WithEvents grp_Single_axis_move_repeat_mode As System.Windows.Forms.GroupBox
+    Public WithEvents grp_Single_axis_move_repeat_mode_1 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_Single_axis_move_repeat_mode_0 As System.Windows.Forms.RadioButton
+    Public WithEvents grp_Single_axis_move_profile As System.Windows.Forms.GroupBox
+#End Region 
+End Class

@@ -1,0 +1,58 @@
+Partial Friend Class TwoDMotion02
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form 設計工具產生的程式碼 "
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Frm_Jog_Type As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Vel_Profile As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_DIR As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Jog_Setting As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Interpolation_Parameters As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Distance As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Pos_Dist As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Home As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Jog_Command As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Mode As System.Windows.Forms.GroupBox
+    Public WithEvents Frm_Current_Position As System.Windows.Forms.GroupBox
+    Public WithEvents Home_Backward As System.Windows.Forms.Button
+    Public WithEvents Home_Forward As System.Windows.Forms.Button
+    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents Frm_Current_Speed As System.Windows.Forms.GroupBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Speed_X As System.Windows.Forms.TextBox
+    Public WithEvents Speed_Y As System.Windows.Forms.TextBox
+    Public WithEvents C_XFYF As System.Windows.Forms.Button
+    Public WithEvents C_XBYF As System.Windows.Forms.Button
+    Public WithEvents C_XBYB As System.Windows.Forms.Button
+    Public WithEvents C_XFYB As System.Windows.Forms.Button
+    Public WithEvents Frm_Command As System.Windows.Forms.GroupBox
+    Public WithEvents DBoolean1 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean2 As AxADUILib.AxDBoolean
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents frm_Play_key As System.Windows.Forms.GroupBox
+    Public WithEvents Frame10 As System.Windows.Forms.GroupBox
+    Public WithEvents Lock2 As System.Windows.Forms.CheckBox
+    Public WithEvents SYO As System.Windows.Forms.HScrollBar
+    Public WithEvents SXO As System.Windows.Forms.HScrollBar
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Frame9 As System.Windows.Forms.GroupBox
+    Public WithEvents Lock1 As System.Windows.Forms.CheckBox
+    Public WithEvents SY As System.Windows.Forms.HScrollBar
+    Public WithEvents SX As System.Windows.Forms.HScrollBar
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents grp_Motion_status As System.Windows.Forms.GroupBox
+    Public WithEvents txtMostat1 As System.Windows.Forms.TextBox
+    Public WithEvents txtMostat2 As System.Windows.Forms.TextBox
+    Public WithEvents cbo_Operation_Mode As System.Windows.Forms.ComboBox
+    Public WithEvents Frm_Operation_Mode As System.Windows.Forms.GroupBox
+    Public WithEvents labDistance1 As System.Windows.Forms.Label
+    Public WithEvents labDistance2 As System.Windows.Forms.Label
+    Public WithEvents labPos_Center_X As System.Windows.Forms.TextBox
+    Public WithEvents labPos_Center_Y As System.Windows.Forms.TextBox
+#End Region
+End Class

@@ -1,0 +1,531 @@
+Option Strict Off
+Option Explicit On
+Imports System.Threading
+Imports VB = Microsoft.VisualBasic
+Partial Friend Class TwoDMotion32
+	Inherits System.Windows.Forms.Form
+	Public WithEvents T_CardNo As System.Windows.Forms.TextBox
+	Public WithEvents T_CurX As System.Windows.Forms.TextBox
+	Public WithEvents T_CurY As System.Windows.Forms.TextBox
+	Public WithEvents T_DivDegree As System.Windows.Forms.TextBox
+	Public WithEvents T_DivAxis As System.Windows.Forms.TextBox
+	Public WithEvents CK_Optimize As System.Windows.Forms.CheckBox
+	Public WithEvents T_SVel As System.Windows.Forms.TextBox
+	Public WithEvents T_MVel As System.Windows.Forms.TextBox
+	Public WithEvents T_Tacc As System.Windows.Forms.TextBox
+	Public WithEvents T_JogMax As System.Windows.Forms.TextBox
+	Public WithEvents T_JogSVel As System.Windows.Forms.TextBox
+	Public WithEvents T_JogMVel As System.Windows.Forms.TextBox
+	Public WithEvents T_JogTacc As System.Windows.Forms.TextBox
+	Public WithEvents T_Room As System.Windows.Forms.TextBox
+	Public WithEvents Jog_Axis_Lable As System.Windows.Forms.Label
+	Public WithEvents Scope As AxDBGRAPHLib.AxDXYGraph
+
+	Private Sub C_XF_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_XF.MouseUp
+		' MouseButtons.Left is &H100000, so this yields 1 for left, 2 for right; ModifierKeys \
+		' &H10000 yields 1 for Shift, 2 for Ctrl, 4 for Alt.
+		Dim Button As Integer = eventArgs.Button \ &H100000
+		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
+		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
+		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Jog = 0
+		' Only JogType 2 needs an explicit stop; clearing Jog alone ends the jog thread loop.
+		If JogType = 2 Then
+			' The X axis of the chosen pair is 4 * cardNo + 2 * Pair and Y is one above it.
+			' Example: card 1, pair 1 gives axes 6 and 7.
+			Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
+		End If
+	End Sub
+
+	Private Sub C_YF_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_YF.MouseUp
+		Dim Button As Integer = eventArgs.Button \ &H100000
+		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
+		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
+		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Jog = 0
+		If JogType = 2 Then
+			Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
+		End If
+	End Sub
+
+	Private Sub C_XB_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_XB.MouseUp
+		Dim Button As Integer = eventArgs.Button \ &H100000
+		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
+		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
+		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Jog = 0
+		If JogType = 2 Then
+			Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
+		End If
+	End Sub
+
+	Private Sub C_YB_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_YB.MouseUp
+		Dim Button As Integer = eventArgs.Button \ &H100000
+		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
+		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
+		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Jog = 0
+		If JogType = 2 Then
+			Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
+		End If
+	End Sub
+
+	Private Sub JogWindow_KeyDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+		Dim KeyCode As Integer = eventArgs.KeyCode
+		Dim Shift As Integer = eventArgs.KeyData \ &H10000
+		If OpMode <> 2 Then Exit Sub
+		' Held keys repeat KeyDown; this check keeps one jog thread per press.
+		If Jog <> 0 Then Exit Sub
+		Select Case KeyCode
+			Case 69 'E
+				' The handle of the previous jog thread is closed before a new one is made.
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 1
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case 81 'Q
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 2
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case Keys.Z
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 3
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case Keys.C
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 4
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case Keys.D
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 5
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case Keys.W
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 6
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case Keys.A
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 7
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+			Case Keys.X
+				If hJogThread Then CloseHandle(hJogThread)
+				Jog = 8
+				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		End Select
+	End Sub
+
+	Private Sub JogWindow_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+		Dim KeyCode As Integer = eventArgs.KeyCode
+		Dim Shift As Integer = eventArgs.KeyData \ &H10000
+		If Jog = 0 Then Exit Sub
+		' Clearing Jog ends the thread loop. Step jogs just finish their last move; the four
+		' single-axis keys also need v_stop, since a velocity move runs on by itself.
+		Jog = 0
+		Select Case KeyCode
+			Case Keys.D
+				Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
+			Case Keys.W
+				Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
+			Case Keys.A
+				Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
+			Case Keys.X
+				Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
+		End Select
+	End Sub
+
+	Private Sub SX_Change(ByVal newScrollValue As Integer)
+		' With Lock1 set, Y takes the same scale and offset ratio as X.
+		If Lock1.CheckState = CheckState.Checked Then
+			SY.Value = newScrollValue
+			'2D Scale
+			YRatio = XRatio
+		End If
+		'From -newScrollValue to +newScrollValue
+		Scope.XAxis.Maximum = 2 * newScrollValue * (XRatio) * ExFactor
+		' The visible span is 2 * value * ExFactor, and XRatio is the share of it above zero.
+		' Example: value 50, XRatio 0.75, ExFactor 1 gives -25 to 75.
+		Scope.XAxis.Minimum = -2 * newScrollValue * (1 - XRatio) * ExFactor
+	End Sub
+
+	Private Sub SXO_Change(ByVal newScrollValue As Integer)
+		If Lock2.CheckState = CheckState.Checked Then
+			SYO.Value = newScrollValue
+		End If
+		'2D Scale
+		XRatio = (SXO.Maximum - SXO.LargeChange + 1 - newScrollValue) / (SXO.Maximum - SXO.LargeChange + 1)
+		'From -newScrollValue to +newScrollValue
+		Scope.XAxis.Maximum = 2 * SX.Value * (XRatio) * ExFactor
+		Scope.XAxis.Minimum = -2 * SX.Value * (1 - XRatio) * ExFactor
+	End Sub
+
+	Private Sub SY_Change(ByVal newScrollValue As Integer)
+		If Lock1.CheckState = CheckState.Checked Then
+			SX.Value = newScrollValue
+			'2D Scale
+			XRatio = YRatio
+		End If
+		'From -newScrollValue to +newScrollValue
+		Scope.YAxis.Maximum = 2 * newScrollValue * (YRatio) * ExFactor
+		Scope.YAxis.Minimum = -2 * newScrollValue * (1 - YRatio) * ExFactor
+	End Sub
+
+	Private Sub SYO_Change(ByVal newScrollValue As Integer)
+		If Lock2.CheckState = CheckState.Checked Then
+			SXO.Value = newScrollValue
+		End If
+		'2D Scale
+		YRatio = (SYO.Maximum - SYO.LargeChange + 1 - newScrollValue) / (SYO.Maximum - SYO.LargeChange + 1)
+		'From -newScrollValue to +newScrollValue
+		Scope.YAxis.Maximum = 2 * SY.Value * (YRatio) * ExFactor
+		Scope.YAxis.Minimum = -2 * SY.Value * (1 - YRatio) * ExFactor
+	End Sub
+
+	Private Sub T_ArcDegree_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_ArcDegree.TextChanged
+		If IsNumeric(T_ArcDegree.Text) = True Then
+			MoveDegree = T_ArcDegree.Text
+		End If
+	End Sub
+
+	Private Sub T_CardNo_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_CardNo.TextChanged
+		' CInt raises an exception on empty or non-numeric text, so this box must always hold an
+		' integer.
+		cardNo = CInt(T_CardNo.Text)
+		Jog_Axis_Lable.Text = ">> Axis Name : Axis " & Str(4 * CInt(T_CardNo.Text) +
+		Str(2 * Pair)) & ", Axis " & Str(4 * CInt(T_CardNo.Text) + 2 * Pair + 1)
+	End Sub
+
+	Private Sub T_CmdX_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_CmdX.TextChanged
+		' Non-numeric text is ignored and the last valid value is kept; the other parameter boxes
+		' work the same way.
+		If IsNumeric(T_CmdX.Text) = True Then
+			CmdX = CDbl(T_CmdX.Text)
+		End If
+	End Sub
+
+	Private Sub T_CmdY_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_CmdY.TextChanged
+		If IsNumeric(T_CmdY.Text) = True Then
+			CmdY = T_CmdY.Text
+		End If
+	End Sub
+
+	Private Sub T_DivAxis_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_DivAxis.TextChanged
+		If IsNumeric(T_DivAxis.Text) = True Then
+			DivAxis = T_DivAxis.Text
+		End If
+	End Sub
+
+	Private Sub T_DivDegree_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_DivDegree.TextChanged
+		If IsNumeric(T_DivDegree.Text) = True Then
+			DivDegree = CDbl(T_DivDegree.Text)
+		End If
+	End Sub
+
+	Private Sub T_JogMax_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_JogMax.TextChanged
+		If IsNumeric(T_JogMax.Text) = True Then
+			MaxSpeedLimit = T_JogMax.Text
+		End If
+	End Sub
+
+	Private Sub T_MVel_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_MVel.TextChanged
+		If IsNumeric(T_MVel.Text) = True Then
+			MVel = CDbl(T_MVel.Text)
+		End If
+	End Sub
+
+	Private Sub T_Room_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_Room.TextChanged
+		If IsNumeric(T_Room.Text) = True Then
+			' CInt rounds halves to even: "25" gives 2, "35" gives 4.
+			RoomFactor = CInt(T_Room.Text / 10)
+		End If
+	End Sub
+
+	Private Sub T_Step_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_Step.TextChanged
+		If IsNumeric(T_Step.Text) = True Then
+			StepSize = T_Step.Text
+		Else
+			' Non-numeric or empty text is put back to 5; this re-raises TextChanged, which then
+			' takes the numeric branch.
+			T_Step.Text = "5"
+			StepSize = T_Step.Text
+		End If
+	End Sub
+
+	Private Sub T_SVel_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_SVel.TextChanged
+		If IsNumeric(T_SVel.Text) = True Then
+			SVel = CDbl(T_SVel.Text)
+		End If
+	End Sub
+
+	Private Sub T_Tacc_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles T_Tacc.TextChanged
+		If IsNumeric(T_Tacc.Text) = True Then
+			Tacc = T_Tacc.Text
+		End If
+	End Sub
+
+	Private Sub Timer1_Tick(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+		Dim Temp As Object
+		Dim TempPos() As Double
+		' Positions are read and plotted only for the PCI-8132 card type.
+		If ChoiceCardType = "PCI-8132" Then
+			If Not DefInstance.IsInitializing Then Exit Sub
+			ReDim TempPos(1)
+			Pci_8134.get_position(4 * cardNo + 2 * Pair, CurPosX)
+			Pci_8134.get_position(4 * cardNo + 2 * Pair + 1, CurPosY)
+			T_CurX.Text = Str(CurPosX)
+			T_CurY.Text = Str(CurPosY)
+			If OpMode = 2 Then
+				If JogStart = True Then
+					TempPos(0) = CurPosX
+					TempPos(1) = CurPosY
+					Temp = TempPos
+					' Jog mode shows only the current point, so the previous one is cleared first.
+					Scope.ClearPlots()
+					Scope.PlotXY(Temp, 0)
+				ElseIf Pci_8134.motion_done(4 * cardNo + 2 * Pair) = 0 Or Pci_8134.motion_done(4 * cardNo + 2 * Pair + 1) = 0 Then
+					TempPos(0) = CurPosX
+					TempPos(1) = CurPosY
+					Temp = TempPos
+					Scope.ClearPlots()
+					Scope.PlotXY(Temp, 0)
+				End If
+			ElseIf InterStart = True Then
+				' Point 0 is the start of the move; later ticks append the live position. k stops
+				' at 10000, after which each tick overwrites the last pair.
+				If k = 0 Then
+					PI(0) = StartX
+					PI(1) = StartY
+				Else
+					PI(2 * k) = CurPosX
+					PI(2 * k + 1) = CurPosY
+					Temp = PI
+					Scope.PlotXY(Temp, 1)
+				End If
+				If k < 10000 Then k += 1
+				' Grow by one pair so the next tick's index 2k and 2k+1 already exist.
+				ReDim Preserve PI(2 * k + 1)
+			End If 'If OpMode = 2 Then ElseIf...
+		Else
+			Exit Sub
+		End If
+	End Sub
+
+	Private Sub HScroll1_Scroll(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles HScroll1.Scroll
+		Select Case eventArgs.Type
+			Case System.Windows.Forms.ScrollEventType.EndScroll
+				HScroll1_Change(eventArgs.NewValue)
+		End Select
+	End Sub
+
+	Private Sub SX_Scroll(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles SX.Scroll
+		Select Case eventArgs.Type
+			Case System.Windows.Forms.ScrollEventType.EndScroll
+				' Axes are recomputed only when the drag ends, not on each thumb move.
+				SX_Change(eventArgs.NewValue)
+		End Select
+	End Sub
+
+	Private Sub SXO_Scroll(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles SXO.Scroll
+		Select Case eventArgs.Type
+			Case System.Windows.Forms.ScrollEventType.EndScroll
+				SXO_Change(eventArgs.NewValue)
+		End Select
+	End Sub
+
+	Private Sub SY_Scroll(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles SY.Scroll
+		Select Case eventArgs.Type
+			Case System.Windows.Forms.ScrollEventType.EndScroll
+				SY_Change(eventArgs.NewValue)
+		End Select
+	End Sub
+
+	Private Sub SYO_Scroll(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.ScrollEventArgs) Handles SYO.Scroll
+		Select Case eventArgs.Type
+			Case System.Windows.Forms.ScrollEventType.EndScroll
+				SYO_Change(eventArgs.NewValue)
+		End Select
+	End Sub
+
+	''' <summary>
+	''' Runs on a thread made by CreateThread. Jog 1 to 4 step both axes diagonally; Jog 5 to 8 run
+	''' one axis at rising speed. All settings are read from the text boxes once, at start.
+	''' </summary>
+	Public Function JogThread32(ByVal temp As Integer) As Integer
+		JogStart = True
+		Dim AxisFlag As Boolean = False
+		Dim JogCardNo As Integer = CInt(DefInstance.T_CardNo.Text)
+		Dim JogX As Object = CDbl(DefInstance.T_CurX.Text)
+		Dim JogY As Double = CDbl(DefInstance.T_CurY.Text)
+		Dim MVel32, SVel32 As Object
+		Dim Tacc32 As Double
+		SVel32 = CDbl(DefInstance.T_JogSVel.Text)
+		MVel32 = CDbl(DefInstance.T_JogMVel.Text)
+		Tacc32 = CDbl(DefInstance.T_JogTacc.Text)
+		MaxSpeedLimit = CDbl(DefInstance.T_JogMax.Text)
+		Dim n As Integer
+		n = 1
+		' The loop ends only when Jog returns to 0, which key-up and mouse-up do. JogStart stays
+		' True meanwhile so the timer keeps plotting the live point.
+		While Jog <> 0
+			If Jog < 5 Then
+				Pci_8134.set_move_speed(SVel32, MVel32)
+				Pci_8134.set_move_accel(Tacc32)
+				Select Case Jog
+					Case 1
+						' Each pass commands an absolute target one step beyond the previous
+						' target, not beyond the measured position, so the target advances one
+						' StepSize every 200 ms for as long as the key is held.
+						If Pair = 0 Then
+							Pci_8134.move_xy(JogCardNo, JogX + StepSize, JogY + StepSize)
+						Else
+							Pci_8134.move_zu(JogCardNo, JogX + StepSize, JogY + StepSize)
+						End If
+						JogX = JogX + StepSize
+						JogY = JogY + StepSize
+					Case 2
+						If Pair = 0 Then
+							Pci_8134.move_xy(JogCardNo, JogX - StepSize, JogY + StepSize)
+						Else
+							Pci_8134.move_zu(JogCardNo, JogX - StepSize, JogY + StepSize)
+						End If
+						JogX = JogX - StepSize
+						JogY = JogY + StepSize
+					Case 3
+						If Pair = 0 Then
+							Pci_8134.move_xy(JogCardNo, JogX - StepSize, JogY - StepSize)
+						Else
+							Pci_8134.move_zu(JogCardNo, JogX - StepSize, JogY - StepSize)
+						End If
+						JogX = JogX - StepSize
+						JogY = JogY - StepSize
+					Case 4
+						If Pair = 0 Then
+							Pci_8134.move_xy(JogCardNo, JogX + StepSize, JogY - StepSize)
+						Else
+							Pci_8134.move_zu(JogCardNo, JogX + StepSize, JogY - StepSize)
+						End If
+						JogX = JogX + StepSize
+						JogY = JogY - StepSize
+				End Select
+			Else
+				Select Case Jog
+					Case 5
+						If JogType = 1 Then
+						Else
+							' The velocity move is started only on the first pass; later passes
+							' only change the speed of the running axis.
+							If Not AxisFlag Then
+								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair, SVel32, MVel32, Tacc32, Tacc32)
+							End If
+							AxisFlag = True
+							' Jog speed grows with the square of the tick count, one step every
+							' 200 ms, and stops rising at the last value under MaxSpeedLimit.
+							' Example: MVel 1000, limit 50000 gives 1000, 4000, 9000 … 49000, then
+							' n = 8 would give 64000, so it holds at 49000.
+							If MVel32 * (n ^ 2) < MaxSpeedLimit Then
+								Pci_8134.v_change(4 * JogCardNo + 2 * Pair, MVel32 * (n ^ 2), Tacc32)
+								n += 1
+							End If
+						End If
+					Case 6
+						If JogType = 1 Then
+						Else
+							If Not AxisFlag Then
+								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair + 1, SVel32, MVel32, Tacc32, Tacc32)
+							End If
+							AxisFlag = True
+							If MVel32 * (n ^ 2) < MaxSpeedLimit Then
+								Pci_8134.v_change(4 * JogCardNo + 2 * Pair + 1, MVel32 * (n ^ 2), Tacc32)
+								n += 1
+							End If
+						End If
+					Case 7
+						If JogType = 1 Then
+						Else
+							If Not AxisFlag Then
+								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair, -SVel32, -MVel32, Tacc32, Tacc32)
+							End If
+							AxisFlag = True
+							If MVel32 * (n ^ 2) < MaxSpeedLimit Then
+								Pci_8134.v_change(4 * JogCardNo + 2 * Pair, -MVel32 * (n ^ 2), Tacc32)
+								n += 1
+							End If
+						End If
+					Case 8
+						If JogType = 1 Then
+						Else
+							If Not AxisFlag Then
+								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair + 1, -SVel32, -MVel32, Tacc32, Tacc32)
+							End If
+							AxisFlag = True
+							If MVel32 * (n ^ 2) < MaxSpeedLimit Then
+								Pci_8134.v_change(4 * JogCardNo + 2 * Pair + 1, -MVel32 * (n ^ 2), Tacc32)
+								n += 1
+							End If
+						End If
+				End Select
+			End If
+			Thread.Sleep(200)
+		End While
+		JogStart = False
+	End Function
+
+	''' <summary>
+	''' Sets speed and acceleration from the form, then issues one linear or arc command on the
+	''' chosen pair. InterStart is True for the length of that call so the timer records the trace.
+	''' </summary>
+	Public Function InterThread32(ByVal temp As Integer) As Integer
+		InterStart = True
+		Pci_8134.set_move_speed(SVel, MVel)
+		Pci_8134.set_move_accel(Tacc)
+		Select Case OpMode
+			Case 0 'Linear Move
+				Select Case Pair
+					Case 0
+						Pci_8134.move_xy(cardNo, CmdX, CmdY)
+					Case 1
+						Pci_8134.move_zu(cardNo, CmdX, CmdY)
+				End Select
+			Case 1 'Circular Motion
+				' Arc division and optimization are set before each arc command so it uses the
+				' current box values.
+				Pci_8134.set_arc_division(DivAxis, DivDegree)
+				' CheckState goes as its enum value: Unchecked 0, Checked 1, Indeterminate 2.
+				Pci_8134.arc_optimization(DefInstance.CK_Optimize.CheckState)
+				Select Case Pair
+					Case 0
+						Pci_8134.arc_xy(cardNo, CmdX, CmdY, MoveDegree)
+					Case 1
+						Pci_8134.arc_zu(cardNo, CmdX, CmdY, MoveDegree)
+				End Select
+		End Select
+		InterStart = False
+	End Function
+
+	Public Function PixelsToTwipsX(ByVal p As Single, ByVal gSDG As System.Drawing.Graphics) As Single
+		Dim G As System.Drawing.Graphics
+		G = gSDG
+		' 1440 twips per inch. Example: at 96 DPI one pixel is 15 twips, so 10 pixels give 150.
+		PixelsToTwipsX = p * (1440 / G.DpiX)
+		G.Dispose()
+	End Function
+
+	Public Function PixelsToTwipsY(ByVal p As Single, ByVal gSDG As System.Drawing.Graphics) As Single
+		Dim G As System.Drawing.Graphics
+		G = gSDG
+		PixelsToTwipsY = p * (1440 / G.DpiY)
+		G.Dispose()
+	End Function
+
+	Public Function TwipsToPixelsX(ByVal t As Single, ByVal gSDG As System.Drawing.Graphics) As Single
+		Dim G As System.Drawing.Graphics
+		G = gSDG
+		TwipsToPixelsX = t / (1440 / G.DpiX)
+		G.Dispose()
+	End Function
+
+	Public Function TwipsToPixelsY(ByVal t As Single, ByVal gSDG As System.Drawing.Graphics) As Single
+		Dim G As System.Drawing.Graphics
+		G = gSDG
+		TwipsToPixelsY = t / (1440 / G.DpiY)
+		G.Dispose()
+	End Function
+End Class

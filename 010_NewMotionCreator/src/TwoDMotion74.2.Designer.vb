@@ -1,0 +1,54 @@
+Partial Class TwoDMotion74
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Frm_Jog_Type As System.Windows.Forms.GroupBox
+    Public WithEvents B_CJog As System.Windows.Forms.RadioButton
+    Public WithEvents B_IJog As System.Windows.Forms.RadioButton
+    Public WithEvents Frm_Distance As System.Windows.Forms.GroupBox
+    Public WithEvents Distance2 As System.Windows.Forms.TextBox
+    Public WithEvents Distance1 As System.Windows.Forms.TextBox
+    Public WithEvents labDistance1 As System.Windows.Forms.Label
+    Public WithEvents labDistance2 As System.Windows.Forms.Label
+    Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Scope As AxDBGRAPHLib.AxDXYGraph
+    Public WithEvents Frm_Current_Speed As System.Windows.Forms.GroupBox
+    Public WithEvents Speed_X As System.Windows.Forms.TextBox
+    Public WithEvents Speed_Y As System.Windows.Forms.TextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents Next_Card As System.Windows.Forms.Button
+    Public WithEvents Save_Config As System.Windows.Forms.Button
+    Public WithEvents btnClearPlots As System.Windows.Forms.Button
+    Public WithEvents Jog_Axis_Lable As System.Windows.Forms.Label
+    Public WithEvents grp_Motion_status As System.Windows.Forms.GroupBox
+    Public WithEvents txtMostat1 As TextBox
+    Public WithEvents txtMostat2 As TextBox
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents Frame10 As System.Windows.Forms.GroupBox
+    Public WithEvents Lock2 As System.Windows.Forms.CheckBox
+    Public WithEvents SYO As System.Windows.Forms.HScrollBar
+    Public WithEvents SXO As System.Windows.Forms.HScrollBar
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Frame9 As System.Windows.Forms.GroupBox
+    Public WithEvents Lock1 As System.Windows.Forms.CheckBox
+    Public WithEvents SY As System.Windows.Forms.HScrollBar
+    Public WithEvents SX As System.Windows.Forms.HScrollBar
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Frm_Mode As System.Windows.Forms.GroupBox
+    Public WithEvents T_Step As System.Windows.Forms.TextBox
+    Public WithEvents O_Mode1 As System.Windows.Forms.RadioButton
+    Public WithEvents O_Mode0 As System.Windows.Forms.RadioButton
+    Public WithEvents O_Mode2 As System.Windows.Forms.RadioButton
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents frm_Play_key As System.Windows.Forms.GroupBox
+    Public WithEvents DBoolean1 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean2 As AxADUILib.AxDBoolean
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+End Class

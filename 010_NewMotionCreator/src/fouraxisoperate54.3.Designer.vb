@@ -1,0 +1,67 @@
+Partial Class fouraxisoperate54
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents Repeat_Mode_ON_2 As System.Windows.Forms.RadioButton
+	Public WithEvents Repeat_Mode_OFF_2 As System.Windows.Forms.RadioButton
+	Public WithEvents Start_Velocity_2 As System.Windows.Forms.TextBox
+	Public WithEvents Maximum_Velocity_2 As System.Windows.Forms.TextBox
+	Public WithEvents T_Acceleration_2 As System.Windows.Forms.TextBox
+	Public WithEvents T_Deceleration_2 As System.Windows.Forms.TextBox
+	Public WithEvents Label24 As System.Windows.Forms.Label
+	Public WithEvents _Label25_0 As System.Windows.Forms.Label
+	Public WithEvents Accel_Label As System.Windows.Forms.Label
+	Public WithEvents Decel_Label As System.Windows.Forms.Label
+	Public WithEvents Frame12 As System.Windows.Forms.GroupBox
+	Public WithEvents Label76 As System.Windows.Forms.Label
+	Public WithEvents Label77 As System.Windows.Forms.Label
+	Public WithEvents Label78 As System.Windows.Forms.Label
+	Public WithEvents Label79 As System.Windows.Forms.Label
+	Public WithEvents Label80 As System.Windows.Forms.Label
+	Public WithEvents Label81 As System.Windows.Forms.Label
+	Public WithEvents Label82 As System.Windows.Forms.Label
+	Public WithEvents Label83 As System.Windows.Forms.Label
+	Friend WithEvents Label84 As System.Windows.Forms.Label
+	Public WithEvents DBoolean10 As AxADUILib.AxDBoolean
+	Friend WithEvents Label85 As System.Windows.Forms.Label
+	Public WithEvents Label86 As System.Windows.Forms.Label
+	Public WithEvents Label87 As System.Windows.Forms.Label
+	Public WithEvents Label88 As System.Windows.Forms.Label
+	Public WithEvents Label89 As System.Windows.Forms.Label
+	Public WithEvents Label90 As System.Windows.Forms.Label
+	Public WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+	Public WithEvents Repeat_Mode_ON_4 As System.Windows.Forms.RadioButton
+	Public WithEvents Repeat_Mode_OFF_4 As System.Windows.Forms.RadioButton
+	Public WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+	Public WithEvents grp_SVON_logic_D_1 As System.Windows.Forms.RadioButton
+	Public WithEvents grp_SVON_logic_D_0 As System.Windows.Forms.RadioButton
+	Public WithEvents Move_Delay_4 As System.Windows.Forms.TextBox
+	Public WithEvents Label91 As System.Windows.Forms.Label
+	Public WithEvents Next_Axis_4 As System.Windows.Forms.Button
+	Public WithEvents Next_Card_4 As System.Windows.Forms.Button
+	Public WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+	Public WithEvents Vel_S_Curve_4 As System.Windows.Forms.RadioButton
+	Public WithEvents Vel_T_Curve_4 As System.Windows.Forms.RadioButton
+	Public WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+	Public WithEvents S_Deceleration_4 As System.Windows.Forms.TextBox
+	Public WithEvents Label92 As System.Windows.Forms.Label
+	Public WithEvents S_Acceleration_4 As System.Windows.Forms.TextBox
+	Public WithEvents Label93 As System.Windows.Forms.Label
+	Public WithEvents Position4_1 As System.Windows.Forms.TextBox
+	Public WithEvents Position4_2 As System.Windows.Forms.TextBox
+	Public WithEvents Label94 As System.Windows.Forms.Label
+	Public WithEvents Label95 As System.Windows.Forms.Label
+	Public WithEvents cbo_Operation_Mode_4 As System.Windows.Forms.ComboBox
+	Public WithEvents Distance4 As System.Windows.Forms.TextBox
+	Public WithEvents Label96 As System.Windows.Forms.Label
+	Public WithEvents T_Deceleration_4 As System.Windows.Forms.TextBox
+	Public WithEvents T_Acceleration_4 As System.Windows.Forms.TextBox
+	Public WithEvents Maximum_Velocity_4 As System.Windows.Forms.TextBox
+	Public WithEvents Start_Velocity_4 As System.Windows.Forms.TextBox
+	Public WithEvents Label97 As System.Windows.Forms.Label
+	Public WithEvents Label98 As System.Windows.Forms.Label
+	Public WithEvents Label99 As System.Windows.Forms.Label
+	Public WithEvents Label100 As System.Windows.Forms.Label
+	Public WithEvents Timer1 As System.Windows.Forms.Timer
+	Public WithEvents Button4 As System.Windows.Forms.Button
+#End Region 
+End Class

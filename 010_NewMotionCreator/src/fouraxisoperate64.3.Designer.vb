@@ -1,0 +1,54 @@
+Partial Class fouraxisoperate64
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Vel_S_Curve_4 As System.Windows.Forms.RadioButton
+    Public WithEvents S_Deceleration_4 As System.Windows.Forms.TextBox
+    Public WithEvents S_Acceleration_4 As System.Windows.Forms.TextBox
+    Public WithEvents Position4_1 As System.Windows.Forms.TextBox
+    Public WithEvents Position4_2 As System.Windows.Forms.TextBox
+    Public WithEvents cbo_Operation_Mode_4 As System.Windows.Forms.ComboBox
+    Public WithEvents Distance4 As System.Windows.Forms.TextBox
+    Public WithEvents Repeat_Mode_ON_4 As System.Windows.Forms.RadioButton
+    Public WithEvents Repeat_Mode_OFF_4 As System.Windows.Forms.RadioButton
+    Public WithEvents Command_Position_1 As System.Windows.Forms.TextBox
+    Public WithEvents Show_Vel_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Public WithEvents Command_Position_2 As System.Windows.Forms.TextBox
+    Public WithEvents Show_Vel_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Public WithEvents cmd_GO_DOWN_3 As System.Windows.Forms.Button
+    Public WithEvents cmd_STOP_3 As System.Windows.Forms.Button
+    Public WithEvents cmd_GO_UP_3 As System.Windows.Forms.Button
+    Public WithEvents cmd_GO_DOWN_4 As System.Windows.Forms.Button
+    Public WithEvents cmd_STOP_4 As System.Windows.Forms.Button
+    Public WithEvents cmd_GO_UP_4 As System.Windows.Forms.Button
+    Public WithEvents Show_Vel_3 As System.Windows.Forms.TextBox
+    Public WithEvents Command_Position_3 As System.Windows.Forms.TextBox
+    Public WithEvents Show_Vel_4 As System.Windows.Forms.TextBox
+    Public WithEvents Command_Position_4 As System.Windows.Forms.TextBox
+    Public WithEvents Button3 As System.Windows.Forms.Button
+    Public WithEvents Button4 As System.Windows.Forms.Button
+    Public WithEvents Frame10 As System.Windows.Forms.GroupBox
+    Public WithEvents Frame12 As System.Windows.Forms.GroupBox
+    Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+    Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+    Public WithEvents Label92 As System.Windows.Forms.Label
+    Public WithEvents Label93 As System.Windows.Forms.Label
+    Public WithEvents Label94 As System.Windows.Forms.Label
+    Public WithEvents Label95 As System.Windows.Forms.Label
+    Public WithEvents Vel_T_Curve_4 As System.Windows.Forms.RadioButton
+    Public WithEvents DBoolean5 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean8 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean9 As AxADUILib.AxDBoolean
+    Public WithEvents DBoolean10 As AxADUILib.AxDBoolean
+    Public WithEvents Next_Axis_1 As System.Windows.Forms.Button
+    Public WithEvents Next_Axis_3 As System.Windows.Forms.Button
+    Public WithEvents Next_Axis_2 As System.Windows.Forms.Button
+    Public WithEvents Next_Axis_4 As System.Windows.Forms.Button
+End Class

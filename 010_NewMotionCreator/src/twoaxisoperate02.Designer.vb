@@ -1,0 +1,65 @@
+Partial Friend Class twoaxisoperate02
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents Frame12 As System.Windows.Forms.GroupBox
+	Public WithEvents cmd_GO_UP_2 As System.Windows.Forms.Button
+	Public WithEvents cmd_STOP_2 As System.Windows.Forms.Button
+	Public WithEvents cmd_GO_DOWN_2 As System.Windows.Forms.Button
+	Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+	Public WithEvents Line2 As System.Windows.Forms.Label
+	Public WithEvents Line1 As System.Windows.Forms.Label
+	Public WithEvents Label21 As System.Windows.Forms.Label
+	Public WithEvents Label20 As System.Windows.Forms.Label
+	Public WithEvents Label7 As System.Windows.Forms.Label
+	Public WithEvents Label6 As System.Windows.Forms.Label
+	Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+	Public WithEvents Next_Axis_2 As System.Windows.Forms.Button
+	Public WithEvents Next_Card_2 As System.Windows.Forms.Button
+	Public WithEvents Distance2 As System.Windows.Forms.TextBox
+	Public WithEvents cbo_Operation_Mode_2 As System.Windows.Forms.ComboBox
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+	Public WithEvents Repeat_Mode_ON_2 As System.Windows.Forms.RadioButton
+	Public WithEvents Repeat_Mode_OFF_2 As System.Windows.Forms.RadioButton
+	Public WithEvents _Frame5_1 As System.Windows.Forms.GroupBox
+	Public WithEvents Start_Velocity_2 As System.Windows.Forms.TextBox
+	Public WithEvents Maximum_Velocity_2 As System.Windows.Forms.TextBox
+	Public WithEvents T_Acceleration_2 As System.Windows.Forms.TextBox
+	Public WithEvents T_Deceleration_2 As System.Windows.Forms.TextBox
+	Public WithEvents Frame4 As System.Windows.Forms.GroupBox
+	Public WithEvents Label24 As System.Windows.Forms.Label
+	Public WithEvents _Label25_0 As System.Windows.Forms.Label
+	Public WithEvents Accel_Label As System.Windows.Forms.Label
+	Public WithEvents Decel_Label As System.Windows.Forms.Label
+	Public WithEvents Frame8 As System.Windows.Forms.GroupBox
+	Public WithEvents Label4 As System.Windows.Forms.Label
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents Label13 As System.Windows.Forms.Label
+	Public WithEvents Label15 As System.Windows.Forms.Label
+	Public WithEvents Label16 As System.Windows.Forms.Label
+	Public WithEvents Label17 As System.Windows.Forms.Label
+	Public WithEvents Label18 As System.Windows.Forms.Label
+	Public WithEvents Label19 As System.Windows.Forms.Label
+	Public WithEvents Frame7 As System.Windows.Forms.GroupBox
+	Public WithEvents cbo_Operation_Mode_1 As System.Windows.Forms.ComboBox
+	Public WithEvents Distance1 As System.Windows.Forms.TextBox
+	Public WithEvents Label29 As System.Windows.Forms.Label
+	Public WithEvents Frame11 As System.Windows.Forms.GroupBox
+	Public WithEvents T_Deceleration_1 As System.Windows.Forms.TextBox
+	Public WithEvents T_Acceleration_1 As System.Windows.Forms.TextBox
+	Public WithEvents Maximum_Velocity_1 As System.Windows.Forms.TextBox
+	Public WithEvents Repeat_Mode_ON_1 As System.Windows.Forms.RadioButton
+	Public WithEvents Repeat_Mode_OFF_1 As System.Windows.Forms.RadioButton
+	Public WithEvents _Label3_0 As System.Windows.Forms.Label
+	Public WithEvents _Frame5_0 As System.Windows.Forms.GroupBox
+	Public WithEvents Label33 As System.Windows.Forms.Label
+	Public WithEvents Label34 As System.Windows.Forms.Label
+	Public WithEvents _Label25_2 As System.Windows.Forms.Label
+	Public WithEvents Label35 As System.Windows.Forms.Label
+	Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+	Public WithEvents DBoolean2 As System.Windows.Forms.PictureBox
+	Public WithEvents DBoolean3 As System.Windows.Forms.PictureBox
+	Public WithEvents Close_Renamed As System.Windows.Forms.Button
+	Public WithEvents Save_Config As System.Windows.Forms.Button
+#End Region 
+End Class

@@ -1,0 +1,61 @@
+Friend Partial Class twoaxisoperate64
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents Repeat_Mode_OFF_1 As System.Windows.Forms.RadioButton
+    Public WithEvents _Label3_0 As System.Windows.Forms.Label
+    Public WithEvents _Frame5_0 As System.Windows.Forms.GroupBox
+    Public WithEvents Label33 As System.Windows.Forms.Label
+    Public WithEvents Label34 As System.Windows.Forms.Label
+    Public WithEvents _Label25_2 As System.Windows.Forms.Label
+    Public WithEvents Label35 As System.Windows.Forms.Label
+    Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+    Public WithEvents DBoolean2 As System.Windows.Forms.PictureBox
+    Public WithEvents DBoolean3 As System.Windows.Forms.PictureBox
+    Public WithEvents Close_Renamed As System.Windows.Forms.Button
+    Public WithEvents Save_Config As System.Windows.Forms.Button
+    Public WithEvents btnClearPlots As System.Windows.Forms.Button
+    Public WithEvents cbo_Operation_Mode As System.Windows.Forms.ComboBox
+    Public WithEvents S_Deceleration_1 As System.Windows.Forms.TextBox
+    Public WithEvents S_Acceleration_1 As System.Windows.Forms.TextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents Vel_S_Curve_1 As System.Windows.Forms.RadioButton
+    Public WithEvents Vel_T_Curve_1 As System.Windows.Forms.RadioButton
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents Vel_S_Curve_2 As System.Windows.Forms.RadioButton
+    Public WithEvents Vel_T_Curve_2 As System.Windows.Forms.RadioButton
+    Public WithEvents S_Acceleration_2 As System.Windows.Forms.TextBox
+    Public WithEvents S_Deceleration_2 As System.Windows.Forms.TextBox
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Next_Axis_1 As System.Windows.Forms.Button
+    Public WithEvents Next_Card_1 As System.Windows.Forms.Button
+    Public WithEvents Move_Delay_1 As System.Windows.Forms.TextBox
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents Move_Delay_2 As System.Windows.Forms.TextBox
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents Show_Vel_1 As System.Windows.Forms.TextBox
+    Public WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Public WithEvents Show_Vel_2 As System.Windows.Forms.TextBox
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents Label36 As System.Windows.Forms.Label
+    Public WithEvents Label37 As System.Windows.Forms.Label
+    Public WithEvents DChart1 As AxDBGRAPHLib.AxDChart
+    Public WithEvents Position1_1 As System.Windows.Forms.TextBox
+    Public WithEvents Position1_2 As System.Windows.Forms.TextBox
+    Public WithEvents Label38 As System.Windows.Forms.Label
+    Public WithEvents Label39 As System.Windows.Forms.Label
+    Public WithEvents Position2_1 As System.Windows.Forms.TextBox
+    Public WithEvents Position2_2 As System.Windows.Forms.TextBox
+    Public WithEvents Label40 As System.Windows.Forms.Label
+    Public WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents Button2 As System.Windows.Forms.Button
+    Public WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Public WithEvents grp_SVON_logic_A_1 As System.Windows.Forms.RadioButton
+#End Region 
+End Class
