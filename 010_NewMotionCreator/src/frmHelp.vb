@@ -1,0 +1,24 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' The help strip along the bottom of the main window. The screens write the calls behind the
+''' control under the mouse into TextBox1 (txtfrmhelp); the toolbar's help button shows and hides it.
+''' </summary>
+Friend Class frmHelp
+	Inherits System.Windows.Forms.Form
+	Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+
+	Public Sub New()
+		MyBase.New()
+		Me.TextBox1 = New System.Windows.Forms.TextBox
+		Me.TextBox1.Multiline = True
+		Me.TextBox1.ReadOnly = True
+		Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+		Me.TextBox1.WordWrap = False
+		Me.TextBox1.Font = New System.Drawing.Font("Courier New", 9.0!)
+		Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+		Me.Controls.Add(Me.TextBox1)
+		Me.Text = "Help"
+		Me.ClientSize = New System.Drawing.Size(1012, 106)
+	End Sub
+End Class
