@@ -1,4 +1,4 @@
-namespace AxADGRAPHLib
+namespace AxDBGRAPHLib
 {
     /// <summary>
     /// Each control family has its own event-argument types, even where the shape matches. A

@@ -10,7 +10,7 @@ namespace BelbeLia
 	/// here changes nothing on the COM side, but changing a number calls a different member.
 	/// </summary>
 	[ComImport, Guid("112E5012-79CE-11D5-BB68-0060976FED15"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
-	public interface _DDBoolean
+	public partial interface _DDBoolean
 	{
 		/// <summary>
 		/// Only the DispId decides which member runs. 0x1b here is not the same member as 0x1b on
@@ -47,7 +47,7 @@ namespace BelbeLia
 	/// no managed body to change.
 	/// </summary>
 	[ComSourceInterfaces("BelbeLia._DDKnobEvents\0\0"), Guid("112E5011-79CE-11D5-BB68-0060976FED15"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None), ComImport]
-	public class DKnobClass : _DDKnob, DKnob, _DDKnobEvents_Event
+	public partial class DKnobClass : _DDKnob, DKnob, _DDKnobEvents_Event
 	{
 		// Methods
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x16)]
@@ -89,7 +89,7 @@ namespace BelbeLia
 	/// slider.
 	/// </summary>
 	[ComSourceInterfaces("BelbeLia._DDLEDMeterEvents\0\0"), Guid("112E501A-79CE-11D5-BB68-0060976FED15"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ComImport, ClassInterface(ClassInterfaceType.None)]
-	public class DLEDMeterClass : _DDLEDMeter, DLEDMeter, _DDLEDMeterEvents_Event
+	public partial class DLEDMeterClass : _DDLEDMeter, DLEDMeter, _DDLEDMeterEvents_Event
 	{
 		// Methods
 		[DispId(0x10), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -143,7 +143,7 @@ namespace BelbeLia
 	/// names match.
 	/// </summary>
 	[ComImport, Guid("112E500E-79CE-11D5-BB68-0060976FED15"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ComSourceInterfaces("BelbeLia._DDSlideEvents\0\0")]
-	public class DSlideClass : _DDSlide, DSlide, _DDSlideEvents_Event
+	public partial class DSlideClass : _DDSlide, DSlide, _DDSlideEvents_Event
 	{
 		// Methods
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x12)]
@@ -181,7 +181,7 @@ namespace BelbeLia
 	}
 
 	[Guid("112E5015-79CE-11D5-BB68-0060976FED15"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport]
-	public interface _DD7Segment
+	public partial interface _DD7Segment
 	{
 		/// <summary>
 		/// The seven-segment display numbers its link methods from 15, not 0x10 as on the LED

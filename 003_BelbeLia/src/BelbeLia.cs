@@ -265,7 +265,7 @@ namespace BelbeLia
     /// the call to a different member.
     /// </summary>
     [ComImport, Guid("112E5018-79CE-11D5-BB68-0060976FED15"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
-    public interface _DDLEDMeter
+    public partial interface _DDLEDMeter
     {
         [DispId(16), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void LinkRequest();
@@ -288,7 +288,7 @@ namespace BelbeLia
     /// interfaces cannot share one member list even though their signatures match.
     /// </summary>
     [ComImport, Guid("112E500F-79CE-11D5-BB68-0060976FED15"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    public interface _DDKnob
+    public partial interface _DDKnob
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(22)]
         void LinkRequest(short ptrIndex);

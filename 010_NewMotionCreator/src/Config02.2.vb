@@ -45,7 +45,7 @@ Partial Friend Class Config02
 	End Sub
 
 
-	Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
         ' The flag stays set while both INI files are being written.
         bolInRWData = True
 

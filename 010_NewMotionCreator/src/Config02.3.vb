@@ -272,7 +272,7 @@ Partial Friend Class Config02
 		DisplayCardInfo()
 	End Sub
 	
-	Private Sub Config02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Config02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Call Load_Config02()
 		Call DisplayData()
 		' Handlers act only while IsInitializing is True. Setting it after the first DisplayData

@@ -592,7 +592,7 @@ MotionHandler:
 		
 	End Sub
 	
-    Private Sub Config02_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Config02_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
 		Call DisplayData()
 	End Sub
 	

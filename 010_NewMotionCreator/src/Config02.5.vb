@@ -737,7 +737,7 @@ grp_pin57_Select_3_err:
     ''' Clearing IsInitializing here makes every guarded handler in this form return without acting
     ''' from this point on.
     ''' </summary>
-    Private Sub Config02_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Config02_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
         bolConfig02a = False
         DefInstance.IsInitializing = False
     End Sub

@@ -7,7 +7,6 @@ Imports System.Drawing.Text
 Imports System.Math
 Imports System.Int32
 Imports System.Threading
-Imports Interop.ADUILib
 Imports MotionCreatorPro.Mechatrolink
 
 #End Region

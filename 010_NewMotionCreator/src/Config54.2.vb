@@ -47,7 +47,7 @@ Partial Friend Class Config54
     ''' Loads and applies the settings before the first display, so the form shows the values that
     ''' are on the card.
     ''' </summary>
-    Private Sub Config54_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Config54_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Load_Config54()
         DisplayData()
         ' IsInitializing stays True while the form is open and is cleared again in
@@ -59,14 +59,14 @@ Partial Friend Class Config54
     ''' <summary>
     ''' Clears bolConfig54a before closing so other code can see that this form is no longer open.
     ''' </summary>
-    Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Renamed.Click
         bolConfig54a = False
         DefInstance.IsInitializing = False
         Me.Close()
     End Sub
 
 
-    Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
         ' bolInRWData is True only while Save_Config54 runs.
         bolInRWData = True
 

@@ -269,7 +269,7 @@ Partial Friend Class Config54
 	''' The next card is chosen before the redraw, so DisplayData and DisplayCardInfo show the new
 	''' selection.
 	''' </summary>
-	Private Sub Next_Card_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Next_Card_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card.Click
 		Call NextChoiceCardNo(CARDS_PCI_8154_Status)
 		Call DisplayData()
 		Call DisplayCardInfo()
@@ -278,7 +278,7 @@ Partial Friend Class Config54
 	''' <summary>
 	''' The next axis is chosen before the redraw, so the form shows that axis's stored values.
 	''' </summary>
-	Private Sub Next_Axis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Next_Axis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis.Click
 		Call NextCoiceAxisNo(CARDS_PCI_8154_Status)
 		Call DisplayData()
 		Call DisplayCardInfo()

@@ -386,7 +386,7 @@ EventExitSub:
 EventExitSub:
     End Sub
 
-    Private Sub Config54_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Config54_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
         DisplayData()
     End Sub
 
@@ -648,13 +648,13 @@ EventExitSub:
             frmhelp_txt("grp_pcs_logic_1")
         End If
     End Sub
-    Private Sub Next_Card_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Next_Card_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Next_Card.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Next_Card")
         End If
     End Sub
-    Private Sub Next_Axis_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Next_Axis_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Next_Axis.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Next_Axis")

@@ -500,7 +500,7 @@ ErrSec:
     End Sub
 
 
-    Private Sub Config54_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Config54_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         ' With IsInitializing cleared, every guarded handler on this form returns at once.
         bolConfig54a = False
         DefInstance.IsInitializing = False

@@ -31,14 +31,14 @@ Partial Friend Class Config64
         DisplayData()
     End Sub
 
-    Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
         ' Cleared before Close so the open-window flag is already false when the form goes away.
         bolConfig64a = False
         DefInstance.IsInitializing = False
         Close()
     End Sub
 
-    Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
         Save_Config64()
         ' Reached only when Save_Config64 returns without throwing, so the message follows a
         ' completed save call.

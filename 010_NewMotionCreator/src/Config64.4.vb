@@ -474,7 +474,7 @@ Partial Friend Class Config64
 	End Sub
 
 
-	Private Sub Config64_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Config64_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Load_Config64()
 		DisplayData()
 		' Handlers act only while IsInitializing is True, so it is set after the first

@@ -286,7 +286,7 @@ Partial Friend Class Config64
     ''' Activated fires every time the form comes to the front, not only on the first show.
     ''' DisplayData therefore runs again on each return to this screen.
     ''' </summary>
-    Private Sub Config64_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Config64_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
         DisplayData()
     End Sub
 

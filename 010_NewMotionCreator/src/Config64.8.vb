@@ -4,10 +4,7 @@ Option Explicit On
 Partial Friend Class Config64
 	Inherits System.Windows.Forms.Form
 
-	Public Shared DefInstance As Config64
-	Public IsInitializing As Boolean
-
-	Private Sub Config64_Closed(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+	Private Sub Config64_Closed(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Closed
 		bolConfig64a = False
 		DefInstance.IsInitializing = False
 	End Sub

@@ -289,7 +289,7 @@ PROC_ERR:
 		End If
 	End Sub
 	
-	Private Sub Config74_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Config74_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
 		DisplayData()
 	End Sub
 	

@@ -388,7 +388,7 @@ err_num:
 
     End Sub
 
-    Private Sub Config74_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Config74_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
         bolConfig74a = False
         ' Clearing this flag disables every handler in the form, including the ones that write to
         ' the card.

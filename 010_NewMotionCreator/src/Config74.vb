@@ -39,7 +39,7 @@ Partial Friend Class Config74
 		DisplayData()
 	End Sub
 
-	Private Sub Config74_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub Config74_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		' Load_Config74 both reads the files and pushes the values to the cards, so DisplayData
 		' shows what was just applied.
 		Load_Config74()

@@ -32,13 +32,13 @@ Partial Friend Class DB8152EcamTab58
         locate_x = 0
 
         '找出相同的 Master axis
-        For temp_x = 0 To DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+        For temp_x = 0 To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
 
-            If DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = CInt(Set_Master_axis.Text) Then
+            If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = CInt(Set_Master_axis.Text) Then
                 same_x = temp_x
                 Exit For
 
-            ElseIf DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) < CInt(Set_Master_axis.Text) Then
+            ElseIf DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) < CInt(Set_Master_axis.Text) Then
                 ' Ends up as the last row whose master is below the new one. The new row goes
                 ' right after it, and stays at row 1 if none is below.
                 locate_x = temp_x
@@ -47,39 +47,39 @@ Partial Friend Class DB8152EcamTab58
 
 
         If same_x >= 0 Then
-            DB8152_Ecam_Table_Slave(intChoiceCardNo, same_x) = Set_Slave_axis.Text
+            DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, same_x) = Set_Slave_axis.Text
         Else
 
             ' The table holds at most 128 rows. When it is full, a new master is dropped without a
             ' message.
-            If DB8152_Ecam_Table_Count(intChoiceCardNo) < 128 Then
+            If DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) < 128 Then
 
-                DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152_Ecam_Table_Count(intChoiceCardNo) + 1
+                DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) + 1
 
                 ' This moves rows up starting from the top so none is overwritten. For example,
                 ' with Count 3 becoming 4 and locate_x 1, row 3 takes row 2, and the new row goes
                 ' into row 2.
-                For temp_x = DB8152_Ecam_Table_Count(intChoiceCardNo) - 1 To locate_x + 2 Step -1
+                For temp_x = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1 To locate_x + 2 Step -1
 
-                    DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x - 1)
-                    DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x) = DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x - 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x - 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x - 1)
 
 
                 Next
-                DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1) = Set_Master_axis.Text
-                DB8152_Ecam_Table_Slave(intChoiceCardNo, locate_x + 1) = Set_Slave_axis.Text
+                DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1) = Set_Master_axis.Text
+                DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, locate_x + 1) = Set_Slave_axis.Text
 
                 ' A new largest master is swapped into row 0. The previous largest moves to the
                 ' end, which keeps the ascending order.
-                If DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1) > DB8152_Ecam_Table_Master(intChoiceCardNo, 0) Then
+                If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) Then
                     'Master axis
-                    temp_master = DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1)
+                    temp_master = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1)
                     'Slave axis
-                    temp_slave = DB8152_Ecam_Table_Slave(intChoiceCardNo, locate_x + 1)
-                    DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1) = DB8152_Ecam_Table_Master(intChoiceCardNo, 0)
-                    DB8152_Ecam_Table_Slave(intChoiceCardNo, locate_x + 1) = DB8152_Ecam_Table_Slave(intChoiceCardNo, 0)
-                    DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = temp_master
-                    DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = temp_slave
+                    temp_slave = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, locate_x + 1)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, locate_x + 1) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0)
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, locate_x + 1) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = temp_master
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = temp_slave
                 End If
             End If
 
@@ -100,9 +100,9 @@ Partial Friend Class DB8152EcamTab58
         same_x = -1
 
         'Find Master in table ?
-        For temp_x = 0 To DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+        For temp_x = 0 To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
 
-            If DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = CInt(Set_Master_axis.Text) Then
+            If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = CInt(Set_Master_axis.Text) Then
                 same_x = temp_x
                 Exit For
             End If
@@ -113,24 +113,24 @@ Partial Friend Class DB8152EcamTab58
 
             ' Moving the last row into row 0 keeps row 0 as the largest, because the last row is
             ' the largest of the rest.
-            DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
-            DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152_Ecam_Table_Count(intChoiceCardNo))
-            DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152_Ecam_Table_Count(intChoiceCardNo))
-            DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
-            DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
+            DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+            DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
+            DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
+            DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
+            DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
 
         ElseIf same_x > 0 Then
 
-            DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+            DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
 
-            For temp_x = same_x To DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+            For temp_x = same_x To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
 
-                DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x + 1)
-                DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x) = DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x + 1)
+                DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x + 1)
+                DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x + 1)
 
             Next
-            DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
-            DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
+            DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
+            DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
 
         End If
 
@@ -146,12 +146,12 @@ Partial Friend Class DB8152EcamTab58
         FileOpen(1, DesFile, OpenMode.Output)
         ' The file format is the count, then one line for each master and one for each slave, row
         ' by row. This is the order that loading reads back.
-        PrintLine(1, DB8152_Ecam_Table_Count(intChoiceCardNo))
+        PrintLine(1, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
 
         For temp_x = 0 To 127
-            If temp_x < DB8152_Ecam_Table_Count(intChoiceCardNo) Then
-                PrintLine(1, DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x))
-                PrintLine(1, DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x))
+            If temp_x < DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) Then
+                PrintLine(1, DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x))
+                PrintLine(1, DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x))
             End If
         Next
 
@@ -168,36 +168,36 @@ Partial Friend Class DB8152EcamTab58
         If Dir(DesFile) <> "" Then
 
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
-            Input(1, DB8152_Ecam_Table_Count(intChoiceCardNo))
+            Input(1, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
 
             ' A count of zero or less resets the table to a single row of 360 and 20000.
-            If DB8152_Ecam_Table_Count(intChoiceCardNo) > 0 Then
+            If DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) > 0 Then
 
                 For temp_x = 0 To 127
 
-                    If temp_x < DB8152_Ecam_Table_Count(intChoiceCardNo) Then
-                        Input(1, DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x))
-                        Input(1, DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x))
+                    If temp_x < DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) Then
+                        Input(1, DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x))
+                        Input(1, DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x))
                     Else
-                        DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = 0
-                        DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x) = 0
+                        DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, temp_x) = 0
+                        DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, temp_x) = 0
                     End If
 
                 Next
 
 
                 ' Row 0 above 16383 is replaced with 360.
-                If DB8152_Ecam_Table_Master(intChoiceCardNo, 0) <= 16383 Then
+                If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) <= 16383 Then
                     MsgBox("Read OK!!!")
                 Else
-                    DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = 360
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = 360
                     MsgBox("Table_Master 0 Error!!!")
                 End If
             Else
 
-                DB8152_Ecam_Table_Count(intChoiceCardNo) = 1
-                DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = 360
-                DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = 20000
+                DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = 1
+                DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = 360
+                DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = 20000
                 MsgBox("Data Error!!!")
 
             End If

@@ -6,46 +6,46 @@ Partial Friend Class DB8152Operate54
     ''' These per-card arrays are private, unlike the public ones below. Load_Config54 fills them
     ''' and Save_Config54 writes them out.
     ''' </summary>
-    Dim DB8152_ERC_On() As Integer
-    Dim DB8152_Mode() As Integer
-    Dim DB8152_ECAM_Mode() As Integer
-    Dim DB8152_SRST_Point() As Integer
-    Dim DB8152_Distance() As Integer
-    Dim DB8152_Velocity() As Integer
-    Dim DB8152_Int_timeout() As Integer
-    Dim DB8152_int1_enable() As Integer
-    Dim DB8152_int2_enable() As Integer
-    Dim DB8152_int3_enable() As Integer
-    Dim DB8152_int4_enable() As Integer
-    Dim DB8152_err_enable() As Integer
-    Dim DB8152_int1_factor() As Integer
-    Dim DB8152_int2_factor() As Integer
-    Dim DB8152_int3_factor() As Integer
-    Dim DB8152_int4_factor() As Integer
+    Dim DB8152_ERC_On(16) As Integer
+    Dim DB8152_Mode(16) As Integer
+    Dim DB8152_ECAM_Mode(16) As Integer
+    Dim DB8152_SRST_Point(16) As Integer
+    Dim DB8152_Distance(16) As Integer
+    Dim DB8152_Velocity(16) As Integer
+    Dim DB8152_Int_timeout(16) As Integer
+    Dim DB8152_int1_enable(16) As Integer
+    Dim DB8152_int2_enable(16) As Integer
+    Dim DB8152_int3_enable(16) As Integer
+    Dim DB8152_int4_enable(16) As Integer
+    Dim DB8152_err_enable(16) As Integer
+    Dim DB8152_int1_factor(16) As Integer
+    Dim DB8152_int2_factor(16) As Integer
+    Dim DB8152_int3_factor(16) As Integer
+    Dim DB8152_int4_factor(16) As Integer
 
     ''' <summary>
     ''' Each of these arrays has one element per card index. The two-dimensional arrays are indexed
     ''' by card first, then by compare channel or ECAM row.
     ''' </summary>
-    Public DB8152_emg_logic() As Integer '< EMG极性
-    Public DB8152_ell_logic() As Integer '< ELL极性
-    Public DB8152_org_logic() As Integer '< ORG极性
-    Public DB8152_alm_logic() As Integer '< ALM极性
-    Public DB8152_inp_logic() As Integer '< INP极性
-    Public DB8152_ez_logic() As Integer '< EZa/EZb极性
-    Public DB8152_erc_logic() As Integer '< ERC极性
-    Public DB8152_Slave_outmode() As Integer '< Slave motion 通过PA/PB方向信号输出的信号形式
-    Public DB8152_Master_Iptmode() As Integer  '< Master motion 通过PA/PB方向设置Master输入辅助编码器的脉冲形式
-    Public DB8152_Slave_Iptmode() As Integer '< Slave motion 通过PA/PB方向设置Slave输入辅助编码器的脉冲形式
-    Public DB8152_cmp_enable(,) As Integer '< CMP0 enable
-    Public DB8152_rcmpa(,) As Integer '< CMP0 a
-    Public DB8152_rcmpamode(,) As Integer '< CMP0 a_mode
-    Public DB8152_rcmpb(,) As Integer '< CMP0 b
-    Public DB8152_rcmpbmode(,) As Integer '< CMP0 b_mode
-    Public DB8152_cmp_logic(,) As Integer '< CMP0 逻辑电平
-    Public DB8152_Ecam_Table_Master(,) As Integer '< ECAM 表格中主轴数据
-    Public DB8152_Ecam_Table_Slave(,) As Integer '< ECAM 表格中从轴数据
-    Public DB8152_Ecam_Table_Count() As Integer '< ECAM 表格个数
+    Public DB8152_emg_logic(16) As Integer '< EMG极性
+    Public DB8152_ell_logic(16) As Integer '< ELL极性
+    Public DB8152_org_logic(16) As Integer '< ORG极性
+    Public DB8152_alm_logic(16) As Integer '< ALM极性
+    Public DB8152_inp_logic(16) As Integer '< INP极性
+    Public DB8152_ez_logic(16) As Integer '< EZa/EZb极性
+    Public DB8152_erc_logic(16) As Integer '< ERC极性
+    Public DB8152_Slave_outmode(16) As Integer '< Slave motion 通过PA/PB方向信号输出的信号形式
+    Public DB8152_Master_Iptmode(16) As Integer  '< Master motion 通过PA/PB方向设置Master输入辅助编码器的脉冲形式
+    Public DB8152_Slave_Iptmode(16) As Integer '< Slave motion 通过PA/PB方向设置Slave输入辅助编码器的脉冲形式
+    Public DB8152_cmp_enable(16, 7) As Integer '< CMP0 enable
+    Public DB8152_rcmpa(16, 7) As Integer '< CMP0 a
+    Public DB8152_rcmpamode(16, 7) As Integer '< CMP0 a_mode
+    Public DB8152_rcmpb(16, 7) As Integer '< CMP0 b
+    Public DB8152_rcmpbmode(16, 7) As Integer '< CMP0 b_mode
+    Public DB8152_cmp_logic(16, 7) As Integer '< CMP0 逻辑电平
+    Public DB8152_Ecam_Table_Master(16, 127) As Integer '< ECAM 表格中主轴数据
+    Public DB8152_Ecam_Table_Slave(16, 127) As Integer '< ECAM 表格中从轴数据
+    Public DB8152_Ecam_Table_Count(16) As Integer '< ECAM 表格个数
 
 
     ''' <summary>

@@ -317,7 +317,7 @@ Partial Friend Class DB8152Operate54
 	''' <summary>
 	''' This loop never exits. It polls every 50 ms and calls DoEvents on each pass. At most one
 	''' blocking wait runs for each time bolwait_Error_interrupt is raised. The wait can block for
-	''' up to intTimeOut_ms.
+	''' up to the Int_timeout of the card, in ms.
 	''' </summary>
 	Sub Thread_wait_error_interrupt()
 		
@@ -326,7 +326,7 @@ Partial Friend Class DB8152Operate54
 			' Reads as: bolwait_Error_interrupt is True and bolInRWData is False. While a data
 			' read or write is flagged, the wait is postponed rather than dropped.
 			If Not (bolInRWData Or Not bolwait_Error_interrupt) = True Then
-				retwait_Error_interrupt = PCI_8154.B_8154_db52_wait_error_interrupt(CShort(intChoiceAxisNo), intTimeOut_ms)
+				retwait_Error_interrupt = PCI_8154.B_8154_db52_wait_error_interrupt(CShort(intChoiceAxisNo), DB8152_Int_timeout(intChoiceCardNo))
 				' The flag is cleared only after the wait returns, so a new wait needs another
 				' Start_Wait_Interrupt call. The result stays in retwait_Error_interrupt.
 				bolwait_Error_interrupt = False
@@ -346,7 +346,7 @@ Partial Friend Class DB8152Operate54
 				' The bit number is read from txtint_factor1 when the wait starts, not when arming
 				' happened. An edit made in between changes which interrupt is waited for. Text
 				' that is not numeric makes CShort throw here.
-				retwait_Normal1_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor1.Text), intTimeOut_ms)
+				retwait_Normal1_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor1.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal1_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -361,7 +361,7 @@ Partial Friend Class DB8152Operate54
 		Do 
 			System.Windows.Forms.Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal2_interrupt) = True Then
-				retwait_Normal2_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor2.Text), intTimeOut_ms)
+				retwait_Normal2_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor2.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal2_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -376,7 +376,7 @@ Partial Friend Class DB8152Operate54
 		Do 
 			System.Windows.Forms.Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal3_interrupt) = True Then
-				retwait_Normal3_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor3.Text), intTimeOut_ms)
+				retwait_Normal3_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor3.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal3_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -391,7 +391,7 @@ Partial Friend Class DB8152Operate54
 		Do 
 			System.Windows.Forms.Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal4_interrupt) = True Then
-				retwait_Normal4_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor4.Text), intTimeOut_ms)
+				retwait_Normal4_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor4.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal4_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)

@@ -20,7 +20,7 @@ Partial Friend Class DB8152Operate54
         End Set
     End Property
     Dim bolInRWData As Boolean
-    Dim DB8152_Slave_Motion_Mode() As Integer
+    Dim DB8152_Slave_Motion_Mode(16) As Integer
 
     Dim para_flag As Integer, in_move As Integer, timer1go As Boolean, DBoolean2go As Boolean
     Dim intChoiceAxisNoa As Integer
@@ -37,11 +37,11 @@ Partial Friend Class DB8152Operate54
     Dim retwait_Normal3_interrupt As Integer
     Dim retwait_Normal4_interrupt As Integer
 
-    Dim Thread_error_int As System.Threading.Thread
-    Dim Thread_normal1_int As System.Threading.Thread
-    Dim Thread_normal2_int As System.Threading.Thread
-    Dim Thread_normal3_int As System.Threading.Thread
-    Dim Thread_normal4_int As System.Threading.Thread
+    Dim Thread_error_int As System.Threading.Thread = New System.Threading.Thread(AddressOf Thread_wait_error_interrupt)
+    Dim Thread_normal1_int As System.Threading.Thread = New System.Threading.Thread(AddressOf Thread_wait_normal1_interrupt)
+    Dim Thread_normal2_int As System.Threading.Thread = New System.Threading.Thread(AddressOf Thread_wait_normal2_interrupt)
+    Dim Thread_normal3_int As System.Threading.Thread = New System.Threading.Thread(AddressOf Thread_wait_normal3_interrupt)
+    Dim Thread_normal4_int As System.Threading.Thread = New System.Threading.Thread(AddressOf Thread_wait_normal4_interrupt)
 
     Public WithEvents Save_Config As System.Windows.Forms.Button
     Public WithEvents DBoolean4 As AxADUILib.AxDBoolean
@@ -234,7 +234,7 @@ Partial Friend Class DB8152Operate54
 
     End Sub
 
-    Private Sub DB8152Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub DB8152Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Starts at the last card index. Next_Card moves on from here.
         intChoiceCardNo = MAX_CARDS_PCI_8154 - 1
 
@@ -266,7 +266,7 @@ Partial Friend Class DB8152Operate54
         DefInstance.IsInitializing = True
     End Sub
 
-    Private Sub DB8152Operate54_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub DB8152Operate54_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
         ' The axis is emergency-stopped and the card closed before the interrupt threads are
         ' aborted.
         B_8154_db52_emg_stop(intChoiceCardNo)
@@ -549,7 +549,7 @@ errhandle:
     End Sub
 
 
-    Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
         ' The timer stays paused until the message box is closed, because the flag is cleared only
         ' after MsgBox returns.
         bolInRWData = True

@@ -29,7 +29,7 @@ Partial Friend Class DB8152Operate58
 #End Region
 
     Private bolInRWData As Boolean
-    Private DB8152_Slave_Motion_Mode() As Integer
+    Private DB8152_Slave_Motion_Mode(16) As Integer
     Private para_flag As Integer
     Private in_move As Integer
     Private timer1go As Boolean
@@ -41,11 +41,11 @@ Partial Friend Class DB8152Operate58
     Private retwait_Normal2_interrupt As Integer
     Private retwait_Normal3_interrupt As Integer
     Private retwait_Normal4_interrupt As Integer
-    Private Thread_error_int As Thread
-    Private Thread_normal1_int As Thread
-    Private Thread_normal2_int As Thread
-    Private Thread_normal3_int As Thread
-    Private Thread_normal4_int As Thread
+    Private Thread_error_int As Thread = New Thread(AddressOf Thread_wait_error_interrupt)
+    Private Thread_normal1_int As Thread = New Thread(AddressOf Thread_wait_normal1_interrupt)
+    Private Thread_normal2_int As Thread = New Thread(AddressOf Thread_wait_normal2_interrupt)
+    Private Thread_normal3_int As Thread = New Thread(AddressOf Thread_wait_normal3_interrupt)
+    Private Thread_normal4_int As Thread = New Thread(AddressOf Thread_wait_normal4_interrupt)
     Private m_IsInitializing As Boolean
 
     Public WithEvents Save_Config As System.Windows.Forms.Button

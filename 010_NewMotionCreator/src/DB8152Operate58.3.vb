@@ -8,61 +8,61 @@ Partial Friend Class DB8152Operate58
 	''' Per-card values, one slot per card number from 0 to MAX_CARDS_PCI_8158 - 1. Load_Config58
 	''' and Save_Config58 keep these in 8158MC.ini.
 	''' </summary>
-	Dim DB8152_ERC_On() As Integer
-	Dim DB8152_Mode() As Integer
-	Dim DB8152_ECAM_Mode() As Integer
-	Dim DB8152_SRST_Point() As Integer
+	Dim DB8152_ERC_On(16) As Integer
+	Dim DB8152_Mode(16) As Integer
+	Dim DB8152_ECAM_Mode(16) As Integer
+	Dim DB8152_SRST_Point(16) As Integer
 	
-	Dim DB8152_Distance() As Integer
-	Dim DB8152_Velocity() As Integer
-	Dim DB8152_Int_timeout() As Integer
-	Dim DB8152_int1_enable() As Integer
-	Dim DB8152_int2_enable() As Integer
-	Dim DB8152_int3_enable() As Integer
-	Dim DB8152_int4_enable() As Integer
-	Dim DB8152_err_enable() As Integer
-	Dim DB8152_int1_factor() As Integer
-	Dim DB8152_int2_factor() As Integer
-	Dim DB8152_int3_factor() As Integer
-	Dim DB8152_int4_factor() As Integer
+	Dim DB8152_Distance(16) As Integer
+	Dim DB8152_Velocity(16) As Integer
+	Dim DB8152_Int_timeout(16) As Integer
+	Dim DB8152_int1_enable(16) As Integer
+	Dim DB8152_int2_enable(16) As Integer
+	Dim DB8152_int3_enable(16) As Integer
+	Dim DB8152_int4_enable(16) As Integer
+	Dim DB8152_err_enable(16) As Integer
+	Dim DB8152_int1_factor(16) As Integer
+	Dim DB8152_int2_factor(16) As Integer
+	Dim DB8152_int3_factor(16) As Integer
+	Dim DB8152_int4_factor(16) As Integer
 	
 	''' <summary>
 	''' Signal logic levels and pulse modes, one slot per card. These ten are kept in 8158.ini.
 	''' </summary>
-	Public DB8152_emg_logic() As Integer
-	Public DB8152_ell_logic() As Integer
-	Public DB8152_org_logic() As Integer
-	Public DB8152_alm_logic() As Integer
-	Public DB8152_inp_logic() As Integer
-	Public DB8152_ez_logic() As Integer
-	Public DB8152_erc_logic() As Integer
+	Public DB8152_emg_logic(16) As Integer
+	Public DB8152_ell_logic(16) As Integer
+	Public DB8152_org_logic(16) As Integer
+	Public DB8152_alm_logic(16) As Integer
+	Public DB8152_inp_logic(16) As Integer
+	Public DB8152_ez_logic(16) As Integer
+	Public DB8152_erc_logic(16) As Integer
 	
-	Public DB8152_Slave_outmode() As Integer
-	Public DB8152_Master_Iptmode() As Integer
-	Public DB8152_Slave_Iptmode() As Integer
+	Public DB8152_Slave_outmode(16) As Integer
+	Public DB8152_Master_Iptmode(16) As Integer
+	Public DB8152_Slave_Iptmode(16) As Integer
 	
 	''' <summary>
 	''' Compare settings indexed (card, channel), with channels 0 to 7. Each is stored under a key
 	''' ending in the channel number, so channel 3 of rcmpa uses the key DB8152_rcmpa3.
 	''' </summary>
-	Public DB8152_cmp_enable(,) As Integer
-	Public DB8152_rcmpa(,) As Integer
-	Public DB8152_rcmpamode(,) As Integer
-	Public DB8152_rcmpb(,) As Integer
-	Public DB8152_rcmpbmode(,) As Integer
-	Public DB8152_cmp_logic(,) As Integer
+	Public DB8152_cmp_enable(16, 7) As Integer
+	Public DB8152_rcmpa(16, 7) As Integer
+	Public DB8152_rcmpamode(16, 7) As Integer
+	Public DB8152_rcmpb(16, 7) As Integer
+	Public DB8152_rcmpbmode(16, 7) As Integer
+	Public DB8152_cmp_logic(16, 7) As Integer
 	
 	''' <summary>
 	''' Cam table points indexed (card, point). The second dimension must hold at least 128 points,
 	''' because load and save touch points 0 to 127.
 	''' </summary>
-	Public DB8152_Ecam_Table_Master(,) As Integer
-	Public DB8152_Ecam_Table_Slave(,) As Integer
+	Public DB8152_Ecam_Table_Master(16, 127) As Integer
+	Public DB8152_Ecam_Table_Slave(16, 127) As Integer
 	''' <summary>
 	''' Number of cam points in use per card. Load and save always handle all 128 points, whatever
 	''' this count is.
 	''' </summary>
-	Public DB8152_Ecam_Table_Count() As Integer
+	Public DB8152_Ecam_Table_Count(16) As Integer
 	
 	' ------------------------------------------------------------------------
 	' Read 8158 configuration file.

@@ -243,9 +243,9 @@ Partial Friend Class DB8152Operate58
 			' a later pass.
 			If bolInRWData = False Then
 				If bolwait_Error_interrupt = True Then
-					' This blocks for up to intTimeOut_ms. The flag is cleared only after the call
+					' This blocks for up to the card's Int_timeout, in ms. The flag is cleared only after the call
 					' returns, so each arm causes exactly one wait call.
-					retwait_Error_interrupt = B_8158_db52_wait_error_interrupt(intChoiceAxisNo, intTimeOut_ms)
+					retwait_Error_interrupt = B_8158_db52_wait_error_interrupt(intChoiceAxisNo, DB8152_Int_timeout(intChoiceCardNo))
 					bolwait_Error_interrupt = False
 				End If
 			End If
@@ -264,7 +264,7 @@ Partial Friend Class DB8152Operate58
 					' The factor number is read from the text box when the wait starts, not when
 					' it was armed. An edit made in between changes which factor is waited on.
 					' Text that CShort cannot convert throws here, on this thread.
-					retwait_Normal1_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor1.Text), intTimeOut_ms)
+					retwait_Normal1_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor1.Text), DB8152_Int_timeout(intChoiceCardNo))
 					bolwait_Normal1_interrupt = False
 				End If
 			End If
@@ -276,7 +276,7 @@ Partial Friend Class DB8152Operate58
 			System.Windows.Forms.Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal2_interrupt = True Then
-					retwait_Normal2_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor2.Text), intTimeOut_ms)
+					retwait_Normal2_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor2.Text), DB8152_Int_timeout(intChoiceCardNo))
 					bolwait_Normal2_interrupt = False
 				End If
 			End If
@@ -288,7 +288,7 @@ Partial Friend Class DB8152Operate58
 			System.Windows.Forms.Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal3_interrupt = True Then
-					retwait_Normal3_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor3.Text), intTimeOut_ms)
+					retwait_Normal3_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor3.Text), DB8152_Int_timeout(intChoiceCardNo))
 					bolwait_Normal3_interrupt = False
 				End If
 			End If
@@ -300,7 +300,7 @@ Partial Friend Class DB8152Operate58
 			System.Windows.Forms.Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal4_interrupt = True Then
-					retwait_Normal4_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor4.Text), intTimeOut_ms)
+					retwait_Normal4_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor4.Text), DB8152_Int_timeout(intChoiceCardNo))
 					bolwait_Normal4_interrupt = False
 				End If
 			End If

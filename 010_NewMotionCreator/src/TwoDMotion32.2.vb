@@ -344,6 +344,152 @@ Partial Friend Class TwoDMotion32
 		End Select
 	End Sub
 
+	Private Sub HScroll1_Change(ByVal newScrollValue As Integer)
+		' The scroll bar picks the card; T_CardNo_TextChanged then sets cardNo and the axis label.
+		T_CardNo.Text = CStr(newScrollValue)
+	End Sub
+
+	Private Sub JogWindow_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+		' The text boxes have already set the speeds, step and commands through their TextChanged
+		' handlers while the designer filled them in.
+		g = Me.CreateGraphics()
+		XRatio = 0.5
+		YRatio = 0.5
+		ExFactor = 1
+		Page = 0
+		HomeSel = 0
+		StopButton = False
+		RunButton = False
+		InterStart = False
+		' Continuous jog is the checked type, so releasing a jog button or key stops the axis.
+		JogType = 2
+		' Set last so the timer and guarded handlers respond only once setup is complete.
+		DefInstance.IsInitializing = True
+	End Sub
+
+	Private Sub JogWindow_Closed(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+		' Clearing Jog ends the jog thread loop; then both axes of the pair are stopped.
+		Jog = 0
+		Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
+		Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
+		bolTwoDMotion32a = False
+		DefInstance.IsInitializing = False
+	End Sub
+
+	Private Sub Command1_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
+		If Not DefInstance.IsInitializing Then Exit Sub
+		' HomeSel 0 homes the X axis of the pair and 1 the Y axis, only while that axis is idle.
+		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) = 0 Then
+			Pci_8134.home_move(4 * cardNo + 2 * Pair + HomeSel, System.Math.Abs(CDbl(SVel)), System.Math.Abs(CDbl(MVel)), Tacc)
+		End If
+	End Sub
+
+	Private Sub Command4_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+		If Not DefInstance.IsInitializing Then Exit Sub
+		' Both speeds are made negative for the backward direction.
+		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) = 0 Then
+			Pci_8134.home_move(4 * cardNo + 2 * Pair + HomeSel, -System.Math.Abs(CDbl(SVel)), -System.Math.Abs(CDbl(MVel)), Tacc)
+		End If
+	End Sub
+
+	Private Sub O_HX_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles O_HX.CheckedChanged
+		If eventSender.Checked Then
+			HomeSel = 0
+		End If
+	End Sub
+
+	Private Sub O_HY_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles O_HY.CheckedChanged
+		If eventSender.Checked Then
+			HomeSel = 1
+		End If
+	End Sub
+
+	Private Sub O_Mode0_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles O_Mode0.CheckedChanged
+		If eventSender.Checked Then
+			' Linear move: homing and interpolation settings are open, the jog frames are not.
+			OpMode = 0
+			Frame12.Enabled = True
+			Frame3.Enabled = False
+			Frame11.Enabled = False
+			Frame6.Enabled = False
+			Frame1.Enabled = True
+		End If
+	End Sub
+
+	Private Sub O_Mode1_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles O_Mode1.CheckedChanged
+		If eventSender.Checked Then
+			' Circular move: the same frames as the linear move.
+			OpMode = 1
+			Frame12.Enabled = True
+			Frame3.Enabled = False
+			Frame11.Enabled = False
+			Frame6.Enabled = False
+			Frame1.Enabled = True
+		End If
+	End Sub
+
+	Private Sub O_Mode2_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles O_Mode2.CheckedChanged
+		If eventSender.Checked Then
+			' Jog: only OpMode 2 lets the jog keys and buttons start a jog.
+			OpMode = 2
+			Frame12.Enabled = False
+			Frame3.Enabled = True
+			Frame11.Enabled = True
+			Frame6.Enabled = True
+			Frame1.Enabled = False
+		End If
+	End Sub
+
+	' The four C_J buttons run the diagonal step jogs of the E, Q, Z and C keys: 1 X+Y+, 2 X-Y+,
+	' 3 X-Y-, 4 X+Y-. Releasing the button clears Jog, so the thread finishes its last step.
+	Private Sub C_J1_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J1.MouseDown
+		If OpMode <> 2 Then Exit Sub
+		If Jog <> 0 Then Exit Sub
+		If hJogThread Then CloseHandle(hJogThread)
+		Jog = 1
+		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+	End Sub
+
+	Private Sub C_J2_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J2.MouseDown
+		If OpMode <> 2 Then Exit Sub
+		If Jog <> 0 Then Exit Sub
+		If hJogThread Then CloseHandle(hJogThread)
+		Jog = 2
+		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+	End Sub
+
+	Private Sub C_J3_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J3.MouseDown
+		If OpMode <> 2 Then Exit Sub
+		If Jog <> 0 Then Exit Sub
+		If hJogThread Then CloseHandle(hJogThread)
+		Jog = 3
+		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+	End Sub
+
+	Private Sub C_J4_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J4.MouseDown
+		If OpMode <> 2 Then Exit Sub
+		If Jog <> 0 Then Exit Sub
+		If hJogThread Then CloseHandle(hJogThread)
+		Jog = 4
+		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+	End Sub
+
+	Private Sub C_J1_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J1.MouseUp
+		Jog = 0
+	End Sub
+
+	Private Sub C_J2_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J2.MouseUp
+		Jog = 0
+	End Sub
+
+	Private Sub C_J3_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J3.MouseUp
+		Jog = 0
+	End Sub
+
+	Private Sub C_J4_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J4.MouseUp
+		Jog = 0
+	End Sub
+
 	''' <summary>
 	''' Runs on a thread made by CreateThread. Jog 1 to 4 step both axes diagonally; Jog 5 to 8 run
 	''' one axis at rising speed. All settings are read from the text boxes once, at start.
@@ -505,14 +651,12 @@ Partial Friend Class TwoDMotion32
 		G = gSDG
 		' 1440 twips per inch. Example: at 96 DPI one pixel is 15 twips, so 10 pixels give 150.
 		PixelsToTwipsX = p * (1440 / G.DpiX)
-		G.Dispose()
 	End Function
 
 	Public Function PixelsToTwipsY(ByVal p As Single, ByVal gSDG As System.Drawing.Graphics) As Single
 		Dim G As System.Drawing.Graphics
 		G = gSDG
 		PixelsToTwipsY = p * (1440 / G.DpiY)
-		G.Dispose()
 	End Function
 
 	Public Function TwipsToPixelsX(ByVal t As Single, ByVal gSDG As System.Drawing.Graphics) As Single

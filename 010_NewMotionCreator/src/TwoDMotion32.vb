@@ -57,6 +57,36 @@ Partial Friend Class TwoDMotion32
 
 	Private m_IsInitializing As Boolean = False
 
+	''' <summary>
+	''' Returns the shared form and builds a new one when none exists or the previous one was
+	''' disposed.
+	''' </summary>
+	Public Shared Property DefInstance() As TwoDMotion32
+		Get
+			If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
+				m_InitializingDefInstance = True
+				m_vb6FormDefInstance = New TwoDMotion32()
+				m_InitializingDefInstance = False
+			End If
+			DefInstance = m_vb6FormDefInstance
+		End Get
+		Set(ByVal Value As TwoDMotion32)
+			m_vb6FormDefInstance = Value
+		End Set
+	End Property
+	''' <summary>
+	''' True only from the end of JogWindow_Load until close; the timer and guarded handlers do
+	''' nothing while it is False.
+	''' </summary>
+	Public Property IsInitializing() As Boolean
+		Get
+			IsInitializing = m_IsInitializing
+		End Get
+		Set(ByVal Value As Boolean)
+			m_IsInitializing = Value
+		End Set
+	End Property
+
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip

@@ -76,7 +76,7 @@ test:
         para_flag = 1
 
         DisplayData()
-        bolApply = Check_Graph_XYMaxMin(0)
+        Check_Graph_XYMaxMin(0)
 
         para_flag = 0
 

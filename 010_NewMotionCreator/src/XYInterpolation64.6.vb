@@ -8,8 +8,6 @@ Partial Class XYInterpolation64
     'Global Variables of the form lead to mini
 
 
-    Public Shared Property DefInstance As XYInterpolation64
-    Public Property IsInitializing As Boolean
 
     ''' <summary>
     ''' Pans, zooms or recenters the DXYGraph1 view according to Graph_Mode. Zoom modes keep the

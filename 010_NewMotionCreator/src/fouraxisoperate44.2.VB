@@ -135,6 +135,7 @@ Partial Friend Class fouraxisoperate44
 	
 	Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
 		Dim i_state As Integer
+		Dim m As Short
 		If cbo_Operation_Mode.SelectedIndex = 0 Then
 			If Index = 0 Then
 				intChoiceAxisNoa(Index) = intChoiceAxisNo1
@@ -239,6 +240,7 @@ Partial Friend Class fouraxisoperate44
         Dim i_limits As Integer
         Dim i_state As Integer
         Dim i_pulse As Integer
+        Dim i_error, m As Short
         '===Warning re-entrant code!! Identified and prevent re-entrant code
         On Error GoTo Err
         If ChoiceCardType = "PCI-8144" Then

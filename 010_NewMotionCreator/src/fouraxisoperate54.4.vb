@@ -6,15 +6,6 @@ Partial Friend Class fouraxisoperate54
 
 
 
-	''' <summary>
-	''' The repeat-mode handlers read IsInitializing through this shared instance.
-	''' </summary>
-	Public Shared Property DefInstance() As fouraxisoperate54
-
-	''' <summary>
-	''' The TextChanged and CheckedChanged handlers act only while this is True.
-	''' </summary>
-	Public Property IsInitializing() As Boolean
 
 
     Private Sub Maximum_Velocity_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Maximum_Velocity_2.TextChanged

@@ -403,4 +403,356 @@ loop_end:
     End Sub
 
 
+
+    ''' <summary>
+    ''' Same as Thread_repeat_mode_1, for axis slot 0 (Thread0_go, Thread0_plus). aa and af are its own.
+    ''' </summary>
+    Sub Thread_repeat_mode_0()
+        Dim aa As Integer
+        Dim af As Integer
+        Dim intCardNo As Integer
+        Dim intAxisNo As Integer
+        Dim dblCurrentTarget1 As Double
+        Dim dblCurrentPosition1 As Double
+
+        While (1)
+            System.Windows.Forms.Application.DoEvents()
+            If bolInRWData = True Then
+                GoTo loop_end
+            End If
+
+
+            intCardNo = Thread0_plus
+            intAxisNo = 0
+
+            If Thread0_go <> 1 Then GoTo loop_end
+
+            If intCardNo = 1 Then
+                If intSelectedIndexa(intAxisNo) = 0 Then
+                    aa = 2
+                    Do While in_move(intAxisNo) > 0
+                        Application.DoEvents()
+
+                        af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+
+                        If af = 0 And aa = 2 Then
+                            If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+
+                                If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                    in_move(intAxisNo) = 3
+                                End If
+                            ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                in_move(intAxisNo) = 3
+                            End If
+
+                            If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                aa = 1
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                End If
+                            ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                                aa = 1
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                End If
+                            End If
+                        ElseIf af = 0 And aa = 1 Then
+                            If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                    in_move(intAxisNo) = 3
+                                End If
+                            ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                in_move(intAxisNo) = 3
+                            End If
+
+                            If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                aa = 2
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                End If
+                            ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                                aa = 2
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                End If
+                            End If
+                        End If
+                    Loop
+                ElseIf intSelectedIndexa(intAxisNo) = 1 Then
+                    aa = 2
+                    Do While in_move(intAxisNo) > 0
+                        Application.DoEvents()
+
+                        af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+
+
+                        If af = 0 And aa = 2 Then
+                            If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                    in_move(intAxisNo) = 3
+                                End If
+                            ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                in_move(intAxisNo) = 3
+                            End If
+
+                            If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                aa = 1
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                                If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                End If
+                            ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                                aa = 1
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                                If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                End If
+                            End If
+                        ElseIf af = 0 And aa = 1 Then
+                            If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                    in_move(intAxisNo) = 3
+                                End If
+                            ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                in_move(intAxisNo) = 3
+                            End If
+
+                            If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                                aa = 2
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                                If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                End If
+                            ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                                aa = 2
+                                in_move(intAxisNo) = 1
+
+                                PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                                If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                                Else
+                                    move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                                End If
+                            End If
+                        End If
+                    Loop
+                End If
+            ElseIf intSelectedIndexa(intAxisNo) = 0 Then
+                aa = 1
+                Do While in_move(intAxisNo) > 0
+                    Application.DoEvents()
+
+                    af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+
+                    If af = 0 And aa = 2 Then
+                        If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                            If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                in_move(intAxisNo) = 3
+                            End If
+                        ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            in_move(intAxisNo) = 3
+                        End If
+
+                        If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            aa = 1
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            End If
+                        ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                            aa = 1
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            End If
+                        End If
+                    ElseIf af = 0 And aa = 1 Then
+                        If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                            If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                in_move(intAxisNo) = 3
+                            End If
+                        ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            in_move(intAxisNo) = 3
+                        End If
+
+                        If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            aa = 2
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            End If
+                        ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                            aa = 2
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            If dblCurrentTarget1 > dblCurrentPosition1 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            End If
+                        End If
+                    End If
+                Loop
+            ElseIf intSelectedIndexa(intAxisNo) = 1 Then
+                aa = 1
+                Do While in_move(intAxisNo) > 0
+                    Application.DoEvents()
+
+                    af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+
+                    If af = 0 And aa = 2 Then
+                        If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                            If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                in_move(intAxisNo) = 3
+                            End If
+                        ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            in_move(intAxisNo) = 3
+                        End If
+
+                        If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            aa = 1
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                            If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            End If
+                        ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                            aa = 1
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                            If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            End If
+                        End If
+                    ElseIf af = 0 And aa = 1 Then
+                        If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                            If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
+                                System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
+                                in_move(intAxisNo) = 3
+                            End If
+                        ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            in_move(intAxisNo) = 3
+                        End If
+
+                        If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
+                            aa = 2
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
+
+                            If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            End If
+                        ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
+                            aa = 2
+                            in_move(intAxisNo) = 1
+
+                            PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
+
+                            If Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)) > 0 Then
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
+                            Else
+                                move_direction(intChoiceAxisNoa(intAxisNo)) = 1
+                            End If
+                        End If
+                    End If
+                Loop
+            End If
+loop_end:
+            System.Threading.Thread.Sleep(100)
+        End While
+
+
+    End Sub
+
 End Class

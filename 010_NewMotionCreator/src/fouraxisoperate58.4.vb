@@ -463,4 +463,144 @@ Partial Friend Class fouraxisoperate58
             Exit Sub
         End If
     End Sub
+
+    Private Sub cmd_GO_UP_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_UP_3.Click
+        Next_Card_3.Enabled = False
+        Next_Axis_3.Enabled = False
+        Frame10.Enabled = False
+        cmd_GO_UP_3.Enabled = False
+        cmd_GO_DOWN_3.Enabled = False
+        Save_Config.Enabled = False
+        Me.Close_Renamed.Enabled = False
+        stratmove(2, 1)
+    End Sub
+
+    Private Sub cmd_GO_DOWN_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_DOWN_3.Click
+        Next_Card_3.Enabled = False
+        Next_Axis_3.Enabled = False
+        Frame10.Enabled = False
+        cmd_GO_UP_3.Enabled = False
+        cmd_GO_DOWN_3.Enabled = False
+        Save_Config.Enabled = False
+        Me.Close_Renamed.Enabled = False
+        stratmove(2, 0)
+    End Sub
+
+    Private Sub cmd_STOP_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_3.Click
+        Dim JSID As Short
+        ' Same as cmd_STOP_1_Click, for slot 3.
+        in_move(2) = 0
+        Thread2_go = 0
+        JSID = B_8158_motion_done(intChoiceAxisNo3)
+
+        If JSID = 14 Then
+            B_8158_emg_stop(intChoiceAxisNo3)
+        Else
+            B_8158_sd_stop(intChoiceAxisNo3, Single_axis_move_time_dec(intChoiceAxisNo3))
+        End If
+
+        Next_Card_3.Enabled = True
+        Next_Axis_3.Enabled = True
+        Frame10.Enabled = True
+        cmd_GO_UP_3.Enabled = True
+        cmd_GO_DOWN_3.Enabled = True
+        Save_Config.Enabled = True
+        Me.Close_Renamed.Enabled = True
+    End Sub
+
+    Private Sub cmd_GO_UP_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_UP_4.Click
+        Next_Card_4.Enabled = False
+        Next_Axis_4.Enabled = False
+        Frame12.Enabled = False
+        cmd_GO_UP_4.Enabled = False
+        cmd_GO_DOWN_4.Enabled = False
+        Save_Config.Enabled = False
+        Me.Close_Renamed.Enabled = False
+        stratmove(3, 1)
+    End Sub
+
+    Private Sub cmd_GO_DOWN_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_DOWN_4.Click
+        Next_Card_4.Enabled = False
+        Next_Axis_4.Enabled = False
+        Frame12.Enabled = False
+        cmd_GO_UP_4.Enabled = False
+        cmd_GO_DOWN_4.Enabled = False
+        Save_Config.Enabled = False
+        Me.Close_Renamed.Enabled = False
+        stratmove(3, 0)
+    End Sub
+
+    Private Sub cmd_STOP_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_4.Click
+        Dim JSID As Short
+        ' Same as cmd_STOP_1_Click, for slot 4.
+        in_move(3) = 0
+        Thread3_go = 0
+        JSID = B_8158_motion_done(intChoiceAxisNo4)
+
+        If JSID = 14 Then
+            B_8158_emg_stop(intChoiceAxisNo4)
+        Else
+            B_8158_sd_stop(intChoiceAxisNo4, Single_axis_move_time_dec(intChoiceAxisNo4))
+        End If
+
+        Next_Card_4.Enabled = True
+        Next_Axis_4.Enabled = True
+        Frame12.Enabled = True
+        cmd_GO_UP_4.Enabled = True
+        cmd_GO_DOWN_4.Enabled = True
+        Save_Config.Enabled = True
+        Me.Close_Renamed.Enabled = True
+    End Sub
+
+    Private Sub Next_Card_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card_4.Click
+        If Not DefInstance.IsInitializing Then Exit Sub
+
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo4
+        intChoiceAxisNo = intChoiceAxisNo4
+        NextChoiceCardNo(CARDS_PCI_8158_Status)
+
+        ' Same skip as in Next_Card_2_Click, against slots 1, 2 and 3.
+        For i = 0 To 3 - 1
+            If intChoiceCardNo1 = intChoiceCardNo And intChoiceAxisNo1 = intChoiceAxisNo Then
+                NextChoiceCardNo(CARDS_PCI_8158_Status)
+            ElseIf intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Then
+                NextChoiceCardNo(CARDS_PCI_8158_Status)
+            ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then
+                NextChoiceCardNo(CARDS_PCI_8158_Status)
+            End If
+        Next i
+
+        intChoiceCardNo4 = intChoiceCardNo
+        intChoiceAxisNo4 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
+
+    Private Sub Next_Axis_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis_4.Click
+        If Not DefInstance.IsInitializing Then Exit Sub
+
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo4
+        intChoiceAxisNo = intChoiceAxisNo4
+        NextCoiceAxisNo(CARDS_PCI_8158_Status)
+
+        ' Same skip as in Next_Axis_2_Click, against slots 1, 2 and 3.
+        For i = 0 To 3 - 1
+            If intChoiceCardNo1 = intChoiceCardNo And intChoiceAxisNo1 = intChoiceAxisNo Then
+                NextCoiceAxisNo(CARDS_PCI_8158_Status)
+            ElseIf intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Then
+                NextCoiceAxisNo(CARDS_PCI_8158_Status)
+            ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then
+                NextCoiceAxisNo(CARDS_PCI_8158_Status)
+            End If
+        Next i
+
+        intChoiceCardNo4 = intChoiceCardNo
+        intChoiceAxisNo4 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
 End Class

@@ -87,6 +87,82 @@ ErrHandler:
         If eventSender.Checked Then Single_axis_move_repeat_mode(intChoiceAxisNo2) = 1
     End Sub
 
+    Private Sub Start_Velocity_4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Start_Velocity_4.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(Start_Velocity_4.Text) Then
+            Single_axis_move_speed_min(intChoiceAxisNo4) = CDbl(Start_Velocity_4.Text)
+        Else
+            Start_Velocity_4.Text = CStr(Single_axis_move_speed_min(intChoiceAxisNo4))
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
+    Private Sub Maximum_Velocity_4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Maximum_Velocity_4.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(Maximum_Velocity_4.Text) Then
+            Single_axis_move_speed_max(intChoiceAxisNo4) = CDbl(Maximum_Velocity_4.Text)
+        Else
+            Maximum_Velocity_4.Text = CStr(Single_axis_move_speed_max(intChoiceAxisNo4))
+        End If
+        ' Same chart scaling as Maximum_Velocity_2_TextChanged.
+        If CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_2.Text) And CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_3.Text) And CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_4.Text) Then
+            DChartMaxMin(Single_axis_move_speed_max(intChoiceAxisNo1))
+        ElseIf CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_1.Text) And CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_3.Text) And CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_4.Text) Then
+            DChartMaxMin(Single_axis_move_speed_max(intChoiceAxisNo2))
+        ElseIf CDbl(Maximum_Velocity_3.Text) >= CDbl(Maximum_Velocity_1.Text) And CDbl(Maximum_Velocity_3.Text) >= CDbl(Maximum_Velocity_2.Text) And CDbl(Maximum_Velocity_3.Text) >= CDbl(Maximum_Velocity_4.Text) Then
+            DChartMaxMin(Single_axis_move_speed_max(intChoiceAxisNo3))
+        Else
+            DChartMaxMin(Single_axis_move_speed_max(intChoiceAxisNo4))
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
+    Private Sub T_Acceleration_4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Acceleration_4.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(T_Acceleration_4.Text) Then
+            Single_axis_move_time_acc(intChoiceAxisNo4) = CDbl(T_Acceleration_4.Text)
+        Else
+            T_Acceleration_4.Text = CStr(Single_axis_move_time_acc(intChoiceAxisNo4))
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
+    Private Sub T_Deceleration_4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Deceleration_4.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(T_Deceleration_4.Text) Then
+            Single_axis_move_time_dec(intChoiceAxisNo4) = CDbl(T_Deceleration_4.Text)
+        Else
+            T_Deceleration_4.Text = CStr(Single_axis_move_time_dec(intChoiceAxisNo4))
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
+    Private Sub Repeat_Mode_OFF_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_OFF_4.CheckedChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        If eventSender.Checked Then Single_axis_move_repeat_mode(intChoiceAxisNo4) = 0
+    End Sub
+
+    Private Sub Repeat_Mode_ON_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_4.CheckedChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        If eventSender.Checked Then Single_axis_move_repeat_mode(intChoiceAxisNo4) = 1
+    End Sub
+
 
     ''' <summary>
     ''' Reads per-axis settings for every card whose status is True and sends them to the driver.

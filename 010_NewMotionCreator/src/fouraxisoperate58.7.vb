@@ -410,6 +410,98 @@ ErrHandler:
 		End If
 	End Sub
 
+
+	Private Sub Distance4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Distance4.TextChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		On Error GoTo ErrHandler
+		If para_flag = 1 Then
+			Exit Sub
+		End If
+		If IsNumeric(Distance4.Text) Then
+			Single_axis_move_position_rel(intChoiceAxisNo4) = CDbl(Distance4.Text)
+		Else
+			Distance4.Text = Me.Single_axis_move_position_rel(intChoiceAxisNo4)
+		End If
+		Exit Sub
+ErrHandler: 
+		MsgBox("Float Number required ")
+	End Sub
+
+	Private Sub Move_Delay_4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Move_Delay_4.TextChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		On Error GoTo ErrHandler
+		If para_flag = 1 Then
+			Exit Sub
+		End If
+		If IsNumeric(Move_Delay_4.Text) Then
+			Single_axis_move_delay(intChoiceAxisNo4) = CDbl(Move_Delay_4.Text) * 1000
+		Else
+			Move_Delay_4.Text = CStr(Me.Single_axis_move_delay(intChoiceAxisNo4) / 1000)
+		End If
+		Exit Sub
+ErrHandler: 
+		MsgBox("Float Number required ")
+	End Sub
+
+	Private Sub S_Acceleration_4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S_Acceleration_4.TextChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		On Error GoTo ErrHandler
+		If para_flag = 1 Then
+			Exit Sub
+		End If
+		If IsNumeric(S_Acceleration_4.Text) Then
+			Single_axis_move_s_vsacc(intChoiceAxisNo4) = CDbl(S_Acceleration_4.Text)
+		Else
+			S_Acceleration_4.Text = CStr(Me.Single_axis_move_s_vsacc(intChoiceAxisNo4))
+		End If
+		Exit Sub
+ErrHandler: 
+		MsgBox("Float Number required ")
+	End Sub
+
+	Private Sub S_Deceleration_4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S_Deceleration_4.TextChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		On Error GoTo ErrHandler
+		If para_flag = 1 Then
+			Exit Sub
+		End If
+		If IsNumeric(S_Deceleration_4.Text) Then
+			Single_axis_move_s_vsdec(intChoiceAxisNo4) = CDbl(S_Deceleration_4.Text)
+		Else
+			S_Deceleration_4.Text = CStr(Me.Single_axis_move_s_vsdec(intChoiceAxisNo4))
+		End If
+		Exit Sub
+ErrHandler: 
+		MsgBox("Float Number required ")
+	End Sub
+
+	Private Sub Vel_T_Curve_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vel_T_Curve_4.CheckedChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		If sender.Checked Then
+			Single_axis_move_profile(Me.intChoiceAxisNo4) = 0
+			If Single_axis_move_profile(Me.intChoiceAxisNo4) = 0 Then
+				S_Acceleration_4.Enabled = False
+				S_Deceleration_4.Enabled = False
+			Else
+				S_Acceleration_4.Enabled = True
+				S_Deceleration_4.Enabled = True
+			End If
+		End If
+	End Sub
+
+	Private Sub Vel_S_Curve_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vel_S_Curve_4.CheckedChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		If sender.Checked Then
+			Single_axis_move_profile(Me.intChoiceAxisNo4) = 1
+			If Single_axis_move_profile(Me.intChoiceAxisNo4) = 0 Then
+				S_Acceleration_4.Enabled = False
+				S_Deceleration_4.Enabled = False
+			Else
+				S_Acceleration_4.Enabled = True
+				S_Deceleration_4.Enabled = True
+			End If
+		End If
+	End Sub
 	Private Sub cbo_Operation_Mode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 	End Sub
 

@@ -243,6 +243,69 @@ ErrHandler:
         Exit Sub
     End Sub
 
+
+    Private Sub Position4_1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Position4_1.TextChanged
+        If DefInstance.IsInitializing = False Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(Position4_1.Text) = True Then
+            Single_axis_move_position_abs1(intChoiceAxisNo4) = CDbl(Position4_1.Text)
+        Else
+            Position4_1.Text = CStr(Single_axis_move_position_abs1(intChoiceAxisNo4))
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+        Exit Sub
+    End Sub
+
+    Private Sub Position4_2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Position4_2.TextChanged
+        If DefInstance.IsInitializing = False Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(Position4_2.Text) = True Then
+            Single_axis_move_position_abs2(intChoiceAxisNo4) = CDbl(Position4_2.Text)
+        Else
+            Position4_2.Text = CStr(Single_axis_move_position_abs2(intChoiceAxisNo4))
+        End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+        Exit Sub
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' Zeroes feedback position, command position, error counter and target position of the
+        ' slot 3 axis.
+        Call PCI_8158.B_8158_set_position(intChoiceAxisNo3, 0)
+        Call PCI_8158.B_8158_set_command(intChoiceAxisNo3, 0)
+        Call PCI_8158.B_8158_reset_error_counter(intChoiceAxisNo3)
+        Call PCI_8158.B_8158_reset_target_pos(intChoiceAxisNo3, 0)
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Call PCI_8158.B_8158_set_position(intChoiceAxisNo4, 0)
+        Call PCI_8158.B_8158_set_command(intChoiceAxisNo4, 0)
+        Call PCI_8158.B_8158_reset_error_counter(intChoiceAxisNo4)
+        Call PCI_8158.B_8158_reset_target_pos(intChoiceAxisNo4, 0)
+    End Sub
+
+    Private Sub grp_SVON_logic_D_0_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_SVON_logic_D_0.CheckedChanged
+        If DefInstance.IsInitializing = False Then Exit Sub
+        ' Only the newly checked option writes; the servo-on logic goes to the card at once.
+        If sender.Checked Then
+            SVON_logic(intChoiceAxisNo4) = 0
+            Call PCI_8158.B_8158_set_servo(intChoiceAxisNo4, SVON_logic(intChoiceAxisNo4))
+        End If
+    End Sub
+
+    Private Sub grp_SVON_logic_D_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_SVON_logic_D_1.CheckedChanged
+        If DefInstance.IsInitializing = False Then Exit Sub
+        If sender.Checked Then
+            SVON_logic(intChoiceAxisNo4) = 1
+            Call PCI_8158.B_8158_set_servo(intChoiceAxisNo4, SVON_logic(intChoiceAxisNo4))
+        End If
+    End Sub
     Private Sub Position1_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Position1_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If e.Button = System.Windows.Forms.MouseButtons.Right Then

@@ -349,4 +349,884 @@ Partial Class fouraxisoperate58
         End While
     End Sub
 
+
+    ''' <summary>
+    ''' Same as Thread_repeat_mode_2, for slot 0 (in_move(0), Thread0_go, Thread0_plus).
+    ''' </summary>
+    Sub Thread_repeat_mode_0()
+        Dim i As Integer, j As Integer
+        Static int_done As Integer
+        Static move_index As Integer
+        Dim current_position As Double
+        Dim target_position As Double
+
+        While True
+            Application.DoEvents()
+            If bolInRWData = False Then
+                j = Thread0_plus
+                i = 0
+                If Thread0_go = 1 Then
+                    If j = 1 Then
+                        If (intSelectedIndexa(i) = 0) Then ' absolute mode
+                            move_index = 2
+                            Do While in_move(i) > 0
+                                Application.DoEvents()
+                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If (int_done = 0 And move_index = 2) Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                ElseIf int_done = 0 And move_index = 1 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        Call B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                End If
+                            Loop
+                        ElseIf (intSelectedIndexa(i) = 1) Then   ' relative mode
+                            move_index = 2
+                            Do While in_move(i) > 0
+                                Application.DoEvents()
+                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If int_done = 0 And move_index = 2 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                ElseIf int_done = 0 And move_index = 1 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        End If
+                                    End If
+                                End If
+                            Loop
+                        End If
+                    ElseIf (intSelectedIndexa(i) = 0) Then ' absolute mode
+                        move_index = 1
+                        Do While in_move(i) > 0
+                            Application.DoEvents()
+                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If (int_done = 0) And move_index = 2 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            ElseIf int_done = 0 And move_index = 1 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            End If
+                        Loop
+                    ElseIf (intSelectedIndexa(i) = 1) Then   ' relative mode
+                        move_index = 1
+                        Do While in_move(i) > 0
+                            Application.DoEvents()
+                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If int_done = 0 And move_index = 2 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            ElseIf int_done = 0 And move_index = 1 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    End If
+                                End If
+                            End If
+                        Loop
+                    End If
+                End If
+            End If
+            System.Threading.Thread.Sleep(100)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Same as Thread_repeat_mode_2, for slot 1 (in_move(1), Thread1_go, Thread1_plus).
+    ''' </summary>
+    Sub Thread_repeat_mode_1()
+        Dim i As Integer, j As Integer
+        Static int_done As Integer
+        Static move_index As Integer
+        Dim current_position As Double
+        Dim target_position As Double
+
+        While True
+            Application.DoEvents()
+            If bolInRWData = False Then
+                j = Thread1_plus
+                i = 1
+                If Thread1_go = 1 Then
+                    If j = 1 Then
+                        If (intSelectedIndexa(i) = 0) Then ' absolute mode
+                            move_index = 2
+                            Do While in_move(i) > 0
+                                Application.DoEvents()
+                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If (int_done = 0 And move_index = 2) Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                ElseIf int_done = 0 And move_index = 1 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        Call B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                End If
+                            Loop
+                        ElseIf (intSelectedIndexa(i) = 1) Then   ' relative mode
+                            move_index = 2
+                            Do While in_move(i) > 0
+                                Application.DoEvents()
+                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If int_done = 0 And move_index = 2 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                ElseIf int_done = 0 And move_index = 1 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        End If
+                                    End If
+                                End If
+                            Loop
+                        End If
+                    ElseIf (intSelectedIndexa(i) = 0) Then ' absolute mode
+                        move_index = 1
+                        Do While in_move(i) > 0
+                            Application.DoEvents()
+                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If (int_done = 0) And move_index = 2 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            ElseIf int_done = 0 And move_index = 1 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            End If
+                        Loop
+                    ElseIf (intSelectedIndexa(i) = 1) Then   ' relative mode
+                        move_index = 1
+                        Do While in_move(i) > 0
+                            Application.DoEvents()
+                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If int_done = 0 And move_index = 2 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            ElseIf int_done = 0 And move_index = 1 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    End If
+                                End If
+                            End If
+                        Loop
+                    End If
+                End If
+            End If
+            System.Threading.Thread.Sleep(100)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Same as Thread_repeat_mode_2, for slot 3 (in_move(3), Thread3_go, Thread3_plus).
+    ''' </summary>
+    Sub Thread_repeat_mode_3()
+        Dim i As Integer, j As Integer
+        Static int_done As Integer
+        Static move_index As Integer
+        Dim current_position As Double
+        Dim target_position As Double
+
+        While True
+            Application.DoEvents()
+            If bolInRWData = False Then
+                j = Thread3_plus
+                i = 3
+                If Thread3_go = 1 Then
+                    If j = 1 Then
+                        If (intSelectedIndexa(i) = 0) Then ' absolute mode
+                            move_index = 2
+                            Do While in_move(i) > 0
+                                Application.DoEvents()
+                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If (int_done = 0 And move_index = 2) Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                ElseIf int_done = 0 And move_index = 1 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        Call B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                        Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                        If target_position > current_position Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                End If
+                            Loop
+                        ElseIf (intSelectedIndexa(i) = 1) Then   ' relative mode
+                            move_index = 2
+                            Do While in_move(i) > 0
+                                Application.DoEvents()
+                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If int_done = 0 And move_index = 2 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 1
+                                        in_move(i) = 1
+                                        B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        End If
+                                    End If
+                                ElseIf int_done = 0 And move_index = 1 Then
+                                    If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                        If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                            System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                        End If
+                                    ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                        in_move(i) = 3
+                                    End If
+                                    If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        End If
+                                    ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                        move_index = 2
+                                        in_move(i) = 1
+                                        B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                        If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                            move_direction(intChoiceAxisNoa(i)) = -1
+                                        Else
+                                            move_direction(intChoiceAxisNoa(i)) = 1
+                                        End If
+                                    End If
+                                End If
+                            Loop
+                        End If
+                    ElseIf (intSelectedIndexa(i) = 0) Then ' absolute mode
+                        move_index = 1
+                        Do While in_move(i) > 0
+                            Application.DoEvents()
+                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If (int_done = 0) And move_index = 2 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            ElseIf int_done = 0 And move_index = 1 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
+                                    Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
+                                    If target_position > current_position Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            End If
+                        Loop
+                    ElseIf (intSelectedIndexa(i) = 1) Then   ' relative mode
+                        move_index = 1
+                        Do While in_move(i) > 0
+                            Application.DoEvents()
+                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If int_done = 0 And move_index = 2 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 1
+                                    in_move(i) = 1
+                                    B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    End If
+                                End If
+                            ElseIf int_done = 0 And move_index = 1 Then
+                                If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
+                                    If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
+                                        System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
+                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                    End If
+                                ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
+                                    in_move(i) = 3
+                                End If
+                                If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    End If
+                                ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
+                                    move_index = 2
+                                    in_move(i) = 1
+                                    B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
+                                    If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
+                                        move_direction(intChoiceAxisNoa(i)) = -1
+                                    Else
+                                        move_direction(intChoiceAxisNoa(i)) = 1
+                                    End If
+                                End If
+                            End If
+                        Loop
+                    End If
+                End If
+            End If
+            System.Threading.Thread.Sleep(100)
+        End While
+    End Sub
+
 End Class

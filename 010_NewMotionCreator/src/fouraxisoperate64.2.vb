@@ -154,6 +154,93 @@ Partial Friend Class fouraxisoperate64
     End Sub
 
 
+    Private Sub cmd_GO_UP_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_UP_3.Click
+        Next_Card_3.Enabled = False
+        Next_Axis_3.Enabled = False
+        Frame10.Enabled = False
+        cmd_GO_UP_3.Enabled = False
+        cmd_GO_DOWN_3.Enabled = False
+        cbo_Operation_Mode.Enabled = False
+        Save_Config.Enabled = False
+        Close_Renamed.Enabled = False
+        stratmove(2, 1)
+    End Sub
+
+    Private Sub cmd_GO_DOWN_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_DOWN_3.Click
+        Next_Card_3.Enabled = False
+        Next_Axis_3.Enabled = False
+        Frame10.Enabled = False
+        cmd_GO_UP_3.Enabled = False
+        cmd_GO_DOWN_3.Enabled = False
+        cbo_Operation_Mode.Enabled = False
+        Save_Config.Enabled = False
+        Close_Renamed.Enabled = False
+        stratmove(2, 0)
+    End Sub
+
+    Private Sub cmd_STOP_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_3.Click
+        ' Same reset as cmd_STOP_2, for panel 3 and Thread2_go.
+        in_move(2) = 0
+        Thread2_go = 0
+        If B_8164_motion_done(intChoiceAxisNo3) = 14 Then
+            B_8164_emg_stop(intChoiceAxisNo3)
+        Else
+            B_8164_sd_stop(intChoiceAxisNo3, Single_axis_move_time_dec(intChoiceAxisNo3))
+        End If
+        Next_Card_3.Enabled = True
+        Next_Axis_3.Enabled = True
+        Frame10.Enabled = True
+        cmd_GO_UP_3.Enabled = True
+        cmd_GO_DOWN_3.Enabled = True
+        cbo_Operation_Mode.Enabled = True
+        Save_Config.Enabled = True
+        Close_Renamed.Enabled = True
+    End Sub
+
+    Private Sub cmd_GO_UP_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_UP_4.Click
+        Next_Card_4.Enabled = False
+        Next_Axis_4.Enabled = False
+        Frame12.Enabled = False
+        cmd_GO_UP_4.Enabled = False
+        cmd_GO_DOWN_4.Enabled = False
+        cbo_Operation_Mode.Enabled = False
+        Save_Config.Enabled = False
+        Close_Renamed.Enabled = False
+        stratmove(3, 1)
+    End Sub
+
+    Private Sub cmd_GO_DOWN_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_GO_DOWN_4.Click
+        Next_Card_4.Enabled = False
+        Next_Axis_4.Enabled = False
+        Frame12.Enabled = False
+        cmd_GO_UP_4.Enabled = False
+        cmd_GO_DOWN_4.Enabled = False
+        cbo_Operation_Mode.Enabled = False
+        Save_Config.Enabled = False
+        Close_Renamed.Enabled = False
+        stratmove(3, 0)
+    End Sub
+
+    Private Sub cmd_STOP_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_4.Click
+        ' Same reset as cmd_STOP_2, for panel 4 and Thread3_go.
+        in_move(3) = 0
+        Thread3_go = 0
+        If B_8164_motion_done(intChoiceAxisNo4) = 14 Then
+            B_8164_emg_stop(intChoiceAxisNo4)
+        Else
+            B_8164_sd_stop(intChoiceAxisNo4, Single_axis_move_time_dec(intChoiceAxisNo4))
+        End If
+        Next_Card_4.Enabled = True
+        Next_Axis_4.Enabled = True
+        Frame12.Enabled = True
+        cmd_GO_UP_4.Enabled = True
+        cmd_GO_DOWN_4.Enabled = True
+        cbo_Operation_Mode.Enabled = True
+        Save_Config.Enabled = True
+        Close_Renamed.Enabled = True
+    End Sub
+
+
     Private Sub frmtwoaxesoperate_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Index 1 is the relative-move choice in stratmove, and index 0 is absolute. Every panel
         ' opens on relative moves, and the panel as a whole opens in single-axis mode.

@@ -2,6 +2,332 @@ Partial Friend Class fouraxisoperate64
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Same as Thread_repeat_mode_1, for slot 0 (in_move(0), Thread0_go, Thread0_plus).
+    ''' </summary>
+    Public Sub Thread_repeat_mode_0()
+        Static instant_bool As Integer
+        Static instant_done As Integer
+        Dim instant_intTemp As Integer
+        Dim instant_double3 As Double
+        Dim ScanDevice As Integer
+        Dim instant_double2 As Double
+
+Head1:
+        Application.DoEvents()
+        If bolInRWData = False Then
+
+
+
+            instant_intTemp = Thread0_plus
+
+            For ScanDevice = 0 To 0
+
+
+                If Thread0_go = 1 Then 'When thread0 is ready
+                    Select Case instant_intTemp
+                        Case 1
+
+                            If (intSelectedIndexa(ScanDevice) = 0) Then
+                                instant_bool = 2
+
+                                Do While in_move(ScanDevice) > 0
+
+                                    Application.DoEvents()
+                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+
+                                    If instant_done = 0 And instant_bool = 2 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 1 'zta
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 1 'zsa
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        End If
+                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 2 'zta
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 2 'zsa
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        End If
+                                    End If
+
+                                Loop
+                            ElseIf intSelectedIndexa(ScanDevice) = 1 Then
+                                instant_bool = 2
+
+                                Do While in_move(ScanDevice) > 0
+
+                                    Application.DoEvents()
+                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+
+                                    If instant_done = 0 And instant_bool = 2 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 1
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 1
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        End If
+                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 2
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 2
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            End If
+                                        End If
+                                    End If
+
+                                Loop
+                            End If
+
+                        Case Else
+
+                            If (intSelectedIndexa(ScanDevice) = 0) Then
+                                instant_bool = 1
+
+                                Do While in_move(ScanDevice) > 0
+
+                                    Application.DoEvents()
+                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+
+                                    If instant_done = 0 And instant_bool = 2 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 1 'zta
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 1 'zsa
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        End If
+                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 2 'zta
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 2
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
+                                            If instant_double3 > instant_double2 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        End If
+                                    End If
+
+                                Loop
+                            ElseIf intSelectedIndexa(ScanDevice) = 1 Then
+                                instant_bool = 1
+
+                                Do While in_move(ScanDevice) > 0
+
+                                    Application.DoEvents()
+                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+
+                                    If instant_done = 0 And instant_bool = 2 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 1
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 1
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            End If
+                                        End If
+                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                        If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
+                                            If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                                System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
+                                                If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            in_move(ScanDevice) = 3
+                                        End If
+                                        If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
+                                            instant_bool = 2
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            End If
+                                        ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
+                                            instant_bool = 2
+                                            in_move(ScanDevice) = 1
+                                            B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
+                                            If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = -1
+                                            Else
+                                                move_direction(intChoiceAxisNoa(ScanDevice)) = 1
+                                            End If
+                                        End If
+                                    End If
+
+                                Loop
+                            End If
+
+                    End Select
+                End If
+            Next ScanDevice
+        End If
+
+        System.Threading.Thread.Sleep(50)
+
+        GoTo Head1
+
+    End Sub
+    ''' <summary>
     ''' Runs forever: each pass ends with a 50 ms sleep and a jump back to Head1, so it needs a
     ''' thread of its own. instant_bool is set again before every polling loop, so no leg order
     ''' carries over from an earlier run.

@@ -310,6 +310,20 @@ Partial Friend Class fouraxisoperate64
         Call PCI_8164.B_8164_reset_error_counter(intChoiceAxisNo2)
         Call PCI_8164.B_8164_reset_target_pos(intChoiceAxisNo2, 0)
     End Sub
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        ' Same reset as Button1, for the axis in slot 3.
+        Call PCI_8164.B_8164_set_position(intChoiceAxisNo3, 0)
+        Call PCI_8164.B_8164_set_command(intChoiceAxisNo3, 0)
+        Call PCI_8164.B_8164_reset_error_counter(intChoiceAxisNo3)
+        Call PCI_8164.B_8164_reset_target_pos(intChoiceAxisNo3, 0)
+    End Sub
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ' Same reset as Button1, for the axis in slot 4.
+        Call PCI_8164.B_8164_set_position(intChoiceAxisNo4, 0)
+        Call PCI_8164.B_8164_set_command(intChoiceAxisNo4, 0)
+        Call PCI_8164.B_8164_reset_error_counter(intChoiceAxisNo4)
+        Call PCI_8164.B_8164_reset_target_pos(intChoiceAxisNo4, 0)
+    End Sub
     Private Sub grp_SVON_logic_A_0_CheckedChanged(ByVal sender As System.Object, _
                ByVal e As System.EventArgs) Handles grp_SVON_logic_A_0.CheckedChanged
         ' Acts only while DefInstance.IsInitializing is True. The button being unchecked also
@@ -327,6 +341,54 @@ Partial Friend Class fouraxisoperate64
         If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
         SVON_logic(intChoiceAxisNo1) = 1
         PCI_8164.B_8164_set_servo(intChoiceAxisNo1, SVON_logic(intChoiceAxisNo1))
+    End Sub
+
+    Private Sub grp_SVON_logic_B_0_CheckedChanged(ByVal sender As System.Object, _
+               ByVal e As System.EventArgs) Handles grp_SVON_logic_B_0.CheckedChanged
+        ' Same guard as the A_0 handler, for slot 2's axis.
+        If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
+        SVON_logic(intChoiceAxisNo2) = 0
+        PCI_8164.B_8164_set_servo(intChoiceAxisNo2, SVON_logic(intChoiceAxisNo2))
+    End Sub
+
+    Private Sub grp_SVON_logic_B_1_CheckedChanged(ByVal sender As System.Object, _
+               ByVal e As System.EventArgs) Handles grp_SVON_logic_B_1.CheckedChanged
+        ' Same guard as the A_0 handler, for slot 2's axis.
+        If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
+        SVON_logic(intChoiceAxisNo2) = 1
+        PCI_8164.B_8164_set_servo(intChoiceAxisNo2, SVON_logic(intChoiceAxisNo2))
+    End Sub
+
+    Private Sub grp_SVON_logic_C_0_CheckedChanged(ByVal sender As System.Object, _
+               ByVal e As System.EventArgs) Handles grp_SVON_logic_C_0.CheckedChanged
+        ' Same guard as the A_0 handler, for slot 3's axis.
+        If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
+        SVON_logic(intChoiceAxisNo3) = 0
+        PCI_8164.B_8164_set_servo(intChoiceAxisNo3, SVON_logic(intChoiceAxisNo3))
+    End Sub
+
+    Private Sub grp_SVON_logic_C_1_CheckedChanged(ByVal sender As System.Object, _
+               ByVal e As System.EventArgs) Handles grp_SVON_logic_C_1.CheckedChanged
+        ' Same guard as the A_0 handler, for slot 3's axis.
+        If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
+        SVON_logic(intChoiceAxisNo3) = 1
+        PCI_8164.B_8164_set_servo(intChoiceAxisNo3, SVON_logic(intChoiceAxisNo3))
+    End Sub
+
+    Private Sub grp_SVON_logic_D_0_CheckedChanged(ByVal sender As System.Object, _
+               ByVal e As System.EventArgs) Handles grp_SVON_logic_D_0.CheckedChanged
+        ' Same guard as the A_0 handler, for slot 4's axis.
+        If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
+        SVON_logic(intChoiceAxisNo4) = 0
+        PCI_8164.B_8164_set_servo(intChoiceAxisNo4, SVON_logic(intChoiceAxisNo4))
+    End Sub
+
+    Private Sub grp_SVON_logic_D_1_CheckedChanged(ByVal sender As System.Object, _
+               ByVal e As System.EventArgs) Handles grp_SVON_logic_D_1.CheckedChanged
+        ' Same guard as the A_0 handler, for slot 4's axis.
+        If DefInstance.IsInitializing = False OrElse sender.Checked = False Then Exit Sub
+        SVON_logic(intChoiceAxisNo4) = 1
+        PCI_8164.B_8164_set_servo(intChoiceAxisNo4, SVON_logic(intChoiceAxisNo4))
     End Sub
     Private Sub Next_Card_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Card_2.Click
         If DefInstance.IsInitializing = False Then Exit Sub
@@ -395,6 +457,94 @@ Partial Friend Class fouraxisoperate64
                 Call NextChoiceCardNo(CARDS_PCI_8164_Status)
             ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then
                 Call NextChoiceCardNo(CARDS_PCI_8164_Status)
+            End If
+        Next
+        intChoiceCardNo4 = intChoiceCardNo
+        intChoiceAxisNo4 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
+    Private Sub Next_Axis_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Axis_1.Click
+        If DefInstance.IsInitializing = False Then Exit Sub
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo1
+        intChoiceAxisNo = intChoiceAxisNo1
+        Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+        ' Same selection as Next_Card_1_Click, stepping the axis instead of the card.
+        For i = 0 To 2
+            If intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo4 = intChoiceCardNo And intChoiceAxisNo4 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            End If
+        Next
+        intChoiceCardNo1 = intChoiceCardNo
+        intChoiceAxisNo1 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
+    Private Sub Next_Axis_2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Axis_2.Click
+        If DefInstance.IsInitializing = False Then Exit Sub
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo2
+        intChoiceAxisNo = intChoiceAxisNo2
+        Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+        ' Same selection as Next_Card_2_Click, stepping the axis instead of the card.
+        For i = 0 To 2
+            If intChoiceCardNo1 = intChoiceCardNo And intChoiceAxisNo1 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo4 = intChoiceCardNo And intChoiceAxisNo4 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            End If
+        Next
+        intChoiceCardNo2 = intChoiceCardNo
+        intChoiceAxisNo2 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
+    Private Sub Next_Axis_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Axis_3.Click
+        If DefInstance.IsInitializing = False Then Exit Sub
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo3
+        intChoiceAxisNo = intChoiceAxisNo3
+        Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+        ' Same selection as Next_Card_3_Click, stepping the axis instead of the card.
+        For i = 0 To 2
+            If intChoiceCardNo1 = intChoiceCardNo And intChoiceAxisNo1 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo4 = intChoiceCardNo And intChoiceAxisNo4 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            End If
+        Next
+        intChoiceCardNo3 = intChoiceCardNo
+        intChoiceAxisNo3 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
+    Private Sub Next_Axis_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Axis_4.Click
+        If DefInstance.IsInitializing = False Then Exit Sub
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo4
+        intChoiceAxisNo = intChoiceAxisNo4
+        Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+        ' Same selection as Next_Card_4_Click, stepping the axis instead of the card.
+        For i = 0 To 2
+            If intChoiceCardNo1 = intChoiceCardNo And intChoiceAxisNo1 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
+            ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then
+                Call NextCoiceAxisNo(CARDS_PCI_8164_Status)
             End If
         Next
         intChoiceCardNo4 = intChoiceCardNo

@@ -865,4 +865,38 @@ DigitalErrorHandler:
 
 	End Sub
 
+	Private Sub Vel_S_Curve_3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vel_S_Curve_3.CheckedChanged
+		If DefInstance.IsInitializing = False Then
+			Exit Sub
+		End If
+		If sender.Checked Then
+			Single_axis_move_profile(intChoiceAxisNo3) = 1
+			If Single_axis_move_profile(intChoiceAxisNo3) = 0 Then
+				S_Acceleration_3.Enabled = False
+				S_Deceleration_3.Enabled = False
+			Else
+				S_Acceleration_3.Enabled = True
+				S_Deceleration_3.Enabled = True
+			End If
+		End If
+
+	End Sub
+
+	Private Sub Vel_S_Curve_4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vel_S_Curve_4.CheckedChanged
+		If DefInstance.IsInitializing = False Then
+			Exit Sub
+		End If
+		If sender.Checked Then
+			Single_axis_move_profile(intChoiceAxisNo4) = 1
+			If Single_axis_move_profile(intChoiceAxisNo4) = 0 Then
+				S_Acceleration_4.Enabled = False
+				S_Deceleration_4.Enabled = False
+			Else
+				S_Acceleration_4.Enabled = True
+				S_Deceleration_4.Enabled = True
+			End If
+		End If
+
+	End Sub
+
 End Class

@@ -1,5 +1,7 @@
 Partial Friend Class twoaxisoperate54
     Inherits System.Windows.Forms.Form
+    Dim cl As Integer
+    Dim co As Integer
 
     ''' <summary>
     ''' Repeat-mode driver for axis slot 1. The Do loop has no exit, so this method never returns. A

@@ -2,6 +2,8 @@ Option Strict Off
 Option Explicit On
 Partial Friend Class twoaxisoperate58
 	Inherits System.Windows.Forms.Form
+    Dim Start_time As Integer
+    Dim thetav As Integer
     '*******************************************************************
     Public Sub Thread_repeat_mode_1()
 

@@ -2,6 +2,7 @@ namespace AxADUILib
 {
     using BelbeLia;
     using stdole;
+    using Font = System.Drawing.Font;
     using System;
     using System.ComponentModel;
     using System.Drawing;

@@ -115,8 +115,8 @@ namespace AxADUILib
 			this.linkerr = linkerr;
 		}
 	}
-	[System.Windows.Forms.AxHost.ClsidAttribute("{112E5017-79CE-11D5-BB68-0060976FED15}"), System.ComponentModel.DefaultEvent("Overflow"), System.ComponentModel.DesignTimeVisible(true)]
-	public class AxD7Segment : System.Windows.Forms.AxHost
+	[AxHost.ClsidAttribute("{112E5017-79CE-11D5-BB68-0060976FED15}"), System.ComponentModel.DefaultEvent("Overflow"), System.ComponentModel.DesignTimeVisible(true)]
+	public class AxD7Segment : AxHost
 	{
 		/// <summary>
 		/// Stays null until AttachInterfaces succeeds; every member checks it before calling
@@ -129,7 +129,7 @@ namespace AxADUILib
 		/// Holds the event connection made in CreateSink so that DetachSink can close it; it stays
 		/// null if connecting failed.
 		/// </summary>
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie = null;
+		private AxHost.ConnectionPointCookie cookie = null;
 		private System.EventHandler OnOverflowEvent;
 		private System.EventHandler ClickEventEvent;
 		private System.EventHandler DblClickEvent;
@@ -152,7 +152,7 @@ namespace AxADUILib
 				 base("112E5017-79CE-11D5-BB68-0060976FED15")
 		{
 			// The about box only works once the control is attached; before that, AboutBox throws.
-			SetAboutBoxDelegate(new System.Windows.Forms.AxHost.AboutBoxDelegate(AboutBox));
+			SetAboutBoxDelegate(new AxHost.AboutBoxDelegate(AboutBox));
 		}
 		
 		#region Properties
@@ -171,7 +171,7 @@ namespace AxADUILib
 				// control.
 				if ((ocx != null) && (PropsValid()))
 				{
-					return System.Windows.Forms.AxHost.GetColorFromOleColor(ocx.BackColor);
+					return AxHost.GetColorFromOleColor(ocx.BackColor);
 				}
 				return base.BackColor;
 			}
@@ -183,7 +183,7 @@ namespace AxADUILib
 				base.BackColor = value;
 				if (ocx != null)
 				{
-					ocx.BackColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+					ocx.BackColor = AxHost.GetOleColorFromColor(value);
 				}
 			}
 		}
@@ -198,7 +198,7 @@ namespace AxADUILib
 			get {
 				if ((ocx != null) && (PropsValid()))
 				{
-					return System.Windows.Forms.AxHost.GetColorFromOleColor(ocx.ForeColor);
+					return AxHost.GetColorFromOleColor(ocx.ForeColor);
 				}
 				return base.ForeColor;
 			}
@@ -206,7 +206,7 @@ namespace AxADUILib
 				base.ForeColor = value;
 				if (ocx != null)
 				{
-					ocx.ForeColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+					ocx.ForeColor = AxHost.GetOleColorFromColor(value);
 				}
 			}
 		}
@@ -223,14 +223,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Blink", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("Blink", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.Blink;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Blink", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("Blink", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.Blink = value;
 			}
@@ -244,14 +244,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Border", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("Border", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.Border;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Border", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("Border", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.Border = value;
 			}
@@ -265,14 +265,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Declined", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("Declined", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.Declined;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Declined", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("Declined", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.Declined = value;
 			}
@@ -286,14 +286,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DigitAfterPoint", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("DigitAfterPoint", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.DigitAfterPoint;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DigitAfterPoint", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("DigitAfterPoint", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.DigitAfterPoint = value;
 			}
@@ -307,14 +307,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DigitNumber", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("DigitNumber", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.DigitNumber;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DigitNumber", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("DigitNumber", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.DigitNumber = value;
 			}
@@ -328,14 +328,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PrefixedWithZero", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("PrefixedWithZero", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.PrefixedWithZero;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PrefixedWithZero", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("PrefixedWithZero", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.PrefixedWithZero = value;
 			}
@@ -349,14 +349,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ShowUnusedSegment", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("ShowUnusedSegment", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.ShowUnusedSegment;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ShowUnusedSegment", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("ShowUnusedSegment", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.ShowUnusedSegment = value;
 			}
@@ -370,14 +370,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Signed", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("Signed", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.Signed;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Signed", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("Signed", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.Signed = value;
 			}
@@ -391,14 +391,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TransparentBackground", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("TransparentBackground", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.TransparentBackground;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TransparentBackground", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("TransparentBackground", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.TransparentBackground = value;
 			}
@@ -412,14 +412,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Value", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("Value", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.Value;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Value", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("Value", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.Value = value;
 			}
@@ -433,14 +433,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkItem", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("LinkItem", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.LinkItem;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkItem", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("LinkItem", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.LinkItem = value;
 			}
@@ -454,14 +454,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkTopic", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("LinkTopic", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.LinkTopic;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkTopic", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("LinkTopic", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.LinkTopic = value;
 			}
@@ -475,14 +475,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkTimeout", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("LinkTimeout", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.LinkTimeout;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkTimeout", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("LinkTimeout", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.LinkTimeout = value;
 			}
@@ -496,14 +496,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("LinkMode", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.LinkMode;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkMode", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("LinkMode", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.LinkMode = value;
 			}
@@ -517,14 +517,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UpdateInterval", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("UpdateInterval", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.UpdateInterval;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UpdateInterval", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("UpdateInterval", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.UpdateInterval = value;
 			}
@@ -543,14 +543,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TagBroker", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("TagBroker", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.TagBroker;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TagBroker", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("TagBroker", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.TagBroker = value;
 			}
@@ -564,14 +564,14 @@ namespace AxADUILib
 			get {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TagEnable", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
+					throw new AxHost.InvalidActiveXStateException("TagEnable", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				return ocx.TagEnable;
 			}
 			set {
 				if (ocx == null)
 				{
-					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TagEnable", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
+					throw new AxHost.InvalidActiveXStateException("TagEnable", AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				ocx.TagEnable = value;
 			}
@@ -782,7 +782,7 @@ namespace AxADUILib
 		{
 			if (ocx == null)
 			{
-				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkRequest", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+				throw new AxHost.InvalidActiveXStateException("LinkRequest", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			ocx.LinkRequest();
 		}
@@ -793,7 +793,7 @@ namespace AxADUILib
 		{
 			if (ocx == null)
 			{
-				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LinkPoke", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+				throw new AxHost.InvalidActiveXStateException("LinkPoke", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			ocx.LinkPoke(datatype);
 		}
@@ -804,7 +804,7 @@ namespace AxADUILib
 		{
 			if (ocx == null)
 			{
-				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("InternalTest", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+				throw new AxHost.InvalidActiveXStateException("InternalTest", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			ocx.InternalTest(fenveVia);
 		}
@@ -812,7 +812,7 @@ namespace AxADUILib
 		{
 			if (ocx == null)
 			{
-				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AboutBox", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+				throw new AxHost.InvalidActiveXStateException("AboutBox", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			ocx.AboutBox();
 		}
@@ -830,7 +830,7 @@ namespace AxADUILib
 				// The sink is built only after the ocx field is set, because the cookie connects
 				// the multicaster to that instance; the catch leaves the cookie null, and the
 				// control then raises no events.
-				cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(BelbeLia._DD7SegmentEvents));
+				cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(BelbeLia._DD7SegmentEvents));
 			}
 			catch (System.Exception)
 			{

@@ -1,4 +1,4 @@
-namespace AxBelbeLia
+namespace AxADUILib
 {
     using BelbeLia;
     using System;
