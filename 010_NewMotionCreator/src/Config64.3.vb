@@ -21,7 +21,7 @@ Partial Friend Class Config64
             ' it.
             FileOpen(3, DesFile, OpenMode.Binary)
             ' Positions in Visual Basic file I/O start at 1.
-            FileSeek(3, 1)
+            Seek(3, 1)
 
             ' The field order written here must match the read order below exactly. Adding,
             ' removing or reordering a block changes the layout and misreads files saved earlier.
@@ -151,7 +151,7 @@ Partial Friend Class Config64
 
 
         ' Reading starts at the first byte and follows the same field order as the write block.
-        FileSeek(3, 1)
+        Seek(3, 1)
 
         For i = 0 To 47
             FileGet(3, hEvent(i))
@@ -301,7 +301,7 @@ Partial Friend Class Config64
 
             ' A different file number from 8164.ini is used.
             FileOpen(1, DesFile, OpenMode.Binary)
-            FileSeek(1, 1)
+            Seek(1, 1)
 
             ' Per-axis blocks come first, 48 entries each. The write order must match the reads
             ' that follow.
@@ -488,7 +488,7 @@ Partial Friend Class Config64
 
         ' Rewinds to the first byte. On a newly created file, this reads back the values just
         ' written.
-        FileSeek(1, 1)
+        Seek(1, 1)
 
         For i = 0 To 47
             FileGet(1, Speed_range(i))

@@ -54,4 +54,2082 @@ Partial Class Config64
     Public WithEvents grp_EZ_logic As System.Windows.Forms.GroupBox
     Public WithEvents grp_EZ_logic_1 As System.Windows.Forms.RadioButton
     Public WithEvents grp_EZ_logic_0 As System.Windows.Forms.RadioButton
+#Region "Windows Form Designer generated code "
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+        Me.Save_Config = New System.Windows.Forms.Button()
+        Me.Close_Renamed = New System.Windows.Forms.Button()
+        Me.Frame5 = New System.Windows.Forms.GroupBox()
+        Me._Frame3_4 = New System.Windows.Forms.GroupBox()
+        Me.grp_EZ_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_EZ_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_EZ_logic_0 = New System.Windows.Forms.RadioButton()
+        Me._Frame3_3 = New System.Windows.Forms.GroupBox()
+        Me._Frame3_6 = New System.Windows.Forms.GroupBox()
+        Me.grp_org_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_org_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_org_logic_0 = New System.Windows.Forms.RadioButton()
+        Me._Frame3_2 = New System.Windows.Forms.GroupBox()
+        Me.grp_el_mode = New System.Windows.Forms.GroupBox()
+        Me.grp_el_mode_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_el_mode_0 = New System.Windows.Forms.RadioButton()
+        Me.Frame13 = New System.Windows.Forms.GroupBox()
+        Me._Frame3_5 = New System.Windows.Forms.GroupBox()
+        Me.grp_ERC_time = New System.Windows.Forms.GroupBox()
+        Me.grp_ERC_time_6 = New System.Windows.Forms.RadioButton()
+        Me.grp_ERC_time_5 = New System.Windows.Forms.RadioButton()
+        Me.grp_ERC_time_4 = New System.Windows.Forms.RadioButton()
+        Me.grp_ERC_time_3 = New System.Windows.Forms.RadioButton()
+        Me.grp_ERC_time_2 = New System.Windows.Forms.RadioButton()
+        Me.grp_ERC_time_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_ERC_time_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_erc_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_erc_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_erc_logic_0 = New System.Windows.Forms.RadioButton()
+        Me._Frame3_1 = New System.Windows.Forms.GroupBox()
+        Me.grp_inp_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_inp_logic_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_inp_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_inp_enable = New System.Windows.Forms.GroupBox()
+        Me.grp_inp_enable_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_inp_enable_1 = New System.Windows.Forms.RadioButton()
+        Me._Frame3_0 = New System.Windows.Forms.GroupBox()
+        Me.grp_alm_mode = New System.Windows.Forms.GroupBox()
+        Me.grp_alm_mode_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_alm_mode_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_alm_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_alm_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_alm_logic_0 = New System.Windows.Forms.RadioButton()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Configurate_Card_Label = New System.Windows.Forms.Label()
+        Me.Configurate_Axis_Label = New System.Windows.Forms.Label()
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.IO_Config = New System.Windows.Forms.TabPage()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.grp_ltc_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_ltc_logic_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_ltc_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_enable = New System.Windows.Forms.GroupBox()
+        Me.grp_sd_enable_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_enable_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_latch = New System.Windows.Forms.GroupBox()
+        Me.grp_sd_latch_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_latch_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_sd_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_logic_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_mode = New System.Windows.Forms.GroupBox()
+        Me.grp_sd_mode_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_sd_mode_0 = New System.Windows.Forms.RadioButton()
+        Me.INT_Config = New System.Windows.Forms.TabPage()
+        Me.grp_chk_int_factor = New System.Windows.Forms.GroupBox()
+        Me.grp_chk_int_factor_0 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_1 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_2 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_3 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_4 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_5 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_6 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_7 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_8 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_9 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_10 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_11 = New System.Windows.Forms.CheckBox()
+        Me.grp_chk_int_factor_12 = New System.Windows.Forms.CheckBox()
+        Me._Label3_0 = New System.Windows.Forms.Label()
+        Me._Label3_1 = New System.Windows.Forms.Label()
+        Me._Label3_2 = New System.Windows.Forms.Label()
+        Me._Label3_3 = New System.Windows.Forms.Label()
+        Me._Label3_4 = New System.Windows.Forms.Label()
+        Me._Label3_5 = New System.Windows.Forms.Label()
+        Me._Label3_6 = New System.Windows.Forms.Label()
+        Me._Label3_7 = New System.Windows.Forms.Label()
+        Me._Label3_8 = New System.Windows.Forms.Label()
+        Me._Label3_9 = New System.Windows.Forms.Label()
+        Me._Label3_10 = New System.Windows.Forms.Label()
+        Me._Label3_11 = New System.Windows.Forms.Label()
+        Me._Label3_12 = New System.Windows.Forms.Label()
+        Me.Frame14 = New System.Windows.Forms.GroupBox()
+        Me.grp_Pulse_input_logic = New System.Windows.Forms.GroupBox()
+        Me.grp_Pulse_input_logic_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_logic_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_mode = New System.Windows.Forms.GroupBox()
+        Me.grp_Pulse_input_mode_3 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_mode_2 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_mode_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_mode_0 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_source = New System.Windows.Forms.GroupBox()
+        Me.txt_move_ratio = New System.Windows.Forms.TextBox()
+        Me.grp_Pulse_input_source_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_input_source_0 = New System.Windows.Forms.RadioButton()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.grp_Pulse_output_mode = New System.Windows.Forms.GroupBox()
+        Me.grp_Pulse_output_mode_7 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_6 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_5 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_4 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_3 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_2 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_1 = New System.Windows.Forms.RadioButton()
+        Me.grp_Pulse_output_mode_0 = New System.Windows.Forms.RadioButton()
+        Me.Next_Card = New System.Windows.Forms.Button()
+        Me.Next_Axis = New System.Windows.Forms.Button()
+        Me.Frame9 = New System.Windows.Forms.GroupBox()
+        Me.DBoolean4 = New AxADUILib.AxDBoolean()
+        Me._Label1_0 = New System.Windows.Forms.Label()
+        Me._Label1_1 = New System.Windows.Forms.Label()
+        Me._Label1_2 = New System.Windows.Forms.Label()
+        Me._Label1_3 = New System.Windows.Forms.Label()
+        Me._Label1_4 = New System.Windows.Forms.Label()
+        Me._Label1_5 = New System.Windows.Forms.Label()
+        Me._Label1_6 = New System.Windows.Forms.Label()
+        Me._Label1_7 = New System.Windows.Forms.Label()
+        Me._Label1_8 = New System.Windows.Forms.Label()
+        Me._Label1_9 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Timer1 = New System.Windows.Forms.Timer(components)
+        Me.Frame5.SuspendLayout()
+        Me._Frame3_4.SuspendLayout()
+        Me.grp_EZ_logic.SuspendLayout()
+        Me._Frame3_3.SuspendLayout()
+        Me._Frame3_6.SuspendLayout()
+        Me.grp_org_logic.SuspendLayout()
+        Me._Frame3_2.SuspendLayout()
+        Me.grp_el_mode.SuspendLayout()
+        Me.Frame13.SuspendLayout()
+        Me._Frame3_5.SuspendLayout()
+        Me.grp_ERC_time.SuspendLayout()
+        Me.grp_erc_logic.SuspendLayout()
+        Me._Frame3_1.SuspendLayout()
+        Me.grp_inp_logic.SuspendLayout()
+        Me.grp_inp_enable.SuspendLayout()
+        Me._Frame3_0.SuspendLayout()
+        Me.grp_alm_mode.SuspendLayout()
+        Me.grp_alm_logic.SuspendLayout()
+        Me.TabControl1.SuspendLayout()
+        Me.IO_Config.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.grp_ltc_logic.SuspendLayout()
+        Me.grp_sd_enable.SuspendLayout()
+        Me.grp_sd_latch.SuspendLayout()
+        Me.grp_sd_logic.SuspendLayout()
+        Me.grp_sd_mode.SuspendLayout()
+        Me.INT_Config.SuspendLayout()
+        Me.grp_chk_int_factor.SuspendLayout()
+        Me.Frame14.SuspendLayout()
+        Me.grp_Pulse_input_logic.SuspendLayout()
+        Me.grp_Pulse_input_mode.SuspendLayout()
+        Me.grp_Pulse_input_source.SuspendLayout()
+        Me.grp_Pulse_output_mode.SuspendLayout()
+        Me.Frame9.SuspendLayout()
+        CType(Me.DBoolean4, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Save_Config
+        '
+        Me.Save_Config.BackColor = System.Drawing.SystemColors.Control
+        Me.Save_Config.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Save_Config.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Save_Config.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Save_Config.Location = New System.Drawing.Point(632, 576)
+        Me.Save_Config.Name = "Save_Config"
+        Me.Save_Config.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Save_Config.Size = New System.Drawing.Size(112, 32)
+        Me.Save_Config.TabIndex = 60
+        Me.Save_Config.Text = "Save Config"
+        '
+        'Close_Renamed
+        '
+        Me.Close_Renamed.BackColor = System.Drawing.SystemColors.Control
+        Me.Close_Renamed.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Close_Renamed.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Close_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Close_Renamed.Location = New System.Drawing.Point(496, 576)
+        Me.Close_Renamed.Name = "Close_Renamed"
+        Me.Close_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Close_Renamed.Size = New System.Drawing.Size(112, 48)
+        Me.Close_Renamed.TabIndex = 59
+        Me.Close_Renamed.Text = "Close"
+        Me.Close_Renamed.Visible = False
+        '
+        'Frame5
+        '
+        Me.Frame5.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame5.Controls.Add(Me._Frame3_4)
+        Me.Frame5.Controls.Add(Me.GroupBox1)
+        Me.Frame5.Controls.Add(Me._Frame3_3)
+        Me.Frame5.Controls.Add(Me._Frame3_6)
+        Me.Frame5.Controls.Add(Me._Frame3_2)
+        Me.Frame5.Font = New System.Drawing.Font("Times New Roman", 14.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame5.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Frame5.Location = New System.Drawing.Point(296, 8)
+        Me.Frame5.Name = "Frame5"
+        Me.Frame5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame5.Size = New System.Drawing.Size(279, 504)
+        Me.Frame5.TabIndex = 31
+        Me.Frame5.TabStop = False
+        Me.Frame5.Text = "Mech Signal"
+        '
+        '_Frame3_4
+        '
+        Me._Frame3_4.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_4.Controls.Add(Me.grp_EZ_logic)
+        Me._Frame3_4.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_4.Location = New System.Drawing.Point(8, 424)
+        Me._Frame3_4.Name = "_Frame3_4"
+        Me._Frame3_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_4.Size = New System.Drawing.Size(264, 72)
+        Me._Frame3_4.TabIndex = 59
+        Me._Frame3_4.TabStop = False
+        Me._Frame3_4.Text = "EZ"
+        '
+        'grp_EZ_logic
+        '
+        Me.grp_EZ_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_EZ_logic.Controls.Add(Me.grp_EZ_logic_1)
+        Me.grp_EZ_logic.Controls.Add(Me.grp_EZ_logic_0)
+        Me.grp_EZ_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_EZ_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_EZ_logic.Location = New System.Drawing.Point(8, 17)
+        Me.grp_EZ_logic.Name = "grp_EZ_logic"
+        Me.grp_EZ_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_EZ_logic.Size = New System.Drawing.Size(248, 47)
+        Me.grp_EZ_logic.TabIndex = 54
+        Me.grp_EZ_logic.TabStop = False
+        Me.grp_EZ_logic.Text = "Logic"
+        '
+        'grp_EZ_logic_1
+        '
+        Me.grp_EZ_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_EZ_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_EZ_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_EZ_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_EZ_logic_1.Location = New System.Drawing.Point(120, 16)
+        Me.grp_EZ_logic_1.Name = "grp_EZ_logic_1"
+        Me.grp_EZ_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_EZ_logic_1.Size = New System.Drawing.Size(88, 18)
+        Me.grp_EZ_logic_1.TabIndex = 56
+        Me.grp_EZ_logic_1.TabStop = True
+        Me.grp_EZ_logic_1.Text = "Active High"
+        '
+        'grp_EZ_logic_0
+        '
+        Me.grp_EZ_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_EZ_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_EZ_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_EZ_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_EZ_logic_0.Location = New System.Drawing.Point(16, 16)
+        Me.grp_EZ_logic_0.Name = "grp_EZ_logic_0"
+        Me.grp_EZ_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_EZ_logic_0.Size = New System.Drawing.Size(82, 19)
+        Me.grp_EZ_logic_0.TabIndex = 55
+        Me.grp_EZ_logic_0.TabStop = True
+        Me.grp_EZ_logic_0.Text = "Active Low"
+        '
+        '_Frame3_3
+        '
+        Me._Frame3_3.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_3.Controls.Add(Me.grp_org_logic)
+        Me._Frame3_3.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_3.Location = New System.Drawing.Point(8, 360)
+        Me._Frame3_3.Name = "_Frame3_3"
+        Me._Frame3_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_3.Size = New System.Drawing.Size(264, 64)
+        Me._Frame3_3.TabIndex = 58
+        Me._Frame3_3.TabStop = False
+        Me._Frame3_3.Text = "ORG"
+        '
+        '_Frame3_6
+        '
+        Me._Frame3_6.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_6.Controls.Add(Me.grp_sd_enable)
+        Me._Frame3_6.Controls.Add(Me.grp_sd_latch)
+        Me._Frame3_6.Controls.Add(Me.grp_sd_logic)
+        Me._Frame3_6.Controls.Add(Me.grp_sd_mode)
+        Me._Frame3_6.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_6.Location = New System.Drawing.Point(8, 96)
+        Me._Frame3_6.Name = "_Frame3_6"
+        Me._Frame3_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_6.Size = New System.Drawing.Size(264, 192)
+        Me._Frame3_6.TabIndex = 6
+        Me._Frame3_6.TabStop = False
+        Me._Frame3_6.Text = "SD"
+        '
+        'grp_org_logic
+        '
+        Me.grp_org_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_org_logic.Controls.Add(Me.grp_org_logic_1)
+        Me.grp_org_logic.Controls.Add(Me.grp_org_logic_0)
+        Me.grp_org_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_org_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_org_logic.Location = New System.Drawing.Point(8, 16)
+        Me.grp_org_logic.Name = "grp_org_logic"
+        Me.grp_org_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_org_logic.Size = New System.Drawing.Size(248, 40)
+        Me.grp_org_logic.TabIndex = 50
+        Me.grp_org_logic.TabStop = False
+        Me.grp_org_logic.Text = "Logic"
+        '
+        'grp_org_logic_1
+        '
+        Me.grp_org_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_org_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_org_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_org_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_org_logic_1.Location = New System.Drawing.Point(120, 16)
+        Me.grp_org_logic_1.Name = "grp_org_logic_1"
+        Me.grp_org_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_org_logic_1.Size = New System.Drawing.Size(88, 15)
+        Me.grp_org_logic_1.TabIndex = 52
+        Me.grp_org_logic_1.TabStop = True
+        Me.grp_org_logic_1.Text = "Active High"
+        '
+        'grp_org_logic_0
+        '
+        Me.grp_org_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_org_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_org_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_org_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_org_logic_0.Location = New System.Drawing.Point(16, 16)
+        Me.grp_org_logic_0.Name = "grp_org_logic_0"
+        Me.grp_org_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_org_logic_0.Size = New System.Drawing.Size(87, 15)
+        Me.grp_org_logic_0.TabIndex = 51
+        Me.grp_org_logic_0.TabStop = True
+        Me.grp_org_logic_0.Text = "Active Low"
+        '
+        '_Frame3_2
+        '
+        Me._Frame3_2.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_2.Controls.Add(Me.grp_el_mode)
+        Me._Frame3_2.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_2.Location = New System.Drawing.Point(8, 16)
+        Me._Frame3_2.Name = "_Frame3_2"
+        Me._Frame3_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_2.Size = New System.Drawing.Size(264, 80)
+        Me._Frame3_2.TabIndex = 45
+        Me._Frame3_2.TabStop = False
+        Me._Frame3_2.Text = "EL"
+        '
+        'grp_el_mode
+        '
+        Me.grp_el_mode.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_el_mode.Controls.Add(Me.grp_el_mode_1)
+        Me.grp_el_mode.Controls.Add(Me.grp_el_mode_0)
+        Me.grp_el_mode.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.grp_el_mode.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_el_mode.Location = New System.Drawing.Point(8, 16)
+        Me.grp_el_mode.Name = "grp_el_mode"
+        Me.grp_el_mode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_el_mode.Size = New System.Drawing.Size(248, 56)
+        Me.grp_el_mode.TabIndex = 53
+        Me.grp_el_mode.TabStop = False
+        Me.grp_el_mode.Text = "Action"
+        '
+        'grp_el_mode_1
+        '
+        Me.grp_el_mode_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_el_mode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_el_mode_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_el_mode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_el_mode_1.Location = New System.Drawing.Point(16, 32)
+        Me.grp_el_mode_1.Name = "grp_el_mode_1"
+        Me.grp_el_mode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_el_mode_1.Size = New System.Drawing.Size(208, 18)
+        Me.grp_el_mode_1.TabIndex = 14
+        Me.grp_el_mode_1.TabStop = True
+        Me.grp_el_mode_1.Text = "Slow then stop"
+        '
+        'grp_el_mode_0
+        '
+        Me.grp_el_mode_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_el_mode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_el_mode_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_el_mode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_el_mode_0.Location = New System.Drawing.Point(16, 16)
+        Me.grp_el_mode_0.Name = "grp_el_mode_0"
+        Me.grp_el_mode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_el_mode_0.Size = New System.Drawing.Size(207, 18)
+        Me.grp_el_mode_0.TabIndex = 13
+        Me.grp_el_mode_0.TabStop = True
+        Me.grp_el_mode_0.Text = "Stop immediately"
+        '
+        'Frame13
+        '
+        Me.Frame13.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame13.Controls.Add(Me._Frame3_5)
+        Me.Frame13.Controls.Add(Me._Frame3_1)
+        Me.Frame13.Controls.Add(Me._Frame3_0)
+        Me.Frame13.Font = New System.Drawing.Font("Times New Roman", 14.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame13.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Frame13.Location = New System.Drawing.Point(8, 8)
+        Me.Frame13.Name = "Frame13"
+        Me.Frame13.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame13.Size = New System.Drawing.Size(280, 504)
+        Me.Frame13.TabIndex = 4
+        Me.Frame13.TabStop = False
+        Me.Frame13.Text = "Servo Motor Signal"
+        '
+        '_Frame3_5
+        '
+        Me._Frame3_5.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_5.Controls.Add(Me.grp_ERC_time)
+        Me._Frame3_5.Controls.Add(Me.grp_erc_logic)
+        Me._Frame3_5.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_5.Location = New System.Drawing.Point(14, 216)
+        Me._Frame3_5.Name = "_Frame3_5"
+        Me._Frame3_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_5.Size = New System.Drawing.Size(258, 280)
+        Me._Frame3_5.TabIndex = 19
+        Me._Frame3_5.TabStop = False
+        Me._Frame3_5.Text = "ERC"
+        '
+        'grp_ERC_time
+        '
+        Me.grp_ERC_time.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_6)
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_5)
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_4)
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_3)
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_2)
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_1)
+        Me.grp_ERC_time.Controls.Add(Me.grp_ERC_time_0)
+        Me.grp_ERC_time.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_ERC_time.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time.Location = New System.Drawing.Point(10, 104)
+        Me.grp_ERC_time.Name = "grp_ERC_time"
+        Me.grp_ERC_time.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time.Size = New System.Drawing.Size(104, 166)
+        Me.grp_ERC_time.TabIndex = 26
+        Me.grp_ERC_time.TabStop = False
+        Me.grp_ERC_time.Text = "Active Timing"
+        '
+        'grp_ERC_time_6
+        '
+        Me.grp_ERC_time_6.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_6.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_6.Location = New System.Drawing.Point(14, 143)
+        Me.grp_ERC_time_6.Name = "grp_ERC_time_6"
+        Me.grp_ERC_time_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_6.Size = New System.Drawing.Size(82, 19)
+        Me.grp_ERC_time_6.TabIndex = 30
+        Me.grp_ERC_time_6.TabStop = True
+        Me.grp_ERC_time_6.Text = "104 ms"
+        '
+        'grp_ERC_time_5
+        '
+        Me.grp_ERC_time_5.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_5.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_5.Location = New System.Drawing.Point(14, 122)
+        Me.grp_ERC_time_5.Name = "grp_ERC_time_5"
+        Me.grp_ERC_time_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_5.Size = New System.Drawing.Size(82, 18)
+        Me.grp_ERC_time_5.TabIndex = 29
+        Me.grp_ERC_time_5.TabStop = True
+        Me.grp_ERC_time_5.Text = "52 ms"
+        '
+        'grp_ERC_time_4
+        '
+        Me.grp_ERC_time_4.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_4.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_4.Location = New System.Drawing.Point(14, 100)
+        Me.grp_ERC_time_4.Name = "grp_ERC_time_4"
+        Me.grp_ERC_time_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_4.Size = New System.Drawing.Size(85, 19)
+        Me.grp_ERC_time_4.TabIndex = 28
+        Me.grp_ERC_time_4.TabStop = True
+        Me.grp_ERC_time_4.Text = "13 ms"
+        '
+        'grp_ERC_time_3
+        '
+        Me.grp_ERC_time_3.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_3.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_3.Location = New System.Drawing.Point(14, 77)
+        Me.grp_ERC_time_3.Name = "grp_ERC_time_3"
+        Me.grp_ERC_time_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_3.Size = New System.Drawing.Size(76, 19)
+        Me.grp_ERC_time_3.TabIndex = 27
+        Me.grp_ERC_time_3.TabStop = True
+        Me.grp_ERC_time_3.Text = "1.6 ms"
+        '
+        'grp_ERC_time_2
+        '
+        Me.grp_ERC_time_2.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_2.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_2.Location = New System.Drawing.Point(14, 56)
+        Me.grp_ERC_time_2.Name = "grp_ERC_time_2"
+        Me.grp_ERC_time_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_2.Size = New System.Drawing.Size(82, 18)
+        Me.grp_ERC_time_2.TabIndex = 26
+        Me.grp_ERC_time_2.TabStop = True
+        Me.grp_ERC_time_2.Text = "409 us"
+        '
+        'grp_ERC_time_1
+        '
+        Me.grp_ERC_time_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_1.Location = New System.Drawing.Point(14, 36)
+        Me.grp_ERC_time_1.Name = "grp_ERC_time_1"
+        Me.grp_ERC_time_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_1.Size = New System.Drawing.Size(79, 18)
+        Me.grp_ERC_time_1.TabIndex = 25
+        Me.grp_ERC_time_1.TabStop = True
+        Me.grp_ERC_time_1.Text = "102 us"
+        '
+        'grp_ERC_time_0
+        '
+        Me.grp_ERC_time_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ERC_time_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ERC_time_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ERC_time_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ERC_time_0.Location = New System.Drawing.Point(14, 16)
+        Me.grp_ERC_time_0.Name = "grp_ERC_time_0"
+        Me.grp_ERC_time_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ERC_time_0.Size = New System.Drawing.Size(82, 18)
+        Me.grp_ERC_time_0.TabIndex = 24
+        Me.grp_ERC_time_0.TabStop = True
+        Me.grp_ERC_time_0.Text = "12 us "
+        '
+        'grp_erc_logic
+        '
+        Me.grp_erc_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_erc_logic.Controls.Add(Me.grp_erc_logic_1)
+        Me.grp_erc_logic.Controls.Add(Me.grp_erc_logic_0)
+        Me.grp_erc_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_erc_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_erc_logic.Location = New System.Drawing.Point(8, 24)
+        Me.grp_erc_logic.Name = "grp_erc_logic"
+        Me.grp_erc_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_erc_logic.Size = New System.Drawing.Size(109, 70)
+        Me.grp_erc_logic.TabIndex = 25
+        Me.grp_erc_logic.TabStop = False
+        Me.grp_erc_logic.Text = "Logic"
+        '
+        'grp_erc_logic_1
+        '
+        Me.grp_erc_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_erc_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_erc_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_erc_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_erc_logic_1.Location = New System.Drawing.Point(9, 40)
+        Me.grp_erc_logic_1.Name = "grp_erc_logic_1"
+        Me.grp_erc_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_erc_logic_1.Size = New System.Drawing.Size(95, 18)
+        Me.grp_erc_logic_1.TabIndex = 22
+        Me.grp_erc_logic_1.TabStop = True
+        Me.grp_erc_logic_1.Text = "Active High"
+        '
+        'grp_erc_logic_0
+        '
+        Me.grp_erc_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_erc_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_erc_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_erc_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_erc_logic_0.Location = New System.Drawing.Point(9, 18)
+        Me.grp_erc_logic_0.Name = "grp_erc_logic_0"
+        Me.grp_erc_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_erc_logic_0.Size = New System.Drawing.Size(87, 18)
+        Me.grp_erc_logic_0.TabIndex = 21
+        Me.grp_erc_logic_0.TabStop = True
+        Me.grp_erc_logic_0.Text = "Active Low"
+        '
+        '_Frame3_1
+        '
+        Me._Frame3_1.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_1.Controls.Add(Me.grp_inp_logic)
+        Me._Frame3_1.Controls.Add(Me.grp_inp_enable)
+        Me._Frame3_1.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_1.Location = New System.Drawing.Point(14, 120)
+        Me._Frame3_1.Name = "_Frame3_1"
+        Me._Frame3_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_1.Size = New System.Drawing.Size(258, 96)
+        Me._Frame3_1.TabIndex = 12
+        Me._Frame3_1.TabStop = False
+        Me._Frame3_1.Text = "INP"
+        '
+        'grp_inp_logic
+        '
+        Me.grp_inp_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_inp_logic.Controls.Add(Me.grp_inp_logic_0)
+        Me.grp_inp_logic.Controls.Add(Me.grp_inp_logic_1)
+        Me.grp_inp_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_inp_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_inp_logic.Location = New System.Drawing.Point(6, 18)
+        Me.grp_inp_logic.Name = "grp_inp_logic"
+        Me.grp_inp_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_inp_logic.Size = New System.Drawing.Size(111, 71)
+        Me.grp_inp_logic.TabIndex = 16
+        Me.grp_inp_logic.TabStop = False
+        Me.grp_inp_logic.Text = "Logic"
+        '
+        'grp_inp_logic_0
+        '
+        Me.grp_inp_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_inp_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_inp_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_inp_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_inp_logic_0.Location = New System.Drawing.Point(6, 18)
+        Me.grp_inp_logic_0.Name = "grp_inp_logic_0"
+        Me.grp_inp_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_inp_logic_0.Size = New System.Drawing.Size(100, 19)
+        Me.grp_inp_logic_0.TabIndex = 18
+        Me.grp_inp_logic_0.TabStop = True
+        Me.grp_inp_logic_0.Text = "Active Low"
+        '
+        'grp_inp_logic_1
+        '
+        Me.grp_inp_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_inp_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_inp_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_inp_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_inp_logic_1.Location = New System.Drawing.Point(6, 44)
+        Me.grp_inp_logic_1.Name = "grp_inp_logic_1"
+        Me.grp_inp_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_inp_logic_1.Size = New System.Drawing.Size(100, 15)
+        Me.grp_inp_logic_1.TabIndex = 17
+        Me.grp_inp_logic_1.TabStop = True
+        Me.grp_inp_logic_1.Text = "Active High"
+        '
+        'grp_inp_enable
+        '
+        Me.grp_inp_enable.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_inp_enable.Controls.Add(Me.grp_inp_enable_0)
+        Me.grp_inp_enable.Controls.Add(Me.grp_inp_enable_1)
+        Me.grp_inp_enable.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_inp_enable.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_inp_enable.Location = New System.Drawing.Point(124, 18)
+        Me.grp_inp_enable.Name = "grp_inp_enable"
+        Me.grp_inp_enable.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_inp_enable.Size = New System.Drawing.Size(124, 71)
+        Me.grp_inp_enable.TabIndex = 13
+        Me.grp_inp_enable.TabStop = False
+        Me.grp_inp_enable.Text = "Enable/Disable"
+        '
+        'grp_inp_enable_0
+        '
+        Me.grp_inp_enable_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_inp_enable_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_inp_enable_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_inp_enable_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_inp_enable_0.Location = New System.Drawing.Point(10, 21)
+        Me.grp_inp_enable_0.Name = "grp_inp_enable_0"
+        Me.grp_inp_enable_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_inp_enable_0.Size = New System.Drawing.Size(86, 18)
+        Me.grp_inp_enable_0.TabIndex = 15
+        Me.grp_inp_enable_0.TabStop = True
+        Me.grp_inp_enable_0.Text = "Disable INP"
+        '
+        'grp_inp_enable_1
+        '
+        Me.grp_inp_enable_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_inp_enable_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_inp_enable_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_inp_enable_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_inp_enable_1.Location = New System.Drawing.Point(10, 45)
+        Me.grp_inp_enable_1.Name = "grp_inp_enable_1"
+        Me.grp_inp_enable_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_inp_enable_1.Size = New System.Drawing.Size(84, 18)
+        Me.grp_inp_enable_1.TabIndex = 14
+        Me.grp_inp_enable_1.TabStop = True
+        Me.grp_inp_enable_1.Text = "Enable INP"
+        '
+        '_Frame3_0
+        '
+        Me._Frame3_0.BackColor = System.Drawing.SystemColors.Control
+        Me._Frame3_0.Controls.Add(Me.grp_alm_mode)
+        Me._Frame3_0.Controls.Add(Me.grp_alm_logic)
+        Me._Frame3_0.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._Frame3_0.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me._Frame3_0.Location = New System.Drawing.Point(12, 25)
+        Me._Frame3_0.Name = "_Frame3_0"
+        Me._Frame3_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Frame3_0.Size = New System.Drawing.Size(260, 95)
+        Me._Frame3_0.TabIndex = 5
+        Me._Frame3_0.TabStop = False
+        Me._Frame3_0.Text = "ALM"
+        '
+        'grp_alm_mode
+        '
+        Me.grp_alm_mode.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_alm_mode.Controls.Add(Me.grp_alm_mode_1)
+        Me.grp_alm_mode.Controls.Add(Me.grp_alm_mode_0)
+        Me.grp_alm_mode.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_alm_mode.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_alm_mode.Location = New System.Drawing.Point(126, 23)
+        Me.grp_alm_mode.Name = "grp_alm_mode"
+        Me.grp_alm_mode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_alm_mode.Size = New System.Drawing.Size(126, 65)
+        Me.grp_alm_mode.TabIndex = 9
+        Me.grp_alm_mode.TabStop = False
+        Me.grp_alm_mode.Text = "Response Mode"
+        '
+        'grp_alm_mode_1
+        '
+        Me.grp_alm_mode_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_alm_mode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_alm_mode_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_alm_mode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_alm_mode_1.Location = New System.Drawing.Point(8, 42)
+        Me.grp_alm_mode_1.Name = "grp_alm_mode_1"
+        Me.grp_alm_mode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_alm_mode_1.Size = New System.Drawing.Size(92, 15)
+        Me.grp_alm_mode_1.TabIndex = 11
+        Me.grp_alm_mode_1.TabStop = True
+        Me.grp_alm_mode_1.Text = "Dec. to Stop"
+        '
+        'grp_alm_mode_0
+        '
+        Me.grp_alm_mode_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_alm_mode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_alm_mode_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_alm_mode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_alm_mode_0.Location = New System.Drawing.Point(8, 18)
+        Me.grp_alm_mode_0.Name = "grp_alm_mode_0"
+        Me.grp_alm_mode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_alm_mode_0.Size = New System.Drawing.Size(112, 22)
+        Me.grp_alm_mode_0.TabIndex = 10
+        Me.grp_alm_mode_0.TabStop = True
+        Me.grp_alm_mode_0.Text = "Stop immediately"
+        '
+        'grp_alm_logic
+        '
+        Me.grp_alm_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_alm_logic.Controls.Add(Me.grp_alm_logic_1)
+        Me.grp_alm_logic.Controls.Add(Me.grp_alm_logic_0)
+        Me.grp_alm_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_alm_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_alm_logic.Location = New System.Drawing.Point(6, 23)
+        Me.grp_alm_logic.Name = "grp_alm_logic"
+        Me.grp_alm_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_alm_logic.Size = New System.Drawing.Size(111, 65)
+        Me.grp_alm_logic.TabIndex = 6
+        Me.grp_alm_logic.TabStop = False
+        Me.grp_alm_logic.Text = "Logic"
+        '
+        'grp_alm_logic_1
+        '
+        Me.grp_alm_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_alm_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_alm_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_alm_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_alm_logic_1.Location = New System.Drawing.Point(6, 39)
+        Me.grp_alm_logic_1.Name = "grp_alm_logic_1"
+        Me.grp_alm_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_alm_logic_1.Size = New System.Drawing.Size(100, 18)
+        Me.grp_alm_logic_1.TabIndex = 8
+        Me.grp_alm_logic_1.TabStop = True
+        Me.grp_alm_logic_1.Text = "Active High"
+        '
+        'grp_alm_logic_0
+        '
+        Me.grp_alm_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_alm_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_alm_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_alm_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_alm_logic_0.Location = New System.Drawing.Point(6, 18)
+        Me.grp_alm_logic_0.Name = "grp_alm_logic_0"
+        Me.grp_alm_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_alm_logic_0.Size = New System.Drawing.Size(100, 18)
+        Me.grp_alm_logic_0.TabIndex = 7
+        Me.grp_alm_logic_0.TabStop = True
+        Me.grp_alm_logic_0.Text = "Active Low"
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.Font = New System.Drawing.Font("Times New Roman", 18.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.Desktop
+        Me.Label1.Location = New System.Drawing.Point(16, 8)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(112, 39)
+        Me.Label1.TabIndex = 63
+        Me.Label1.Text = "PCI-8164"
+        '
+        'Configurate_Card_Label
+        '
+        Me.Configurate_Card_Label.BackColor = System.Drawing.SystemColors.Control
+        Me.Configurate_Card_Label.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Configurate_Card_Label.Font = New System.Drawing.Font("Times New Roman", 18.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Configurate_Card_Label.ForeColor = System.Drawing.SystemColors.Desktop
+        Me.Configurate_Card_Label.Location = New System.Drawing.Point(160, 8)
+        Me.Configurate_Card_Label.Name = "Configurate_Card_Label"
+        Me.Configurate_Card_Label.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Configurate_Card_Label.Size = New System.Drawing.Size(240, 38)
+        Me.Configurate_Card_Label.TabIndex = 77
+        Me.Configurate_Card_Label.Text = "Card no : Card 0 "
+        '
+        'Configurate_Axis_Label
+        '
+        Me.Configurate_Axis_Label.BackColor = System.Drawing.SystemColors.Control
+        Me.Configurate_Axis_Label.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Configurate_Axis_Label.Font = New System.Drawing.Font("Times New Roman", 18.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Configurate_Axis_Label.ForeColor = System.Drawing.SystemColors.Desktop
+        Me.Configurate_Axis_Label.Location = New System.Drawing.Point(408, 8)
+        Me.Configurate_Axis_Label.Name = "Configurate_Axis_Label"
+        Me.Configurate_Axis_Label.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Configurate_Axis_Label.Size = New System.Drawing.Size(240, 38)
+        Me.Configurate_Axis_Label.TabIndex = 76
+        Me.Configurate_Axis_Label.Text = "Axis no : Axis 0 "
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Controls.Add(Me.IO_Config)
+        Me.TabControl1.Controls.Add(Me.INT_Config)
+        Me.TabControl1.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TabControl1.Location = New System.Drawing.Point(24, 48)
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.SelectedIndex = 0
+        Me.TabControl1.Size = New System.Drawing.Size(592, 544)
+        Me.TabControl1.TabIndex = 78
+        '
+        'IO_Config
+        '
+        Me.IO_Config.Controls.Add(Me.Frame13)
+        Me.IO_Config.Controls.Add(Me.Frame5)
+        Me.IO_Config.Location = New System.Drawing.Point(4, 25)
+        Me.IO_Config.Name = "IO_Config"
+        Me.IO_Config.Size = New System.Drawing.Size(584, 515)
+        Me.IO_Config.TabIndex = 0
+        Me.IO_Config.Tag = "IO_Config"
+        Me.IO_Config.Text = "IO_Config"
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.SystemColors.Control
+        Me.GroupBox1.Controls.Add(Me.grp_ltc_logic)
+        Me.GroupBox1.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold)
+        Me.GroupBox1.ForeColor = System.Drawing.Color.Navy
+        Me.GroupBox1.Location = New System.Drawing.Point(8, 288)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.GroupBox1.Size = New System.Drawing.Size(264, 72)
+        Me.GroupBox1.TabIndex = 59
+        Me.GroupBox1.TabStop = False
+        Me.GroupBox1.Text = "LTC"
+        '
+        'grp_ltc_logic
+        '
+        Me.grp_ltc_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ltc_logic.Controls.Add(Me.grp_ltc_logic_0)
+        Me.grp_ltc_logic.Controls.Add(Me.grp_ltc_logic_1)
+        Me.grp_ltc_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_ltc_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ltc_logic.Location = New System.Drawing.Point(8, 16)
+        Me.grp_ltc_logic.Name = "grp_ltc_logic"
+        Me.grp_ltc_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ltc_logic.Size = New System.Drawing.Size(248, 50)
+        Me.grp_ltc_logic.TabIndex = 1
+        Me.grp_ltc_logic.TabStop = False
+        Me.grp_ltc_logic.Text = "Logic"
+        '
+        'grp_ltc_logic_0
+        '
+        Me.grp_ltc_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ltc_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ltc_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ltc_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ltc_logic_0.Location = New System.Drawing.Point(16, 16)
+        Me.grp_ltc_logic_0.Name = "grp_ltc_logic_0"
+        Me.grp_ltc_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ltc_logic_0.Size = New System.Drawing.Size(84, 22)
+        Me.grp_ltc_logic_0.TabIndex = 3
+        Me.grp_ltc_logic_0.TabStop = True
+        Me.grp_ltc_logic_0.Text = "Active Low"
+        '
+        'grp_ltc_logic_1
+        '
+        Me.grp_ltc_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_ltc_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_ltc_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_ltc_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_ltc_logic_1.Location = New System.Drawing.Point(152, 16)
+        Me.grp_ltc_logic_1.Name = "grp_ltc_logic_1"
+        Me.grp_ltc_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_ltc_logic_1.Size = New System.Drawing.Size(88, 22)
+        Me.grp_ltc_logic_1.TabIndex = 2
+        Me.grp_ltc_logic_1.TabStop = True
+        Me.grp_ltc_logic_1.Text = "Active High"
+        '
+        'grp_sd_enable
+        '
+        Me.grp_sd_enable.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_enable.Controls.Add(Me.grp_sd_enable_1)
+        Me.grp_sd_enable.Controls.Add(Me.grp_sd_enable_0)
+        Me.grp_sd_enable.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_sd_enable.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_enable.Location = New System.Drawing.Point(8, 24)
+        Me.grp_sd_enable.Name = "grp_sd_enable"
+        Me.grp_sd_enable.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_enable.Size = New System.Drawing.Size(128, 75)
+        Me.grp_sd_enable.TabIndex = 43
+        Me.grp_sd_enable.TabStop = False
+        Me.grp_sd_enable.Text = "Enable/Disable"
+        '
+        'grp_sd_enable_1
+        '
+        Me.grp_sd_enable_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_enable_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_enable_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_enable_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_enable_1.Location = New System.Drawing.Point(16, 48)
+        Me.grp_sd_enable_1.Name = "grp_sd_enable_1"
+        Me.grp_sd_enable_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_enable_1.Size = New System.Drawing.Size(100, 18)
+        Me.grp_sd_enable_1.TabIndex = 41
+        Me.grp_sd_enable_1.TabStop = True
+        Me.grp_sd_enable_1.Text = "Enable SD"
+        '
+        'grp_sd_enable_0
+        '
+        Me.grp_sd_enable_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_enable_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_enable_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_enable_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_enable_0.Location = New System.Drawing.Point(16, 21)
+        Me.grp_sd_enable_0.Name = "grp_sd_enable_0"
+        Me.grp_sd_enable_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_enable_0.Size = New System.Drawing.Size(100, 18)
+        Me.grp_sd_enable_0.TabIndex = 40
+        Me.grp_sd_enable_0.TabStop = True
+        Me.grp_sd_enable_0.Text = "Disable SD"
+        '
+        'grp_sd_latch
+        '
+        Me.grp_sd_latch.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_latch.Controls.Add(Me.grp_sd_latch_1)
+        Me.grp_sd_latch.Controls.Add(Me.grp_sd_latch_0)
+        Me.grp_sd_latch.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_sd_latch.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_latch.Location = New System.Drawing.Point(136, 104)
+        Me.grp_sd_latch.Name = "grp_sd_latch"
+        Me.grp_sd_latch.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_latch.Size = New System.Drawing.Size(120, 80)
+        Me.grp_sd_latch.TabIndex = 42
+        Me.grp_sd_latch.TabStop = False
+        Me.grp_sd_latch.Text = "SD Latch"
+        '
+        'grp_sd_latch_1
+        '
+        Me.grp_sd_latch_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_latch_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_latch_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_latch_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_latch_1.Location = New System.Drawing.Point(16, 42)
+        Me.grp_sd_latch_1.Name = "grp_sd_latch_1"
+        Me.grp_sd_latch_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_latch_1.Size = New System.Drawing.Size(88, 21)
+        Me.grp_sd_latch_1.TabIndex = 44
+        Me.grp_sd_latch_1.TabStop = True
+        Me.grp_sd_latch_1.Text = "Active High"
+        '
+        'grp_sd_latch_0
+        '
+        Me.grp_sd_latch_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_latch_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_latch_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_latch_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_latch_0.Location = New System.Drawing.Point(16, 17)
+        Me.grp_sd_latch_0.Name = "grp_sd_latch_0"
+        Me.grp_sd_latch_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_latch_0.Size = New System.Drawing.Size(88, 22)
+        Me.grp_sd_latch_0.TabIndex = 43
+        Me.grp_sd_latch_0.TabStop = True
+        Me.grp_sd_latch_0.Text = "Active Low"
+        '
+        'grp_sd_logic
+        '
+        Me.grp_sd_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_logic.Controls.Add(Me.grp_sd_logic_1)
+        Me.grp_sd_logic.Controls.Add(Me.grp_sd_logic_0)
+        Me.grp_sd_logic.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_sd_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_logic.Location = New System.Drawing.Point(136, 24)
+        Me.grp_sd_logic.Name = "grp_sd_logic"
+        Me.grp_sd_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_logic.Size = New System.Drawing.Size(120, 75)
+        Me.grp_sd_logic.TabIndex = 36
+        Me.grp_sd_logic.TabStop = False
+        Me.grp_sd_logic.Text = "Logic"
+        '
+        'grp_sd_logic_1
+        '
+        Me.grp_sd_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_logic_1.Location = New System.Drawing.Point(16, 48)
+        Me.grp_sd_logic_1.Name = "grp_sd_logic_1"
+        Me.grp_sd_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_logic_1.Size = New System.Drawing.Size(88, 19)
+        Me.grp_sd_logic_1.TabIndex = 38
+        Me.grp_sd_logic_1.TabStop = True
+        Me.grp_sd_logic_1.Text = "Active High"
+        '
+        'grp_sd_logic_0
+        '
+        Me.grp_sd_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_logic_0.Location = New System.Drawing.Point(16, 21)
+        Me.grp_sd_logic_0.Name = "grp_sd_logic_0"
+        Me.grp_sd_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_logic_0.Size = New System.Drawing.Size(88, 18)
+        Me.grp_sd_logic_0.TabIndex = 37
+        Me.grp_sd_logic_0.TabStop = True
+        Me.grp_sd_logic_0.Text = "Active Low"
+        '
+        'grp_sd_mode
+        '
+        Me.grp_sd_mode.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_mode.Controls.Add(Me.grp_sd_mode_1)
+        Me.grp_sd_mode.Controls.Add(Me.grp_sd_mode_0)
+        Me.grp_sd_mode.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_sd_mode.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_mode.Location = New System.Drawing.Point(8, 104)
+        Me.grp_sd_mode.Name = "grp_sd_mode"
+        Me.grp_sd_mode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_mode.Size = New System.Drawing.Size(128, 82)
+        Me.grp_sd_mode.TabIndex = 33
+        Me.grp_sd_mode.TabStop = False
+        Me.grp_sd_mode.Text = "Response Mode"
+        '
+        'grp_sd_mode_1
+        '
+        Me.grp_sd_mode_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_mode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_mode_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_mode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_mode_1.Location = New System.Drawing.Point(16, 42)
+        Me.grp_sd_mode_1.Name = "grp_sd_mode_1"
+        Me.grp_sd_mode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_mode_1.Size = New System.Drawing.Size(103, 35)
+        Me.grp_sd_mode_1.TabIndex = 35
+        Me.grp_sd_mode_1.TabStop = True
+        Me.grp_sd_mode_1.Text = "Slow Down Then Stop"
+        '
+        'grp_sd_mode_0
+        '
+        Me.grp_sd_mode_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_sd_mode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_sd_mode_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_sd_mode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_sd_mode_0.Location = New System.Drawing.Point(16, 21)
+        Me.grp_sd_mode_0.Name = "grp_sd_mode_0"
+        Me.grp_sd_mode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_sd_mode_0.Size = New System.Drawing.Size(100, 18)
+        Me.grp_sd_mode_0.TabIndex = 34
+        Me.grp_sd_mode_0.TabStop = True
+        Me.grp_sd_mode_0.Text = "Slow Down Only"
+        '
+        'INT_Config
+        '
+        Me.INT_Config.Controls.Add(Me.grp_chk_int_factor)
+        Me.INT_Config.Controls.Add(Me.Frame14)
+        Me.INT_Config.Controls.Add(Me.grp_Pulse_output_mode)
+        Me.INT_Config.Location = New System.Drawing.Point(4, 25)
+        Me.INT_Config.Name = "INT_Config"
+        Me.INT_Config.Size = New System.Drawing.Size(584, 515)
+        Me.INT_Config.TabIndex = 1
+        Me.INT_Config.Tag = "INT_Config"
+        Me.INT_Config.Text = "Pulse & INT_Config"
+        '
+        'grp_chk_int_factor
+        '
+        Me.grp_chk_int_factor.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_0)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_1)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_2)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_3)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_4)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_5)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_6)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_7)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_8)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_9)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_10)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_11)
+        Me.grp_chk_int_factor.Controls.Add(Me.grp_chk_int_factor_12)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_0)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_1)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_2)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_3)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_4)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_5)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_6)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_7)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_8)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_9)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_10)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_11)
+        Me.grp_chk_int_factor.Controls.Add(Me._Label3_12)
+        Me.grp_chk_int_factor.Font = New System.Drawing.Font("Times New Roman", 14.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_chk_int_factor.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.grp_chk_int_factor.Location = New System.Drawing.Point(336, 8)
+        Me.grp_chk_int_factor.Name = "grp_chk_int_factor"
+        Me.grp_chk_int_factor.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor.Size = New System.Drawing.Size(224, 384)
+        Me.grp_chk_int_factor.TabIndex = 22
+        Me.grp_chk_int_factor.TabStop = False
+        Me.grp_chk_int_factor.Text = "INT Factor"
+        '
+        'grp_chk_int_factor_0
+        '
+        Me.grp_chk_int_factor_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_0.Location = New System.Drawing.Point(56, 32)
+        Me.grp_chk_int_factor_0.Name = "grp_chk_int_factor_0"
+        Me.grp_chk_int_factor_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_0.Size = New System.Drawing.Size(139, 24)
+        Me.grp_chk_int_factor_0.TabIndex = 32
+        Me.grp_chk_int_factor_0.Text = "Normal Stop"
+        '
+        'grp_chk_int_factor_1
+        '
+        Me.grp_chk_int_factor_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_1.Location = New System.Drawing.Point(56, 56)
+        Me.grp_chk_int_factor_1.Name = "grp_chk_int_factor_1"
+        Me.grp_chk_int_factor_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_1.Size = New System.Drawing.Size(159, 24)
+        Me.grp_chk_int_factor_1.TabIndex = 31
+        Me.grp_chk_int_factor_1.Text = "Next Command Continued"
+        '
+        'grp_chk_int_factor_2
+        '
+        Me.grp_chk_int_factor_2.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_2.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_2.Location = New System.Drawing.Point(56, 80)
+        Me.grp_chk_int_factor_2.Name = "grp_chk_int_factor_2"
+        Me.grp_chk_int_factor_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_2.Size = New System.Drawing.Size(148, 32)
+        Me.grp_chk_int_factor_2.TabIndex = 30
+        Me.grp_chk_int_factor_2.Text = "Writing to the 2nd      pre-register"
+        '
+        'grp_chk_int_factor_3
+        '
+        Me.grp_chk_int_factor_3.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_3.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_3.Location = New System.Drawing.Point(56, 112)
+        Me.grp_chk_int_factor_3.Name = "grp_chk_int_factor_3"
+        Me.grp_chk_int_factor_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_3.Size = New System.Drawing.Size(139, 24)
+        Me.grp_chk_int_factor_3.TabIndex = 29
+        Me.grp_chk_int_factor_3.Text = "Acceleration Start"
+        '
+        'grp_chk_int_factor_4
+        '
+        Me.grp_chk_int_factor_4.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_4.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_4.Location = New System.Drawing.Point(56, 136)
+        Me.grp_chk_int_factor_4.Name = "grp_chk_int_factor_4"
+        Me.grp_chk_int_factor_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_4.Size = New System.Drawing.Size(142, 24)
+        Me.grp_chk_int_factor_4.TabIndex = 28
+        Me.grp_chk_int_factor_4.Text = "Acceleration End"
+        '
+        'grp_chk_int_factor_5
+        '
+        Me.grp_chk_int_factor_5.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_5.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_5.Location = New System.Drawing.Point(56, 160)
+        Me.grp_chk_int_factor_5.Name = "grp_chk_int_factor_5"
+        Me.grp_chk_int_factor_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_5.Size = New System.Drawing.Size(145, 24)
+        Me.grp_chk_int_factor_5.TabIndex = 27
+        Me.grp_chk_int_factor_5.Text = "Deceleration Start"
+        '
+        'grp_chk_int_factor_6
+        '
+        Me.grp_chk_int_factor_6.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_6.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_6.Location = New System.Drawing.Point(56, 184)
+        Me.grp_chk_int_factor_6.Name = "grp_chk_int_factor_6"
+        Me.grp_chk_int_factor_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_6.Size = New System.Drawing.Size(142, 24)
+        Me.grp_chk_int_factor_6.TabIndex = 26
+        Me.grp_chk_int_factor_6.Text = "Deceleration End"
+        '
+        'grp_chk_int_factor_7
+        '
+        Me.grp_chk_int_factor_7.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_7.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_7.Location = New System.Drawing.Point(56, 208)
+        Me.grp_chk_int_factor_7.Name = "grp_chk_int_factor_7"
+        Me.grp_chk_int_factor_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_7.Size = New System.Drawing.Size(143, 24)
+        Me.grp_chk_int_factor_7.TabIndex = 25
+        Me.grp_chk_int_factor_7.Text = "Position Error Occur"
+        '
+        'grp_chk_int_factor_8
+        '
+        Me.grp_chk_int_factor_8.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_8.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_8.Location = New System.Drawing.Point(56, 232)
+        Me.grp_chk_int_factor_8.Name = "grp_chk_int_factor_8"
+        Me.grp_chk_int_factor_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_8.Size = New System.Drawing.Size(148, 33)
+        Me.grp_chk_int_factor_8.TabIndex = 24
+        Me.grp_chk_int_factor_8.Text = "General Comparator Compared"
+        '
+        'grp_chk_int_factor_9
+        '
+        Me.grp_chk_int_factor_9.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_9.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_9.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_9.Location = New System.Drawing.Point(56, 262)
+        Me.grp_chk_int_factor_9.Name = "grp_chk_int_factor_9"
+        Me.grp_chk_int_factor_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_9.Size = New System.Drawing.Size(145, 29)
+        Me.grp_chk_int_factor_9.TabIndex = 23
+        Me.grp_chk_int_factor_9.Text = "Compare Trigger for Axis 0,1"
+        '
+        'grp_chk_int_factor_10
+        '
+        Me.grp_chk_int_factor_10.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_10.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_10.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_10.Location = New System.Drawing.Point(56, 296)
+        Me.grp_chk_int_factor_10.Name = "grp_chk_int_factor_10"
+        Me.grp_chk_int_factor_10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_10.Size = New System.Drawing.Size(145, 15)
+        Me.grp_chk_int_factor_10.TabIndex = 22
+        Me.grp_chk_int_factor_10.Text = "Latch for Axis 2,3"
+        '
+        'grp_chk_int_factor_11
+        '
+        Me.grp_chk_int_factor_11.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_11.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_11.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_11.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_11.Location = New System.Drawing.Point(56, 324)
+        Me.grp_chk_int_factor_11.Name = "grp_chk_int_factor_11"
+        Me.grp_chk_int_factor_11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_11.Size = New System.Drawing.Size(145, 15)
+        Me.grp_chk_int_factor_11.TabIndex = 21
+        Me.grp_chk_int_factor_11.Text = "ORG On"
+        '
+        'grp_chk_int_factor_12
+        '
+        Me.grp_chk_int_factor_12.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_chk_int_factor_12.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_chk_int_factor_12.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_chk_int_factor_12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_chk_int_factor_12.Location = New System.Drawing.Point(56, 352)
+        Me.grp_chk_int_factor_12.Name = "grp_chk_int_factor_12"
+        Me.grp_chk_int_factor_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_chk_int_factor_12.Size = New System.Drawing.Size(139, 15)
+        Me.grp_chk_int_factor_12.TabIndex = 20
+        Me.grp_chk_int_factor_12.Text = "SD On"
+        '
+        '_Label3_0
+        '
+        Me._Label3_0.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_0.Location = New System.Drawing.Point(16, 37)
+        Me._Label3_0.Name = "_Label3_0"
+        Me._Label3_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_0.Size = New System.Drawing.Size(29, 24)
+        Me._Label3_0.TabIndex = 45
+        Me._Label3_0.Text = "Bit 0"
+        '
+        '_Label3_1
+        '
+        Me._Label3_1.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_1.Location = New System.Drawing.Point(16, 61)
+        Me._Label3_1.Name = "_Label3_1"
+        Me._Label3_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_1.Size = New System.Drawing.Size(29, 15)
+        Me._Label3_1.TabIndex = 44
+        Me._Label3_1.Text = "Bit 1"
+        '
+        '_Label3_2
+        '
+        Me._Label3_2.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_2.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_2.Location = New System.Drawing.Point(16, 88)
+        Me._Label3_2.Name = "_Label3_2"
+        Me._Label3_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_2.Size = New System.Drawing.Size(29, 15)
+        Me._Label3_2.TabIndex = 43
+        Me._Label3_2.Text = "Bit 2"
+        '
+        '_Label3_3
+        '
+        Me._Label3_3.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_3.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_3.Location = New System.Drawing.Point(16, 116)
+        Me._Label3_3.Name = "_Label3_3"
+        Me._Label3_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_3.Size = New System.Drawing.Size(29, 15)
+        Me._Label3_3.TabIndex = 42
+        Me._Label3_3.Text = "Bit 4"
+        '
+        '_Label3_4
+        '
+        Me._Label3_4.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_4.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_4.Location = New System.Drawing.Point(16, 141)
+        Me._Label3_4.Name = "_Label3_4"
+        Me._Label3_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_4.Size = New System.Drawing.Size(29, 15)
+        Me._Label3_4.TabIndex = 41
+        Me._Label3_4.Text = "Bit 5"
+        '
+        '_Label3_5
+        '
+        Me._Label3_5.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_5.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_5.Location = New System.Drawing.Point(16, 164)
+        Me._Label3_5.Name = "_Label3_5"
+        Me._Label3_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_5.Size = New System.Drawing.Size(29, 15)
+        Me._Label3_5.TabIndex = 40
+        Me._Label3_5.Text = "Bit 6"
+        '
+        '_Label3_6
+        '
+        Me._Label3_6.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_6.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_6.Location = New System.Drawing.Point(16, 188)
+        Me._Label3_6.Name = "_Label3_6"
+        Me._Label3_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_6.Size = New System.Drawing.Size(29, 15)
+        Me._Label3_6.TabIndex = 39
+        Me._Label3_6.Text = "Bit 7"
+        '
+        '_Label3_7
+        '
+        Me._Label3_7.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_7.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_7.Location = New System.Drawing.Point(16, 213)
+        Me._Label3_7.Name = "_Label3_7"
+        Me._Label3_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_7.Size = New System.Drawing.Size(37, 15)
+        Me._Label3_7.TabIndex = 38
+        Me._Label3_7.Text = "Bit 10"
+        '
+        '_Label3_8
+        '
+        Me._Label3_8.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_8.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_8.Location = New System.Drawing.Point(16, 240)
+        Me._Label3_8.Name = "_Label3_8"
+        Me._Label3_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_8.Size = New System.Drawing.Size(37, 15)
+        Me._Label3_8.TabIndex = 37
+        Me._Label3_8.Text = "Bit 11"
+        '
+        '_Label3_9
+        '
+        Me._Label3_9.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_9.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_9.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_9.Location = New System.Drawing.Point(16, 268)
+        Me._Label3_9.Name = "_Label3_9"
+        Me._Label3_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_9.Size = New System.Drawing.Size(37, 15)
+        Me._Label3_9.TabIndex = 36
+        Me._Label3_9.Text = "Bit 12"
+        '
+        '_Label3_10
+        '
+        Me._Label3_10.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_10.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_10.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_10.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_10.Location = New System.Drawing.Point(16, 296)
+        Me._Label3_10.Name = "_Label3_10"
+        Me._Label3_10.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_10.Size = New System.Drawing.Size(37, 15)
+        Me._Label3_10.TabIndex = 35
+        Me._Label3_10.Text = "Bit 14"
+        '
+        '_Label3_11
+        '
+        Me._Label3_11.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_11.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_11.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_11.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_11.Location = New System.Drawing.Point(16, 324)
+        Me._Label3_11.Name = "_Label3_11"
+        Me._Label3_11.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_11.Size = New System.Drawing.Size(37, 15)
+        Me._Label3_11.TabIndex = 34
+        Me._Label3_11.Text = "Bit 15"
+        '
+        '_Label3_12
+        '
+        Me._Label3_12.BackColor = System.Drawing.SystemColors.Control
+        Me._Label3_12.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label3_12.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me._Label3_12.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label3_12.Location = New System.Drawing.Point(16, 352)
+        Me._Label3_12.Name = "_Label3_12"
+        Me._Label3_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label3_12.Size = New System.Drawing.Size(37, 15)
+        Me._Label3_12.TabIndex = 33
+        Me._Label3_12.Text = "Bit 16"
+        '
+        'Frame14
+        '
+        Me.Frame14.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame14.Controls.Add(Me.grp_Pulse_input_logic)
+        Me.Frame14.Controls.Add(Me.grp_Pulse_input_mode)
+        Me.Frame14.Controls.Add(Me.grp_Pulse_input_source)
+        Me.Frame14.Font = New System.Drawing.Font("Times New Roman", 14.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame14.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Frame14.Location = New System.Drawing.Point(8, 232)
+        Me.Frame14.Name = "Frame14"
+        Me.Frame14.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame14.Size = New System.Drawing.Size(314, 224)
+        Me.Frame14.TabIndex = 21
+        Me.Frame14.TabStop = False
+        Me.Frame14.Text = "Pulse Input Setting"
+        '
+        'grp_Pulse_input_logic
+        '
+        Me.grp_Pulse_input_logic.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_logic.Controls.Add(Me.grp_Pulse_input_logic_1)
+        Me.grp_Pulse_input_logic.Controls.Add(Me.grp_Pulse_input_logic_0)
+        Me.grp_Pulse_input_logic.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_Pulse_input_logic.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_logic.Location = New System.Drawing.Point(8, 168)
+        Me.grp_Pulse_input_logic.Name = "grp_Pulse_input_logic"
+        Me.grp_Pulse_input_logic.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_logic.Size = New System.Drawing.Size(296, 48)
+        Me.grp_Pulse_input_logic.TabIndex = 16
+        Me.grp_Pulse_input_logic.TabStop = False
+        Me.grp_Pulse_input_logic.Text = "Logic"
+        '
+        'grp_Pulse_input_logic_1
+        '
+        Me.grp_Pulse_input_logic_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_logic_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_logic_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_logic_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_logic_1.Location = New System.Drawing.Point(160, 24)
+        Me.grp_Pulse_input_logic_1.Name = "grp_Pulse_input_logic_1"
+        Me.grp_Pulse_input_logic_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_logic_1.Size = New System.Drawing.Size(128, 19)
+        Me.grp_Pulse_input_logic_1.TabIndex = 18
+        Me.grp_Pulse_input_logic_1.TabStop = True
+        Me.grp_Pulse_input_logic_1.Text = "Inverse the Direction"
+        '
+        'grp_Pulse_input_logic_0
+        '
+        Me.grp_Pulse_input_logic_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_logic_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_logic_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_logic_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_logic_0.Location = New System.Drawing.Point(8, 24)
+        Me.grp_Pulse_input_logic_0.Name = "grp_Pulse_input_logic_0"
+        Me.grp_Pulse_input_logic_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_logic_0.Size = New System.Drawing.Size(152, 19)
+        Me.grp_Pulse_input_logic_0.TabIndex = 17
+        Me.grp_Pulse_input_logic_0.TabStop = True
+        Me.grp_Pulse_input_logic_0.Text = "Do Not Inverse Direction"
+        '
+        'grp_Pulse_input_mode
+        '
+        Me.grp_Pulse_input_mode.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_mode.Controls.Add(Me.grp_Pulse_input_mode_3)
+        Me.grp_Pulse_input_mode.Controls.Add(Me.grp_Pulse_input_mode_2)
+        Me.grp_Pulse_input_mode.Controls.Add(Me.grp_Pulse_input_mode_1)
+        Me.grp_Pulse_input_mode.Controls.Add(Me.grp_Pulse_input_mode_0)
+        Me.grp_Pulse_input_mode.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_Pulse_input_mode.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_mode.Location = New System.Drawing.Point(8, 96)
+        Me.grp_Pulse_input_mode.Name = "grp_Pulse_input_mode"
+        Me.grp_Pulse_input_mode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_mode.Size = New System.Drawing.Size(296, 70)
+        Me.grp_Pulse_input_mode.TabIndex = 11
+        Me.grp_Pulse_input_mode.TabStop = False
+        Me.grp_Pulse_input_mode.Text = "Mode"
+        '
+        'grp_Pulse_input_mode_3
+        '
+        Me.grp_Pulse_input_mode_3.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_mode_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_mode_3.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_mode_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_mode_3.Location = New System.Drawing.Point(141, 42)
+        Me.grp_Pulse_input_mode_3.Name = "grp_Pulse_input_mode_3"
+        Me.grp_Pulse_input_mode_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_mode_3.Size = New System.Drawing.Size(136, 18)
+        Me.grp_Pulse_input_mode_3.TabIndex = 15
+        Me.grp_Pulse_input_mode_3.TabStop = True
+        Me.grp_Pulse_input_mode_3.Text = "CW / CCW"
+        '
+        'grp_Pulse_input_mode_2
+        '
+        Me.grp_Pulse_input_mode_2.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_mode_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_mode_2.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_mode_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_mode_2.Location = New System.Drawing.Point(141, 21)
+        Me.grp_Pulse_input_mode_2.Name = "grp_Pulse_input_mode_2"
+        Me.grp_Pulse_input_mode_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_mode_2.Size = New System.Drawing.Size(130, 18)
+        Me.grp_Pulse_input_mode_2.TabIndex = 14
+        Me.grp_Pulse_input_mode_2.TabStop = True
+        Me.grp_Pulse_input_mode_2.Text = "4X A/B Phase"
+        '
+        'grp_Pulse_input_mode_1
+        '
+        Me.grp_Pulse_input_mode_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_mode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_mode_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_mode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_mode_1.Location = New System.Drawing.Point(9, 42)
+        Me.grp_Pulse_input_mode_1.Name = "grp_Pulse_input_mode_1"
+        Me.grp_Pulse_input_mode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_mode_1.Size = New System.Drawing.Size(130, 18)
+        Me.grp_Pulse_input_mode_1.TabIndex = 13
+        Me.grp_Pulse_input_mode_1.TabStop = True
+        Me.grp_Pulse_input_mode_1.Text = "2X A/B Phase"
+        '
+        'grp_Pulse_input_mode_0
+        '
+        Me.grp_Pulse_input_mode_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_mode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_mode_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_mode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_mode_0.Location = New System.Drawing.Point(9, 21)
+        Me.grp_Pulse_input_mode_0.Name = "grp_Pulse_input_mode_0"
+        Me.grp_Pulse_input_mode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_mode_0.Size = New System.Drawing.Size(118, 18)
+        Me.grp_Pulse_input_mode_0.TabIndex = 12
+        Me.grp_Pulse_input_mode_0.TabStop = True
+        Me.grp_Pulse_input_mode_0.Text = "1X A/B Phase"
+        '
+        'grp_Pulse_input_source
+        '
+        Me.grp_Pulse_input_source.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_source.Controls.Add(Me.txt_move_ratio)
+        Me.grp_Pulse_input_source.Controls.Add(Me.grp_Pulse_input_source_1)
+        Me.grp_Pulse_input_source.Controls.Add(Me.grp_Pulse_input_source_0)
+        Me.grp_Pulse_input_source.Controls.Add(Me.Label9)
+        Me.grp_Pulse_input_source.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_Pulse_input_source.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_source.Location = New System.Drawing.Point(9, 24)
+        Me.grp_Pulse_input_source.Name = "grp_Pulse_input_source"
+        Me.grp_Pulse_input_source.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_source.Size = New System.Drawing.Size(295, 73)
+        Me.grp_Pulse_input_source.TabIndex = 8
+        Me.grp_Pulse_input_source.TabStop = False
+        Me.grp_Pulse_input_source.Text = "Source"
+        '
+        'txt_move_ratio
+        '
+        Me.txt_move_ratio.AcceptsReturn = True
+        Me.txt_move_ratio.AutoSize = False
+        Me.txt_move_ratio.BackColor = System.Drawing.SystemColors.Window
+        Me.txt_move_ratio.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txt_move_ratio.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.txt_move_ratio.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txt_move_ratio.Location = New System.Drawing.Point(186, 44)
+        Me.txt_move_ratio.MaxLength = 0
+        Me.txt_move_ratio.Name = "txt_move_ratio"
+        Me.txt_move_ratio.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txt_move_ratio.Size = New System.Drawing.Size(68, 22)
+        Me.txt_move_ratio.TabIndex = 46
+        Me.txt_move_ratio.Text = "Text1"
+        '
+        'grp_Pulse_input_source_1
+        '
+        Me.grp_Pulse_input_source_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_source_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_source_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_source_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_source_1.Location = New System.Drawing.Point(141, 25)
+        Me.grp_Pulse_input_source_1.Name = "grp_Pulse_input_source_1"
+        Me.grp_Pulse_input_source_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_source_1.Size = New System.Drawing.Size(130, 19)
+        Me.grp_Pulse_input_source_1.TabIndex = 10
+        Me.grp_Pulse_input_source_1.TabStop = True
+        Me.grp_Pulse_input_source_1.Text = "Pulse Output (Interal)"
+        '
+        'grp_Pulse_input_source_0
+        '
+        Me.grp_Pulse_input_source_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_input_source_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_input_source_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_input_source_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_input_source_0.Location = New System.Drawing.Point(8, 25)
+        Me.grp_Pulse_input_source_0.Name = "grp_Pulse_input_source_0"
+        Me.grp_Pulse_input_source_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_input_source_0.Size = New System.Drawing.Size(130, 19)
+        Me.grp_Pulse_input_source_0.TabIndex = 9
+        Me.grp_Pulse_input_source_0.TabStop = True
+        Me.grp_Pulse_input_source_0.Text = "Encoder (External )"
+        '
+        'Label9
+        '
+        Me.Label9.BackColor = System.Drawing.SystemColors.Control
+        Me.Label9.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label9.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label9.Location = New System.Drawing.Point(6, 48)
+        Me.Label9.Name = "Label9"
+        Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label9.Size = New System.Drawing.Size(211, 22)
+        Me.Label9.TabIndex = 47
+        Me.Label9.Text = "Move Ratio (Feedback/Command) ="
+        '
+        'grp_Pulse_output_mode
+        '
+        Me.grp_Pulse_output_mode.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_7)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_6)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_5)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_4)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_3)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_2)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_1)
+        Me.grp_Pulse_output_mode.Controls.Add(Me.grp_Pulse_output_mode_0)
+        Me.grp_Pulse_output_mode.Font = New System.Drawing.Font("Times New Roman", 14.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grp_Pulse_output_mode.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.grp_Pulse_output_mode.Location = New System.Drawing.Point(8, 8)
+        Me.grp_Pulse_output_mode.Name = "grp_Pulse_output_mode"
+        Me.grp_Pulse_output_mode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode.Size = New System.Drawing.Size(314, 224)
+        Me.grp_Pulse_output_mode.TabIndex = 20
+        Me.grp_Pulse_output_mode.TabStop = False
+        Me.grp_Pulse_output_mode.Text = "Pulse Output Setting"
+        '
+        'grp_Pulse_output_mode_7
+        '
+        Me.grp_Pulse_output_mode_7.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_7.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_7.Location = New System.Drawing.Point(8, 192)
+        Me.grp_Pulse_output_mode_7.Name = "grp_Pulse_output_mode_7"
+        Me.grp_Pulse_output_mode_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_7.Size = New System.Drawing.Size(292, 24)
+        Me.grp_Pulse_output_mode_7.TabIndex = 8
+        Me.grp_Pulse_output_mode_7.TabStop = True
+        Me.grp_Pulse_output_mode_7.Text = "A/B Phase Lagging"
+        '
+        'grp_Pulse_output_mode_6
+        '
+        Me.grp_Pulse_output_mode_6.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_6.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_6.Location = New System.Drawing.Point(8, 168)
+        Me.grp_Pulse_output_mode_6.Name = "grp_Pulse_output_mode_6"
+        Me.grp_Pulse_output_mode_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_6.Size = New System.Drawing.Size(292, 24)
+        Me.grp_Pulse_output_mode_6.TabIndex = 7
+        Me.grp_Pulse_output_mode_6.TabStop = True
+        Me.grp_Pulse_output_mode_6.Text = "A/B Phase Leading"
+        '
+        'grp_Pulse_output_mode_5
+        '
+        Me.grp_Pulse_output_mode_5.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_5.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_5.Location = New System.Drawing.Point(9, 144)
+        Me.grp_Pulse_output_mode_5.Name = "grp_Pulse_output_mode_5"
+        Me.grp_Pulse_output_mode_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_5.Size = New System.Drawing.Size(292, 24)
+        Me.grp_Pulse_output_mode_5.TabIndex = 6
+        Me.grp_Pulse_output_mode_5.TabStop = True
+        Me.grp_Pulse_output_mode_5.Text = "CW/CCW Rising edge"
+        '
+        'grp_Pulse_output_mode_4
+        '
+        Me.grp_Pulse_output_mode_4.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_4.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_4.Location = New System.Drawing.Point(9, 120)
+        Me.grp_Pulse_output_mode_4.Name = "grp_Pulse_output_mode_4"
+        Me.grp_Pulse_output_mode_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_4.Size = New System.Drawing.Size(286, 24)
+        Me.grp_Pulse_output_mode_4.TabIndex = 5
+        Me.grp_Pulse_output_mode_4.TabStop = True
+        Me.grp_Pulse_output_mode_4.Text = "CW/CCW Falling edge"
+        '
+        'grp_Pulse_output_mode_3
+        '
+        Me.grp_Pulse_output_mode_3.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_3.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_3.Location = New System.Drawing.Point(9, 96)
+        Me.grp_Pulse_output_mode_3.Name = "grp_Pulse_output_mode_3"
+        Me.grp_Pulse_output_mode_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_3.Size = New System.Drawing.Size(289, 24)
+        Me.grp_Pulse_output_mode_3.TabIndex = 4
+        Me.grp_Pulse_output_mode_3.TabStop = True
+        Me.grp_Pulse_output_mode_3.Text = "OUT/DIR -- OUT is rising edge, DIR+ is low level"
+        '
+        'grp_Pulse_output_mode_2
+        '
+        Me.grp_Pulse_output_mode_2.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_2.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_2.Location = New System.Drawing.Point(9, 72)
+        Me.grp_Pulse_output_mode_2.Name = "grp_Pulse_output_mode_2"
+        Me.grp_Pulse_output_mode_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_2.Size = New System.Drawing.Size(292, 24)
+        Me.grp_Pulse_output_mode_2.TabIndex = 3
+        Me.grp_Pulse_output_mode_2.TabStop = True
+        Me.grp_Pulse_output_mode_2.Text = "OUT/DIR -- OUT is falling edge, DIR+ is low level"
+        '
+        'grp_Pulse_output_mode_1
+        '
+        Me.grp_Pulse_output_mode_1.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_1.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_1.Location = New System.Drawing.Point(9, 48)
+        Me.grp_Pulse_output_mode_1.Name = "grp_Pulse_output_mode_1"
+        Me.grp_Pulse_output_mode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_1.Size = New System.Drawing.Size(283, 24)
+        Me.grp_Pulse_output_mode_1.TabIndex = 2
+        Me.grp_Pulse_output_mode_1.TabStop = True
+        Me.grp_Pulse_output_mode_1.Text = "OUT/DIR -- OUT is rising edge, DIR+ is high level"
+        '
+        'grp_Pulse_output_mode_0
+        '
+        Me.grp_Pulse_output_mode_0.BackColor = System.Drawing.SystemColors.Control
+        Me.grp_Pulse_output_mode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me.grp_Pulse_output_mode_0.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.grp_Pulse_output_mode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.grp_Pulse_output_mode_0.Location = New System.Drawing.Point(9, 24)
+        Me.grp_Pulse_output_mode_0.Name = "grp_Pulse_output_mode_0"
+        Me.grp_Pulse_output_mode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.grp_Pulse_output_mode_0.Size = New System.Drawing.Size(287, 24)
+        Me.grp_Pulse_output_mode_0.TabIndex = 1
+        Me.grp_Pulse_output_mode_0.TabStop = True
+        Me.grp_Pulse_output_mode_0.Text = "OUT/DIR -- OUT is falling edge, DIR+ is high level"
+        '
+        'Next_Card
+        '
+        Me.Next_Card.BackColor = System.Drawing.SystemColors.Control
+        Me.Next_Card.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Next_Card.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Next_Card.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Next_Card.Location = New System.Drawing.Point(632, 496)
+        Me.Next_Card.Name = "Next_Card"
+        Me.Next_Card.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Next_Card.Size = New System.Drawing.Size(112, 32)
+        Me.Next_Card.TabIndex = 80
+        Me.Next_Card.Text = "Next Card"
+        '
+        'Next_Axis
+        '
+        Me.Next_Axis.BackColor = System.Drawing.SystemColors.Control
+        Me.Next_Axis.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Next_Axis.Font = New System.Drawing.Font("Times New Roman", 12!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Next_Axis.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Next_Axis.Location = New System.Drawing.Point(632, 536)
+        Me.Next_Axis.Name = "Next_Axis"
+        Me.Next_Axis.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Next_Axis.Size = New System.Drawing.Size(112, 32)
+        Me.Next_Axis.TabIndex = 79
+        Me.Next_Axis.Text = "Next Axis"
+        '
+        'Frame9
+        '
+        Me.Frame9.BackColor = System.Drawing.SystemColors.Control
+        Me.Frame9.Controls.Add(Me.DBoolean4)
+        Me.Frame9.Controls.Add(Me._Label1_0)
+        Me.Frame9.Controls.Add(Me._Label1_1)
+        Me.Frame9.Controls.Add(Me._Label1_2)
+        Me.Frame9.Controls.Add(Me._Label1_3)
+        Me.Frame9.Controls.Add(Me._Label1_4)
+        Me.Frame9.Controls.Add(Me._Label1_5)
+        Me.Frame9.Controls.Add(Me._Label1_6)
+        Me.Frame9.Controls.Add(Me._Label1_7)
+        Me.Frame9.Controls.Add(Me._Label1_8)
+        Me.Frame9.Controls.Add(Me._Label1_9)
+        Me.Frame9.Controls.Add(Me.Label2)
+        Me.Frame9.Font = New System.Drawing.Font("Times New Roman", 12!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Frame9.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Frame9.Location = New System.Drawing.Point(632, 64)
+        Me.Frame9.Name = "Frame9"
+        Me.Frame9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Frame9.Size = New System.Drawing.Size(112, 424)
+        Me.Frame9.TabIndex = 81
+        Me.Frame9.TabStop = False
+        Me.Frame9.Text = "I/O Status"
+        '
+        'DBoolean4
+        '
+        Me.DBoolean4.ContainingControl = Me
+        Me.DBoolean4.Enabled = True
+        Me.DBoolean4.Location = New System.Drawing.Point(16, 24)
+        Me.DBoolean4.Name = "DBoolean4"
+        Me.DBoolean4.Size = New System.Drawing.Size(25, 392)
+        Me.DBoolean4.TabIndex = 96
+        '
+        '_Label1_0
+        '
+        Me._Label1_0.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_0.Location = New System.Drawing.Point(44, 25)
+        Me._Label1_0.Name = "_Label1_0"
+        Me._Label1_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_0.Size = New System.Drawing.Size(47, 20)
+        Me._Label1_0.TabIndex = 54
+        Me._Label1_0.Text = "RDY"
+        '
+        '_Label1_1
+        '
+        Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_1.Location = New System.Drawing.Point(44, 48)
+        Me._Label1_1.Name = "_Label1_1"
+        Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_1.Size = New System.Drawing.Size(47, 20)
+        Me._Label1_1.TabIndex = 53
+        Me._Label1_1.Text = "ALM"
+        '
+        '_Label1_2
+        '
+        Me._Label1_2.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_2.Location = New System.Drawing.Point(44, 80)
+        Me._Label1_2.Name = "_Label1_2"
+        Me._Label1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_2.Size = New System.Drawing.Size(47, 20)
+        Me._Label1_2.TabIndex = 52
+        Me._Label1_2.Text = "+EL"
+        '
+        '_Label1_3
+        '
+        Me._Label1_3.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_3.Location = New System.Drawing.Point(44, 104)
+        Me._Label1_3.Name = "_Label1_3"
+        Me._Label1_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_3.Size = New System.Drawing.Size(47, 19)
+        Me._Label1_3.TabIndex = 51
+        Me._Label1_3.Text = "-EL"
+        '
+        '_Label1_4
+        '
+        Me._Label1_4.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_4.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_4.Location = New System.Drawing.Point(44, 128)
+        Me._Label1_4.Name = "_Label1_4"
+        Me._Label1_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_4.Size = New System.Drawing.Size(47, 20)
+        Me._Label1_4.TabIndex = 50
+        Me._Label1_4.Text = "ORG"
+        '
+        '_Label1_5
+        '
+        Me._Label1_5.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_5.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_5.Location = New System.Drawing.Point(44, 232)
+        Me._Label1_5.Name = "_Label1_5"
+        Me._Label1_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_5.Size = New System.Drawing.Size(47, 19)
+        Me._Label1_5.TabIndex = 49
+        Me._Label1_5.Text = "ERC"
+        '
+        '_Label1_6
+        '
+        Me._Label1_6.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_6.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_6.Location = New System.Drawing.Point(44, 256)
+        Me._Label1_6.Name = "_Label1_6"
+        Me._Label1_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_6.Size = New System.Drawing.Size(47, 20)
+        Me._Label1_6.TabIndex = 48
+        Me._Label1_6.Text = "EZ"
+        '
+        '_Label1_7
+        '
+        Me._Label1_7.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_7.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_7.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_7.Location = New System.Drawing.Point(44, 336)
+        Me._Label1_7.Name = "_Label1_7"
+        Me._Label1_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_7.Size = New System.Drawing.Size(47, 19)
+        Me._Label1_7.TabIndex = 47
+        Me._Label1_7.Text = "SD"
+        '
+        '_Label1_8
+        '
+        Me._Label1_8.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_8.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_8.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_8.Location = New System.Drawing.Point(44, 360)
+        Me._Label1_8.Name = "_Label1_8"
+        Me._Label1_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_8.Size = New System.Drawing.Size(47, 20)
+        Me._Label1_8.TabIndex = 46
+        Me._Label1_8.Text = "INP"
+        '
+        '_Label1_9
+        '
+        Me._Label1_9.BackColor = System.Drawing.SystemColors.Control
+        Me._Label1_9.Cursor = System.Windows.Forms.Cursors.Default
+        Me._Label1_9.ForeColor = System.Drawing.SystemColors.ControlText
+        Me._Label1_9.Location = New System.Drawing.Point(44, 387)
+        Me._Label1_9.Name = "_Label1_9"
+        Me._Label1_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._Label1_9.Size = New System.Drawing.Size(52, 20)
+        Me._Label1_9.TabIndex = 45
+        Me._Label1_9.Text = "SVON"
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label2.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(26, 332)
+        Me.Label2.Name = "Label2"
+        Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label2.Size = New System.Drawing.Size(25, 20)
+        Me.Label2.TabIndex = 44
+        '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        '
+        'Config64
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
+        Me.AutoScroll = True
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(754, 626)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Frame9)
+        Me.Controls.Add(Me.Next_Card)
+        Me.Controls.Add(Me.Next_Axis)
+        Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.Configurate_Card_Label)
+        Me.Controls.Add(Me.Configurate_Axis_Label)
+        Me.Controls.Add(Me.Save_Config)
+        Me.Controls.Add(Me.Close_Renamed)
+        Me.Controls.Add(Me.Label1)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Location = New System.Drawing.Point(260, 0)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Config64"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Configuration"
+        Me.Frame5.ResumeLayout(False)
+        Me._Frame3_4.ResumeLayout(False)
+        Me.grp_EZ_logic.ResumeLayout(False)
+        Me._Frame3_3.ResumeLayout(False)
+        Me._Frame3_6.ResumeLayout(False)
+        Me.grp_org_logic.ResumeLayout(False)
+        Me._Frame3_2.ResumeLayout(False)
+        Me.grp_el_mode.ResumeLayout(False)
+        Me.Frame13.ResumeLayout(False)
+        Me._Frame3_5.ResumeLayout(False)
+        Me.grp_ERC_time.ResumeLayout(False)
+        Me.grp_erc_logic.ResumeLayout(False)
+        Me._Frame3_1.ResumeLayout(False)
+        Me.grp_inp_logic.ResumeLayout(False)
+        Me.grp_inp_enable.ResumeLayout(False)
+        Me._Frame3_0.ResumeLayout(False)
+        Me.grp_alm_mode.ResumeLayout(False)
+        Me.grp_alm_logic.ResumeLayout(False)
+        Me.TabControl1.ResumeLayout(False)
+        Me.IO_Config.ResumeLayout(False)
+        Me.GroupBox1.ResumeLayout(False)
+        Me.grp_ltc_logic.ResumeLayout(False)
+        Me.grp_sd_enable.ResumeLayout(False)
+        Me.grp_sd_latch.ResumeLayout(False)
+        Me.grp_sd_logic.ResumeLayout(False)
+        Me.grp_sd_mode.ResumeLayout(False)
+        Me.INT_Config.ResumeLayout(False)
+        Me.grp_chk_int_factor.ResumeLayout(False)
+        Me.Frame14.ResumeLayout(False)
+        Me.grp_Pulse_input_logic.ResumeLayout(False)
+        Me.grp_Pulse_input_mode.ResumeLayout(False)
+        Me.grp_Pulse_input_source.ResumeLayout(False)
+        Me.grp_Pulse_output_mode.ResumeLayout(False)
+        Me.Frame9.ResumeLayout(False)
+        CType(Me.DBoolean4, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+#End Region
 End Class
