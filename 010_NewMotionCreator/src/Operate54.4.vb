@@ -40,13 +40,13 @@ Partial Friend Class Operate54
 	''' stay Nothing until they are dimensioned. Every write below assumes that has happened with an
 	''' upper bound of at least intChoiceAxisNo; otherwise the write throws.
 	''' </summary>
-	Dim SVON_logic() As Integer
+	Dim SVON_logic(128) As Integer
     ''' <summary>
     ''' This one is Public, so code outside this form can read or replace it. The other two are
     ''' private to the form.
     ''' </summary>
-    Public Single_axis_move_profile() As Integer
-	Dim Single_axis_move_repeat_mode() As Integer
+    Public Single_axis_move_profile(128) As Integer
+	Dim Single_axis_move_repeat_mode(128) As Integer
 	
 	Private Sub grp_Single_axis_move_repeat_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		' Every handler in this form does its work only while DefInstance.IsInitializing is True.

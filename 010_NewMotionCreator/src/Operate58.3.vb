@@ -9,13 +9,13 @@ Partial Friend Class Operate58
 	''' the highest axis number, before any handler writes to them. An unallocated array throws
 	''' NullReferenceException, and one that is too short throws IndexOutOfRangeException.
 	''' </summary>
-	Dim SVON_logic() As Integer
+	Dim SVON_logic(128) As Integer
 	''' <summary>
 	''' This array is Public, unlike the other two, so code outside the form can read the chosen
 	''' profile of each axis.
 	''' </summary>
-	Public Single_axis_move_profile() As Integer
-	Dim Single_axis_move_repeat_mode() As Integer
+	Public Single_axis_move_profile(128) As Integer
+	Dim Single_axis_move_repeat_mode(128) As Integer
 	Public WithEvents Show_Vel As System.Windows.Forms.TextBox
 	Public WithEvents CMD_Show_Vel As System.Windows.Forms.Button
 	Public WithEvents Text7 As System.Windows.Forms.TextBox

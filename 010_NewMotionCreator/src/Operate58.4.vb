@@ -6,22 +6,22 @@ Imports System.Math
 Partial Friend Class Operate58
 	Inherits System.Windows.Forms.Form
 
-	Dim int_factor() As Integer
-	Dim FA_Speed() As Double
-	Public Speed_range() As Double
-	Public Fix_speed_flag() As Integer
+	Dim int_factor(128) As Integer
+	Dim FA_Speed(128) As Double
+	Public Speed_range(128) As Double
+	Public Fix_speed_flag(128) As Integer
 
-	Dim Single_axis_move_mode() As Integer
-	Dim Single_axis_move_position_abs1() As Double
-	Dim Single_axis_move_position_abs2() As Double
-	Dim Single_axis_move_position_rel() As Double
-	Dim Single_axis_move_speed_min() As Double
-	Public Single_axis_move_speed_max() As Double
-	Dim Single_axis_move_time_acc() As Double
-	Dim Single_axis_move_time_dec() As Double
-	Dim Single_axis_move_s_vsacc() As Double
-	Dim Single_axis_move_s_vsdec() As Double
-	Dim Single_axis_move_delay() As Double
+	Dim Single_axis_move_mode(128) As Integer
+	Dim Single_axis_move_position_abs1(128) As Double
+	Dim Single_axis_move_position_abs2(128) As Double
+	Dim Single_axis_move_position_rel(128) As Double
+	Dim Single_axis_move_speed_min(128) As Double
+	Public Single_axis_move_speed_max(128) As Double
+	Dim Single_axis_move_time_acc(128) As Double
+	Dim Single_axis_move_time_dec(128) As Double
+	Dim Single_axis_move_s_vsacc(128) As Double
+	Dim Single_axis_move_s_vsdec(128) As Double
+	Dim Single_axis_move_delay(128) As Double
 
     ''' <summary>
     ''' Builds sample driver code for the control named by sendbox and shows it in
@@ -297,4 +297,339 @@ L0:
         MsgBox("Float Number required ")
     End Sub
 
+
+	Public Sub Thread_repeat_mode_0()
+		Dim O1 As Integer
+		Static m1 As Integer
+		Static b1 As Integer
+		Dim T1 As Double
+		Dim target_pos As Double
+
+		Do
+			System.Windows.Forms.Application.DoEvents()
+
+			If bolInRWData Then GoTo Continue_Renamed
+
+			O1 = Thread0_plus
+
+			If Thread0_go <> 1 Then GoTo Continue_Renamed
+
+			If O1 = 1 Then
+
+				If intSelectedIndexa = 0 Then
+					m1 = 2
+					While in_move > 0
+						System.Windows.Forms.Application.DoEvents()
+						b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+						If b1 = 0 And m1 = 2 Then
+							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+
+								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+									System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+								End If
+							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+							End If
+							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+								m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+
+								If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+								Else
+                                    move_direction(intChoiceAxisNoa) = - 1
+								End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        End If
+					End While
+				ElseIf intSelectedIndexa = 1 Then
+					m1 = 2
+                    While in_move > 0
+                        System.Windows.Forms.Application.DoEvents()
+                        b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+                        If b1 = 0 And m1 = 2 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            End If
+                        End If
+                    End While
+                End If
+            Else
+
+				If intSelectedIndexa = 0 Then
+					m1 = 1
+					While in_move > 0
+						System.Windows.Forms.Application.DoEvents()
+						b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+						If b1 = 0 And m1 = 2 Then
+							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+
+								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+									System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+								End If
+							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+							End If
+							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+								m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+
+								If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+								Else
+                                    move_direction(intChoiceAxisNoa) = - 1
+								End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+
+                        End If
+                    End While
+
+				ElseIf intSelectedIndexa = 1 Then
+					m1 = 1
+                    While in_move > 0
+                        System.Windows.Forms.Application.DoEvents()
+                        b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+                        If b1 = 0 And m1 = 2 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            End If
+                        End If
+                    End While
+                End If
+            End If
+Continue_Renamed:
+            System.Threading.Thread.Sleep(50)
+		Loop
+
+	End Sub
+
+	Public Sub Start_Wait_Interrupt()
+		PCI_8158.B_8158_int_control(intChoiceCardNo, 1)
+		retwait_Error_interrupt = 1000
+		retwait_Normal_interrupt = 1000
+		PCI_8158.B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
+		bolwait_Error_interrupt = True
+		bolwait_Normal_interrupt = True
+	End Sub
+
+	Public Sub Thread_wait_error_interrupt()
+		Do
+			System.Windows.Forms.Application.DoEvents()
+			If Not bolInRWData AndAlso bolwait_Error_interrupt Then
+				retwait_Error_interrupt = PCI_8158.B_8158_wait_error_interrupt(intChoiceAxisNo, intTimeOut_ms)
+				bolwait_Error_interrupt = False
+			End If
+			System.Threading.Thread.Sleep(50)
+		Loop
+	End Sub
+
+	Public Sub Thread_wait_normal_interrupt()
+		Do
+			System.Windows.Forms.Application.DoEvents()
+			If Not bolInRWData AndAlso bolwait_Normal_interrupt Then
+				retwait_Normal_interrupt = PCI_8158.B_8158_wait_motion_interrupt(intChoiceAxisNo, CShort(txtint_factor.Text), intTimeOut_ms)
+				bolwait_Normal_interrupt = False
+			End If
+			System.Threading.Thread.Sleep(50)
+		Loop
+	End Sub
 End Class

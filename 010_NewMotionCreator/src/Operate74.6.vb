@@ -224,4 +224,308 @@ Set_FA_Speed_Change_Err:
         MsgBox("Float Number required ")
     End Sub
 
+
+	Public Sub Thread_repeat_mode_0()
+		Dim O1 As Integer
+		Static m1 As Integer
+		Static b1 As Integer
+		Dim T1 As Double
+		Dim target_pos As Double
+
+		Do
+			System.Windows.Forms.Application.DoEvents()
+
+			If bolInRWData Then GoTo Continue_Renamed
+
+			O1 = Thread0_plus
+
+			If Thread0_go <> 1 Then GoTo Continue_Renamed
+
+			If O1 = 1 Then
+
+				If intSelectedIndexa = 0 Then
+					m1 = 2
+					While in_move > 0
+						System.Windows.Forms.Application.DoEvents()
+						b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+						If b1 = 0 And m1 = 2 Then
+							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+
+								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+									System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+								End If
+							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+							End If
+							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+								m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+
+								If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+								Else
+                                    move_direction(intChoiceAxisNoa) = - 1
+								End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        End If
+					End While
+				ElseIf intSelectedIndexa = 1 Then
+					m1 = 2
+                    While in_move > 0
+                        System.Windows.Forms.Application.DoEvents()
+                        b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+                        If b1 = 0 And m1 = 2 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            End If
+                        End If
+                    End While
+                End If
+            Else
+
+				If intSelectedIndexa = 0 Then
+					m1 = 1
+					While in_move > 0
+						System.Windows.Forms.Application.DoEvents()
+						b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+						If b1 = 0 And m1 = 2 Then
+							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+
+								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+									System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+								End If
+							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+							End If
+							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+								m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+
+								If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+								Else
+                                    move_direction(intChoiceAxisNoa) = - 1
+								End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                If target_pos > T1 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+
+                        End If
+                    End While
+
+				ElseIf intSelectedIndexa = 1 Then
+					m1 = 1
+                    While in_move > 0
+                        System.Windows.Forms.Application.DoEvents()
+                        b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+                        If b1 = 0 And m1 = 2 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 1
+                                in_move = 1
+                                PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = -1
+                                End If
+                            End If
+                        ElseIf b1 = 0 And m1 = 1 Then
+                            If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
+                                If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
+                                    System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
+                                    If in_move Then in_move = 3
+                                End If
+                            ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
+                                in_move = 3
+                            End If
+                            If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
+                                m1 = 2
+                                in_move = 1
+                                PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
+                                If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
+                                    move_direction(intChoiceAxisNoa) = - 1
+                                Else
+                                    move_direction(intChoiceAxisNoa) = 1
+                                End If
+                            End If
+                        End If
+                    End While
+                End If
+            End If
+Continue_Renamed:
+            System.Threading.Thread.Sleep(50)
+		Loop
+
+	End Sub
 End Class

@@ -259,6 +259,8 @@ static void stop_one(AX *x, F64 td, F64 t)
     x->t0 = t;
 }
 
+I16 mv_slow_stop(int a) { F64 td = q_last(a, 3); return mv_stop(a, td > 0 ? td : q_last(a, 2)); }
+
 I16 mv_stop(int a, F64 td)
 {
     lock();
@@ -304,6 +306,23 @@ static I16 replan(int a, F64 vel, F64 t, int new_end, F64 end)
 I16 mv_new_speed(int a, F64 vel, F64 t) { return replan(a, vel, t, 0, 0); }
 I16 mv_new_target(int a, F64 pos) { return replan(a, 0, 0, 1, pos); }
 
+I16 mv_xy(int card, int first, int absolute, F64 x, F64 y, F64 sv, F64 mv, F64 ta, F64 td)
+{
+    I16 e = card_ok(card);
+    if (e != OK) return e;
+    int a[2] = { first, first + 1 };
+    F64 d[2] = { absolute ? x - q_pos(first) : x, absolute ? y - q_pos(first + 1) : y };
+    return mv_line(2, a, d, sv, mv, ta, td);
+}
+
+I16 mv_xy_arc(int card, int first, int absolute, F64 cx, F64 cy, F64 ex, F64 ey, int ccw, F64 sv, F64 mv, F64 ta, F64 td)
+{
+    I16 e = card_ok(card);
+    if (e != OK) return e;
+    F64 x = absolute ? 0 : q_pos(first), y = absolute ? 0 : q_pos(first + 1);
+    return mv_arc(first, first + 1, x + cx, y + cy, x + ex, y + ey, ccw, sv, mv, ta, td);
+}
+
 I16 mv_wait(int a)
 {
     int gen = closed_gen;
@@ -327,6 +346,15 @@ I16 mv_profile(F64 dist, F64 sv, F64 mv, F64 ta, F64 td, F64 *psv, F64 *pmv, F64
     plan(&x, fabs(dist), sv, mv, sv, ta, td);
     *psv = x.vs; *pmv = x.vm; *pta = x.ta; *ptd = x.td; *ptc = x.tc;
     return OK;
+}
+
+I16 mv_profile_s(F64 dist, F64 sv, F64 mv, F64 ta, F64 td, F64 sva, F64 svd, F64 *psv, F64 *pmv, F64 *pta, F64 *ptd,
+                 F64 *psva, F64 *psvd, F64 *ptc)
+{
+    I16 e = mv_profile(dist, sv, mv, ta, td, psv, pmv, pta, ptd, ptc);
+    *psva = fmin(fabs(sva), (*pmv - *psv) / 2);   /* the S part can not be more than half the ramp */
+    *psvd = fmin(fabs(svd), (*pmv - *psv) / 2);
+    return e;
 }
 
 I16 mv_prepare(int a, int absolute, F64 v, F64 sv, F64 mv, F64 ta, F64 td)
@@ -374,6 +402,7 @@ F64 q_cmd(int a) { READ(a, x->pos + x->cmd_off); }
 F64 q_target(int a) { READ(a, x->target); }
 F64 q_remain(int a) { READ(a, remain(x)); }
 F64 q_speed(int a) { READ(a, speed(x)); }
+F64 q_last(int a, int i) { READ(a, x->last[i]); }
 
 I16 q_busy(int a)
 {

@@ -4,6 +4,7 @@
  * axes with position, command, speed, target and settings, and moves that run over time. */
 #ifndef CARDS_H
 #define CARDS_H
+#include <math.h>
 #include <stdint.h>
 
 typedef int16_t I16;
@@ -45,12 +46,17 @@ I16 mv_dwell(int a, F64 ms);
 I16 mv_line(int n, const int *axes, const F64 *dist, F64 sv, F64 mv, F64 ta, F64 td);
 I16 mv_arc(int ax, int ay, F64 cx, F64 cy, F64 ex, F64 ey, int ccw, F64 sv, F64 mv, F64 ta, F64 td);
 I16 mv_arc_deg(int ax, int ay, F64 cx, F64 cy, F64 deg, F64 sv, F64 mv, F64 ta);
-I16 mv_stop(int a, F64 td);                         /* td <= 0: at once */
+I16 mv_stop(int a, F64 td);                         /* td <= 0: at once; a line or arc stops on all its axes */
+I16 mv_slow_stop(int a);                            /* ramps down in the last move's Tdec */
+I16 mv_xy(int card, int first, int absolute, F64 x, F64 y, F64 sv, F64 mv, F64 ta, F64 td);
+I16 mv_xy_arc(int card, int first, int absolute, F64 cx, F64 cy, F64 ex, F64 ey, int ccw, F64 sv, F64 mv, F64 ta, F64 td);
 I16 mv_new_speed(int a, F64 vel, F64 t);            /* running move: change speed over t */
 I16 mv_new_target(int a, F64 pos);                  /* running move: change end position */
 I16 mv_wait(int a);                                 /* until the axis stops */
 I16 mv_profile(F64 dist, F64 sv, F64 mv, F64 ta, F64 td,
                F64 *psv, F64 *pmv, F64 *pta, F64 *ptd, F64 *ptc);
+I16 mv_profile_s(F64 dist, F64 sv, F64 mv, F64 ta, F64 td, F64 sva, F64 svd, F64 *psv, F64 *pmv, F64 *pta, F64 *ptd,
+                 F64 *psva, F64 *psvd, F64 *ptc);
 
 /* State. */
 F64 q_pos(int a);
@@ -58,6 +64,7 @@ F64 q_cmd(int a);
 F64 q_speed(int a);
 F64 q_target(int a);
 F64 q_remain(int a);
+F64 q_last(int a, int i); /* start speed, max speed, Tacc, Tdec of the last move */
 I16 q_done(int a);       /* in the card's motion_done style */
 I16 q_busy(int a);       /* 0 stopped, else 10..13 */
 I32 q_io(int a);         /* motion I/O bits */
@@ -70,5 +77,9 @@ I16 set_remain(int a, F64 v);
 I16 mv_prepare(int a, int absolute, F64 v, F64 sv, F64 mv, F64 ta, F64 td);
 I16 mv_start_prepared(void);
 I16 mv_stop_prepared(void);
+
+/* Export helpers: check the axis or card, then write an output. */
+#define OUT(check, ptr, value) do { I16 e_ = (check); if (e_ == OK) *(ptr) = (value); return e_; } while (0)
+#define RND(v) ((I32)lround(v))
 
 #endif

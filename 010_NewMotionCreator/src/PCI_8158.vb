@@ -1,0 +1,131 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Bindings of the PCI-8158 driver, 8158.dll, one Declare for each call the program makes. Each binds
+''' only on its first call, so a missing DLL throws DllNotFoundException then. AxisNo counts
+''' across the cards, eight axes to a card; CardNo is the card number.
+''' </summary>
+Module PCI_8158
+
+	''' <summary>
+	''' B_8158_initial writes one bit per card found into CardID_InBit, bit n for card n. Manual_ID
+	''' 1 numbers the cards by their switches, 0 by the system.
+	''' </summary>
+	Declare Function B_8158_close Lib "8158.dll" Alias "_8158_close" () As Short
+	Declare Function B_8158_get_version Lib "8158.dll" Alias "_8158_get_version" (ByVal CardNo As Short, ByRef Firmware_ver As Integer, ByRef Driver_ver As Integer, ByRef DLL_ver As Integer) As Short
+	Declare Function B_8158_initial Lib "8158.dll" Alias "_8158_initial" (ByRef CardID_InBit As Integer, ByVal Manual_ID As Short) As Short
+
+	Declare Function B_8158_disable_soft_limit Lib "8158.dll" Alias "_8158_disable_soft_limit" (ByVal AxisNo As Short) As Short
+	Declare Function B_8158_enable_sd Lib "8158.dll" Alias "_8158_enable_sd" (ByVal AxisNo As Short, ByVal Enable As Short) As Short
+	Declare Function B_8158_enable_soft_limit Lib "8158.dll" Alias "_8158_enable_soft_limit" (ByVal AxisNo As Short, ByVal Action As Short) As Short
+	Declare Function B_8158_set_alm Lib "8158.dll" Alias "_8158_set_alm" (ByVal AxisNo As Short, ByVal alm_logic As Short, ByVal alm_mode As Short) As Short
+	Declare Function B_8158_set_erc Lib "8158.dll" Alias "_8158_set_erc" (ByVal AxisNo As Short, ByVal erc_logic As Short, ByVal erc_pulse_width As Short, ByVal erc_mode As Short) As Short
+	Declare Function B_8158_set_fa_speed Lib "8158.dll" Alias "_8158_set_fa_speed" (ByVal AxisNo As Short, ByVal FA_Speed As Double) As Short
+	Declare Function B_8158_set_feedback_src Lib "8158.dll" Alias "_8158_set_feedback_src" (ByVal AxisNo As Short, ByVal Src As Short) As Short
+	Declare Function B_8158_set_home_config Lib "8158.dll" Alias "_8158_set_home_config" (ByVal AxisNo As Short, ByVal home_mode As Short, ByVal org_logic As Short, ByVal ez_logic As Short, ByVal ez_count As Short, ByVal erc_out As Short) As Short
+	Declare Function B_8158_set_inp Lib "8158.dll" Alias "_8158_set_inp" (ByVal AxisNo As Short, ByVal inp_enable As Short, ByVal inp_logic As Short) As Short
+	Declare Function B_8158_set_latch_source Lib "8158.dll" Alias "_8158_set_latch_source" (ByVal AxisNo As Short, ByVal ltc_src As Short) As Short
+	Declare Function B_8158_set_limit_logic Lib "8158.dll" Alias "_8158_set_limit_logic" (ByVal AxisNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_set_limit_mode Lib "8158.dll" Alias "_8158_set_limit_mode" (ByVal AxisNo As Short, ByVal limit_mode As Short) As Short
+	Declare Function B_8158_set_ltc_logic Lib "8158.dll" Alias "_8158_set_ltc_logic" (ByVal AxisNo As Short, ByVal ltc_logic As Short) As Short
+	Declare Function B_8158_set_move_ratio Lib "8158.dll" Alias "_8158_set_move_ratio" (ByVal AxisNo As Short, ByVal move_ratio As Double) As Short
+	Declare Function B_8158_set_pcs_logic Lib "8158.dll" Alias "_8158_set_pcs_logic" (ByVal AxisNo As Short, ByVal pcs_logic As Short) As Short
+	Declare Function B_8158_set_pls_iptmode Lib "8158.dll" Alias "_8158_set_pls_iptmode" (ByVal AxisNo As Short, ByVal pls_iptmode As Short, ByVal pls_logic As Short) As Short
+	Declare Function B_8158_set_pls_outmode Lib "8158.dll" Alias "_8158_set_pls_outmode" (ByVal AxisNo As Short, ByVal pls_outmode As Short) As Short
+	Declare Function B_8158_set_pulser_iptmode Lib "8158.dll" Alias "_8158_set_pulser_iptmode" (ByVal AxisNo As Short, ByVal InputMode As Short, ByVal Inverse As Short) As Short
+	Declare Function B_8158_set_sd Lib "8158.dll" Alias "_8158_set_sd" (ByVal AxisNo As Short, ByVal sd_logic As Short, ByVal sd_latch As Short, ByVal sd_mode As Short) As Short
+	Declare Function B_8158_set_servo Lib "8158.dll" Alias "_8158_set_servo" (ByVal AxisNo As Short, ByVal on_off As Short) As Short
+	Declare Function B_8158_set_soft_limit Lib "8158.dll" Alias "_8158_set_soft_limit" (ByVal AxisNo As Short, ByVal Plus_Limit As Integer, ByVal Neg_Limit As Integer) As Short
+
+	''' <summary>
+	''' Moves return at once and run on; Dist is relative, Pos absolute. The _xy calls move the
+	''' first two axes of CardNo; CW_CCW is 0 for clockwise, 1 for counter-clockwise.
+	''' </summary>
+	Declare Function B_8158_emg_stop Lib "8158.dll" Alias "_8158_emg_stop" (ByVal AxisNo As Short) As Short
+	Declare Function B_8158_home_move Lib "8158.dll" Alias "_8158_home_move" (ByVal AxisNo As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double) As Short
+	Declare Function B_8158_home_search Lib "8158.dll" Alias "_8158_home_search" (ByVal AxisNo As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal ORGOffset As Double) As Short
+	Declare Function B_8158_pulser_vmove Lib "8158.dll" Alias "_8158_pulser_vmove" (ByVal AxisNo As Short, ByVal SpeedLimit As Double) As Short
+	Declare Function B_8158_sd_stop Lib "8158.dll" Alias "_8158_sd_stop" (ByVal AxisNo As Short, ByVal Tdec As Double) As Short
+	Declare Function B_8158_start_sa_arc_xy Lib "8158.dll" Alias "_8158_start_sa_arc_xy" (ByVal CardNo As Short, ByVal Cx As Double, ByVal Cy As Double, ByVal Ex As Double, ByVal Ey As Double, ByVal CW_CCW As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double) As Short
+	Declare Function B_8158_start_sa_move Lib "8158.dll" Alias "_8158_start_sa_move" (ByVal AxisNo As Short, ByVal Pos As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double) As Short
+	Declare Function B_8158_start_sa_move_xy Lib "8158.dll" Alias "_8158_start_sa_move_xy" (ByVal CardNo As Short, ByVal PosX As Double, ByVal PosY As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double) As Short
+	Declare Function B_8158_start_sr_arc_xy Lib "8158.dll" Alias "_8158_start_sr_arc_xy" (ByVal CardNo As Short, ByVal OffsetCx As Double, ByVal OffsetCy As Double, ByVal OffsetEx As Double, ByVal OffsetEy As Double, ByVal CW_CCW As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double) As Short
+	Declare Function B_8158_start_sr_move Lib "8158.dll" Alias "_8158_start_sr_move" (ByVal AxisNo As Short, ByVal Dist As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double) As Short
+	Declare Function B_8158_start_sr_move_xy Lib "8158.dll" Alias "_8158_start_sr_move_xy" (ByVal CardNo As Short, ByVal DistX As Double, ByVal DistY As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double) As Short
+	Declare Function B_8158_start_ta_arc_xy Lib "8158.dll" Alias "_8158_start_ta_arc_xy" (ByVal CardNo As Short, ByVal Cx As Double, ByVal Cy As Double, ByVal Ex As Double, ByVal Ey As Double, ByVal CW_CCW As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Short
+	Declare Function B_8158_start_ta_move Lib "8158.dll" Alias "_8158_start_ta_move" (ByVal AxisNo As Short, ByVal Pos As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Short
+	Declare Function B_8158_start_ta_move_xy Lib "8158.dll" Alias "_8158_start_ta_move_xy" (ByVal CardNo As Short, ByVal PosX As Double, ByVal PosY As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Short
+	Declare Function B_8158_start_tr_arc_xy Lib "8158.dll" Alias "_8158_start_tr_arc_xy" (ByVal CardNo As Short, ByVal OffsetCx As Double, ByVal OffsetCy As Double, ByVal OffsetEx As Double, ByVal OffsetEy As Double, ByVal CW_CCW As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Short
+	Declare Function B_8158_start_tr_move Lib "8158.dll" Alias "_8158_start_tr_move" (ByVal AxisNo As Short, ByVal Dist As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Short
+	Declare Function B_8158_start_tr_move_xy Lib "8158.dll" Alias "_8158_start_tr_move_xy" (ByVal CardNo As Short, ByVal DistX As Double, ByVal DistY As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Short
+	Declare Function B_8158_sv_move Lib "8158.dll" Alias "_8158_sv_move" (ByVal AxisNo As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal SVacc As Double) As Short
+	Declare Function B_8158_tv_move Lib "8158.dll" Alias "_8158_tv_move" (ByVal AxisNo As Short, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double) As Short
+
+	''' <summary>
+	''' The inputs are those of the matching start_ call; the profile the driver works out comes
+	''' back in the ByRef Doubles.
+	''' </summary>
+	Declare Function B_8158_get_sa_move_profile Lib "8158.dll" Alias "_8158_get_sa_move_profile" (ByVal AxisNo As Short, ByVal Pos As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double, ByRef pStrVel As Double, ByRef pMaxVel As Double, ByRef pTacc As Double, ByRef pTdec As Double, ByRef pSVacc As Double, ByRef pSVdec As Double, ByRef pTconst As Double) As Short
+	Declare Function B_8158_get_sr_move_profile Lib "8158.dll" Alias "_8158_get_sr_move_profile" (ByVal AxisNo As Short, ByVal Dist As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal SVacc As Double, ByVal SVdec As Double, ByRef pStrVel As Double, ByRef pMaxVel As Double, ByRef pTacc As Double, ByRef pTdec As Double, ByRef pSVacc As Double, ByRef pSVdec As Double, ByRef pTconst As Double) As Short
+	Declare Function B_8158_get_ta_move_profile Lib "8158.dll" Alias "_8158_get_ta_move_profile" (ByVal AxisNo As Short, ByVal Pos As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByRef pStrVel As Double, ByRef pMaxVel As Double, ByRef pTacc As Double, ByRef pTdec As Double, ByRef pTconst As Double) As Short
+	Declare Function B_8158_get_tr_move_profile Lib "8158.dll" Alias "_8158_get_tr_move_profile" (ByVal AxisNo As Short, ByVal Dist As Double, ByVal StrVel As Double, ByVal MaxVel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByRef pStrVel As Double, ByRef pMaxVel As Double, ByRef pTacc As Double, ByRef pTdec As Double, ByRef pTconst As Double) As Short
+
+	''' <summary>
+	''' motion_done returns 0 once the axis has stopped, otherwise the motion state code that
+	''' Check_io_sts names.
+	''' </summary>
+	Declare Function B_8158_get_command Lib "8158.dll" Alias "_8158_get_command" (ByVal AxisNo As Short, ByRef Cmd As Double) As Short
+	Declare Function B_8158_get_current_speed Lib "8158.dll" Alias "_8158_get_current_speed" (ByVal AxisNo As Short, ByRef Speed As Double) As Short
+	Declare Function B_8158_get_io_status Lib "8158.dll" Alias "_8158_get_io_status" (ByVal AxisNo As Short, ByRef io_sts As Integer) As Short
+	Declare Function B_8158_get_position Lib "8158.dll" Alias "_8158_get_position" (ByVal AxisNo As Short, ByRef Pos As Double) As Short
+	Declare Function B_8158_get_target_pos Lib "8158.dll" Alias "_8158_get_target_pos" (ByVal AxisNo As Short, ByRef Pos As Double) As Short
+	Declare Function B_8158_motion_done Lib "8158.dll" Alias "_8158_motion_done" (ByVal AxisNo As Short) As Short
+	Declare Function B_8158_reset_error_counter Lib "8158.dll" Alias "_8158_reset_error_counter" (ByVal AxisNo As Short) As Short
+	Declare Function B_8158_reset_target_pos Lib "8158.dll" Alias "_8158_reset_target_pos" (ByVal AxisNo As Short, ByVal Pos As Double) As Short
+	Declare Function B_8158_set_command Lib "8158.dll" Alias "_8158_set_command" (ByVal AxisNo As Short, ByVal Cmd As Double) As Short
+	Declare Function B_8158_set_position Lib "8158.dll" Alias "_8158_set_position" (ByVal AxisNo As Short, ByVal Pos As Double) As Short
+
+	Declare Function B_8158_int_control Lib "8158.dll" Alias "_8158_int_control" (ByVal CardNo As Short, ByVal intFlag As Short) As Short
+	Declare Function B_8158_set_motion_int_factor Lib "8158.dll" Alias "_8158_set_motion_int_factor" (ByVal AxisNo As Short, ByVal int_factor As Integer) As Short
+
+	Declare Function B_8158_get_gpio_input Lib "8158.dll" Alias "_8158_get_gpio_input" (ByVal CardNo As Short, ByRef DiStatus As Integer) As Short
+	Declare Function B_8158_set_gpio_input_function Lib "8158.dll" Alias "_8158_set_gpio_input_function" (ByVal CardNo As Short, ByVal Channel As Short, ByVal SelectNo As Integer, ByVal Logic As Short) As Short
+
+	''' <summary>
+	''' DB8152 daughter-board calls. The ECAM tables are passed by reference; TableCount entries of
+	''' each are used.
+	''' </summary>
+	Declare Function B_8158_db52_build_ecam_table Lib "8158.dll" Alias "_8158_db52_build_ecam_table" (ByVal CardNo As Short, ByRef MasterTable As table128_58, ByRef SlaveTable As table128_58, ByVal TableCount As Short) As Short
+	Declare Function B_8158_db52_close Lib "8158.dll" Alias "_8158_db52_close" (ByVal CardNo As Short) As Short
+	Declare Function B_8158_db52_emg_stop Lib "8158.dll" Alias "_8158_db52_emg_stop" (ByVal CardNo As Short) As Short
+	Declare Function B_8158_db52_get_command Lib "8158.dll" Alias "_8158_db52_get_command" (ByVal CardNo As Short, ByRef Cmd As Integer) As Short
+	Declare Function B_8158_db52_get_io_status Lib "8158.dll" Alias "_8158_db52_get_io_status" (ByVal CardNo As Short, ByRef io_sts As Integer) As Short
+	Declare Function B_8158_db52_get_master_position Lib "8158.dll" Alias "_8158_db52_get_master_position" (ByVal CardNo As Short, ByRef Pos As Integer) As Short
+	Declare Function B_8158_db52_get_slave_position Lib "8158.dll" Alias "_8158_db52_get_slave_position" (ByVal CardNo As Short, ByRef Pos As Integer) As Short
+	Declare Function B_8158_db52_initial Lib "8158.dll" Alias "_8158_db52_initial" (ByVal CardNo As Short) As Short
+	Declare Function B_8158_db52_int_control Lib "8158.dll" Alias "_8158_db52_int_control" (ByVal CardNo As Short, ByVal intFlag As Short) As Short
+	Declare Function B_8158_db52_set_ALM_logic Lib "8158.dll" Alias "_8158_db52_set_ALM_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_command Lib "8158.dll" Alias "_8158_db52_set_command" (ByVal CardNo As Short, ByVal Cmd As Integer) As Short
+	Declare Function B_8158_db52_set_ecam_int_factor Lib "8158.dll" Alias "_8158_db52_set_ecam_int_factor" (ByVal CardNo As Short, ByVal int_factor As Short) As Short
+	Declare Function B_8158_db52_set_ELL_logic Lib "8158.dll" Alias "_8158_db52_set_ELL_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_EMG_logic Lib "8158.dll" Alias "_8158_db52_set_EMG_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_erc Lib "8158.dll" Alias "_8158_db52_set_erc" (ByVal CardNo As Short, ByVal On_Off As Short) As Short
+	Declare Function B_8158_db52_set_ERC_logic Lib "8158.dll" Alias "_8158_db52_set_ERC_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_EZ_logic Lib "8158.dll" Alias "_8158_db52_set_EZ_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_INP_logic Lib "8158.dll" Alias "_8158_db52_set_INP_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_master_pls_iptmode Lib "8158.dll" Alias "_8158_db52_set_master_pls_iptmode" (ByVal CardNo As Short, ByVal pls_iptmode As Short) As Short
+	Declare Function B_8158_db52_set_master_position Lib "8158.dll" Alias "_8158_db52_set_master_position" (ByVal CardNo As Short, ByVal Pos As Integer) As Short
+	Declare Function B_8158_db52_set_ORG_logic Lib "8158.dll" Alias "_8158_db52_set_ORG_logic" (ByVal CardNo As Short, ByVal Logic As Short) As Short
+	Declare Function B_8158_db52_set_slave_pls_iptmode Lib "8158.dll" Alias "_8158_db52_set_slave_pls_iptmode" (ByVal CardNo As Short, ByVal pls_iptmode As Short) As Short
+	Declare Function B_8158_db52_set_slave_pls_outmode Lib "8158.dll" Alias "_8158_db52_set_slave_pls_outmode" (ByVal CardNo As Short, ByVal pls_outmode As Short) As Short
+	Declare Function B_8158_db52_set_slave_position Lib "8158.dll" Alias "_8158_db52_set_slave_position" (ByVal CardNo As Short, ByVal Pos As Integer) As Short
+	Declare Function B_8158_db52_set_start_position Lib "8158.dll" Alias "_8158_db52_set_start_position" (ByVal CardNo As Short, ByVal Pos As Integer) As Short
+	Declare Function B_8158_db52_slave_home_move Lib "8158.dll" Alias "_8158_db52_slave_home_move" (ByVal CardNo As Short, ByVal MaxVel As Integer) As Short
+	Declare Function B_8158_db52_slave_r_move Lib "8158.dll" Alias "_8158_db52_slave_r_move" (ByVal CardNo As Short, ByVal Dist As Integer, ByVal MaxVel As Integer) As Short
+	Declare Function B_8158_db52_slave_stop Lib "8158.dll" Alias "_8158_db52_slave_stop" (ByVal CardNo As Short) As Short
+	Declare Function B_8158_db52_slave_v_move Lib "8158.dll" Alias "_8158_db52_slave_v_move" (ByVal CardNo As Short, ByVal MaxVel As Integer) As Short
+	Declare Function B_8158_db52_start_ecam Lib "8158.dll" Alias "_8158_db52_start_ecam" (ByVal CardNo As Short, ByVal Mode As Short) As Short
+	Declare Function B_8158_db52_stop_ecam Lib "8158.dll" Alias "_8158_db52_stop_ecam" (ByVal CardNo As Short, ByVal Mode As Short) As Short
+	Declare Function B_8158_db52_wait_ecam_interrupt Lib "8158.dll" Alias "_8158_db52_wait_ecam_interrupt" (ByVal AxisNo As Short, ByVal IntFactorBitNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8158_db52_wait_error_interrupt Lib "8158.dll" Alias "_8158_db52_wait_error_interrupt" (ByVal AxisNo As Short, ByVal TimeOut_ms As Integer) As Short
+End Module
