@@ -12,7 +12,7 @@ namespace _8102_Compare_Triggerx64
 	/// must.
 	/// </summary>
 	[StandardModule]
-	internal sealed class HSL_Motion
+	public sealed class HSL_Motion
 	{
 		/// <summary>
 		/// 8102x64.dll must be a 64-bit library, and the process must run as x64. A 32-bit or
@@ -59,6 +59,16 @@ namespace _8102_Compare_Triggerx64
 		public static extern short B_8102_get_gpio_output2(short card_id, ref int do_status);
 		[DllImport("8102x64.dll", EntryPoint="_8102_get_gpio_input2", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
 		public static extern short B_8102_get_gpio_input2(short card_id, ref int di_status);
+		[DllImport("8102x64.dll", EntryPoint="_8102_set_gpio_output_n", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
+		public static extern short B_8102_set_gpio_output_n(short card_id, int do_value);
+		[DllImport("8102x64.dll", EntryPoint="_8102_get_gpio_output_n", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
+		public static extern short B_8102_get_gpio_output_n(short card_id, ref int do_status);
+		[DllImport("8102x64.dll", EntryPoint="_8102_get_gpio_input_n", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
+		public static extern short B_8102_get_gpio_input_n(short card_id, ref int di_status);
+		[DllImport("8102x64.dll", EntryPoint="_8102_set_gpio_output2_n", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
+		public static extern short B_8102_set_gpio_output2_n(short card_id, int do_value);
+		[DllImport("8102x64.dll", EntryPoint="_8102_get_gpio_input2_n", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
+		public static extern short B_8102_get_gpio_input2_n(short card_id, ref int di_status);
 		[DllImport("8102x64.dll", EntryPoint="_8102_set_servo", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]
 		public static extern short B_8102_set_servo(short AxisNo, short on_off);
 		[DllImport("8102x64.dll", EntryPoint="_8102_set_pcs_logic", ExactSpelling=true, CharSet=CharSet.Ansi, SetLastError=true)]

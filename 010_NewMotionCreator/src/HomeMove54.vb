@@ -1,4 +1,4 @@
-Friend Class HomeMove54
+Partial Friend Class HomeMove54
     Inherits System.Windows.Forms.Form
 
     Private Shared m_vb6FormDefInstance As HomeMove54

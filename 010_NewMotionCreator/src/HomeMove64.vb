@@ -2,7 +2,7 @@
 ''' Dialog for one axis's homing setup; every accepted edit is written to Operate64a and sent to the
 ''' card at once.
 ''' </summary>
-Friend Class HomeMove64
+Partial Friend Class HomeMove64
 	Inherits System.Windows.Forms.Form
 	''' <summary>
 	''' Set to 1 while Load fills the controls, so the button and count handlers do not send values

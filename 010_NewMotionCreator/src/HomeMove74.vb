@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Friend Class HomeMove74
+Partial Friend Class HomeMove74
 	Inherits System.Windows.Forms.Form
 	
 	Private Shared m_vb6FormDefInstance As HomeMove74

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Friend Class MPconfig02
+Partial Friend Class MPconfig02
     Inherits System.Windows.Forms.Form
 
     Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click

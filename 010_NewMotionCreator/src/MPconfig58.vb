@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Friend Class MPconfig58
+Partial Friend Class MPconfig58
 	Inherits System.Windows.Forms.Form
 	Private m_IsInitializing As Boolean = False
 

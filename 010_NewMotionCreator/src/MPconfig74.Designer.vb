@@ -135,7 +135,7 @@
 		Me.Name = "MPconfig74"
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-		Me.Text = "8158 Manual Pulser Configuration"
+		Me.Text = "8174 Manual Pulser Configuration"
 		Me.grp_Manual_Pulser_move_input_mode.ResumeLayout(False)
 		Me.grp_Manual_Pulser_move_input_inverse.ResumeLayout(False)
 		Me.ResumeLayout(False)

@@ -18,7 +18,7 @@ Partial Friend Class Operate32
     '
     '   OUTUT   -> MP_S_Deceleration [ ] (global SUB)
     '>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>> SUBROUTINE  End <<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Deceleration.TextChanged
         ' The handler acts only while DefInstance.IsInitializing is True. Otherwise it returns at
         ' once.
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -44,7 +44,7 @@ Partial Friend Class Operate32
     '
     '   OUTUT   -> MP_Delay [ ] (global SUB)
     '>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>> SUBROUTINE  End <<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Move_Delay.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Same rule as the S deceleration box: numeric text is stored for the current axis,
         ' anything else is replaced by the stored value.
@@ -70,7 +70,7 @@ Partial Friend Class Operate32
     '
     '   OUTUT   -> SVON_State[] (global SUB)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub SVON_High_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SVON_High_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SVON_High.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         ' On and off form a pair, and only the button being checked acts. The unchecking event of
         ' the other button does nothing, so the card gets one call per switch. Checked is read
@@ -95,7 +95,7 @@ Partial Friend Class Operate32
     '
     '   OUTUT   -> SVON_State[] (global SUB)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub SVON_Low_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub SVON_Low_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SVON_Low.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Servo off mirrors servo on: only the newly checked button writes state 0 and calls the
         ' card.
@@ -443,7 +443,7 @@ Partial Friend Class Operate32
     '
     '   OUTUT   -> Reser the Status and Interrupt_Status[ ] (global SUB)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub Clear_INT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Clear_INT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Clear_INT.Click
         Int_Occur_Lab.ForeColor = System.Drawing.ColorTranslator.FromOle(&H0S)
         Int_Occur_Lab.Text = "No"
         Int_Status.Text = " 0"
@@ -476,7 +476,7 @@ Partial Friend Class Operate32
     '   OUTUT   -> Switch mode according the button pressed
     '              Call S_Curve_Enable_Disable Subroutine (based on the play mode set the curve)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub DBoolean1_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent)
+    Private Sub DBoolean1_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
         Dim ret4, ret3, ret2, ret1, ret0 As Boolean
         ret4 = DBoolean1.GetState(4)
         ret3 = DBoolean1.GetState(3)
@@ -550,7 +550,7 @@ Partial Friend Class Operate32
     '              call B_8132_home_move DLL (home movement)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
 
-    Private Sub DBoolean2_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent)
+    Private Sub DBoolean2_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
         Dim pos, cmd As Double
         Dim ret1, ret0 As Boolean
 
@@ -821,7 +821,7 @@ Partial Friend Class Operate32
     '   OUTUT   -> Stop the motion
     '              Reset play flag to stop the timer tick
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub DBoolean3_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent)
+    Private Sub DBoolean3_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean3.ButtonClick
 
         ' The stop button's state is kept in play_key_s. While it is True, run key presses are
         ' ignored.

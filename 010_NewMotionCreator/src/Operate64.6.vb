@@ -391,6 +391,8 @@ Partial Friend Class Operate64
     End Sub
 
 
+    Private Const WAIT_TIMEOUT As Integer = &H102
+
     Sub Thread_Int_mode_0()
 
         Do While 1

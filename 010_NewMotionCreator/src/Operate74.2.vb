@@ -368,7 +368,7 @@ Partial Friend Class Operate74
 		End If
     End Sub
 	
-    Private Sub Operate74_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Operate74_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Starts on the last card and its first axis, with four axes per card. For example,
         ' MAX_CARDS_PCI_8174 = 2 gives card 1, axis 4.
         intChoiceCardNo = MAX_CARDS_PCI_8174 - 1
@@ -382,7 +382,7 @@ Partial Friend Class Operate74
         DefInstance.IsInitializing = True
     End Sub
 	
-	Private Sub Operate74_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Operate74_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
 		' While the status reads "Wait INP" an emergency stop is used. Otherwise the axis
 		' decelerates over its configured deceleration time.
 		If Text7.Text = "Wait INP" Then

@@ -7,7 +7,7 @@ Partial Friend Class Operate74
 	'---------------------------------------------------------------------------------------
 	'---------------------------------------------------------------------------------------
 
-	Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
 		' MsgBox blocks, so the flag stays True until the user dismisses the message.
 		bolInRWData = True
 		Save_Config74()

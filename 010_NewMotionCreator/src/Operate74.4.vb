@@ -402,11 +402,7 @@ ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
-    ''' <summary>
-    ''' With no Handles clause, this runs only when attached with AddHandler. The same holds for the
-    ''' velocity, time and S-curve handlers below.
-    ''' </summary>
-    Private Sub Start_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Start_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Start_Velocity.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
@@ -422,7 +418,7 @@ ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Maximum_Velocity.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
@@ -436,7 +432,7 @@ ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Acceleration.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
@@ -450,7 +446,7 @@ ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Deceleration.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
@@ -464,7 +460,7 @@ ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Acceleration.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
@@ -478,7 +474,7 @@ ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Deceleration.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub

@@ -31,7 +31,7 @@ Partial Friend Class Operate74
     ''' Moves text from Move_Delay into the per-axis delay array and puts the stored value back when
     ''' the text is not a number.
     ''' </summary>
-    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Move_Delay.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
         On Error GoTo changeERR
@@ -405,7 +405,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub Start_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Start_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Start_Velocity.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -413,7 +413,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Maximum_Velocity.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -421,7 +421,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -429,7 +429,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -437,7 +437,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -445,7 +445,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -453,7 +453,7 @@ changeERR:
         End If
     End Sub
 
-    Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Move_Delay.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then

@@ -184,7 +184,7 @@ Partial Friend Class Operate74
     ''' other than the exact "Show Speed_Profile" text takes the Close branch, so the two literals
     ''' here must match the designer text.
     ''' </summary>
-    Private Sub CMD_Speed_Profile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CMD_Speed_Profile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMD_Speed_Profile.Click
         If CMD_Speed_Profile.Text = "Show Speed_Profile" Then
             SpeedProfile74b.DefInstance.Show()
             CMD_Speed_Profile.Text = "Close Speed_Profile"

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Friend Class SpeedProfile02
+Partial Friend Class SpeedProfile02
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

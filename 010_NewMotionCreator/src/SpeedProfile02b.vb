@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Friend Class SpeedProfile02b
+Partial Friend Class SpeedProfile02b
     Inherits System.Windows.Forms.Form
 
     Dim Pstart(1) As Double

@@ -3,7 +3,7 @@
 ''' card library and fill the result boxes. show_Speed_Profile turns the result into (time,
 ''' velocity) pairs for the graph. The four scroll bars zoom the axes.
 ''' </summary>
-Friend Class SpeedProfile32b
+Partial Friend Class SpeedProfile32b
     Inherits System.Windows.Forms.Form
 
     Private Pstart(1) As Double

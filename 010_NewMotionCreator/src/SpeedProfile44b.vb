@@ -1,4 +1,4 @@
-Friend Class SpeedProfile44b
+Partial Friend Class SpeedProfile44b
     Inherits System.Windows.Forms.Form
     Private Shared m_vb6FormDefInstance As SpeedProfile44b
     Private Shared m_InitializingDefInstance As Boolean

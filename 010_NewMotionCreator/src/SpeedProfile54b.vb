@@ -5,7 +5,7 @@ Option Explicit On
 ''' Shows the planned speed-over-time curve of one axis move. The user can replan it with edited
 ''' values and zoom the chart with four scroll bars.
 ''' </summary>
-Friend Class SpeedProfile54b
+Partial Friend Class SpeedProfile54b
 	Inherits System.Windows.Forms.Form
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Friend Class SpeedProfile58
+Partial Friend Class SpeedProfile58
 	Inherits System.Windows.Forms.Form
 
     Dim Pstart(1) As Double

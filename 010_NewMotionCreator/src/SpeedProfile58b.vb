@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports DBGRAPHLib
-Friend Class SpeedProfile58b
+Partial Friend Class SpeedProfile58b
 	Inherits System.Windows.Forms.Form
 	
 	Dim intret As Integer

@@ -5,7 +5,7 @@ Option Explicit On
 ''' resulting speeds and times, and plots speed over time. Only one default instance is kept,
 ''' through DefInstance.
 ''' </summary>
-Friend Class SpeedProfile64b
+Partial Friend Class SpeedProfile64b
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

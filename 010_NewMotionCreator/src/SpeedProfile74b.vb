@@ -6,7 +6,7 @@ Imports DBGRAPHLib
 ''' Form that plots the planned speed profile of one axis on AxDXYGraph1. The operator can edit the
 ''' move settings, rerun, and zoom either axis.
 ''' </summary>
-Friend Class SpeedProfile74b
+Partial Friend Class SpeedProfile74b
     Inherits System.Windows.Forms.Form
     Dim intret As Integer
     ''' <summary>

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Friend Class Velocity54
+Partial Friend Class Velocity54
 	Inherits System.Windows.Forms.Form
 	Private m_IsInitializing As Boolean = False
 	

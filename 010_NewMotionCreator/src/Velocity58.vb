@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Friend Class Velocity58
+Partial Friend Class Velocity58
 	Inherits System.Windows.Forms.Form
 	Private m_IsInitializing As Boolean = False
 	

@@ -4,7 +4,7 @@ Option Explicit On
 ''' Live velocity chart for one 8164 axis. The axis comes from intChoiceAxisNo, which is read again
 ''' on every event.
 ''' </summary>
-Friend Class Velocity64
+Partial Friend Class Velocity64
     Inherits System.Windows.Forms.Form
     Private Shared m_vb6FormDefInstance As Velocity64
     Private Shared m_InitializingDefInstance As Boolean

@@ -4,7 +4,7 @@ Option Explicit On
 ''' Live velocity chart for one 8174 axis. The axis comes from intChoiceAxisNo, which is read again
 ''' on every event.
 ''' </summary>
-Friend Class Velocity74
+Partial Friend Class Velocity74
 	Inherits System.Windows.Forms.Form
     Private m_IsInitializing As Boolean = False
     Private Shared m_vb6FormDefInstance As Velocity74
