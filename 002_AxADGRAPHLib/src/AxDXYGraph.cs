@@ -46,7 +46,7 @@ namespace AxDBGRAPHLib
             }
         }
 
-        public virtual short PlotXY(object xyPairs, short plotIndex)
+        public virtual short PlotXY(object xyPairs, short plotIndex = 0)
         {
             if (ocx == null)
             {
@@ -55,7 +55,7 @@ namespace AxDBGRAPHLib
             return ocx.PlotXY(xyPairs, plotIndex);
         }
 
-        public virtual void AppendXY(double x, double y, short plotIndex)
+        public virtual void AppendXY(double x, double y, short plotIndex = 0)
         {
             if (ocx == null)
             {

@@ -54,24 +54,24 @@ Partial Friend Class DB8152Operate54
         If (1 - DB8152_Mode(intChoiceCardNo)) = 0 Then
 
 
-            DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CTRL_STATE
+            DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             DBoolean6.SetState(CShort(0), CShort(-1))
 
-            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CTRL_STATE
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
             GroupSlave_Motion.Enabled = True
 
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CTRL_STATE
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
             ' Slave-motion mode: DBoolean5 and the ECAM group are switched off, so only the
             ' slave-motion selector can be used.
-            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.CTRL_NORMAL
+            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             GroupECAM.Enabled = False
@@ -102,24 +102,24 @@ Partial Friend Class DB8152Operate54
         ElseIf (1 - DB8152_Mode(intChoiceCardNo)) = 1 Then
 
 
-            DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CTRL_STATE
+            DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             DBoolean6.SetState(CShort(1), CShort(-1))
 
-            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CTRL_STATE
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
             GroupECAM.Enabled = True
 
-            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.CTRL_STATE
+            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
             ' ECAM mode is the mirror image: DBoolean1 and the slave-motion group are switched
             ' off.
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CTRL_NORMAL
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 

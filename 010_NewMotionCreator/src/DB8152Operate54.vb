@@ -132,7 +132,7 @@ Partial Friend Class DB8152Operate54
                     ' switched to an indicator so the run mode cannot change mid-move; DBoolean3
                     ' makes it sticky again.
                     If DBoolean6.GetState(1) = 1 Then
-                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CtrlIndicator
+                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                         DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         ' DBoolean5 is checked from button 2 down. Buttons 2, 1 and 0 start the
@@ -158,7 +158,7 @@ Partial Friend Class DB8152Operate54
                             DBoolean2.SetState(1, 0)
                         End If
                     ElseIf DBoolean6.GetState(0) = 1 Then
-                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CtrlIndicator
+                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                         DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         If (DBoolean1.GetState(2) = 1) Then
@@ -182,7 +182,7 @@ Partial Friend Class DB8152Operate54
                     End If
                 Else
                     If DBoolean6.GetState(1) = 1 Then
-                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CtrlIndicator
+                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                         DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         If DBoolean5.GetState(2) = 1 Then
@@ -202,7 +202,7 @@ Partial Friend Class DB8152Operate54
                             DBoolean2.SetState(1, 0)
                         End If
                     ElseIf DBoolean6.GetState(0) = 1 Then
-                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CtrlIndicator
+                        DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                         DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                         If DBoolean1.GetState(2) = 1 Then
@@ -470,7 +470,7 @@ errhandle:
         If e.state = 1 Then
             ' Makes the run mode selectable again and restores the colors that DBoolean2 greyed
             ' out.
-            DBoolean6.ControlMode = BelbeLia.enumCtrlMode.CtrlSticky
+            DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             If DBoolean6.GetState(1) = 1 Then

@@ -47,20 +47,20 @@ Partial Friend Class DB8152Operate58
             Case 0            ' Single Axis Mode
                 ' The active selector uses Boolean mode with blue colours. The inactive one
                 ' (DBoolean5 here) becomes an adjuster in grey and keeps its old state.
-                DBoolean6.ControlMode = BelbeLia.enumCtrlMode.Mode_Boolean
+                DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 ' OLE colours are stored as &H00BBGGRR, so &HFF8080 is red 128, green 128, blue
                 ' 255, and &HC0C0C0 is grey 192 on all three channels.
                 DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
                 DBoolean6.SetState(0, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.Mode_Boolean
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
                 GroupSlave_Motion.Enabled = True
-                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.Mode_Boolean
+                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
-                DBoolean5.ControlMode = BelbeLia.enumCtrlMode.Mode_Adjuctor
+                DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                 DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 GroupECAM.Enabled = False
@@ -83,18 +83,18 @@ Partial Friend Class DB8152Operate58
                         Play_Key1.Text = "Forward Move"
                 End Select
             Case 1                  'ECAM
-                DBoolean6.ControlMode = BelbeLia.enumCtrlMode.Mode_Boolean
+                DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
                 DBoolean6.SetState(1, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.Mode_Boolean
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
                 GroupECAM.Enabled = True
-                DBoolean5.ControlMode = BelbeLia.enumCtrlMode.Mode_Boolean
+                DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
-                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.Mode_Adjuctor
+                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                 DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 GroupSlave_Motion.Enabled = False

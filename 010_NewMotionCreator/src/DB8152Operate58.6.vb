@@ -48,11 +48,11 @@ Partial Friend Class DB8152Operate58
         ' A state other than 1 greys DBoolean2 and returns before any mode is stored, so
         ' DB8152_Mode keeps its value.
         If (e.state = 1) Then
-            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.Flat
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8080)
             DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0)
         Else
-            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.Round
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             Exit Sub
@@ -71,11 +71,11 @@ Partial Friend Class DB8152Operate58
 
             GroupSlave_Motion.Enabled = True
 
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.Flat
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
-            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.Round
+            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 
@@ -86,11 +86,11 @@ Partial Friend Class DB8152Operate58
             GroupECAM.Enabled = True
 
 
-            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.Flat
+            DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.Round
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 

@@ -42,7 +42,7 @@ Public Class MotionCreatorPro
         ' Chr(0) sits at position 20, so Size_Renamed is 19. The trim relies on a Chr(0) being
         ' present in the buffer.
         Size_Renamed = InStr(WinDir, Chr(0)) - 1
-        WinDir = Left(WinDir, Size_Renamed) '刪掉不相關資料 
+        WinDir = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) '刪掉不相關資料 
 
         If Detect_CARDS_PCI_8132 Then
             DesFile = WinDir & "\8132.DLL"
@@ -63,7 +63,7 @@ Public Class MotionCreatorPro
         End If
 
         If Detect_CARDS_PCI_8134 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8134.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8134.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 ' A Short local is passed to the initial call and its value is copied back into
@@ -79,7 +79,7 @@ Public Class MotionCreatorPro
         End If
 
         If Detect_CARDS_PCI_8102 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8102.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8102.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 B_8102_initial(Total_CARDS_PCI_8102, 0)
@@ -91,7 +91,7 @@ Public Class MotionCreatorPro
         End If
 
         If Detect_CARDS_PCI_8144 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8144.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8144.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 B_8144_initial(Total_CARDS_PCI_8144, 0)
@@ -123,7 +123,7 @@ Public Class MotionCreatorPro
         End If
 
         If Detect_CARDS_PCI_8158 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8158.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8158.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 B_8158_initial(Total_CARDS_PCI_8158, 0)
@@ -148,7 +148,7 @@ Public Class MotionCreatorPro
         End If
 
         If Detect_CARDS_PCI_8154 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8154.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8154.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 B_8154_initial(Total_CARDS_PCI_8154, 0)
@@ -172,7 +172,7 @@ Public Class MotionCreatorPro
             End If
         End If
         If Detect_CARDS_PCI_8164 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8164.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8164.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 AA = Total_CARDS_PCI_8164
@@ -186,7 +186,7 @@ Public Class MotionCreatorPro
         End If
 
         If Detect_CARDS_PCI_8174 Then
-            DesFile = Left(WinDir, Size_Renamed) & "\8174.DLL"
+            DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8174.DLL"
             statuss = Dir(DesFile, FileAttribute.Normal)
             If statuss <> "" Then
                 line = &H1999
