@@ -169,7 +169,6 @@ Partial Class Operate02
     Private dblTdec As Double
     Private dblTx As Double
     Private m_IsInitializing As Boolean = False
-    Public WithEvents GroupBox4 As System.Windows.Forms.GroupBox
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container()
@@ -276,8 +275,6 @@ Partial Class Operate02
 		Me.Label6 = New System.Windows.Forms.Label()
 		Me.Label10 = New System.Windows.Forms.Label()
 		Me.Label9 = New System.Windows.Forms.Label()
-		Me.GroupBox4 = New System.Windows.Forms.GroupBox()
-		Me.Button1 = New System.Windows.Forms.Button()
 		Me.GroupBox5 = New System.Windows.Forms.GroupBox()
 		Me.DI_B = New AxADUILib.AxDBoolean()
 		Me.DO_B_Set = New AxADUILib.AxDBoolean()
@@ -285,6 +282,7 @@ Partial Class Operate02
 		Me.INT_B = New AxADUILib.AxDBoolean()
 		Me.INT_E = New AxADUILib.AxDBoolean()
 		Me.DO_B = New AxADUILib.AxDBoolean()
+		Me.Button1 = New System.Windows.Forms.Button()
 		Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
 		Me.Set_FA_Speed = New System.Windows.Forms.TextBox()
 		Me.db_8102_GPIO_DI = New AxADUILib.AxDBoolean()
@@ -309,7 +307,6 @@ Partial Class Operate02
 		Me.grp_Single_axis_move_repeat_mode.SuspendLayout()
 		Me.GroupBox1.SuspendLayout()
 		Me.GroupBox2.SuspendLayout()
-		Me.GroupBox4.SuspendLayout()
 		CType(Me.DI_B, System.ComponentModel.ISupportInitialize).BeginInit()
 		CType(Me.DO_B_Set, System.ComponentModel.ISupportInitialize).BeginInit()
 		CType(Me.INT_S, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1772,39 +1769,13 @@ Partial Class Operate02
 		Me.Label9.TabIndex = 103
 		Me.Label9.Text = "DI"
 		'
-		'GroupBox4
-		'
-		Me.GroupBox4.Controls.Add(Me.Button1)
-		Me.GroupBox4.SuspendLayout()
-		Me.GroupBox4.BackColor = System.Drawing.SystemColors.Control
-		Me.GroupBox4.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.GroupBox4.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox4.Location = New System.Drawing.Point(744, 248)
-		Me.GroupBox4.Name = "GroupBox4"
-		Me.GroupBox4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.GroupBox4.Size = New System.Drawing.Size(200, 48)
-		Me.GroupBox4.TabIndex = 111
-		Me.GroupBox4.TabStop = False
-		Me.GroupBox4.Text = "Set Remain Pulse"
-		Me.GroupBox4.ResumeLayout(False)
-		Me.GroupBox4.PerformLayout()
-		'
-		'Button1
-		'
-		Me.Button1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Button1.Location = New System.Drawing.Point(16, 24)
-		Me.Button1.Name = "Button1"
-		Me.Button1.Size = New System.Drawing.Size(64, 16)
-		Me.Button1.TabIndex = 110
-		Me.Button1.Text = "Set"
-		'
 		'GroupBox5
 		'
 		Me.GroupBox5.SuspendLayout()
 		Me.GroupBox5.BackColor = System.Drawing.SystemColors.Control
 		Me.GroupBox5.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.GroupBox5.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox5.Location = New System.Drawing.Point(744, 304)
+		Me.GroupBox5.Location = New System.Drawing.Point(744, 248)
 		Me.GroupBox5.Name = "GroupBox5"
 		Me.GroupBox5.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.GroupBox5.Size = New System.Drawing.Size(200, 72)
@@ -1872,38 +1843,45 @@ Partial Class Operate02
 		Me.DO_B.Size = New System.Drawing.Size(25, 540)
 		Me.DO_B.TabIndex = 101
 		'
+		'Button1
+		'
+		Me.Button1.Location = New System.Drawing.Point(744, 328)
+		Me.Button1.Name = "Button1"
+		Me.Button1.Size = New System.Drawing.Size(120, 24)
+		Me.Button1.Text = "Button1"
+		'
 		'PrintDocument1
 		'
 		'
 		'Set_FA_Speed
 		'
-		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 384)
+		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 360)
 		Me.Set_FA_Speed.Name = "Set_FA_Speed"
 		Me.Set_FA_Speed.Size = New System.Drawing.Size(120, 24)
 		Me.Set_FA_Speed.Text = "Set_FA_Speed"
 		'
 		'db_8102_GPIO_DI
 		'
-		Me.db_8102_GPIO_DI.Location = New System.Drawing.Point(744, 416)
+		Me.db_8102_GPIO_DI.Location = New System.Drawing.Point(744, 392)
 		Me.db_8102_GPIO_DI.Name = "db_8102_GPIO_DI"
 		Me.db_8102_GPIO_DI.Size = New System.Drawing.Size(120, 24)
 		'
 		'db_8102_GPIO_DO
 		'
-		Me.db_8102_GPIO_DO.Location = New System.Drawing.Point(744, 448)
+		Me.db_8102_GPIO_DO.Location = New System.Drawing.Point(744, 424)
 		Me.db_8102_GPIO_DO.Name = "db_8102_GPIO_DO"
 		Me.db_8102_GPIO_DO.Size = New System.Drawing.Size(120, 24)
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(744, 480)
+		Me.labError_INT.Location = New System.Drawing.Point(744, 456)
 		Me.labError_INT.Name = "labError_INT"
 		Me.labError_INT.Size = New System.Drawing.Size(120, 24)
 		Me.labError_INT.Text = "labError_INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(744, 512)
+		Me.labNormal_INT.Location = New System.Drawing.Point(744, 488)
 		Me.labNormal_INT.Name = "labNormal_INT"
 		Me.labNormal_INT.Size = New System.Drawing.Size(120, 24)
 		Me.labNormal_INT.Text = "labNormal_INT"
@@ -1937,8 +1915,8 @@ Partial Class Operate02
 		Me.Controls.Add(Me.GroupBox1)
 		Me.Controls.Add(Me.BN_SetCurity_Code)
 		Me.Controls.Add(Me.GroupBox2)
-		Me.Controls.Add(Me.GroupBox4)
 		Me.Controls.Add(Me.GroupBox5)
+		Me.Controls.Add(Me.Button1)
 		Me.Controls.Add(Me.Set_FA_Speed)
 		Me.Controls.Add(Me.db_8102_GPIO_DI)
 		Me.Controls.Add(Me.db_8102_GPIO_DO)
@@ -1976,7 +1954,6 @@ Partial Class Operate02
 		Me.grp_Single_axis_move_repeat_mode.ResumeLayout(False)
 		Me.GroupBox1.ResumeLayout(False)
 		Me.GroupBox2.ResumeLayout(False)
-		Me.GroupBox4.ResumeLayout(False)
 		CType(Me.DI_B, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.DO_B_Set, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.INT_S, System.ComponentModel.ISupportInitialize).EndInit()

@@ -36,9 +36,7 @@ Partial Friend Class Operate54
     Public WithEvents Label16 As System.Windows.Forms.Label
     Public WithEvents Label15 As System.Windows.Forms.Label
 	''' <summary>
-	''' Per-axis settings, indexed by intChoiceAxisNo. They are declared without a size, so they
-	''' stay Nothing until they are dimensioned. Every write below assumes that has happened with an
-	''' upper bound of at least intChoiceAxisNo; otherwise the write throws.
+	''' Per-axis settings, indexed by intChoiceAxisNo, with room for 128 axes.
 	''' </summary>
 	Dim SVON_logic(128) As Integer
     ''' <summary>

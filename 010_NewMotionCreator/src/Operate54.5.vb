@@ -575,4 +575,21 @@ Continue_Renamed:
 			System.Threading.Thread.Sleep(50)
 		Loop
 	End Sub
+
+	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
+		If Not DefInstance.IsInitializing Then Exit Sub
+		PCI_8154.B_8154_set_motion_int_factor(intChoiceAxisNo, 0)
+		System.Threading.Thread.Sleep(100)
+	End Sub
+
+	Private Sub DO_B_Set_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DO_B_Set.ButtonClick
+		PCI_8154.B_8154_set_gpio_output(intChoiceCardNo, DO_B_Set.Value)
+	End Sub
+
+	Private Sub txtint_factor_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtint_factor.MouseDown
+		If Not DefInstance.IsInitializing Then Exit Sub
+		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
+			frmhelp_txt("txtint_factor")
+		End If
+	End Sub
 End Class

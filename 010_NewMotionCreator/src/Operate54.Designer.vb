@@ -78,7 +78,6 @@ Partial Class Operate54
     Public WithEvents Save_Config As System.Windows.Forms.Button
     Public WithEvents Operate_Card_Label As System.Windows.Forms.Label
     Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Public WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Private Shared m_vb6FormDefInstance As Operate54
     Private Shared m_InitializingDefInstance As Boolean
     Public move_direction(128) As Integer
@@ -215,13 +214,12 @@ Partial Class Operate54
 		Me.txtint_factor = New System.Windows.Forms.TextBox()
 		Me.labTimeOut_ms = New System.Windows.Forms.Label()
 		Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-		Me.GroupBox4 = New System.Windows.Forms.GroupBox()
-		Me.Button1 = New System.Windows.Forms.Button()
 		Me.DI_B = New AxADUILib.AxDBoolean()
 		Me.DO_B_Set = New AxADUILib.AxDBoolean()
 		Me.INT_S = New AxADUILib.AxDBoolean()
 		Me.INT_B = New AxADUILib.AxDBoolean()
 		Me.INT_E = New AxADUILib.AxDBoolean()
+		Me.Button1 = New System.Windows.Forms.Button()
 		Me.Set_FA_Speed = New System.Windows.Forms.TextBox()
 		Me.labError_INT = New System.Windows.Forms.Label()
 		Me.labNormal_INT = New System.Windows.Forms.Label()
@@ -242,7 +240,6 @@ Partial Class Operate54
 		Me.grp_Single_axis_move_profile.SuspendLayout()
 		Me.grp_Single_axis_move_repeat_mode.SuspendLayout()
 		Me.GroupBox1.SuspendLayout()
-		Me.GroupBox4.SuspendLayout()
 		CType(Me.DI_B, System.ComponentModel.ISupportInitialize).BeginInit()
 		CType(Me.DO_B_Set, System.ComponentModel.ISupportInitialize).BeginInit()
 		CType(Me.INT_S, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1223,32 +1220,6 @@ Partial Class Operate54
 		Me.GroupBox1.Text = "Digital I/O"
 		Me.GroupBox1.ResumeLayout(False)
 		'
-		'GroupBox4
-		'
-		Me.GroupBox4.Controls.Add(Me.Button1)
-		Me.GroupBox4.SuspendLayout()
-		Me.GroupBox4.BackColor = System.Drawing.SystemColors.Control
-		Me.GroupBox4.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.GroupBox4.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox4.Location = New System.Drawing.Point(744, 392)
-		Me.GroupBox4.Name = "GroupBox4"
-		Me.GroupBox4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.GroupBox4.Size = New System.Drawing.Size(200, 48)
-		Me.GroupBox4.TabIndex = 111
-		Me.GroupBox4.TabStop = False
-		Me.GroupBox4.Text = "Set Remain Pulse"
-		Me.GroupBox4.ResumeLayout(False)
-		Me.GroupBox4.PerformLayout()
-		'
-		'Button1
-		'
-		Me.Button1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Button1.Location = New System.Drawing.Point(16, 24)
-		Me.Button1.Name = "Button1"
-		Me.Button1.Size = New System.Drawing.Size(64, 16)
-		Me.Button1.TabIndex = 110
-		Me.Button1.Text = "Set"
-		'
 		'DI_B
 		'
 		Me.DI_B.Enabled = True
@@ -1297,23 +1268,30 @@ Partial Class Operate54
 		Me.INT_E.Size = New System.Drawing.Size(48, 184)
 		Me.INT_E.TabIndex = 103
 		'
+		'Button1
+		'
+		Me.Button1.Location = New System.Drawing.Point(744, 392)
+		Me.Button1.Name = "Button1"
+		Me.Button1.Size = New System.Drawing.Size(120, 24)
+		Me.Button1.Text = "Button1"
+		'
 		'Set_FA_Speed
 		'
-		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 448)
+		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 424)
 		Me.Set_FA_Speed.Name = "Set_FA_Speed"
 		Me.Set_FA_Speed.Size = New System.Drawing.Size(120, 24)
 		Me.Set_FA_Speed.Text = "Set_FA_Speed"
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(744, 480)
+		Me.labError_INT.Location = New System.Drawing.Point(744, 456)
 		Me.labError_INT.Name = "labError_INT"
 		Me.labError_INT.Size = New System.Drawing.Size(120, 24)
 		Me.labError_INT.Text = "labError_INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(744, 512)
+		Me.labNormal_INT.Location = New System.Drawing.Point(744, 488)
 		Me.labNormal_INT.Name = "labNormal_INT"
 		Me.labNormal_INT.Size = New System.Drawing.Size(120, 24)
 		Me.labNormal_INT.Text = "labNormal_INT"
@@ -1346,7 +1324,7 @@ Partial Class Operate54
 		Me.Controls.Add(Me.Operate_Axis_Label)
 		Me.Controls.Add(Me.BN_SetCurity_Code)
 		Me.Controls.Add(Me.GroupBox1)
-		Me.Controls.Add(Me.GroupBox4)
+		Me.Controls.Add(Me.Button1)
 		Me.Controls.Add(Me.Set_FA_Speed)
 		Me.Controls.Add(Me.labError_INT)
 		Me.Controls.Add(Me.labNormal_INT)
@@ -1381,7 +1359,6 @@ Partial Class Operate54
 		Me.grp_Single_axis_move_profile.ResumeLayout(False)
 		Me.grp_Single_axis_move_repeat_mode.ResumeLayout(False)
 		Me.GroupBox1.ResumeLayout(False)
-		Me.GroupBox4.ResumeLayout(False)
 		CType(Me.DI_B, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.DO_B_Set, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.INT_S, System.ComponentModel.ISupportInitialize).EndInit()

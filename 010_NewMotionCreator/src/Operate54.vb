@@ -422,7 +422,7 @@ Partial Friend Class Operate54
 '-------------------------------------------------------------------
 	End Sub
 
-	Private Sub Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' This selects the last card and its first axis, four axes per card. Example:
 		' MAX_CARDS_PCI_8154 = 2 gives card 1, axis 4.
 		intChoiceCardNo = MAX_CARDS_PCI_8154 - 1
@@ -447,7 +447,7 @@ Partial Friend Class Operate54
 		intChoiceAxisNo = (MAX_CARDS_PCI_8154 - 1) * 4
 	End Sub
 
-	Private Sub Operate54_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Operate54_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
 		' Only the selected axis is stopped. It gets an emergency stop while Text7 shows "Wait
 		' INP", otherwise a decelerating stop with its deceleration time.
 		If bolpulsecontinuous54 = False Then

@@ -5,9 +5,7 @@ Partial Friend Class Operate58
 	Inherits System.Windows.Forms.Form
 	''' <summary>
 	''' This form keeps three per-axis settings in arrays indexed by intChoiceAxisNo. Each entry
-	''' holds 0 or 1, set by a pair of radio buttons. The arrays must be allocated, with room for
-	''' the highest axis number, before any handler writes to them. An unallocated array throws
-	''' NullReferenceException, and one that is too short throws IndexOutOfRangeException.
+	''' holds 0 or 1, set by a pair of radio buttons. The arrays have room for 128 axes.
 	''' </summary>
 	Dim SVON_logic(128) As Integer
 	''' <summary>

@@ -632,4 +632,40 @@ Continue_Renamed:
 			System.Threading.Thread.Sleep(50)
 		Loop
 	End Sub
+
+	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
+		If Not DefInstance.IsInitializing Then Exit Sub
+		PCI_8158.B_8158_set_motion_int_factor(intChoiceAxisNo, 0)
+		System.Threading.Thread.Sleep(100)
+	End Sub
+
+	Private Sub DO_B_Set_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DO_B_Set.ButtonClick
+		PCI_8158.B_8158_set_gpio_output(intChoiceCardNo, DO_B_Set.Value)
+	End Sub
+
+	Private Sub txtint_factor_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles txtint_factor.MouseDown
+		If Not DefInstance.IsInitializing Then Exit Sub
+		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
+			frmhelp_txt("txtint_factor")
+		End If
+	End Sub
+
+	Private Sub Set_FA_Speed_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Set_FA_Speed.MouseDown
+		If Not DefInstance.IsInitializing Then Exit Sub
+		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
+			frmhelp_txt("Set_FA_Speed")
+		End If
+	End Sub
+
+	Private Sub DBoolean2_Move(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DBoolean2.Move
+
+	End Sub
+
+	Private Sub Frame8_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Frame8.Enter
+
+	End Sub
+
+	Private Sub grp_Single_axis_move_profile_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_Single_axis_move_profile.Enter
+
+	End Sub
 End Class

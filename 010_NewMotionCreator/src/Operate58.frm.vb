@@ -469,7 +469,7 @@ Partial Friend Class Operate58
 
     End Sub
 
-    Private Sub Operate58_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Operate58_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim I As Integer
 
         ' Axes are numbered eight per card, so card index c starts at axis c * 8. The screen opens
@@ -500,7 +500,7 @@ Partial Friend Class Operate58
         intChoiceAxisNo = (MAX_CARDS_PCI_8158 - 1) * 8
 
     End Sub
-    Private Sub Operate58_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Operate58_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
 
         ' In pulse continuous mode no stop is sent. Otherwise an axis still waiting for INP gets
         ' an emergency stop, and any other axis a slowdown stop using its deceleration time.

@@ -528,4 +528,8 @@ Continue_Renamed:
 		Loop
 
 	End Sub
+
+	Private Sub DO_B_Set_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DO_B_Set.ButtonClick
+		PCI_8174.B_8174_set_gpio_output(intChoiceCardNo, DO_B_Set.Value)
+	End Sub
 End Class
