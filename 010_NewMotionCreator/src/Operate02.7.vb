@@ -31,7 +31,7 @@ Partial Friend Class Operate02
                     Next_Axis.Enabled = True
                     Save_Config.Enabled = True
                     Close_Renamed.Enabled = True
-                    DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CTRL_BUTTON
+                    DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                     DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                     DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
                     grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -51,8 +51,8 @@ Partial Friend Class Operate02
                 Next_Axis.Enabled = False
                 Save_Config.Enabled = False
                 Close_Renamed.Enabled = False
-                '( 0  'CTRL_DEFAULT 1  'CTRL_BUTTON   2  'CTRL_INPUT)
-                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CTRL_DEFAULT
+                '( 0  'dbIndicator 1  'dbControl)
+                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                 DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 grp_Single_axis_move_repeat_mode_0.Enabled = False
@@ -358,11 +358,11 @@ Partial Friend Class Operate02
             If para_flag = 1 Then GoTo pp1001
             '表示設定旗號已變change顏色
             If e.state = 1 Then
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CTRL_BUTTON
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Else
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CTRL_DEFAULT
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                 GoTo pp1001

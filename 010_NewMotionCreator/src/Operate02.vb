@@ -228,8 +228,8 @@ TextErrHandler:
             ' that move is done in repeat mode 0, the release of both DBoolean2 buttons is
             ' replayed to end it.
             If ((B_8102_motion_done(CShort(intChoiceAxisNo))) = 0) And Next_Card.Enabled = False Then
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.clibNormal
-                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.clibNormal
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
@@ -359,7 +359,7 @@ TimerErrHandler:
             Save_Config.Enabled = True
             Close_Renamed.Enabled = True
 
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.clibNormal
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 

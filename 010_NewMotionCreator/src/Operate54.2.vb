@@ -87,8 +87,8 @@ Partial Friend Class Operate54
             ' is 0 or 16 to 21. It also requires Next_Card to be disabled, which marks a move as
             ' running; the stop handler sets Next_Card back to enabled.
             If grp_Single_axis_move_repeat_mode_0.Checked = True And (io_sts = 0 Or (16 <= io_sts And io_sts <= 21)) And Next_Card.Enabled = False Then
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.READWRITE
-                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.READWRITE
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 ' These are the same colours the stop handler uses for DBoolean1; keep the two in
                 ' step.
                 DBoolean1.BackColor = ColorTranslator.FromOle(16744576)
@@ -189,7 +189,7 @@ Timer1Err:
             Save_Config.Enabled = True
             Close_Renamed.Enabled = True
 
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.READWRITE
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = ColorTranslator.FromOle(16744576)
             DBoolean1.TopColor = ColorTranslator.FromOle(16761024)
 

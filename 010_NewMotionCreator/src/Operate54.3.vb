@@ -252,29 +252,29 @@ Partial Friend Class Operate54
         Select Case 4 - Single_axis_move_mode(intChoiceAxisNo)
             Case 0
                 DBoolean1.SetState(0, True)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
             Case 1
                 DBoolean1.SetState(1, True)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
             Case 2
                 DBoolean1.SetState(2, True)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
 
             Case 3
                 DBoolean1.SetState(3, True)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
 
             Case 4
                 DBoolean1.SetState(4, True)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
 
@@ -323,8 +323,8 @@ Partial Friend Class Operate54
             CMD_Speed_Profile.Enabled = True
 
         End If
-        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
-        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.cmSwitchButton
+        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 
         DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
         DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)

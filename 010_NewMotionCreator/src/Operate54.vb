@@ -60,11 +60,11 @@ Partial Friend Class Operate54
 		' Only turning a mode button on arms DBoolean2. Turning one off greys DBoolean2 and leaves
 		' the mode unchanged.
 		If e.state = 1 Then
-			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.ToggleMode
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8000)
 			DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0)
 		Else
-			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.MomentaryMode
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean2.BackColor = ColorTranslator.FromOle(&HC0C0C0)
 			DBoolean2.TopColor = ColorTranslator.FromOle(&HC0C0C0)
 			Exit Sub
@@ -132,7 +132,7 @@ Partial Friend Class Operate54
 			Next_Axis.Enabled = True
 			Save_Config.Enabled = True
 			Close_Renamed.Enabled = True
-			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.ToggleMode
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = ColorTranslator.FromOle(&HFF8000)
 			DBoolean1.TopColor = ColorTranslator.FromOle(&HFFC0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -153,9 +153,9 @@ Partial Friend Class Operate54
 		Next_Axis.Enabled = False
 		Save_Config.Enabled = False
 		Close_Renamed.Enabled = False
-		' While moving, the mode buttons are greyed and made momentary. The release branch
-		' restores toggle mode.
-		DBoolean1.ControlMode = BelbeLia.enumCtrlMode.MomentaryMode
+		' While moving, the mode buttons are greyed and made indicators. The release branch
+		' makes them controls again.
+		DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 		DBoolean1.BackColor = ColorTranslator.FromOle(&HC0C0C0)
 		DBoolean1.TopColor = ColorTranslator.FromOle(&HC0C0C0)
 		grp_Single_axis_move_repeat_mode_0.Enabled = False

@@ -264,32 +264,32 @@ Partial Friend Class Operate58
 			' index 4. A mode outside 0 to 4 matches no case and leaves DBoolean1 as it was.
 			Case 4
 				DBoolean1.SetState(0, -1)
-				DBoolean2.ControlMode = enumCtrlMode.Disable
+				DBoolean2.ControlMode = enumCtrlMode.dbControl
 				'set back color for select
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
 				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
 
 			Case 3
                 DBoolean1.SetState(1, -1)
-				DBoolean2.ControlMode = enumCtrlMode.Disable
+				DBoolean2.ControlMode = enumCtrlMode.dbControl
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
 				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
 
 			Case 2
                 DBoolean1.SetState(2, -1)
-				DBoolean2.ControlMode = enumCtrlMode.Disable
+				DBoolean2.ControlMode = enumCtrlMode.dbControl
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
 				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
 
 			Case 1
                 DBoolean1.SetState(3, -1)
-				DBoolean2.ControlMode = enumCtrlMode.Disable
+				DBoolean2.ControlMode = enumCtrlMode.dbControl
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
 				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
 
 			Case 0
                 DBoolean1.SetState(4, -1)
-				DBoolean2.ControlMode = enumCtrlMode.Disable
+				DBoolean2.ControlMode = enumCtrlMode.dbControl
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
 				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
 		End Select
@@ -331,10 +331,9 @@ Partial Friend Class Operate58
 			CMD_Speed_Profile.Enabled = True
 		End If
 
-		' Both groups end disabled in every mode, so the mode is only shown here and cannot be
-		' picked on these buttons.
-		DBoolean2.ControlMode = enumCtrlMode.Disable
-		DBoolean1.ControlMode = enumCtrlMode.Disable
+		' Both groups end in control mode, so the mode can be picked on these buttons.
+		DBoolean2.ControlMode = enumCtrlMode.dbControl
+		DBoolean1.ControlMode = enumCtrlMode.dbControl
 		' An OLE colour is R + 256*G + 65536*B, so the back colour is RGB(128,128,255) and the top
 		' colour is RGB(192,192,255).
 		DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))

@@ -66,11 +66,11 @@ Partial Friend Class Operate58
         ' them into Monitor mode and makes no further mode changes.
         If e.state = 1 Then
 
-            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.[Auto]
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         Else
-            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.Monitor
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
             Exit Sub
@@ -149,7 +149,7 @@ Partial Friend Class Operate58
             Next_Axis.Enabled = True
             Save_Config.Enabled = True
             Close_Renamed.Enabled = True
-            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.[Auto]
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -171,7 +171,7 @@ Partial Friend Class Operate58
         Save_Config.Enabled = False
         Close_Renamed.Enabled = False
 
-        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.Monitor
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
         DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
         DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
         grp_Single_axis_move_repeat_mode_0.Enabled = False

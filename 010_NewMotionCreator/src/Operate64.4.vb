@@ -270,27 +270,27 @@ Partial Friend Class Operate64
         Select Case war
             Case 0
                 DBoolean1.SetState(0, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 1
                 DBoolean1.SetState(1, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 2
                 DBoolean1.SetState(2, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 3
                 DBoolean1.SetState(3, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 4
                 DBoolean1.SetState(4, -1)
-                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         End Select
@@ -331,8 +331,8 @@ Partial Friend Class Operate64
 
         End If
 
-        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
-        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CM_BUTTON
+        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
         DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
         DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)

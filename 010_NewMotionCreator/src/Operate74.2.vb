@@ -61,11 +61,11 @@ Partial Friend Class Operate74
 		' Turning a mode button off locks the Play buttons in monitor mode, so a move can only
 		' start while a mode is selected.
 		If e.state = 1 Then
-			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_NORMAL
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle( &HFF8080)
 			DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle( &HFFC0C0)
 		Else
-			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_MONITOR
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle( &HC0C0C0)
 			DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle( &HC0C0C0)
             Exit Sub
@@ -128,7 +128,7 @@ Partial Friend Class Operate74
 			Next_Axis.Enabled = True
 			Save_Config.Enabled = True
 			Close_Renamed.Enabled = True
-			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CM_NORMAL
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle( &HFF8080)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle( &HFFC0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -147,7 +147,7 @@ Partial Friend Class Operate74
 			Next_Axis.Enabled = False
 			Save_Config.Enabled = False
 			Close_Renamed.Enabled = False
-			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CM_MONITOR
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle( &HC0C0C0)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle( &HC0C0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = False
@@ -482,8 +482,8 @@ M_Error:
 		' controls.
 		If grp_Single_axis_move_repeat_mode_0.Checked Then
 			If B_8174_motion_done(intChoiceAxisNo) = 0 And (Not Next_Card.Enabled) Then
-				DBoolean2.ControlMode = BelbeLia.enumCtrlMode.CM_NORMAL
-				DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CM_NORMAL
+				DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+				DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 				DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle( &HFF8080)
 				DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle( &HFFC0C0)
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle( &HFF8080)
@@ -527,7 +527,7 @@ Errextmp0:
 			Next_Axis.Enabled = True
 			Save_Config.Enabled = True
 			Close_Renamed.Enabled = True
-			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.CM_NORMAL
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle( &HFF8080)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle( &HFFC0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = True

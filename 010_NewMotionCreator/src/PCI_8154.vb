@@ -127,4 +127,8 @@ Module PCI_8154
 	Declare Function B_8154_db52_stop_ecam Lib "8154.dll" Alias "_8154_db52_stop_ecam" (ByVal CardNo As Short, ByVal Mode As Short) As Short
 	Declare Function B_8154_db52_wait_ecam_interrupt Lib "8154.dll" Alias "_8154_db52_wait_ecam_interrupt" (ByVal AxisNo As Short, ByVal IntFactorBitNo As Short, ByVal TimeOut_ms As Integer) As Short
 	Declare Function B_8154_db52_wait_error_interrupt Lib "8154.dll" Alias "_8154_db52_wait_error_interrupt" (ByVal AxisNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8154_set_pulser_iptmode Lib "8154.dll" Alias "_8154_set_pulser_iptmode" (ByVal AxisNo As Short, ByVal InputMode As Short, ByVal Inverse As Short) As Short
+	Declare Function B_8154_wait_error_interrupt Lib "8154.dll" Alias "_8154_wait_error_interrupt" (ByVal AxisNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8154_wait_motion_interrupt Lib "8154.dll" Alias "_8154_wait_motion_interrupt" (ByVal AxisNo As Short, ByVal IntFactorBitNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8154_set_gpio_output Lib "8154.dll" Alias "_8154_set_gpio_output" (ByVal CardNo As Short, ByVal DoValue As Integer) As Short
 End Module

@@ -128,4 +128,7 @@ Module PCI_8158
 	Declare Function B_8158_db52_stop_ecam Lib "8158.dll" Alias "_8158_db52_stop_ecam" (ByVal CardNo As Short, ByVal Mode As Short) As Short
 	Declare Function B_8158_db52_wait_ecam_interrupt Lib "8158.dll" Alias "_8158_db52_wait_ecam_interrupt" (ByVal AxisNo As Short, ByVal IntFactorBitNo As Short, ByVal TimeOut_ms As Integer) As Short
 	Declare Function B_8158_db52_wait_error_interrupt Lib "8158.dll" Alias "_8158_db52_wait_error_interrupt" (ByVal AxisNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8158_wait_error_interrupt Lib "8158.dll" Alias "_8158_wait_error_interrupt" (ByVal AxisNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8158_wait_motion_interrupt Lib "8158.dll" Alias "_8158_wait_motion_interrupt" (ByVal AxisNo As Short, ByVal IntFactorBitNo As Short, ByVal TimeOut_ms As Integer) As Short
+	Declare Function B_8158_set_gpio_output Lib "8158.dll" Alias "_8158_set_gpio_output" (ByVal CardNo As Short, ByVal DoValue As Integer) As Short
 End Module

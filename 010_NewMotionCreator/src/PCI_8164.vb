@@ -98,4 +98,5 @@ Module PCI_8164
 	Declare Function B_8164_int_disable Lib "8164.dll" Alias "_8164_int_disable" (ByVal CardNo As Short) As Short
 	Declare Function B_8164_int_enable Lib "8164.dll" Alias "_8164_int_enable" (ByVal CardNo As Short, ByRef phEvent As Integer) As Short
 	Declare Function B_8164_set_int_factor Lib "8164.dll" Alias "_8164_set_int_factor" (ByVal AxisNo As Short, ByVal int_factor As Integer) As Short
+	Declare Function B_8164_set_pulser_iptmode Lib "8164.dll" Alias "_8164_set_pulser_iptmode" (ByVal AxisNo As Short, ByVal InputMode As Short, ByVal Inverse As Short) As Short
 End Module

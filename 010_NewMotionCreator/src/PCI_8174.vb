@@ -85,4 +85,6 @@ Module PCI_8174
 
 	Declare Function B_8174_get_gpio_input Lib "8174.dll" Alias "_8174_get_gpio_input" (ByVal CardNo As Short, ByRef DiStatus As Integer) As Short
 	Declare Function B_8174_set_gpio_input_function Lib "8174.dll" Alias "_8174_set_gpio_input_function" (ByVal CardNo As Short, ByVal Channel As Short, ByVal SelectNo As Integer, ByVal Logic As Short) As Short
+	Declare Function B_8174_set_pulser_iptmode Lib "8174.dll" Alias "_8174_set_pulser_iptmode" (ByVal AxisNo As Short, ByVal InputMode As Short, ByVal Inverse As Short) As Short
+	Declare Function B_8174_set_gpio_output Lib "8174.dll" Alias "_8174_set_gpio_output" (ByVal CardNo As Short, ByVal DoValue As Integer) As Short
 End Module

@@ -147,3 +147,8 @@ EXPORT I16 _8158_db52_wait_ecam_interrupt(I16 AxisNo, I16 IntFactorBitNo, I32 Ti
     { I16 e = axis_ok(AxisNo); if (e != OK) return e; return wait_event(TimeOut_ms); }
 EXPORT I16 _8158_db52_wait_error_interrupt(I16 AxisNo, I32 TimeOut_ms)
     { I16 e = axis_ok(AxisNo); if (e != OK) return e; return wait_event(TimeOut_ms); }
+EXPORT I16 _8158_wait_error_interrupt(I16 AxisNo, I32 TimeOut_ms)
+    { I16 e = axis_ok(AxisNo); if (e != OK) return e; return wait_event(TimeOut_ms); }
+EXPORT I16 _8158_wait_motion_interrupt(I16 AxisNo, I16 IntFactorBitNo, I32 TimeOut_ms)
+    { I16 e = axis_ok(AxisNo); if (e != OK) return e; return wait_event(TimeOut_ms); }
+EXPORT I16 _8158_set_gpio_output(I16 CardNo, I32 DoValue) { return put(CARD(CardNo), "gpio_output", 1, (F64[]){ DoValue }); }

@@ -93,3 +93,5 @@ EXPORT I16 _8164_int_control(I16 CardNo, I16 intFlag) { return put(CARD(CardNo),
 EXPORT I16 _8164_int_disable(I16 CardNo) { return put(CARD(CardNo), "int_enable", 1, (F64[]){ 0 }); }
 EXPORT I16 _8164_int_enable(I16 CardNo, I32 *phEvent) { return card_events(CardNo, phEvent); }
 EXPORT I16 _8164_set_int_factor(I16 AxisNo, I32 int_factor) { return put(AxisNo, "int_factor", 1, (F64[]){ int_factor }); }
+EXPORT I16 _8164_set_pulser_iptmode(I16 AxisNo, I16 InputMode, I16 Inverse)
+    { return put(AxisNo, "pulser_iptmode", 2, (F64[]){ InputMode, Inverse }); }

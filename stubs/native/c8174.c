@@ -90,3 +90,6 @@ EXPORT I16 _8174_set_position(I16 AxisNo, F64 Pos) { return set_pos(AxisNo, Pos)
 EXPORT I16 _8174_get_gpio_input(I16 CardNo, I32 *DiStatus) { OUT(card_ok(CardNo), DiStatus, 0); }
 EXPORT I16 _8174_set_gpio_input_function(I16 CardNo, I16 Channel, I32 SelectNo, I16 Logic)
     { return put(CARD(CardNo), "gpio_input_function", 3, (F64[]){ Channel, SelectNo, Logic }); }
+EXPORT I16 _8174_set_pulser_iptmode(I16 AxisNo, I16 InputMode, I16 Inverse)
+    { return put(AxisNo, "pulser_iptmode", 2, (F64[]){ InputMode, Inverse }); }
+EXPORT I16 _8174_set_gpio_output(I16 CardNo, I32 DoValue) { return put(CARD(CardNo), "gpio_output", 1, (F64[]){ DoValue }); }

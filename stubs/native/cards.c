@@ -33,6 +33,7 @@ static F64 now(void) { struct timespec t; clock_gettime(CLOCK_MONOTONIC, &t); re
 static void nap(int ms) { struct timespec t = { ms / 1000, (ms % 1000) * 1000000L }; nanosleep(&t, 0); }
 static void lock(void) { pthread_mutex_lock(&mu); }
 static I16 unlock(I16 e) { pthread_mutex_unlock(&mu); return e; }
+static void update(AX *x);
 
 I16 card_ok(int card) { return !opened ? E_CLOSED : card == 0 ? OK : E_CARD; }
 I16 axis_ok(int a) { return !opened ? E_CLOSED : (a >= 0 && a < CARD_AXES) || (a == SLAVE_AXIS && a >= 0) ? OK : E_AXIS; }
@@ -46,7 +47,13 @@ I16 card_open(I16 manual_id)
     return put(CARD(0), "manual_id", 1, (F64[]){ manual_id });
 }
 
-I16 card_close(void) { lock(); for (int i = 0; i < MAXAX; i++) ax[i].moving = 0; opened = 0; closed_gen++; return unlock(OK); }
+I16 card_close(void)
+{
+    lock();
+    for (int i = 0; i < MAXAX; i++) { update(&ax[i]); ax[i].moving = 0; }
+    opened = 0; closed_gen++;
+    return unlock(OK);
+}
 
 I16 put(int scope, const char *name, int n, const F64 *v)
 {
@@ -120,16 +127,14 @@ static void finish(AX *x)
     x->moving = x->home = 0; x->remain = 0;
 }
 
-/* Brings an axis up to now: position off its path, end of move, soft limits. */
+/* Brings an axis up to now: position off its path, end of move, soft limits on the way. */
 static void update(AX *x)
 {
     if (!x->moving) return;
-    F64 v; int ph;
+    F64 v, was = x->pos;
+    int ph, a = (int)(x - ax);
     F64 s = path(x, now() - x->t0, &v, &ph);
-    if (ph == 0) { finish(x); return; }
-    F64 was = x->pos;
-    x->pos = coord(x, x->s0 + s);
-    int a = (int)(x - ax);
+    if (ph == 0) finish(x); else x->pos = coord(x, x->s0 + s);
     if (setting(a, "soft_limit_on", 0) != 0) {
         F64 plus = setting(a, "soft_limit", 0), minus = setting(a, "soft_limit", 1);
         if (x->pos > plus && x->pos > was) x->pos = plus, x->moving = x->home = 0;
@@ -176,7 +181,7 @@ I16 mv_line(int n, const int *axes, const F64 *dist, F64 sv, F64 mv, F64 ta, F64
 }
 
 I16 mv_rel(int a, F64 dist, F64 sv, F64 mv, F64 ta, F64 td) { return mv_line(1, &a, &dist, sv, mv, ta, td); }
-I16 mv_abs(int a, F64 pos, F64 sv, F64 mv, F64 ta, F64 td) { return axis_ok(a) ? axis_ok(a) : mv_rel(a, pos - q_pos(a), sv, mv, ta, td); }
+I16 mv_abs(int a, F64 pos, F64 sv, F64 mv, F64 ta, F64 td) { I16 e = axis_ok(a); return e != OK ? e : mv_rel(a, pos - q_pos(a), sv, mv, ta, td); }
 
 I16 mv_vel(int a, F64 sv, F64 mv, F64 ta)
 {
@@ -388,8 +393,10 @@ static F64 speed(AX *x)
 {
     if (!x->moving) return 0;
     F64 v; int ph;
-    F64 s = path(x, now() - x->t0, &v, &ph), a = x->ang0 + x->dir * (x->s0 + s) / x->r;
-    return x->kind == 0 ? fabs(x->k) * v : v * fabs(x->kind == 1 ? sin(a) : cos(a));
+    F64 s = path(x, now() - x->t0, &v, &ph);
+    if (x->kind == 0) return fabs(x->k) * v;
+    F64 a = x->ang0 + x->dir * (x->s0 + s) / x->r;
+    return v * fabs(x->kind == 1 ? sin(a) : cos(a));
 }
 
 static F64 remain(AX *x) { return !x->moving ? x->remain : isinf(x->L) ? 0 : fabs(coord(x, x->s0 + x->L) - x->pos); }

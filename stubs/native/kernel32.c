@@ -13,6 +13,7 @@
 #include <string.h>
 #include <strings.h>
 #include <time.h>
+#include <unistd.h>
 
 #define API __attribute__((visibility("default")))
 #define WAIT_TIMEOUT 0x102
@@ -31,6 +32,17 @@ API int32_t GetSystemDirectoryA(char *buf, int32_t size)
     if (!dladdr((void *)GetSystemDirectoryA, &info) || !realpath(info.dli_fname, dir)) return 0;
     *strrchr(dir, '/') = 0;
     int32_t n = (int32_t)strlen(dir);
+    if (n + 1 > size) {
+        /* A Windows system folder is short, and the program passes a 64-character buffer: a longer
+         * folder is named through a short link to it in /tmp. */
+        static char link[32];
+        uint32_t h = 5381;
+        for (const char *p = dir; *p; p++) h = h * 33 + (unsigned char)*p;
+        snprintf(link, sizeof link, "/tmp/mc%08x", h);
+        symlink(dir, link);
+        strcpy(dir, link);
+        n = (int32_t)strlen(dir);
+    }
     if (n + 1 > size) return n + 1;   /* too small: the size needed, buffer untouched */
     memcpy(buf, dir, n + 1);
     return n;
