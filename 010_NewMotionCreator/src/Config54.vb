@@ -107,72 +107,71 @@ Partial Friend Class Config54
     Dim bolInRWData As Boolean
 
     ''' <summary>
-    ''' These arrays are declared without bounds and are Nothing until sized with ReDim. Indexing
-    ''' one before then throws NullReferenceException. Each is one-dimensional, and ReDim cannot
-    ''' change that rank later.
+    ''' Per-axis settings, indexed by the global axis number (4 * card + slot), 129 entries as in
+    ''' Config58.
     ''' </summary>
-    Dim alm_logic() As Integer
-    Dim alm_mode() As Integer
-    Dim inp_logic() As Integer
-    Dim inp_enable() As Integer
-    Dim SVON_logic() As Integer
-    Dim LIMIT_Logic() As Integer
-    Dim org_logic() As Integer
-    Dim ez_logic() As Integer
-    Dim ez_count() As Integer
-    Dim Home_mode() As Integer
-    Dim ERC_Out() As Integer
-    Dim ltc_logic() As Integer
-    Dim ltc_src() As Integer
-    Dim pcs_logic() As Integer
-    Dim erc_logic() As Integer
-    Dim erc_mode() As Integer
-    Dim ERC_Pulse_Width() As Integer
-    Dim sd_logic() As Integer
-    Dim sd_enable() As Integer
-    Dim sd_mode() As Integer
-    Dim sd_latch() As Integer
+    Dim alm_logic(128) As Integer
+    Dim alm_mode(128) As Integer
+    Dim inp_logic(128) As Integer
+    Dim inp_enable(128) As Integer
+    Dim SVON_logic(128) As Integer
+    Dim LIMIT_Logic(128) As Integer
+    Dim org_logic(128) As Integer
+    Dim ez_logic(128) As Integer
+    Dim ez_count(128) As Integer
+    Dim Home_mode(128) As Integer
+    Dim ERC_Out(128) As Integer
+    Dim ltc_logic(128) As Integer
+    Dim ltc_src(128) As Integer
+    Dim pcs_logic(128) As Integer
+    Dim erc_logic(128) As Integer
+    Dim erc_mode(128) As Integer
+    Dim ERC_Pulse_Width(128) As Integer
+    Dim sd_logic(128) As Integer
+    Dim sd_enable(128) As Integer
+    Dim sd_mode(128) As Integer
+    Dim sd_latch(128) As Integer
 
-    Dim PLS_outmode() As Integer
-    Dim Feedback_Src() As Integer
-    Dim PLS_Iptmode() As Integer
-    Dim PLS_logic() As Integer
+    Dim PLS_outmode(128) As Integer
+    Dim Feedback_Src(128) As Integer
+    Dim PLS_Iptmode(128) As Integer
+    Dim PLS_logic(128) As Integer
     ''' <summary>
     ''' With Option Strict Off, a TextBox's Text can be assigned here without a cast. The string is
     ''' converted using the current culture, so "1,5" parses differently on a comma-decimal system.
     ''' Non-numeric text throws InvalidCastException at run time, not at compile time.
     ''' </summary>
-    Dim move_ratio() As Double
+    Dim move_ratio(128) As Double
 
     ''' <summary>
     ''' Implicit Double-to-Integer conversion rounds half to even, so 2.5 becomes 2 and 3.5 becomes
     ''' 4. A value beyond Integer's 32-bit range (above 2147483647) throws OverflowException.
     ''' </summary>
-    Dim INT_enable() As Integer
-    Dim int_factor() As Integer
+    Dim INT_enable(128) As Integer
+    Dim int_factor(128) As Integer
 
     ''' <summary>
     ''' The enable and mode flags are Integers, but the limit values are Doubles. Under Option
     ''' Strict Off, a value copied between the two kinds is converted silently with the rounding
     ''' above.
     ''' </summary>
-    Dim Soft_Limit_enable() As Integer
-    Dim Soft_Limit_mode() As Integer
-    Dim Soft_Limit_value_P() As Double
-    Dim Soft_Limit_value_N() As Double
+    Dim Soft_Limit_enable(128) As Integer
+    Dim Soft_Limit_mode(128) As Integer
+    Dim Soft_Limit_value_P(128) As Double
+    Dim Soft_Limit_value_N(128) As Double
 
-    Dim gpio_logic() As Integer
-    Dim Limit_mode() As Integer
+    Dim gpio_logic(128) As Integer
+    Dim Limit_mode(128) As Integer
 
     ''' <summary>
     ''' Doubles, so positions with fractional parts are kept exactly only where binary floating
     ''' point can represent them; 0.1, for example, is stored as an approximation.
     ''' </summary>
-    Dim PLUS_Limit() As Double
-    Dim NEG_Limit() As Double
-    Dim FA_Speed() As Double
-    Dim Speed_range() As Double
-    Dim PIN23() As Integer
+    Dim PLUS_Limit(128) As Double
+    Dim NEG_Limit(128) As Double
+    Dim FA_Speed(128) As Double
+    Dim Speed_range(128) As Double
+    Dim PIN23(128) As Integer
 
     Dim check1_flag As Integer
 

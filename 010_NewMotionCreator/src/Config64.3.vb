@@ -142,7 +142,6 @@ Partial Friend Class Config64
                 FilePut(3, int_factor(i))
             Next
 
-            FileClose(3)
 
         Else
             FileOpen(3, DesFile, OpenMode.Binary)
