@@ -452,7 +452,7 @@ Partial Friend Class Config02
 	''' The home call also sends Home_mode, ez_count and ERC_Out from their arrays alongside the
 	''' changed logic. Those arrays must already hold this axis's values.
 	''' </summary>
-	Private Sub grp_org_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_org_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_org_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			org_logic(intChoiceAxisNo) = 0
@@ -460,7 +460,7 @@ Partial Friend Class Config02
 		End If
 	End Sub
 	
-	Private Sub grp_org_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_org_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_org_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			org_logic(intChoiceAxisNo) = 1
@@ -468,7 +468,7 @@ Partial Friend Class Config02
 		End If
 	End Sub
 	
-	Private Sub grp_EZ_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_EZ_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_EZ_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ez_logic(intChoiceAxisNo) = 0
@@ -476,7 +476,7 @@ Partial Friend Class Config02
 		End If
 	End Sub
 	
-	Private Sub grp_EZ_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_EZ_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_EZ_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ez_logic(intChoiceAxisNo) = 1

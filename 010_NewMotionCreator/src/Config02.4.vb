@@ -25,7 +25,7 @@ Partial Friend Class Config02
         End If
 		
 	End Sub
-    Private Sub grp_sd_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_sd_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_sd_mode_0.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -37,7 +37,7 @@ Partial Friend Class Config02
         End If
 		
 	End Sub
-    Private Sub grp_sd_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_sd_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_sd_mode_1.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -46,7 +46,7 @@ Partial Friend Class Config02
             B_8102_set_sd(intChoiceAxisNo, sd_logic(intChoiceAxisNo), sd_latch(intChoiceAxisNo), sd_mode(intChoiceAxisNo))
         End If
 	End Sub
-    Private Sub grp_sd_latch_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_sd_latch_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_sd_latch_0.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -57,7 +57,7 @@ Partial Friend Class Config02
         End If
 		
 	End Sub
-    Private Sub grp_sd_latch_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_sd_latch_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_sd_latch_1.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -233,7 +233,7 @@ MotionHandler:
             B_8102_set_pls_iptmode(intChoiceAxisNo, PLS_Iptmode(intChoiceAxisNo), PLS_logic(intChoiceAxisNo))
         End If
 	End Sub
-    Private Sub grp_ltc_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ltc_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ltc_logic_0.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -244,7 +244,7 @@ MotionHandler:
         End If
 		
 	End Sub
-    Private Sub grp_ltc_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ltc_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ltc_logic_1.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -253,7 +253,7 @@ MotionHandler:
             B_8102_set_ltc_logic(intChoiceAxisNo, ltc_logic(intChoiceAxisNo))
         End If
 	End Sub
-    Private Sub grp_ltc_src_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ltc_src_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ltc_src_0.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -264,7 +264,7 @@ MotionHandler:
         End If
 		
 	End Sub
-    Private Sub grp_ltc_src_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ltc_src_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ltc_src_1.CheckedChanged
 		If Not Me.DefInstance.IsInitializing Then
 			Exit Sub
 		End If

@@ -84,26 +84,26 @@ Partial Friend Class Config02
         End If
     End Sub
 
-    Private Sub grp_org_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_org_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_org_logic_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_org_logic_0")
         End If
     End Sub
-    Private Sub grp_org_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_org_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_org_logic_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_org_logic_1")
         End If
     End Sub
 
-    Private Sub grp_EZ_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_EZ_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_EZ_logic_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_EZ_logic_0")
         End If
     End Sub
-    Private Sub grp_EZ_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_EZ_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_EZ_logic_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_EZ_logic_1")
@@ -137,56 +137,56 @@ Partial Friend Class Config02
         End If
     End Sub
 
-    Private Sub grp_sd_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_sd_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_sd_mode_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_sd_mode_0")
         End If
     End Sub
 
-    Private Sub grp_sd_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_sd_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_sd_mode_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_sd_mode_1")
         End If
     End Sub
 
-    Private Sub grp_sd_latch_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_sd_latch_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_sd_latch_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_sd_latch_0")
         End If
     End Sub
 
-    Private Sub grp_sd_latch_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_sd_latch_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_sd_latch_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_sd_latch_1")
         End If
     End Sub
 
-    Private Sub grp_ltc_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ltc_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ltc_logic_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_ltc_logic_0")
         End If
     End Sub
 
-    Private Sub grp_ltc_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ltc_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ltc_logic_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_ltc_logic_1")
         End If
     End Sub
 
-    Private Sub grp_ltc_src_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ltc_src_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ltc_src_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_ltc_src_0")
         End If
     End Sub
 
-    Private Sub grp_ltc_src_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ltc_src_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ltc_src_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("grp_ltc_src_1")

@@ -5,7 +5,7 @@ Partial Friend Class Config02
 	Public WithEvents DBoolean4 As AxADUILib.AxDBoolean
 	
 	'DBoolean,int16
-	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 		Dim val_Renamed As Integer
 		If ChoiceCardType = "PCI-8102" Then
 			If Not DefInstance.IsInitializing Then
@@ -36,7 +36,7 @@ Partial Friend Class Config02
 		End If
 	End Sub
 	
-	Private Sub set_Hardware_Limit_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub set_Hardware_Limit_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles set_Hardware_Limit_mode_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Return
 		End If
@@ -48,7 +48,7 @@ Partial Friend Class Config02
 		End If
 	End Sub
 	
-	Private Sub set_Hardware_Limit_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub set_Hardware_Limit_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles set_Hardware_Limit_mode_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Return
 		End If

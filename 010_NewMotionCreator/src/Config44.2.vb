@@ -576,7 +576,7 @@ Partial Friend Class Config44
     ''' <summary>
     ''' This handler carries no Handles clause, so it runs only if it is wired up elsewhere.
     ''' </summary>
-    Private Sub grp_di_int_factor_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_5.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -594,7 +594,7 @@ Partial Friend Class Config44
 
     End Sub
 
-    Private Sub grp_di_int_factor_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_6.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -611,7 +611,7 @@ Partial Friend Class Config44
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
 
-    Private Sub grp_di_int_factor_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_7.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -629,7 +629,7 @@ Partial Friend Class Config44
 
     End Sub
 
-    Private Sub grp_di_int_factor_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_8.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -647,7 +647,7 @@ Partial Friend Class Config44
 
     End Sub
 
-    Private Sub grp_di_int_factor_9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_9.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -665,7 +665,7 @@ Partial Friend Class Config44
 
     End Sub
 
-    Private Sub grp_di_int_factor_10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_10.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -681,7 +681,7 @@ Partial Friend Class Config44
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
 
-    Private Sub grp_di_int_factor_11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_di_int_factor_11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_11.CheckedChanged
         Dim intstate As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub

@@ -5,7 +5,7 @@ Partial Friend Class Config44
 	
 	Public WithEvents grp_di_int_factor_12 As System.Windows.Forms.CheckBox
 	
-	Private Sub grp_di_int_factor_12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_di_int_factor_12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_12.CheckedChanged
 		If Not CBool(DefInstance.IsInitializing) Then Exit Sub
 		
 		' While check1_flag is 1 the change is neither stored nor sent, so the check box and the
@@ -80,7 +80,7 @@ Partial Friend Class Config44
 	
 	'------ limit logic ----------------------------------------------
 	
-	Private Sub grp_LIMIT_Logic_1_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub grp_LIMIT_Logic_1_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_LIMIT_Logic_1.CheckedChanged
 		
 		If Not CBool(DefInstance.IsInitializing) Then Exit Sub
 		' Only the button that becomes checked writes. The one being unchecked returns, so each
@@ -92,7 +92,7 @@ Partial Friend Class Config44
 		
 	End Sub
 	
-	Private Sub grp_LIMIT_Logic_0_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub grp_LIMIT_Logic_0_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_LIMIT_Logic_0.CheckedChanged
 		
 		If Not CBool(DefInstance.IsInitializing) Then Exit Sub
 		If CBool(sender.checked) Then

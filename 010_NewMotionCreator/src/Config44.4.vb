@@ -340,7 +340,7 @@ Partial Friend Class Config44
     ''' <summary>
     ''' Sets the selected axis's input sensitivity to 0 and sends it to the card.
     ''' </summary>
-    Private Sub grp_IO_Sensitivity_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_IO_Sensitivity_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_IO_Sensitivity_0.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         ' CheckedChanged also fires when a control becomes unchecked. This guard makes only the
         ' newly checked control send a value, so the card gets one call per choice. eventSender is
@@ -360,7 +360,7 @@ Partial Friend Class Config44
     ''' Same pattern as the handler above, with value 1. Only 0 and 1 are ever written to
     ''' io_sensitivity here.
     ''' </summary>
-    Private Sub grp_IO_Sensitivity_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_IO_Sensitivity_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_IO_Sensitivity_1.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         ' The same unchecked-event guard applies, so switching between the two options sends
         ' exactly one value.
@@ -374,7 +374,7 @@ Partial Friend Class Config44
     ''' Stores org_enable 0 for the selected axis and sends it to the card, storing first and then
     ''' sending, like the sensitivity handlers.
     ''' </summary>
-    Private Sub grp_ORG_Stop_Enable_0_CheckedChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_ORG_Stop_Enable_0_CheckedChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_ORG_Stop_Enable_0.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         ' Without this guard, the control being unchecked would also send, and the card could
         ' receive the value for the option being left.
@@ -386,7 +386,7 @@ Partial Friend Class Config44
     ''' <summary>
     ''' Stores org_enable 1 and sends it, following the same order and keying as the handler above.
     ''' </summary>
-    Private Sub grp_ORG_Stop_Enable_1_CheckedChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_ORG_Stop_Enable_1_CheckedChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_ORG_Stop_Enable_1.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventSender.checked = False Then Exit Sub
 

@@ -63,7 +63,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_5.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -72,7 +72,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_6.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -81,7 +81,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_7.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -90,7 +90,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_8.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -99,7 +99,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_9_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_9_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_9.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -108,7 +108,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_10_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_10_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_10.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -117,7 +117,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_11_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_11_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_11.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -126,7 +126,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_di_int_factor_12_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_di_int_factor_12_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_di_int_factor_12.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -163,7 +163,7 @@ Partial Friend Class Config44
     End Sub
 
 
-    Private Sub grp_LIMIT_Logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_LIMIT_Logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_LIMIT_Logic_0.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -171,7 +171,7 @@ Partial Friend Class Config44
             frmhelp_txt("grp_LIMIT_Logic_0")
         End If
     End Sub
-    Private Sub grp_LIMIT_Logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_LIMIT_Logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_LIMIT_Logic_1.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -207,7 +207,7 @@ Partial Friend Class Config44
     End Sub
 
 
-    Private Sub grp_ORG_Stop_Enable_0_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ORG_Stop_Enable_0_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_ORG_Stop_Enable_0.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -216,7 +216,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_ORG_Stop_Enable_1_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ORG_Stop_Enable_1_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_ORG_Stop_Enable_1.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -225,7 +225,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_IO_Sensitivity_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_IO_Sensitivity_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_IO_Sensitivity_1.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -234,7 +234,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_IO_Sensitivity_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_IO_Sensitivity_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_IO_Sensitivity_0.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -267,7 +267,7 @@ Partial Friend Class Config44
     ''' The sender.checked test lets only the newly selected choice write to the card. sender is
     ''' late bound here, which relies on Option Strict Off.
     ''' </summary>
-    Private Sub grp_SD_Singal_Enable_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_SD_Singal_Enable_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_SD_Singal_Enable_0.CheckedChanged
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -282,7 +282,7 @@ Partial Friend Class Config44
     ''' This is the counterpart of the handler above: selecting this button stores 1 for the axis
     ''' and sends it through B_8144_enable_sd_signal.
     ''' </summary>
-    Private Sub grp_SD_Singal_Enable_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_SD_Singal_Enable_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_SD_Singal_Enable_1.CheckedChanged
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -292,7 +292,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_PulseLogic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_PulseLogic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_PulseLogic_0.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -301,7 +301,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_PulseLogic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_PulseLogic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_PulseLogic_1.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -310,7 +310,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_SD_Singal_Enable_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_SD_Singal_Enable_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_SD_Singal_Enable_0.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -319,7 +319,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_SD_Singal_Enable_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_SD_Singal_Enable_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_SD_Singal_Enable_1.MouseDown
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -332,7 +332,7 @@ Partial Friend Class Config44
     ''' Polls only when the card type is PCI-8144. The card type is checked before the initializing
     ''' flag, so any other card type skips both the flag check and the read.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim io_value As Int32
 
         If ChoiceCardType = "PCI-8144" Then
@@ -359,7 +359,7 @@ Partial Friend Class Config44
     ''' Uses the same selection rule as the slow-down pair: only the button that becomes checked
     ''' stores mode 0 and calls the card.
     ''' </summary>
-    Private Sub grp_PLS_outmode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_PLS_outmode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_PLS_outmode_0.CheckedChanged
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If
@@ -371,7 +371,7 @@ Partial Friend Class Config44
         End If
     End Sub
 
-    Private Sub grp_PLS_outmode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_PLS_outmode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_PLS_outmode_1.CheckedChanged
         If (DefInstance.IsInitializing = False) Then
             Exit Sub
         End If

@@ -323,7 +323,7 @@ Partial Friend Class Config54
         End If
 	End Sub
 
-	Private Sub grp_inp_logic_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_inp_logic_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_inp_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
         If eventSender.Checked Then
             inp_logic(intChoiceAxisNo) = 0
@@ -333,7 +333,7 @@ Partial Friend Class Config54
         End If
 	End Sub
 
-	Private Sub grp_inp_logic_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_inp_logic_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_inp_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
         If eventSender.Checked Then
             inp_logic(intChoiceAxisNo) = 1

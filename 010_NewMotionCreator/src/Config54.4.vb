@@ -25,7 +25,7 @@ Partial Friend Class Config54
 	''' ERC logic, pulse width and mode go to the driver in one call. Each ERC handler stores its
 	''' own value and resends the other two as stored for the axis.
 	''' </summary>
-	Private Sub grp_erc_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_erc_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			erc_logic(intChoiceAxisNo) = 0
@@ -33,7 +33,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_erc_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_erc_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			erc_logic(intChoiceAxisNo) = 1
@@ -41,7 +41,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 0
@@ -51,7 +51,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 1
@@ -59,7 +59,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_2.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 2
@@ -67,7 +67,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_3.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 3
@@ -75,7 +75,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_4.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 4
@@ -83,7 +83,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_5.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 5
@@ -91,7 +91,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_ERC_Pulse_Width_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_ERC_Pulse_Width_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_6.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			ERC_Pulse_Width(intChoiceAxisNo) = 6
@@ -99,7 +99,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_erc_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_erc_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			erc_mode(intChoiceAxisNo) = 0
@@ -109,7 +109,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_erc_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_erc_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			erc_mode(intChoiceAxisNo) = 1
@@ -117,7 +117,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_erc_mode_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_erc_mode_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_2.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			erc_mode(intChoiceAxisNo) = 2
@@ -125,7 +125,7 @@ Partial Friend Class Config54
 		End If
 	End Sub
 	
-	Private Sub grp_erc_mode_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub grp_erc_mode_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_3.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If sender.Checked Then
 			erc_mode(intChoiceAxisNo) = 3

@@ -422,13 +422,13 @@ EventExitSub:
             frmhelp_txt("grp_alm_mode_1")
         End If
     End Sub
-    Private Sub grp_inp_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_inp_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_inp_logic_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_inp_logic_0")
         End If
     End Sub
-    Private Sub grp_inp_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_inp_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_inp_logic_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_inp_logic_1")
@@ -446,79 +446,79 @@ EventExitSub:
             frmhelp_txt("grp_inp_enable_1")
         End If
     End Sub
-    Private Sub grp_erc_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_logic_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_erc_logic_0")
         End If
     End Sub
-    Private Sub grp_erc_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_logic_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_erc_logic_1")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_0")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_1")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_2.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_2")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_3.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_3")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_4_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_4_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_4.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_4")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_5_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_5_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_5.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_5")
         End If
     End Sub
-    Private Sub grp_ERC_Pulse_Width_6_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_6_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_6.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_ERC_Pulse_Width_6")
         End If
     End Sub
-    Private Sub grp_erc_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_mode_0.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_erc_mode_0")
         End If
     End Sub
-    Private Sub grp_erc_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_mode_1.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_erc_mode_1")
         End If
     End Sub
-    Private Sub grp_erc_mode_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_mode_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_mode_2.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_erc_mode_2")
         End If
     End Sub
-    Private Sub grp_erc_mode_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_mode_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_mode_3.MouseDown
         If DefInstance.IsInitializing = False Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_erc_mode_3")

@@ -121,7 +121,7 @@ err_handle:
         End If
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim inbit As Int32
         ' Inputs are read only for a PCI-8154 card; for any other type the lamps are left as they
         ' are.

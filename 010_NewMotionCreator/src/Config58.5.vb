@@ -165,7 +165,7 @@ Partial Friend Class Config58
         End If
     End Sub
 
-    Private Sub grp_PLS_outmode_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_PLS_outmode_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_PLS_outmode_6.CheckedChanged
         If Config58.DefInstance.IsInitializing = False Then Exit Sub
         If sender.Checked Then
             PLS_outmode(intChoiceAxisNo) = 6
@@ -173,7 +173,7 @@ Partial Friend Class Config58
         End If
     End Sub
 
-    Private Sub grp_PLS_outmode_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_PLS_outmode_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_PLS_outmode_7.CheckedChanged
         If Config58.DefInstance.IsInitializing = False Then Exit Sub
         If sender.Checked Then
             PLS_outmode(intChoiceAxisNo) = 7

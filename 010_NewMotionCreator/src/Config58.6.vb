@@ -199,47 +199,47 @@ Partial Friend Class Config58
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_inp_enable_1")
     End Sub
 
-    Private Sub grp_erc_logic_0_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_logic_0_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_logic_0.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_erc_logic_0")
     End Sub
 
-    Private Sub grp_erc_logic_1_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_erc_logic_1_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_erc_logic_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_erc_logic_1")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_0_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_0_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_0.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_0")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_1_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_1_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_1")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_2_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_2_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_2.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_2")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_3_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_3_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_3.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_3")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_4_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_4_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_4.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_4")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_5_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_5_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_5.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_5")
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_6_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ERC_Pulse_Width_6_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_ERC_Pulse_Width_6.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_ERC_Pulse_Width_6")
     End Sub
@@ -390,12 +390,12 @@ Partial Friend Class Config58
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_PLS_outmode_5")
     End Sub
 
-    Private Sub grp_PLS_outmode_6_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_PLS_outmode_6_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_PLS_outmode_6.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_PLS_outmode_6")
     End Sub
 
-    Private Sub grp_PLS_outmode_7_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_PLS_outmode_7_MouseDown(eventSender As Object, eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_PLS_outmode_7.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then frmhelp_txt("grp_PLS_outmode_7")
     End Sub

@@ -14,7 +14,7 @@ Partial Friend Class Config58
     Public WithEvents DBoolean4 As AxADUILib.AxDBoolean
 #End Region
 
-    Private Sub Set_gpio_input_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Set_gpio_input_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_gpio_input_0.CheckedChanged
         ' Every handler on this form acts only while DefInstance.IsInitializing is True. At any
         ' other time it returns without storing or sending anything.
         If DefInstance.IsInitializing = False Then
@@ -38,7 +38,7 @@ Set_gpio_input_0_CheckedChanged_Error:
 
     End Sub
 
-    Private Sub Set_gpio_input_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Set_gpio_input_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_gpio_input_1.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -84,7 +84,7 @@ Set_gpio_input_3_CheckedChanged_Error:
     End Sub
 
 
-    Private Sub Set_gpio_input_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Set_gpio_input_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_gpio_input_4.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -99,7 +99,7 @@ Set_gpio_input_4_CheckedChanged_Error:
 
     End Sub
 
-    Private Sub Set_gpio_input_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Set_gpio_input_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_gpio_input_5.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -115,7 +115,7 @@ Set_gpio_input_5_CheckedChanged_Error:
     End Sub
 
 
-    Private Sub grp_gpio_logic_0_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_gpio_logic_0_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_gpio_logic_0.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -130,7 +130,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_gpio_logic_1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_gpio_logic_1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_gpio_logic_1.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -141,7 +141,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub Set_gpio_input_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Set_gpio_input_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Set_gpio_input_0.MouseDown
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -153,7 +153,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub Set_gpio_input_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Set_gpio_input_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Set_gpio_input_1.MouseDown
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -183,7 +183,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub Set_gpio_input_4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Set_gpio_input_4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Set_gpio_input_4.MouseDown
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -193,7 +193,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub Set_gpio_input_5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Set_gpio_input_5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Set_gpio_input_5.MouseDown
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -203,7 +203,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_gpio_logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_gpio_logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_gpio_logic_0.MouseDown
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -213,7 +213,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_gpio_logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_gpio_logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_gpio_logic_1.MouseDown
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -223,7 +223,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim io_status As Integer
 
         ' Only a PCI-8158 card is polled. For any other card type each tick does nothing.
@@ -258,7 +258,7 @@ Set_gpio_input_5_CheckedChanged_Error:
 
     End Sub
 
-    Private Sub set_Hardware_Limit_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub set_Hardware_Limit_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles set_Hardware_Limit_mode_0.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -270,7 +270,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub set_Hardware_Limit_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub set_Hardware_Limit_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles set_Hardware_Limit_mode_1.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -280,7 +280,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_erc_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_erc_mode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_0.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -293,7 +293,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_erc_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_erc_mode_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_1.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -303,7 +303,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_erc_mode_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_erc_mode_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_2.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -313,7 +313,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_erc_mode_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_erc_mode_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_mode_3.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -323,7 +323,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_erc_logic_0_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_erc_logic_0_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_logic_0.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -335,7 +335,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_erc_logic_1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_erc_logic_1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_erc_logic_1.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -345,7 +345,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_0_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_0_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_0.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -357,7 +357,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_1_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_1.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -367,7 +367,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_2_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_2_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_2.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -377,7 +377,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_3_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_3_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_3.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -387,7 +387,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_4_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_4_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_4.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -397,7 +397,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_5_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_5_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_5.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -407,7 +407,7 @@ Set_gpio_input_5_CheckedChanged_Error:
         End If
     End Sub
 
-    Private Sub grp_ERC_Pulse_Width_6_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ERC_Pulse_Width_6_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ERC_Pulse_Width_6.CheckedChanged
         If DefInstance.IsInitializing = False Then
             Exit Sub
         End If

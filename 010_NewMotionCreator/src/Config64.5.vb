@@ -371,7 +371,7 @@ Inherits System.Windows.Forms.Form
 		End If
 	End Sub
 
-    Private Sub grp_Pulse_output_mode_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_Pulse_output_mode_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_Pulse_output_mode_6.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -382,7 +382,7 @@ Inherits System.Windows.Forms.Form
 		End If
 	End Sub
 
-    Private Sub grp_Pulse_output_mode_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_Pulse_output_mode_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_Pulse_output_mode_7.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -491,7 +491,7 @@ ErrHandler:
 		End If
 	End Sub
 
-    Private Sub grp_Pulse_input_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_Pulse_input_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_Pulse_input_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -502,7 +502,7 @@ ErrHandler:
 		End If
 	End Sub
 
-    Private Sub grp_Pulse_input_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_Pulse_input_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_Pulse_input_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -513,7 +513,7 @@ ErrHandler:
 		End If
 	End Sub
 
-    Private Sub grp_ltc_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ltc_logic_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ltc_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -525,7 +525,7 @@ ErrHandler:
 		End If
 	End Sub
 
-    Private Sub grp_ltc_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_ltc_logic_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_ltc_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If

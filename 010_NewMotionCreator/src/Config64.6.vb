@@ -8,7 +8,7 @@ Partial Friend Class Config64
     ''' the whole mask for that axis to the card. The other int_factor handlers in this file follow
     ''' the same steps and differ only in the checkbox and the bit.
     ''' </summary>
-    Private Sub grp_chk_int_factor_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_1.CheckedChanged
 
         ' The handler goes on only while DefInstance.IsInitializing is True. In every other state
         ' it returns before int_factor or the card is touched.
@@ -47,7 +47,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_2.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -70,7 +70,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_3.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -92,7 +92,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_4.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -113,7 +113,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_5.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -134,7 +134,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_6.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -155,7 +155,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_7.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -176,7 +176,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_8.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -197,7 +197,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_9.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -218,7 +218,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_10.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -239,7 +239,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_11.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -260,7 +260,7 @@ Partial Friend Class Config64
 
     End Sub
 
-    Private Sub grp_chk_int_factor_12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub grp_chk_int_factor_12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_12.CheckedChanged
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -555,7 +555,7 @@ Partial Friend Class Config64
     ''' <summary>
     ''' The key follows the same control-name pattern as the handlers above.
     ''' </summary>
-    Private Sub grp_ltc_logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ltc_logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_ltc_logic_0.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -563,7 +563,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_ltc_logic_0")
         End If
     End Sub
-    Private Sub grp_ltc_logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_ltc_logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_ltc_logic_1.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -641,7 +641,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_Pulse_output_mode_5")
         End If
     End Sub
-    Private Sub grp_Pulse_output_mode_6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Pulse_output_mode_6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_Pulse_output_mode_6.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -649,7 +649,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_Pulse_output_mode_6")
         End If
     End Sub
-    Private Sub grp_Pulse_output_mode_7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Pulse_output_mode_7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_Pulse_output_mode_7.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -716,7 +716,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_Pulse_input_mode_3")
         End If
     End Sub
-    Private Sub grp_Pulse_input_logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Pulse_input_logic_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_Pulse_input_logic_0.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -724,7 +724,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_Pulse_input_logic_0")
         End If
     End Sub
-    Private Sub grp_Pulse_input_logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Pulse_input_logic_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_Pulse_input_logic_1.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -747,7 +747,7 @@ Partial Friend Class Config64
     ''' <summary>
     ''' Right-click help for the checkbox whose CheckedChanged handler works on bit 1.
     ''' </summary>
-    Private Sub grp_chk_int_factor_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_1.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -755,7 +755,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_1")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_2.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -763,7 +763,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_2")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_3.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -771,7 +771,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_3")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_4.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -779,7 +779,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_4")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_5.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -787,7 +787,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_5")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_6.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -795,7 +795,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_6")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_7.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -803,7 +803,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_7")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_8.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -811,7 +811,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_8")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_9_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_9_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_9.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -819,7 +819,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_9")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_10_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_10_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_10.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -827,7 +827,7 @@ Partial Friend Class Config64
             frmhelp_txt("grp_chk_int_factor_10")
         End If
     End Sub
-    Private Sub grp_chk_int_factor_11_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_11_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_11.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If
@@ -838,7 +838,7 @@ Partial Friend Class Config64
     ''' <summary>
     ''' Right-click help for the checkbox whose CheckedChanged handler works on bit 16.
     ''' </summary>
-    Private Sub grp_chk_int_factor_12_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_chk_int_factor_12_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grp_chk_int_factor_12.MouseDown
         If Not Me.DefInstance.IsInitializing Then
             Return
         End If

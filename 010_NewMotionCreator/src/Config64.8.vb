@@ -9,7 +9,7 @@ Partial Friend Class Config64
 		DefInstance.IsInitializing = False
 	End Sub
 
-	Private Sub Timer1_Tick(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+	Private Sub Timer1_Tick(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Timer1.Tick
 		Dim g%
         Dim k%
 		If ChoiceCardType = "PCI-8164" Then

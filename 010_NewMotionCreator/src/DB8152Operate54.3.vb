@@ -450,7 +450,7 @@ erro1:
 
     End Sub
 
-    Private Sub Label21_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label21_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label21.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label21")

@@ -382,7 +382,7 @@ Err_Renamed:
     End Sub
 
 
-    Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label21.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label21")

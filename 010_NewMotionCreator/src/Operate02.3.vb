@@ -454,7 +454,7 @@ Partial Friend Class Operate02
     ''' only while IsInitializing is True and para_flag is not 1; otherwise the stored value keeps
     ''' its previous content.
     ''' </summary>
-    Private Sub Position1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Position1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Position1.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -474,7 +474,7 @@ FloatError:
     ''' <summary>
     ''' Same rules as Position1, for the second absolute position.
     ''' </summary>
-    Private Sub Position2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Position2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Position2.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -490,7 +490,7 @@ FloatError:
     ''' <summary>
     ''' Same rules as Position1, for the relative move distance.
     ''' </summary>
-    Private Sub Distance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Distance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Distance.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -522,7 +522,7 @@ FloatError:
     ''' <summary>
     ''' Same rules as Position1, for the maximum velocity.
     ''' </summary>
-    Private Sub Maximum_Velocity_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Maximum_Velocity_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Maximum_Velocity.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -538,7 +538,7 @@ FloatError:
     ''' <summary>
     ''' Same rules as Position1, for the acceleration time.
     ''' </summary>
-    Private Sub T_Acceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub T_Acceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles T_Acceleration.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -554,7 +554,7 @@ FloatError:
     ''' <summary>
     ''' Same rules as Position1, for the deceleration time.
     ''' </summary>
-    Private Sub T_Deceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub T_Deceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles T_Deceleration.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -571,7 +571,7 @@ FloatError:
     ''' Same rules as Position1, for the S-curve acceleration value. The field is disabled while the
     ''' profile is 0.
     ''' </summary>
-    Private Sub S_Acceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub S_Acceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles S_Acceleration.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -588,7 +588,7 @@ FloatError:
     ''' Same rules as Position1, for the S-curve deceleration value. The field is disabled while the
     ''' profile is 0.
     ''' </summary>
-    Private Sub S_Deceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub S_Deceleration_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles S_Deceleration.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub
@@ -606,7 +606,7 @@ FloatError:
     ''' <summary>
     ''' Same rules as Position1, except that the field shows the delay divided by 1000.
     ''' </summary>
-    Private Sub Move_Delay_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Move_Delay_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Move_Delay.TextChanged
         If Not Me.IsInitializing Then Exit Sub
         On Error GoTo FloatError
         If para_flag = 1 Then Exit Sub

@@ -23,7 +23,7 @@ Partial Friend Class Operate02
     ''' The two repeat-mode buttons share a group. One click raises CheckedChanged on the button
     ''' losing the check and again on the one gaining it.
     ''' </summary>
-    Private Sub grp_Single_axis_move_repeat_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_Single_axis_move_repeat_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_repeat_mode_0.CheckedChanged
         ' Every handler in this form acts only while DefInstance.IsInitializing is True, and
         ' returns at once otherwise.
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -38,7 +38,7 @@ Partial Friend Class Operate02
     ''' <summary>
     ''' Same as the mode-0 handler, but stores 1 for the current axis.
     ''' </summary>
-    Private Sub grp_Single_axis_move_repeat_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_Single_axis_move_repeat_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_repeat_mode_1.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo) = 1
@@ -68,7 +68,7 @@ Partial Friend Class Operate02
     ''' <summary>
     ''' Stores profile 1 for the current axis and sets the S-curve fields to match it.
     ''' </summary>
-    Private Sub grp_Single_axis_move_profile_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub grp_Single_axis_move_profile_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_profile_1.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo) = 1
@@ -113,7 +113,7 @@ Partial Friend Class Operate02
     ''' Right-click help. Each of these handlers passes its own control's name to frmhelp_txt as the
     ''' lookup key. Nothing ties the string to the control, so keep the two equal when renaming.
     ''' </summary>
-    Private Sub Command_Position_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Command_Position_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command_Position.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Only the right button opens help. Other buttons leave the control's normal click
         ' behaviour untouched.
@@ -122,21 +122,21 @@ Partial Friend Class Operate02
         End If
     End Sub
 
-    Private Sub Text5_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Text5_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text5_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Text5_1")
         End If
     End Sub
 
-    Private Sub Text5_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Text5_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text5_2.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Text5_2")
         End If
     End Sub
 
-    Private Sub Text5_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Text5_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text5_3.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Text5_3")
@@ -238,84 +238,84 @@ Partial Friend Class Operate02
     ''' The ActiveX control raises its own event type. Its lowercase button field is compared with
     ''' the Windows Forms right-button value.
     ''' </summary>
-    Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent)
+    Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DBoolean3")
         End If
     End Sub
 
-    Private Sub Label15_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label15_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label15.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label15")
         End If
     End Sub
 
-    Private Sub Label16_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label16_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label16.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label16")
         End If
     End Sub
 
-    Private Sub Label20_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label20_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label20.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label20")
         End If
     End Sub
 
-    Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label21.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label21")
         End If
     End Sub
 
-    Private Sub _Label2_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub _Label2_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles _Label2_0.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("_Label2_0")
         End If
     End Sub
 
-    Private Sub Position1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Position1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Position1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Position1")
         End If
     End Sub
 
-    Private Sub Position2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Position2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Position2.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Position2")
         End If
     End Sub
 
-    Private Sub Distance_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Distance_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Distance.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Distance")
         End If
     End Sub
 
-    Private Sub grp_Single_axis_move_repeat_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Single_axis_move_repeat_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_repeat_mode_0.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_Single_axis_move_repeat_mode_0")
         End If
     End Sub
 
-    Private Sub grp_Single_axis_move_repeat_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Single_axis_move_repeat_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_repeat_mode_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_Single_axis_move_repeat_mode_1")
         End If
     End Sub
 
-    Private Sub Check1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Check1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Check1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Check1")
@@ -329,7 +329,7 @@ Partial Friend Class Operate02
         End If
     End Sub
 
-    Private Sub grp_Single_axis_move_profile_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub grp_Single_axis_move_profile_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_profile_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("grp_Single_axis_move_profile_1")
@@ -343,42 +343,42 @@ Partial Friend Class Operate02
         End If
     End Sub
 
-    Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Maximum_Velocity.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Maximum_Velocity")
         End If
     End Sub
 
-    Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("T_Acceleration")
         End If
     End Sub
 
-    Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("S_Acceleration")
         End If
     End Sub
 
-    Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("T_Deceleration")
         End If
     End Sub
 
-    Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("S_Deceleration")
         End If
     End Sub
 
-    Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Move_Delay.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Move_Delay")
@@ -406,14 +406,14 @@ Partial Friend Class Operate02
         End If
     End Sub
 
-    Private Sub Next_Card_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Next_Card_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Next_Card.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Next_Card")
         End If
     End Sub
 
-    Private Sub Next_Axis_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Next_Axis_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Next_Axis.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Next_Axis")

@@ -441,7 +441,7 @@ pp1001:
         B_8102_set_gpio_output2_n(intChoiceCardNo, db_8102_GPIO_DO.Value)
     End Sub
 
-    Private Sub _Frame4_0_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub _Frame4_0_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Frame4_0.Enter
 
     End Sub
 End Class

@@ -91,6 +91,7 @@ Partial Friend Class Operate02
 
         ' Handlers that test this flag stay idle until this point; close clears it again.
         DefInstance.IsInitializing = True
+        IsInitializing = True
 		
 	End Sub
 	
@@ -153,7 +154,7 @@ TextErrHandler:
 		
 	End Sub
 	
-	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Dim ltmp As Integer
         Dim lCUR_pos_dat As Double
         Dim lTar_pos_dat As Double
@@ -378,7 +379,7 @@ TimerErrHandler:
 
     End Sub
 
-	Private Sub Next_Card_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Next_Card_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Card.Click
 		' Clears both guards so polling resumes on the newly chosen card even if a tick was cut
 		' short.
 		timer1go = False
@@ -391,7 +392,7 @@ TimerErrHandler:
 		para_flag = 0
 	End Sub
 	
-	Private Sub Next_Axis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Next_Axis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Axis.Click
 		
 		timer1go = False
         DBoolean2go = False
@@ -404,7 +405,7 @@ TimerErrHandler:
         para_flag = 0
 	End Sub
 	
-	Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
 		' Pauses the timer's hardware reads while saving. The flag is cleared only after the
 		' message box is dismissed.
 		bolInRWData = True
@@ -413,7 +414,7 @@ TimerErrHandler:
 		bolInRWData = False
 	End Sub
 	
-	Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Renamed.Click
 		bolOperate02a = False
 		DefInstance.IsInitializing = False
 		' Closing raises Closed, which stops the axis and the threads and clears the same flags.

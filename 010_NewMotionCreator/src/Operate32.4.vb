@@ -356,7 +356,7 @@ Partial Friend Class Operate32
     '              Call get_axis_status Subroutine (show if motion is complete on screen)
     '              Call B_8132_DI DLL (show digital input status on screen)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
-    Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
         ' The whole refresh runs only for the PCI-8132 card type.
         If (ChoiceCardType = "PCI-8132") Then
             Dim status As Integer

@@ -241,7 +241,7 @@ Timer1Err:
         para_flag = 0
     End Sub
     '06 PCI-8154 Save Parameter
-    Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
         Dim tmpStr As String
 
         ' This pauses timer polling while Save_Config54 writes the files.

@@ -391,8 +391,8 @@ Partial Friend Class Operate54
     ''' Copies a numeric edit into the chosen axis's first absolute position. The other edit
     ''' handlers below follow the same pattern for their own array.
     ''' </summary>
-    Private Sub Position1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub Position1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position1.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -418,8 +418,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub Position2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub Position2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position2.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -439,8 +439,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub Distance_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub Distance_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -460,8 +460,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub Start_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub Start_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Start_Velocity.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -481,8 +481,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Maximum_Velocity.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -502,8 +502,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Acceleration.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -522,8 +522,8 @@ err_ndow:
 err_ndow:
         MsgBox("Float Number required ")
     End Sub
-    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Deceleration.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -543,8 +543,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Acceleration.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -564,8 +564,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Deceleration.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double
@@ -585,8 +585,8 @@ err_ndow:
         MsgBox("Float Number required ")
 
     End Sub
-    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If Not Me.IsInitializing Then Exit Sub
+    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Move_Delay.TextChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
         Dim temp As Double

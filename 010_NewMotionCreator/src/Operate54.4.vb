@@ -46,7 +46,7 @@ Partial Friend Class Operate54
     Public Single_axis_move_profile(128) As Integer
 	Dim Single_axis_move_repeat_mode(128) As Integer
 	
-	Private Sub grp_Single_axis_move_repeat_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_Single_axis_move_repeat_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_repeat_mode_0.CheckedChanged
 		' Every handler in this form does its work only while DefInstance.IsInitializing is True.
 		' At any other time it returns at once, and the arrays, the controls and the card are left
 		' as they were. Keep this guard the same in every handler so they all behave alike.
@@ -60,14 +60,14 @@ Partial Friend Class Operate54
 			Single_axis_move_repeat_mode(intChoiceAxisNo) = 0
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_repeat_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_Single_axis_move_repeat_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_repeat_mode_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventSender.Checked Then
 			' Repeat mode 1 is recorded only for the axis currently in intChoiceAxisNo.
 			Single_axis_move_repeat_mode(intChoiceAxisNo) = 1
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_profile_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_Single_axis_move_profile_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_profile_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventSender.Checked Then
 			' The profile choice is stored per axis. The enabled state of the S fields is set from
@@ -84,7 +84,7 @@ Partial Friend Class Operate54
 			End If
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_profile_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_Single_axis_move_profile_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_profile_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventSender.Checked Then
 			Single_axis_move_profile(intChoiceAxisNo) = 1
@@ -99,7 +99,7 @@ Partial Friend Class Operate54
 			End If
 		End If
 	End Sub
-	Private Sub grp_SVON_logic_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_SVON_logic_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_SVON_logic_0.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventSender.Checked Then
 			SVON_logic(intChoiceAxisNo) = 0
@@ -110,7 +110,7 @@ Partial Friend Class Operate54
 			Call PCI_8154.B_8154_set_servo(intChoiceAxisNo, SVON_logic(intChoiceAxisNo))
 		End If
 	End Sub
-	Private Sub grp_SVON_logic_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub grp_SVON_logic_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_SVON_logic_1.CheckedChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventSender.Checked Then
 			SVON_logic(intChoiceAxisNo) = 1
@@ -125,25 +125,25 @@ Partial Friend Class Operate54
 	''' control's name, so renaming a control does not rename its key, and the two must be changed
 	''' together. Left and middle clicks do nothing here.
 	''' </summary>
-	Private Sub Command_Position_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Command_Position_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command_Position.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Command_Position")
 		End If
 	End Sub
-	Private Sub Text5_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Text5_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text5_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Text5_1")
 		End If
 	End Sub
-	Private Sub Text5_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Text5_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text5_2.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Text5_2")
 		End If
 	End Sub
-	Private Sub Text5_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Text5_3_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text5_3.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Text5_3")
@@ -214,13 +214,13 @@ Partial Friend Class Operate54
 			frmhelp_txt("CMD_Show_Vel")
 		End If
 	End Sub
-	Private Sub grp_SVON_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub grp_SVON_logic_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_SVON_logic_0.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("grp_SVON_logic_0")
 		End If
 	End Sub
-	Private Sub grp_SVON_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub grp_SVON_logic_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_SVON_logic_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("grp_SVON_logic_1")
@@ -243,127 +243,127 @@ Partial Friend Class Operate54
 	''' This event comes from the ActiveX wrapper, so its arguments are AxADUILib event data rather
 	''' than MouseEventArgs. The button field is read late bound under Option Strict Off.
 	''' </summary>
-	Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent)
+	Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
 			Call frmhelp_txt("DBoolean3")
 		End If
 	End Sub
-	Private Sub Label15_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Label15_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label15.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Label15")
 		End If
 	End Sub
-	Private Sub Label16_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Label16_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label16.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Label16")
 		End If
 	End Sub
-	Private Sub Label20_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Label20_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label20.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Label20")
 		End If
 	End Sub
-	Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label21.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Label21")
 		End If
 	End Sub
-	Private Sub _Label2_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub _Label2_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles _Label2_0.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("_Label2_0")
 		End If
 	End Sub
-	Private Sub Position1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Position1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Position1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Position1")
 		End If
 	End Sub
-	Private Sub Position2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Position2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Position2.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Position2")
 		End If
 	End Sub
-	Private Sub Distance_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Distance_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Distance.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Distance")
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_repeat_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub grp_Single_axis_move_repeat_mode_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_repeat_mode_0.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("grp_Single_axis_move_repeat_mode_0")
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_repeat_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub grp_Single_axis_move_repeat_mode_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_repeat_mode_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("grp_Single_axis_move_repeat_mode_1")
 		End If
 	End Sub
-	Private Sub Check1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Check1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Check1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Check1")
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_profile_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub grp_Single_axis_move_profile_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_profile_0.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("grp_Single_axis_move_profile_0")
 		End If
 	End Sub
-	Private Sub grp_Single_axis_move_profile_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub grp_Single_axis_move_profile_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles grp_Single_axis_move_profile_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("grp_Single_axis_move_profile_1")
 		End If
 	End Sub
-	Private Sub Start_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Start_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Start_Velocity.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Start_Velocity")
 		End If
 	End Sub
-	Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Maximum_Velocity.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Maximum_Velocity")
 		End If
 	End Sub
-	Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Acceleration.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("T_Acceleration")
 		End If
 	End Sub
-	Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("S_Acceleration")
 		End If
 	End Sub
-	Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Deceleration.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("T_Deceleration")
 		End If
 	End Sub
-	Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("S_Deceleration")
 		End If
 	End Sub
-	Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Move_Delay.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Move_Delay")

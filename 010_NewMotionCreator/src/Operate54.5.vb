@@ -202,7 +202,7 @@ Partial Friend Class Operate54
 		
 	End Sub
 	
-	Private Sub CMD_Speed_Profile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub CMD_Speed_Profile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_Speed_Profile.Click
 		' The button caption is the only open/closed state. Both captions must match these
 		' literals exactly, or the toggle always takes the Close branch.
 		If CMD_Speed_Profile.Text = "Show Speed_Profile" Then
@@ -219,7 +219,7 @@ Partial Friend Class Operate54
 	''' The value is stored per axis, so it must be indexed by [Global].intChoiceAxisNo at the time
 	''' of the edit.
 	''' </summary>
-	Private Sub Set_FA_Speed_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub Set_FA_Speed_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Set_FA_Speed.TextChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' Any runtime error below ends in the same message, including one raised by the driver
 		' call or by indexing FA_Speed. The message does not always mean the text was not a

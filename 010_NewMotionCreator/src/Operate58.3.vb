@@ -139,21 +139,21 @@ Partial Friend Class Operate58
 		End If
 	End Sub
 	
-	Private Sub Text6_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Text6_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text6.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Text6")
 		End If
 	End Sub
 	
-	Private Sub Set_Position_Bn_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Set_Position_Bn_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Set_Position_Bn.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Set_Position_Bn")
 		End If
 	End Sub
 	
-	Private Sub Text7_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Text7_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text7.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Text7")
@@ -188,14 +188,14 @@ Partial Friend Class Operate58
 		End If
 	End Sub
 	
-	Private Sub Show_Vel_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub Show_Vel_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Show_Vel.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("Show_Vel")
 		End If
 	End Sub
 	
-	Private Sub CMD_Show_Vel_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub CMD_Show_Vel_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles CMD_Show_Vel.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("CMD_Show_Vel")

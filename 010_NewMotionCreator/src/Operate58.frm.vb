@@ -33,7 +33,7 @@ Partial Friend Class Operate58
     Private Sub CMD_P_change_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
-    Private Sub CMD_Show_Vel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CMD_Show_Vel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_Show_Vel.Click
 
 
         ' All handlers ignore events unless IsInitializing is True. Load sets it True at its end,
@@ -526,7 +526,7 @@ Partial Friend Class Operate58
 
     End Sub
 
-    Private Sub Set_Position_Bn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Set_Position_Bn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Set_Position_Bn.Click
         ' Position, command and target are all set to the same value. Text6 must hold a number,
         ' because CDbl raises an exception on other text.
         B_8158_set_position(intChoiceAxisNo, CDbl(Text6.Text))
@@ -537,7 +537,7 @@ Partial Friend Class Operate58
         Call B_8158_reset_target_pos(intChoiceAxisNo, CDbl(Text6.Text))
 
     End Sub
-    Private Sub Text6_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text6_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text6.TextChanged
 
         If Not (DefInstance.IsInitializing) Then Exit Sub
         Dim sFloat As Double

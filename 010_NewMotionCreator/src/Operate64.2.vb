@@ -32,7 +32,7 @@ Partial Friend Class Operate64
 		End Set
 	End Property
 	
-Private Sub CMD_P_change_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub CMD_P_change_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_P_change.Click
         ' Changes the running target to the second absolute position.
         Call B_8164_p_change(intChoiceAxisNo, Single_axis_move_position_abs2(intChoiceAxisNo))
     End Sub
@@ -49,7 +49,7 @@ Private Sub CMD_Show_Vel_Click(ByVal eventSender As System.Object, ByVal eventAr
         End If
     End Sub
 
-Private Sub CMD_V_Change_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub CMD_V_Change_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CMD_V_Change.Click
         ' Changes the running speed to the stored maximum over the acceleration time.
         Call B_8164_v_change(intChoiceAxisNo, Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
     End Sub
@@ -442,7 +442,7 @@ Private Sub Operate64_Closed(ByVal eventSender As System.Object, ByVal eventArgs
         DefInstance.IsInitializing = False
     End Sub
 
-Private Sub Set_Position_Bn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub Set_Position_Bn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Set_Position_Bn.Click
         ' Position, command, error counter and target are all rewritten so the displays agree
         ' after the change. Text6 is parsed again each time.
         Call B_8164_set_position(intChoiceAxisNo, CDbl(Text6.Text))
@@ -453,7 +453,7 @@ Private Sub Set_Position_Bn_Click(ByVal eventSender As System.Object, ByVal even
         Call B_8164_reset_target_pos(intChoiceAxisNo, CDbl(Text6.Text))
     End Sub
 
-Private Sub Text4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub Text4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text4.TextChanged
         Dim test As Double
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -487,7 +487,7 @@ L0:
         MsgBox("Float Number required ")
     End Sub
 
-Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Dim l, Int_status As Integer
         Dim temo_pos As Double
         Dim Err_counter As Integer

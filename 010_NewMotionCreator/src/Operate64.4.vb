@@ -381,7 +381,7 @@ Partial Friend Class Operate64
         Operate_Axis_Label.Text = "Axis N0 : Axis " & Str(intChoiceAxisNo)
 
     End Sub
-    Private Sub Position1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Position1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position1.TextChanged
         ' Not applies after the comparison, so the edit is stored only while
         ' DefInstance.IsInitializing is True. Otherwise the handler returns without changing the
         ' array.
@@ -410,7 +410,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub Distance_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Distance_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub
@@ -432,7 +432,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Maximum_Velocity_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Maximum_Velocity.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub
@@ -443,7 +443,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub T_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Acceleration.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub
@@ -454,7 +454,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub T_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Deceleration.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub
@@ -465,7 +465,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub S_Acceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Acceleration.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub
@@ -476,7 +476,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub S_Deceleration_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Deceleration.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub
@@ -487,7 +487,7 @@ L0:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
-    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Move_Delay_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Move_Delay.TextChanged
         If Not DefInstance.IsInitializing = True Then Exit Sub
         On Error GoTo L0
         If para_flag = 1 Then Exit Sub

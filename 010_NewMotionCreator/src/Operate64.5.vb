@@ -112,7 +112,7 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub Set_Position_Bn_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Set_Position_Bn_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Set_Position_Bn.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Set_Position_Bn")
@@ -182,63 +182,63 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub CMD_P_change_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub CMD_P_change_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles CMD_P_change.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("CMD_P_change")
         End If
     End Sub
 
-    Private Sub CMD_V_Change_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub CMD_V_Change_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles CMD_V_Change.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("CMD_V_Change")
         End If
     End Sub
 
-    Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent)
+    Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.button = 2097152 Then
             frmhelp_txt("DBoolean3")
         End If
     End Sub
 
-    Private Sub Label15_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label15_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label15.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label15")
         End If
     End Sub
 
-    Private Sub Label16_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label16_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label16.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label16")
         End If
     End Sub
 
-    Private Sub Label20_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label20_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label20.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label20")
         End If
     End Sub
 
-    Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Label21_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Label21.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Label21")
         End If
     End Sub
 
-    Private Sub _Label2_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub _Label2_0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles _Label2_0.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("_Label2_0")
         End If
     End Sub
 
-    Private Sub Position1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Position1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Position1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Position1")
@@ -252,7 +252,7 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub Distance_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Distance_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Distance.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Distance")
@@ -273,7 +273,7 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub Check1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Check1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Check1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Check1")
@@ -301,42 +301,42 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Maximum_Velocity.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Maximum_Velocity")
         End If
     End Sub
 
-    Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("T_Acceleration")
         End If
     End Sub
 
-    Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("S_Acceleration")
         End If
     End Sub
 
-    Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("T_Deceleration")
         End If
     End Sub
 
-    Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("S_Deceleration")
         End If
     End Sub
 
-    Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Move_Delay_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Move_Delay.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Move_Delay")
@@ -350,7 +350,7 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub Text4_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Text4_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Text4.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Text4")
@@ -364,14 +364,14 @@ Partial Friend Class Operate64
         End If
     End Sub
 
-    Private Sub Next_Card_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Next_Card_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Next_Card.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Next_Card")
         End If
     End Sub
 
-    Private Sub Next_Axis_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Next_Axis_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Next_Axis.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Next_Axis")

@@ -15,7 +15,7 @@ Partial Friend Class Operate64
     Public WithEvents Distance As TextBox
 	
 	
-    Private Sub DBoolean3_ButtonClick_1(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent)
+    Private Sub DBoolean3_ButtonClick_1(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean3.ButtonClick
 		
 		
 		' The stop logic runs only while DefInstance.IsInitializing is True; closing the panel
@@ -63,7 +63,7 @@ Partial Friend Class Operate64
 		
 	End Sub
 	
-    Private Sub Next_Card_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Next_Card_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Card.Click
 		timer1go = False
 		DBoolean2go = False
 		in_move = 0
@@ -75,7 +75,7 @@ Partial Friend Class Operate64
 		para_flag = 0
     End Sub
 
-    Private Sub Next_Axis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Next_Axis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Next_Axis.Click
 		timer1go = False
 		DBoolean2go = False
 		in_move = 0
@@ -89,14 +89,14 @@ Partial Friend Class Operate64
         para_flag = 0
     End Sub
 
-    Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
 		bolInRWData = True
         Save_Config64()
         MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
 		bolInRWData = False
     End Sub
 
-    Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Renamed.Click
 		bolOperate64a = False
 		' Clearing this makes the DBoolean3 stop handler exit early.
 		DefInstance.IsInitializing = False

@@ -379,7 +379,7 @@ Partial Friend Class TwoDMotion32
 	Private Sub Command1_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' HomeSel 0 homes the X axis of the pair and 1 the Y axis, only while that axis is idle.
-		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) = 0 Then
+		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) <> 0 Then
 			Pci_8134.home_move(4 * cardNo + 2 * Pair + HomeSel, System.Math.Abs(CDbl(SVel)), System.Math.Abs(CDbl(MVel)), Tacc)
 		End If
 	End Sub
@@ -387,7 +387,7 @@ Partial Friend Class TwoDMotion32
 	Private Sub Command4_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' Both speeds are made negative for the backward direction.
-		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) = 0 Then
+		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) <> 0 Then
 			Pci_8134.home_move(4 * cardNo + 2 * Pair + HomeSel, -System.Math.Abs(CDbl(SVel)), -System.Math.Abs(CDbl(MVel)), Tacc)
 		End If
 	End Sub
@@ -471,6 +471,16 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 4
+		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+	End Sub
+
+	' X+, Y+, X- and Y- run the single-axis jogs of the D, W, A and X keys (Jog 5 to 8); their
+	' MouseUp handlers clear Jog and stop the axis.
+	Private Sub C_XY_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_XF.MouseDown, C_YF.MouseDown, C_XB.MouseDown, C_YB.MouseDown
+		If OpMode <> 2 Then Exit Sub
+		If Jog <> 0 Then Exit Sub
+		If hJogThread Then CloseHandle(hJogThread)
+		Jog = 5 + Array.IndexOf({C_XF, C_YF, C_XB, C_YB}, eventSender)
 		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
 	End Sub
 

@@ -57,7 +57,7 @@ Partial Friend Class Velocity02
 	End Property
 
     'UPGRADE_WARNING: Event AxDChart1.ClickEvent may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
-    Private Sub AxDChart1_ClickEvent(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
+    Private Sub AxDChart1_ClickEvent(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles AxDChart1.ClickEvent
         If Not DefInstance.IsInitializing Then Exit Sub
         AxDChart1.ClearPlots()
 

@@ -7,7 +7,7 @@ Partial Friend Class Velocity54
 	
 	<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.AsAny)> Public data As Object
 	
-	Private Sub AxDChart1_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub AxDChart1_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AxDChart1.ClickEvent
 		
         If ((DefInstance.IsInitializing)) Then
 

@@ -56,7 +56,7 @@ Partial Friend Class Velocity64
         End Set
     End Property
 
-    Private Sub AxDChart1_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub AxDChart1_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AxDChart1.ClickEvent
         If Not DefInstance.IsInitializing Then Exit Sub
 
         AxDChart1.ClearPlots()

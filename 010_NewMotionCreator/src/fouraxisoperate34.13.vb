@@ -558,14 +558,14 @@ Partial Friend Class fouraxisoperate34
 
         End If
     End Sub
-    Private Sub Command_Position_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Command_Position_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command_Position_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 
             Call frmhelp_txt("Command_Position_1")
         End If
     End Sub
-    Private Sub Command_Position_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Command_Position_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Command_Position_2.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 
@@ -573,7 +573,7 @@ Partial Friend Class fouraxisoperate34
 
         End If
     End Sub
-    Private Sub Show_Vel_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Show_Vel_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Show_Vel_1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 
@@ -581,7 +581,7 @@ Partial Friend Class fouraxisoperate34
 
         End If
     End Sub
-    Private Sub Show_Vel_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub Show_Vel_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Show_Vel_2.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
 

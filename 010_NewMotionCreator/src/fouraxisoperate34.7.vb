@@ -373,7 +373,7 @@ Label1:
 		End If
 	End Sub
 	
-	Private Sub S_Acceleration_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration_1.MouseDown
 		If fouraxisoperate34.DefInstance.IsInitializing = False Then
 			Exit Sub
 		End If
@@ -382,7 +382,7 @@ Label1:
 		End If
 	End Sub
 	
-	Private Sub S_Deceleration_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Deceleration_1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_1.MouseDown
 		If fouraxisoperate34.DefInstance.IsInitializing = False Then
 			Exit Sub
 		End If
@@ -481,7 +481,7 @@ Label1:
 		End If
 	End Sub
 	
-	Private Sub S_Acceleration_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration_2.MouseDown
 		If fouraxisoperate34.DefInstance.IsInitializing = False Then
 			Exit Sub
 		End If
@@ -490,7 +490,7 @@ Label1:
 		End If
 	End Sub
 	
-	Private Sub S_Deceleration_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Deceleration_2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_2.MouseDown
 		If fouraxisoperate34.DefInstance.IsInitializing = False Then
 			Exit Sub
 		End If

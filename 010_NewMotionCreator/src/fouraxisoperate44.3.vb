@@ -491,13 +491,13 @@ ErrHand:
     ''' This handler and Repeat_Mode_ON_1_MouseDown have no Handles clause, so they run only if they
     ''' are attached to an event elsewhere.
     ''' </summary>
-    Private Sub Repeat_Mode_OFF_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Repeat_Mode_OFF_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_OFF_1.MouseDown
         If fouraxisoperate44.DefInstance.IsInitializing = False Then Exit Sub
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Repeat_Mode_OFF_1")
         End If
     End Sub
-    Private Sub Repeat_Mode_ON_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Repeat_Mode_ON_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_ON_1.MouseDown
         If fouraxisoperate44.DefInstance.IsInitializing = False Then Exit Sub
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("Repeat_Mode_ON_1")

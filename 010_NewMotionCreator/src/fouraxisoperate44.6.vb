@@ -244,7 +244,7 @@ ErrHandler:
     ''' <summary>
     ''' Same as T_Acceleration_2_TextChanged, for slot 3's axis.
     ''' </summary>
-    Private Sub T_Acceleration_3_TextChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub T_Acceleration_3_TextChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles T_Acceleration_3.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
         On Error GoTo ErrHandler
@@ -258,7 +258,7 @@ ErrHandler:
 ErrHandler:
         MsgBox("Float Number required ")
     End Sub
-    Private Sub T_Acceleration_4_TextChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub T_Acceleration_4_TextChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles T_Acceleration_4.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
         On Error GoTo ErrHandler

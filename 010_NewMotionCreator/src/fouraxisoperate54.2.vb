@@ -245,6 +245,7 @@ Partial Friend Class fouraxisoperate54
         ' This must stay last so the selection handlers only start acting once the picks, the
         ' display and the threads are in place.
         DefInstance.IsInitializing = True
+        IsInitializing = True
     End Sub
 
     ''' <summary>

@@ -14,7 +14,7 @@ Partial Friend Class fouraxisoperate54
 
 #Region "eukekeyL`tgl "
 
-  Private Sub S_Deceleration_2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+  Private Sub S_Deceleration_2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_2.MouseDown
     If Not DefInstance.IsInitializing Then
       Exit Sub
     End If

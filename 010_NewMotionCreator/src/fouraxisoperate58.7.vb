@@ -602,14 +602,14 @@ ErrHandler:
 		End If
 	End Sub
 
-	Private Sub S_Acceleration_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
 			Call frmhelp_txt("S_Acceleration_1")
 		End If
 	End Sub
 
-	Private Sub S_Deceleration_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Deceleration_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
 			Call frmhelp_txt("S_Deceleration_1")
@@ -637,14 +637,14 @@ ErrHandler:
 		End If
 	End Sub
 
-	Private Sub Repeat_Mode_OFF_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Repeat_Mode_OFF_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_OFF_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
 			Call frmhelp_txt("Repeat_Mode_OFF_1")
 		End If
 	End Sub
 
-	Private Sub Repeat_Mode_ON_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Repeat_Mode_ON_1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_ON_1.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
 			Call frmhelp_txt("Repeat_Mode_ON_1")
@@ -700,7 +700,7 @@ ErrHandler:
 		End If
 	End Sub
 
-	Private Sub S_Acceleration_2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration_2.MouseDown
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
 			Call frmhelp_txt("S_Acceleration_2")

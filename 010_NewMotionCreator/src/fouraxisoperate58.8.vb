@@ -24,7 +24,7 @@ Partial Friend Class fouraxisoperate58
     Public WithEvents S_Acceleration_2 As System.Windows.Forms.TextBox
     Public WithEvents S_Deceleration_2 As System.Windows.Forms.TextBox
 
-    Private Sub S_Deceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub S_Deceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_2.MouseDown
         ' Every handler here does nothing unless IsInitializing is True. The Closed handler sets
         ' it to False, so these handlers go inert after the form closes.
         If DefInstance.IsInitializing = False Then Exit Sub
