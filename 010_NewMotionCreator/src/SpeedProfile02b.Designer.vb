@@ -650,6 +650,7 @@ Partial Class SpeedProfile02b
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "8102 Speed_Profile"
         Me.TopMost = True
+        CType(Me.AxDXYGraph1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.ResumeLayout(False)
 

@@ -549,6 +549,7 @@ Partial Class SpeedProfile44b
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "8144 Speed_Profile"
         Me.TopMost = True
+        CType(Me.AxDXYGraph1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.ResumeLayout(False)
     End Sub

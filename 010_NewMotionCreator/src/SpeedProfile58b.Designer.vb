@@ -671,6 +671,7 @@ Partial Class SpeedProfile58b
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
 		Me.Text = "8158 Speed_Profile"
 		Me.TopMost = True
+		CType(Me.AxDXYGraph1, System.ComponentModel.ISupportInitialize).EndInit()
 		Me.GroupBox1.ResumeLayout(False)
 		Me.ResumeLayout(False)
 

@@ -656,6 +656,7 @@ Partial Class SpeedProfile64b
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "8164 Speed_Profile"
         Me.TopMost = True
+        CType(Me.AxDXYGraph1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)
         Me.ResumeLayout(False)
 

@@ -281,7 +281,7 @@ Partial Friend Class fouraxisoperate34
 		' Nothing is polled unless the chosen card type is PCI-8134.
 		If ChoiceCardType = "PCI-8134" Then
 
-			If DefInstance.IsInitializing Then Exit Sub     'No thing in the form load
+			If Not DefInstance.IsInitializing Then Exit Sub     'No thing in the form load
 
 			' While bolInRWData is set, the tick does nothing.
 			If Not bolInRWData Then

@@ -131,6 +131,7 @@ Partial Friend Class fouraxisoperate44
         Thread_2.Start()
         Thread_3.Start()
 		DefInstance.IsInitializing = True
+		IsInitializing = True
 	End Sub
 	
 	Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)

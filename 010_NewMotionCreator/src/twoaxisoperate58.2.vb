@@ -178,6 +178,7 @@ Partial Friend Class twoaxisoperate58
 		Thread_1.Start()
 		' Set last; from here on the handlers and Timer1 are active.
 		DefInstance.IsInitializing = True
+		IsInitializing = True
 	End Sub
 
 	''' <summary>

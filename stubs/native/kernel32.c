@@ -133,8 +133,10 @@ API int32_t GetPrivateProfileStringA(const char *app, const char *key, const cha
     if (size <= 0) return 0;
     pthread_mutex_lock(&mu);
     Lines l = load(file);
-    char name[4096], *list[4096], *value = 0;
+    char name[4096], *list[4096], *value = 0, kbuf[4096];
     int n = 0, in = 0;
+    /* Windows ignores the spaces around a key name, as it does around the names in the file. */
+    if (!ABSENT(key)) { snprintf(kbuf, sizeof kbuf, "%s", key); key = trim(kbuf); }
     for (int i = 0; i < l.n && !value; i++) {
         char *v;
         if (section(l.line[i], name, sizeof name)) {
@@ -181,7 +183,8 @@ API int32_t WritePrivateProfileStringA(const char *app, const char *key, const c
     pthread_mutex_lock(&mu);
     Lines l = load(file), out = { 0, 0 };
     int setting = !ABSENT(key) && !ABSENT(value), in = 0, found = 0, done = 0, after = 0;
-    char name[4096], kv[8192], tmp[4096];
+    char name[4096], kv[8192], tmp[4096], kbuf[4096];
+    if (!ABSENT(key)) { snprintf(kbuf, sizeof kbuf, "%s", key); key = trim(kbuf); }
     if (setting) snprintf(kv, sizeof kv, "%s=%s", key, value);
     for (int i = 0; i < l.n; i++) {
         if (section(l.line[i], name, sizeof name)) {

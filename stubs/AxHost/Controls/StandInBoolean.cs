@@ -48,7 +48,24 @@ namespace AxStandIn
         public uint OffTextColor { get; set; }
         public enumBackStyle BackStyle { get; set; } = enumBackStyle.Opaque;
         public uint TopColor { get; set; } = OleColor(SystemColors.Control);
-        public object Value { get; set; }
+        /// <summary>The buttons' states as bits: bit i is set while button i is on.</summary>
+        public object Value
+        {
+            get
+            {
+                int bits = 0;
+                for (int i = 0; i < states.Count; i++)
+                    if (states[i] != 0)
+                        bits |= 1 << i;
+                return bits;
+            }
+            set
+            {
+                int bits = Convert.ToInt32(value);
+                for (short i = 0; i < Math.Max(buttonNum, states.Count); i++)
+                    SetState(i, (short)((bits >> i) & 1));
+            }
+        }
         public stdole.StdFont OnFont { get; set; }
         public stdole.StdFont OffFont { get; set; }
         public string LinkItem { get; set; }
