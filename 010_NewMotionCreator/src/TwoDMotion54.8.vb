@@ -380,7 +380,7 @@ Partial Friend Class TwoDMotion54
                 txtfrmhelp = txtfrmhelp & "        i = i + 1                                                                                 " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "    End If                                                                                        " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "End If                                                                                            " & vbCrLf
-            Case "C_XBYF"
+            Case "C_XFYF"
                 txtfrmhelp = ""
                 txtfrmhelp = txtfrmhelp & "Jog = 1                                                                                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "                                                                                                  " & vbCrLf

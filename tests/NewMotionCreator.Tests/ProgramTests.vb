@@ -22,7 +22,7 @@ Public Class ProgramFixture
 				Answer.Start()
 				Main = New MotionCreatorPro
 				AddHandler Main.Shown, Sub() Started.Set()
-				Application.Run(Main)
+				System.Windows.Forms.Application.Run(Main)
 			End Sub)
 		ui.SetApartmentState(Threading.ApartmentState.STA)
 		ui.IsBackground = True
@@ -31,7 +31,7 @@ Public Class ProgramFixture
 	End Sub
 
 	Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
-		For Each f As Form In Application.OpenForms
+		For Each f As Form In System.Windows.Forms.Application.OpenForms
 			If f.Modal Then f.DialogResult = DialogResult.OK : Exit For
 		Next
 	End Sub
