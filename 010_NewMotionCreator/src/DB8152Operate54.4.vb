@@ -322,7 +322,7 @@ Partial Friend Class DB8152Operate54
 	Sub Thread_wait_error_interrupt()
 		
 		Do 
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			' Reads as: bolwait_Error_interrupt is True and bolInRWData is False. While a data
 			' read or write is flagged, the wait is postponed rather than dropped.
 			If Not (bolInRWData Or Not bolwait_Error_interrupt) = True Then
@@ -341,7 +341,7 @@ Partial Friend Class DB8152Operate54
 	Sub Thread_wait_normal1_interrupt()
 		
 		Do 
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal1_interrupt) = True Then
 				' The bit number is read from txtint_factor1 when the wait starts, not when arming
 				' happened. An edit made in between changes which interrupt is waited for. Text
@@ -359,7 +359,7 @@ Partial Friend Class DB8152Operate54
 	Sub Thread_wait_normal2_interrupt()
 		
 		Do 
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal2_interrupt) = True Then
 				retwait_Normal2_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor2.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal2_interrupt = False
@@ -374,7 +374,7 @@ Partial Friend Class DB8152Operate54
 	Sub Thread_wait_normal3_interrupt()
 		
 		Do 
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal3_interrupt) = True Then
 				retwait_Normal3_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor3.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal3_interrupt = False
@@ -389,7 +389,7 @@ Partial Friend Class DB8152Operate54
 	Sub Thread_wait_normal4_interrupt()
 		
 		Do 
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal4_interrupt) = True Then
 				retwait_Normal4_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor4.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal4_interrupt = False

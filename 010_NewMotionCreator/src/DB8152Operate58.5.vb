@@ -238,7 +238,7 @@ Partial Friend Class DB8152Operate58
 	''' </summary>
 	Sub Thread_wait_error_interrupt()
 		While (1 = 1)
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			' No wait starts while bolInRWData is True. A pending flag stays set and is served on
 			' a later pass.
 			If bolInRWData = False Then
@@ -258,7 +258,7 @@ Partial Friend Class DB8152Operate58
 	''' </summary>
 	Sub Thread_wait_normal1_interrupt()
 		While (1 = 1)
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal1_interrupt = True Then
 					' The factor number is read from the text box when the wait starts, not when
@@ -273,7 +273,7 @@ Partial Friend Class DB8152Operate58
 	End Sub
 	Sub Thread_wait_normal2_interrupt()
 		While (1 = 1)
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal2_interrupt = True Then
 					retwait_Normal2_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor2.Text), DB8152_Int_timeout(intChoiceCardNo))
@@ -285,7 +285,7 @@ Partial Friend Class DB8152Operate58
 	End Sub
 	Sub Thread_wait_normal3_interrupt()
 		While (1 = 1)
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal3_interrupt = True Then
 					retwait_Normal3_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor3.Text), DB8152_Int_timeout(intChoiceCardNo))
@@ -297,7 +297,7 @@ Partial Friend Class DB8152Operate58
 	End Sub
 	Sub Thread_wait_normal4_interrupt()
 		While (1 = 1)
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If bolInRWData = False Then
 				If bolwait_Normal4_interrupt = True Then
 					retwait_Normal4_interrupt = B_8158_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor4.Text), DB8152_Int_timeout(intChoiceCardNo))

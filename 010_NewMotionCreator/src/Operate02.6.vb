@@ -12,7 +12,7 @@ Partial Friend Class Operate02
 		
 		
 		Do 
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			
 			' While bolInRWData is True a pass skips everything. It is checked only between
 			' cycles, not inside a running cycle.
@@ -38,7 +38,7 @@ Partial Friend Class Operate02
 					' so only a change from outside ends it. bolInRWData and Thread0_go are not
 					' checked inside this loop.
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						' A step happens only when motion_done returns 0; any other value just
 						' loops again. The card is polled with no sleep between calls, only
 						' DoEvents.
@@ -135,7 +135,7 @@ Partial Friend Class Operate02
 				ElseIf intSelectedIndexa = 1 Then 
 					m1 = 2
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -208,7 +208,7 @@ Partial Friend Class Operate02
 				If intSelectedIndexa = 0 Then
 					m1 = 1
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then 
@@ -283,7 +283,7 @@ Partial Friend Class Operate02
 				ElseIf intSelectedIndexa = 1 Then 
 					m1 = 1
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -377,7 +377,7 @@ Continue_Renamed:
 	
 	Public Sub Thread_wait_error_interrupt()
         Do 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If Not bolInRWData AndAlso bolwait_Error_interrupt Then
                 ' Blocks this thread for up to intTimeOut_ms. The flag is cleared only after the
                 ' call returns.
@@ -390,7 +390,7 @@ Continue_Renamed:
 
     Public Sub Thread_wait_normal_interrupt()
         Do
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If Not bolInRWData AndAlso bolwait_Normal_interrupt Then
                 ' The factor passed here comes from txtint_factor.Text, not from int_factor.
                 ' CShort throws InvalidCastException on empty or non-numeric text, and
@@ -404,7 +404,7 @@ Continue_Renamed:
 
     Public Sub Thread_wait_gpio_interrupt()
         Do
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If Not bolInRWData AndAlso bolwait_gpio_interrupt Then
                 ' The GPIO wait takes the card number, while its factor was set by axis number.
                 retwait_gpio_interrupt = HSL_Motion.B_8102_wait_gpio_interrupt([Global].intChoiceCardNo, CShort(txtint_factor.Text), intTimeOut_ms)

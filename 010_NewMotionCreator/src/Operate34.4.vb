@@ -395,7 +395,7 @@ Partial Friend Class Operate34
 			
 			' Pending window messages are pumped before each wait, because every pass can block
 			' for up to a second.
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			
 			' Waits on 4 * MAX_CARDS_PCI_8134 consecutive handles starting at hEvent34(0) and
 			' returns on any one of them (wait-all is 0) or after 1000 ms. The Win32 call accepts

@@ -16,7 +16,7 @@ Partial Friend Class Operate34
 		Do 
 			' Pumps pending window messages each pass, so Stop clicks and field edits are seen
 			' between legs.
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			' Any value other than 1 leaves the loop idling on the 50 ms pause below, and the
 			' phase flags keep their last state.
 			If in_move = 1 Then

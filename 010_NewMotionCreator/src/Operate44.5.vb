@@ -15,7 +15,7 @@ Partial Friend Class Operate44
         Static NowDir As Integer
         Dim TempNoArray As Short
         Do While True
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             ' While bolInRWData is True the whole pass is skipped and only the 50 ms sleep runs.
             If Not bolInRWData Then
                 ' Thread0_plus is read once per outer pass, so changing it while the inner loop
@@ -37,7 +37,7 @@ Partial Friend Class Operate44
                             ' in_move above 0 keeps this loop polling, and setting it to 0 is the
                             ' only way out. This inner loop has no Sleep, only DoEvents.
                             Do While in_move > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 bRtn = PCI_8144.B_8144_motion_done(intChoiceAxisNoa, TempNoArray)
 
@@ -134,7 +134,7 @@ Partial Friend Class Operate44
                             ' move is the negated distance.
                             NowDir = 1
                             Do While in_move > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 bRtn = PCI_8144.B_8144_motion_done(intChoiceAxisNoa, TempNoArray)
 
@@ -224,7 +224,7 @@ Partial Friend Class Operate44
 
     Sub Thread_wait_normal_interrupt()
         Do While True
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If Not bolInRWData Then
                 ' The wait is one-shot. Each call to Start_Wait_Interrupt arms a single wait, and
                 ' the flag is cleared whether the wait returned 0 or not. A failed wait is not
@@ -291,7 +291,7 @@ EXIT_PROC:
 
     Sub Thread_wait_gpio_interrupt()
         Do While True
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If Not bolInRWData Then
                 ' Unlike the motion wait, this one needs no arming. It is called on every pass,
                 ' with 2 as the last argument, and passes are spaced by 100 ms plus the time the

@@ -20,7 +20,7 @@ Partial Friend Class Operate64
         Static MotionDoneStatus, intProfile As Integer
         Do While 1
 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             '邊讀狀態邊做事情
             If bolInRWData = False Then
                 Select Case Thread0_plus
@@ -35,7 +35,7 @@ Partial Friend Class Operate64
                                 ' DoEvents and no sleep, and bolInRWData is checked only before
                                 ' entering, so setting it during a run does not pause the moves.
                                 Do While in_move > 0
-                                    System.Windows.Forms.Application.DoEvents()
+                                    Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
                                     ' A done status of 0 is taken as "axis stopped". Any other
                                     ' value makes this pass do nothing, and the loop polls again.
@@ -133,7 +133,7 @@ Partial Friend Class Operate64
                                 ' its start, and repeats.
                                 intProfile = 2
                                 Do While in_move > 0
-                                    System.Windows.Forms.Application.DoEvents()
+                                    Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
                                     If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
@@ -213,7 +213,7 @@ Partial Friend Class Operate64
                                 ' the second to abs1, the reverse of the Thread0_plus = 1 path.
                                 intProfile = 1
                                 Do While in_move > 0
-                                    System.Windows.Forms.Application.DoEvents()
+                                    Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
                                     If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
@@ -290,7 +290,7 @@ Partial Friend Class Operate64
                                 ' reverse of the Thread0_plus = 1 path.
                                 intProfile = 1
                                 Do While in_move > 0
-                                    System.Windows.Forms.Application.DoEvents()
+                                    Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
 
                                     If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
@@ -397,7 +397,7 @@ Partial Friend Class Operate64
 
         Do While 1
 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             ' The wait returns when any one handle is signalled (wait-all is 0) or after a 1000 ms
             ' timeout. On success the result is the index of the signalled handle in hEvent64.
             INT_Axis64 = WaitForMultipleObjects(4 * MAX_CARDS_PCI_8164, hEvent64(0), 0, 1000)

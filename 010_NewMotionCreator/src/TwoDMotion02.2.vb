@@ -29,7 +29,7 @@ Partial Friend Class TwoDMotion02
         Dim inDemand1 As Boolean
         While True
 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             ' While bolInRWData is set, no jog settings are read and no jog moves are started.
             If Not bolInRWData Then
                 JogStart = True
@@ -143,7 +143,7 @@ Partial Friend Class TwoDMotion02
     ''' </summary>
     Public Sub InterThread32()
         While True
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If Not bolInRWData Then
                 If RunButton Then
                     InterStart = True

@@ -618,7 +618,7 @@ ErrHandler:
                                         Scope.AppendXY(PPdataX(RunPPdataCount), PPdataY(RunPPdataCount), 1)
                                         ' DoEvents processes pending messages, including other
                                         ' timer ticks, between points.
-                                        System.Windows.Forms.Application.DoEvents()
+                                        Application.DoEvents()
                                     End If
                                 Else
                                     bolcenter = False
@@ -635,7 +635,7 @@ ErrHandler:
                                     If PPdataX(RunPPdataCount) >= Scope.XAxis.Minimum And PPdataX(RunPPdataCount) <= Scope.XAxis.Maximum And _
                                        PPdataY(RunPPdataCount) >= Scope.YAxis.Minimum And PPdataY(RunPPdataCount) <= Scope.YAxis.Maximum Then
                                         Scope.AppendXY(PPdataX(RunPPdataCount), PPdataY(RunPPdataCount), 1)
-                                        System.Windows.Forms.Application.DoEvents()
+                                        Application.DoEvents()
                                     End If
                                     bolcenter2 = True
                                 Else

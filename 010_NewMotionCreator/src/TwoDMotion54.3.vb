@@ -596,7 +596,7 @@ Fvel_chk:
                                     ' DoEvents runs pending UI messages between appended points,
                                     ' so other handlers on this form can run in the middle of a
                                     ' replay.
-                                    System.Windows.Forms.Application.DoEvents()
+                                    Application.DoEvents()
                                 End If
                             Else
                                 bolcenter = False
@@ -609,7 +609,7 @@ Fvel_chk:
                                 RunPPdataCount = RunPPdataCount + 1
                                 If ((PPdataX(RunPPdataCount) >= Scope.XAxis.Minimum) And (PPdataX(RunPPdataCount) <= Scope.XAxis.Maximum) And (PPdataY(RunPPdataCount) >= Scope.YAxis.Minimum) And (PPdataY(RunPPdataCount) <= Scope.YAxis.Maximum)) Then
                                     Scope.AppendXY(PPdataX(RunPPdataCount), PPdataY(RunPPdataCount), 1)
-                                    System.Windows.Forms.Application.DoEvents()
+                                    Application.DoEvents()
                                 End If
                                 bolcenter2 = True
                             Else

@@ -8,7 +8,7 @@ Partial Friend Class TwoDMotion54
     Public Sub JogThread32()
 
 Loop0:
-        System.Windows.Forms.Application.DoEvents()
+        Application.DoEvents()
 
         If bolInRWData = True Then GoTo Jog_Exit
         Dim strJogSVel, strJogMVel, strJogTacc As Double
@@ -131,7 +131,7 @@ Jog_Exit:
     ''' </summary>
     Public Sub InterThread32()
 Loop0:
-        System.Windows.Forms.Application.DoEvents()
+        Application.DoEvents()
 
         If bolInRWData = True Then GoTo Inter_Exit
 

@@ -550,7 +550,7 @@ Partial Friend Class TwoDMotion58
 									' skipped. DoEvents lets the form repaint between points.
 									If (PPdataX(RunPPdataCount) >= Scope.XAxis.Minimum And PPdataX(RunPPdataCount) <= Scope.XAxis.Maximum And PPdataY(RunPPdataCount) >= Scope.YAxis.Minimum And PPdataY(RunPPdataCount) <= Scope.YAxis.Maximum) Then
 										Call Scope.AppendXY(PPdataX(RunPPdataCount), PPdataY(RunPPdataCount), 1)
-										System.Windows.Forms.Application.DoEvents()
+										Application.DoEvents()
 									End If
 								Else
 									bolcenter = False
@@ -563,7 +563,7 @@ Partial Friend Class TwoDMotion58
 									RunPPdataCount = RunPPdataCount + 1
 									If (PPdataX(RunPPdataCount) >= Scope.XAxis.Minimum And PPdataX(RunPPdataCount) <= Scope.XAxis.Maximum And PPdataY(RunPPdataCount) >= Scope.YAxis.Minimum And PPdataY(RunPPdataCount) <= Scope.YAxis.Maximum) Then
 										Call Scope.AppendXY(PPdataX(RunPPdataCount), PPdataY(RunPPdataCount), 1)
-										System.Windows.Forms.Application.DoEvents()
+										Application.DoEvents()
 									End If
 									bolcenter2 = True
 								Else

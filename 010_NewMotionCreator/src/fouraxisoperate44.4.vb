@@ -167,7 +167,7 @@ Partial Friend Class fouraxisoperate44
         Dim repeat_i As Integer
         Dim status_done As Integer
         Do
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             ' Settings are read only when no read/write of data is flagged. Otherwise the pass is
             ' skipped and retried after the 50 ms sleep.
             If bolInRWData = False Then
@@ -186,7 +186,7 @@ Partial Friend Class fouraxisoperate44
                             ' The settings arrays are read fresh on every leg, so edits apply to
                             ' the next leg.
                             Do While (in_move(repeat_i) > 0)
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
                                 ' A new leg is considered only when the card reports status_done
                                 ' as 0. The return value is kept in n and never checked.
                                 n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), status_done)
@@ -286,7 +286,7 @@ Partial Friend Class fouraxisoperate44
                             ' As in the branch above, in_move must already be above 0, with a
                             ' value of 3 or a done axis at 1, for the first leg to start.
                             Do While (in_move(repeat_i) > 0)
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
                                 n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), status_done)
                                 If (status_done = 0 And h = 2) Then
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then

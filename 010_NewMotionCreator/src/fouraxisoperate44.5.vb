@@ -33,7 +33,7 @@ Partial Friend Class fouraxisoperate44
 
         Do While True '1
 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
 
             ' bolInRWData is checked only between cycles, not inside the polling loop. Setting it
             ' prevents a new cycle from starting but does not interrupt one already running.
@@ -62,7 +62,7 @@ Partial Friend Class fouraxisoperate44
                             ' .1.1.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 ' A status of 0 is taken as motion finished. Any other status
                                 ' changes nothing, so this loop keeps polling with no sleep until
@@ -204,7 +204,7 @@ Partial Friend Class fouraxisoperate44
                             ' .1.2.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
                                 ' .1.2.1.1
@@ -309,7 +309,7 @@ Partial Friend Class fouraxisoperate44
 
         Do While True '1
 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
 
             If bolInRWData = False Then
 
@@ -328,7 +328,7 @@ Partial Friend Class fouraxisoperate44
                             ' .1.1.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
                                 ' .1.1.1.1
@@ -421,7 +421,7 @@ Partial Friend Class fouraxisoperate44
                             ' .1.2.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
                                 ' .1.2.1.1
@@ -524,7 +524,7 @@ Partial Friend Class fouraxisoperate44
 
         Do While True '1
 
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
 
             If bolInRWData = False Then
 
@@ -543,7 +543,7 @@ Partial Friend Class fouraxisoperate44
                             ' .1.1.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
                                 ' .1.1.1.1
@@ -636,7 +636,7 @@ Partial Friend Class fouraxisoperate44
                             ' .1.2.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
                                 ' .1.2.1.1

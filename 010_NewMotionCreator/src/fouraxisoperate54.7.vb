@@ -28,7 +28,7 @@ Partial Class fouraxisoperate54
         While (1)
             ' Lets pending window messages run, so handlers can change the flags and arrays read
             ' below.
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If bolInRWData = True Then
                 GoTo loop_end
             End If
@@ -416,7 +416,7 @@ loop_end:
         Dim dblCurrentPosition1 As Double
 
         While (1)
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If bolInRWData = True Then
                 GoTo loop_end
             End If

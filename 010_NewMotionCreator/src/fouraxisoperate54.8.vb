@@ -32,7 +32,7 @@ Partial Friend Class fouraxisoperate54
 		
 		' There is no exit condition, so the thread running this never returns from it.
 		Do While (1 = 1)
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			
 			If Not (bolInRWData) Then
 				' The value is copied here, so a change during the inner loop takes effect only
@@ -49,7 +49,7 @@ Partial Friend Class fouraxisoperate54
 							' The loop needs in_move above 0 on entry. It polls with only DoEvents
 							' between calls, so it spins at full rate while the axis moves.
 							Do While in_move(Axisxx) > 0
-								System.Windows.Forms.Application.DoEvents()
+								Application.DoEvents()
 								' The branches below act only when this call returns 0; any other
 								' value just polls again.
 								WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
@@ -138,7 +138,7 @@ Partial Friend Class fouraxisoperate54
 							' and -rel and returns to the start point each cycle.
 							AxisTemp = 2
 							Do While in_move(Axisxx) > 0
-								System.Windows.Forms.Application.DoEvents()
+								Application.DoEvents()
 								WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
 								If WDStatus = 0 And AxisTemp = 2 Then
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
@@ -211,7 +211,7 @@ Partial Friend Class fouraxisoperate54
 						' mirrors the branch above.
 						AxisTemp = 1
 						Do While in_move(Axisxx) > 0
-							System.Windows.Forms.Application.DoEvents()
+							Application.DoEvents()
 							WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
 							If WDStatus = 0 And AxisTemp = 2 Then
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
@@ -283,7 +283,7 @@ Partial Friend Class fouraxisoperate54
 						' The first leg here is -rel, which is then followed by +rel.
 						AxisTemp = 1
 						Do While in_move(Axisxx) > 0
-							System.Windows.Forms.Application.DoEvents()
+							Application.DoEvents()
 							WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
 							If WDStatus = 0 And AxisTemp = 2 Then
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time

@@ -18,7 +18,7 @@ Partial Friend Class twoaxisoperate02
         ' Each outer pass ends with a 50 ms sleep at sleep01. Only that sleep and the delay sleeps
         ' bound the polling rate.
         Do While True
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             ' Jumps straight to the sleep, so no motion call is made while data is being read or
             ' written.
             If bolInRWData Then GoTo sleep01
@@ -42,7 +42,7 @@ Partial Friend Class twoaxisoperate02
                         ' bolInRWData is checked inside, so clearing them does not end a running
                         ' cycle.
                         While in_move(Index) > 0
-                            System.Windows.Forms.Application.DoEvents()
+                            Application.DoEvents()
                             ' Only a return of 0 counts as done and lets the cycle advance. Any
                             ' other value polls again on the next pass.
                             CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
@@ -140,7 +140,7 @@ Partial Friend Class twoaxisoperate02
                         '+++++++++++++++++++++++++++++ Relative Move Mode +++++++++++++++++++++++++++++++++++
                         cmdA = 2
                         While in_move(Index) > 0
-                            System.Windows.Forms.Application.DoEvents()
+                            Application.DoEvents()
                             CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
                             If CurRet1 = 0 And cmdA = 2 Then
                                 '++++++++++++++++++++++++++++++ Motion Done +++++++++++++++++++++++++++++++++++++++
@@ -224,7 +224,7 @@ Partial Friend Class twoaxisoperate02
                         ' Here cmdA starts at 1, so the first completed poll commands abs2 rather
                         ' than abs1. Otherwise this block matches the first absolute block.
                         While in_move(Index) > 0
-                            System.Windows.Forms.Application.DoEvents()
+                            Application.DoEvents()
                             CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
                             If CurRet1 = 0 And cmdA = 2 Then
                                 '++++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
@@ -304,7 +304,7 @@ Partial Friend Class twoaxisoperate02
                         ' Starting with cmdA = 1 makes the first relative move go by -rel, then
                         ' +rel, reversing the order used when Thread1_plus is 1.
                         While in_move(Index) > 0
-                            System.Windows.Forms.Application.DoEvents()
+                            Application.DoEvents()
                             CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
                             If CurRet1 = 0 And cmdA = 2 Then
                                 '++++++++++++++++++++++++++++++ Motion Done +++++++++++++++++++++++++++++++++++++++

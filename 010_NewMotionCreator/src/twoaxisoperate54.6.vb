@@ -42,7 +42,7 @@ Partial Class twoaxisoperate54
                             ' delay is taken before the first stroke; with 3 the first stroke
                             ' starts as soon as the axis is at rest.
                             Do While in_move(intLoop) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 ' Only a return of 0 is treated as the axis at rest. Any other
                                 ' value means the stroke is still running and the loop polls
@@ -153,7 +153,7 @@ Partial Class twoaxisoperate54
                             ' Starting at 2 makes the first relative stroke go by +rel.
                             lngError = 2
                             Do While in_move(intLoop) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 
@@ -250,7 +250,7 @@ Partial Class twoaxisoperate54
                             lngError = 1
 
                             Do While in_move(intLoop) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 
@@ -346,7 +346,7 @@ Partial Class twoaxisoperate54
                             ' Starting at 1 makes the first relative stroke go by -rel, then +rel.
                             lngError = 1
                             Do While in_move(intLoop) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
 
                                 lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 

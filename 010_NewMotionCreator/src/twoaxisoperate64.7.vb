@@ -38,7 +38,7 @@ Partial Friend Class twoaxisoperate64
 							' alone does not stop a running cycle. An in_move of 1 means a leg is
 							' running or dwelling, and 3 means the next leg may be issued.
 							While in_move(IntLoop2) > 0
-								System.Windows.Forms.Application.DoEvents()
+								Application.DoEvents()
 								' The state machine advances only when this returns 0; any other
 								' value keeps it polling.
 								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
@@ -138,7 +138,7 @@ Partial Friend Class twoaxisoperate64
 							' A move_s of 2 issues the +rel leg first.
 							move_s = 2
 							While in_move(IntLoop2) > 0
-								System.Windows.Forms.Application.DoEvents()
+								Application.DoEvents()
 								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
 								If AxisNo = 0 And move_s = 2 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -213,7 +213,7 @@ Partial Friend Class twoaxisoperate64
 						If intSelectedIndexa(IntLoop2) = 0 Then 'Single Axis Move (Absolute )
 							move_s = 1
 							While in_move(IntLoop2) > 0
-								System.Windows.Forms.Application.DoEvents()
+								Application.DoEvents()
 								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
 								If AxisNo = 0 And move_s = 2 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -287,7 +287,7 @@ Partial Friend Class twoaxisoperate64
 						ElseIf intSelectedIndexa(IntLoop2) = 1 Then ' Single Axis Move (Relative)
 							move_s = 1
 							While in_move(IntLoop2) > 0
-								System.Windows.Forms.Application.DoEvents()
+								Application.DoEvents()
 								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
 								If AxisNo = 0 And move_s = 2 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then

@@ -83,7 +83,7 @@ namespace AxStandIn
         }
 
         /// <summary>
-        /// Nonzero is on. The persisted ButtonNum cannot be read here, so setting a button past the
+        /// Nonzero is on, and reads back as 1. The persisted ButtonNum cannot be read here, so setting a button past the
         /// last one widens the control to that button.
         /// </summary>
         public void SetState(short index, short state)
@@ -92,7 +92,7 @@ namespace AxStandIn
                 return;
             while (states.Count <= index)
                 states.Add(0);
-            states[index] = state;
+            states[index] = (short)(state != 0 ? 1 : 0);
             if (index >= buttonNum)
                 buttonNum = (short)(index + 1);
             Invalidate();
