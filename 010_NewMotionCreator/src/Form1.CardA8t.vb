@@ -83,7 +83,7 @@ Partial Friend Class fouraxisoperate64
         Do
             ' Lets queued window messages run between passes, so handlers can change the flags and
             ' arrays this loop reads.
-            System.Windows.Forms.Application.DoEvents()
+            Application.DoEvents()
             If bolInRWData = False Then
                 ' Read once per outer pass, so changing Thread2_plus during a cycle does not
                 ' change that cycle's start side.
@@ -104,7 +104,7 @@ Partial Friend Class fouraxisoperate64
                             ' enters as 1, the dwell comes before the very first leg; if it enters
                             ' as 3, the first leg starts at once.
                             Do While in_move(axis_i) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
                                 ' This poll has no sleep of its own, so between legs motion_done
                                 ' is called as fast as DoEvents allows.
                                 done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
@@ -250,7 +250,7 @@ Partial Friend Class fouraxisoperate64
                             ' Starting at 2 makes the first leg the +rel one.
                             thread_going = 2
                             Do While in_move(axis_i) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
                                 done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
                                 If done = 0 And thread_going = 2 Then
 
@@ -371,7 +371,7 @@ Partial Friend Class fouraxisoperate64
                             ' Starting at 1 makes the first leg target abs2.
                             thread_going = 1
                             Do While in_move(axis_i) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
                                 done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
                                 If done = 0 And thread_going = 2 Then
 
@@ -485,7 +485,7 @@ Partial Friend Class fouraxisoperate64
                             ' Starting at 1 makes the first leg the -rel one.
                             thread_going = 1
                             Do While in_move(axis_i) > 0
-                                System.Windows.Forms.Application.DoEvents()
+                                Application.DoEvents()
                                 done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
                                 If done = 0 And thread_going = 2 Then
 

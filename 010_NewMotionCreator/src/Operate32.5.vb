@@ -135,7 +135,7 @@ Partial Friend Class Operate32
 		' stops when it is ended from outside. Each pass waits up to 1000 ms, then pauses 50 ms
 		' before waiting again.
 		Do While True
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			' Waits on 2 * MAX_CARDS_PCI_8132 handles starting at hEvent32(0), returning when any
 			' one is signalled (wait-all is 0). The result is the signalled handle's index, so it
 			' doubles as the global axis index. If several are signalled at once, the lowest index

@@ -249,7 +249,7 @@ hell:
 		Dim target_pos As Double
 
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 
 			If bolInRWData Then GoTo Continue_Renamed
 
@@ -262,7 +262,7 @@ hell:
 				If intSelectedIndexa = 0 Then
 					m1 = 2
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -336,7 +336,7 @@ hell:
 				ElseIf intSelectedIndexa = 1 Then
 					m1 = 2
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -402,7 +402,7 @@ hell:
 				If intSelectedIndexa = 0 Then
 					m1 = 1
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -477,7 +477,7 @@ hell:
 				ElseIf intSelectedIndexa = 1 Then
 					m1 = 1
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -556,7 +556,7 @@ Continue_Renamed:
 
 	Public Sub Thread_wait_error_interrupt()
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not bolInRWData AndAlso bolwait_Error_interrupt Then
 				retwait_Error_interrupt = PCI_8154.B_8154_wait_error_interrupt(intChoiceAxisNo, intTimeOut_ms)
 				bolwait_Error_interrupt = False
@@ -567,7 +567,7 @@ Continue_Renamed:
 
 	Public Sub Thread_wait_normal_interrupt()
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not bolInRWData AndAlso bolwait_Normal_interrupt Then
 				retwait_Normal_interrupt = PCI_8154.B_8154_wait_motion_interrupt(intChoiceAxisNo, CShort(txtint_factor.Text), intTimeOut_ms)
 				bolwait_Normal_interrupt = False

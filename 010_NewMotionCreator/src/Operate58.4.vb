@@ -306,7 +306,7 @@ L0:
 		Dim target_pos As Double
 
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 
 			If bolInRWData Then GoTo Continue_Renamed
 
@@ -319,7 +319,7 @@ L0:
 				If intSelectedIndexa = 0 Then
 					m1 = 2
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -393,7 +393,7 @@ L0:
 				ElseIf intSelectedIndexa = 1 Then
 					m1 = 2
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -459,7 +459,7 @@ L0:
 				If intSelectedIndexa = 0 Then
 					m1 = 1
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -534,7 +534,7 @@ L0:
 				ElseIf intSelectedIndexa = 1 Then
 					m1 = 1
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -613,7 +613,7 @@ Continue_Renamed:
 
 	Public Sub Thread_wait_error_interrupt()
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not bolInRWData AndAlso bolwait_Error_interrupt Then
 				retwait_Error_interrupt = PCI_8158.B_8158_wait_error_interrupt(intChoiceAxisNo, intTimeOut_ms)
 				bolwait_Error_interrupt = False
@@ -624,7 +624,7 @@ Continue_Renamed:
 
 	Public Sub Thread_wait_normal_interrupt()
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 			If Not bolInRWData AndAlso bolwait_Normal_interrupt Then
 				retwait_Normal_interrupt = PCI_8158.B_8158_wait_motion_interrupt(intChoiceAxisNo, CShort(txtint_factor.Text), intTimeOut_ms)
 				bolwait_Normal_interrupt = False

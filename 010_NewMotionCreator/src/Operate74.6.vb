@@ -233,7 +233,7 @@ Set_FA_Speed_Change_Err:
 		Dim target_pos As Double
 
 		Do
-			System.Windows.Forms.Application.DoEvents()
+			Application.DoEvents()
 
 			If bolInRWData Then GoTo Continue_Renamed
 
@@ -246,7 +246,7 @@ Set_FA_Speed_Change_Err:
 				If intSelectedIndexa = 0 Then
 					m1 = 2
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -320,7 +320,7 @@ Set_FA_Speed_Change_Err:
 				ElseIf intSelectedIndexa = 1 Then
 					m1 = 2
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -386,7 +386,7 @@ Set_FA_Speed_Change_Err:
 				If intSelectedIndexa = 0 Then
 					m1 = 1
 					While in_move > 0
-						System.Windows.Forms.Application.DoEvents()
+						Application.DoEvents()
 						b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
 						If b1 = 0 And m1 = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
@@ -461,7 +461,7 @@ Set_FA_Speed_Change_Err:
 				ElseIf intSelectedIndexa = 1 Then
 					m1 = 1
                     While in_move > 0
-                        System.Windows.Forms.Application.DoEvents()
+                        Application.DoEvents()
                         b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
                         If b1 = 0 And m1 = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
