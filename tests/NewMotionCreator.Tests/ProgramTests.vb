@@ -71,8 +71,14 @@ Public Class ProgramFixture
 	End Sub
 End Class
 
+''' <summary>Every test class runs against the one started program: mark it <Collection("Program")>.</summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+	Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+<Collection("Program")>
 Public Class ProgramTests
-	Implements IClassFixture(Of ProgramFixture)
 	Private ReadOnly P As ProgramFixture
 
 	Public Sub New(ByVal fixture As ProgramFixture)
