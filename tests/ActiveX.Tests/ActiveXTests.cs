@@ -36,8 +36,8 @@ public class ActiveXTests
             boolean.ButtonClick += (sender, e) => { buttonNo = e.buttonNo; state = e.state; };
 
             Control control = boolean.Controls[0];
-            Mouse(control, "OnMouseDown", 150, 15);
-            Mouse(control, "OnMouseUp", 150, 15);
+            Mouse(control, "OnMouseDown", 50, 15);
+            Mouse(control, "OnMouseUp", 50, 15);
 
             Assert.Equal(1, buttonNo);
             Assert.Equal(1, state);

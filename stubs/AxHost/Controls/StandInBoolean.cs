@@ -32,7 +32,13 @@ namespace AxStandIn
         stdole.StdFont _DDBoolean.Font { get { return new OleFont(Font); } set { Font = OleFont.ToFont(value) ?? Font; } }
         public uint CaptionColor { get; set; }
         public int Distance { get; set; }
-        public enumDirection Orientation { get; set; } = enumDirection.dbHorizonal;
+        private enumDirection? orientation;
+        /// <summary>Unless set, the buttons stand in a column when the control is taller than wide, else in a row.</summary>
+        public enumDirection Orientation
+        {
+            get { return orientation ?? (Height > Width ? enumDirection.dbVertical : enumDirection.dbHorizonal); }
+            set { orientation = value; Invalidate(); }
+        }
         public short Style { get; set; }
         public enumDirection SwitchOrientation { get; set; }
         public uint TextColor { get; set; }
@@ -40,7 +46,7 @@ namespace AxStandIn
         public bool IndexText { get; set; }
         public short IndexPosition { get; set; }
         public enumCtrlMode ControlMode { get; set; } = enumCtrlMode.dbControl;
-        public enumIndexDir IndexSequence { get; set; } = enumIndexDir.dbFromLeftTop;
+        public enumIndexDir IndexSequence { get; set; }
         public bool RadioButton { get; set; }
         public string OnText { get; set; } = "ON";
         public string OffText { get; set; } = "OFF";
