@@ -224,6 +224,8 @@ Module [Global]
     Public fouraxisoperate54a As New fouraxisoperate54
     Public TwoDMotion32a As New TwoDMotion32, TwoDMotion02a As New TwoDMotion02
     Public TwoDMotion58a As New TwoDMotion58, TwoDMotion54a As New TwoDMotion54
+    Public TwoDMotion74a As New TwoDMotion74, XYInterpolation02a As New XYInterpolation02
+    Public XYInterpolation64a As New XYInterpolation64
     Public bolCallBackProc As Boolean = False
     '
     '// frmPic Object start

@@ -363,6 +363,11 @@ Partial Friend Class TwoDMotion32
 		InterStart = False
 		' Continuous jog is the checked type, so releasing a jog button or key stops the axis.
 		JogType = 2
+		' The graph spans the scroll bars' ranges from the start, and the axis label names the pair
+		' checked.
+		SX_Change(SX.Value)
+		SY_Change(SY.Value)
+		T_CardNo_TextChanged(T_CardNo, eventArgs)
 		' Set last so the timer and guarded handlers respond only once setup is complete.
 		DefInstance.IsInitializing = True
 	End Sub
@@ -390,6 +395,94 @@ Partial Friend Class TwoDMotion32
 		If Pci_8134.motion_done(4 * cardNo + 2 * Pair + HomeSel) <> 0 Then
 			Pci_8134.home_move(4 * cardNo + 2 * Pair + HomeSel, -System.Math.Abs(CDbl(SVel)), -System.Math.Abs(CDbl(MVel)), Tacc)
 		End If
+	End Sub
+
+	''' <summary>
+	''' Run starts one linear or arc move on its own thread, as the jog keys start JogThread32: only in
+	''' mode 0 or 1 and while both axes of the pair are done. The timer draws the path from StartX,
+	''' StartY.
+	''' </summary>
+	Private Sub DBoolean1_MouseDownEvent(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean1.MouseDownEvent
+		If RunButton = True Then Exit Sub
+		If OpMode < 2 And Pci_8134.motion_done(4 * cardNo + 2 * Pair) <> 0 And Pci_8134.motion_done(4 * cardNo + 2 * Pair + 1) <> 0 Then
+			StartX = CurPosX
+			StartY = CurPosY
+			k = 0
+			ReDim PI(1)
+			If hInterThread Then CloseHandle(hInterThread)
+			hInterThread = CreateThread(0, 0, AddressOf InterThread32, 0, 0, iThreadID)
+			RunButton = True
+		End If
+		DBoolean1.SetState(0, True)
+	End Sub
+
+	Private Sub DBoolean1_MouseUpEvent(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_MouseUpEvent) Handles DBoolean1.MouseUpEvent
+		RunButton = False
+		DBoolean1.SetState(0, False)
+	End Sub
+
+	Private Sub DBoolean2_MouseDownEvent(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean2.MouseDownEvent
+		If StopButton = False Then
+			' Clears any jog, then stops both axes of the pair; a stopped line or arc ends
+			' InterThread32's call.
+			Jog = 0
+			Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
+			Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
+			StopButton = True
+			DBoolean2.SetState(0, True)
+		End If
+	End Sub
+
+	Private Sub DBoolean2_MouseUpEvent(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_MouseUpEvent) Handles DBoolean2.MouseUpEvent
+		StopButton = False
+		DBoolean2.SetState(0, False)
+	End Sub
+
+	Private Sub Option_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Option1.CheckedChanged, Option2.CheckedChanged
+		If eventSender.Checked Then
+			' X-Y (Option1) is pair 0, axes 0 and 1 of the card; Z-U (Option2) is pair 1, axes 2
+			' and 3. The axis label follows.
+			Pair = Array.IndexOf({Option1, Option2}, eventSender)
+			T_CardNo_TextChanged(T_CardNo, eventArgs)
+		End If
+	End Sub
+
+	Private Sub B_CJog_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles B_CJog.CheckedChanged
+		If eventSender.Checked Then
+			JogType = 2
+			T_Step.Enabled = False
+		End If
+	End Sub
+
+	Private Sub B_IJog_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles B_IJog.CheckedChanged
+		If eventSender.Checked Then
+			JogType = 1
+			T_Step.Enabled = True
+		End If
+	End Sub
+
+	Private Sub C_Clear_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles C_Clear.Click
+		' Zeroes the position of both axes of the pair and clears the plot.
+		Pci_8134.set_position(4 * cardNo + 2 * Pair, 0)
+		Pci_8134.set_position(4 * cardNo + 2 * Pair + 1, 0)
+		Scope.ClearPlots()
+	End Sub
+
+	Private Sub Close_Renamed_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
+		Me.Close()
+	End Sub
+
+	' Zoom In divides the span of both graph axes by RoomFactor (T_Room / 10); Zoom Out multiplies it.
+	Private Sub Command2_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
+		ExFactor = ExFactor / RoomFactor
+		SX_Change(SX.Value)
+		SY_Change(SY.Value)
+	End Sub
+
+	Private Sub Command3_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
+		ExFactor = ExFactor * RoomFactor
+		SX_Change(SX.Value)
+		SY_Change(SY.Value)
 	End Sub
 
 	Private Sub O_HX_CheckedChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles O_HX.CheckedChanged

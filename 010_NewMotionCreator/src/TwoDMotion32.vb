@@ -17,7 +17,7 @@ Partial Friend Class TwoDMotion32
     Dim k As Integer
     Dim StopButton As Object
     Dim RunButton As Boolean
-    Dim ExFactor As Integer
+    Dim ExFactor As Double
     Dim StartX As Object
     Dim StartY As Double
     ''' <summary>

@@ -162,10 +162,10 @@ Partial Friend Class XYInterpolation02
 	''' </summary>
 	Private Sub DisplayData()
 		
-		' A nonzero profile value checks the T-curve option and zero checks the S-curve option, so
+		' Zero checks the T-curve option and a nonzero profile value checks the S-curve option, so
 		' exactly one of the two is set.
-		Vel_T_Curve.Checked = CBool(Single_axis_move_profile(intChoiceAxisNo1))
-		Vel_S_Curve.Checked = Not CBool(Single_axis_move_profile(intChoiceAxisNo1))
+		Vel_T_Curve.Checked = Not CBool(Single_axis_move_profile(intChoiceAxisNo1))
+		Vel_S_Curve.Checked = CBool(Single_axis_move_profile(intChoiceAxisNo1))
 		' Str puts a leading space before non-negative numbers, so 500 shows as " 500". It also
 		' always uses a period as the decimal separator, whatever the locale.
 		Distance1.Text = Str(Single_axis_move_position_rel(intChoiceAxisNo1))

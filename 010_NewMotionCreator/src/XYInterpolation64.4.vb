@@ -262,9 +262,9 @@ Partial Friend Class XYInterpolation64
 	' ----------------------------------------------------------------------------------
 	Private Sub DisplayData()
 		
-		' Any nonzero profile shows as T-curve, and only 0 shows as S-curve.
-		Vel_T_Curve.Checked = (Single_axis_move_profile(intChoiceAxisNo1) <> 0)
-		Vel_S_Curve.Checked = (Single_axis_move_profile(intChoiceAxisNo1) = 0)
+		' Only 0 shows as T-curve, and any nonzero profile shows as S-curve.
+		Vel_T_Curve.Checked = (Single_axis_move_profile(intChoiceAxisNo1) = 0)
+		Vel_S_Curve.Checked = (Single_axis_move_profile(intChoiceAxisNo1) <> 0)
 		' Str puts a leading space before non-negative numbers, so 5 displays as " 5".
 		Distance1.Text = Str(Single_axis_move_position_rel(intChoiceAxisNo1))
 		Start_Velocity.Text = Str(Single_axis_move_speed_min(intChoiceAxisNo1))

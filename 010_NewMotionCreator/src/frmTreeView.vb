@@ -159,6 +159,7 @@ Partial Public Class frmTreeView
             ' here stops opening its window unless the Select Case strings change too.
             MakeItemSameRoot("1-Axes Operate", 6)
             MakeItemSameRoot("2-Axes Operate", 6)
+            MakeItemSameRoot("2D-Motion", 6)
 
         End If
 
@@ -245,6 +246,7 @@ Partial Public Class frmTreeView
             MakeItemSameRoot("1-Axes Operate", 6)
             MakeItemSameRoot("2-Axes Operate", 6)
             MakeItemSameRoot("2D-Motion", 6)
+            MakeItemSameRoot("XY-Interpolation", 6)
 
         End If
 
@@ -412,6 +414,7 @@ Partial Public Class frmTreeView
             MakeItemSameRoot("1-Axes Operate", 6)
             MakeItemSameRoot("2-Axes Operate", 6)
             MakeItemSameRoot("4-Axes Operate", 6)
+            MakeItemSameRoot("XY-Interpolation", 6)
 
         End If
 
@@ -450,6 +453,7 @@ Partial Public Class frmTreeView
 
             TreeView1.SelectedNode = Node_8174_Functions
             MakeItemSameRoot("1-Axes Operate", 6)
+            MakeItemSameRoot("2D-Motion", 6)
 
         End If
 
@@ -673,6 +677,20 @@ Partial Public Class frmTreeView
 
                     End If
                     [Global].boltwoaxisoperate32a = True
+                ElseIf [Global].TreeViewCardNo = "2D-Motion" Then
+                    If [Global].bolTwoDMotion32a = True Then
+                        [Global].TwoDMotion32a.Show()
+                    Else
+                        [Global].TwoDMotion32a = New TwoDMotion32
+                        [Global].TwoDMotion32a.MdiParent = frmTreeView0.MdiParent
+
+                        TwoDMotion32a.Location = New System.Drawing.Point(260, 0)
+                        TwoDMotion32a.Size = New System.Drawing.Size(760, 650)
+
+                        [Global].TwoDMotion32a.Show()
+
+                    End If
+                    [Global].bolTwoDMotion32a = True
                 Else
                     If [Global].bolfrmPic32a = True Then
                         [Global].frmPic32a.Show()
@@ -828,6 +846,20 @@ Partial Public Class frmTreeView
 
                     End If
                     [Global].bolTwoDMotion02a = True
+                ElseIf [Global].TreeViewCardNo = "XY-Interpolation" Then
+                    If [Global].bolXYInterpolation02a = True Then
+                        [Global].XYInterpolation02a.Show()
+                    Else
+                        [Global].XYInterpolation02a = New XYInterpolation02
+                        [Global].XYInterpolation02a.MdiParent = frmTreeView0.MdiParent
+
+                        XYInterpolation02a.Location = New System.Drawing.Point(260, 0)
+                        XYInterpolation02a.Size = New System.Drawing.Size(760, 650)
+
+                        [Global].XYInterpolation02a.Show()
+
+                    End If
+                    [Global].bolXYInterpolation02a = True
                 Else
                     If [Global].bolfrmPic02a = True Then
                         [Global].frmPic02a.Show()
@@ -1144,6 +1176,20 @@ Partial Public Class frmTreeView
 
                     End If
                     [Global].bolOperate74a = True
+                ElseIf [Global].TreeViewCardNo = "2D-Motion" Then
+                    If [Global].bolTwoDMotion74a = True Then
+                        [Global].TwoDMotion74a.Show()
+                    Else
+                        [Global].TwoDMotion74a = New TwoDMotion74
+                        [Global].TwoDMotion74a.MdiParent = frmTreeView0.MdiParent
+
+                        TwoDMotion74a.Location = New System.Drawing.Point(260, 0)
+                        TwoDMotion74a.Size = New System.Drawing.Size(760, 650)
+
+                        [Global].TwoDMotion74a.Show()
+
+                    End If
+                    [Global].bolTwoDMotion74a = True
                 Else
                     If [Global].bolfrmPic74a = True Then
                         [Global].frmPic74a.Show()
@@ -1245,6 +1291,20 @@ Partial Public Class frmTreeView
 
                     End If
                     [Global].bolfouraxisoperate64a = True
+                ElseIf [Global].TreeViewCardNo = "XY-Interpolation" Then
+                    If [Global].bolXYInterpolation64a = True Then
+                        [Global].XYInterpolation64a.Show()
+                    Else
+                        [Global].XYInterpolation64a = New XYInterpolation64
+                        [Global].XYInterpolation64a.MdiParent = frmTreeView0.MdiParent
+
+                        XYInterpolation64a.Location = New System.Drawing.Point(260, 0)
+                        XYInterpolation64a.Size = New System.Drawing.Size(760, 650)
+
+                        [Global].XYInterpolation64a.Show()
+
+                    End If
+                    [Global].bolXYInterpolation64a = True
                 Else
                     If [Global].bolfrmPic64a = True Then
                         [Global].frmPic64a.Show()
@@ -1423,6 +1483,26 @@ Partial Public Class frmTreeView
         If [Global].bolTwoDMotion54a = True Then
             [Global].TwoDMotion54a.Close()
             [Global].bolTwoDMotion54a = False
+        End If
+
+        If [Global].bolTwoDMotion32a = True Then
+            [Global].TwoDMotion32a.Close()
+            [Global].bolTwoDMotion32a = False
+        End If
+
+        If [Global].bolTwoDMotion74a = True Then
+            [Global].TwoDMotion74a.Close()
+            [Global].bolTwoDMotion74a = False
+        End If
+
+        If [Global].bolXYInterpolation02a = True Then
+            [Global].XYInterpolation02a.Close()
+            [Global].bolXYInterpolation02a = False
+        End If
+
+        If [Global].bolXYInterpolation64a = True Then
+            [Global].XYInterpolation64a.Close()
+            [Global].bolXYInterpolation64a = False
         End If
 
         If [Global].bolfrmPic32a = True Then
