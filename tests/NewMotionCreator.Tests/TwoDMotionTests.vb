@@ -1,0 +1,33 @@
+Option Strict Off
+Option Explicit On
+
+<Collection("Program")>
+Public Class TwoDMotionTests
+	Private ReadOnly P As ProgramFixture
+
+	Public Sub New(ByVal fixture As ProgramFixture)
+		P = fixture
+	End Sub
+
+	''' <summary>The 8132 2D screen drives the pair checked on it (Z-U, axes 2 and 3, as it opens) through the 8134 binding.</summary>
+	<Fact>
+	Public Sub TwoDMotion32RunInLinearModeReachesTheTypedTarget()
+		P.OpenNode("PCI-8132\Functions\2D-Motion")
+		Dim startX, startY, x, y As Double
+		Pci_8134.get_position(2, startX)
+		Pci_8134.get_position(3, startY)
+		P.Run(Sub()
+			      TwoDMotion32a.O_Mode0.Checked = True
+			      TwoDMotion32a.T_MVel.Text = "5000"
+			      TwoDMotion32a.T_CmdX.Text = CStr(startX + 300)
+			      TwoDMotion32a.T_CmdY.Text = CStr(startY - 200)
+			      ' A click on the Run LED, as the mouse gives it
+			      Dim led As Control = TwoDMotion32a.DBoolean1.Controls(0)
+			      For Each m In {"OnMouseDown", "OnMouseUp"}
+				      GetType(Control).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(led, {New MouseEventArgs(MouseButtons.Left, 1, 24, 19, 0)})
+			      Next
+		      End Sub)
+		P.WaitFor(10000, Function() Pci_8134.motion_done(2) <> 0 AndAlso Pci_8134.get_position(2, x) = 0 AndAlso Pci_8134.get_position(3, y) = 0 AndAlso x = startX + 300 AndAlso y = startY - 200)
+		Assert.Equal({startX + 300, startY - 200}, {x, y})
+	End Sub
+End Class
