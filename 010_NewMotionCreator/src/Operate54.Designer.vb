@@ -1082,7 +1082,7 @@ Partial Class Operate54
 		Me._Label1_10.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_10.Size = New System.Drawing.Size(112, 38)
 		Me._Label1_10.TabIndex = 97
-		Me._Label1_10.Text = "PCI-8164"
+		Me._Label1_10.Text = "PCI-8154"
 		'
 		'Next_Card
 		'

@@ -274,7 +274,7 @@ Partial Friend Class Operate58
     Private Sub Set_FA_Speed_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Set_FA_Speed.TextChanged
         ' Skips the handler while the form is being built, because designer assignments to Text
         ' raise this event before any axis state is ready.
-        If Not DefInstance.IsInitializing Then
+        If DefInstance.IsInitializing Then
             ' Any runtime error below jumps to L0, including an index outside FA_Speed or a
             ' failing driver call. The same message appears whatever raised the error.
             On Error GoTo L0

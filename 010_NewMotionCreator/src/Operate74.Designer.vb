@@ -1305,7 +1305,7 @@ Partial Friend Class Operate74
 		Me._Label1_10.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_10.Size = New System.Drawing.Size(112, 38)
 		Me._Label1_10.TabIndex = 97
-		Me._Label1_10.Text = "PCI-8164"
+		Me._Label1_10.Text = "PCI-8174"
 		'
 		'Next_Card
 		'
