@@ -34,6 +34,9 @@ Partial Class Operate02
 
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents Show_Vel As System.Windows.Forms.TextBox
+    Public WithEvents labGPIO_DO2 As System.Windows.Forms.Label
+    Public WithEvents labGPIO_DI2 As System.Windows.Forms.Label
+    Public WithEvents labFA_Speed As System.Windows.Forms.Label
     Public WithEvents CMD_Show_Vel As System.Windows.Forms.Button
     Public WithEvents _Label3_0 As System.Windows.Forms.Label
     Public WithEvents Frame12 As System.Windows.Forms.GroupBox
@@ -289,6 +292,9 @@ Partial Class Operate02
 		Me.db_8102_GPIO_DO = New AxADUILib.AxDBoolean()
 		Me.labError_INT = New System.Windows.Forms.Label()
 		Me.labNormal_INT = New System.Windows.Forms.Label()
+		Me.labFA_Speed = New System.Windows.Forms.Label()
+		Me.labGPIO_DI2 = New System.Windows.Forms.Label()
+		Me.labGPIO_DO2 = New System.Windows.Forms.Label()
 		Me.Frame12.SuspendLayout()
 		Me.Frame11.SuspendLayout()
 		Me._Frame5_1.SuspendLayout()
@@ -381,7 +387,6 @@ Partial Class Operate02
 		Me.Frame11.Controls.Add(Me.Text7)
 		Me.Frame11.Controls.Add(Me._Frame5_1)
 		Me.Frame11.Controls.Add(Me.Label5)
-		Me.Frame11.Controls.Add(Me.DO_B)
 		Me.Frame11.SuspendLayout()
 		Me.Frame11.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame11.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -419,6 +424,9 @@ Partial Class Operate02
 		Me._Frame5_1.Controls.Add(Me.INT_S)
 		Me._Frame5_1.Controls.Add(Me.INT_B)
 		Me._Frame5_1.Controls.Add(Me.INT_E)
+		Me._Frame5_1.Controls.Add(Me.labNormal_INT)
+		Me._Frame5_1.Controls.Add(Me.labError_INT)
+		Me._Frame5_1.Controls.Add(Me.Button1)
 		Me._Frame5_1.SuspendLayout()
 		Me._Frame5_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame5_1.Font = New System.Drawing.Font("Times New Roman", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -830,6 +838,8 @@ Partial Class Operate02
 		Me.Frame8.Controls.Add(Me.Accel_Label)
 		Me.Frame8.Controls.Add(Me.Label25)
 		Me.Frame8.Controls.Add(Me.Label24)
+		Me.Frame8.Controls.Add(Me.Set_FA_Speed)
+		Me.Frame8.Controls.Add(Me.labFA_Speed)
 		Me.Frame8.SuspendLayout()
 		Me.Frame8.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame8.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1068,6 +1078,7 @@ Partial Class Operate02
 		Me._Frame6_1.Controls.Add(Me.Play_Key1)
 		Me._Frame6_1.Controls.Add(Me.DBoolean3)
 		Me._Frame6_1.Controls.Add(Me.Label7)
+		Me._Frame6_1.Controls.Add(Me.GroupBox2)
 		Me._Frame6_1.SuspendLayout()
 		Me._Frame6_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame6_1.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1577,11 +1588,11 @@ Partial Class Operate02
 		'
 		'GroupBox1
 		'
-		Me.GroupBox1.Controls.Add(Me.Label1)
 		Me.GroupBox1.Controls.Add(Me.Label10)
 		Me.GroupBox1.Controls.Add(Me.Label9)
 		Me.GroupBox1.Controls.Add(Me.DI_B)
 		Me.GroupBox1.Controls.Add(Me.DO_B_Set)
+		Me.GroupBox1.Controls.Add(Me.DO_B)
 		Me.GroupBox1.SuspendLayout()
 		Me.GroupBox1.BackColor = System.Drawing.SystemColors.Control
 		Me.GroupBox1.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1592,7 +1603,7 @@ Partial Class Operate02
 		Me.GroupBox1.Size = New System.Drawing.Size(183, 72)
 		Me.GroupBox1.TabIndex = 105
 		Me.GroupBox1.TabStop = False
-		Me.GroupBox1.Text = "Set Error Detect"
+		Me.GroupBox1.Text = "Digital I/O"
 		Me.GroupBox1.ResumeLayout(False)
 		'
 		'Label1
@@ -1625,12 +1636,12 @@ Partial Class Operate02
 		Me.Label11.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label11.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label11.Location = New System.Drawing.Point(8, 64)
+		Me.Label11.Location = New System.Drawing.Point(8, 94)
 		Me.Label11.Name = "Label11"
 		Me.Label11.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label11.Size = New System.Drawing.Size(64, 19)
+		Me.Label11.Size = New System.Drawing.Size(64, 18)
 		Me.Label11.TabIndex = 107
-		Me.Label11.Text = "Int Occur = "
+		Me.Label11.Text = "GPIO INT"
 		'
 		'txtint_factor
 		'
@@ -1685,10 +1696,10 @@ Partial Class Operate02
 		Me.GroupBox2.BackColor = System.Drawing.SystemColors.Control
 		Me.GroupBox2.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.GroupBox2.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox2.Location = New System.Drawing.Point(744, 8)
+		Me.GroupBox2.Location = New System.Drawing.Point(208, 16)
 		Me.GroupBox2.Name = "GroupBox2"
 		Me.GroupBox2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.GroupBox2.Size = New System.Drawing.Size(150, 232)
+		Me.GroupBox2.Size = New System.Drawing.Size(121, 128)
 		Me.GroupBox2.TabIndex = 107
 		Me.GroupBox2.TabStop = False
 		Me.GroupBox2.Text = "Motion Status"
@@ -1699,10 +1710,10 @@ Partial Class Operate02
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
 		Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label2.Location = New System.Drawing.Point(35, 69)
+		Me.Label2.Location = New System.Drawing.Point(8, 20)
 		Me.Label2.Name = "Label2"
 		Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label2.Size = New System.Drawing.Size(106, 22)
+		Me.Label2.Size = New System.Drawing.Size(106, 18)
 		Me.Label2.TabIndex = 53
 		Me.Label2.Text = "Remain Pulse"
 		'
@@ -1712,10 +1723,10 @@ Partial Class Operate02
 		Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label3.Font = New System.Drawing.Font("Times New Roman", 8.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label3.Location = New System.Drawing.Point(34, 110)
+		Me.Label3.Location = New System.Drawing.Point(8, 40)
 		Me.Label3.Name = "Label3"
 		Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label3.Size = New System.Drawing.Size(107, 40)
+		Me.Label3.Size = New System.Drawing.Size(107, 36)
 		Me.Label3.TabIndex = 52
 		Me.Label3.Text = "Remain Pulse < Ramping Down Point   "
 		'
@@ -1724,10 +1735,10 @@ Partial Class Operate02
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
 		Me.Label4.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label4.Location = New System.Drawing.Point(35, 153)
+		Me.Label4.Location = New System.Drawing.Point(8, 78)
 		Me.Label4.Name = "Label4"
 		Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label4.Size = New System.Drawing.Size(47, 19)
+		Me.Label4.Size = New System.Drawing.Size(100, 18)
 		Me.Label4.TabIndex = 51
 		Me.Label4.Text = "Acceleration"
 		'
@@ -1736,10 +1747,10 @@ Partial Class Operate02
 		Me.Label6.BackColor = System.Drawing.SystemColors.Control
 		Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label6.Location = New System.Drawing.Point(33, 194)
+		Me.Label6.Location = New System.Drawing.Point(8, 100)
 		Me.Label6.Name = "Label6"
 		Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label6.Size = New System.Drawing.Size(47, 20)
+		Me.Label6.Size = New System.Drawing.Size(100, 18)
 		Me.Label6.TabIndex = 50
 		Me.Label6.Text = "Deceleration"
 		'
@@ -1749,7 +1760,7 @@ Partial Class Operate02
 		Me.Label10.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label10.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label10.Location = New System.Drawing.Point(56, 24)
+		Me.Label10.Location = New System.Drawing.Point(8, 46)
 		Me.Label10.Name = "Label10"
 		Me.Label10.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label10.Size = New System.Drawing.Size(24, 16)
@@ -1762,7 +1773,7 @@ Partial Class Operate02
 		Me.Label9.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label9.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label9.Location = New System.Drawing.Point(16, 24)
+		Me.Label9.Location = New System.Drawing.Point(8, 22)
 		Me.Label9.Name = "Label9"
 		Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label9.Size = New System.Drawing.Size(24, 16)
@@ -1777,6 +1788,7 @@ Partial Class Operate02
 		Me.GroupBox5.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.GroupBox5.Location = New System.Drawing.Point(744, 248)
 		Me.GroupBox5.Name = "GroupBox5"
+		Me.GroupBox5.Visible = False
 		Me.GroupBox5.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.GroupBox5.Size = New System.Drawing.Size(200, 72)
 		Me.GroupBox5.TabIndex = 113
@@ -1788,103 +1800,142 @@ Partial Class Operate02
 		'DI_B
 		'
 		Me.DI_B.Enabled = True
-		Me.DI_B.Location = New System.Drawing.Point(8, 40)
+		Me.DI_B.Location = New System.Drawing.Point(32, 18)
 		Me.DI_B.Name = "DI_B"
 		Me.DI_B.OcxState = CType(resources.GetObject("DI_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DI_B.Size = New System.Drawing.Size(28, 312)
+		Me.DI_B.Size = New System.Drawing.Size(144, 22)
 		Me.DI_B.TabIndex = 100
 		'
 		'DO_B_Set
 		'
 		Me.DO_B_Set.Enabled = True
-		Me.DO_B_Set.Location = New System.Drawing.Point(56, 40)
+		Me.DO_B_Set.Location = New System.Drawing.Point(32, 42)
 		Me.DO_B_Set.Name = "DO_B_Set"
 		Me.DO_B_Set.OcxState = CType(resources.GetObject("DO_B_Set.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DO_B_Set.Size = New System.Drawing.Size(28, 312)
+		Me.DO_B_Set.Size = New System.Drawing.Size(70, 22)
 		Me.DO_B_Set.TabIndex = 101
 		'
 		'INT_S
 		'
 		Me.INT_S.ContainingControl = Me
 		Me.INT_S.Enabled = True
-		Me.INT_S.Location = New System.Drawing.Point(144, 56)
+		Me.INT_S.Location = New System.Drawing.Point(74, 52)
 		Me.INT_S.Name = "INT_S"
 		Me.INT_S.OcxState = CType(resources.GetObject("INT_S.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_S.Size = New System.Drawing.Size(48, 184)
+		Me.INT_S.Size = New System.Drawing.Size(26, 60)
 		Me.INT_S.TabIndex = 102
 		'
 		'INT_B
 		'
 		Me.INT_B.ContainingControl = Me
 		Me.INT_B.Enabled = True
-		Me.INT_B.Location = New System.Drawing.Point(192, 56)
+		Me.INT_B.Location = New System.Drawing.Point(100, 52)
 		Me.INT_B.Name = "INT_B"
 		Me.INT_B.OcxState = CType(resources.GetObject("INT_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_B.Size = New System.Drawing.Size(48, 184)
+		Me.INT_B.Size = New System.Drawing.Size(26, 60)
 		Me.INT_B.TabIndex = 101
 		'
 		'INT_E
 		'
 		Me.INT_E.ContainingControl = Me
 		Me.INT_E.Enabled = True
-		Me.INT_E.Location = New System.Drawing.Point(240, 56)
+		Me.INT_E.Location = New System.Drawing.Point(126, 52)
 		Me.INT_E.Name = "INT_E"
 		Me.INT_E.OcxState = CType(resources.GetObject("INT_E.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_E.Size = New System.Drawing.Size(48, 184)
+		Me.INT_E.Size = New System.Drawing.Size(26, 60)
 		Me.INT_E.TabIndex = 103
 		'
 		'DO_B
 		'
 		Me.DO_B.ContainingControl = Me
 		Me.DO_B.Enabled = True
-		Me.DO_B.Location = New System.Drawing.Point(56, 28)
+		Me.DO_B.Location = New System.Drawing.Point(106, 42)
 		Me.DO_B.Name = "DO_B"
 		Me.DO_B.OcxState = CType(resources.GetObject("DO_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DO_B.Size = New System.Drawing.Size(25, 540)
+		Me.DO_B.Size = New System.Drawing.Size(70, 22)
 		Me.DO_B.TabIndex = 101
 		'
 		'Button1
 		'
-		Me.Button1.Location = New System.Drawing.Point(744, 328)
+		Me.Button1.Location = New System.Drawing.Point(8, 116)
 		Me.Button1.Name = "Button1"
-		Me.Button1.Size = New System.Drawing.Size(120, 24)
-		Me.Button1.Text = "Button1"
+		Me.Button1.Size = New System.Drawing.Size(142, 26)
+		Me.Button1.Text = "Clear INT Factor"
 		'
 		'PrintDocument1
 		'
 		'
 		'Set_FA_Speed
 		'
-		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 360)
+		Me.Set_FA_Speed.Location = New System.Drawing.Point(168, 148)
 		Me.Set_FA_Speed.Name = "Set_FA_Speed"
-		Me.Set_FA_Speed.Size = New System.Drawing.Size(120, 24)
+		Me.Set_FA_Speed.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me.Set_FA_Speed.Size = New System.Drawing.Size(64, 22)
 		Me.Set_FA_Speed.Text = "Set_FA_Speed"
 		'
 		'db_8102_GPIO_DI
 		'
-		Me.db_8102_GPIO_DI.Location = New System.Drawing.Point(744, 392)
+		Me.db_8102_GPIO_DI.Location = New System.Drawing.Point(588, 2)
 		Me.db_8102_GPIO_DI.Name = "db_8102_GPIO_DI"
-		Me.db_8102_GPIO_DI.Size = New System.Drawing.Size(120, 24)
+		Me.db_8102_GPIO_DI.Size = New System.Drawing.Size(148, 20)
 		'
 		'db_8102_GPIO_DO
 		'
-		Me.db_8102_GPIO_DO.Location = New System.Drawing.Point(744, 424)
+		Me.db_8102_GPIO_DO.Location = New System.Drawing.Point(588, 24)
 		Me.db_8102_GPIO_DO.Name = "db_8102_GPIO_DO"
-		Me.db_8102_GPIO_DO.Size = New System.Drawing.Size(120, 24)
+		Me.db_8102_GPIO_DO.Size = New System.Drawing.Size(148, 20)
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(744, 456)
+		Me.labError_INT.Location = New System.Drawing.Point(8, 74)
 		Me.labError_INT.Name = "labError_INT"
-		Me.labError_INT.Size = New System.Drawing.Size(120, 24)
-		Me.labError_INT.Text = "labError_INT"
+		Me.labError_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.labError_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labError_INT.Text = "Error INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(744, 488)
+		Me.labNormal_INT.Location = New System.Drawing.Point(8, 54)
 		Me.labNormal_INT.Name = "labNormal_INT"
-		Me.labNormal_INT.Size = New System.Drawing.Size(120, 24)
-		Me.labNormal_INT.Text = "labNormal_INT"
+		Me.labNormal_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.labNormal_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labNormal_INT.Text = "Normal INT"
+		'
+		'labFA_Speed
+		'
+		Me.labFA_Speed.BackColor = System.Drawing.SystemColors.Control
+		Me.labFA_Speed.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labFA_Speed.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.labFA_Speed.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labFA_Speed.Location = New System.Drawing.Point(24, 151)
+		Me.labFA_Speed.Name = "labFA_Speed"
+		Me.labFA_Speed.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labFA_Speed.Size = New System.Drawing.Size(140, 19)
+		Me.labFA_Speed.Text = "FA Speed(pps) :"
+		'
+		'labGPIO_DI2
+		'
+		Me.labGPIO_DI2.BackColor = System.Drawing.SystemColors.Control
+		Me.labGPIO_DI2.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labGPIO_DI2.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.labGPIO_DI2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labGPIO_DI2.Location = New System.Drawing.Point(556, 4)
+		Me.labGPIO_DI2.Name = "labGPIO_DI2"
+		Me.labGPIO_DI2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labGPIO_DI2.Size = New System.Drawing.Size(30, 16)
+		Me.labGPIO_DI2.Text = "DI2"
+		'
+		'labGPIO_DO2
+		'
+		Me.labGPIO_DO2.BackColor = System.Drawing.SystemColors.Control
+		Me.labGPIO_DO2.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labGPIO_DO2.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.labGPIO_DO2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labGPIO_DO2.Location = New System.Drawing.Point(556, 26)
+		Me.labGPIO_DO2.Name = "labGPIO_DO2"
+		Me.labGPIO_DO2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labGPIO_DO2.Size = New System.Drawing.Size(30, 16)
+		Me.labGPIO_DO2.Text = "DO2"
 		'
 		'Operate02
 		'
@@ -1914,14 +1965,11 @@ Partial Class Operate02
 		Me.Controls.Add(Me.Operate_Axis_Label)
 		Me.Controls.Add(Me.GroupBox1)
 		Me.Controls.Add(Me.BN_SetCurity_Code)
-		Me.Controls.Add(Me.GroupBox2)
 		Me.Controls.Add(Me.GroupBox5)
-		Me.Controls.Add(Me.Button1)
-		Me.Controls.Add(Me.Set_FA_Speed)
 		Me.Controls.Add(Me.db_8102_GPIO_DI)
 		Me.Controls.Add(Me.db_8102_GPIO_DO)
-		Me.Controls.Add(Me.labError_INT)
-		Me.Controls.Add(Me.labNormal_INT)
+		Me.Controls.Add(Me.labGPIO_DI2)
+		Me.Controls.Add(Me.labGPIO_DO2)
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

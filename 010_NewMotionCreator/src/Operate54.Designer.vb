@@ -2,6 +2,33 @@ Partial Class Operate54
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents labFA_Speed As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents _Label1_9 As System.Windows.Forms.Label
+    Public WithEvents _Label1_8 As System.Windows.Forms.Label
+    Public WithEvents _Label1_7 As System.Windows.Forms.Label
+    Public WithEvents _Label1_6 As System.Windows.Forms.Label
+    Public WithEvents _Label1_5 As System.Windows.Forms.Label
+    Public WithEvents _Label1_4 As System.Windows.Forms.Label
+    Public WithEvents _Label1_3 As System.Windows.Forms.Label
+    Public WithEvents _Label1_2 As System.Windows.Forms.Label
+    Public WithEvents _Label1_1 As System.Windows.Forms.Label
+    Public WithEvents _Label1_0 As System.Windows.Forms.Label
+    Public WithEvents _Label1_13 As System.Windows.Forms.Label
+    Public WithEvents _Label1_12 As System.Windows.Forms.Label
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents Decel_Label As System.Windows.Forms.Label
+    Public WithEvents Accel_Label As System.Windows.Forms.Label
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents _Label2_5 As System.Windows.Forms.Label
+    Public WithEvents _Label2_6 As System.Windows.Forms.Label
+    Public WithEvents _Label2_7 As System.Windows.Forms.Label
+    Public WithEvents _Label2_8 As System.Windows.Forms.Label
     Public WithEvents txtint_factor As System.Windows.Forms.TextBox
     Public WithEvents labTimeOut_ms As System.Windows.Forms.Label
     Public WithEvents labError_INT As System.Windows.Forms.Label
@@ -223,6 +250,33 @@ Partial Class Operate54
 		Me.Set_FA_Speed = New System.Windows.Forms.TextBox()
 		Me.labError_INT = New System.Windows.Forms.Label()
 		Me.labNormal_INT = New System.Windows.Forms.Label()
+		Me._Label2_8 = New System.Windows.Forms.Label()
+		Me._Label2_7 = New System.Windows.Forms.Label()
+		Me._Label2_6 = New System.Windows.Forms.Label()
+		Me._Label2_5 = New System.Windows.Forms.Label()
+		Me.Label17 = New System.Windows.Forms.Label()
+		Me.Label18 = New System.Windows.Forms.Label()
+		Me.Label19 = New System.Windows.Forms.Label()
+		Me.Label24 = New System.Windows.Forms.Label()
+		Me.Label25 = New System.Windows.Forms.Label()
+		Me.Accel_Label = New System.Windows.Forms.Label()
+		Me.Decel_Label = New System.Windows.Forms.Label()
+		Me.Label27 = New System.Windows.Forms.Label()
+		Me._Label1_12 = New System.Windows.Forms.Label()
+		Me._Label1_13 = New System.Windows.Forms.Label()
+		Me._Label1_0 = New System.Windows.Forms.Label()
+		Me._Label1_1 = New System.Windows.Forms.Label()
+		Me._Label1_2 = New System.Windows.Forms.Label()
+		Me._Label1_3 = New System.Windows.Forms.Label()
+		Me._Label1_4 = New System.Windows.Forms.Label()
+		Me._Label1_5 = New System.Windows.Forms.Label()
+		Me._Label1_6 = New System.Windows.Forms.Label()
+		Me._Label1_7 = New System.Windows.Forms.Label()
+		Me._Label1_8 = New System.Windows.Forms.Label()
+		Me._Label1_9 = New System.Windows.Forms.Label()
+		Me.Label9 = New System.Windows.Forms.Label()
+		Me.Label10 = New System.Windows.Forms.Label()
+		Me.labFA_Speed = New System.Windows.Forms.Label()
 		Me.Frame12.SuspendLayout()
 		Me.Frame11.SuspendLayout()
 		Me._Frame5_1.SuspendLayout()
@@ -347,6 +401,9 @@ Partial Class Operate54
 		Me._Frame5_1.Controls.Add(Me.INT_S)
 		Me._Frame5_1.Controls.Add(Me.INT_B)
 		Me._Frame5_1.Controls.Add(Me.INT_E)
+		Me._Frame5_1.Controls.Add(Me.labNormal_INT)
+		Me._Frame5_1.Controls.Add(Me.labError_INT)
+		Me._Frame5_1.Controls.Add(Me.Button1)
 		Me._Frame5_1.SuspendLayout()
 		Me._Frame5_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame5_1.Font = New System.Drawing.Font("Times New Roman", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -439,6 +496,10 @@ Partial Class Operate54
 		Me.Frame2.Controls.Add(Me.Text5_2)
 		Me.Frame2.Controls.Add(Me.Text5_1)
 		Me.Frame2.Controls.Add(Me.Command_Position)
+		Me.Frame2.Controls.Add(Me._Label2_8)
+		Me.Frame2.Controls.Add(Me._Label2_7)
+		Me.Frame2.Controls.Add(Me._Label2_6)
+		Me.Frame2.Controls.Add(Me._Label2_5)
 		Me.Frame2.SuspendLayout()
 		Me.Frame2.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame2.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -519,6 +580,16 @@ Partial Class Operate54
 		'Frame9
 		'
 		Me.Frame9.Controls.Add(Me.DBoolean4)
+		Me.Frame9.Controls.Add(Me._Label1_0)
+		Me.Frame9.Controls.Add(Me._Label1_1)
+		Me.Frame9.Controls.Add(Me._Label1_2)
+		Me.Frame9.Controls.Add(Me._Label1_3)
+		Me.Frame9.Controls.Add(Me._Label1_4)
+		Me.Frame9.Controls.Add(Me._Label1_5)
+		Me.Frame9.Controls.Add(Me._Label1_6)
+		Me.Frame9.Controls.Add(Me._Label1_7)
+		Me.Frame9.Controls.Add(Me._Label1_8)
+		Me.Frame9.Controls.Add(Me._Label1_9)
 		Me.Frame9.SuspendLayout()
 		Me.Frame9.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame9.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -552,6 +623,15 @@ Partial Class Operate54
 		Me.Frame8.Controls.Add(Me.T_Acceleration)
 		Me.Frame8.Controls.Add(Me.Maximum_Velocity)
 		Me.Frame8.Controls.Add(Me.Start_Velocity)
+		Me.Frame8.Controls.Add(Me.Label24)
+		Me.Frame8.Controls.Add(Me.Label25)
+		Me.Frame8.Controls.Add(Me.Accel_Label)
+		Me.Frame8.Controls.Add(Me.Decel_Label)
+		Me.Frame8.Controls.Add(Me.Label27)
+		Me.Frame8.Controls.Add(Me._Label1_12)
+		Me.Frame8.Controls.Add(Me._Label1_13)
+		Me.Frame8.Controls.Add(Me.Set_FA_Speed)
+		Me.Frame8.Controls.Add(Me.labFA_Speed)
 		Me.Frame8.SuspendLayout()
 		Me.Frame8.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame8.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -829,6 +909,9 @@ Partial Class Operate54
 		Me._Frame4_0.Controls.Add(Me.Label20)
 		Me._Frame4_0.Controls.Add(Me.Label16)
 		Me._Frame4_0.Controls.Add(Me.Label15)
+		Me._Frame4_0.Controls.Add(Me.Label17)
+		Me._Frame4_0.Controls.Add(Me.Label18)
+		Me._Frame4_0.Controls.Add(Me.Label19)
 		Me._Frame4_0.SuspendLayout()
 		Me._Frame4_0.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame4_0.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1207,14 +1290,16 @@ Partial Class Operate54
 		'
 		Me.GroupBox1.Controls.Add(Me.DI_B)
 		Me.GroupBox1.Controls.Add(Me.DO_B_Set)
+		Me.GroupBox1.Controls.Add(Me.Label9)
+		Me.GroupBox1.Controls.Add(Me.Label10)
 		Me.GroupBox1.SuspendLayout()
 		Me.GroupBox1.BackColor = System.Drawing.SystemColors.Control
 		Me.GroupBox1.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.GroupBox1.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox1.Location = New System.Drawing.Point(744, 8)
+		Me.GroupBox1.Location = New System.Drawing.Point(16, 248)
 		Me.GroupBox1.Name = "GroupBox1"
 		Me.GroupBox1.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.GroupBox1.Size = New System.Drawing.Size(96, 376)
+		Me.GroupBox1.Size = New System.Drawing.Size(183, 72)
 		Me.GroupBox1.TabIndex = 108
 		Me.GroupBox1.TabStop = False
 		Me.GroupBox1.Text = "Digital I/O"
@@ -1223,78 +1308,421 @@ Partial Class Operate54
 		'DI_B
 		'
 		Me.DI_B.Enabled = True
-		Me.DI_B.Location = New System.Drawing.Point(8, 40)
+		Me.DI_B.Location = New System.Drawing.Point(32, 18)
 		Me.DI_B.Name = "DI_B"
 		Me.DI_B.OcxState = CType(resources.GetObject("DI_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DI_B.Size = New System.Drawing.Size(28, 312)
+		Me.DI_B.Size = New System.Drawing.Size(144, 22)
 		Me.DI_B.TabIndex = 100
 		'
 		'DO_B_Set
 		'
 		Me.DO_B_Set.Enabled = True
-		Me.DO_B_Set.Location = New System.Drawing.Point(56, 40)
+		Me.DO_B_Set.Location = New System.Drawing.Point(32, 42)
 		Me.DO_B_Set.Name = "DO_B_Set"
 		Me.DO_B_Set.OcxState = CType(resources.GetObject("DO_B_Set.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DO_B_Set.Size = New System.Drawing.Size(28, 312)
+		Me.DO_B_Set.Size = New System.Drawing.Size(144, 22)
 		Me.DO_B_Set.TabIndex = 101
 		'
 		'INT_S
 		'
 		Me.INT_S.ContainingControl = Me
 		Me.INT_S.Enabled = True
-		Me.INT_S.Location = New System.Drawing.Point(144, 56)
+		Me.INT_S.Location = New System.Drawing.Point(74, 56)
 		Me.INT_S.Name = "INT_S"
 		Me.INT_S.OcxState = CType(resources.GetObject("INT_S.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_S.Size = New System.Drawing.Size(48, 184)
+		Me.INT_S.Size = New System.Drawing.Size(26, 48)
 		Me.INT_S.TabIndex = 102
 		'
 		'INT_B
 		'
 		Me.INT_B.ContainingControl = Me
 		Me.INT_B.Enabled = True
-		Me.INT_B.Location = New System.Drawing.Point(192, 56)
+		Me.INT_B.Location = New System.Drawing.Point(100, 56)
 		Me.INT_B.Name = "INT_B"
 		Me.INT_B.OcxState = CType(resources.GetObject("INT_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_B.Size = New System.Drawing.Size(48, 184)
+		Me.INT_B.Size = New System.Drawing.Size(26, 48)
 		Me.INT_B.TabIndex = 101
 		'
 		'INT_E
 		'
 		Me.INT_E.ContainingControl = Me
 		Me.INT_E.Enabled = True
-		Me.INT_E.Location = New System.Drawing.Point(240, 56)
+		Me.INT_E.Location = New System.Drawing.Point(126, 56)
 		Me.INT_E.Name = "INT_E"
 		Me.INT_E.OcxState = CType(resources.GetObject("INT_E.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_E.Size = New System.Drawing.Size(48, 184)
+		Me.INT_E.Size = New System.Drawing.Size(26, 48)
 		Me.INT_E.TabIndex = 103
 		'
 		'Button1
 		'
-		Me.Button1.Location = New System.Drawing.Point(744, 392)
+		Me.Button1.Location = New System.Drawing.Point(8, 112)
 		Me.Button1.Name = "Button1"
-		Me.Button1.Size = New System.Drawing.Size(120, 24)
-		Me.Button1.Text = "Button1"
+		Me.Button1.Size = New System.Drawing.Size(142, 26)
+		Me.Button1.Text = "Clear INT Factor"
 		'
 		'Set_FA_Speed
 		'
-		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 424)
+		Me.Set_FA_Speed.Location = New System.Drawing.Point(168, 148)
 		Me.Set_FA_Speed.Name = "Set_FA_Speed"
-		Me.Set_FA_Speed.Size = New System.Drawing.Size(120, 24)
+		Me.Set_FA_Speed.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me.Set_FA_Speed.Size = New System.Drawing.Size(64, 22)
 		Me.Set_FA_Speed.Text = "Set_FA_Speed"
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(744, 456)
+		Me.labError_INT.Location = New System.Drawing.Point(8, 84)
 		Me.labError_INT.Name = "labError_INT"
-		Me.labError_INT.Size = New System.Drawing.Size(120, 24)
-		Me.labError_INT.Text = "labError_INT"
+		Me.labError_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.labError_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labError_INT.Text = "Error INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(744, 488)
+		Me.labNormal_INT.Location = New System.Drawing.Point(8, 60)
 		Me.labNormal_INT.Name = "labNormal_INT"
-		Me.labNormal_INT.Size = New System.Drawing.Size(120, 24)
-		Me.labNormal_INT.Text = "labNormal_INT"
+		Me.labNormal_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.labNormal_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labNormal_INT.Text = "Normal INT"
+		'
+		'_Label2_8
+		'
+		Me._Label2_8.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_8.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_8.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_8.Location = New System.Drawing.Point(12, 24)
+		Me._Label2_8.Name = "_Label2_8"
+		Me._Label2_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_8.Size = New System.Drawing.Size(61, 18)
+		Me._Label2_8.TabIndex = 62
+		Me._Label2_8.Text = "Command ="
+		'
+		'_Label2_7
+		'
+		Me._Label2_7.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_7.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_7.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_7.Location = New System.Drawing.Point(12, 56)
+		Me._Label2_7.Name = "_Label2_7"
+		Me._Label2_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_7.Size = New System.Drawing.Size(61, 19)
+		Me._Label2_7.TabIndex = 61
+		Me._Label2_7.Text = "Feedback ="
+		'
+		'_Label2_6
+		'
+		Me._Label2_6.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_6.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_6.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_6.Location = New System.Drawing.Point(12, 80)
+		Me._Label2_6.Name = "_Label2_6"
+		Me._Label2_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_6.Size = New System.Drawing.Size(61, 19)
+		Me._Label2_6.TabIndex = 60
+		Me._Label2_6.Text = "Pos Error ="
+		'
+		'_Label2_5
+		'
+		Me._Label2_5.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_5.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_5.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_5.Location = New System.Drawing.Point(12, 112)
+		Me._Label2_5.Name = "_Label2_5"
+		Me._Label2_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_5.Size = New System.Drawing.Size(61, 18)
+		Me._Label2_5.TabIndex = 59
+		Me._Label2_5.Text = "Target Pos="
+		'
+		'Label17
+		'
+		Me.Label17.BackColor = System.Drawing.SystemColors.Control
+		Me.Label17.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label17.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label17.ForeColor = System.Drawing.Color.Red
+		Me.Label17.Location = New System.Drawing.Point(64, 108)
+		Me.Label17.Name = "Label17"
+		Me.Label17.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label17.Size = New System.Drawing.Size(57, 20)
+		Me.Label17.TabIndex = 6
+		Me.Label17.Text = "Position1"
+		'
+		'Label18
+		'
+		Me.Label18.BackColor = System.Drawing.SystemColors.Control
+		Me.Label18.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label18.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label18.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+		Me.Label18.Location = New System.Drawing.Point(144, 108)
+		Me.Label18.Name = "Label18"
+		Me.Label18.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label18.Size = New System.Drawing.Size(57, 20)
+		Me.Label18.TabIndex = 7
+		Me.Label18.Text = "Distance"
+		'
+		'Label19
+		'
+		Me.Label19.BackColor = System.Drawing.SystemColors.Control
+		Me.Label19.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label19.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label19.ForeColor = System.Drawing.Color.Red
+		Me.Label19.Location = New System.Drawing.Point(64, 156)
+		Me.Label19.Name = "Label19"
+		Me.Label19.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label19.Size = New System.Drawing.Size(57, 19)
+		Me.Label19.TabIndex = 8
+		Me.Label19.Text = "Position2"
+		'
+		'Label24
+		'
+		Me.Label24.BackColor = System.Drawing.SystemColors.Control
+		Me.Label24.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label24.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label24.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label24.Location = New System.Drawing.Point(24, 28)
+		Me.Label24.Name = "Label24"
+		Me.Label24.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label24.Size = New System.Drawing.Size(120, 19)
+		Me.Label24.TabIndex = 12
+		Me.Label24.Text = "Start Velocity(pps) :"
+		'
+		'Label25
+		'
+		Me.Label25.BackColor = System.Drawing.SystemColors.Control
+		Me.Label25.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label25.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label25.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label25.Location = New System.Drawing.Point(24, 51)
+		Me.Label25.Name = "Label25"
+		Me.Label25.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label25.Size = New System.Drawing.Size(152, 19)
+		Me.Label25.TabIndex = 13
+		Me.Label25.Text = "Maximum  Velocity(pps) :"
+		'
+		'Accel_Label
+		'
+		Me.Accel_Label.BackColor = System.Drawing.SystemColors.Control
+		Me.Accel_Label.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Accel_Label.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Accel_Label.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Accel_Label.Location = New System.Drawing.Point(24, 76)
+		Me.Accel_Label.Name = "Accel_Label"
+		Me.Accel_Label.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Accel_Label.Size = New System.Drawing.Size(105, 20)
+		Me.Accel_Label.TabIndex = 14
+		Me.Accel_Label.Text = "Accel. Time(sec) :"
+		'
+		'Decel_Label
+		'
+		Me.Decel_Label.BackColor = System.Drawing.SystemColors.Control
+		Me.Decel_Label.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Decel_Label.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Decel_Label.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Decel_Label.Location = New System.Drawing.Point(24, 102)
+		Me.Decel_Label.Name = "Decel_Label"
+		Me.Decel_Label.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Decel_Label.Size = New System.Drawing.Size(105, 19)
+		Me.Decel_Label.TabIndex = 16
+		Me.Decel_Label.Text = "Decel. Time(sec) :"
+		'
+		'Label27
+		'
+		Me.Label27.BackColor = System.Drawing.SystemColors.Control
+		Me.Label27.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label27.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label27.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label27.Location = New System.Drawing.Point(24, 125)
+		Me.Label27.Name = "Label27"
+		Me.Label27.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label27.Size = New System.Drawing.Size(113, 19)
+		Me.Label27.TabIndex = 15
+		Me.Label27.Text = "Move Delay (sec) :"
+		'
+		'_Label1_12
+		'
+		Me._Label1_12.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_12.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_12.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label1_12.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_12.Location = New System.Drawing.Point(240, 80)
+		Me._Label1_12.Name = "_Label1_12"
+		Me._Label1_12.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_12.Size = New System.Drawing.Size(97, 18)
+		Me._Label1_12.TabIndex = 23
+		Me._Label1_12.Text = "SVacc(PPS) :"
+		'
+		'_Label1_13
+		'
+		Me._Label1_13.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_13.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_13.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label1_13.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_13.Location = New System.Drawing.Point(240, 102)
+		Me._Label1_13.Name = "_Label1_13"
+		Me._Label1_13.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_13.Size = New System.Drawing.Size(97, 18)
+		Me._Label1_13.TabIndex = 22
+		Me._Label1_13.Text = "SVdec (PPS) :"
+		'
+		'_Label1_0
+		'
+		Me._Label1_0.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_0.Location = New System.Drawing.Point(44, 25)
+		Me._Label1_0.Name = "_Label1_0"
+		Me._Label1_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_0.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_0.TabIndex = 54
+		Me._Label1_0.Text = "RDY"
+		'
+		'_Label1_1
+		'
+		Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_1.Location = New System.Drawing.Point(44, 60)
+		Me._Label1_1.Name = "_Label1_1"
+		Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_1.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_1.TabIndex = 53
+		Me._Label1_1.Text = "ALM"
+		'
+		'_Label1_2
+		'
+		Me._Label1_2.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_2.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_2.Location = New System.Drawing.Point(44, 92)
+		Me._Label1_2.Name = "_Label1_2"
+		Me._Label1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_2.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_2.TabIndex = 52
+		Me._Label1_2.Text = "+EL"
+		'
+		'_Label1_3
+		'
+		Me._Label1_3.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_3.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_3.Location = New System.Drawing.Point(44, 125)
+		Me._Label1_3.Name = "_Label1_3"
+		Me._Label1_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_3.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_3.TabIndex = 51
+		Me._Label1_3.Text = "-EL"
+		'
+		'_Label1_4
+		'
+		Me._Label1_4.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_4.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_4.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_4.Location = New System.Drawing.Point(44, 159)
+		Me._Label1_4.Name = "_Label1_4"
+		Me._Label1_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_4.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_4.TabIndex = 50
+		Me._Label1_4.Text = "ORG"
+		'
+		'_Label1_5
+		'
+		Me._Label1_5.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_5.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_5.Location = New System.Drawing.Point(44, 194)
+		Me._Label1_5.Name = "_Label1_5"
+		Me._Label1_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_5.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_5.TabIndex = 49
+		Me._Label1_5.Text = "ERC"
+		'
+		'_Label1_6
+		'
+		Me._Label1_6.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_6.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_6.Location = New System.Drawing.Point(44, 228)
+		Me._Label1_6.Name = "_Label1_6"
+		Me._Label1_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_6.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_6.TabIndex = 48
+		Me._Label1_6.Text = "EZ"
+		'
+		'_Label1_7
+		'
+		Me._Label1_7.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_7.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_7.Location = New System.Drawing.Point(44, 261)
+		Me._Label1_7.Name = "_Label1_7"
+		Me._Label1_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_7.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_7.TabIndex = 47
+		Me._Label1_7.Text = "CMP"
+		'
+		'_Label1_8
+		'
+		Me._Label1_8.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_8.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_8.Location = New System.Drawing.Point(44, 295)
+		Me._Label1_8.Name = "_Label1_8"
+		Me._Label1_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_8.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_8.TabIndex = 46
+		Me._Label1_8.Text = "SD"
+		'
+		'_Label1_9
+		'
+		Me._Label1_9.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_9.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_9.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_9.Location = New System.Drawing.Point(44, 330)
+		Me._Label1_9.Name = "_Label1_9"
+		Me._Label1_9.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_9.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_9.TabIndex = 45
+		Me._Label1_9.Text = "INP"
+		'
+		'Label9
+		'
+		Me.Label9.BackColor = System.Drawing.SystemColors.Control
+		Me.Label9.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label9.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label9.Location = New System.Drawing.Point(8, 22)
+		Me.Label9.Name = "Label9"
+		Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label9.Size = New System.Drawing.Size(24, 16)
+		Me.Label9.TabIndex = 103
+		Me.Label9.Text = "DI"
+		'
+		'Label10
+		'
+		Me.Label10.BackColor = System.Drawing.SystemColors.Control
+		Me.Label10.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label10.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label10.Location = New System.Drawing.Point(8, 46)
+		Me.Label10.Name = "Label10"
+		Me.Label10.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label10.Size = New System.Drawing.Size(24, 16)
+		Me.Label10.TabIndex = 104
+		Me.Label10.Text = "DO"
+		'
+		'labFA_Speed
+		'
+		Me.labFA_Speed.BackColor = System.Drawing.SystemColors.Control
+		Me.labFA_Speed.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labFA_Speed.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.labFA_Speed.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labFA_Speed.Location = New System.Drawing.Point(24, 151)
+		Me.labFA_Speed.Name = "labFA_Speed"
+		Me.labFA_Speed.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labFA_Speed.Size = New System.Drawing.Size(140, 19)
+		Me.labFA_Speed.Text = "FA Speed(pps) :"
 		'
 		'Operate54
 		'
@@ -1324,10 +1752,6 @@ Partial Class Operate54
 		Me.Controls.Add(Me.Operate_Axis_Label)
 		Me.Controls.Add(Me.BN_SetCurity_Code)
 		Me.Controls.Add(Me.GroupBox1)
-		Me.Controls.Add(Me.Button1)
-		Me.Controls.Add(Me.Set_FA_Speed)
-		Me.Controls.Add(Me.labError_INT)
-		Me.Controls.Add(Me.labNormal_INT)
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

@@ -2,6 +2,19 @@ Partial Friend Class Operate58
     Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
     Public WithEvents _Label1_5 As System.Windows.Forms.Label
+    Public WithEvents _Label3_0 As System.Windows.Forms.Label
+    Public WithEvents labFA_Speed As System.Windows.Forms.Label
+    Public WithEvents _Label1_4 As System.Windows.Forms.Label
+    Public WithEvents _Label1_3 As System.Windows.Forms.Label
+    Public WithEvents _Label1_2 As System.Windows.Forms.Label
+    Public WithEvents _Label1_1 As System.Windows.Forms.Label
+    Public WithEvents _Label1_0 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents _Label2_5 As System.Windows.Forms.Label
+    Public WithEvents _Label2_6 As System.Windows.Forms.Label
+    Public WithEvents _Label2_7 As System.Windows.Forms.Label
+    Public WithEvents _Label2_8 As System.Windows.Forms.Label
     Public WithEvents _Label1_6 As System.Windows.Forms.Label
     Public WithEvents _Label1_7 As System.Windows.Forms.Label
     Public WithEvents _Label1_8 As System.Windows.Forms.Label
@@ -258,6 +271,19 @@ Partial Friend Class Operate58
 		Me.Set_FA_Speed = New System.Windows.Forms.TextBox()
 		Me.labError_INT = New System.Windows.Forms.Label()
 		Me.labNormal_INT = New System.Windows.Forms.Label()
+		Me._Label2_8 = New System.Windows.Forms.Label()
+		Me._Label2_7 = New System.Windows.Forms.Label()
+		Me._Label2_6 = New System.Windows.Forms.Label()
+		Me._Label2_5 = New System.Windows.Forms.Label()
+		Me.Label8 = New System.Windows.Forms.Label()
+		Me.Label5 = New System.Windows.Forms.Label()
+		Me._Label1_0 = New System.Windows.Forms.Label()
+		Me._Label1_1 = New System.Windows.Forms.Label()
+		Me._Label1_2 = New System.Windows.Forms.Label()
+		Me._Label1_3 = New System.Windows.Forms.Label()
+		Me._Label1_4 = New System.Windows.Forms.Label()
+		Me.labFA_Speed = New System.Windows.Forms.Label()
+		Me._Label3_0 = New System.Windows.Forms.Label()
 		Me.Frame12.SuspendLayout()
 		Me.Frame11.SuspendLayout()
 		Me._Frame5_1.SuspendLayout()
@@ -287,6 +313,7 @@ Partial Friend Class Operate58
 		'
 		Me.Frame12.Controls.Add(Me.Show_Vel)
 		Me.Frame12.Controls.Add(Me.CMD_Show_Vel)
+		Me.Frame12.Controls.Add(Me._Label3_0)
 		Me.Frame12.SuspendLayout()
 		Me.Frame12.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame12.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -332,6 +359,7 @@ Partial Friend Class Operate58
 		'
 		Me.Frame11.Controls.Add(Me.Text7)
 		Me.Frame11.Controls.Add(Me._Frame5_1)
+		Me.Frame11.Controls.Add(Me.Label5)
 		Me.Frame11.SuspendLayout()
 		Me.Frame11.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame11.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -368,6 +396,9 @@ Partial Friend Class Operate58
 		Me._Frame5_1.Controls.Add(Me.INT_S)
 		Me._Frame5_1.Controls.Add(Me.INT_B)
 		Me._Frame5_1.Controls.Add(Me.INT_E)
+		Me._Frame5_1.Controls.Add(Me.labNormal_INT)
+		Me._Frame5_1.Controls.Add(Me.labError_INT)
+		Me._Frame5_1.Controls.Add(Me.Button1)
 		Me._Frame5_1.SuspendLayout()
 		Me._Frame5_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame5_1.Font = New System.Drawing.Font("Times New Roman", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -385,6 +416,7 @@ Partial Friend Class Operate58
 		'
 		Me.Frame3.Controls.Add(Me.Text6)
 		Me.Frame3.Controls.Add(Me.Set_Position_Bn)
+		Me.Frame3.Controls.Add(Me.Label8)
 		Me.Frame3.SuspendLayout()
 		Me.Frame3.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame3.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -433,6 +465,10 @@ Partial Friend Class Operate58
 		Me.Frame2.Controls.Add(Me.Text5_2)
 		Me.Frame2.Controls.Add(Me.Text5_1)
 		Me.Frame2.Controls.Add(Me.Command_Position)
+		Me.Frame2.Controls.Add(Me._Label2_8)
+		Me.Frame2.Controls.Add(Me._Label2_7)
+		Me.Frame2.Controls.Add(Me._Label2_6)
+		Me.Frame2.Controls.Add(Me._Label2_5)
 		Me.Frame2.SuspendLayout()
 		Me.Frame2.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame2.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -519,6 +555,11 @@ Partial Friend Class Operate58
 		Me.Frame9.Controls.Add(Me._Label1_8)
 		Me.Frame9.Controls.Add(Me._Label1_9)
 		Me.Frame9.Controls.Add(Me._Label3_1)
+		Me.Frame9.Controls.Add(Me._Label1_0)
+		Me.Frame9.Controls.Add(Me._Label1_1)
+		Me.Frame9.Controls.Add(Me._Label1_2)
+		Me.Frame9.Controls.Add(Me._Label1_3)
+		Me.Frame9.Controls.Add(Me._Label1_4)
 		Me.Frame9.SuspendLayout()
 		Me.Frame9.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame9.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -631,6 +672,8 @@ Partial Friend Class Operate58
 		Me.Frame8.Controls.Add(Me.Accel_Label)
 		Me.Frame8.Controls.Add(Me.Label25)
 		Me.Frame8.Controls.Add(Me.Label24)
+		Me.Frame8.Controls.Add(Me.Set_FA_Speed)
+		Me.Frame8.Controls.Add(Me.labFA_Speed)
 		Me.Frame8.SuspendLayout()
 		Me.Frame8.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame8.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -869,6 +912,7 @@ Partial Friend Class Operate58
 		Me._Frame6_1.Controls.Add(Me.Play_Key1)
 		Me._Frame6_1.Controls.Add(Me.DBoolean3)
 		Me._Frame6_1.Controls.Add(Me.Label7)
+		Me._Frame6_1.Controls.Add(Me.GroupBox2)
 		Me._Frame6_1.SuspendLayout()
 		Me._Frame6_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame6_1.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1378,7 +1422,6 @@ Partial Friend Class Operate58
 		'
 		'GroupBox1
 		'
-		Me.GroupBox1.Controls.Add(Me.Label1)
 		Me.GroupBox1.Controls.Add(Me.Label10)
 		Me.GroupBox1.Controls.Add(Me.Label9)
 		Me.GroupBox1.Controls.Add(Me.DI_B)
@@ -1393,7 +1436,7 @@ Partial Friend Class Operate58
 		Me.GroupBox1.Size = New System.Drawing.Size(183, 72)
 		Me.GroupBox1.TabIndex = 105
 		Me.GroupBox1.TabStop = False
-		Me.GroupBox1.Text = "Set Error Detect"
+		Me.GroupBox1.Text = "Digital I/O"
 		Me.GroupBox1.ResumeLayout(False)
 		'
 		'Label1
@@ -1473,10 +1516,10 @@ Partial Friend Class Operate58
 		Me.GroupBox2.BackColor = System.Drawing.SystemColors.Control
 		Me.GroupBox2.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.GroupBox2.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox2.Location = New System.Drawing.Point(744, 8)
+		Me.GroupBox2.Location = New System.Drawing.Point(208, 16)
 		Me.GroupBox2.Name = "GroupBox2"
 		Me.GroupBox2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.GroupBox2.Size = New System.Drawing.Size(150, 232)
+		Me.GroupBox2.Size = New System.Drawing.Size(121, 128)
 		Me.GroupBox2.TabIndex = 107
 		Me.GroupBox2.TabStop = False
 		Me.GroupBox2.Text = "Motion Status"
@@ -1487,10 +1530,10 @@ Partial Friend Class Operate58
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
 		Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label2.Location = New System.Drawing.Point(35, 69)
+		Me.Label2.Location = New System.Drawing.Point(8, 20)
 		Me.Label2.Name = "Label2"
 		Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label2.Size = New System.Drawing.Size(106, 22)
+		Me.Label2.Size = New System.Drawing.Size(106, 18)
 		Me.Label2.TabIndex = 53
 		Me.Label2.Text = "Remain Pulse"
 		'
@@ -1500,10 +1543,10 @@ Partial Friend Class Operate58
 		Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label3.Font = New System.Drawing.Font("Times New Roman", 8.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label3.Location = New System.Drawing.Point(34, 110)
+		Me.Label3.Location = New System.Drawing.Point(8, 40)
 		Me.Label3.Name = "Label3"
 		Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label3.Size = New System.Drawing.Size(107, 40)
+		Me.Label3.Size = New System.Drawing.Size(107, 36)
 		Me.Label3.TabIndex = 52
 		Me.Label3.Text = "Remain Pulse < Ramping Down Point   "
 		'
@@ -1512,10 +1555,10 @@ Partial Friend Class Operate58
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
 		Me.Label4.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label4.Location = New System.Drawing.Point(35, 153)
+		Me.Label4.Location = New System.Drawing.Point(8, 78)
 		Me.Label4.Name = "Label4"
 		Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label4.Size = New System.Drawing.Size(47, 19)
+		Me.Label4.Size = New System.Drawing.Size(100, 18)
 		Me.Label4.TabIndex = 51
 		Me.Label4.Text = "Acceleration"
 		'
@@ -1524,10 +1567,10 @@ Partial Friend Class Operate58
 		Me.Label6.BackColor = System.Drawing.SystemColors.Control
 		Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label6.Location = New System.Drawing.Point(33, 194)
+		Me.Label6.Location = New System.Drawing.Point(8, 100)
 		Me.Label6.Name = "Label6"
 		Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label6.Size = New System.Drawing.Size(47, 20)
+		Me.Label6.Size = New System.Drawing.Size(100, 18)
 		Me.Label6.TabIndex = 50
 		Me.Label6.Text = "Deceleration"
 		'
@@ -1537,7 +1580,7 @@ Partial Friend Class Operate58
 		Me.Label10.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label10.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label10.Location = New System.Drawing.Point(56, 24)
+		Me.Label10.Location = New System.Drawing.Point(8, 46)
 		Me.Label10.Name = "Label10"
 		Me.Label10.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label10.Size = New System.Drawing.Size(24, 16)
@@ -1550,7 +1593,7 @@ Partial Friend Class Operate58
 		Me.Label9.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label9.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label9.Location = New System.Drawing.Point(16, 24)
+		Me.Label9.Location = New System.Drawing.Point(8, 22)
 		Me.Label9.Name = "Label9"
 		Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label9.Size = New System.Drawing.Size(24, 16)
@@ -1565,6 +1608,7 @@ Partial Friend Class Operate58
 		Me.GroupBox5.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.GroupBox5.Location = New System.Drawing.Point(744, 248)
 		Me.GroupBox5.Name = "GroupBox5"
+		Me.GroupBox5.Visible = False
 		Me.GroupBox5.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.GroupBox5.Size = New System.Drawing.Size(200, 72)
 		Me.GroupBox5.TabIndex = 113
@@ -1576,78 +1620,244 @@ Partial Friend Class Operate58
 		'DI_B
 		'
 		Me.DI_B.Enabled = True
-		Me.DI_B.Location = New System.Drawing.Point(8, 40)
+		Me.DI_B.Location = New System.Drawing.Point(32, 18)
 		Me.DI_B.Name = "DI_B"
 		Me.DI_B.OcxState = CType(resources.GetObject("DI_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DI_B.Size = New System.Drawing.Size(28, 312)
+		Me.DI_B.Size = New System.Drawing.Size(144, 22)
 		Me.DI_B.TabIndex = 100
 		'
 		'DO_B_Set
 		'
 		Me.DO_B_Set.Enabled = True
-		Me.DO_B_Set.Location = New System.Drawing.Point(56, 40)
+		Me.DO_B_Set.Location = New System.Drawing.Point(32, 42)
 		Me.DO_B_Set.Name = "DO_B_Set"
 		Me.DO_B_Set.OcxState = CType(resources.GetObject("DO_B_Set.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DO_B_Set.Size = New System.Drawing.Size(28, 312)
+		Me.DO_B_Set.Size = New System.Drawing.Size(144, 22)
 		Me.DO_B_Set.TabIndex = 101
 		'
 		'INT_S
 		'
 		Me.INT_S.ContainingControl = Me
 		Me.INT_S.Enabled = True
-		Me.INT_S.Location = New System.Drawing.Point(144, 56)
+		Me.INT_S.Location = New System.Drawing.Point(74, 56)
 		Me.INT_S.Name = "INT_S"
 		Me.INT_S.OcxState = CType(resources.GetObject("INT_S.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_S.Size = New System.Drawing.Size(48, 184)
+		Me.INT_S.Size = New System.Drawing.Size(26, 48)
 		Me.INT_S.TabIndex = 102
 		'
 		'INT_B
 		'
 		Me.INT_B.ContainingControl = Me
 		Me.INT_B.Enabled = True
-		Me.INT_B.Location = New System.Drawing.Point(192, 56)
+		Me.INT_B.Location = New System.Drawing.Point(100, 56)
 		Me.INT_B.Name = "INT_B"
 		Me.INT_B.OcxState = CType(resources.GetObject("INT_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_B.Size = New System.Drawing.Size(48, 184)
+		Me.INT_B.Size = New System.Drawing.Size(26, 48)
 		Me.INT_B.TabIndex = 101
 		'
 		'INT_E
 		'
 		Me.INT_E.ContainingControl = Me
 		Me.INT_E.Enabled = True
-		Me.INT_E.Location = New System.Drawing.Point(240, 56)
+		Me.INT_E.Location = New System.Drawing.Point(126, 56)
 		Me.INT_E.Name = "INT_E"
 		Me.INT_E.OcxState = CType(resources.GetObject("INT_E.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.INT_E.Size = New System.Drawing.Size(48, 184)
+		Me.INT_E.Size = New System.Drawing.Size(26, 48)
 		Me.INT_E.TabIndex = 103
 		'
 		'Button1
 		'
-		Me.Button1.Location = New System.Drawing.Point(744, 328)
+		Me.Button1.Location = New System.Drawing.Point(8, 112)
 		Me.Button1.Name = "Button1"
-		Me.Button1.Size = New System.Drawing.Size(120, 24)
-		Me.Button1.Text = "Button1"
+		Me.Button1.Size = New System.Drawing.Size(142, 26)
+		Me.Button1.Text = "Clear INT Factor"
 		'
 		'Set_FA_Speed
 		'
-		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 360)
+		Me.Set_FA_Speed.Location = New System.Drawing.Point(168, 148)
 		Me.Set_FA_Speed.Name = "Set_FA_Speed"
-		Me.Set_FA_Speed.Size = New System.Drawing.Size(120, 24)
+		Me.Set_FA_Speed.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me.Set_FA_Speed.Size = New System.Drawing.Size(64, 22)
 		Me.Set_FA_Speed.Text = "Set_FA_Speed"
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(744, 392)
+		Me.labError_INT.Location = New System.Drawing.Point(8, 84)
 		Me.labError_INT.Name = "labError_INT"
-		Me.labError_INT.Size = New System.Drawing.Size(120, 24)
-		Me.labError_INT.Text = "labError_INT"
+		Me.labError_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.labError_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labError_INT.Text = "Error INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(744, 424)
+		Me.labNormal_INT.Location = New System.Drawing.Point(8, 60)
 		Me.labNormal_INT.Name = "labNormal_INT"
-		Me.labNormal_INT.Size = New System.Drawing.Size(120, 24)
-		Me.labNormal_INT.Text = "labNormal_INT"
+		Me.labNormal_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
+		Me.labNormal_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labNormal_INT.Text = "Normal INT"
+		'
+		'_Label2_8
+		'
+		Me._Label2_8.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_8.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_8.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_8.Location = New System.Drawing.Point(12, 24)
+		Me._Label2_8.Name = "_Label2_8"
+		Me._Label2_8.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_8.Size = New System.Drawing.Size(61, 18)
+		Me._Label2_8.TabIndex = 62
+		Me._Label2_8.Text = "Command ="
+		'
+		'_Label2_7
+		'
+		Me._Label2_7.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_7.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_7.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_7.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_7.Location = New System.Drawing.Point(12, 56)
+		Me._Label2_7.Name = "_Label2_7"
+		Me._Label2_7.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_7.Size = New System.Drawing.Size(61, 19)
+		Me._Label2_7.TabIndex = 61
+		Me._Label2_7.Text = "Feedback ="
+		'
+		'_Label2_6
+		'
+		Me._Label2_6.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_6.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_6.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_6.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_6.Location = New System.Drawing.Point(12, 80)
+		Me._Label2_6.Name = "_Label2_6"
+		Me._Label2_6.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_6.Size = New System.Drawing.Size(61, 19)
+		Me._Label2_6.TabIndex = 60
+		Me._Label2_6.Text = "Pos Error ="
+		'
+		'_Label2_5
+		'
+		Me._Label2_5.BackColor = System.Drawing.SystemColors.Control
+		Me._Label2_5.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label2_5.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label2_5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label2_5.Location = New System.Drawing.Point(12, 112)
+		Me._Label2_5.Name = "_Label2_5"
+		Me._Label2_5.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label2_5.Size = New System.Drawing.Size(61, 18)
+		Me._Label2_5.TabIndex = 59
+		Me._Label2_5.Text = "Target Pos="
+		'
+		'Label8
+		'
+		Me.Label8.BackColor = System.Drawing.SystemColors.Control
+		Me.Label8.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label8.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label8.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label8.Location = New System.Drawing.Point(8, 28)
+		Me.Label8.Name = "Label8"
+		Me.Label8.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label8.Size = New System.Drawing.Size(57, 20)
+		Me.Label8.TabIndex = 65
+		Me.Label8.Text = "Position :"
+		'
+		'Label5
+		'
+		Me.Label5.BackColor = System.Drawing.SystemColors.Control
+		Me.Label5.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label5.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label5.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label5.Location = New System.Drawing.Point(20, 23)
+		Me.Label5.Name = "Label5"
+		Me.Label5.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label5.Size = New System.Drawing.Size(91, 20)
+		Me.Label5.TabIndex = 74
+		Me.Label5.Text = "Motion status:"
+		'
+		'_Label1_0
+		'
+		Me._Label1_0.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_0.Location = New System.Drawing.Point(44, 25)
+		Me._Label1_0.Name = "_Label1_0"
+		Me._Label1_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_0.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_0.TabIndex = 54
+		Me._Label1_0.Text = "RDY"
+		'
+		'_Label1_1
+		'
+		Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_1.Location = New System.Drawing.Point(44, 60)
+		Me._Label1_1.Name = "_Label1_1"
+		Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_1.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_1.TabIndex = 53
+		Me._Label1_1.Text = "ALM"
+		'
+		'_Label1_2
+		'
+		Me._Label1_2.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_2.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_2.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_2.Location = New System.Drawing.Point(44, 92)
+		Me._Label1_2.Name = "_Label1_2"
+		Me._Label1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_2.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_2.TabIndex = 52
+		Me._Label1_2.Text = "+EL"
+		'
+		'_Label1_3
+		'
+		Me._Label1_3.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_3.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_3.Location = New System.Drawing.Point(44, 125)
+		Me._Label1_3.Name = "_Label1_3"
+		Me._Label1_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_3.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_3.TabIndex = 51
+		Me._Label1_3.Text = "-EL"
+		'
+		'_Label1_4
+		'
+		Me._Label1_4.BackColor = System.Drawing.SystemColors.Control
+		Me._Label1_4.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label1_4.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label1_4.Location = New System.Drawing.Point(44, 159)
+		Me._Label1_4.Name = "_Label1_4"
+		Me._Label1_4.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label1_4.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_4.TabIndex = 50
+		Me._Label1_4.Text = "ORG"
+		'
+		'labFA_Speed
+		'
+		Me.labFA_Speed.BackColor = System.Drawing.SystemColors.Control
+		Me.labFA_Speed.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labFA_Speed.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.labFA_Speed.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labFA_Speed.Location = New System.Drawing.Point(24, 151)
+		Me.labFA_Speed.Name = "labFA_Speed"
+		Me.labFA_Speed.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labFA_Speed.Size = New System.Drawing.Size(140, 19)
+		Me.labFA_Speed.Text = "FA Speed(pps) :"
+		'
+		'_Label3_0
+		'
+		Me._Label3_0.BackColor = System.Drawing.SystemColors.Control
+		Me._Label3_0.Cursor = System.Windows.Forms.Cursors.Default
+		Me._Label3_0.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me._Label3_0.ForeColor = System.Drawing.SystemColors.ControlText
+		Me._Label3_0.Location = New System.Drawing.Point(136, 32)
+		Me._Label3_0.Name = "_Label3_0"
+		Me._Label3_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._Label3_0.Size = New System.Drawing.Size(36, 22)
+		Me._Label3_0.TabIndex = 76
+		Me._Label3_0.Text = "(PPS)"
 		'
 		'Operate58
 		'
@@ -1677,12 +1887,7 @@ Partial Friend Class Operate58
 		Me.Controls.Add(Me.Operate_Axis_Label)
 		Me.Controls.Add(Me.GroupBox1)
 		Me.Controls.Add(Me.BN_SetCurity_Code)
-		Me.Controls.Add(Me.GroupBox2)
 		Me.Controls.Add(Me.GroupBox5)
-		Me.Controls.Add(Me.Button1)
-		Me.Controls.Add(Me.Set_FA_Speed)
-		Me.Controls.Add(Me.labError_INT)
-		Me.Controls.Add(Me.labNormal_INT)
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

@@ -2,24 +2,25 @@ Partial Friend Class Operate74
 	Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
 	Public WithEvents DI_B As AxADUILib.AxDBoolean
+	Public WithEvents labFA_Speed As System.Windows.Forms.Label
 	Public WithEvents DO_B_Set As AxADUILib.AxDBoolean
 	Public WithEvents Operate_Card_Label As System.Windows.Forms.Label
-    Public WithEvents Frame11 As System.Windows.Forms.GroupBox
-    Public WithEvents Text7 As System.Windows.Forms.TextBox
-    Public WithEvents Label5 As System.Windows.Forms.Label
-    Public WithEvents _Label1_10 As System.Windows.Forms.Label
-    Public WithEvents Next_Axis As System.Windows.Forms.Button
-    Public WithEvents Frame12 As System.Windows.Forms.GroupBox
-    Public WithEvents Show_Vel As System.Windows.Forms.TextBox
-    Public WithEvents CMD_Show_Vel As System.Windows.Forms.Button
-    Public WithEvents _Label3_0 As System.Windows.Forms.Label
-    Public WithEvents Timer1 As System.Windows.Forms.Timer
-    Public WithEvents Operate_Axis_Label As System.Windows.Forms.Label
-    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
-    Public WithEvents Text6 As System.Windows.Forms.TextBox
-    Public WithEvents Set_Position_Bn As System.Windows.Forms.Button
-    Public WithEvents Label8 As System.Windows.Forms.Label
-    Public WithEvents Close_Renamed As System.Windows.Forms.Button
+	Public WithEvents Frame11 As System.Windows.Forms.GroupBox
+	Public WithEvents Text7 As System.Windows.Forms.TextBox
+	Public WithEvents Label5 As System.Windows.Forms.Label
+	Public WithEvents _Label1_10 As System.Windows.Forms.Label
+	Public WithEvents Next_Axis As System.Windows.Forms.Button
+	Public WithEvents Frame12 As System.Windows.Forms.GroupBox
+	Public WithEvents Show_Vel As System.Windows.Forms.TextBox
+	Public WithEvents CMD_Show_Vel As System.Windows.Forms.Button
+	Public WithEvents _Label3_0 As System.Windows.Forms.Label
+	Public WithEvents Timer1 As System.Windows.Forms.Timer
+	Public WithEvents Operate_Axis_Label As System.Windows.Forms.Label
+	Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+	Public WithEvents Text6 As System.Windows.Forms.TextBox
+	Public WithEvents Set_Position_Bn As System.Windows.Forms.Button
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents Close_Renamed As System.Windows.Forms.Button
     Friend WithEvents BN_SetCurity_Code As System.Windows.Forms.Button
     Public WithEvents Next_Card As System.Windows.Forms.Button
 #End Region
@@ -130,6 +131,7 @@ Partial Friend Class Operate74
 		Me.DI_B = New AxADUILib.AxDBoolean()
 		Me.DO_B_Set = New AxADUILib.AxDBoolean()
 		Me.Set_FA_Speed = New System.Windows.Forms.TextBox()
+		Me.labFA_Speed = New System.Windows.Forms.Label()
 		Me.Frame12.SuspendLayout()
 		Me.Frame11.SuspendLayout()
 		Me.Frame3.SuspendLayout()
@@ -641,6 +643,8 @@ Partial Friend Class Operate74
 		Me.Frame8.Controls.Add(Me.Accel_Label)
 		Me.Frame8.Controls.Add(Me.Label25)
 		Me.Frame8.Controls.Add(Me.Label24)
+		Me.Frame8.Controls.Add(Me.Set_FA_Speed)
+		Me.Frame8.Controls.Add(Me.labFA_Speed)
 		Me.Frame8.SuspendLayout()
 		Me.Frame8.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame8.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -879,6 +883,7 @@ Partial Friend Class Operate74
 		Me._Frame6_1.Controls.Add(Me.Play_Key1)
 		Me._Frame6_1.Controls.Add(Me.DBoolean3)
 		Me._Frame6_1.Controls.Add(Me.Label7)
+		Me._Frame6_1.Controls.Add(Me.GroupBox2)
 		Me._Frame6_1.SuspendLayout()
 		Me._Frame6_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Frame6_1.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1388,7 +1393,6 @@ Partial Friend Class Operate74
 		'
 		'GroupBox1
 		'
-		Me.GroupBox1.Controls.Add(Me.Label1)
 		Me.GroupBox1.Controls.Add(Me.Label10)
 		Me.GroupBox1.Controls.Add(Me.Label9)
 		Me.GroupBox1.Controls.Add(Me.DI_B)
@@ -1403,7 +1407,7 @@ Partial Friend Class Operate74
 		Me.GroupBox1.Size = New System.Drawing.Size(183, 72)
 		Me.GroupBox1.TabIndex = 105
 		Me.GroupBox1.TabStop = False
-		Me.GroupBox1.Text = "Set Error Detect"
+		Me.GroupBox1.Text = "Digital I/O"
 		Me.GroupBox1.ResumeLayout(False)
 		'
 		'Label1
@@ -1454,10 +1458,10 @@ Partial Friend Class Operate74
 		Me.GroupBox2.BackColor = System.Drawing.SystemColors.Control
 		Me.GroupBox2.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.GroupBox2.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.GroupBox2.Location = New System.Drawing.Point(744, 8)
+		Me.GroupBox2.Location = New System.Drawing.Point(208, 16)
 		Me.GroupBox2.Name = "GroupBox2"
 		Me.GroupBox2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.GroupBox2.Size = New System.Drawing.Size(150, 232)
+		Me.GroupBox2.Size = New System.Drawing.Size(121, 128)
 		Me.GroupBox2.TabIndex = 107
 		Me.GroupBox2.TabStop = False
 		Me.GroupBox2.Text = "Motion Status"
@@ -1468,10 +1472,10 @@ Partial Friend Class Operate74
 		Me.Label2.BackColor = System.Drawing.SystemColors.Control
 		Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label2.Location = New System.Drawing.Point(35, 69)
+		Me.Label2.Location = New System.Drawing.Point(8, 20)
 		Me.Label2.Name = "Label2"
 		Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label2.Size = New System.Drawing.Size(106, 22)
+		Me.Label2.Size = New System.Drawing.Size(106, 18)
 		Me.Label2.TabIndex = 53
 		Me.Label2.Text = "Remain Pulse"
 		'
@@ -1481,10 +1485,10 @@ Partial Friend Class Operate74
 		Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label3.Font = New System.Drawing.Font("Times New Roman", 8.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label3.Location = New System.Drawing.Point(34, 110)
+		Me.Label3.Location = New System.Drawing.Point(8, 40)
 		Me.Label3.Name = "Label3"
 		Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label3.Size = New System.Drawing.Size(107, 40)
+		Me.Label3.Size = New System.Drawing.Size(107, 36)
 		Me.Label3.TabIndex = 52
 		Me.Label3.Text = "Remain Pulse < Ramping Down Point   "
 		'
@@ -1493,10 +1497,10 @@ Partial Friend Class Operate74
 		Me.Label4.BackColor = System.Drawing.SystemColors.Control
 		Me.Label4.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label4.Location = New System.Drawing.Point(35, 153)
+		Me.Label4.Location = New System.Drawing.Point(8, 78)
 		Me.Label4.Name = "Label4"
 		Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label4.Size = New System.Drawing.Size(47, 19)
+		Me.Label4.Size = New System.Drawing.Size(100, 18)
 		Me.Label4.TabIndex = 51
 		Me.Label4.Text = "Acceleration"
 		'
@@ -1505,10 +1509,10 @@ Partial Friend Class Operate74
 		Me.Label6.BackColor = System.Drawing.SystemColors.Control
 		Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label6.Location = New System.Drawing.Point(33, 194)
+		Me.Label6.Location = New System.Drawing.Point(8, 100)
 		Me.Label6.Name = "Label6"
 		Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label6.Size = New System.Drawing.Size(47, 20)
+		Me.Label6.Size = New System.Drawing.Size(100, 18)
 		Me.Label6.TabIndex = 50
 		Me.Label6.Text = "Deceleration"
 		'
@@ -1518,7 +1522,7 @@ Partial Friend Class Operate74
 		Me.Label10.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label10.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label10.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label10.Location = New System.Drawing.Point(56, 24)
+		Me.Label10.Location = New System.Drawing.Point(8, 46)
 		Me.Label10.Name = "Label10"
 		Me.Label10.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label10.Size = New System.Drawing.Size(24, 16)
@@ -1531,7 +1535,7 @@ Partial Friend Class Operate74
 		Me.Label9.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label9.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label9.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label9.Location = New System.Drawing.Point(16, 24)
+		Me.Label9.Location = New System.Drawing.Point(8, 22)
 		Me.Label9.Name = "Label9"
 		Me.Label9.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label9.Size = New System.Drawing.Size(24, 16)
@@ -1546,6 +1550,7 @@ Partial Friend Class Operate74
 		Me.GroupBox5.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.GroupBox5.Location = New System.Drawing.Point(744, 248)
 		Me.GroupBox5.Name = "GroupBox5"
+		Me.GroupBox5.Visible = False
 		Me.GroupBox5.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.GroupBox5.Size = New System.Drawing.Size(200, 72)
 		Me.GroupBox5.TabIndex = 113
@@ -1557,27 +1562,40 @@ Partial Friend Class Operate74
 		'DI_B
 		'
 		Me.DI_B.Enabled = True
-		Me.DI_B.Location = New System.Drawing.Point(8, 40)
+		Me.DI_B.Location = New System.Drawing.Point(32, 18)
 		Me.DI_B.Name = "DI_B"
 		Me.DI_B.OcxState = CType(resources.GetObject("DI_B.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DI_B.Size = New System.Drawing.Size(28, 312)
+		Me.DI_B.Size = New System.Drawing.Size(144, 22)
 		Me.DI_B.TabIndex = 100
 		'
 		'DO_B_Set
 		'
 		Me.DO_B_Set.Enabled = True
-		Me.DO_B_Set.Location = New System.Drawing.Point(56, 40)
+		Me.DO_B_Set.Location = New System.Drawing.Point(32, 42)
 		Me.DO_B_Set.Name = "DO_B_Set"
 		Me.DO_B_Set.OcxState = CType(resources.GetObject("DO_B_Set.OcxState"), System.Windows.Forms.AxHost.State)
-		Me.DO_B_Set.Size = New System.Drawing.Size(28, 312)
+		Me.DO_B_Set.Size = New System.Drawing.Size(144, 22)
 		Me.DO_B_Set.TabIndex = 101
 		'
 		'Set_FA_Speed
 		'
-		Me.Set_FA_Speed.Location = New System.Drawing.Point(744, 328)
+		Me.Set_FA_Speed.Location = New System.Drawing.Point(168, 148)
 		Me.Set_FA_Speed.Name = "Set_FA_Speed"
-		Me.Set_FA_Speed.Size = New System.Drawing.Size(120, 24)
+		Me.Set_FA_Speed.Font = New System.Drawing.Font("新細明體", 9.0!)
+		Me.Set_FA_Speed.Size = New System.Drawing.Size(64, 22)
 		Me.Set_FA_Speed.Text = "Set_FA_Speed"
+		'
+		'labFA_Speed
+		'
+		Me.labFA_Speed.BackColor = System.Drawing.SystemColors.Control
+		Me.labFA_Speed.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labFA_Speed.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.labFA_Speed.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labFA_Speed.Location = New System.Drawing.Point(24, 151)
+		Me.labFA_Speed.Name = "labFA_Speed"
+		Me.labFA_Speed.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labFA_Speed.Size = New System.Drawing.Size(140, 19)
+		Me.labFA_Speed.Text = "FA Speed(pps) :"
 		'
 		'Operate74
 		'
@@ -1607,9 +1625,7 @@ Partial Friend Class Operate74
 		Me.Controls.Add(Me.Operate_Axis_Label)
 		Me.Controls.Add(Me.GroupBox1)
 		Me.Controls.Add(Me.BN_SetCurity_Code)
-		Me.Controls.Add(Me.GroupBox2)
 		Me.Controls.Add(Me.GroupBox5)
-		Me.Controls.Add(Me.Set_FA_Speed)
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ForeColor = System.Drawing.SystemColors.Highlight
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
