@@ -1636,7 +1636,7 @@ Partial Class Operate02
 		Me.Label11.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Label11.Font = New System.Drawing.Font("PMingLiU", 9.0!)
 		Me.Label11.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.Label11.Location = New System.Drawing.Point(8, 94)
+		Me.Label11.Location = New System.Drawing.Point(4, 94)
 		Me.Label11.Name = "Label11"
 		Me.Label11.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Label11.Size = New System.Drawing.Size(64, 18)
@@ -1875,30 +1875,30 @@ Partial Class Operate02
 		'
 		'db_8102_GPIO_DI
 		'
-		Me.db_8102_GPIO_DI.Location = New System.Drawing.Point(588, 2)
+		Me.db_8102_GPIO_DI.Location = New System.Drawing.Point(592, 2)
 		Me.db_8102_GPIO_DI.Name = "db_8102_GPIO_DI"
-		Me.db_8102_GPIO_DI.Size = New System.Drawing.Size(148, 20)
+		Me.db_8102_GPIO_DI.Size = New System.Drawing.Size(144, 20)
 		'
 		'db_8102_GPIO_DO
 		'
-		Me.db_8102_GPIO_DO.Location = New System.Drawing.Point(588, 24)
+		Me.db_8102_GPIO_DO.Location = New System.Drawing.Point(592, 24)
 		Me.db_8102_GPIO_DO.Name = "db_8102_GPIO_DO"
-		Me.db_8102_GPIO_DO.Size = New System.Drawing.Size(148, 20)
+		Me.db_8102_GPIO_DO.Size = New System.Drawing.Size(144, 20)
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(8, 74)
+		Me.labError_INT.Location = New System.Drawing.Point(4, 74)
 		Me.labError_INT.Name = "labError_INT"
 		Me.labError_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
-		Me.labError_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labError_INT.Size = New System.Drawing.Size(70, 18)
 		Me.labError_INT.Text = "Error INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(8, 54)
+		Me.labNormal_INT.Location = New System.Drawing.Point(4, 54)
 		Me.labNormal_INT.Name = "labNormal_INT"
 		Me.labNormal_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
-		Me.labNormal_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labNormal_INT.Size = New System.Drawing.Size(70, 18)
 		Me.labNormal_INT.Text = "Normal INT"
 		'
 		'labFA_Speed
@@ -1919,10 +1919,10 @@ Partial Class Operate02
 		Me.labGPIO_DI2.Cursor = System.Windows.Forms.Cursors.Default
 		Me.labGPIO_DI2.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.labGPIO_DI2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.labGPIO_DI2.Location = New System.Drawing.Point(556, 4)
+		Me.labGPIO_DI2.Location = New System.Drawing.Point(566, 4)
 		Me.labGPIO_DI2.Name = "labGPIO_DI2"
 		Me.labGPIO_DI2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.labGPIO_DI2.Size = New System.Drawing.Size(30, 16)
+		Me.labGPIO_DI2.Size = New System.Drawing.Size(26, 16)
 		Me.labGPIO_DI2.Text = "DI2"
 		'
 		'labGPIO_DO2
@@ -1931,10 +1931,10 @@ Partial Class Operate02
 		Me.labGPIO_DO2.Cursor = System.Windows.Forms.Cursors.Default
 		Me.labGPIO_DO2.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.labGPIO_DO2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.labGPIO_DO2.Location = New System.Drawing.Point(556, 26)
+		Me.labGPIO_DO2.Location = New System.Drawing.Point(566, 26)
 		Me.labGPIO_DO2.Name = "labGPIO_DO2"
 		Me.labGPIO_DO2.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.labGPIO_DO2.Size = New System.Drawing.Size(30, 16)
+		Me.labGPIO_DO2.Size = New System.Drawing.Size(26, 16)
 		Me.labGPIO_DO2.Text = "DO2"
 		'
 		'Operate02

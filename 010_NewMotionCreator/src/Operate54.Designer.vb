@@ -1370,18 +1370,18 @@ Partial Class Operate54
 		'
 		'labError_INT
 		'
-		Me.labError_INT.Location = New System.Drawing.Point(8, 84)
+		Me.labError_INT.Location = New System.Drawing.Point(4, 84)
 		Me.labError_INT.Name = "labError_INT"
 		Me.labError_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
-		Me.labError_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labError_INT.Size = New System.Drawing.Size(70, 18)
 		Me.labError_INT.Text = "Error INT"
 		'
 		'labNormal_INT
 		'
-		Me.labNormal_INT.Location = New System.Drawing.Point(8, 60)
+		Me.labNormal_INT.Location = New System.Drawing.Point(4, 60)
 		Me.labNormal_INT.Name = "labNormal_INT"
 		Me.labNormal_INT.Font = New System.Drawing.Font("PMingLiU", 9.0!)
-		Me.labNormal_INT.Size = New System.Drawing.Size(64, 18)
+		Me.labNormal_INT.Size = New System.Drawing.Size(70, 18)
 		Me.labNormal_INT.Text = "Normal INT"
 		'
 		'_Label2_8
