@@ -552,6 +552,30 @@ Partial Friend Class fouraxisoperate58
         Me.Close_Renamed.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' Next Card and Next Axis of slot 3, as Next_Card_4_Click and Next_Axis_4_Click do for slot 4:
+    ''' one step of the card or the axis, then one more for each of three passes that finds the pick
+    ''' held by slot 1, 2 or 4.
+    ''' </summary>
+    Private Sub Next_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card_3.Click, Next_Axis_3.Click
+        If Not DefInstance.IsInitializing Then Exit Sub
+
+        Dim i As Integer
+        para_flag = 1
+        intChoiceCardNo = intChoiceCardNo3
+        intChoiceAxisNo = intChoiceAxisNo3
+        For i = 0 To 3
+            If i = 0 Or intChoiceCardNo1 = intChoiceCardNo And intChoiceAxisNo1 = intChoiceAxisNo Or intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Or intChoiceCardNo4 = intChoiceCardNo And intChoiceAxisNo4 = intChoiceAxisNo Then
+                If eventSender Is Next_Card_3 Then NextChoiceCardNo(CARDS_PCI_8158_Status) Else NextCoiceAxisNo(CARDS_PCI_8158_Status)
+            End If
+        Next i
+
+        intChoiceCardNo3 = intChoiceCardNo
+        intChoiceAxisNo3 = intChoiceAxisNo
+        DisplayData()
+        para_flag = 0
+    End Sub
+
     Private Sub Next_Card_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card_4.Click
         If Not DefInstance.IsInitializing Then Exit Sub
 

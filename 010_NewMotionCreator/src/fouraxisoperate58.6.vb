@@ -110,7 +110,17 @@ ErrHandler:
         Else
             Maximum_Velocity_4.Text = CStr(Single_axis_move_speed_max(intChoiceAxisNo4))
         End If
-        ' Same chart scaling as Maximum_Velocity_2_TextChanged.
+        ScaleChart()
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
+    ''' <summary>
+    ''' Same chart scaling as Maximum_Velocity_2_TextChanged. A box CDbl cannot read raises to the
+    ''' caller's error handler.
+    ''' </summary>
+    Private Sub ScaleChart()
         If CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_2.Text) And CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_3.Text) And CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_4.Text) Then
             DChartMaxMin(Single_axis_move_speed_max(intChoiceAxisNo1))
         ElseIf CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_1.Text) And CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_3.Text) And CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_4.Text) Then
@@ -120,9 +130,6 @@ ErrHandler:
         Else
             DChartMaxMin(Single_axis_move_speed_max(intChoiceAxisNo4))
         End If
-        Exit Sub
-ErrHandler:
-        MsgBox("Float Number required ")
     End Sub
 
     Private Sub T_Acceleration_4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Acceleration_4.TextChanged
@@ -161,6 +168,63 @@ ErrHandler:
     Private Sub Repeat_Mode_ON_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_4.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventSender.Checked Then Single_axis_move_repeat_mode(intChoiceAxisNo4) = 1
+    End Sub
+
+    ''' <summary>
+    ''' Slot 3's boxes, and the S-curve boxes of slots 1 and 2, store what is typed for their slot's
+    ''' axis as slot 4's boxes do.
+    ''' </summary>
+    Private Sub Typed_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Start_Velocity_3.TextChanged, Maximum_Velocity_3.TextChanged, T_Acceleration_3.TextChanged, T_Deceleration_3.TextChanged, S_Acceleration_3.TextChanged, S_Deceleration_3.TextChanged, Distance3.TextChanged, Position3_1.TextChanged, Position3_2.TextChanged, Move_Delay_3.TextChanged, S_Acceleration_1.TextChanged, S_Deceleration_1.TextChanged, S_Acceleration_2.TextChanged, S_Deceleration_2.TextChanged
+        Select Case True
+            Case eventSender Is Start_Velocity_3 : StoreTyped(eventSender, Single_axis_move_speed_min, intChoiceAxisNo3)
+            Case eventSender Is Maximum_Velocity_3 : StoreTyped(eventSender, Single_axis_move_speed_max, intChoiceAxisNo3)
+            Case eventSender Is T_Acceleration_3 : StoreTyped(eventSender, Single_axis_move_time_acc, intChoiceAxisNo3)
+            Case eventSender Is T_Deceleration_3 : StoreTyped(eventSender, Single_axis_move_time_dec, intChoiceAxisNo3)
+            Case eventSender Is S_Acceleration_3 : StoreTyped(eventSender, Single_axis_move_s_vsacc, intChoiceAxisNo3)
+            Case eventSender Is S_Deceleration_3 : StoreTyped(eventSender, Single_axis_move_s_vsdec, intChoiceAxisNo3)
+            Case eventSender Is Distance3 : StoreTyped(eventSender, Single_axis_move_position_rel, intChoiceAxisNo3)
+            Case eventSender Is Position3_1 : StoreTyped(eventSender, Single_axis_move_position_abs1, intChoiceAxisNo3)
+            Case eventSender Is Position3_2 : StoreTyped(eventSender, Single_axis_move_position_abs2, intChoiceAxisNo3)
+            Case eventSender Is Move_Delay_3 : StoreTyped(eventSender, Single_axis_move_delay, intChoiceAxisNo3, 1000)
+            Case eventSender Is S_Acceleration_1 : StoreTyped(eventSender, Single_axis_move_s_vsacc, intChoiceAxisNo1)
+            Case eventSender Is S_Deceleration_1 : StoreTyped(eventSender, Single_axis_move_s_vsdec, intChoiceAxisNo1)
+            Case eventSender Is S_Acceleration_2 : StoreTyped(eventSender, Single_axis_move_s_vsacc, intChoiceAxisNo2)
+            Case eventSender Is S_Deceleration_2 : StoreTyped(eventSender, Single_axis_move_s_vsdec, intChoiceAxisNo2)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' What slot 4's TextChanged handlers do, for the box given: the typed number times scale is
+    ''' stored at the axis in values (the box shows the delay in 1/1000 of what is stored); text that
+    ''' is not a number is replaced by the stored value. A new maximum speed rescales the chart.
+    ''' </summary>
+    Private Sub StoreTyped(ByVal box As System.Windows.Forms.TextBox, ByVal values() As Double, ByVal axis As Integer, Optional ByVal scale As Double = 1)
+        If Not DefInstance.IsInitializing Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        If IsNumeric(box.Text) Then
+            values(axis) = CDbl(box.Text) * scale
+        Else
+            box.Text = CStr(values(axis) / scale)
+        End If
+        If values Is Single_axis_move_speed_max Then ScaleChart()
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
+    ''' <summary>
+    ''' The repeat mode of slot 1 and of slot 3, as Repeat_Mode_ON_2 and _OFF_2 set slot 2's: only
+    ''' the button that becomes checked writes, 1 for ON and 0 for OFF.
+    ''' </summary>
+    Private Sub Repeat_Mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_1.CheckedChanged, Repeat_Mode_OFF_1.CheckedChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        If eventSender.Checked Then Single_axis_move_repeat_mode(intChoiceAxisNo1) = If(eventSender Is Repeat_Mode_ON_1, 1, 0)
+    End Sub
+
+    Private Sub Repeat_Mode_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_3.CheckedChanged, Repeat_Mode_OFF_3.CheckedChanged
+        If Not DefInstance.IsInitializing Then Exit Sub
+        If eventSender.Checked Then Single_axis_move_repeat_mode(intChoiceAxisNo3) = If(eventSender Is Repeat_Mode_ON_3, 1, 0)
     End Sub
 
 

@@ -502,6 +502,19 @@ ErrHandler:
 			End If
 		End If
 	End Sub
+	''' <summary>
+	''' Slot 3's T and S curve buttons, as Vel_T_Curve_4 and Vel_S_Curve_4 do for slot 4: the newly
+	''' checked one sets the profile (0 for T, 1 for S), and the S boxes are enabled for profile 1.
+	''' </summary>
+	Private Sub Vel_Curve_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Vel_T_Curve_3.CheckedChanged, Vel_S_Curve_3.CheckedChanged
+		If Not DefInstance.IsInitializing Then Exit Sub
+		If sender.Checked Then
+			Single_axis_move_profile(Me.intChoiceAxisNo3) = If(sender Is Vel_S_Curve_3, 1, 0)
+			S_Acceleration_3.Enabled = Single_axis_move_profile(Me.intChoiceAxisNo3) <> 0
+			S_Deceleration_3.Enabled = S_Acceleration_3.Enabled
+		End If
+	End Sub
+
 	Private Sub cbo_Operation_Mode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 	End Sub
 

@@ -274,13 +274,14 @@ ErrHandler:
         Exit Sub
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button1.Click, Button2.Click
         ' Zeroes feedback position, command position, error counter and target position of the
-        ' slot 3 axis.
-        Call PCI_8158.B_8158_set_position(intChoiceAxisNo3, 0)
-        Call PCI_8158.B_8158_set_command(intChoiceAxisNo3, 0)
-        Call PCI_8158.B_8158_reset_error_counter(intChoiceAxisNo3)
-        Call PCI_8158.B_8158_reset_target_pos(intChoiceAxisNo3, 0)
+        ' slot 3 axis, or of slot 1's (Button1) or slot 2's (Button2).
+        Dim axis As Integer = If(sender Is Button1, intChoiceAxisNo1, If(sender Is Button2, intChoiceAxisNo2, intChoiceAxisNo3))
+        Call PCI_8158.B_8158_set_position(axis, 0)
+        Call PCI_8158.B_8158_set_command(axis, 0)
+        Call PCI_8158.B_8158_reset_error_counter(axis)
+        Call PCI_8158.B_8158_reset_target_pos(axis, 0)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -304,6 +305,20 @@ ErrHandler:
         If sender.Checked Then
             SVON_logic(intChoiceAxisNo4) = 1
             Call PCI_8158.B_8158_set_servo(intChoiceAxisNo4, SVON_logic(intChoiceAxisNo4))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The servo options of slots 1 (A), 2 (B) and 3 (C), as grp_SVON_logic_D_0 and _1 do for slot
+    ''' 4: the newly checked option sets the logic of its slot's axis, 1 for the _1 option.
+    ''' </summary>
+    Private Sub grp_SVON_logic_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_SVON_logic_A_0.CheckedChanged, grp_SVON_logic_A_1.CheckedChanged, grp_SVON_logic_B_0.CheckedChanged, grp_SVON_logic_B_1.CheckedChanged, grp_SVON_logic_C_0.CheckedChanged, grp_SVON_logic_C_1.CheckedChanged
+        If DefInstance.IsInitializing = False Then Exit Sub
+        If sender.Checked Then
+            ' GroupBox5 holds the A options and GroupBox6 the B options.
+            Dim axis As Integer = If(sender.Parent Is GroupBox5, intChoiceAxisNo1, If(sender.Parent Is GroupBox6, intChoiceAxisNo2, intChoiceAxisNo3))
+            SVON_logic(axis) = If(sender Is grp_SVON_logic_A_1 Or sender Is grp_SVON_logic_B_1 Or sender Is grp_SVON_logic_C_1, 1, 0)
+            Call PCI_8158.B_8158_set_servo(axis, SVON_logic(axis))
         End If
     End Sub
     Private Sub Position1_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Position1_1.MouseDown

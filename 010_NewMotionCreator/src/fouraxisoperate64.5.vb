@@ -129,11 +129,9 @@ Partial Friend Class fouraxisoperate64
         'if 'para_key=2 put the value to abs2;
         'if 'para_key=3 put the value to single rel
         On Error GoTo ErrorHandler
-        ' Only para_flag = 1 stores the value, and it goes into abs1. Any other flag leaves the
-        ' arrays untouched.
-        If para_flag = 1 Then
-            Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)
-        End If
+        ' While para_flag is 1 the boxes are being refilled, so nothing is stored.
+        If para_flag = 1 Then Exit Sub
+        Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)
 
         ' Leaves before the label so that a successful conversion does not fall into the error
         ' message.
