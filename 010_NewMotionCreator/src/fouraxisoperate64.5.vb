@@ -123,7 +123,7 @@ Partial Friend Class fouraxisoperate64
 
     End Sub
     Private Sub Position1_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position1_1.TextChanged
-        If Not IsInitializing Then Exit Sub
+        If Not DefInstance.IsInitializing Then Exit Sub
         '将原来的数字转换到变量
         'if 'para_key=1 put the value to abs1;
         'if 'para_key=2 put the value to abs2;
