@@ -145,21 +145,21 @@ Public Class ProgramTests
 		Assert.True(IO.File.Exists(WinDir & "/8102MC.ini"))
 	End Sub
 
-	<Fact>
-	Public Sub FourAxisGoUpMovesAxisFourOfThe8158()
+	<Theory, InlineData(3), InlineData(4)>
+	Public Sub FourAxisGoUpMovesTheSlotsAxisOfThe8158(ByVal slot As Integer)
 		P.OpenNode("PCI-8158\Functions\4-Axes Operate")
 		Dim start, pos As Double
-		PCI_8158.B_8158_get_position(3, start)
+		PCI_8158.B_8158_get_position(slot - 1, start)
+		Dim typed = {"Start_Velocity_", "100", "Maximum_Velocity_", "20000", "T_Acceleration_", "0.1", "T_Deceleration_", "0.1", "Distance", "2500"}
+		Dim find As Func(Of String, Control) = Function(name) fouraxisoperate58a.Controls.Find(name & slot, True)(0)
 		P.Run(Sub()
-			      fouraxisoperate58a.Start_Velocity_4.Text = "100"
-			      fouraxisoperate58a.Maximum_Velocity_4.Text = "20000"
-			      fouraxisoperate58a.T_Acceleration_4.Text = "0.1"
-			      fouraxisoperate58a.T_Deceleration_4.Text = "0.1"
-			      fouraxisoperate58a.Distance4.Text = "2500"
-			      fouraxisoperate58a.cmd_GO_UP_4.PerformClick()
+			      For i = 0 To typed.Length - 1 Step 2
+				      find(typed(i)).Text = typed(i + 1)
+			      Next
+			      CType(find("cmd_GO_UP_"), Button).PerformClick()
 		      End Sub)
-		P.WaitFor(15000, Function() PCI_8158.B_8158_motion_done(3) = 0 AndAlso PCI_8158.B_8158_get_position(3, pos) = 0 AndAlso pos = start + 2500)
+		P.WaitFor(15000, Function() PCI_8158.B_8158_motion_done(slot - 1) = 0 AndAlso PCI_8158.B_8158_get_position(slot - 1, pos) = 0 AndAlso pos = start + 2500)
 		Assert.Equal(start + 2500, pos)
-		P.Run(Sub() fouraxisoperate58a.cmd_STOP_4.PerformClick())
+		P.Run(Sub() CType(find("cmd_STOP_"), Button).PerformClick())
 	End Sub
 End Class
