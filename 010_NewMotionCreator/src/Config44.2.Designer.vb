@@ -624,7 +624,7 @@ Partial Class Config44
         Me.grp_di_int_factor_15.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.grp_di_int_factor_15.Size = New System.Drawing.Size(139, 24)
         Me.grp_di_int_factor_15.TabIndex = 50
-        Me.grp_di_int_factor_15.Text = "DI7 Rising"
+        Me.grp_di_int_factor_15.Text = "DI7 Falling"
         '
         'Label7
         '

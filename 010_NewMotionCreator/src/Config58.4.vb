@@ -165,6 +165,8 @@ Partial Friend Class Config58
         grp_PLS_outmode_3.Checked = False
         grp_PLS_outmode_4.Checked = False
         grp_PLS_outmode_5.Checked = False
+        grp_PLS_outmode_6.Checked = False
+        grp_PLS_outmode_7.Checked = False
         If PLS_outmode(intChoiceAxisNo) = 0 Then
             grp_PLS_outmode_0.Checked = True
         ElseIf PLS_outmode(intChoiceAxisNo) = 1 Then
@@ -177,6 +179,10 @@ Partial Friend Class Config58
             grp_PLS_outmode_4.Checked = True
         ElseIf PLS_outmode(intChoiceAxisNo) = 5 Then
             grp_PLS_outmode_5.Checked = True
+        ElseIf PLS_outmode(intChoiceAxisNo) = 6 Then
+            grp_PLS_outmode_6.Checked = True
+        ElseIf PLS_outmode(intChoiceAxisNo) = 7 Then
+            grp_PLS_outmode_7.Checked = True
         End If
 
 

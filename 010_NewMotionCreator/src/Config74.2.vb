@@ -116,13 +116,15 @@ Partial Friend Class Config74
         grp_sd_latch_1.Checked = sd_latch(intChoiceAxisNo) <> 0
         grp_sd_latch_0.Checked = sd_latch(intChoiceAxisNo) = 0
 
-        ' Same clear-then-set pattern, for values 0 to 5.
+        ' Same clear-then-set pattern, for values 0 to 7.
         grp_PLS_outmode_0.Checked = False
         grp_PLS_outmode_1.Checked = False
         grp_PLS_outmode_2.Checked = False
         grp_PLS_outmode_3.Checked = False
         grp_PLS_outmode_4.Checked = False
         grp_PLS_outmode_5.Checked = False
+        grp_PLS_outmode_6.Checked = False
+        grp_PLS_outmode_7.Checked = False
         If PLS_outmode(intChoiceAxisNo) = 0 Then
             grp_PLS_outmode_0.Checked = True
         ElseIf PLS_outmode(intChoiceAxisNo) = 1 Then
@@ -135,6 +137,10 @@ Partial Friend Class Config74
             grp_PLS_outmode_4.Checked = True
         ElseIf PLS_outmode(intChoiceAxisNo) = 5 Then
             grp_PLS_outmode_5.Checked = True
+        ElseIf PLS_outmode(intChoiceAxisNo) = 6 Then
+            grp_PLS_outmode_6.Checked = True
+        ElseIf PLS_outmode(intChoiceAxisNo) = 7 Then
+            grp_PLS_outmode_7.Checked = True
         End If
 
         grp_Feedback_Src_1.Checked = Feedback_Src(intChoiceAxisNo) <> 0
