@@ -19,6 +19,9 @@ Friend Class frmHelp
 		Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
 		Me.Controls.Add(Me.TextBox1)
 		Me.Text = "Help"
-		Me.ClientSize = New System.Drawing.Size(1012, 106)
+		' Opens where the main window's reset places it: the strip along the bottom, y = 510 to 650.
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+		Me.Location = New System.Drawing.Point(0, 510)
+		Me.Size = New System.Drawing.Size(1020, 140)
 	End Sub
 End Class

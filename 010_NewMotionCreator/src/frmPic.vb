@@ -23,6 +23,8 @@ Friend Class frmPic
 		Me.Controls.Add(Me.Label1)
 		Me.Text = strCardName
 		Me.ClientSize = New System.Drawing.Size(752, 616)
+		' The tree sets Location before Show, as for the other screens.
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
 	End Sub
 
 	Private Sub frmPic_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
