@@ -239,6 +239,13 @@ Partial Friend Class DB8152Operate54
         intChoiceCardNo = MAX_CARDS_PCI_8154 - 1
 
         Call Load_Config54()
+        DBoolean6.ButtonNum = 2
+        DBoolean6.RadioButton = True
+        DBoolean1.ButtonNum = 3
+        DBoolean1.RadioButton = True
+        DBoolean5.ButtonNum = 3
+        DBoolean5.RadioButton = True
+        DBoolean3.Caption = "Stop"
 
 
         ' para_flag stays 1 until the display and chart are set up, so button events raised by

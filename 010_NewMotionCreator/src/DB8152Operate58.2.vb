@@ -258,6 +258,13 @@ Partial Friend Class DB8152Operate58
         ' The panel opens on the highest card index.
         intChoiceCardNo = MAX_CARDS_PCI_8158 - 1
         Load_Config58()
+        DBoolean6.ButtonNum = 2
+        DBoolean6.RadioButton = True
+        DBoolean1.ButtonNum = 3
+        DBoolean1.RadioButton = True
+        DBoolean5.ButtonNum = 3
+        DBoolean5.RadioButton = True
+        DBoolean3.Caption = "Stop"
         ' The flag is held at 1 during DisplayData so that DBoolean1 clicks raised meanwhile are
         ' ignored.
         para_flag = 1

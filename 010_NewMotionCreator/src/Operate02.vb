@@ -76,6 +76,11 @@ Partial Friend Class Operate02
         intChoiceAxisNo = (MAX_CARDS_PCI_8102 - 1) * 2
 
 		Call Load_Config02()
+        DBoolean1.ButtonNum = 5
+        DBoolean1.RadioButton = True
+        DO_B_Set.ButtonNum = 4
+        db_8102_GPIO_DO.ButtonNum = 16
+        DBoolean3.Caption = "Stop"
         ' Keeps the field handlers quiet while DisplayData writes the saved values.
         para_flag = 1
         DisplayData()

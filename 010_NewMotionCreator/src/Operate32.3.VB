@@ -145,6 +145,9 @@ Partial Friend Class Operate32
         User_define_pos = 0
         DBoolean1.RadioButton = True
         DBoolean2.RadioButton = True
+        DI_B.ButtonNum = 16
+        DO_B.ButtonNum = 16
+        DBoolean3.Caption = "Stop"
         DisplayData()
         DefInstance.IsInitializing = True
     End Sub

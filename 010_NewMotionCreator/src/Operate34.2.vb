@@ -179,6 +179,7 @@ Partial Friend Class Operate34
         User_define_pos = 0
         DBoolean1.RadioButton = True
         DBoolean2.RadioButton = True
+        DBoolean3.Caption = "Stop"
         Call DisplayData()
 
         ' The TextChanged and CheckedChanged handlers store entries only while IsInitializing is

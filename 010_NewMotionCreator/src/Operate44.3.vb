@@ -253,6 +253,9 @@ Partial Friend Class Operate44
 		intChoiceAxisNo = (MAX_CARDS_PCI_8144 - 1) * 4
 		Call DisplayCardInfoWithCardNo(CShort(intChoiceCardNo))
 		Load_Config44()
+		DBoolean1.RadioButton = True
+		DO_B_Set.ButtonNum = 8
+		DBoolean3.Caption = "Stop"
 		' The para_flag guard keeps DBoolean1_ButtonClick from acting while DisplayData sets the
 		' controls.
 		para_flag = 1

@@ -428,6 +428,10 @@ Partial Friend Class Operate54
 		intChoiceCardNo = MAX_CARDS_PCI_8154 - 1
 		intChoiceAxisNo = (MAX_CARDS_PCI_8154 - 1) * 4
 		Load_Config54()
+		DBoolean1.ButtonNum = 5
+		DBoolean1.RadioButton = True
+		DO_B_Set.ButtonNum = 4
+		DBoolean3.Caption = "Stop"
 		para_flag = 1
 		DisplayData()
 		para_flag = 0

@@ -479,6 +479,10 @@ Partial Friend Class Operate58
 
 
         Call Load_Config58() 'loads settings from last shutdown, to ensure consistency.
+        DBoolean1.ButtonNum = 5
+        DBoolean1.RadioButton = True
+        DO_B_Set.ButtonNum = 8
+        DBoolean3.Caption = "Stop"
         para_flag = 1
         Call DisplayData() 'update the form data from existing values.
         para_flag = 0

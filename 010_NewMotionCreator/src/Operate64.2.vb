@@ -405,6 +405,9 @@ Private Sub Operate64_Load(ByVal eventSender As System.Object, ByVal eventArgs A
         intChoiceCardNo = MAX_CARDS_PCI_8164 - 1
         intChoiceAxisNo = (MAX_CARDS_PCI_8164 - 1) * 4
          Call Load_Config64()
+        DBoolean1.ButtonNum = 5
+        DBoolean1.RadioButton = True
+        DBoolean3.Caption = "Stop"
         para_flag = 1
 
         Call DisplayData()

@@ -374,6 +374,10 @@ Partial Friend Class Operate74
         intChoiceCardNo = MAX_CARDS_PCI_8174 - 1
         intChoiceAxisNo = (MAX_CARDS_PCI_8174 - 1) * 4
         Load_Config74()
+        DBoolean1.ButtonNum = 5
+        DBoolean1.RadioButton = True
+        DO_B_Set.ButtonNum = 4
+        DBoolean3.Caption = "Stop"
         ' Suppresses the change handlers while DisplayData fills the controls.
         para_flag = 1
         Call DisplayData()

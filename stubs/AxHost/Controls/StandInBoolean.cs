@@ -1,7 +1,7 @@
 // Stand-in for the boolean (LED button) ActiveX control: Mono has no COM. It keeps one on/off state
-// per button, draws each button's state and text, and in control mode a click toggles the button
-// under the mouse and raises ButtonClick(ButtonNo, state) on the connected sink, besides MouseDown,
-// MouseUp and Click.
+// per button, draws each button's state and text (its caption, where one is set, in place of the
+// on/off text), and in control mode a click toggles the button under the mouse and raises
+// ButtonClick(ButtonNo, state) on the connected sink, besides MouseDown, MouseUp and Click.
 namespace AxStandIn
 {
     using System;
@@ -154,12 +154,18 @@ namespace AxStandIn
                 int led = Math.Max(4, Math.Min(r.Height, r.Width) / 3);
                 Rectangle ledRect = new Rectangle(r.X + 4, r.Y + (r.Height - led) / 2, led, led);
                 e.Graphics.FillEllipse(on ? Brushes.Lime : Brushes.DarkGreen, ledRect);
-                if (StateText)
+                if (StateText || Caption.Length > 0)
                 {
                     Font font = OleFont.ToFont(on ? OnFont : OffFont) ?? Font;
+                    string text = Caption.Length > 0 ? Caption : on ? OnText : OffText;
+                    Size size = TextRenderer.MeasureText(text, font, Size.Empty, TextFormatFlags.NoPadding);
                     Rectangle textRect = new Rectangle(ledRect.Right + 2, r.Y, Math.Max(0, r.Right - ledRect.Right - 4), r.Height);
-                    TextRenderer.DrawText(e.Graphics, on ? OnText : OffText, font, textRect, FromOle(on ? OnTextColor : OffTextColor),
-                        TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
+                    // A text too wide for the room beside the lamp goes under it, and is left out where it fits nowhere.
+                    if (size.Width > textRect.Width)
+                        textRect = new Rectangle(r.X + 2, ledRect.Bottom, r.Width - 4, r.Bottom - ledRect.Bottom);
+                    if (size.Width <= textRect.Width && size.Height <= textRect.Height)
+                        TextRenderer.DrawText(e.Graphics, text, font, textRect, FromOle(on ? OnTextColor : OffTextColor),
+                            TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
                 }
             }
         }
