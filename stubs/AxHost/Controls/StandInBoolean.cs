@@ -159,7 +159,7 @@ namespace AxStandIn
                     Font font = OleFont.ToFont(on ? OnFont : OffFont) ?? Font;
                     string text = Caption.Length > 0 ? Caption : on ? OnText : OffText;
                     Size size = TextRenderer.MeasureText(text, font, Size.Empty, TextFormatFlags.NoPadding);
-                    Rectangle textRect = new Rectangle(ledRect.Right + 2, r.Y, Math.Max(0, r.Right - ledRect.Right - 4), r.Height);
+                    Rectangle textRect = new Rectangle(ledRect.Right + 1, r.Y, Math.Max(0, r.Right - ledRect.Right - 2), r.Height);
                     // A text too wide for the room beside the lamp goes under it, and is left out where it fits nowhere.
                     if (size.Width > textRect.Width)
                         textRect = new Rectangle(r.X + 2, ledRect.Bottom, r.Width - 4, r.Bottom - ledRect.Bottom);
