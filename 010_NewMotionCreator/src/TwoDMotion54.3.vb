@@ -152,6 +152,8 @@ Partial Friend Class TwoDMotion54
 		
 		Call DBoolean1.InternalTest(&H8959334)
 		Call DBoolean2.InternalTest(&H8959334)
+		DBoolean1.Caption = "Run"
+		DBoolean2.Caption = "Stop"
 		XRatio = 0.5
 		YRatio = 0.5
 		
