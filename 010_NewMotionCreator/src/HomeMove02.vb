@@ -89,6 +89,8 @@ Friend Partial Class HomeMove02
         ' the configuration back.
         para_flag = 1
         DBoolean1.InternalTest(144020276)
+        DBoolean1.ButtonNum = 13
+        DBoolean1.RadioButton = True
 		DBoolean1.SetState(12 - Operate02a.Home_mode(intChoiceAxisNo), 1)
 		
 		' A nonzero ERC_Out checks the output option. Zero checks the other one.

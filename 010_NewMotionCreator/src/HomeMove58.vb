@@ -85,6 +85,8 @@ Partial Friend Class HomeMove58
         ' While para_flag is 1, ButtonClick and TextChanged ignore the values being loaded here.
         para_flag = 1
         DBoolean1.InternalTest(&H8959334)
+        DBoolean1.ButtonNum = 13
+        DBoolean1.RadioButton = True
 
         ' Same reversal as the click handler: mode 3 lights button 9.
         DBoolean1.SetState(CShort(12 - Operate58a.Home_mode(intChoiceAxisNo)), CShort(1))

@@ -41,6 +41,8 @@ Partial Friend Class HomeMove64
         DefInstance.IsInitializing = True
         para_flag = 1
         DBoolean1.InternalTest(144020276)
+        DBoolean1.ButtonNum = 13
+        DBoolean1.RadioButton = True
 		' Inverse of the button mapping: mode 2 presses button 10.
 		DBoolean1.SetState(12 - Operate64a.home_move_mode(intChoiceAxisNo), 1)
         ' The radio handlers do not test para_flag, so setting Checked here sends the config to

@@ -87,6 +87,8 @@ Partial Friend Class HomeMove74
 		
 		
 		DBoolean1.InternalTest(144020276)
+		DBoolean1.ButtonNum = 13
+		DBoolean1.RadioButton = True
         ' Uses the same reversed mapping, so mode 9 lights button 3.
         DBoolean1.SetState((12 - Operate74a.Home_mode(intChoiceAxisNo)), 1)
 		

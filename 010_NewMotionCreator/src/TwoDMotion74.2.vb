@@ -154,6 +154,8 @@ Partial Class TwoDMotion74
 
 		DBoolean1.InternalTest(144020276)
 		DBoolean2.InternalTest(144020276)
+		DBoolean1.Caption = "Run"
+		DBoolean2.Caption = "Stop"
 
 		XRatio = 0.5
 		YRatio = 0.5
