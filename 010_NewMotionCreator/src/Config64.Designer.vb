@@ -1936,7 +1936,7 @@ Partial Class Config64
         Me._Label1_0.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_0.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_0.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_0.Location = New System.Drawing.Point(44, 25)
+        Me._Label1_0.Location = New System.Drawing.Point(44, 34)
         Me._Label1_0.Name = "_Label1_0"
         Me._Label1_0.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_0.Size = New System.Drawing.Size(47, 20)
@@ -1948,7 +1948,7 @@ Partial Class Config64
         Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_1.Location = New System.Drawing.Point(44, 48)
+        Me._Label1_1.Location = New System.Drawing.Point(44, 73)
         Me._Label1_1.Name = "_Label1_1"
         Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_1.Size = New System.Drawing.Size(47, 20)
@@ -1960,7 +1960,7 @@ Partial Class Config64
         Me._Label1_2.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_2.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_2.Location = New System.Drawing.Point(44, 80)
+        Me._Label1_2.Location = New System.Drawing.Point(44, 112)
         Me._Label1_2.Name = "_Label1_2"
         Me._Label1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_2.Size = New System.Drawing.Size(47, 20)
@@ -1972,7 +1972,7 @@ Partial Class Config64
         Me._Label1_3.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_3.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_3.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_3.Location = New System.Drawing.Point(44, 104)
+        Me._Label1_3.Location = New System.Drawing.Point(44, 151)
         Me._Label1_3.Name = "_Label1_3"
         Me._Label1_3.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_3.Size = New System.Drawing.Size(47, 19)
@@ -1984,7 +1984,7 @@ Partial Class Config64
         Me._Label1_4.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_4.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_4.Location = New System.Drawing.Point(44, 128)
+        Me._Label1_4.Location = New System.Drawing.Point(44, 190)
         Me._Label1_4.Name = "_Label1_4"
         Me._Label1_4.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_4.Size = New System.Drawing.Size(47, 20)
@@ -1996,7 +1996,7 @@ Partial Class Config64
         Me._Label1_5.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_5.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_5.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_5.Location = New System.Drawing.Point(44, 232)
+        Me._Label1_5.Location = New System.Drawing.Point(44, 230)
         Me._Label1_5.Name = "_Label1_5"
         Me._Label1_5.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_5.Size = New System.Drawing.Size(47, 19)
@@ -2008,7 +2008,7 @@ Partial Class Config64
         Me._Label1_6.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_6.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_6.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_6.Location = New System.Drawing.Point(44, 256)
+        Me._Label1_6.Location = New System.Drawing.Point(44, 269)
         Me._Label1_6.Name = "_Label1_6"
         Me._Label1_6.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_6.Size = New System.Drawing.Size(47, 20)
@@ -2020,7 +2020,7 @@ Partial Class Config64
         Me._Label1_7.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_7.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_7.Location = New System.Drawing.Point(44, 336)
+        Me._Label1_7.Location = New System.Drawing.Point(44, 308)
         Me._Label1_7.Name = "_Label1_7"
         Me._Label1_7.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_7.Size = New System.Drawing.Size(47, 19)
@@ -2032,7 +2032,7 @@ Partial Class Config64
         Me._Label1_8.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_8.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_8.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_8.Location = New System.Drawing.Point(44, 360)
+        Me._Label1_8.Location = New System.Drawing.Point(44, 347)
         Me._Label1_8.Name = "_Label1_8"
         Me._Label1_8.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_8.Size = New System.Drawing.Size(47, 20)
@@ -2044,7 +2044,7 @@ Partial Class Config64
         Me._Label1_9.BackColor = System.Drawing.SystemColors.Control
         Me._Label1_9.Cursor = System.Windows.Forms.Cursors.Default
         Me._Label1_9.ForeColor = System.Drawing.SystemColors.ControlText
-        Me._Label1_9.Location = New System.Drawing.Point(44, 387)
+        Me._Label1_9.Location = New System.Drawing.Point(44, 386)
         Me._Label1_9.Name = "_Label1_9"
         Me._Label1_9.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me._Label1_9.Size = New System.Drawing.Size(52, 20)

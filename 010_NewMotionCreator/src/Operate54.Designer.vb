@@ -6,6 +6,11 @@ Partial Class Operate54
     Public WithEvents Label10 As System.Windows.Forms.Label
     Public WithEvents Label9 As System.Windows.Forms.Label
     Public WithEvents _Label1_9 As System.Windows.Forms.Label
+    Public WithEvents labDIR As System.Windows.Forms.Label
+    Public WithEvents labEMG As System.Windows.Forms.Label
+    Public WithEvents labPCS As System.Windows.Forms.Label
+    Public WithEvents labCLR As System.Windows.Forms.Label
+    Public WithEvents labLTC As System.Windows.Forms.Label
     Public WithEvents _Label1_8 As System.Windows.Forms.Label
     Public WithEvents _Label1_7 As System.Windows.Forms.Label
     Public WithEvents _Label1_6 As System.Windows.Forms.Label
@@ -274,6 +279,11 @@ Partial Class Operate54
 		Me._Label1_7 = New System.Windows.Forms.Label()
 		Me._Label1_8 = New System.Windows.Forms.Label()
 		Me._Label1_9 = New System.Windows.Forms.Label()
+		Me.labDIR = New System.Windows.Forms.Label()
+		Me.labEMG = New System.Windows.Forms.Label()
+		Me.labPCS = New System.Windows.Forms.Label()
+		Me.labCLR = New System.Windows.Forms.Label()
+		Me.labLTC = New System.Windows.Forms.Label()
 		Me.Label9 = New System.Windows.Forms.Label()
 		Me.Label10 = New System.Windows.Forms.Label()
 		Me.labFA_Speed = New System.Windows.Forms.Label()
@@ -590,6 +600,11 @@ Partial Class Operate54
 		Me.Frame9.Controls.Add(Me._Label1_7)
 		Me.Frame9.Controls.Add(Me._Label1_8)
 		Me.Frame9.Controls.Add(Me._Label1_9)
+		Me.Frame9.Controls.Add(Me.labDIR)
+		Me.Frame9.Controls.Add(Me.labEMG)
+		Me.Frame9.Controls.Add(Me.labPCS)
+		Me.Frame9.Controls.Add(Me.labCLR)
+		Me.Frame9.Controls.Add(Me.labLTC)
 		Me.Frame9.SuspendLayout()
 		Me.Frame9.BackColor = System.Drawing.SystemColors.Control
 		Me.Frame9.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1583,7 +1598,7 @@ Partial Class Operate54
 		Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_1.Location = New System.Drawing.Point(44, 60)
+		Me._Label1_1.Location = New System.Drawing.Point(44, 46)
 		Me._Label1_1.Name = "_Label1_1"
 		Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_1.Size = New System.Drawing.Size(47, 20)
@@ -1595,7 +1610,7 @@ Partial Class Operate54
 		Me._Label1_2.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_2.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_2.Location = New System.Drawing.Point(44, 92)
+		Me._Label1_2.Location = New System.Drawing.Point(44, 68)
 		Me._Label1_2.Name = "_Label1_2"
 		Me._Label1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_2.Size = New System.Drawing.Size(47, 20)
@@ -1607,10 +1622,10 @@ Partial Class Operate54
 		Me._Label1_3.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_3.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_3.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_3.Location = New System.Drawing.Point(44, 125)
+		Me._Label1_3.Location = New System.Drawing.Point(44, 90)
 		Me._Label1_3.Name = "_Label1_3"
 		Me._Label1_3.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_3.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_3.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_3.TabIndex = 51
 		Me._Label1_3.Text = "-EL"
 		'
@@ -1619,7 +1634,7 @@ Partial Class Operate54
 		Me._Label1_4.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_4.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_4.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_4.Location = New System.Drawing.Point(44, 159)
+		Me._Label1_4.Location = New System.Drawing.Point(44, 112)
 		Me._Label1_4.Name = "_Label1_4"
 		Me._Label1_4.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_4.Size = New System.Drawing.Size(47, 20)
@@ -1631,10 +1646,10 @@ Partial Class Operate54
 		Me._Label1_5.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_5.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_5.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_5.Location = New System.Drawing.Point(44, 194)
+		Me._Label1_5.Location = New System.Drawing.Point(44, 200)
 		Me._Label1_5.Name = "_Label1_5"
 		Me._Label1_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_5.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_5.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_5.TabIndex = 49
 		Me._Label1_5.Text = "ERC"
 		'
@@ -1643,7 +1658,7 @@ Partial Class Operate54
 		Me._Label1_6.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_6.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_6.Location = New System.Drawing.Point(44, 228)
+		Me._Label1_6.Location = New System.Drawing.Point(44, 222)
 		Me._Label1_6.Name = "_Label1_6"
 		Me._Label1_6.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_6.Size = New System.Drawing.Size(47, 20)
@@ -1655,36 +1670,91 @@ Partial Class Operate54
 		Me._Label1_7.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_7.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_7.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_7.Location = New System.Drawing.Point(44, 261)
+		Me._Label1_7.Location = New System.Drawing.Point(44, 288)
 		Me._Label1_7.Name = "_Label1_7"
 		Me._Label1_7.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_7.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_7.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_7.TabIndex = 47
-		Me._Label1_7.Text = "CMP"
+		Me._Label1_7.Text = "SD"
 		'
 		'_Label1_8
 		'
 		Me._Label1_8.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_8.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_8.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_8.Location = New System.Drawing.Point(44, 295)
+		Me._Label1_8.Location = New System.Drawing.Point(44, 310)
 		Me._Label1_8.Name = "_Label1_8"
 		Me._Label1_8.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_8.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_8.TabIndex = 46
-		Me._Label1_8.Text = "SD"
+		Me._Label1_8.Text = "INP"
 		'
 		'_Label1_9
 		'
 		Me._Label1_9.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_9.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_9.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_9.Location = New System.Drawing.Point(44, 330)
+		Me._Label1_9.Location = New System.Drawing.Point(44, 332)
 		Me._Label1_9.Name = "_Label1_9"
 		Me._Label1_9.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_9.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_9.Size = New System.Drawing.Size(52, 20)
 		Me._Label1_9.TabIndex = 45
-		Me._Label1_9.Text = "INP"
+		Me._Label1_9.Text = "SVON"
+		'
+		'labDIR
+		'
+		Me.labDIR.BackColor = System.Drawing.SystemColors.Control
+		Me.labDIR.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labDIR.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labDIR.Location = New System.Drawing.Point(44, 134)
+		Me.labDIR.Name = "labDIR"
+		Me.labDIR.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labDIR.Size = New System.Drawing.Size(47, 20)
+		Me.labDIR.Text = "DIR"
+		'
+		'labEMG
+		'
+		Me.labEMG.BackColor = System.Drawing.SystemColors.Control
+		Me.labEMG.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labEMG.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labEMG.Location = New System.Drawing.Point(44, 156)
+		Me.labEMG.Name = "labEMG"
+		Me.labEMG.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labEMG.Size = New System.Drawing.Size(47, 20)
+		Me.labEMG.Text = "EMG"
+		'
+		'labPCS
+		'
+		Me.labPCS.BackColor = System.Drawing.SystemColors.Control
+		Me.labPCS.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labPCS.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labPCS.Location = New System.Drawing.Point(44, 178)
+		Me.labPCS.Name = "labPCS"
+		Me.labPCS.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labPCS.Size = New System.Drawing.Size(47, 20)
+		Me.labPCS.Text = "PCS"
+		'
+		'labCLR
+		'
+		Me.labCLR.BackColor = System.Drawing.SystemColors.Control
+		Me.labCLR.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labCLR.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labCLR.Location = New System.Drawing.Point(44, 244)
+		Me.labCLR.Name = "labCLR"
+		Me.labCLR.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labCLR.Size = New System.Drawing.Size(47, 20)
+		Me.labCLR.Text = "CLR"
+		'
+		'labLTC
+		'
+		Me.labLTC.BackColor = System.Drawing.SystemColors.Control
+		Me.labLTC.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labLTC.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labLTC.Location = New System.Drawing.Point(44, 266)
+		Me.labLTC.Name = "labLTC"
+		Me.labLTC.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labLTC.Size = New System.Drawing.Size(47, 20)
+		Me.labLTC.Text = "LTC"
 		'
 		'Label9
 		'

@@ -3,6 +3,11 @@ Partial Friend Class Operate74
 #Region "Windows Form Designer generated code "
 	Public WithEvents DI_B As AxADUILib.AxDBoolean
 	Public WithEvents labFA_Speed As System.Windows.Forms.Label
+	Public WithEvents labDIR As System.Windows.Forms.Label
+	Public WithEvents labEMG As System.Windows.Forms.Label
+	Public WithEvents labPCS As System.Windows.Forms.Label
+	Public WithEvents labCLR As System.Windows.Forms.Label
+	Public WithEvents labLTC As System.Windows.Forms.Label
 	Public WithEvents DO_B_Set As AxADUILib.AxDBoolean
 	Public WithEvents Operate_Card_Label As System.Windows.Forms.Label
 	Public WithEvents Frame11 As System.Windows.Forms.GroupBox
@@ -62,6 +67,11 @@ Partial Friend Class Operate74
 		Me._Label1_7 = New System.Windows.Forms.Label()
 		Me._Label1_8 = New System.Windows.Forms.Label()
 		Me._Label1_9 = New System.Windows.Forms.Label()
+		Me.labDIR = New System.Windows.Forms.Label()
+		Me.labEMG = New System.Windows.Forms.Label()
+		Me.labPCS = New System.Windows.Forms.Label()
+		Me.labCLR = New System.Windows.Forms.Label()
+		Me.labLTC = New System.Windows.Forms.Label()
 		Me._Label3_1 = New System.Windows.Forms.Label()
 		Me.Frame8 = New System.Windows.Forms.GroupBox()
 		Me.CMD_Speed_Profile = New System.Windows.Forms.Button()
@@ -470,6 +480,11 @@ Partial Friend Class Operate74
 		Me.Frame9.Controls.Add(Me._Label1_7)
 		Me.Frame9.Controls.Add(Me._Label1_8)
 		Me.Frame9.Controls.Add(Me._Label1_9)
+		Me.Frame9.Controls.Add(Me.labDIR)
+		Me.Frame9.Controls.Add(Me.labEMG)
+		Me.Frame9.Controls.Add(Me.labPCS)
+		Me.Frame9.Controls.Add(Me.labCLR)
+		Me.Frame9.Controls.Add(Me.labLTC)
 		Me.Frame9.Controls.Add(Me._Label3_1)
 		Me.Frame9.SuspendLayout()
 		Me.Frame9.BackColor = System.Drawing.SystemColors.Control
@@ -511,7 +526,7 @@ Partial Friend Class Operate74
 		Me._Label1_1.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_1.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_1.Location = New System.Drawing.Point(44, 60)
+		Me._Label1_1.Location = New System.Drawing.Point(44, 46)
 		Me._Label1_1.Name = "_Label1_1"
 		Me._Label1_1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_1.Size = New System.Drawing.Size(47, 20)
@@ -523,7 +538,7 @@ Partial Friend Class Operate74
 		Me._Label1_2.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_2.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_2.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_2.Location = New System.Drawing.Point(44, 92)
+		Me._Label1_2.Location = New System.Drawing.Point(44, 68)
 		Me._Label1_2.Name = "_Label1_2"
 		Me._Label1_2.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_2.Size = New System.Drawing.Size(47, 20)
@@ -535,10 +550,10 @@ Partial Friend Class Operate74
 		Me._Label1_3.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_3.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_3.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_3.Location = New System.Drawing.Point(44, 125)
+		Me._Label1_3.Location = New System.Drawing.Point(44, 90)
 		Me._Label1_3.Name = "_Label1_3"
 		Me._Label1_3.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_3.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_3.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_3.TabIndex = 51
 		Me._Label1_3.Text = "-EL"
 		'
@@ -547,7 +562,7 @@ Partial Friend Class Operate74
 		Me._Label1_4.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_4.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_4.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_4.Location = New System.Drawing.Point(44, 159)
+		Me._Label1_4.Location = New System.Drawing.Point(44, 112)
 		Me._Label1_4.Name = "_Label1_4"
 		Me._Label1_4.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_4.Size = New System.Drawing.Size(47, 20)
@@ -559,10 +574,10 @@ Partial Friend Class Operate74
 		Me._Label1_5.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_5.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_5.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_5.Location = New System.Drawing.Point(44, 194)
+		Me._Label1_5.Location = New System.Drawing.Point(44, 200)
 		Me._Label1_5.Name = "_Label1_5"
 		Me._Label1_5.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_5.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_5.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_5.TabIndex = 49
 		Me._Label1_5.Text = "ERC"
 		'
@@ -571,7 +586,7 @@ Partial Friend Class Operate74
 		Me._Label1_6.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_6.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_6.Location = New System.Drawing.Point(44, 228)
+		Me._Label1_6.Location = New System.Drawing.Point(44, 222)
 		Me._Label1_6.Name = "_Label1_6"
 		Me._Label1_6.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_6.Size = New System.Drawing.Size(47, 20)
@@ -583,36 +598,91 @@ Partial Friend Class Operate74
 		Me._Label1_7.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_7.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_7.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_7.Location = New System.Drawing.Point(44, 261)
+		Me._Label1_7.Location = New System.Drawing.Point(44, 288)
 		Me._Label1_7.Name = "_Label1_7"
 		Me._Label1_7.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_7.Size = New System.Drawing.Size(47, 19)
+		Me._Label1_7.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_7.TabIndex = 47
-		Me._Label1_7.Text = "CMP"
+		Me._Label1_7.Text = "SD"
 		'
 		'_Label1_8
 		'
 		Me._Label1_8.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_8.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_8.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_8.Location = New System.Drawing.Point(44, 295)
+		Me._Label1_8.Location = New System.Drawing.Point(44, 310)
 		Me._Label1_8.Name = "_Label1_8"
 		Me._Label1_8.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me._Label1_8.Size = New System.Drawing.Size(47, 20)
 		Me._Label1_8.TabIndex = 46
-		Me._Label1_8.Text = "SD"
+		Me._Label1_8.Text = "INP"
 		'
 		'_Label1_9
 		'
 		Me._Label1_9.BackColor = System.Drawing.SystemColors.Control
 		Me._Label1_9.Cursor = System.Windows.Forms.Cursors.Default
 		Me._Label1_9.ForeColor = System.Drawing.SystemColors.ControlText
-		Me._Label1_9.Location = New System.Drawing.Point(44, 330)
+		Me._Label1_9.Location = New System.Drawing.Point(44, 332)
 		Me._Label1_9.Name = "_Label1_9"
 		Me._Label1_9.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me._Label1_9.Size = New System.Drawing.Size(47, 20)
+		Me._Label1_9.Size = New System.Drawing.Size(52, 20)
 		Me._Label1_9.TabIndex = 45
-		Me._Label1_9.Text = "INP"
+		Me._Label1_9.Text = "SVON"
+		'
+		'labDIR
+		'
+		Me.labDIR.BackColor = System.Drawing.SystemColors.Control
+		Me.labDIR.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labDIR.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labDIR.Location = New System.Drawing.Point(44, 134)
+		Me.labDIR.Name = "labDIR"
+		Me.labDIR.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labDIR.Size = New System.Drawing.Size(47, 20)
+		Me.labDIR.Text = "DIR"
+		'
+		'labEMG
+		'
+		Me.labEMG.BackColor = System.Drawing.SystemColors.Control
+		Me.labEMG.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labEMG.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labEMG.Location = New System.Drawing.Point(44, 156)
+		Me.labEMG.Name = "labEMG"
+		Me.labEMG.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labEMG.Size = New System.Drawing.Size(47, 20)
+		Me.labEMG.Text = "EMG"
+		'
+		'labPCS
+		'
+		Me.labPCS.BackColor = System.Drawing.SystemColors.Control
+		Me.labPCS.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labPCS.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labPCS.Location = New System.Drawing.Point(44, 178)
+		Me.labPCS.Name = "labPCS"
+		Me.labPCS.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labPCS.Size = New System.Drawing.Size(47, 20)
+		Me.labPCS.Text = "PCS"
+		'
+		'labCLR
+		'
+		Me.labCLR.BackColor = System.Drawing.SystemColors.Control
+		Me.labCLR.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labCLR.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labCLR.Location = New System.Drawing.Point(44, 244)
+		Me.labCLR.Name = "labCLR"
+		Me.labCLR.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labCLR.Size = New System.Drawing.Size(47, 20)
+		Me.labCLR.Text = "CLR"
+		'
+		'labLTC
+		'
+		Me.labLTC.BackColor = System.Drawing.SystemColors.Control
+		Me.labLTC.Cursor = System.Windows.Forms.Cursors.Default
+		Me.labLTC.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.labLTC.Location = New System.Drawing.Point(44, 266)
+		Me.labLTC.Name = "labLTC"
+		Me.labLTC.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.labLTC.Size = New System.Drawing.Size(47, 20)
+		Me.labLTC.Text = "LTC"
 		'
 		'_Label3_1
 		'
