@@ -58,7 +58,7 @@ Partial Friend Class twoaxisoperate02
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
                                         ' The pause is over, so the next move may be started below
                                         ' in the same pass.
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     ' With no delay, the next move is started in the same pass
@@ -102,7 +102,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -147,7 +147,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -178,7 +178,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -231,7 +231,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -266,7 +266,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -311,7 +311,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -340,7 +340,7 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        in_move(Index) = 3
+                                        If in_move(Index) <> 0 Then in_move(Index) = 3
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3

@@ -57,7 +57,7 @@ Partial Friend Class twoaxisoperate54
                                             ' delay is in milliseconds and is taken after every
                                             ' completed leg, in both directions.
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -98,7 +98,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -137,7 +137,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
@@ -168,7 +168,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
@@ -212,7 +212,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -244,7 +244,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -283,7 +283,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
@@ -311,7 +311,7 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            in_move(axisIndex) = 3
+                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time

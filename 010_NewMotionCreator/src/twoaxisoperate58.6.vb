@@ -58,7 +58,7 @@ Partial Friend Class twoaxisoperate58
                                                 ' in milliseconds. No polling or message pumping
                                                 ' happens until it ends.
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -104,7 +104,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -149,7 +149,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -185,7 +185,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -234,7 +234,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -270,7 +270,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -312,7 +312,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -342,7 +342,7 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                in_move(Ch) = 3
+                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3

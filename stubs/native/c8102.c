@@ -4,6 +4,8 @@
 #include "cards.h"
 
 const int CARD_AXES = 2, DONE_FLAG = 0, SLAVE_AXIS = -1;
+/* Motion I/O bits as its screens label them: RDY, ALM, +EL, -EL, ORG, DIR, EMG, PCS, ERC, EZ, CLR, LTC, SD, INP, SVON */
+const I32 IO_PEL = 0x4, IO_MEL = 0x8, IO_SVON = 0x4000;
 
 EXPORT I16 _8102_initial(I32 *CardID_InBit, I16 Manual_ID)
     { I16 e = card_open(Manual_ID); if (e == OK) *CardID_InBit = 1; return e; }

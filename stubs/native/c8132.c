@@ -4,6 +4,8 @@
 #include "cards.h"
 
 const int CARD_AXES = 2, DONE_FLAG = 1, SLAVE_AXIS = -1;
+/* Motion I/O bits: +EL 0x1, -EL 0x2, SVON 0x80 */
+const I32 IO_PEL = 0x1, IO_MEL = 0x2, IO_SVON = 0x80;
 
 EXPORT I16 _8132_Close(I16 CardNo) { I16 e = card_ok(CardNo); return e != OK ? e : card_close(); }
 EXPORT I16 _8132_Get_Base_Addr(I16 CardNo, I32 *BaseAddr, I32 *BaseAddr2)

@@ -4,6 +4,8 @@
 #include "cards.h"
 
 const int CARD_AXES = 4, DONE_FLAG = 1, SLAVE_AXIS = -1;
+/* Motion I/O bits: +EL 0x1, -EL 0x2, SVON 0x80 */
+const I32 IO_PEL = 0x1, IO_MEL = 0x2, IO_SVON = 0x80;
 
 /* move_ and arc_ calls run at the speeds set by set_move_speed and set_move_accel */
 #define MOVE_SPEED got(CARD(0), "move_speed", 0), got(CARD(0), "move_speed", 1), got(CARD(0), "move_accel", 0)

@@ -4,6 +4,8 @@
 #include "cards.h"
 
 const int CARD_AXES = 4, DONE_FLAG = 0, SLAVE_AXIS = -1;
+/* Motion I/O bits as its screens label them: -EL, +EL, ORG, STP, STA, SD-, SD+ (no SVON) */
+const I32 IO_PEL = 0x2, IO_MEL = 0x1, IO_SVON = 0;
 
 /* motion_status bits: 0x1 moving, 0x2 accelerating, 0x4 at speed, 0x8 decelerating */
 static I16 motion_bits(I16 busy) { return busy == 0 ? 0 : busy == 11 ? 0x3 : busy == 13 ? 0x9 : 0x5; }

@@ -5,6 +5,8 @@
 #include <string.h>
 
 const int CARD_AXES = 4, DONE_FLAG = 0, SLAVE_AXIS = 4;
+/* Motion I/O bits as its screens label them: RDY, ALM, +EL, -EL, ORG, DIR, EMG, PCS, ERC, EZ, CLR, LTC, SD, INP, SVON */
+const I32 IO_PEL = 0x4, IO_MEL = 0x8, IO_SVON = 0x4000;
 
 static I32 ecam[2][128];   /* DB8152 ECAM table: master, slave */
 

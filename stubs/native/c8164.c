@@ -4,6 +4,8 @@
 #include "cards.h"
 
 const int CARD_AXES = 4, DONE_FLAG = 0, SLAVE_AXIS = -1;
+/* Motion I/O bits as its Config screen labels them: 0 RDY, 1 ALM, 2 +EL, 3 -EL, 4 ORG, 8 ERC, 9 EZ, 11 SD, 12 INP, 13 SVON */
+const I32 IO_PEL = 0x4, IO_MEL = 0x8, IO_SVON = 0x2000;
 
 EXPORT I16 _8164_close(void) { return card_close(); }
 EXPORT I16 _8164_get_base_addr(I16 CardNo, I32 *BaseAddr) { I16 e = card_ok(CardNo); if (e == OK) { *BaseAddr = 0; } return e; }

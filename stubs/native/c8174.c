@@ -4,6 +4,8 @@
 #include "cards.h"
 
 const int CARD_AXES = 4, DONE_FLAG = 0, SLAVE_AXIS = -1;
+/* Motion I/O bits as its screens label them: RDY, ALM, +EL, -EL, ORG, DIR, EMG, PCS, ERC, EZ, CLR, LTC, SD, INP, SVON */
+const I32 IO_PEL = 0x4, IO_MEL = 0x8, IO_SVON = 0x4000;
 
 EXPORT I16 _8174_close(void) { return card_close(); }
 EXPORT I16 _8174_get_version(I16 CardNo, I32 *Firmware_ver, I32 *Driver_ver, I32 *DLL_ver)

@@ -113,11 +113,11 @@ static F64 path(const AX *x, F64 t, F64 *v, int *phase)  /* path run since t0 */
     return x->L;
 }
 
-static F64 coord(const AX *x, F64 s)
+static F64 coord(const AX *x, F64 s)  /* in whole pulses, as the card's counter counts */
 {
-    if (x->kind == 0) return x->p0 + x->k * s;
+    if (x->kind == 0) return round(x->p0 + x->k * s);
     F64 a = x->ang0 + x->dir * s / x->r;
-    return x->c + x->r * (x->kind == 1 ? cos(a) : sin(a));
+    return round(x->c + x->r * (x->kind == 1 ? cos(a) : sin(a)));
 }
 
 static void finish(AX *x)
@@ -259,8 +259,9 @@ static void stop_one(AX *x, F64 td, F64 t)
     x->pos = coord(x, x->s0 + s);
     x->home = 0; x->snap = 0;
     if (td <= 0 || v <= 0) { x->moving = 0; x->remain = 0; return; }
+    F64 d = fmin(v * fabs(td) / 2, x->L - s);   /* a stop ends at or before the move's own end */
     x->s0 += s;
-    plan(x, v * fabs(td) / 2, v, v, 0, 0, td);
+    plan(x, d, v, v, 0, 0, 2 * d / v);
     x->t0 = t;
 }
 
@@ -425,18 +426,18 @@ I16 q_busy(int a)
 
 I16 q_done(int a) { I16 b = q_busy(a); return b < 0 ? b : DONE_FLAG ? b == 0 : b; }
 
-/* Motion I/O bits as the program's own table names them: +EL 0x1, -EL 0x2 (here the soft limits),
- * SVON 0x80. Nothing is wired to the other inputs, so they read inactive. */
+/* Motion I/O bits where the card's screens show them (IO_PEL, IO_MEL, IO_SVON): +EL and -EL
+ * (here the soft limits), SVON. Nothing is wired to the other inputs, so they read inactive. */
 I32 q_io(int a)
 {
     lock();
     if (axis_ok(a) != OK) return unlock(0);
     AX *x = &ax[a];
     update(x);
-    I32 io = setting(a, "servo", 0) != 0 ? 0x80 : 0;
+    I32 io = setting(a, "servo", 0) != 0 ? IO_SVON : 0;
     if (setting(a, "soft_limit_on", 0) != 0) {
-        if (x->pos >= setting(a, "soft_limit", 0)) io |= 0x1;
-        if (x->pos <= setting(a, "soft_limit", 1)) io |= 0x2;
+        if (x->pos >= setting(a, "soft_limit", 0)) io |= IO_PEL;
+        if (x->pos <= setting(a, "soft_limit", 1)) io |= IO_MEL;
     }
     pthread_mutex_unlock(&mu);
     return io;

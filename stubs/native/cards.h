@@ -17,6 +17,7 @@ typedef double F64;
 extern const int CARD_AXES;   /* axes of the one card; the DB8152 slave, where there is one, is axis CARD_AXES */
 extern const int DONE_FLAG;   /* motion_done style: 0 = state code (0 stopped, 10..13 moving), 1 = 1 done / 0 moving */
 extern const int SLAVE_AXIS;  /* axis number of the DB8152 slave, or -1 where the card has none */
+extern const I32 IO_PEL, IO_MEL, IO_SVON;  /* motion I/O bits of +EL, -EL and SVON as the card's screens label them (0: none) */
 
 enum { OK = 0, E_AXIS = -1, E_CARD = -2, E_SPEED = -3, E_TIMEOUT = -4, E_CLOSED = -5, E_KEY = -6 };
 

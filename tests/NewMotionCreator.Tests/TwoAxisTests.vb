@@ -1,0 +1,36 @@
+Option Strict Off
+Option Explicit On
+
+<Collection("Program")>
+Public Class TwoAxisTests
+	Private ReadOnly P As ProgramFixture
+
+	Public Sub New(ByVal fixture As ProgramFixture)
+		P = fixture
+	End Sub
+
+	<Fact>
+	Public Sub StopDuringTheRepeatPauseKeepsTheAxisWhereItIs()
+		P.OpenNode("PCI-8158\Functions\2-Axes Operate")
+		Dim pos As Double
+		P.Run(Sub()
+			      twoaxisoperate58a.cbo_Operation_Mode_2.SelectedIndex = 0
+			      twoaxisoperate58a.Start_Velocity_2.Text = "100"
+			      twoaxisoperate58a.Maximum_Velocity_2.Text = "20000"
+			      twoaxisoperate58a.T_Acceleration_2.Text = "0.1"
+			      twoaxisoperate58a.T_Deceleration_2.Text = "0.1"
+			      twoaxisoperate58a.Position2_1.Text = "2000"
+			      twoaxisoperate58a.Position2_2.Text = "0"
+			      twoaxisoperate58a.Move_Delay_2.Text = "1.5"
+			      twoaxisoperate58a.Repeat_Mode_ON_2.Checked = True
+			      twoaxisoperate58a.cmd_GO_UP_2.PerformClick()
+		      End Sub)
+		P.WaitFor(10000, Function() PCI_8158.B_8158_get_position(1, pos) = 0 AndAlso pos = 2000)
+		Threading.Thread.Sleep(300)
+		P.Run(Sub() twoaxisoperate58a.cmd_STOP_2.PerformClick())
+		Threading.Thread.Sleep(2500)
+		PCI_8158.B_8158_get_position(1, pos)
+		P.Run(Sub() twoaxisoperate58a.Repeat_Mode_OFF_2.Checked = True)
+		Assert.Equal(2000.0, pos)
+	End Sub
+End Class
