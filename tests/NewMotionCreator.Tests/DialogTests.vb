@@ -9,13 +9,6 @@ Public Class DialogTests
 		P = fixture
 	End Sub
 
-	''' <summary>Mouse down and up at x,y on a control, as the mouse gives them.</summary>
-	Private Shared Sub Mouse(ByVal c As Control, ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
-		For Each m In {"OnMouseDown", "OnMouseUp"}
-			GetType(Control).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(button, 1, x, y, 0)})
-		Next
-	End Sub
-
 	''' <summary>Home Mode on Operate02 opens HomeMove02 (its Load shows the mode's picture); Home Move+ then takes axis 0 to 0.</summary>
 	<Fact>
 	Public Sub HomeMove02FromOperate02HomeModeEndsAHomeMoveAtZero()
@@ -27,18 +20,15 @@ Public Class DialogTests
 			      Operate02a.T_Acceleration.Text = "0.1"
 			      Operate02a.Text6.Text = "1500"
 			      Operate02a.Set_Position_Bn.PerformClick()
-			      ' Absolute Mode (button 4, at the left) off, Home Mode (button 0, at the right) on: HomeMove02
-			      ' opens as a dialog, which the fixture closes with OK.
-			      Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 30, 19)
-			      Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 280, 19)
+			      ' Home Mode (button 0, at the right): HomeMove02 opens as a dialog, which the fixture closes with OK.
+			      ProgramFixture.Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 280, 19)
 			      playKey = Operate02a.Play_Key1.Text
-			      Mouse(Operate02a.DBoolean2.Controls(0), MouseButtons.Left, 45, 24)
+			      ProgramFixture.Mouse(Operate02a.DBoolean2.Controls(0), MouseButtons.Left, 45, 24)
 		      End Sub)
 		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, pos) = 0 AndAlso pos = 0)
 		P.Run(Sub()
-			      Mouse(Operate02a.DBoolean2.Controls(0), MouseButtons.Left, 45, 24)
-			      Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 280, 19)
-			      Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 30, 19)
+			      ProgramFixture.Mouse(Operate02a.DBoolean2.Controls(0), MouseButtons.Left, 45, 24)
+			      ProgramFixture.Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 30, 19)
 		      End Sub)
 		Assert.Equal("Home Move+", playKey)
 		Assert.Equal(0.0, pos)
@@ -56,7 +46,7 @@ Public Class DialogTests
 		                     End Sub
 		P.Run(Sub()
 			      help()
-			      Mouse(Config58a.grp_alm_logic_1, MouseButtons.Right, 5, 5)
+			      ProgramFixture.Mouse(Config58a.grp_alm_logic_1, MouseButtons.Right, 5, 5)
 			      where = frmhelpa.Location
 			      text = frmhelpa.TextBox1.Text
 			      help()

@@ -14,10 +14,7 @@ Public Class LedButtonTests
 	Private Sub ClickUnder(ByVal led As AxADUILib.AxDBoolean, ByVal caption As Control)
 		P.Run(Sub()
 			      Dim x = led.PointToClient(caption.PointToScreen(New Drawing.Point(caption.Width \ 2, 0))).X
-			      Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, led.Height \ 2, 0)
-			      For Each name In {"OnMouseDown", "OnMouseUp"}
-				      GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(led.Controls(0), {e})
-			      Next
+			      ProgramFixture.Mouse(led.Controls(0), MouseButtons.Left, x, led.Height \ 2)
 		      End Sub)
 	End Sub
 

@@ -66,6 +66,13 @@ Public Class ProgramFixture
 		Threading.Thread.Sleep(500)
 	End Sub
 
+	''' <summary>Mouse down and up at x,y on a control, as the mouse gives them (on an LED key: its stand-in, Controls(0)).</summary>
+	Public Shared Sub Mouse(ByVal c As Control, ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
+		For Each m In {"OnMouseDown", "OnMouseUp"}
+			GetType(Control).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(button, 1, x, y, 0)})
+		Next
+	End Sub
+
 	Public Sub Dispose() Implements IDisposable.Dispose
 		Run(Sub() Main.Close())
 	End Sub

@@ -21,11 +21,7 @@ Public Class TwoDMotionTests
 			      TwoDMotion32a.T_MVel.Text = "5000"
 			      TwoDMotion32a.T_CmdX.Text = CStr(startX + 300)
 			      TwoDMotion32a.T_CmdY.Text = CStr(startY - 200)
-			      ' A click on the Run LED, as the mouse gives it
-			      Dim led As Control = TwoDMotion32a.DBoolean1.Controls(0)
-			      For Each m In {"OnMouseDown", "OnMouseUp"}
-				      GetType(Control).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(led, {New MouseEventArgs(MouseButtons.Left, 1, 24, 19, 0)})
-			      Next
+			      ProgramFixture.Mouse(TwoDMotion32a.DBoolean1.Controls(0), MouseButtons.Left, 24, 19)
 		      End Sub)
 		P.WaitFor(10000, Function() Pci_8134.motion_done(2) <> 0 AndAlso Pci_8134.get_position(2, x) = 0 AndAlso Pci_8134.get_position(3, y) = 0 AndAlso x = startX + 300 AndAlso y = startY - 200)
 		Assert.Equal({startX + 300, startY - 200}, {x, y})
