@@ -78,30 +78,30 @@ Partial Friend Class XYInterpolation64
     Public Int_count(48) As Integer
     Public Event_int_factor(48) As Integer
     Public Error_int_factor(48) As Integer
-    Public alm_logic(48) As Integer
-    Public alm_mode(48) As Integer
-    Public inp_logic(48) As Integer
-    Public inp_enable(48) As Integer
-    Public SVON_logic(48) As Integer
-    Public el_mode(48) As Integer
-    Public org_logic(48) As Integer
-    Public ez_logic(48) As Integer
-    Public ez_count(48) As Integer
-    Public home_move_mode(48) As Integer
-    Public ERC_output(48) As Integer
-    Public ltc_logic(48) As Integer
-    Public erc_logic(48) As Integer
-    Public ERC_time(48) As Integer
-    Public sd_logic(48) As Integer
-    Public sd_enable(48) As Integer
-    Public sd_mode(48) As Integer
-    Public sd_latch(48) As Integer
-    Public Pulse_output_mode(48) As Integer
-    Public Pulse_input_source(48) As Integer
-    Public Pulse_input_mode(48) As Integer
-    Public Pulse_input_logic(48) As Integer
+    Public alm_logic(48) As Short
+    Public alm_mode(48) As Short
+    Public inp_logic(48) As Short
+    Public inp_enable(48) As Short
+    Public SVON_logic(48) As Short
+    Public el_mode(48) As Short
+    Public org_logic(48) As Short
+    Public ez_logic(48) As Short
+    Public ez_count(48) As Short
+    Public home_move_mode(48) As Short
+    Public ERC_output(48) As Short
+    Public ltc_logic(48) As Short
+    Public erc_logic(48) As Short
+    Public ERC_time(48) As Short
+    Public sd_logic(48) As Short
+    Public sd_enable(48) As Short
+    Public sd_mode(48) As Short
+    Public sd_latch(48) As Short
+    Public Pulse_output_mode(48) As Short
+    Public Pulse_input_source(48) As Short
+    Public Pulse_input_mode(48) As Short
+    Public Pulse_input_logic(48) As Short
     Public move_ratio(48) As Double
-    Public INT_enable(48) As Integer
+    Public INT_enable(48) As Short
     Public int_factor(48) As Integer
     Public Soft_Limit_enable(48) As Integer
     Public Soft_Limit_mode(48) As Integer
