@@ -502,7 +502,7 @@ err_Renamed:
 			FrmHelp_txt("T_Deceleration_1")
 		End If
 	End Sub
-	Private Sub S_Acceleration_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration_1.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -510,7 +510,7 @@ err_Renamed:
 			FrmHelp_txt("S_Acceleration_1")
 		End If
 	End Sub
-	Private Sub S_Deceleration_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Deceleration_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_1.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -534,7 +534,7 @@ err_Renamed:
 			FrmHelp_txt("Next_Card_1")
 		End If
 	End Sub
-	Private Sub Next_Axis_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Next_Axis_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Next_Axis_1.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -574,7 +574,7 @@ err_Renamed:
 			FrmHelp_txt("Vel_S_Curve_1")
 		End If
 	End Sub
-	Private Sub Start_Velocity_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Start_Velocity_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Start_Velocity_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -582,7 +582,7 @@ err_Renamed:
 			FrmHelp_txt("Start_Velocity_2")
 		End If
 	End Sub
-	Private Sub Maximum_Velocity_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Maximum_Velocity_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Maximum_Velocity_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -590,7 +590,7 @@ err_Renamed:
 			FrmHelp_txt("Maximum_Velocity_2")
 		End If
 	End Sub
-	Private Sub Move_Delay_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Move_Delay_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Move_Delay_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -598,7 +598,7 @@ err_Renamed:
 			FrmHelp_txt("Move_Delay_2")
 		End If
 	End Sub
-	Private Sub T_Acceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub T_Acceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles T_Acceleration_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -606,7 +606,7 @@ err_Renamed:
 			FrmHelp_txt("T_Acceleration_2")
 		End If
 	End Sub
-	Private Sub T_Deceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub T_Deceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles T_Deceleration_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -614,7 +614,7 @@ err_Renamed:
 			FrmHelp_txt("T_Deceleration_2")
 		End If
 	End Sub
-	Private Sub S_Acceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Acceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -622,7 +622,7 @@ err_Renamed:
 			FrmHelp_txt("S_Acceleration_2")
 		End If
 	End Sub
-	Private Sub S_Deceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub S_Deceleration_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -630,7 +630,7 @@ err_Renamed:
 			FrmHelp_txt("S_Deceleration_2")
 		End If
 	End Sub
-	Private Sub Distance2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Distance2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Distance2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -638,7 +638,7 @@ err_Renamed:
 			FrmHelp_txt("Distance2")
 		End If
 	End Sub
-	Private Sub Next_Card_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Next_Card_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Next_Card_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -646,7 +646,7 @@ err_Renamed:
 			FrmHelp_txt("Next_Card_2")
 		End If
 	End Sub
-	Private Sub Next_Axis_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Next_Axis_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Next_Axis_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -654,7 +654,7 @@ err_Renamed:
 			FrmHelp_txt("Next_Axis_2")
 		End If
 	End Sub
-	Private Sub Repeat_Mode_OFF_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Repeat_Mode_OFF_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_OFF_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -662,7 +662,7 @@ err_Renamed:
 			FrmHelp_txt("Repeat_Mode_OFF_2")
 		End If
 	End Sub
-	Private Sub Repeat_Mode_ON_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Repeat_Mode_ON_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_ON_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -670,7 +670,7 @@ err_Renamed:
 			FrmHelp_txt("Repeat_Mode_ON_2")
 		End If
 	End Sub
-	Private Sub Vel_T_Curve_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Vel_T_Curve_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Vel_T_Curve_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If
@@ -678,7 +678,7 @@ err_Renamed:
 			FrmHelp_txt("Vel_T_Curve_2")
 		End If
 	End Sub
-	Private Sub Vel_S_Curve_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+	Private Sub Vel_S_Curve_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Vel_S_Curve_2.MouseDown
 		If Not (DefInstance.IsInitializing) Then
 			Exit Sub
 		End If

@@ -67,7 +67,7 @@ Partial Class fouraxisoperate54
                                     ' DoEvents is not called during the sleep, so window messages
                                     ' wait until the dwell ends.
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 ' With no dwell, the next leg starts in this same pass.
@@ -114,7 +114,7 @@ Partial Class fouraxisoperate54
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -162,7 +162,7 @@ Partial Class fouraxisoperate54
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -196,7 +196,7 @@ Partial Class fouraxisoperate54
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -243,7 +243,7 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -280,7 +280,7 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -327,7 +327,7 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -360,7 +360,7 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -440,7 +440,7 @@ loop_end:
 
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -477,7 +477,7 @@ loop_end:
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -524,7 +524,7 @@ loop_end:
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -557,7 +557,7 @@ loop_end:
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    in_move(intAxisNo) = 3
+                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -600,7 +600,7 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -637,7 +637,7 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -683,7 +683,7 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -716,7 +716,7 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                in_move(intAxisNo) = 3
+                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3

@@ -376,4 +376,14 @@ ErrHandler:
         End If
     End Sub
 
+    Private Sub T_Deceleration_2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Not DefInstance.IsInitializing Then Exit Sub
+        On Error GoTo ErrHandler
+        If para_flag = 1 Then Exit Sub
+        Single_axis_move_time_dec(intChoiceAxisNo2) = CDbl(T_Deceleration_2.Text)
+        Exit Sub
+ErrHandler:
+        MsgBox("Float Number required ")
+    End Sub
+
 End Class

@@ -33,4 +33,26 @@ Public Class TwoAxisTests
 		P.Run(Sub() twoaxisoperate58a.Repeat_Mode_OFF_2.Checked = True)
 		Assert.Equal(2000.0, pos)
 	End Sub
+
+	<Fact>
+	Public Sub FourAxisStopDuringTheRepeatPauseEndsTheRepeat()
+		P.OpenNode("PCI-8154\Functions\4-Axes Operate")
+		Dim start, pos As Double
+		PCI_8154.B_8154_get_position(0, start)
+		P.Run(Sub()
+			      fouraxisoperate54a.cbo_Operation_Mode_1.SelectedIndex = 1
+			      fouraxisoperate54a.Maximum_Velocity_1.Text = "20000"
+			      fouraxisoperate54a.Distance1.Text = "400"
+			      fouraxisoperate54a.Move_Delay_1.Text = "1.5"
+			      fouraxisoperate54a.Repeat_Mode_ON_1.Checked = True
+			      fouraxisoperate54a.cmd_GO_UP_1.PerformClick()
+		      End Sub)
+		P.WaitFor(10000, Function() PCI_8154.B_8154_get_position(0, pos) = 0 AndAlso pos = start + 400)
+		Threading.Thread.Sleep(300)
+		P.Run(Sub() fouraxisoperate54a.cmd_STOP_1.PerformClick())
+		Threading.Thread.Sleep(2500)
+		PCI_8154.B_8154_get_position(0, pos)
+		P.Run(Sub() fouraxisoperate54a.Repeat_Mode_OFF_1.Checked = True)
+		Assert.Equal(start + 400, pos)
+	End Sub
 End Class
