@@ -137,7 +137,7 @@ EXPORT I16 _8154_db52_set_start_position(I16 CardNo, I32 Pos)
 EXPORT I16 _8154_db52_slave_home_move(I16 CardNo, I32 MaxVel)
     { I16 e = card_ok(CardNo); return e != OK ? e : mv_home(SLAVE_AXIS, MaxVel, MaxVel, 0); }
 EXPORT I16 _8154_db52_slave_r_move(I16 CardNo, I32 Dist, I32 MaxVel)
-    { I16 e = card_ok(CardNo); return e != OK ? e : mv_rel(SLAVE_AXIS, Dist, MaxVel, MaxVel, 0, 0); }
+    { I16 e = card_ok(CardNo); return e != OK ? e : mv_rel(SLAVE_AXIS, MaxVel < 0 ? -Dist : Dist, MaxVel, MaxVel, 0, 0); }
 EXPORT I16 _8154_db52_slave_stop(I16 CardNo) { I16 e = card_ok(CardNo); return e != OK ? e : mv_slow_stop(SLAVE_AXIS); }
 EXPORT I16 _8154_db52_slave_v_move(I16 CardNo, I32 MaxVel)
     { I16 e = card_ok(CardNo); return e != OK ? e : mv_vel(SLAVE_AXIS, MaxVel, MaxVel, 0); }

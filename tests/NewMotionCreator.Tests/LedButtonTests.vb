@@ -39,7 +39,7 @@ Public Class LedButtonTests
 	End Sub
 
 	<Fact>
-	Public Sub DB8152Operate58RunModeReturnsToEcamAndForwardMovesTheSlaveForward()
+	Public Sub DB8152Operate58RunModeReturnsToEcamAndForwardThenBackwardMovesTheSlaveThereAndBack()
 		P.OpenNode("PCI-8158\Functions\DB8152-ECAM")
 		Dim f = DB8152Operate58a
 		ClickUnder(f.DBoolean6, f.Label21)
@@ -58,5 +58,9 @@ Public Class LedButtonTests
 		P.WaitFor(15000, Function() PCI_8158.B_8158_db52_get_slave_position(card, pos) = 0 AndAlso pos = start + 2000)
 		Assert.Equal(start + 2000, pos)
 		ClickUnder(f.DBoolean2, f.Play_Key1)
+		ClickUnder(f.DBoolean2, f.Play_Key2)
+		P.WaitFor(15000, Function() PCI_8158.B_8158_db52_get_slave_position(card, pos) = 0 AndAlso pos = start)
+		Assert.Equal(start, pos)
+		ClickUnder(f.DBoolean2, f.Play_Key2)
 	End Sub
 End Class
