@@ -13,13 +13,14 @@ Public Class DialogTests
 	<Fact>
 	Public Sub HomeMove02FromOperate02HomeModeEndsAHomeMoveAtZero()
 		P.OpenNode("PCI-8102\Functions\1-Axes Operate")
-		Dim pos As Double = -1, playKey As String = ""
+		Dim pos As Double = -1, before As Double = -1, playKey As String = ""
 		P.Run(Sub()
 			      Operate02a.Start_Velocity.Text = "100"
 			      Operate02a.Maximum_Velocity.Text = "5000"
 			      Operate02a.T_Acceleration.Text = "0.1"
 			      Operate02a.Text6.Text = "1500"
 			      Operate02a.Set_Position_Bn.PerformClick()
+			      _8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, before)
 			      ' Home Mode (button 0, at the right): HomeMove02 opens as a dialog, which the fixture closes with OK.
 			      ProgramFixture.Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 280, 19)
 			      playKey = Operate02a.Play_Key1.Text
@@ -30,6 +31,7 @@ Public Class DialogTests
 			      ProgramFixture.Mouse(Operate02a.DBoolean2.Controls(0), MouseButtons.Left, 45, 24)
 			      ProgramFixture.Mouse(Operate02a.DBoolean1.Controls(0), MouseButtons.Left, 30, 19)
 		      End Sub)
+		Assert.Equal(1500.0, before)
 		Assert.Equal("Home Move+", playKey)
 		Assert.Equal(0.0, pos)
 	End Sub

@@ -142,13 +142,16 @@ Public Class ProgramTests
 
 	<Fact>
 	Public Sub Config02SaveWritesThe8102Settings()
-		P.OpenNode("PCI-8102\Hardware\Card 0\Axis 0")
 		IO.File.Delete(WinDir & "/8102.ini")
 		IO.File.Delete(WinDir & "/8102MC.ini")
-		P.Run(Sub() Config02a.Save_Config.PerformClick())
+		P.OpenNode("PCI-8102\Hardware\Card 0\Axis 0")
+		P.Run(Sub()
+			      Config02a.grp_ERC_Pulse_Width_5.PerformClick()
+			      Config02a.Save_Config.PerformClick()
+		      End Sub)
 		Dim ini = IO.File.ReadAllText(WinDir & "/8102.ini")
 		Assert.Contains("MOTIONCREATOR_Ver=" & MOTIONCREATOR_Ver, ini)
-		Assert.Contains("[Axis0]", ini)
+		Assert.Matches("\[Axis0\][^\[]*ERC_Pulse_Width=5", ini)
 		Assert.True(IO.File.Exists(WinDir & "/8102MC.ini"))
 	End Sub
 

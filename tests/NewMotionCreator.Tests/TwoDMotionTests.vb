@@ -27,3 +27,32 @@ Public Class TwoDMotionTests
 		Assert.Equal({startX + 300, startY - 200}, {x, y})
 	End Sub
 End Class
+
+<Collection("Program")>
+Public Class XYInterpolationTests
+	Private ReadOnly P As ProgramFixture
+
+	Public Sub New(ByVal fixture As ProgramFixture)
+		P = fixture
+	End Sub
+
+	''' <summary>XYInterpolation64, opened after another 8164 screen, moves axes 0 and 1 in a line to the typed (absolute) target.</summary>
+	<Fact>
+	Public Sub XYInterpolation64LinearGoReachesTheTypedTarget()
+		P.OpenNode("PCI-8164\Functions\1-Axes Operate")
+		P.OpenNode("PCI-8164\Functions\XY-Interpolation")
+		Dim x, y As Double
+		P.Run(Sub()
+			      XYInterpolation64a.Start_Velocity.Text = "100"
+			      XYInterpolation64a.Maximum_Velocity.Text = "5000"
+			      XYInterpolation64a.T_Acceleration.Text = "0.1"
+			      XYInterpolation64a.T_Deceleration.Text = "0.1"
+			      XYInterpolation64a.Distance1.Text = "1200"
+			      XYInterpolation64a.Distance2.Text = "-800"
+			      XYInterpolation64a.cmd_GO_UP.PerformClick()
+		      End Sub)
+		P.WaitFor(10000, Function() PCI_8164.B_8164_motion_done(0) = 0 AndAlso PCI_8164.B_8164_get_position(0, x) = 0 AndAlso PCI_8164.B_8164_get_position(1, y) = 0 AndAlso x = 1200 AndAlso y = -800)
+		P.Run(Sub() XYInterpolation64a.cmd_STOP.PerformClick())
+		Assert.Equal({1200.0, -800.0}, {x, y})
+	End Sub
+End Class
