@@ -352,6 +352,8 @@ Partial Friend Class TwoDMotion32
 	Private Sub JogWindow_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' The text boxes have already set the speeds, step and commands through their TextChanged
 		' handlers while the designer filled them in.
+		' The jog thread and the guards read this window through DefInstance.
+		DefInstance = Me
 		g = Me.CreateGraphics()
 		XRatio = 0.5
 		YRatio = 0.5
@@ -658,6 +660,8 @@ Partial Friend Class TwoDMotion32
 				Select Case Jog
 					Case 5
 						If JogType = 1 Then
+							' One step of StepSize once the axis is done; holding the key steps on.
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair, StepSize, SVel32, MVel32, Tacc32)
 						Else
 							' The velocity move is started only on the first pass; later passes
 							' only change the speed of the running axis.
@@ -676,6 +680,7 @@ Partial Friend Class TwoDMotion32
 						End If
 					Case 6
 						If JogType = 1 Then
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair + 1) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair + 1, StepSize, SVel32, MVel32, Tacc32)
 						Else
 							If Not AxisFlag Then
 								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair + 1, SVel32, MVel32, Tacc32, Tacc32)
@@ -688,6 +693,7 @@ Partial Friend Class TwoDMotion32
 						End If
 					Case 7
 						If JogType = 1 Then
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair, -StepSize, SVel32, MVel32, Tacc32)
 						Else
 							If Not AxisFlag Then
 								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair, -SVel32, -MVel32, Tacc32, Tacc32)
@@ -700,6 +706,7 @@ Partial Friend Class TwoDMotion32
 						End If
 					Case 8
 						If JogType = 1 Then
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair + 1) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair + 1, -StepSize, SVel32, MVel32, Tacc32)
 						Else
 							If Not AxisFlag Then
 								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair + 1, -SVel32, -MVel32, Tacc32, Tacc32)

@@ -66,9 +66,9 @@ Public Class ProgramFixture
 		Threading.Thread.Sleep(500)
 	End Sub
 
-	''' <summary>Mouse down and up at x,y on a control, as the mouse gives them (on an LED key: its stand-in, Controls(0)).</summary>
-	Public Shared Sub Mouse(ByVal c As Control, ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
-		For Each m In {"OnMouseDown", "OnMouseUp"}
+	''' <summary>Mouse down and up at x,y on a control, as the mouse gives them (on an LED key: its stand-in, Controls(0)); with events named, only those ("OnMouseDown" alone holds the button).</summary>
+	Public Shared Sub Mouse(ByVal c As Control, ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer, ParamArray ByVal events() As String)
+		For Each m In If(events.Length > 0, events, {"OnMouseDown", "OnMouseUp"})
 			GetType(Control).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(button, 1, x, y, 0)})
 		Next
 	End Sub

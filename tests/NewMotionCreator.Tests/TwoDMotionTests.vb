@@ -26,4 +26,23 @@ Public Class TwoDMotionTests
 		P.WaitFor(10000, Function() Pci_8134.motion_done(2) <> 0 AndAlso Pci_8134.get_position(2, x) = 0 AndAlso Pci_8134.get_position(3, y) = 0 AndAlso x = startX + 300 AndAlso y = startY - 200)
 		Assert.Equal({startX + 300, startY - 200}, {x, y})
 	End Sub
+
+	''' <summary>Incremental jog on the 8132 2D screen: X+ held steps X (axis 2) once by the typed step, from where it stood.</summary>
+	<Fact>
+	Public Sub TwoDMotion32IncrementalJogStepsXByTheTypedStep()
+		P.OpenNode("PCI-8132\Functions\2D-Motion")
+		Dim startX, x As Double
+		P.WaitFor(10000, Function() Pci_8134.motion_done(2) <> 0)
+		Pci_8134.get_position(2, startX)
+		P.Run(Sub()
+			      TwoDMotion32a.O_Mode2.Checked = True
+			      TwoDMotion32a.B_IJog.Checked = True
+			      TwoDMotion32a.T_Step.Text = "2000"
+			      ProgramFixture.Mouse(TwoDMotion32a.C_XF, MouseButtons.Left, 5, 5, "OnMouseDown")
+		      End Sub)
+		P.WaitFor(2000, Function() Pci_8134.motion_done(2) = 0)
+		P.Run(Sub() ProgramFixture.Mouse(TwoDMotion32a.C_XF, MouseButtons.Left, 5, 5, "OnMouseUp"))
+		P.WaitFor(10000, Function() Pci_8134.motion_done(2) <> 0 AndAlso Pci_8134.get_position(2, x) = 0 AndAlso x = startX + 2000)
+		Assert.Equal(startX + 2000, x)
+	End Sub
 End Class
