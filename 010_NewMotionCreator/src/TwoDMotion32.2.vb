@@ -81,35 +81,35 @@ Partial Friend Class TwoDMotion32
 				' The handle of the previous jog thread is closed before a new one is made.
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 1
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case 81 'Q
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 2
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.Z
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 3
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.C
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 4
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.D
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 5
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.W
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 6
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.A
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 7
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.X
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 8
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 		End Select
 	End Sub
 
@@ -412,7 +412,7 @@ Partial Friend Class TwoDMotion32
 			k = 0
 			ReDim PI(1)
 			If hInterThread Then CloseHandle(hInterThread)
-			hInterThread = CreateThread(0, 0, AddressOf InterThread32, 0, 0, iThreadID)
+			hInterThread = CreateThread(0, 0, InterRoutine, 0, 0, iThreadID)
 			RunButton = True
 		End If
 		DBoolean1.SetState(0, True)
@@ -542,7 +542,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 1
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J2_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J2.MouseDown
@@ -550,7 +550,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 2
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J3_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J3.MouseDown
@@ -558,7 +558,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 3
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J4_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J4.MouseDown
@@ -566,7 +566,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 4
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	' X+, Y+, X- and Y- run the single-axis jogs of the D, W, A and X keys (Jog 5 to 8); their
@@ -576,7 +576,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 5 + Array.IndexOf({C_XF, C_YF, C_XB, C_YB}, eventSender)
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J1_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J1.MouseUp

@@ -9,6 +9,9 @@ Partial Friend Class TwoDMotion32
 	Public bn, status, Total_Card, Pair, Jog As Integer
 	
 	Public hJogThread, hInterThread, hThreadID, iThreadID, ThreadID As Integer
+	' The routines handed to CreateThread, held by the form: Mono frees the native entry of a collected
+	' delegate, and a thread still running the routine returns through it.
+	Dim JogRoutine As ProcWaitThreadDelegate = AddressOf JogThread32, InterRoutine As ProcWaitThreadDelegate = AddressOf InterThread32
 
     Dim XRatio As Object
     Dim YRatio As Double
