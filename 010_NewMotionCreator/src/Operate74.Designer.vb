@@ -129,7 +129,6 @@ Partial Friend Class Operate74
 		Me.GroupBox1 = New System.Windows.Forms.GroupBox()
 		Me.Label1 = New System.Windows.Forms.Label()
 		Me.BN_SetCurity_Code = New System.Windows.Forms.Button()
-		Me.Label7 = New System.Windows.Forms.Label()
 		Me.GroupBox2 = New System.Windows.Forms.GroupBox()
 		Me.Label2 = New System.Windows.Forms.Label()
 		Me.Label3 = New System.Windows.Forms.Label()
@@ -952,7 +951,6 @@ Partial Friend Class Operate74
 		Me._Frame6_1.Controls.Add(Me.Play_Key2)
 		Me._Frame6_1.Controls.Add(Me.Play_Key1)
 		Me._Frame6_1.Controls.Add(Me.DBoolean3)
-		Me._Frame6_1.Controls.Add(Me.Label7)
 		Me._Frame6_1.Controls.Add(Me.GroupBox2)
 		Me._Frame6_1.SuspendLayout()
 		Me._Frame6_1.BackColor = System.Drawing.SystemColors.Control
@@ -1503,20 +1501,6 @@ Partial Friend Class Operate74
 		Me.BN_SetCurity_Code.TabIndex = 107
 		Me.BN_SetCurity_Code.Text = "Set Security"
 		Me.BN_SetCurity_Code.Visible = False
-		'
-		'Label7
-		'
-		Me.Label7.BackColor = System.Drawing.SystemColors.Control
-		Me.Label7.Cursor = System.Windows.Forms.Cursors.Default
-		Me.Label7.Font = New System.Drawing.Font("Times New Roman", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label7.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.Label7.Location = New System.Drawing.Point(344, 16)
-		Me.Label7.Name = "Label7"
-		Me.Label7.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label7.Size = New System.Drawing.Size(112, 20)
-		Me.Label7.TabIndex = 104
-		Me.Label7.Text = "Stop"
-		Me.Label7.TextAlign = System.Drawing.ContentAlignment.TopCenter
 		'
 		'GroupBox2
 		'

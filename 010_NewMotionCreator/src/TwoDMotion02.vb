@@ -169,6 +169,8 @@ Partial Friend Class TwoDMotion02
 		
 		DBoolean1.InternalTest(144020276)
 		DBoolean2.InternalTest(144020276)
+		DBoolean1.Caption = "Run"
+		DBoolean2.Caption = "Stop"
 		
 		XRatio = 0.5
 		YRatio = 0.5

@@ -363,6 +363,8 @@ Partial Friend Class TwoDMotion32
 		StopButton = False
 		RunButton = False
 		InterStart = False
+		DBoolean1.Caption = "Run"
+		DBoolean2.Caption = "Stop"
 		' Continuous jog is the checked type, so releasing a jog button or key stops the axis.
 		JogType = 2
 		' The graph spans the scroll bars' ranges from the start, and the axis label names the pair

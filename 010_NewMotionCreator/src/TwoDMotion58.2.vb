@@ -143,6 +143,8 @@ Partial Friend Class TwoDMotion58
 		
 		DBoolean1.InternalTest(&H8959334)
 		DBoolean2.InternalTest(&H8959334)
+		DBoolean1.Caption = "Run"
+		DBoolean2.Caption = "Stop"
 		XRatio = 0.5
 		YRatio = 0.5
 		StepSize = 5
