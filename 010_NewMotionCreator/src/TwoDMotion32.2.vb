@@ -81,35 +81,35 @@ Partial Friend Class TwoDMotion32
 				' The handle of the previous jog thread is closed before a new one is made.
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 1
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case 81 'Q
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 2
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.Z
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 3
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.C
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 4
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.D
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 5
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.W
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 6
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.A
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 7
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 			Case Keys.X
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 8
-				hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 		End Select
 	End Sub
 
@@ -352,6 +352,8 @@ Partial Friend Class TwoDMotion32
 	Private Sub JogWindow_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' The text boxes have already set the speeds, step and commands through their TextChanged
 		' handlers while the designer filled them in.
+		' The jog thread and the guards read this window through DefInstance.
+		DefInstance = Me
 		g = Me.CreateGraphics()
 		XRatio = 0.5
 		YRatio = 0.5
@@ -361,6 +363,8 @@ Partial Friend Class TwoDMotion32
 		StopButton = False
 		RunButton = False
 		InterStart = False
+		DBoolean1.Caption = "Run"
+		DBoolean2.Caption = "Stop"
 		' Continuous jog is the checked type, so releasing a jog button or key stops the axis.
 		JogType = 2
 		' The graph spans the scroll bars' ranges from the start, and the axis label names the pair
@@ -410,7 +414,7 @@ Partial Friend Class TwoDMotion32
 			k = 0
 			ReDim PI(1)
 			If hInterThread Then CloseHandle(hInterThread)
-			hInterThread = CreateThread(0, 0, AddressOf InterThread32, 0, 0, iThreadID)
+			hInterThread = CreateThread(0, 0, InterRoutine, 0, 0, iThreadID)
 			RunButton = True
 		End If
 		DBoolean1.SetState(0, True)
@@ -540,7 +544,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 1
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J2_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J2.MouseDown
@@ -548,7 +552,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 2
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J3_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J3.MouseDown
@@ -556,7 +560,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 3
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J4_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J4.MouseDown
@@ -564,7 +568,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 4
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	' X+, Y+, X- and Y- run the single-axis jogs of the D, W, A and X keys (Jog 5 to 8); their
@@ -574,7 +578,7 @@ Partial Friend Class TwoDMotion32
 		If Jog <> 0 Then Exit Sub
 		If hJogThread Then CloseHandle(hJogThread)
 		Jog = 5 + Array.IndexOf({C_XF, C_YF, C_XB, C_YB}, eventSender)
-		hJogThread = CreateThread(0, 0, AddressOf JogThread32, 0, 0, ThreadID)
+		hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
 	End Sub
 
 	Private Sub C_J1_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_J1.MouseUp
@@ -658,6 +662,8 @@ Partial Friend Class TwoDMotion32
 				Select Case Jog
 					Case 5
 						If JogType = 1 Then
+							' One step of StepSize once the axis is done; holding the key steps on.
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair, StepSize, SVel32, MVel32, Tacc32)
 						Else
 							' The velocity move is started only on the first pass; later passes
 							' only change the speed of the running axis.
@@ -676,6 +682,7 @@ Partial Friend Class TwoDMotion32
 						End If
 					Case 6
 						If JogType = 1 Then
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair + 1) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair + 1, StepSize, SVel32, MVel32, Tacc32)
 						Else
 							If Not AxisFlag Then
 								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair + 1, SVel32, MVel32, Tacc32, Tacc32)
@@ -688,6 +695,7 @@ Partial Friend Class TwoDMotion32
 						End If
 					Case 7
 						If JogType = 1 Then
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair, -StepSize, SVel32, MVel32, Tacc32)
 						Else
 							If Not AxisFlag Then
 								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair, -SVel32, -MVel32, Tacc32, Tacc32)
@@ -700,6 +708,7 @@ Partial Friend Class TwoDMotion32
 						End If
 					Case 8
 						If JogType = 1 Then
+							If Pci_8134.motion_done(4 * JogCardNo + 2 * Pair + 1) <> 0 Then Pci_8134.start_r_move(4 * JogCardNo + 2 * Pair + 1, -StepSize, SVel32, MVel32, Tacc32)
 						Else
 							If Not AxisFlag Then
 								Pci_8134.sv_move(4 * JogCardNo + 2 * Pair + 1, -SVel32, -MVel32, Tacc32, Tacc32)
