@@ -280,7 +280,6 @@ Partial Class Operate02
 		Me.Label11 = New System.Windows.Forms.Label()
 		Me.txtint_factor = New System.Windows.Forms.TextBox()
 		Me.labTimeOut_ms = New System.Windows.Forms.Label()
-		Me.Label7 = New System.Windows.Forms.Label()
 		Me.GroupBox2 = New System.Windows.Forms.GroupBox()
 		Me.Label2 = New System.Windows.Forms.Label()
 		Me.Label3 = New System.Windows.Forms.Label()
@@ -1147,7 +1146,6 @@ Partial Class Operate02
 		Me._Frame6_1.Controls.Add(Me.Play_Key2)
 		Me._Frame6_1.Controls.Add(Me.Play_Key1)
 		Me._Frame6_1.Controls.Add(Me.DBoolean3)
-		Me._Frame6_1.Controls.Add(Me.Label7)
 		Me._Frame6_1.Controls.Add(Me.GroupBox2)
 		Me._Frame6_1.SuspendLayout()
 		Me._Frame6_1.BackColor = System.Drawing.SystemColors.Control
@@ -1741,20 +1739,6 @@ Partial Class Operate02
 		Me.labTimeOut_ms.Size = New System.Drawing.Size(98, 19)
 		Me.labTimeOut_ms.TabIndex = 73
 		Me.labTimeOut_ms.Text = "Set Factor bit No = "
-		'
-		'Label7
-		'
-		Me.Label7.BackColor = System.Drawing.SystemColors.Control
-		Me.Label7.Cursor = System.Windows.Forms.Cursors.Default
-		Me.Label7.Font = New System.Drawing.Font("Times New Roman", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.Label7.ForeColor = System.Drawing.SystemColors.Highlight
-		Me.Label7.Location = New System.Drawing.Point(344, 16)
-		Me.Label7.Name = "Label7"
-		Me.Label7.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label7.Size = New System.Drawing.Size(112, 20)
-		Me.Label7.TabIndex = 104
-		Me.Label7.Text = "Stop"
-		Me.Label7.TextAlign = System.Drawing.ContentAlignment.TopCenter
 		'
 		'GroupBox2
 		'

@@ -160,12 +160,21 @@ namespace AxStandIn
                     string text = Caption.Length > 0 ? Caption : on ? OnText : OffText;
                     Size size = TextRenderer.MeasureText(text, font, Size.Empty, TextFormatFlags.NoPadding);
                     Rectangle textRect = new Rectangle(ledRect.Right + 1, r.Y, Math.Max(0, r.Right - ledRect.Right - 2), r.Height);
-                    // A text too wide for the room beside the lamp goes under it, and is left out where it fits nowhere.
+                    // A text too wide for the room beside the lamp goes under it; where it fits nowhere, it stands
+                    // beside the lamp in a font made small enough, and is left out where that font would be unreadable.
+                    Rectangle beside = textRect;
                     if (size.Width > textRect.Width)
                         textRect = new Rectangle(r.X + 2, ledRect.Bottom, r.Width - 4, r.Bottom - ledRect.Bottom);
-                    if (size.Width <= textRect.Width && size.Height <= textRect.Height)
-                        TextRenderer.DrawText(e.Graphics, text, font, textRect, FromOle(on ? OnTextColor : OffTextColor),
-                            TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
+                    float scale = 1;
+                    if (size.Width > textRect.Width || size.Height > textRect.Height)
+                    {
+                        textRect = beside;
+                        scale = Math.Min((float)beside.Width / size.Width, (float)beside.Height / size.Height);
+                    }
+                    if (font.Size * scale >= 6)
+                        using (Font drawn = new Font(font.FontFamily, font.Size * scale, font.Style))
+                            TextRenderer.DrawText(e.Graphics, text, drawn, textRect, FromOle(on ? OnTextColor : OffTextColor),
+                                TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
                 }
             }
         }
