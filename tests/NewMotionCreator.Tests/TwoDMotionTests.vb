@@ -45,15 +45,6 @@ Public Class TwoDMotionTests
 		P.WaitFor(10000, Function() Pci_8134.motion_done(2) <> 0 AndAlso Pci_8134.get_position(2, x) = 0 AndAlso x = startX + 2000)
 		Assert.Equal(startX + 2000, x)
 	End Sub
-End Class
-
-<Collection("Program")>
-Public Class XYInterpolationTests
-	Private ReadOnly P As ProgramFixture
-
-	Public Sub New(ByVal fixture As ProgramFixture)
-		P = fixture
-	End Sub
 
 	''' <summary>XYInterpolation64, opened after another 8164 screen, moves axes 0 and 1 in a line to the typed (absolute) target.</summary>
 	<Fact>
