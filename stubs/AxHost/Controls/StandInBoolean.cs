@@ -171,10 +171,13 @@ namespace AxStandIn
                         textRect = beside;
                         scale = Math.Min((float)beside.Width / size.Width, (float)beside.Height / size.Height);
                     }
-                    if (font.Size * scale >= 6)
-                        using (Font drawn = new Font(font.FontFamily, font.Size * scale, font.Style))
-                            TextRenderer.DrawText(e.Graphics, text, drawn, textRect, FromOle(on ? OnTextColor : OffTextColor),
-                                TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
+                    if (scale < 1 && font.Size * scale < 6)
+                        continue;
+                    Font drawn = scale < 1 ? new Font(font.FontFamily, font.Size * scale, font.Style) : font;
+                    TextRenderer.DrawText(e.Graphics, text, drawn, textRect, FromOle(on ? OnTextColor : OffTextColor),
+                        TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
+                    if (drawn != font)
+                        drawn.Dispose();
                 }
             }
         }
