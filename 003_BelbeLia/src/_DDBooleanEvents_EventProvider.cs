@@ -1011,10 +1011,37 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
     /// </summary>
     public void Dispose()
     {
-        // The cleanup runs through Finalize. Suppressing finalization afterwards keeps the garbage
+        // The cleanup runs through ReleaseSinks. Suppressing finalization afterwards keeps the garbage
         // collector from running it a second time for this instance.
-        this.Finalize();
+        this.ReleaseSinks();
         System.GC.SuppressFinalize(this);
+    }
+    
+    /// <summary>
+    /// Unadvises every sink and releases the connection point, returning to the initial state.
+    /// </summary>
+    private void ReleaseSinks()
+    {
+        System.Threading.Monitor.Enter(this);
+        try
+        {
+            if ((m_ConnectionPoint != null))
+            {
+                int count = m_aEventSinkHelpers.Count;
+                for (int i = 0; (i < count); i++)
+                {
+                    BelbeLia._DDBooleanEvents_SinkHelper esh = ((BelbeLia._DDBooleanEvents_SinkHelper)(m_aEventSinkHelpers[i]));
+                    m_ConnectionPoint.Unadvise(esh.m_dwCookie);
+                }
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                m_ConnectionPoint = null;
+                m_aEventSinkHelpers = null;
+            }
+        }
+        finally
+        {
+            System.Threading.Monitor.Exit(this);
+        }
     }
 }
 }
