@@ -1081,7 +1081,7 @@ namespace BelbeLia{
         #region IDisposable Members
         public void Dispose()
         {
-            Finalize();
+            ReleaseSinks();
             System.GC.SuppressFinalize(this);
         }
         #endregion

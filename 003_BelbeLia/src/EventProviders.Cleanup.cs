@@ -3,52 +3,18 @@ namespace BelbeLia
     using System.Runtime.InteropServices;
 
     // The cleanup each provider's Dispose runs: every sink still advised is unadvised and the
-    // connection point released. Dispose calls Finalize() directly where it is a plain method, and
-    // reaches the finalizer through Object.Finalize where it is one.
-
-    internal sealed partial class _DDBooleanEvents_EventProvider
-    {
-        private void Finalize()
-        {
-            lock (this)
-            {
-                if (m_ConnectionPoint == null)
-                    return;
-                foreach (_DDBooleanEvents_SinkHelper helper in m_aEventSinkHelpers)
-                    m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                Marshal.ReleaseComObject(m_ConnectionPoint);
-                m_ConnectionPoint = null;
-                m_aEventSinkHelpers = null;
-            }
-        }
-    }
+    // connection point released. Dispose calls ReleaseSinks() directly, and reaches the finalizer
+    // through Object.Finalize where the cleanup is one.
 
     internal sealed partial class _DD7SegmentEvents_EventProvider
     {
-        private void Finalize()
+        private void ReleaseSinks()
         {
             lock (this)
             {
                 if (m_ConnectionPoint == null)
                     return;
                 foreach (_DD7SegmentEvents_SinkHelper helper in m_aEventSinkHelpers)
-                    m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                Marshal.ReleaseComObject(m_ConnectionPoint);
-                m_ConnectionPoint = null;
-                m_aEventSinkHelpers = null;
-            }
-        }
-    }
-
-    internal sealed partial class _DDLEDMeterEvents_EventProvider
-    {
-        private void Finalize()
-        {
-            lock (this)
-            {
-                if (m_ConnectionPoint == null)
-                    return;
-                foreach (_DDLEDMeterEvents_SinkHelper helper in m_aEventSinkHelpers)
                     m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                 Marshal.ReleaseComObject(m_ConnectionPoint);
                 m_ConnectionPoint = null;
