@@ -6,32 +6,31 @@ Partial Friend Class Config02
 	
 	'DBoolean,int16
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-		Dim val_Renamed As Integer
+		Dim ioStatus As Integer
 		If ChoiceCardType = "PCI-8102" Then
 			If Not DefInstance.IsInitializing Then
 				Return
 			End If
 			
-			' The parentheses pass the axis number as a copy, so the call cannot change it.
-			B_8102_get_io_status((intChoiceAxisNo), val_Renamed)
+			B_8102_get_io_status(intChoiceAxisNo, ioStatus)
 
 			' Bits map in reverse: mask 1 drives lamp 14 and mask 16384 drives lamp 0; bit 15 is
 			' not shown. A status of 5 gives nonzero state to lamps 14 and 12.
-			DBoolean4.SetState(14, 1 And val_Renamed)
-			DBoolean4.SetState(13, 2 And val_Renamed)
-			DBoolean4.SetState(12, 4 And val_Renamed)
-			DBoolean4.SetState(11, 8 And val_Renamed)
-			DBoolean4.SetState(10, 16 And val_Renamed)
-			DBoolean4.SetState(9, 32 And val_Renamed)
-			DBoolean4.SetState(8, 64 And val_Renamed)
-			DBoolean4.SetState(7, 128 And val_Renamed)
-			DBoolean4.SetState(6, 256 And val_Renamed)
-			DBoolean4.SetState(5, 512 And val_Renamed)
-			DBoolean4.SetState(4, 1024 And val_Renamed)
-			DBoolean4.SetState(3, 2048 And val_Renamed)
-			DBoolean4.SetState(2, 4096 And val_Renamed)
-			DBoolean4.SetState(1, 8192 And val_Renamed)
-			DBoolean4.SetState(0, 16384 And val_Renamed)
+			DBoolean4.SetState(14, 1 And ioStatus)
+			DBoolean4.SetState(13, 2 And ioStatus)
+			DBoolean4.SetState(12, 4 And ioStatus)
+			DBoolean4.SetState(11, 8 And ioStatus)
+			DBoolean4.SetState(10, 16 And ioStatus)
+			DBoolean4.SetState(9, 32 And ioStatus)
+			DBoolean4.SetState(8, 64 And ioStatus)
+			DBoolean4.SetState(7, 128 And ioStatus)
+			DBoolean4.SetState(6, 256 And ioStatus)
+			DBoolean4.SetState(5, 512 And ioStatus)
+			DBoolean4.SetState(4, 1024 And ioStatus)
+			DBoolean4.SetState(3, 2048 And ioStatus)
+			DBoolean4.SetState(2, 4096 And ioStatus)
+			DBoolean4.SetState(1, 8192 And ioStatus)
+			DBoolean4.SetState(0, 16384 And ioStatus)
 			
 		End If
 	End Sub
@@ -44,7 +43,7 @@ Partial Friend Class Config02
 		' each change sends one mode.
 		If eventSender.Checked Then
 			Limit_mode(intChoiceAxisNo) = 0
-			B_8102_set_limit_mode((intChoiceAxisNo), Limit_mode(intChoiceAxisNo))
+			B_8102_set_limit_mode(intChoiceAxisNo, Limit_mode(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -54,7 +53,7 @@ Partial Friend Class Config02
 		End If
 		If eventSender.Checked Then
 			Limit_mode(intChoiceAxisNo) = 1
-			B_8102_set_limit_mode((intChoiceAxisNo), Limit_mode(intChoiceAxisNo))
+			B_8102_set_limit_mode(intChoiceAxisNo, Limit_mode(intChoiceAxisNo))
 		End If
 	End Sub
 End Class

@@ -95,7 +95,7 @@ Partial Friend Class Config02
 				' Card i owns two axes, 2*i and 2*i+1; for example, card 1 maps to Axis2 and
 				' Axis3. Every per-axis array must hold at least 2 * MAX_CARDS_PCI_8102 entries.
 				For k = (2 * i) To ((2 * i) + 1)
-					Dim iAxisNo As String = "Axis" & CStr(CInt(k))
+					Dim iAxisNo As String = "Axis" & CStr(k)
 
 					tempStr = New String(Chr(0), 255)
 					ret = GetPrivateProfileString(iAxisNo, "ALM_logic", "0", tempStr, 256, DesFile)
@@ -205,7 +205,7 @@ Partial Friend Class Config02
             If CARDS_PCI_8102_Status(i) Then
                 Dim iCardNo As String = "Card" & CStr(i)
                 For k = (2 * i) To ((2 * i) + 1)
-                    Dim iAxisNo As String = "Axis" & CStr(CInt(k))
+                    Dim iAxisNo As String = "Axis" & CStr(k)
 
                     tempStr = New String(Chr(0), 255)
                     ret = GetPrivateProfileString(iAxisNo, "int_factor", "0", tempStr, 256, DesFile)
@@ -236,39 +236,39 @@ Partial Friend Class Config02
                     ' read, so every B_8102_ call below sees the values from 8102.ini and
                     ' 8102MC.ini together. Moving these calls into the first loop would apply
                     ' settings before the 8102MC.ini values arrive.
-                    B_8102_set_limit_logic(CShort(k), CShort(LIMIT_Logic(k)))
-                    B_8102_set_pcs_logic(CShort(k), CShort(pcs_logic(k)))
-                    B_8102_set_ltc_logic(CShort(k), CShort(ltc_logic(k)))
-                    B_8102_set_inp(CShort(k), CShort(inp_enable(k)), CShort(inp_logic(k)))
-                    B_8102_set_erc(CShort(k), CShort(erc_logic(k)), CShort(ERC_Pulse_Width(k)))
-                    B_8102_set_alm(CShort(k), CShort(alm_logic(k)), CShort(alm_mode(k)))
-                    B_8102_set_pls_iptmode(CShort(k), CShort(PLS_Iptmode(k)), CShort(PLS_logic(k)))
-                    B_8102_set_pls_outmode(CShort(k), CShort(PLS_outmode(k)))
-                    B_8102_set_move_ratio(CShort(k), move_ratio(k))
-                    B_8102_set_latch_source(CShort(k), CShort(ltc_src(k)))
-                    B_8102_set_feedback_src(CShort(k), CShort(Feedback_Src(k)))
-                    B_8102_set_home_config(CShort(k), CShort(Home_mode(k)), CShort(org_logic(k)), CShort(ez_logic(k)), CShort(ez_count(k)), CShort(ERC_Out(k)))
+                    B_8102_set_limit_logic(k, LIMIT_Logic(k))
+                    B_8102_set_pcs_logic(k, pcs_logic(k))
+                    B_8102_set_ltc_logic(k, ltc_logic(k))
+                    B_8102_set_inp(k, inp_enable(k), inp_logic(k))
+                    B_8102_set_erc(k, erc_logic(k), ERC_Pulse_Width(k))
+                    B_8102_set_alm(k, alm_logic(k), alm_mode(k))
+                    B_8102_set_pls_iptmode(k, PLS_Iptmode(k), PLS_logic(k))
+                    B_8102_set_pls_outmode(k, PLS_outmode(k))
+                    B_8102_set_move_ratio(k, move_ratio(k))
+                    B_8102_set_latch_source(k, ltc_src(k))
+                    B_8102_set_feedback_src(k, Feedback_Src(k))
+                    B_8102_set_home_config(k, Home_mode(k), org_logic(k), ez_logic(k), ez_count(k), ERC_Out(k))
                     ' CInt rounds to the nearest integer, with halves going to the even neighbour;
                     ' for example, 2.5 becomes 2 and 3.5 becomes 4. A limit outside the Int32
                     ' range raises OverflowException, which ends the load partway through.
-                    B_8102_set_soft_limit(CShort(k), CInt(PLUS_Limit(k)), CInt(NEG_Limit(k)))
-                    B_8102_set_fa_speed(CShort(k), FA_Speed(k))
-                    B_8102_set_sd(CShort(k), CShort(sd_logic(k)), CShort(sd_latch(k)), CShort(sd_mode(k)))
-                    B_8102_set_limit_mode(CShort(k), CShort(Limit_mode(k)))
+                    B_8102_set_soft_limit(k, CInt(PLUS_Limit(k)), CInt(NEG_Limit(k)))
+                    B_8102_set_fa_speed(k, FA_Speed(k))
+                    B_8102_set_sd(k, sd_logic(k), sd_latch(k), sd_mode(k))
+                    B_8102_set_limit_mode(k, Limit_mode(k))
                     ' The soft limit is enabled only when the flag is exactly 1. Any other value
                     ' makes no soft-limit enable call for this axis.
                     If Soft_Limit_enable(k) = 1 Then
-                        B_8102_enable_soft_limit(CShort(k), CShort(Soft_Limit_mode(k)))
+                        B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
                     End If
-                    B_8102_enable_sd(CShort(k), CShort(sd_enable(k)))
-                    B_8102_set_motion_int_factor(CShort(k), int_factor(k))
+                    B_8102_enable_sd(k, sd_enable(k))
+                    B_8102_set_motion_int_factor(k, int_factor(k))
 
                 Next k
                 ' The card-level interrupt flag is stored in the slot of the card's first axis and
                 ' is always set to 1 here. B_8102_int_control takes the card number i, not an axis
                 ' number.
                 INT_enable(2 * i) = 1
-                B_8102_int_control(CShort(i), CShort(INT_enable(2 * i)))
+                B_8102_int_control(i, INT_enable(2 * i))
             End If
         Next i
         Me.Cursor = savedCursor
@@ -289,7 +289,7 @@ Partial Friend Class Config02
 
 		' Versions are read only from the card at intChoiceCardNo. The same firmware value is then
 		' written as FIRMWARE_Ver for every installed card below.
-		Call B_8102_get_version(CShort(intChoiceCardNo), firmware, drivercode, dllversion)
+		Call B_8102_get_version(intChoiceCardNo, firmware, drivercode, dllversion)
         myReturn = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
         str2write = CStr(drivercode)
         myReturn = WritePrivateProfileString("System", "DRVIER_Ver", str2write, DesFile)
@@ -309,7 +309,7 @@ Partial Friend Class Config02
                 myReturn = WritePrivateProfileString(iCardNo, "PIN57", str2write, DesFile)
 
 				For k = (2 * i) To ((2 * i) + 1)
-					Dim iAxisNo As String = "Axis" & CStr(CInt(k))
+					Dim iAxisNo As String = "Axis" & CStr(k)
 
 					str2write = CStr(alm_logic(k))
 					myReturn = WritePrivateProfileString(iAxisNo, "ALM_logic", str2write, DesFile)
@@ -385,7 +385,7 @@ Partial Friend Class Config02
 				Dim iCardNo As String = "Card" & CStr(i)
 				' Axis numbering follows the same 2*i, 2*i+1 rule as the first file.
 				For k = (2 * i) To ((2 * i) + 1)
-					Dim iAxisNo As String = "Axis" & CStr(CInt(k))
+					Dim iAxisNo As String = "Axis" & CStr(k)
 
 					str2write = CStr(int_factor(k))
 					myReturn = WritePrivateProfileString(iAxisNo, "int_factor", str2write, DesFile)

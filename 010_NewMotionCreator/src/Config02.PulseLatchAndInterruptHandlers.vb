@@ -141,7 +141,7 @@ Partial Friend Class Config02
             B_8102_set_feedback_src(intChoiceAxisNo, Feedback_Src(intChoiceAxisNo))
         End If
 	End Sub
-    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
+    Private Sub txt_move_ratio_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
 		If Not Me.DefInstance.IsInitializing Then Exit Sub
 
 		' Any run-time error from here on, whether from the conversion or the card call, ends at
