@@ -573,13 +573,13 @@ Partial Friend Class Config32
     ''' </summary>
     Private Sub Scaling_Factor_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Scaling_Factor.TextChanged
         If DefInstance.IsInitializing = False Then Exit Sub
-        Dim tmpdouble As Double
+        Dim scalingRatio As Double
         ' Text that is not numeric, or that equals zero, is ignored and the last accepted ratio
         ' stays stored. Clearing the box or typing 0 therefore leaves the axis unchanged.
         If IsNumeric(Scaling_Factor.Text) = False Then Exit Sub
-        tmpdouble = CDbl(Scaling_Factor.Text)
-        If tmpdouble = 0 Then Exit Sub
-        SCALING_factor_ratio_320(intChoiceAxisNo) = tmpdouble
+        scalingRatio = CDbl(Scaling_Factor.Text)
+        If scalingRatio = 0 Then Exit Sub
+        SCALING_factor_ratio_320(intChoiceAxisNo) = scalingRatio
 
     End Sub
 

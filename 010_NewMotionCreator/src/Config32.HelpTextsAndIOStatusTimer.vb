@@ -186,7 +186,7 @@ Partial Friend Class Config32
         ' Bit 11 is INP. It only gets a green or red lamp when in-position checking is on for this
         ' axis.
         If INP_Enable_320(intChoiceAxisNo) = 1 Then
-            If io_sts >= (2 ^ 11) Then
+            If io_sts >= inp_sts Then
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
                 ' ^ yields a Double; Option Strict Off lets the result convert back to Integer.
                 ' Powers up to 2 ^ 11 are exact, so nothing is lost.
@@ -197,7 +197,7 @@ Partial Friend Class Config32
         Else
             ' Strip bit 11 even while INP is disabled, or every lower test would see a value of at
             ' least 2 ^ 11.
-            If io_sts >= (2 ^ 11) Then io_sts = io_sts - 2 ^ 11
+            If io_sts >= inp_sts Then io_sts = io_sts - 2 ^ 11
             IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
         ' Bits 10 and 9 have no lamp. They are removed only so the RDY test below sees a value
@@ -208,31 +208,31 @@ Partial Friend Class Config32
         If io_sts >= (2 ^ 9) Then io_sts = io_sts - 2 ^ 9
         If io_sts >= (2 ^ 9) Then io_sts = io_sts - 2 ^ 9
         ' Bit 8 RDY, 7 SVON, 6 ALM, 5 EZ and 4 ORG are always shown green or red.
-        If io_sts >= (2 ^ 8) Then
+        If io_sts >= rdy_sts Then
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - 2 ^ 8
         Else
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
         End If
-        If io_sts >= (2 ^ 7) Then
+        If io_sts >= svon_sts Then
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - 2 ^ 7
         Else
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
         End If
-        If io_sts >= (2 ^ 6) Then
+        If io_sts >= alm_switch Then
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - 2 ^ 6
         Else
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
         End If
-        If io_sts >= (2 ^ 5) Then
+        If io_sts >= idx_switch Then
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - 2 ^ 5
         Else
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
         End If
-        If io_sts >= (2 ^ 4) Then
+        If io_sts >= org_limit Then
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - 2 ^ 4
         Else
@@ -241,36 +241,36 @@ Partial Friend Class Config32
         ' Bits 3 (MSD) and 2 (PSD) light only when slow-down is enabled for this axis. Otherwise
         ' they are still stripped and the lamps go black.
         If SD_Enable_320(intChoiceAxisNo) = 1 Then
-            If io_sts >= (2 ^ 3) Then
+            If io_sts >= nsd_switch Then
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
                 io_sts = io_sts - 2 ^ 3
             Else
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
             End If
-            If io_sts >= (2 ^ 2) Then
+            If io_sts >= psd_switch Then
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
                 io_sts = io_sts - 2 ^ 2
             Else
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
             End If
         Else
-            If io_sts >= (2 ^ 3) Then
+            If io_sts >= nsd_switch Then
                 io_sts = io_sts - 2 ^ 3
             End If
             IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
-            If io_sts >= (2 ^ 2) Then
+            If io_sts >= psd_switch Then
                 io_sts = io_sts - 2 ^ 2
             End If
             IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
         ' Bit 1 is MEL and bit 0 is PEL. By now io_sts is 0 to 3, and after bit 0 it is 0.
-        If io_sts >= (2 ^ 1) Then
+        If io_sts >= neg_limit Then
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - 2 ^ 1
         Else
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
         End If
-        If io_sts >= (2 ^ 0) Then
+        If io_sts >= pos_limit Then
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
             io_sts = io_sts - (2 ^ 0)
         Else
