@@ -81,7 +81,7 @@ Partial Friend Class Config34
 		Else
 			' Defaults are laid out as 12 groups of 4 axes. The index i * 4 + j runs from 0 to 47,
 			' e.g. i = 11 and j = 3 give 47, so each of the 48 axes is set exactly once.
-			For i = 0 To 11
+			For i = 0 To MAX_PCI_CARDS - 1
 				For j = 0 To 3
 					PLS_outmode_340(i * 4 + j) = 0
 					' Pulse input mode defaults to 2, the only Byte setting that is not reset to

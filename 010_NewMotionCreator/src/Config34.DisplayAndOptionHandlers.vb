@@ -600,15 +600,15 @@ Partial Friend Class Config34
 	End Sub
 	Private Sub Scaling_Factor_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Scaling_Factor.TextChanged
 		
-		Dim temp As Double
+		Dim scalingRatio As Double
 		
 		If Not DefInstance.IsInitializing Then Exit Sub
 		If Not IsNumeric(Scaling_Factor.Text) Then Exit Sub
 		
-		temp = CDbl(Scaling_Factor.Text)
-		If temp = 0 Then Exit Sub
+		scalingRatio = CDbl(Scaling_Factor.Text)
+		If scalingRatio = 0 Then Exit Sub
 		
-		SCALING_factor_ratio_340(intChoiceAxisNo) = temp
+		SCALING_factor_ratio_340(intChoiceAxisNo) = scalingRatio
 		
 	End Sub
 End Class

@@ -197,62 +197,59 @@ Partial Friend Class Config34
 	''' enabled), RDY, ORG and PEL green and the others red.
 	''' </summary>
 	Private Sub process_io_status(ByVal io_sts As Integer)
-		Dim _io_sts As Integer
-
-		_io_sts = io_sts
 
 		If INP_Enable_340(intChoiceAxisNo) = 1 Then
-			If _io_sts >= 2048 Then
+			If io_sts >= inp_sts Then
 				' OLE colours are BGR, so &HFF00 is green (bit set) and &HFF is red (bit clear).
 				' &H0, black, marks a light whose feature is disabled.
 				IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				_io_sts = _io_sts - 2048
+				io_sts = io_sts - inp_sts
 			Else
 				IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 		Else
 			' The INP bit is still removed when INP is disabled, or the 1024 and lower tests would
 			' all see a value that is too large.
-			If _io_sts >= 2048 Then _io_sts = _io_sts - 2048
+			If io_sts >= inp_sts Then io_sts = io_sts - inp_sts
 			IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 
 		' This bit has no light, but it still has to be subtracted before the RDY test.
-		If _io_sts >= 1024 Then _io_sts = _io_sts - 1024
-		If _io_sts >= 512 Then _io_sts = _io_sts - 512
-		If _io_sts >= 512 Then _io_sts = _io_sts - 512
+		If io_sts >= 1024 Then io_sts = io_sts - 1024
+		If io_sts >= 512 Then io_sts = io_sts - 512
+		If io_sts >= 512 Then io_sts = io_sts - 512
 
-		If _io_sts >= 256 Then
+		If io_sts >= rdy_sts Then
 			IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 256
+			io_sts = io_sts - rdy_sts
 		Else
 			IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 
-		If _io_sts >= 128 Then
+		If io_sts >= svon_sts Then
 			IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 128
+			io_sts = io_sts - svon_sts
 		Else
 			IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 
-		If _io_sts >= 64 Then
+		If io_sts >= alm_switch Then
 			IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 64
+			io_sts = io_sts - alm_switch
 		Else
 			IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 
-		If _io_sts >= 32 Then
+		If io_sts >= idx_switch Then
 			IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 32
+			io_sts = io_sts - idx_switch
 		Else
 			IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 
-		If _io_sts >= 16 Then
+		If io_sts >= org_limit Then
 			IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 16
+			io_sts = io_sts - org_limit
 		Else
 			IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
@@ -260,36 +257,36 @@ Partial Friend Class Config34
 		' The slow-down lights are only meaningful when SD is enabled for this axis. Otherwise
 		' both bits are still stripped so that MEL and PEL decode correctly.
 		If SD_Enable_340(intChoiceAxisNo) = 1 Then
-			If _io_sts >= 8 Then
+			If io_sts >= nsd_switch Then
 				IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				_io_sts = _io_sts - 8
+				io_sts = io_sts - nsd_switch
 			Else
 				IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 
-			If _io_sts >= 4 Then
+			If io_sts >= psd_switch Then
 				IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				_io_sts = _io_sts - 4
+				io_sts = io_sts - psd_switch
 			Else
 				IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 		Else
-			If _io_sts >= 8 Then _io_sts = _io_sts - 8
+			If io_sts >= nsd_switch Then io_sts = io_sts - nsd_switch
 			IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0) ' No process
-			If _io_sts >= 4 Then _io_sts = _io_sts - 4
+			If io_sts >= psd_switch Then io_sts = io_sts - psd_switch
 			IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0) ' No process
 		End If
 
-		If _io_sts >= 2 Then
+		If io_sts >= neg_limit Then
 			IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 2
+			io_sts = io_sts - neg_limit
 		Else
 			IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 
-		If _io_sts >= 1 Then
+		If io_sts >= pos_limit Then
 			IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			_io_sts = _io_sts - 1
+			io_sts = io_sts - pos_limit
 		Else
 			IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
