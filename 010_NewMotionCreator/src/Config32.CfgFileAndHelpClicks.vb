@@ -83,7 +83,7 @@ Partial Friend Class Config32
 			' With no file, all 24 entries get fixed defaults. Pulse input mode is 2 and the
 			' scaling ratio is 1; every other setting is 0.
 			Dim i, j As Byte
-			For i = 0 To 11
+			For i = 0 To MAX_PCI_CARDS - 1
 				For j = 0 To 1
 					' The index i * 2 + j walks 0 to 23 in pairs. For example, i = 5 and j = 1
 					' give entry 11, and i = 11 and j = 1 give the last entry, 23.
