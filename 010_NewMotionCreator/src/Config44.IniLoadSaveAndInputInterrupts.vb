@@ -56,8 +56,8 @@ Partial Friend Class Config44
         Dim nSize As Long
         Dim uiCard, uiAxis As Integer
 
-        Dim oldpoint As System.Windows.Forms.Cursor
-        oldpoint = Me.Cursor
+        Dim savedCursor As System.Windows.Forms.Cursor
+        savedCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         ' DesFile is shared and is switched between the two INI files, so it always holds the file
@@ -74,19 +74,17 @@ Partial Friend Class Config44
         nSize = GetPrivateProfileString(SectionName, KeyName, "0", Read8144, 256I, DesFile)
 
         Read8144 = New String(Chr(0), 255I)
-        KeyName = "System"
-        ' The variable names are swapped here, but the call still passes "System" as the section
-        ' and "DRVIER_Ver" as the key. This matches the layout that Save_Config44 writes.
-        SectionName = "DRVIER_Ver"
-        nSize = GetPrivateProfileString(KeyName, SectionName, "0", Read8144, 256I, DesFile)
+        SectionName = "System"
+        KeyName = "DRVIER_Ver"
+        nSize = GetPrivateProfileString(SectionName, KeyName, "0", Read8144, 256I, DesFile)
         Read8144 = New String(Chr(0), 255I)
-        KeyName = "System"
-        SectionName = "DLL_Ver"
-        nSize = GetPrivateProfileString(KeyName, SectionName, "0", Read8144, 256I, DesFile)
+        SectionName = "System"
+        KeyName = "DLL_Ver"
+        nSize = GetPrivateProfileString(SectionName, KeyName, "0", Read8144, 256I, DesFile)
         Read8144 = New String(Chr(0), 255I)
-        KeyName = "System"
-        SectionName = "DLL_Ver2"
-        nSize = GetPrivateProfileString(KeyName, SectionName, "0", Read8144, 256I, DesFile)
+        SectionName = "System"
+        KeyName = "DLL_Ver2"
+        nSize = GetPrivateProfileString(SectionName, KeyName, "0", Read8144, 256I, DesFile)
 
 
         For uiCard = 0I To MAX_CARDS_PCI_8144 - 1I
@@ -172,7 +170,7 @@ Partial Friend Class Config44
             End If
         Next uiCard
 
-        Me.Cursor = oldpoint
+        Me.Cursor = savedCursor
     End Sub
 
     ''' <summary>
@@ -185,8 +183,8 @@ Partial Friend Class Config44
         Dim Status1 As Long
         Dim udVersion, udDllVersion, udDllVersion2, udSubVersion As Integer
         Dim tempstr As String
-        Dim oldpoint As System.Windows.Forms.Cursor
-        oldpoint = Me.Cursor
+        Dim savedCursor As System.Windows.Forms.Cursor
+        savedCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         DesFile = WinDir & "\8144.ini"
@@ -207,19 +205,19 @@ Partial Friend Class Config44
         ' Option Strict is off, so the integer converts implicitly to its decimal text for the INI
         ' write.
         tempstr = udSubVersion
-        KeyName = "System"
-        SectionName = "DRVIER_Ver"
-        Status1 = WritePrivateProfileString(KeyName, SectionName, tempstr, DesFile)
+        SectionName = "System"
+        KeyName = "DRVIER_Ver"
+        Status1 = WritePrivateProfileString(SectionName, KeyName, tempstr, DesFile)
 
         tempstr = udDllVersion
-        KeyName = "System"
-        SectionName = "DLL_Ver"
-        Status1 = WritePrivateProfileString(KeyName, SectionName, tempstr, DesFile)
+        SectionName = "System"
+        KeyName = "DLL_Ver"
+        Status1 = WritePrivateProfileString(SectionName, KeyName, tempstr, DesFile)
 
         tempstr = udDllVersion2
-        KeyName = "System"
-        SectionName = "DLL_Ver2"
-        Status1 = WritePrivateProfileString(KeyName, SectionName, tempstr, DesFile)
+        SectionName = "System"
+        KeyName = "DLL_Ver2"
+        Status1 = WritePrivateProfileString(SectionName, KeyName, tempstr, DesFile)
 
         ' Only cards flagged in CARDS_PCI_8144_Status are written. Sections for other cards are
         ' left in the files as they were.
@@ -281,7 +279,7 @@ Partial Friend Class Config44
             End If
         Next uiCard
 
-        Me.Cursor = oldpoint
+        Me.Cursor = savedCursor
     End Sub
 
     ''' <summary>
@@ -481,7 +479,7 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_0.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         ' Events fired before Config44_Load finishes, or after the form closes, are ignored.
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -489,14 +487,14 @@ Partial Friend Class Config44
         ' This exits while DisplayData is loading the checkboxes from the stored mask.
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 1I
+        bitMask = 1I
         If grp_di_int_factor_0.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             ' Subtracting (x And mask) clears only this bit, and subtracts 0 if the bit is already
             ' clear. For example, 13 - (13 And 4) = 9, and 9 - (9 And 4) = 9.
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_0.CheckState = System.Windows.Forms.CheckState.Checked Then
             ' OR sets the bit and leaves all other bits unchanged.
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         ' The full mask is sent to the card on every toggle, so the hardware always matches
@@ -506,49 +504,49 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_1.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 2I
+        bitMask = 2I
         If grp_di_int_factor_1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_1.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
 
     Private Sub grp_di_int_factor_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_2.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 4I
+        bitMask = 4I
         If grp_di_int_factor_2.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_2.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
 
     Private Sub grp_di_int_factor_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_3.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 8I
+        bitMask = 8I
         If grp_di_int_factor_3.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_3.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
@@ -556,17 +554,17 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_4.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 16I
+        bitMask = 16I
         If grp_di_int_factor_4.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_4.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
@@ -574,20 +572,20 @@ Partial Friend Class Config44
     End Sub
 
     ''' <summary>
-    ''' This handler carries no Handles clause, so it runs only if it is wired up elsewhere.
+    ''' This handler is wired through its Handles clause, like the others.
     ''' </summary>
     Private Sub grp_di_int_factor_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_5.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 32I
+        bitMask = 32I
         If grp_di_int_factor_5.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_5.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
@@ -595,34 +593,34 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_6.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 64I
+        bitMask = 64I
         If grp_di_int_factor_6.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_6.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
 
     Private Sub grp_di_int_factor_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_7.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 128I
+        bitMask = 128I
         If grp_di_int_factor_7.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_7.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
@@ -630,17 +628,17 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_8.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 256I
+        bitMask = 256I
         If grp_di_int_factor_8.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_8.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
@@ -648,17 +646,17 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_9.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 512I
+        bitMask = 512I
         If grp_di_int_factor_9.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_9.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
 
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
@@ -666,33 +664,33 @@ Partial Friend Class Config44
     End Sub
 
     Private Sub grp_di_int_factor_10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_10.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 1024I
+        bitMask = 1024I
         If grp_di_int_factor_10.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_10.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
 
     Private Sub grp_di_int_factor_11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_di_int_factor_11.CheckedChanged
-        Dim intstate As Integer
+        Dim bitMask As Integer
 
         If Not DefInstance.IsInitializing Then Exit Sub
 
         If check1_flag = 1 Then Exit Sub
 
-        intstate = 2048I
+        bitMask = 2048I
         If grp_di_int_factor_11.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And intstate)
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) - (di_int_factor(intChoiceCardNo) And bitMask)
         ElseIf grp_di_int_factor_11.CheckState = System.Windows.Forms.CheckState.Checked Then
-            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or intstate
+            di_int_factor(intChoiceCardNo) = di_int_factor(intChoiceCardNo) Or bitMask
         End If
         Call B_8144_set_gpio_interrupt_factor(intChoiceCardNo, di_int_factor(intChoiceCardNo))
     End Sub
