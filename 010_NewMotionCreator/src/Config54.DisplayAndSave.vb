@@ -353,7 +353,7 @@ Partial Friend Class Config54
 	Public Sub Save_Config54()
 		Dim ResultValue As Long
 		Dim strTemp As String
-        Dim temp_int As Integer
+        Dim DriverVersion As Integer
         Dim FirmwareVersion As Integer
         Dim DLLVersion As Integer
 
@@ -371,13 +371,13 @@ Partial Friend Class Config54
 
         ' Versions are read from the selected card only. The FirmwareVersion read here is written
         ' into the section of every present card.
-        Call B_8154_get_version(intChoiceCardNo, FirmwareVersion, temp_int, DLLVersion)
+        Call B_8154_get_version(intChoiceCardNo, FirmwareVersion, DriverVersion, DLLVersion)
 
 		section = "System"
 		ResultValue = WritePrivateProfileString(section, "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
 
 		' Option Strict Off lets these Integer values go into strTemp as decimal text.
-		strTemp = temp_int
+		strTemp = DriverVersion
 		section = "System"
 		' Key names, including the spelling "DRVIER_Ver", must stay exactly as they are to match
 		' keys already in the file.

@@ -323,7 +323,7 @@ Partial Friend Class Config54
 	''' Sends the move ratio on every keystroke. The text box is the only source of the value; there
 	''' is no separate confirm step.
 	''' </summary>
-	Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
+	Private Sub txt_move_ratio_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' Any run-time error below ends at ErrHandler with the same message. This includes an
 		' unsized array or a failing driver call, not only a bad number.

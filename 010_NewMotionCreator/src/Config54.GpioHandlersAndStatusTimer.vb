@@ -122,7 +122,7 @@ err_handle:
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim inbit As Int32
+        Dim ioStatus As Int32
         ' Inputs are read only for a PCI-8154 card; for any other type the lamps are left as they
         ' are.
         If ChoiceCardType = "PCI-8154" Then
@@ -131,25 +131,25 @@ err_handle:
             End If
             ' This reads by the full axis number and not by card number and axis Mod 4 as the
             ' input-function calls do.
-            B_8154_get_io_status(intChoiceAxisNo, inbit)
-            ' Bit n of inbit drives lamp 14 - n, e.g. inbit = 5 (bits 0 and 2) sets lamps 14 and
+            B_8154_get_io_status(intChoiceAxisNo, ioStatus)
+            ' Bit n of ioStatus drives lamp 14 - n, e.g. ioStatus = 5 (bits 0 and 2) sets lamps 14 and
             ' 12. Only bits 0 to 14 are shown. The masked value is passed as it is, e.g. 4 rather
             ' than 1, which Option Strict Off permits.
-            Me.DBoolean4.SetState(14, inbit And 1)
-            Me.DBoolean4.SetState(13, inbit And 2)
-            Me.DBoolean4.SetState(12, inbit And 4)
-            Me.DBoolean4.SetState(11, inbit And 8)
-            Me.DBoolean4.SetState(10, inbit And 16)
-            Me.DBoolean4.SetState(9, inbit And 32)
-            Me.DBoolean4.SetState(8, inbit And 64)
-            Me.DBoolean4.SetState(7, inbit And 128)
-            Me.DBoolean4.SetState(6, inbit And 256)
-            Me.DBoolean4.SetState(5, inbit And 512)
-            Me.DBoolean4.SetState(4, inbit And 1024)
-            Me.DBoolean4.SetState(3, inbit And 2048)
-            Me.DBoolean4.SetState(2, inbit And 4096)
-            Me.DBoolean4.SetState(1, inbit And 8192)
-            Me.DBoolean4.SetState(0, inbit And 16384)
+            Me.DBoolean4.SetState(14, ioStatus And 1)
+            Me.DBoolean4.SetState(13, ioStatus And 2)
+            Me.DBoolean4.SetState(12, ioStatus And 4)
+            Me.DBoolean4.SetState(11, ioStatus And 8)
+            Me.DBoolean4.SetState(10, ioStatus And 16)
+            Me.DBoolean4.SetState(9, ioStatus And 32)
+            Me.DBoolean4.SetState(8, ioStatus And 64)
+            Me.DBoolean4.SetState(7, ioStatus And 128)
+            Me.DBoolean4.SetState(6, ioStatus And 256)
+            Me.DBoolean4.SetState(5, ioStatus And 512)
+            Me.DBoolean4.SetState(4, ioStatus And 1024)
+            Me.DBoolean4.SetState(3, ioStatus And 2048)
+            Me.DBoolean4.SetState(2, ioStatus And 4096)
+            Me.DBoolean4.SetState(1, ioStatus And 8192)
+            Me.DBoolean4.SetState(0, ioStatus And 16384)
         End If
 jump:
     End Sub

@@ -100,14 +100,14 @@ Partial Friend Class Config54
     ''' it is.
     ''' </summary>
     Private Sub grp_chk_int_factor_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_0.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         ' While check1_flag is 1, the box can change state without altering int_factor or writing
         ' to the card. Control then jumps straight to EventExitSub.
         If check1_flag = 1 Then GoTo EventExitSub
-        ' response holds this box's bit in the mask. Each box owns a different bit, so the set and
+        ' bitMask holds this box's bit in the mask. Each box owns a different bit, so the set and
         ' clear below never touch another box's bit.
-        response = 1
+        bitMask = 1
 
         ' Only Unchecked and Checked change the mask. An Indeterminate state matches neither
         ' branch, and the mask is then sent unchanged.
@@ -116,10 +116,10 @@ Partial Friend Class Config54
             ' removes the bit only when it is set. With int_factor = 7 and bit 1, 7 - (7 And 1) =
             ' 6. With 6, it gives 6 - 0 = 6, so unchecking a bit that is already clear changes
             ' nothing.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_0.CheckState = System.Windows.Forms.CheckState.Checked Then
             ' Or sets the bit, and repeating it is harmless: 4 Or 1 gives 5, and 5 Or 1 stays 5.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         ' The whole mask for the axis is sent, not only this bit. So int_factor for the axis must
@@ -136,15 +136,15 @@ EventExitSub:
     ''' Same pattern as box 0, for bit 1 (value 2).
     ''' </summary>
     Private Sub grp_chk_int_factor_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_1.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 2
+        bitMask = 2
 
         If grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -157,15 +157,15 @@ EventExitSub:
     ''' Same pattern for bit 2 (value 4).
     ''' </summary>
     Private Sub grp_chk_int_factor_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_2.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 4
+        bitMask = 4
 
         If grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -178,15 +178,15 @@ EventExitSub:
     ''' Same pattern for bit 4 (value 16). Bit 3 is skipped.
     ''' </summary>
     Private Sub grp_chk_int_factor_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_3.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 16
+        bitMask = 16
 
         If grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -200,15 +200,15 @@ EventExitSub:
     ''' Same pattern for bit 5 (value 32).
     ''' </summary>
     Private Sub grp_chk_int_factor_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_4.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 32
+        bitMask = 32
 
         If grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -221,15 +221,15 @@ EventExitSub:
     ''' Same pattern for bit 6 (value 64).
     ''' </summary>
     Private Sub grp_chk_int_factor_5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_5.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 64
+        bitMask = 64
 
         If grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -242,15 +242,15 @@ EventExitSub:
     ''' Same pattern for bit 7 (value 128).
     ''' </summary>
     Private Sub grp_chk_int_factor_6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_6.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 128
+        bitMask = 128
 
         If grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -263,15 +263,15 @@ EventExitSub:
     ''' Same pattern for bit 10 (value 1024). Bits 8 and 9 are skipped.
     ''' </summary>
     Private Sub grp_chk_int_factor_7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_7.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 1024
+        bitMask = 1024
 
         If grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -284,15 +284,15 @@ EventExitSub:
     ''' Same pattern for bit 11 (value 2048).
     ''' </summary>
     Private Sub grp_chk_int_factor_8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_8.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 2048
+        bitMask = 2048
 
         If grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -305,15 +305,15 @@ EventExitSub:
     ''' Same pattern for bit 12 (value 4096).
     ''' </summary>
     Private Sub grp_chk_int_factor_9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_9.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 4096
+        bitMask = 4096
 
         If grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -326,15 +326,15 @@ EventExitSub:
     ''' Same pattern for bit 14 (value 16384). Bit 13 is skipped.
     ''' </summary>
     Private Sub grp_chk_int_factor_10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_10.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 16384
+        bitMask = 16384
 
         If grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -347,15 +347,15 @@ EventExitSub:
     ''' Same pattern for bit 15 (value 32768).
     ''' </summary>
     Private Sub grp_chk_int_factor_11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_11.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 32768
+        bitMask = 32768
 
         If grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -369,15 +369,15 @@ EventExitSub:
     ''' than 16 bits to keep it.
     ''' </summary>
     Private Sub grp_chk_int_factor_12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_12.CheckedChanged
-        Dim response As Integer
+        Dim bitMask As Integer
         If DefInstance.IsInitializing = False Then Exit Sub
         If check1_flag = 1 Then GoTo EventExitSub
-        response = 65536
+        bitMask = 65536
 
         If grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And response)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or response
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8154_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))

@@ -95,13 +95,13 @@ Partial Friend Class Config54
         DesFile = WinDir & "\8154.ini"
         ' The buffer is refilled with nulls before each read, so no text from the previous entry
         ' is left in it.
-        rtnStr = New String(CChar(Chr(0)), 255)
+        rtnStr = New String(Chr(0), 255)
         'Make the API call
         RESULT = GetPrivateProfileString("System", "MOTIONCREATOR_Ver", "0", rtnStr, 256, DesFile)
-        rtnStr = New String(CChar(Chr(0)), 255)
+        rtnStr = New String(Chr(0), 255)
         'Make the API call
         RESULT = GetPrivateProfileString("System", "DRVIER_Ver", "0", rtnStr, 256, DesFile)
-        rtnStr = New String(CChar(Chr(0)), 255)
+        rtnStr = New String(Chr(0), 255)
         'Make the API call
         RESULT = GetPrivateProfileString("System", "DLL_Ver", "0", rtnStr, 256, DesFile)
         ' Cards not marked as installed are skipped, so their axis slots keep whatever values they
@@ -109,117 +109,117 @@ Partial Friend Class Config54
         For i = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(i) = True Then
                 Section = "Card" & i
-                rtnStr = New String(CChar(Chr(0)), 255)
+                rtnStr = New String(Chr(0), 255)
                 'Make the API call
                 RESULT = GetPrivateProfileString(Section, "FIRMWARE_Ver", "0", rtnStr, 256, DesFile)
                 ' Axes are numbered across cards as 4 * card + slot, so card 0 owns axes 0-3 and
                 ' card 2 owns axes 8-11. Every per-axis array is indexed by this global number.
                 For j = 4 * i To 4 * i + 3    'Max 4 axis for one PCI-8154 Master Card
                     Section = "Axis" & j
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     ' A missing key comes back as the default "0". A value that is not numeric
                     ' makes CInt or CDbl throw, which stops the load, and later axes and cards are
                     ' not applied.
                     RESULT = GetPrivateProfileString(Section, "ALM_logic", "0", rtnStr, 256, DesFile)
                     alm_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "ALM_Mode", "0", rtnStr, 256, DesFile)
                     alm_mode(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "INP_Enable", "0", rtnStr, 256, DesFile)
                     inp_enable(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "INP_Logic", "0", rtnStr, 256, DesFile)
                     inp_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "LIMIT_Logic", "0", rtnStr, 256, DesFile)
                     LIMIT_Logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "PCS_Logic", "0", rtnStr, 256, DesFile)
                     pcs_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "LTC_Logic", "0", rtnStr, 256, DesFile)
                     ltc_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "ERC_Logic", "0", rtnStr, 256, DesFile)
                     erc_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "ERC_Pulse_Width", "0", rtnStr, 256, DesFile)
                     ERC_Pulse_Width(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "ERC_Mode", "0", rtnStr, 256, DesFile)
                     erc_mode(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "PLS_Iptmode", "0", rtnStr, 256, DesFile)
                     PLS_Iptmode(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "PLS_logic", "0", rtnStr, 256, DesFile)
                     PLS_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "PLS_outmode", "0", rtnStr, 256, DesFile)
                     PLS_outmode(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "Move_Ratio", "0", rtnStr, 256, DesFile)
                     move_ratio(j) = CDbl(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "LTC_Src", "0", rtnStr, 256, DesFile)
                     ltc_src(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "Feedback_Src", "0", rtnStr, 256, DesFile)
                     Feedback_Src(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "Home_mode", "0", rtnStr, 256, DesFile)
                     Home_mode(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "ORG_Logic", "0", rtnStr, 256, DesFile)
                     org_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "EZ_Logic", "0", rtnStr, 256, DesFile)
                     ez_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "EZ_Count", "0", rtnStr, 256, DesFile)
                     ez_count(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     RESULT = GetPrivateProfileString(Section, "ERC_Out", "0", rtnStr, 256, DesFile)
                     ERC_Out(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "PLUS_Limit", "0", rtnStr, 256, DesFile)
                     PLUS_Limit(j) = CDbl(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "NEG_Limit", "0", rtnStr, 256, DesFile)
                     NEG_Limit(j) = CDbl(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "FA_Speed", "0", rtnStr, 256, DesFile)
                     FA_Speed(j) = CDbl(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "SD_Mode", "0", rtnStr, 256, DesFile)
                     sd_mode(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "SD_Logic", "0", rtnStr, 256, DesFile)
                     sd_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "SD_Latch", "0", rtnStr, 256, DesFile)
                     sd_latch(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "SVON_logic", "0", rtnStr, 256, DesFile)
                     SVON_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "gpio_logic", "0", rtnStr, 256, DesFile)
                     gpio_logic(j) = CInt(rtnStr)
-                    rtnStr = New String(CChar(Chr(0)), 255)
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, "PIN23", "0", rtnStr, 256, DesFile)
                     PIN23(j) = CInt(rtnStr)

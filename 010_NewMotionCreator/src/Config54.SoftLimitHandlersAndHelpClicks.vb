@@ -231,8 +231,6 @@ Partial Friend Class Config54
     End Sub
 
     Private Sub grp_pcs_logic_0_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_pcs_logic_0.CheckedChanged
-        Dim SetCmd As Short
-
         If Not DefInstance.IsInitializing Then
             Exit Sub
         End If
@@ -245,15 +243,13 @@ Partial Friend Class Config54
             pcs_logic(intChoiceAxisNo) = 0
 
             ' The axis number and the logic value are narrowed to Short for the card call.
-            SetCmd = PCI_8154.B_8154_set_pcs_logic(CShort(intChoiceAxisNo), CShort(pcs_logic(intChoiceAxisNo)))
+            Call PCI_8154.B_8154_set_pcs_logic(intChoiceAxisNo, pcs_logic(intChoiceAxisNo))
         End If
         Exit Sub
 
     End Sub
 
     Private Sub grp_pcs_logic_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_pcs_logic_1.CheckedChanged
-        Dim SetCmd As Short
-
         If Not DefInstance.IsInitializing Then
             Exit Sub
         End If
@@ -262,15 +258,13 @@ Partial Friend Class Config54
         If CBool(sender.Checked) Then
             pcs_logic(intChoiceAxisNo) = 1
 
-            SetCmd = PCI_8154.B_8154_set_pcs_logic(CShort(intChoiceAxisNo), CShort(pcs_logic(intChoiceAxisNo)))
+            Call PCI_8154.B_8154_set_pcs_logic(intChoiceAxisNo, pcs_logic(intChoiceAxisNo))
         End If
         Exit Sub
 
     End Sub
 
     Private Sub set_soft_PLUS_Limit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles set_soft_PLUS_Limit.TextChanged
-        Dim SetCmd As Short
-
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -290,7 +284,7 @@ Partial Friend Class Config54
         End If
         ' Both limits go to the card in one call, so editing one limit resends the stored value of
         ' the other. CInt rounds halves to even, so 10.5 is sent as 10 and 11.5 as 12.
-        SetCmd = PCI_8154.B_8154_set_soft_limit(CShort(intChoiceAxisNo), CInt(PLUS_Limit(intChoiceAxisNo)), CInt(NEG_Limit(intChoiceAxisNo)))
+        Call PCI_8154.B_8154_set_soft_limit(intChoiceAxisNo, CInt(PLUS_Limit(intChoiceAxisNo)), CInt(NEG_Limit(intChoiceAxisNo)))
 
         ' Leave here so the normal path does not fall through into the error message.
         Exit Sub
@@ -300,8 +294,6 @@ ErrSec:
     End Sub
 
     Private Sub set_soft_NEG_Limit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles set_soft_NEG_Limit.TextChanged
-        Dim SetCmd As Short
-
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -316,7 +308,7 @@ ErrSec:
         End If
         ' Sends the stored plus limit together with the new minus limit. Out-of-range values fail
         ' in CInt and end in ErrSec.
-        SetCmd = PCI_8154.B_8154_set_soft_limit(CShort(intChoiceAxisNo), CInt(PLUS_Limit(intChoiceAxisNo)), CInt(NEG_Limit(intChoiceAxisNo)))
+        Call PCI_8154.B_8154_set_soft_limit(intChoiceAxisNo, CInt(PLUS_Limit(intChoiceAxisNo)), CInt(NEG_Limit(intChoiceAxisNo)))
 
         ' Keeps the normal path out of ErrSec.
         Exit Sub
@@ -381,8 +373,6 @@ ErrSec:
 
     Private Sub grp_sd_enable_0_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_sd_enable_0.CheckedChanged
 
-        Dim intAxisID As Short
-
         If Not DefInstance.IsInitializing Then
             Exit Sub
         End If
@@ -390,15 +380,12 @@ ErrSec:
         If CBool(sender.Checked) Then
 
             sd_enable(intChoiceAxisNo) = 0
-            intAxisID = CShort(intChoiceAxisNo)
-            PCI_8154.B_8154_enable_sd(intAxisID, 0)
+            PCI_8154.B_8154_enable_sd(intChoiceAxisNo, 0)
 
         End If
     End Sub
 
     Private Sub grp_sd_enable_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_sd_enable_1.CheckedChanged
-
-        Dim intAxisID As Short
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -407,14 +394,11 @@ ErrSec:
         If CBool(sender.Checked) Then
 
             sd_enable(intChoiceAxisNo) = 1
-            intAxisID = CShort(intChoiceAxisNo)
-            PCI_8154.B_8154_enable_sd(intAxisID, 1)
+            PCI_8154.B_8154_enable_sd(intChoiceAxisNo, 1)
         End If
     End Sub
 
     Private Sub grp_el_enable_0_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_el_enable_0.CheckedChanged
-        Dim SetCmd As Short
-
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -425,7 +409,7 @@ ErrSec:
             ' clicked while limits are off.
             Soft_Limit_enable(intChoiceAxisNo) = 0
 
-            SetCmd = PCI_8154.B_8154_disable_soft_limit(CShort(intChoiceAxisNo))
+            Call PCI_8154.B_8154_disable_soft_limit(intChoiceAxisNo)
             grp_set_Soft_Limit_mode.Enabled = False
         End If
 
@@ -433,8 +417,6 @@ ErrSec:
 
 
     Private Sub grp_el_enable_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_el_enable_1.CheckedChanged
-
-        Dim SetCmd As Short
 
 
         If Not DefInstance.IsInitializing Then
@@ -446,15 +428,13 @@ ErrSec:
 
             ' Enabling sends the stored mode for this axis, so a mode chosen earlier is restored
             ' when limits are switched back on.
-            SetCmd = PCI_8154.B_8154_enable_soft_limit(CShort(intChoiceAxisNo), CShort(Soft_Limit_mode(intChoiceAxisNo)))
+            Call PCI_8154.B_8154_enable_soft_limit(intChoiceAxisNo, Soft_Limit_mode(intChoiceAxisNo))
             grp_set_Soft_Limit_mode.Enabled = True
         End If
 
     End Sub
 
     Private Sub set_Soft_Limit_mode_0_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles set_Soft_Limit_mode_0.CheckedChanged
-        Dim SetCmd As Short
-
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -464,14 +444,12 @@ ErrSec:
             ' The mode is applied by calling enable_soft_limit again, which also switches soft
             ' limits on at the card. The disabled mode group keeps the user from reaching this
             ' while limits are off.
-            SetCmd = PCI_8154.B_8154_enable_soft_limit(CShort(intChoiceAxisNo), CShort(Soft_Limit_mode(intChoiceAxisNo)))
+            Call PCI_8154.B_8154_enable_soft_limit(intChoiceAxisNo, Soft_Limit_mode(intChoiceAxisNo))
         End If
 
     End Sub
 
     Private Sub set_Soft_Limit_mode_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles set_Soft_Limit_mode_1.CheckedChanged
-        Dim SetCmd As Short
-
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -479,14 +457,12 @@ ErrSec:
         If CBool(sender.Checked) Then
             Soft_Limit_mode(intChoiceAxisNo) = 1
             ' Same as mode 0: re-enabling is how the new mode reaches the card.
-            SetCmd = PCI_8154.B_8154_enable_soft_limit(CShort(intChoiceAxisNo), CShort(Soft_Limit_mode(intChoiceAxisNo)))
+            Call PCI_8154.B_8154_enable_soft_limit(intChoiceAxisNo, Soft_Limit_mode(intChoiceAxisNo))
         End If
 
     End Sub
 
     Private Sub set_Soft_Limit_mode_2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles set_Soft_Limit_mode_2.CheckedChanged
-        Dim SetCmd As Short
-
 
         If Not DefInstance.IsInitializing Then
             Exit Sub
@@ -494,7 +470,7 @@ ErrSec:
         If CBool(sender.Checked) Then
             Soft_Limit_mode(intChoiceAxisNo) = 2
             ' Same as mode 0: re-enabling is how the new mode reaches the card.
-            SetCmd = PCI_8154.B_8154_enable_soft_limit(CShort(intChoiceAxisNo), CShort(Soft_Limit_mode(intChoiceAxisNo)))
+            Call PCI_8154.B_8154_enable_soft_limit(intChoiceAxisNo, Soft_Limit_mode(intChoiceAxisNo))
         End If
 
     End Sub
