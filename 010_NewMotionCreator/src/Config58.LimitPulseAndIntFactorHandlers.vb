@@ -327,18 +327,18 @@ err_Renamed:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 1
+        Dim bitMask As Integer
+        bitMask = 1
 
         ' Clearing subtracts only the bit that is actually set. For example, 53 unchecked on bit
         ' 16 gives 53 - (53 And 16) = 37. A bit that is already clear subtracts 0, so the value
         ' never goes negative.
         If grp_chk_int_factor_0.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_0.CheckState = System.Windows.Forms.CheckState.Checked Then
             ' Or leaves the value unchanged if the bit is already set, so repeated checks are
             ' harmless.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         ' An Indeterminate state matches neither branch. The unchanged bit set is still sent.
@@ -353,13 +353,13 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 2
+        Dim bitMask As Integer
+        bitMask = 2
 
         If grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         Call B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -373,13 +373,13 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 4
+        Dim bitMask As Integer
+        bitMask = 4
 
         If grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         Call B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -393,15 +393,15 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 16
+        Dim bitMask As Integer
+        bitMask = 16
 
         If grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             ' Same clearing rule for bit 16. Bit 8 is skipped between this box and the previous
             ' one, which uses 4.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         Call B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -415,13 +415,13 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 32
+        Dim bitMask As Integer
+        bitMask = 32
 
         If grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         Call B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -435,13 +435,13 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 64
+        Dim bitMask As Integer
+        bitMask = 64
 
         If grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         Call B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
@@ -455,13 +455,13 @@ EventExitSub:
             GoTo EventExitSub
         End If
 
-        Dim Item2 As Integer
-        Item2 = 128
+        Dim bitMask As Integer
+        bitMask = 128
 
         If grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And Item2)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or Item2
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         Call B_8158_set_motion_int_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
