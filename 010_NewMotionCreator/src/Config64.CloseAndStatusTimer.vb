@@ -19,18 +19,18 @@ Partial Friend Class Config64
 			Call PCI_8164.B_8164_get_io_status(intChoiceAxisNo, k)
 			' Each lamp shows one status bit: bits 0-4 go to lamps 9-5, bits 8-9 to lamps 4-3,
 			' bits 12-13 to lamps 1-0.
-			DBoolean4.SetState((9), 1 And k)
-			DBoolean4.SetState((8), 2 And k)
-			DBoolean4.SetState((7), 4 And k)
-			DBoolean4.SetState((6), 8 And k)
-			DBoolean4.SetState((5), 16 And k)
-			DBoolean4.SetState((4), 256 And k)
-			DBoolean4.SetState((3), 512 And k)
+			DBoolean4.SetState(9, 1 And k)
+			DBoolean4.SetState(8, 2 And k)
+			DBoolean4.SetState(7, 4 And k)
+			DBoolean4.SetState(6, 8 And k)
+			DBoolean4.SetState(5, 16 And k)
+			DBoolean4.SetState(4, 256 And k)
+			DBoolean4.SetState(3, 512 And k)
 			If g > 1 Then
-				DBoolean4.SetState((2), 2048 And k)
+				DBoolean4.SetState(2, 2048 And k)
 			End If
-			DBoolean4.SetState((1), 4096 And k)
-			DBoolean4.SetState((0), 8192 And k)
+			DBoolean4.SetState(1, 4096 And k)
+			DBoolean4.SetState(0, 8192 And k)
 		End If
 	End Sub
 End Class

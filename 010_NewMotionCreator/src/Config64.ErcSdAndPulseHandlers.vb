@@ -416,7 +416,7 @@ Inherits System.Windows.Forms.Form
 		End If
 	End Sub
 
-    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
+    Private Sub txt_move_ratio_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -537,7 +537,7 @@ ErrHandler:
 	End Sub
 
     Private Sub grp_chk_int_factor_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_chk_int_factor_0.CheckedChanged
-		Dim int_Renamed As Integer
+		Dim bitMask As Integer
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
@@ -547,14 +547,14 @@ ErrHandler:
 		End If
 		
 		' The mask for bit 0 of the interrupt factor.
-		int_Renamed = 1
+		bitMask = 1
 		
 		' When unchecked, subtracting (x And 1) clears bit 0 only. 7 becomes 6, and 6 stays 6, so
 		' running it twice is harmless.
 		If grp_chk_int_factor_0.CheckState = CheckState.Unchecked Then
-			int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And int_Renamed)
+			int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 		ElseIf grp_chk_int_factor_0.CheckState = CheckState.Checked Then 
-			int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or int_Renamed
+			int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 		End If
 		
 		' The mask is sent even when neither branch ran, so in that case the card gets the value

@@ -24,7 +24,7 @@ Partial Friend Class Config64
         ' This sets bit 1. Across the twelve handlers the bits are 1, 2, 4, 5, 6, 7, 10, 11, 12,
         ' 14, 15 and 16. Bits 0, 3, 8, 9 and 13 are never changed here, so whatever int_factor
         ' already holds in them goes to the card as it is.
-        Dim tmp As Integer = &H2 '1<<1
+        Dim bitMask As Integer = &H2 '1<<1
 
         ' An Indeterminate checkbox matches neither branch. The mask is then left as it was, but
         ' it is still sent to the card below.
@@ -32,11 +32,11 @@ Partial Friend Class Config64
             ' Subtracting (mask And bit) clears only that bit. If the bit is already clear, the
             ' And gives 0 and nothing changes. For example, &H26 with bit &H2 becomes &H26 - &H2 =
             ' &H24, and &H24 stays &H24.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Checked Then
             ' Or sets the bit without touching the others, and setting it twice has no further
             ' effect. For example, &H24 Or &H2 = &H26.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         ' The card receives the full mask for the axis each time, not just the changed bit. So
@@ -56,13 +56,13 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 2. For example, &H26 cleared gives &H22, and &H22 set gives &H26 again.
-        Dim tmp As Integer = &H4 '1<<2
+        Dim bitMask As Integer = &H4 '1<<2
 
         If grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             ' Same clear step as for bit 1. If bit 2 is not set, the mask stays unchanged.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         ' All the other bits of int_factor for this axis go to the card along with bit 2.
@@ -80,12 +80,12 @@ Partial Friend Class Config64
 
         ' Bit 4. Bit 3 lies between this one and the previous handler's bit, and no handler here
         ' sets or clears it.
-        Dim tmp As Integer = &H10 '1<<4
+        Dim bitMask As Integer = &H10 '1<<4
 
         If grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -101,12 +101,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 5. For example, &H30 cleared gives &H10, and &H10 set gives &H30.
-        Dim tmp As Integer = &H20 '1<<5
+        Dim bitMask As Integer = &H20 '1<<5
 
         If grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -122,12 +122,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 6.
-        Dim tmp As Integer = &H40  '1<<6
+        Dim bitMask As Integer = &H40  '1<<6
 
         If grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -143,12 +143,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 7. This is the last of the low-byte bits these handlers touch.
-        Dim tmp As Integer = &H80   '1<<7
+        Dim bitMask As Integer = &H80   '1<<7
 
         If grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -164,12 +164,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 10. Bits 8 and 9 are skipped, and none of these handlers changes them.
-        Dim tmp As Integer = &H400  '1<<10
+        Dim bitMask As Integer = &H400  '1<<10
 
         If grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -185,12 +185,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 11. For example, &HC00 cleared gives &H400, which leaves bit 10 set.
-        Dim tmp As Integer = &H800  '1<<11
+        Dim bitMask As Integer = &H800  '1<<11
 
         If grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -206,12 +206,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 12. Bit 13 comes next and is not handled, so the following handler uses bit 14.
-        Dim tmp As Integer = &H1000  '1<<12
+        Dim bitMask As Integer = &H1000  '1<<12
 
         If grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -227,12 +227,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 14.
-        Dim tmp As Integer = &H4000  '1<<14
+        Dim bitMask As Integer = &H4000  '1<<14
 
         If grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -248,12 +248,12 @@ Partial Friend Class Config64
         If check1_flag = 1 Then Exit Sub
 
         ' Bit 15. As an Integer this is the positive value 32768.
-        Dim tmp As Integer = &H8000  '1<<15
+        Dim bitMask As Integer = &H8000  '1<<15
 
         If grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -270,13 +270,13 @@ Partial Friend Class Config64
 
         ' Bit 16 lies above the low 16 bits. int_factor therefore has to hold more than a 16-bit
         ' value, or this bit cannot be kept.
-        Dim tmp As Integer = &H10000  '1<<16
+        Dim bitMask As Integer = &H10000  '1<<16
 
         If grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             ' For example, &H18000 cleared gives &H8000, which leaves bit 15 set.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And tmp)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or tmp
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         PCI_8164.B_8164_set_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))

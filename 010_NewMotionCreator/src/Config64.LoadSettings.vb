@@ -26,119 +26,119 @@ Partial Friend Class Config64
             ' The field order written here must match the read order below exactly. Adding,
             ' removing or reordering a block changes the layout and misreads files saved earlier.
             ' Each block holds 48 entries, one per axis, 0 to 47.
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, hEvent(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Int_count(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Event_int_factor(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Error_int_factor(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, alm_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, alm_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, inp_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, inp_enable(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, SVON_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, el_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, org_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ez_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ez_count(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, home_move_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ERC_output(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ltc_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, erc_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ERC_time(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_enable(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_latch(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_output_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_input_source(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_input_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_input_logic(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, move_ratio(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, INT_enable(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, int_factor(i))
             Next
 
@@ -152,127 +152,127 @@ Partial Friend Class Config64
         ' Reading starts at the first byte and follows the same field order as the write block.
         Seek(3, 1)
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, hEvent(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Int_count(i))
             ' The count is still read so that the file position moves past its slot. The stored
             ' value is then discarded, so every load starts these counters at zero.
             Int_count(i) = 0
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Event_int_factor(i))
             ' Read only to advance past the stored value, then reset to zero.
             Event_int_factor(i) = 0
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Error_int_factor(i))
             ' Read only to advance past the stored value, then reset to zero.
             Error_int_factor(i) = 0
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, alm_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, alm_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, inp_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, inp_enable(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, SVON_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, el_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, org_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ez_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ez_count(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, home_move_mode(i))
 
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ERC_output(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ltc_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, erc_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ERC_time(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, sd_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, sd_enable(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, sd_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, sd_latch(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Pulse_output_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Pulse_input_source(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Pulse_input_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, Pulse_input_logic(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, move_ratio(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, INT_enable(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, int_factor(i))
         Next
 
@@ -281,7 +281,7 @@ Partial Friend Class Config64
         ' This runs before 8164MC.ini is read. When that file is created, the corrected speed
         ' ranges are the ones written. When the file already exists, Speed_range is reloaded and a
         ' stored zero is kept.
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             ' A zero ratio is replaced with 1 before it reaches B_8164_set_move_ratio.
             If move_ratio(i) = 0 Then
                 move_ratio(i) = 1
@@ -304,75 +304,75 @@ Partial Friend Class Config64
 
             ' Per-axis blocks come first, 48 entries each. The write order must match the reads
             ' that follow.
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Speed_range(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Fix_speed_flag(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_profile(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_repeat_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_position_abs1(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_position_abs2(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_position_rel(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_speed_min(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_speed_max(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_time_acc(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_time_dec(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_s_vsacc(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_s_vsdec(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Single_axis_move_delay(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Manual_Pulser_move_input_mode(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(1, Manual_Pulser_move_input_inverse(i))
             Next
 
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 ' home_move_mode is stored in both files.
                 FilePut(1, home_move_mode(i))
             Next
@@ -489,75 +489,75 @@ Partial Friend Class Config64
         ' written.
         Seek(1, 1)
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Speed_range(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Fix_speed_flag(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_profile(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_repeat_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_position_abs1(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_position_abs2(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_position_rel(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_speed_min(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_speed_max(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_time_acc(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_time_dec(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_s_vsacc(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_s_vsdec(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Single_axis_move_delay(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Manual_Pulser_move_input_mode(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(1, Manual_Pulser_move_input_inverse(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             ' This reads home_move_mode a second time and overwrites the value from 8164.ini. The
             ' 8164MC.ini value is the one passed to B_8164_set_home_config.
             FileGet(1, home_move_mode(i))

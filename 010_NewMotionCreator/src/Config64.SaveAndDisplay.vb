@@ -15,91 +15,91 @@ Partial Friend Class Config64
 		FileOpen(3, DesFile, OpenMode.Binary)
 		' Binary file positions are 1-based, so this starts writing at the first byte.
 		Seek(3, 1)
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, hEvent(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Int_count(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Event_int_factor(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Error_int_factor(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, alm_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, alm_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, inp_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, inp_enable(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, SVON_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, el_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, org_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, ez_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, ez_count(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, home_move_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, ERC_output(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, ltc_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, erc_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, ERC_time(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_enable(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_latch(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_output_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_input_source(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_input_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_input_logic(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, move_ratio(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, INT_enable(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(3, int_factor(i))
 		Next
 
@@ -110,60 +110,60 @@ Partial Friend Class Config64
 		DesFile = WinDir & "\8164MC.ini"
 		FileOpen(1, DesFile, OpenMode.Binary)
 		Seek(1, 1)
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Speed_range(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Fix_speed_flag(i))
 		Next
 
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_profile(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_repeat_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_position_abs1(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_position_abs2(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_position_rel(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_speed_min(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_speed_max(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_time_acc(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_time_dec(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_s_vsacc(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_s_vsdec(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_delay(i))
 		Next
 
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Manual_Pulser_move_input_mode(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			FilePut(1, Manual_Pulser_move_input_inverse(i))
 		Next
-		For i = 0 To 47
+		For i = 0 To Max_Channel_8164 - 1
 			' home_move_mode is written to both files. Both copies come from the same array,
 			' so they only stay equal if it is saved through this method.
 			FilePut(1, home_move_mode(i))
