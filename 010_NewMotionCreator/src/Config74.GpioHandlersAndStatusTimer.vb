@@ -146,33 +146,33 @@ SysErr:
 	End Sub
 
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-		Dim in_status As Integer
+		Dim ioStatus As Integer
 		
 		' Status is read only for a "PCI-8174" card, and only when the initializing guard below
 		' lets it through.
 		If ChoiceCardType = "PCI-8174" Then
 			If Not DefInstance.IsInitializing Then Exit Sub
 			' The read uses the axis number alone. No card number is passed.
-			B_8174_get_io_status(intChoiceAxisNo, in_status)
+			B_8174_get_io_status(intChoiceAxisNo, ioStatus)
 			' Bits map to lights in reverse order: bit 0 goes to light 14 and bit 14 goes to light
-			' 0. For example, in_status = 5 sets bits 0 and 2, so lights 14 and 12 are on and the
+			' 0. For example, ioStatus = 5 sets bits 0 and 2, so lights 14 and 12 are on and the
 			' rest are off. Each masked value is either 0 or the bit's own weight. Bit 15 is not
 			' shown.
-			DBoolean4.SetState(14, in_status And CShort(1))
-			DBoolean4.SetState(13, in_status And CShort(2))
-			DBoolean4.SetState(12, in_status And CShort(4))
-			DBoolean4.SetState(11, in_status And CShort(8))
-			DBoolean4.SetState(10, in_status And CShort(16))
-			DBoolean4.SetState(9, in_status And CShort(32))
-			DBoolean4.SetState(8, in_status And CShort(64))
-			DBoolean4.SetState(7, in_status And CShort(128))
-			DBoolean4.SetState(6, in_status And CShort(256))
-			DBoolean4.SetState(5, in_status And CShort(512))
-			DBoolean4.SetState(4, in_status And CShort(1024))
-			DBoolean4.SetState(3, in_status And CShort(2048))
-			DBoolean4.SetState(2, in_status And CShort(4096))
-			DBoolean4.SetState(1, in_status And CShort(8192))
-			DBoolean4.SetState(0, in_status And CShort(16384))
+			DBoolean4.SetState(14, ioStatus And 1)
+			DBoolean4.SetState(13, ioStatus And 2)
+			DBoolean4.SetState(12, ioStatus And 4)
+			DBoolean4.SetState(11, ioStatus And 8)
+			DBoolean4.SetState(10, ioStatus And 16)
+			DBoolean4.SetState(9, ioStatus And 32)
+			DBoolean4.SetState(8, ioStatus And 64)
+			DBoolean4.SetState(7, ioStatus And 128)
+			DBoolean4.SetState(6, ioStatus And 256)
+			DBoolean4.SetState(5, ioStatus And 512)
+			DBoolean4.SetState(4, ioStatus And 1024)
+			DBoolean4.SetState(3, ioStatus And 2048)
+			DBoolean4.SetState(2, ioStatus And 4096)
+			DBoolean4.SetState(1, ioStatus And 8192)
+			DBoolean4.SetState(0, ioStatus And 16384)
 		End If
 	End Sub
 	

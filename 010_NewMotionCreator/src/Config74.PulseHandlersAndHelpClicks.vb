@@ -160,7 +160,7 @@ Partial Friend Class Config74
 	''' Every edit raises TextChanged, so the ratio is stored and sent on each keystroke, not when
 	''' editing ends. Typing "2.5" sends 2 for "2", 2 again for "2.", then 2.5.
 	''' </summary>
-	Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
+	Private Sub txt_move_ratio_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
 		' The guard comes before On Error, so an early exit never arms the handler.
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' From here on, any runtime error ends at PROC_ERR. This includes a CDbl overflow and a

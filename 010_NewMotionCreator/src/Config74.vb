@@ -89,18 +89,16 @@ Partial Friend Class Config74
         Result = GetPrivateProfileString(Application_Title, Application_Name, Default_value, buffer, 256, DesFile)
 
         buffer = New String(Chr(0), 255)
-        ' In this block and the next, the variable names are swapped: Application_Name holds the
-        ' section "System" and Application_Title holds the key. The section is still passed first.
-        Application_Name = "System"
-        Application_Title = "DRVIER_Ver"
+        Application_Title = "System"
+        Application_Name = "DRVIER_Ver"
         Default_value = "0"
-        Result = GetPrivateProfileString(Application_Name, Application_Title, Default_value, buffer, 256, DesFile)
+        Result = GetPrivateProfileString(Application_Title, Application_Name, Default_value, buffer, 256, DesFile)
 
         buffer = New String(Chr(0), 255)
-        Application_Name = "System"
-        Application_Title = "DLL_Ver"
+        Application_Title = "System"
+        Application_Name = "DLL_Ver"
         Default_value = "0"
-        Result = GetPrivateProfileString(Application_Name, Application_Title, Default_value, buffer, 256, DesFile)
+        Result = GetPrivateProfileString(Application_Title, Application_Name, Default_value, buffer, 256, DesFile)
 
         For crad_sn = 0 To MAX_CARDS_PCI_8174 - 1
             ' Only cards marked present are read and configured. Axis entries of absent cards keep
@@ -417,38 +415,36 @@ Partial Friend Class Config74
         Dim crad_sn As Integer
         Dim Application_Name As String
         Dim Application_Title As String
-        Dim MC_Rev As Integer, DLL_Rev As Integer, Driver_Rev As Integer
+        Dim Firmware_Rev As Integer, Driver_Rev As Integer, DLL_Rev As Integer
 
         Dim OldCursor As System.Windows.Forms.Cursor
         OldCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         '---------------------------
         DesFile = WinDir & "\8174.ini"
-        ' Versions come from the single card intChoiceCardNo. MC_Rev is then written as
+        ' Versions come from the single card intChoiceCardNo. Firmware_Rev is then written as
         ' FIRMWARE_Ver under every installed card's section rather than being queried per card.
-        Call B_8174_get_version(CInt(intChoiceCardNo), MC_Rev, DLL_Rev, Driver_Rev)
+        Call B_8174_get_version(intChoiceCardNo, Firmware_Rev, Driver_Rev, DLL_Rev)
         '--------------write 8174.ini---------------------
 
         Application_Title = "System"
         Application_Name = "MOTIONCREATOR_Ver"
         Result = WritePrivateProfileString(Application_Title, Application_Name, MOTIONCREATOR_Ver, DesFile)
 
-        buffer = CStr(DLL_Rev)
-        ' As on load, Application_Name holds the section and Application_Title the key here and in
-        ' the next block. The argument order still puts the section first.
-        Application_Name = "System"
-        Application_Title = "DRVIER_Ver"
-        Result = WritePrivateProfileString(Application_Name, Application_Title, buffer, DesFile)
-
         buffer = CStr(Driver_Rev)
-        Application_Name = "System"
-        Application_Title = "DLL_Ver"
-        Result = WritePrivateProfileString(Application_Name, Application_Title, buffer, DesFile)
+        Application_Title = "System"
+        Application_Name = "DRVIER_Ver"
+        Result = WritePrivateProfileString(Application_Title, Application_Name, buffer, DesFile)
+
+        buffer = CStr(DLL_Rev)
+        Application_Title = "System"
+        Application_Name = "DLL_Ver"
+        Result = WritePrivateProfileString(Application_Title, Application_Name, buffer, DesFile)
 
         For crad_sn = 0 To MAX_CARDS_PCI_8174 - 1
             If CARDS_PCI_8174_Status(crad_sn) = True Then
                 Application_Title = "Card" & crad_sn
-                buffer = CStr(MC_Rev)
+                buffer = CStr(Firmware_Rev)
                 Application_Name = "FIRMWARE_Ver"
                 Result = WritePrivateProfileString(Application_Title, Application_Name, buffer, DesFile)
 
