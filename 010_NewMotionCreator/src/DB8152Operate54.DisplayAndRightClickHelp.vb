@@ -57,7 +57,7 @@ Partial Friend Class DB8152Operate54
             DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
-            DBoolean6.SetState(CShort(0), CShort(-1))
+            DBoolean6.SetState(0, -1)
 
             DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
@@ -81,19 +81,19 @@ Partial Friend Class DB8152Operate54
             ' changes neither DBoolean1 nor the key labels.
             If (2 - DB8152_Slave_Motion_Mode(intChoiceCardNo)) = 0 Then
 
-                DBoolean1.SetState(CShort(0), CShort(-1))
+                DBoolean1.SetState(0, -1)
                 Play_Key2.Text = "Home Move-"
                 Play_Key1.Text = "Home Move+"
 
             ElseIf (2 - DB8152_Slave_Motion_Mode(intChoiceCardNo)) = 1 Then
 
-                DBoolean1.SetState(CShort(1), CShort(-1))
+                DBoolean1.SetState(1, -1)
                 Play_Key2.Text = "Backward Move"
                 Play_Key1.Text = "Forward Move"
 
             ElseIf (2 - DB8152_Slave_Motion_Mode(intChoiceCardNo)) = 2 Then
 
-                DBoolean1.SetState(CShort(2), CShort(-1))
+                DBoolean1.SetState(2, -1)
                 Play_Key2.Text = "Backward Move"
                 Play_Key1.Text = "Forward Move"
 
@@ -105,7 +105,7 @@ Partial Friend Class DB8152Operate54
             DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
-            DBoolean6.SetState(CShort(1), CShort(-1))
+            DBoolean6.SetState(1, -1)
 
             DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
@@ -128,19 +128,19 @@ Partial Friend Class DB8152Operate54
             ' Normal. Both keys get the same caption in every case.
             If (2 - DB8152_ECAM_Mode(intChoiceCardNo)) = 0 Then
 
-                DBoolean5.SetState(CShort(0), CShort(-1))
+                DBoolean5.SetState(0, -1)
                 Play_Key2.Text = "EZ Mode Start"
                 Play_Key1.Text = "EZ Mode Start"
 
             ElseIf (2 - DB8152_ECAM_Mode(intChoiceCardNo)) = 1 Then
 
-                DBoolean5.SetState(CShort(1), CShort(-1))
+                DBoolean5.SetState(1, -1)
                 Play_Key2.Text = "SRST Mode Start"
                 Play_Key1.Text = "SRST Mode Start"
 
             ElseIf (2 - DB8152_ECAM_Mode(intChoiceCardNo)) = 2 Then
 
-                DBoolean5.SetState(CShort(2), CShort(-1))
+                DBoolean5.SetState(2, -1)
                 Play_Key2.Text = "Normal Mode Start"
                 Play_Key1.Text = "Normal Mode Start"
 
@@ -414,9 +414,9 @@ erro1:
 
     Private Sub DBoolean3_MouseDownEvent(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        ' The ActiveX event gives e.button as a plain number. &H200000 is the value of
+        ' The ActiveX event gives e.button as a plain number. It is compared with the value of
         ' MouseButtons.Right, so only a right-click with no other button held down matches.
-        If e.button = &H200000 Then
+        If e.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DBoolean3")
         End If
 

@@ -238,7 +238,7 @@ Partial Friend Class DB8152Operate54
 		' Arms the cam board interrupts for the selected card, then raises the wait flags that the
 		' polling loops watch. The retwait values are reset to 1000 so that no earlier wait result
 		' is still there.
-		Dim int_mask As Integer
+		Dim bitMask As Integer
 		Dim int_factor As Integer
 		
 		' reset
@@ -253,44 +253,44 @@ Partial Friend Class DB8152Operate54
 		int_factor = 0
 		' Each text box holds a bit number, not a mask. For example, 3 gives 2 ^ 3 = 8. Text that
 		' is not numeric makes CInt throw.
-		int_mask = CInt(2 ^ CInt(txtint_factor1.Text))
+		bitMask = CInt(2 ^ CInt(txtint_factor1.Text))
 		If chk_int1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
 			' Clears this bit only if an earlier box set the same bit number. If box 1 and box 2
 			' both hold 3, box 1 is checked and box 2 is unchecked, bit 8 ends up cleared, because
 			' the later box wins. An indeterminate check state leaves the bit as it is.
-			int_factor = int_factor - (int_factor And int_mask)
+			int_factor = int_factor - (int_factor And bitMask)
 			
 		ElseIf chk_int1.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			int_factor = int_factor Or int_mask
+			int_factor = int_factor Or bitMask
 		End If
-		int_mask = CInt(2 ^ CInt(txtint_factor2.Text))
+		bitMask = CInt(2 ^ CInt(txtint_factor2.Text))
 		If chk_int2.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			int_factor = int_factor - (int_factor And int_mask)
+			int_factor = int_factor - (int_factor And bitMask)
 			
 		ElseIf chk_int2.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			int_factor = int_factor Or int_mask
+			int_factor = int_factor Or bitMask
 		End If
-		int_mask = CInt(2 ^ CInt(txtint_factor3.Text))
+		bitMask = CInt(2 ^ CInt(txtint_factor3.Text))
 		If chk_int3.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			int_factor = int_factor - (int_factor And int_mask)
+			int_factor = int_factor - (int_factor And bitMask)
 			
 		ElseIf chk_int3.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			int_factor = int_factor Or int_mask
+			int_factor = int_factor Or bitMask
 		End If
-		int_mask = CInt(2 ^ CInt(txtint_factor4.Text))
+		bitMask = CInt(2 ^ CInt(txtint_factor4.Text))
 		If chk_int4.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			int_factor = int_factor - (int_factor And int_mask)
+			int_factor = int_factor - (int_factor And bitMask)
 			
 		ElseIf chk_int4.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			int_factor = int_factor Or int_mask
+			int_factor = int_factor Or bitMask
 		End If
 		
 		' The factor must fit in a Short. Bit numbers 0 to 14 give at most 16384. Bit 15 gives
-		' 32768, and CShort throws an OverflowException before anything is sent.
-		PCI_8154.B_8154_db52_set_ecam_int_factor(CShort(intChoiceCardNo), CShort(int_factor))
+		' 32768, and the conversion to Short throws an OverflowException before anything is sent.
+		PCI_8154.B_8154_db52_set_ecam_int_factor(intChoiceCardNo, int_factor)
 		' The factor is written before interrupt control is switched on, so the board starts with
 		' the new mask.
-		PCI_8154.B_8154_db52_int_control(CShort(intChoiceCardNo), 1)
+		PCI_8154.B_8154_db52_int_control(intChoiceCardNo, 1)
 		
 		System.Threading.Thread.Sleep(100)
 		
@@ -326,7 +326,7 @@ Partial Friend Class DB8152Operate54
 			' Reads as: bolwait_Error_interrupt is True and bolInRWData is False. While a data
 			' read or write is flagged, the wait is postponed rather than dropped.
 			If Not (bolInRWData Or Not bolwait_Error_interrupt) = True Then
-				retwait_Error_interrupt = PCI_8154.B_8154_db52_wait_error_interrupt(CShort(intChoiceAxisNo), DB8152_Int_timeout(intChoiceCardNo))
+				retwait_Error_interrupt = PCI_8154.B_8154_db52_wait_error_interrupt(intChoiceAxisNo, DB8152_Int_timeout(intChoiceCardNo))
 				' The flag is cleared only after the wait returns, so a new wait needs another
 				' Start_Wait_Interrupt call. The result stays in retwait_Error_interrupt.
 				bolwait_Error_interrupt = False
@@ -346,7 +346,7 @@ Partial Friend Class DB8152Operate54
 				' The bit number is read from txtint_factor1 when the wait starts, not when arming
 				' happened. An edit made in between changes which interrupt is waited for. Text
 				' that is not numeric makes CShort throw here.
-				retwait_Normal1_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor1.Text), DB8152_Int_timeout(intChoiceCardNo))
+				retwait_Normal1_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor1.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal1_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -361,7 +361,7 @@ Partial Friend Class DB8152Operate54
 		Do 
 			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal2_interrupt) = True Then
-				retwait_Normal2_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor2.Text), DB8152_Int_timeout(intChoiceCardNo))
+				retwait_Normal2_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor2.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal2_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -376,7 +376,7 @@ Partial Friend Class DB8152Operate54
 		Do 
 			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal3_interrupt) = True Then
-				retwait_Normal3_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor3.Text), DB8152_Int_timeout(intChoiceCardNo))
+				retwait_Normal3_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor3.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal3_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -391,7 +391,7 @@ Partial Friend Class DB8152Operate54
 		Do 
 			Application.DoEvents()
 			If Not (bolInRWData Or Not bolwait_Normal4_interrupt) = True Then
-				retwait_Normal4_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(CShort(intChoiceAxisNo), CShort(txtint_factor4.Text), DB8152_Int_timeout(intChoiceCardNo))
+				retwait_Normal4_interrupt = PCI_8154.B_8154_db52_wait_ecam_interrupt(intChoiceAxisNo, CShort(txtint_factor4.Text), DB8152_Int_timeout(intChoiceCardNo))
 				bolwait_Normal4_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)
@@ -459,16 +459,16 @@ Partial Friend Class DB8152Operate54
     Private Sub Set_Master_Position_Bn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_Master_Position_Bn.Click
         ' CInt rounds half to even, so "2.5" sends 2 and "3.5" sends 4. Text that is not numeric
         ' or is out of Integer range throws here, because this handler has no error trap.
-        PCI_8154.B_8154_db52_set_master_position(CShort(intChoiceCardNo), CInt(Set_Master_Position.Text))
+        PCI_8154.B_8154_db52_set_master_position(intChoiceCardNo, CInt(Set_Master_Position.Text))
     End Sub
 	
     Private Sub Set_Slave_Position_Bn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_Slave_Position_Bn.Click
         ' Same conversion rules as the master position.
-        PCI_8154.B_8154_db52_set_slave_position(CShort(intChoiceCardNo), CInt(Set_Slave_Position.Text))
+        PCI_8154.B_8154_db52_set_slave_position(intChoiceCardNo, CInt(Set_Slave_Position.Text))
     End Sub
     Private Sub Set_Slave_Comm_Bn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Set_Slave_Comm_Bn.Click
         ' Same conversion rules as the master position. The value goes to the slave command.
-        PCI_8154.B_8154_db52_set_command(CShort(intChoiceCardNo), CInt(Set_Slave_Comm.Text))
+        PCI_8154.B_8154_db52_set_command(intChoiceCardNo, CInt(Set_Slave_Comm.Text))
     End Sub
 
 

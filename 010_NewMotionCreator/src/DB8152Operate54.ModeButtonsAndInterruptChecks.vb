@@ -9,10 +9,9 @@ Partial Friend Class DB8152Operate54
 	End Sub
 	
 	Private Sub Int_Stop_Bn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Int_Stop_Bn.Click
-		Dim return_value As Short
 		' The ECAM interrupt factor is cleared before interrupt control is turned off.
-		return_value = PCI_8154.B_8154_db52_set_ecam_int_factor(intChoiceCardNo, 0)
-		return_value = PCI_8154.B_8154_db52_int_control(intChoiceCardNo, 0)
+		Call PCI_8154.B_8154_db52_set_ecam_int_factor(intChoiceCardNo, 0)
+		Call PCI_8154.B_8154_db52_int_control(intChoiceCardNo, 0)
 		' This blocks the UI thread for 100 ms.
 		Call System.Threading.Thread.Sleep(100)
 	End Sub
@@ -56,13 +55,13 @@ Partial Friend Class DB8152Operate54
 		' When state is not 1, DBoolean2 is greyed out and the handler returns before reading the
 		' mode buttons, so DB8152_Mode keeps its previous value.
 		If eventArgs.state = 1 Then
-			DBoolean2.ControlMode = 1
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			' FromOle reads the value as BGR, so &HFF8080 is light blue, &HFFC0C0 is a paler blue,
 			' and &HC0C0C0 is grey.
 			DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 			DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 		Else
-			DBoolean2.ControlMode = 0
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			Exit Sub
@@ -77,20 +76,20 @@ Partial Friend Class DB8152Operate54
 		If bSlaveMotion And Not bECAM Then
 			DB8152_Mode(intChoiceCardNo) = 1
 			GroupSlave_Motion.Enabled = True
-			DBoolean1.ControlMode = 1
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
-			DBoolean5.ControlMode = 0
+			DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			GroupECAM.Enabled = False
 		ElseIf Not bSlaveMotion And bECAM Then
 			DB8152_Mode(intChoiceCardNo) = 0
 			GroupECAM.Enabled = True
-			DBoolean5.ControlMode = 1
+			DBoolean5.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean5.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 			DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
-			DBoolean1.ControlMode = 0
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			GroupSlave_Motion.Enabled = False

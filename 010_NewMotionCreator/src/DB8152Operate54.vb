@@ -57,7 +57,7 @@ Partial Friend Class DB8152Operate54
     Private m_IsInitializing As Boolean
 
     Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-        Dim stu1, stu2, stu3 As Boolean
+        Dim bHomeMove, bRelativeMove, bVelocityMove As Boolean
 
         ' The handlers run only while IsInitializing is True. Load sets it True as its last step,
         ' and closing sets it False, so clicks before setup or after teardown are ignored.
@@ -67,22 +67,22 @@ Partial Friend Class DB8152Operate54
         If para_flag = 1 Then Exit Sub
         If e.buttonNo > 2 Then Exit Sub
 
-        stu1 = (DBoolean1.GetState(0) <> 0)
-        stu2 = (DBoolean1.GetState(1) <> 0)
-        stu3 = (DBoolean1.GetState(2) <> 0)
+        bHomeMove = (DBoolean1.GetState(0) <> 0)
+        bRelativeMove = (DBoolean1.GetState(1) <> 0)
+        bVelocityMove = (DBoolean1.GetState(2) <> 0)
 
         ' Only one lit button maps to a mode: button 0 gives 2 (home), button 1 gives 1
         ' (relative), button 2 gives 0 (constant velocity). Any other combination leaves the
         ' stored mode unchanged.
-        If stu1 = True And stu2 = False And stu3 = False Then
+        If bHomeMove = True And bRelativeMove = False And bVelocityMove = False Then
             Play_Key2.Text = "Home Move-"
             Play_Key1.Text = "Home Move+"
             DB8152_Slave_Motion_Mode(intChoiceCardNo) = 2
-        ElseIf stu1 = False And stu2 = True And stu3 = False Then
+        ElseIf bHomeMove = False And bRelativeMove = True And bVelocityMove = False Then
             DB8152_Slave_Motion_Mode(intChoiceCardNo) = 1
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
-        ElseIf stu1 = False And stu2 = False And stu3 = True Then
+        ElseIf bHomeMove = False And bRelativeMove = False And bVelocityMove = True Then
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             DB8152_Slave_Motion_Mode(intChoiceCardNo) = 0
@@ -308,8 +308,6 @@ Partial Friend Class DB8152Operate54
         If DBoolean2go = True Then Exit Sub
         timer1go = True
 
-        Dim ArrayData As Object
-
         'DIO
         B_8154_db52_get_io_status(intChoiceCardNo, io_sts)
 
@@ -361,10 +359,8 @@ Partial Friend Class DB8152Operate54
         Get_Slave_Comm.Text = Str(i)
 
         ' The Double array is passed as an Object for the ActiveX chart call.
-        ArrayData = Data
-
         ' The 2 matches the two values in Data. The Y axis is fixed to 0 through 100000 in Load.
-        DChart1.PlotCharts(ArrayData, 2)
+        DChart1.PlotCharts(Data, 2)
 
         '--------------------------------------------------Normal Interrupt 1
         If retwait_Normal1_interrupt = 0 Then
