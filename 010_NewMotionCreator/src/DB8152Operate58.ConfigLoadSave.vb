@@ -109,59 +109,57 @@ Partial Friend Class DB8152Operate58
 				DB8152_emg_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				' From here on the two variables trade roles: DefaultItemStr holds the key and
-				' ItemStr the default. The call passes them in the matching order.
-				DefaultItemStr = "DB8152_ell_logic"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_ell_logic"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_ell_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_org_logic"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_org_logic"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_org_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_alm_logic"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_alm_logic"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_alm_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_inp_logic"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_inp_logic"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_inp_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_ez_logic"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_ez_logic"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_ez_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_erc_logic"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_erc_logic"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_erc_logic(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Slave_outmode"
-				ItemStr = "4"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Slave_outmode"
+				DefaultItemStr = "4"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Slave_outmode(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Master_Iptmode"
-				ItemStr = "3"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Master_Iptmode"
+				DefaultItemStr = "3"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Master_Iptmode(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Slave_Iptmode"
-				ItemStr = "3"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Slave_Iptmode"
+				DefaultItemStr = "3"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Slave_Iptmode(NetID) = CInt(tableFile)
 				
 			End If
@@ -175,109 +173,107 @@ Partial Friend Class DB8152Operate58
 				Card_name = "Card" & NetID
 				tableFile = New String((Chr(0)), 255)
 				
-				' This first read uses the original roles again. The reads after it swap them, as
-				' in the first file.
 				ItemStr = "DB8152_ERC_On"
 				DefaultItemStr = "0"
 				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_ERC_On(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Mode"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Mode"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Mode(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Slave_Motion_Mode"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Slave_Motion_Mode"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Slave_Motion_Mode(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_ECAM_Mode"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_ECAM_Mode"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_ECAM_Mode(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_SRST_Point"
-				ItemStr = "100"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_SRST_Point"
+				DefaultItemStr = "100"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_SRST_Point(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Distance"
-				ItemStr = "10000"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Distance"
+				DefaultItemStr = "10000"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Distance(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Velocity"
-				ItemStr = "1000"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Velocity"
+				DefaultItemStr = "1000"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Velocity(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_Int_timeout"
-				ItemStr = "5000"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_Int_timeout"
+				DefaultItemStr = "5000"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_Int_timeout(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
 				' Interrupts 1 and 2 and the error interrupt default to enabled (1); interrupts 3
 				' and 4 default to disabled (0).
-				DefaultItemStr = "DB8152_int1_enable"
-				ItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int1_enable"
+				DefaultItemStr = "1"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int1_enable(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int2_enable"
-				ItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int2_enable"
+				DefaultItemStr = "1"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int2_enable(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int3_enable"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int3_enable"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int3_enable(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int4_enable"
-				ItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int4_enable"
+				DefaultItemStr = "0"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int4_enable(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_err_enable"
-				ItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_err_enable"
+				DefaultItemStr = "1"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_err_enable(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int1_factor"
-				ItemStr = "12"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int1_factor"
+				DefaultItemStr = "12"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int1_factor(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int2_factor"
-				ItemStr = "13"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int2_factor"
+				DefaultItemStr = "13"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int2_factor(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int3_factor"
-				ItemStr = "2"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int3_factor"
+				DefaultItemStr = "2"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int3_factor(NetID) = CInt(tableFile)
 				
 				tableFile = New String((Chr(0)), 255)
-				DefaultItemStr = "DB8152_int4_factor"
-				ItemStr = "3"
-				IsSuccess = GetPrivateProfileString(Card_name, DefaultItemStr, ItemStr, tableFile, 255 + 1, DesFile)
+				ItemStr = "DB8152_int4_factor"
+				DefaultItemStr = "3"
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
 				DB8152_int4_factor(NetID) = CInt(tableFile)
 				
 				' Eight compare channels per card with six keys each gives 48 reads. Every key
