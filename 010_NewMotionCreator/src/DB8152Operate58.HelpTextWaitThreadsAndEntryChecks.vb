@@ -178,40 +178,40 @@ Partial Friend Class DB8152Operate58
 		retwait_Normal3_interrupt = 1000
 		retwait_Normal4_interrupt = 1000
 		' The mask starts at 0 on every call, so only the boxes checked now contribute bits.
-		Dim intoffset As Integer
-		Dim power_count As Integer
+		Dim int_factor As Integer
+		Dim bitMask As Integer
 		' 2 ^ gives a Double that is converted to Integer. A bit number above 30 overflows
 		' Integer, and non-numeric text makes CInt throw.
-		power_count = 2 ^ CInt(txtint_factor1.Text)
+		bitMask = 2 ^ CInt(txtint_factor1.Text)
 		If chk_int1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			' This clears the bit: (intoffset And power_count) is either 0 or power_count. Fields
+			' This clears the bit: (int_factor And bitMask) is either 0 or bitMask. Fields
 			' are applied in order 1 to 4, so if two fields share a bit number, the later box
 			' decides it. A box in the Indeterminate state leaves the bit as it is.
-			intoffset = intoffset - (intoffset And power_count)
+			int_factor = int_factor - (int_factor And bitMask)
 		ElseIf chk_int1.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			intoffset = (intoffset Or power_count)
+			int_factor = (int_factor Or bitMask)
 		End If
-		power_count = 2 ^ CInt(txtint_factor2.Text)
+		bitMask = 2 ^ CInt(txtint_factor2.Text)
 		If chk_int2.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			intoffset = intoffset - (intoffset And power_count)
+			int_factor = int_factor - (int_factor And bitMask)
 		ElseIf chk_int2.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			intoffset = (intoffset Or power_count)
+			int_factor = (int_factor Or bitMask)
 		End If
-		power_count = 2 ^ CInt(txtint_factor3.Text)
+		bitMask = 2 ^ CInt(txtint_factor3.Text)
 		If chk_int3.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			intoffset = intoffset - (intoffset And power_count)
+			int_factor = int_factor - (int_factor And bitMask)
 		ElseIf chk_int3.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			intoffset = (intoffset Or power_count)
+			int_factor = (int_factor Or bitMask)
 		End If
-		power_count = 2 ^ CInt(txtint_factor4.Text)
+		bitMask = 2 ^ CInt(txtint_factor4.Text)
 		If chk_int4.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-			intoffset = intoffset - (intoffset And power_count)
+			int_factor = int_factor - (int_factor And bitMask)
 		ElseIf chk_int4.CheckState = System.Windows.Forms.CheckState.Checked Then 
-			intoffset = (intoffset Or power_count)
+			int_factor = (int_factor Or bitMask)
 		End If
 		' The mask and interrupt enable go to the card before any wait flag is set. This means the
 		' threads never wait on a card that has not been armed.
-		B_8158_db52_set_ecam_int_factor(intChoiceCardNo, intoffset)
+		B_8158_db52_set_ecam_int_factor(intChoiceCardNo, int_factor)
 		B_8158_db52_int_control(intChoiceCardNo, 1)
 		' Gives the card 100 ms after enabling interrupts before the wait threads begin waiting.
 		Thread.Sleep(100)

@@ -24,18 +24,18 @@ Partial Friend Class DB8152Operate58
         ' states is set, and any other combination keeps the previous value. Note the reversed
         ' order: button 0 gives mode 2, button 1 gives mode 1, and button 2 gives mode 0.
         If e.buttonNo > 2 Then Exit Sub
-        Dim flag1 As Boolean = (DBoolean5.GetState(0) <> 0)
-        Dim flag2 As Boolean = (DBoolean5.GetState(1) <> 0)
-        Dim flag3 As Boolean = (DBoolean5.GetState(2) <> 0)
-        If flag1 = True And flag2 = False And flag3 = False Then
+        Dim bEZ As Boolean = (DBoolean5.GetState(0) <> 0)
+        Dim bSRSTMode As Boolean = (DBoolean5.GetState(1) <> 0)
+        Dim bNormalMode As Boolean = (DBoolean5.GetState(2) <> 0)
+        If bEZ = True And bSRSTMode = False And bNormalMode = False Then
             Play_Key2.Text = "EZ Mode Start"
             Play_Key1.Text = "EZ Mode Start"
             DB8152_ECAM_Mode(intChoiceCardNo) = 2
-        ElseIf flag1 = False And flag2 = True And flag3 = False Then
+        ElseIf bEZ = False And bSRSTMode = True And bNormalMode = False Then
             DB8152_ECAM_Mode(intChoiceCardNo) = 1
             Play_Key2.Text = "SRST Mode Start"
             Play_Key1.Text = "SRST Mode Start"
-        ElseIf flag1 = False And flag2 = False And flag3 = True Then
+        ElseIf bEZ = False And bSRSTMode = False And bNormalMode = True Then
             Play_Key2.Text = "Normal Mode Start"
             Play_Key1.Text = "Normal Mode Start"
             DB8152_ECAM_Mode(intChoiceCardNo) = 0
@@ -60,13 +60,13 @@ Partial Friend Class DB8152Operate58
 
         If e.buttonNo > 1 Then Exit Sub
 
-        Dim flag1 As Boolean = (DBoolean6.GetState(0) <> 0)
-        Dim flag2 As Boolean = (DBoolean6.GetState(1) <> 0)
+        Dim bSlaveMotion As Boolean = (DBoolean6.GetState(0) <> 0)
+        Dim bECAM As Boolean = (DBoolean6.GetState(1) <> 0)
 
         ' Button 0 stores mode 1 and button 1 stores mode 0. Each branch enables one group and
         ' disables the other, so this handler never leaves GroupSlave_Motion and GroupECAM enabled
         ' together.
-        If flag1 = True And flag2 = False Then
+        If bSlaveMotion = True And bECAM = False Then
             DB8152_Mode(intChoiceCardNo) = 1
 
             GroupSlave_Motion.Enabled = True
@@ -80,7 +80,7 @@ Partial Friend Class DB8152Operate58
             DBoolean5.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 
             GroupECAM.Enabled = False
-        ElseIf flag1 = False And flag2 = True Then
+        ElseIf bSlaveMotion = False And bECAM = True Then
             DB8152_Mode(intChoiceCardNo) = 0
 
             GroupECAM.Enabled = True

@@ -61,7 +61,7 @@ Partial Friend Class DB8152Operate58
     End Property
 
     Private Sub DBoolean1_ButtonClick(sender As Object, e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-        Dim bolDBf, bolDBF2, bolDBoolean1Stop As Boolean
+        Dim bolHomeMove, bolRelativeMove, bolVelocityMove As Boolean
         ' IsInitializing becomes True only at the end of Load and False on close. Clicks are
         ' ignored until the interrupt threads are started and the display is filled.
         If Not DefInstance.IsInitializing Then Exit Sub
@@ -69,23 +69,23 @@ Partial Friend Class DB8152Operate58
         ' change nothing.
         If para_flag <> 1 Then
             If (e.buttonNo <= 2) Then
-                bolDBf = Me.DBoolean1.GetState(0)
-                bolDBF2 = Me.DBoolean1.GetState(1)
-                bolDBoolean1Stop = Me.DBoolean1.GetState(2)
+                bolHomeMove = Me.DBoolean1.GetState(0)
+                bolRelativeMove = Me.DBoolean1.GetState(1)
+                bolVelocityMove = Me.DBoolean1.GetState(2)
                 ' Only the case with exactly one of the three states set changes the mode. State 0
                 ' gives mode 2 (home), state 1 gives mode 1 and state 2 gives mode 0. Any other
                 ' combination leaves both the mode and the labels as they were.
-                If (bolDBf = True And bolDBF2 = False And bolDBoolean1Stop = False) Then
+                If (bolHomeMove = True And bolRelativeMove = False And bolVelocityMove = False) Then
                     Play_Key2.Text = "Home Move-"
                     Play_Key1.Text = "Home Move+"
                     DB8152_Slave_Motion_Mode(intChoiceCardNo) = 2
                 Else
-                    If (bolDBf = False And bolDBF2 = True And bolDBoolean1Stop = False) Then
+                    If (bolHomeMove = False And bolRelativeMove = True And bolVelocityMove = False) Then
                         DB8152_Slave_Motion_Mode(intChoiceCardNo) = 1
                         Play_Key2.Text = "Backward Move"
                         Play_Key1.Text = "Forward Move"
                     Else
-                        If (bolDBf = False And bolDBF2 = False And bolDBoolean1Stop = True) Then
+                        If (bolHomeMove = False And bolRelativeMove = False And bolVelocityMove = True) Then
                             Play_Key2.Text = "Backward Move"
                             Play_Key1.Text = "Forward Move"
                             DB8152_Slave_Motion_Mode(intChoiceCardNo) = 0
@@ -132,9 +132,9 @@ Partial Friend Class DB8152Operate58
                     ' passed unchanged.
                     If (e.buttonNo = 1) Then
                         If (Me.DBoolean6.GetState(1) = 1) Then ' seletect ECAM mode
-                            ' ControlMode 0 and grey colours lock the mode selector while moving.
-                            ' The stop button sets ControlMode 1 and the blue colours again.
-                            Me.DBoolean6.ControlMode = 0
+                            ' dbIndicator and grey colours lock the mode selector while moving.
+                            ' The stop button sets dbControl and the blue colours again.
+                            Me.DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                             Me.DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                             Me.DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 
@@ -164,7 +164,7 @@ Partial Friend Class DB8152Operate58
                             End If
                         Else
                             If (Me.DBoolean6.GetState(0) = 1) Then ' seletect SLAVE mode
-                                Me.DBoolean6.ControlMode = 0
+                                Me.DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                                 Me.DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                                 Me.DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 
@@ -195,7 +195,7 @@ Partial Friend Class DB8152Operate58
                     Else ' move -
 
                         If (Me.DBoolean6.GetState(1) = 1) Then ' seletect ECAM mode
-                            Me.DBoolean6.ControlMode = 0
+                            Me.DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                             Me.DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                             Me.DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 
@@ -220,18 +220,18 @@ Partial Friend Class DB8152Operate58
 
                         Else
                             If (Me.DBoolean6.GetState(0) = 1) Then ' seletect SLAVE mode
-                                Me.DBoolean6.ControlMode = 0
+                                Me.DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
                                 Me.DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
                                 Me.DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 
                                 If (Me.DBoolean1.GetState(2) = 1) Then
-                                    Call B_8158_db52_slave_v_move(intChoiceCardNo, CInt(-1 * CInt(Velocity.Text)))
+                                    Call B_8158_db52_slave_v_move(intChoiceCardNo, -1 * CInt(Velocity.Text))
                                 Else
                                     If (Me.DBoolean1.GetState(1) = 1) Then
-                                        Call B_8158_db52_slave_r_move(intChoiceCardNo, CInt(Distance.Text), CInt(-1 * CInt(Velocity.Text)))
+                                        Call B_8158_db52_slave_r_move(intChoiceCardNo, CInt(Distance.Text), -1 * CInt(Velocity.Text))
                                     Else
                                         If (Me.DBoolean1.GetState(0) = 1) Then
-                                            Call B_8158_db52_slave_home_move(intChoiceCardNo, CInt(-1 * CInt(Velocity.Text)))
+                                            Call B_8158_db52_slave_home_move(intChoiceCardNo, -1 * CInt(Velocity.Text))
                                         Else
                                             MsgBox("Press 'Slave Motion Mode' Button First")
                                             DBoolean2.SetState(0, 0)
@@ -305,8 +305,7 @@ Partial Friend Class DB8152Operate58
         ' Any error ends the tick silently. The handler resets timer1go so the next tick can still
         ' run.
         On Error GoTo ErrHandler
-        Dim strDB() As Double
-        Dim varValue As Object
+        Dim chartData() As Double
         Dim pos As Integer
         ' Polling only runs for the PCI-8158 card type.
         If ChoiceCardType <> "PCI-8158" Then Exit Sub
@@ -336,19 +335,17 @@ Partial Friend Class DB8152Operate58
         DBoolean4.SetState(1, &H2000 And io_sts)
         DBoolean4.SetState(0, &H4000 And io_sts)
         'Get_Master_Position_Bn
-        ReDim strDB(1)
+        ReDim chartData(1)
         Call B_8158_db52_get_master_position(intChoiceCardNo, pos)
         Get_Master_Position.Text = Str(pos)
         Call B_8158_db52_get_slave_position(intChoiceCardNo, pos)
-        strDB(1) = pos
+        chartData(1) = pos
         ' Get_Slave_Position_Bn
         Get_Slave_Position.Text = Str(pos)
         Call B_8158_db52_get_command(intChoiceCardNo, pos)
-        strDB(0) = pos
+        chartData(0) = pos
         Get_Slave_Comm.Text = Str(pos)
-        varValue = strDB
-
-        DChart1.PlotCharts(varValue, 2)
+        DChart1.PlotCharts(chartData, 2)
 
         ' A result of 0 lights INT_B, 1000 clears both lamps, and any other value lights INT_E.
         ' Index 4 is Normal1, 3 is Normal2, 2 is Normal3, 1 is Normal4 and 0 is Error.
@@ -453,7 +450,7 @@ ErrHandler:
         ' Only a press (state 1) acts. The handler ends by setting DBoolean3 back to 0, which
         ' readies the button for the next press.
         If e.state = 1 Then
-            Me.DBoolean6.ControlMode = 1
+            Me.DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
             Me.DBoolean6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
             Me.DBoolean6.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 
