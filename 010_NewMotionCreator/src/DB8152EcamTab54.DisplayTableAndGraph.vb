@@ -17,8 +17,6 @@ Partial Class DB8152EcamTab54
         Dim strHead As String
         Dim strMaster As String
         Dim strSlave As String
-        Dim varPlot As Object
-        Dim varPlotData As Object
 
         ' The count read here also decides which rows are filled below and which points are
         ' plotted. Only the first 128 points are ever shown, whatever the count.
@@ -643,11 +641,8 @@ Partial Class DB8152EcamTab54
         For lp As Integer = 0 To lArrNo - 1
             pArrQue2(lp) = pArrQue(lp)
         Next
-        ' The array is handed to the ActiveX graph through an Object variable. It goes to PlotXY
-        ' as a single variant holding the flat list of segment values.
-        varPlotData = pArrQue2
-
-        varPlot = DXYGraph1.PlotXY(varPlotData, 0)
+        ' The array goes to PlotXY as a single Object holding the flat list of segment values.
+        DXYGraph1.PlotXY(pArrQue2, 0)
 
     End Sub
 

@@ -8,8 +8,8 @@ Partial Class DB8152EcamTab54
     ''' entries from 1 on stay in ascending order.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ecam_set1 As Integer
-        Dim ecam_set2 As Integer
+        Dim match_index As Integer
+        Dim insert_after As Integer
         Dim i As Integer
         Dim temp_master As Integer
         Dim temp_slave As Integer
@@ -24,43 +24,43 @@ Partial Class DB8152EcamTab54
             GoTo ECAM_SET_ERROR
         End If
 
-        ecam_set1 = -1
-        ecam_set2 = 0
+        match_index = -1
+        insert_after = 0
 
-        ' After the scan, ecam_set2 is the last index whose master is below the new one, or 0 if
+        ' After the scan, insert_after is the last index whose master is below the new one, or 0 if
         ' none is. Insertion therefore never lands in entry 0.
         For i = 0 To DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
             If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = CInt(Set_Master_axis.Text) Then
-                ecam_set1 = i
+                match_index = i
                 Exit For
             ElseIf DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) < CInt(Set_Master_axis.Text) Then
-                ecam_set2 = i
+                insert_after = i
             End If
         Next
 
-        If ecam_set1 >= 0 Then
-            DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, ecam_set1) = CInt(Set_Slave_axis.Text)
+        If match_index >= 0 Then
+            DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, match_index) = CInt(Set_Slave_axis.Text)
         ElseIf DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) < 128 Then
             DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) + 1
 
-            ' Shifts entries from ecam_set2 + 1 up by one slot, working from the top down so no
+            ' Shifts entries from insert_after + 1 up by one slot, working from the top down so no
             ' entry is overwritten before it is copied.
-            For i = DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1 To ecam_set2 + 2 Step -1
+            For i = DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1 To insert_after + 2 Step -1
                 DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i - 1)
                 DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i - 1)
             Next
 
-            DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, ecam_set2 + 1) = CInt(Set_Master_axis.Text)
-            DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, ecam_set2 + 1) = CInt(Set_Slave_axis.Text)
+            DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, insert_after + 1) = CInt(Set_Master_axis.Text)
+            DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, insert_after + 1) = CInt(Set_Slave_axis.Text)
 
             ' A new largest master swaps into entry 0, and the old entry 0 takes the inserted
             ' slot. Example: [360, 10, 50, 100] plus 500 gives [500, 10, 50, 100, 360].
-            If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, ecam_set2 + 1) > DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) Then
-                temp_master = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, ecam_set2 + 1)
-                temp_slave = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, ecam_set2 + 1)
+            If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, insert_after + 1) > DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) Then
+                temp_master = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, insert_after + 1)
+                temp_slave = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, insert_after + 1)
 
-                DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, ecam_set2 + 1) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0)
-                DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, ecam_set2 + 1) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0)
+                DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, insert_after + 1) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0)
+                DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, insert_after + 1) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0)
 
                 DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = temp_master
                 DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0) = temp_slave
@@ -79,21 +79,21 @@ ECAM_SET_ERROR:
     ''' refreshed.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim ecam_set1 As Integer
+        Dim match_index As Integer
         Dim i As Integer
 
-        ecam_set1 = -1
+        match_index = -1
 
         For i = 0 To DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
             If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = CInt(Set_Master_axis.Text) Then
-                ecam_set1 = i
+                match_index = i
                 Exit For
             End If
         Next
 
         ' Removing entry 0 moves the last entry, which is the largest of the ascending tail, into
         ' slot 0 so that entry 0 stays the maximum.
-        If ecam_set1 = 0 Then
+        If match_index = 0 Then
             DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
 
             DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, 0) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo))
@@ -101,11 +101,11 @@ ECAM_SET_ERROR:
 
             DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
             DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
-        ElseIf ecam_set1 > 0 Then
+        ElseIf match_index > 0 Then
             DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
 
             ' Shifts the later entries down by one. The freed last slot is then zeroed.
-            For i = ecam_set1 To DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+            For i = match_index To DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
                 DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
                 DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
             Next

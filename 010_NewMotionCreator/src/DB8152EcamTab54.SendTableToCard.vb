@@ -9,7 +9,7 @@ Partial Friend Class DB8152EcamTab54
     ''' point count therefore all come from the same card's row and reach the same card. Changing
     ''' the index in only some of these places would mix data from two cards.
     ''' </summary>
-    Private Sub Btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Set.Click
+    Private Sub Btn_Set_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Set.Click
 
         ' MasterAxis and SlaveAxis carry 128 numbered fields. The numbering is one-based while the
         ' array index is zero-based, so field tabledataN always takes index N-1. For example,

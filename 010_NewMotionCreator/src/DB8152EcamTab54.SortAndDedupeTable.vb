@@ -4,18 +4,18 @@ Partial Friend Class DB8152EcamTab54
     Inherits System.Windows.Forms.Form
 
     Private Sub DataCompositor()
-        Dim iCtn, iTemp, j, i As Integer
-        Dim iChange As Integer = 0
+        Dim iCtn, iPass, j, i As Integer
+        Dim iInOrder As Integer = 0
 
         ' At most 129 passes; each pass does a forward and a backward bubble sweep, then removes
         ' duplicates.
-        For iTemp = 0 To 128
+        For iPass = 0 To 128
             ' Ordering the datas in Master array from the smallest to the largest by bubble
             For iCtn = 1 To DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2
                 If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) > DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) Then
                     ' Any swap resets the run of in-order comparisons, so the exit test only
                     ' counts comparisons made since the last swap.
-                    iChange = 0 'Bug repair, to ensure cyclically implemented. 2010/06/24
+                    iInOrder = 0 'Bug repair, to ensure cyclically implemented. 2010/06/24
                     ' Change the Master and Slave points at the same time when change the value in Master array.
                     j = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn)
                     DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1)
@@ -25,13 +25,13 @@ Partial Friend Class DB8152EcamTab54
                     DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1)
                     DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1) = j
                 Else
-                    iChange = iChange + 1
+                    iInOrder = iInOrder + 1
                 End If
             Next iCtn
             ' Ordering the datas in Master array from the smallest to the largest by bubble
             For iCtn = DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2 To 1 Step -1
                 If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) > DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) Then
-                    iChange = 0 'Bug repair, to ensure cyclically implemented. 2010/06/24
+                    iInOrder = 0 'Bug repair, to ensure cyclically implemented. 2010/06/24
                     ' Change the Master and Slave points at the same time when change the value in Master array.
                     j = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn)
                     DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1)
@@ -41,7 +41,7 @@ Partial Friend Class DB8152EcamTab54
                     DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1)
                     DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1) = j
                 Else
-                    iChange = iChange + 1
+                    iInOrder = iInOrder + 1
                 End If
             Next iCtn
 
@@ -68,9 +68,9 @@ Partial Friend Class DB8152EcamTab54
 
             ' Each pass adds 2*(Count-2) in-order comparisons, so with Count=10 the loop ends
             ' after two swap-free passes (16, then 32 >= 20).
-            If iChange >= (2 * DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo)) Then
+            If iInOrder >= (2 * DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo)) Then
                 Exit For
             End If
-        Next iTemp
+        Next iPass
     End Sub
 End Class
