@@ -761,8 +761,7 @@ Partial Friend Class DB8152EcamTab58
 		Next
 
 		' The segment array is passed to PlotXY as Object.
-		Dim dataa As Object = Real_Data_b
-		Dim h0 As Object = DXYGraph1.PlotXY(dataa, 0)
+		DXYGraph1.PlotXY(Real_Data_b, 0)
 	End Sub
 
 End Class

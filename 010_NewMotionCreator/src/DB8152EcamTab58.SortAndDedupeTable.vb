@@ -11,7 +11,7 @@ Partial Friend Class DB8152EcamTab58
         Dim i As Integer
         Dim j As Integer
         Dim count As Integer
-        Dim AxisY_temp As Integer, AxisY_temp1 As Integer
+        Dim k As Integer, swap_temp As Integer
         count = 0
         For j = 0 To 128
             '------从小到大排序
@@ -19,13 +19,13 @@ Partial Friend Class DB8152EcamTab58
                 ' Comparisons start at index 1, so point 0 never moves while sorting.
                 If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
                     count = 0
-                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
+                    swap_temp = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
-                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = AxisY_temp1
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = swap_temp
                     ' The slave value is swapped with its master so each pair stays together.
-                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i)
+                    swap_temp = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i)
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
-                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = AxisY_temp1
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = swap_temp
                 Else
                     count = count + 1
                 End If
@@ -34,12 +34,12 @@ Partial Friend Class DB8152EcamTab58
             For i = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2 To 1 Step -1
                 If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
                     count = 0
-                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
+                    swap_temp = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
-                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = AxisY_temp1
-                    AxisY_temp1 = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i)
+                    DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = swap_temp
+                    swap_temp = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i)
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
-                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = AxisY_temp1
+                    DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = swap_temp
                 Else
                     count = count + 1
                 End If
@@ -50,10 +50,10 @@ Partial Friend Class DB8152EcamTab58
                 ' value is kept.
                 If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
                     DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
-                    For AxisY_temp = i To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
-                        DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, AxisY_temp) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, AxisY_temp + 1)
-                        DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, AxisY_temp) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, AxisY_temp + 1)
-                    Next AxisY_temp
+                    For k = i To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
+                        DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, k) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, k + 1)
+                        DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, k) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, k + 1)
+                    Next k
 
                     ' Zeroes the slot freed at the old end of the table.
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
