@@ -45,8 +45,8 @@ Partial Friend Class DB8152Operate58
         ' whatever they showed before.
         Select Case 1 - DB8152_Mode(intChoiceCardNo)
             Case 0            ' Single Axis Mode
-                ' The active selector uses Boolean mode with blue colours. The inactive one
-                ' (DBoolean5 here) becomes an adjuster in grey and keeps its old state.
+                ' The active selector uses dbControl with blue colours. The inactive one
+                ' (DBoolean5 here) becomes a dbIndicator in grey and keeps its old state.
                 DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 ' OLE colours are stored as &H00BBGGRR, so &HFF8080 is red 128, green 128, blue
                 ' 255, and &HC0C0C0 is grey 192 on all three channels.

@@ -422,7 +422,7 @@ W_Value_error:
 			On Error GoTo W_Value_error
 			If para_flag = 1 Then Exit Sub
 			If IsNumeric(SRST_Point.Text) Then
-				' Val reads the text as a number, so a fractional value is kept as typed.
+				' Val reads the text as a number, and the Integer array rounds a fractional value.
 				DB8152_SRST_Point(intChoiceCardNo) = Val(SRST_Point.Text)
 			Else
 				SRST_Point.Text = CStr(DB8152_SRST_Point(intChoiceCardNo))
@@ -473,7 +473,7 @@ W_Value_error:
 	End Sub
 	
 	''' <summary>
-	''' The stored factor may be fractional. Start_Wait_Interrupt uses CInt on the text, which
+	''' The typed factor may be fractional. Start_Wait_Interrupt uses CInt on the text, which
 	''' rounds it to a whole bit number.
 	''' </summary>
 	Private Sub txtint_factor1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtint_factor1.TextChanged
