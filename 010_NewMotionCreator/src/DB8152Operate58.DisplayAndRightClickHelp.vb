@@ -185,7 +185,7 @@ Partial Friend Class DB8152Operate58
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Catches text that IsNumeric accepts but that does not fit an Integer, such as
         ' "3000000000", and shows the message instead.
-        On Error GoTo Err_Renamed
+        On Error GoTo W_Value_error
         If para_flag = 1 Then Exit Sub
         ' Empty or non-numeric text fails IsNumeric and falls through to the restore branch.
         If IsNumeric(Distance.Text) Then
@@ -198,7 +198,7 @@ Partial Friend Class DB8152Operate58
             Distance.Text = DB8152_Distance(intChoiceCardNo)
         End If
         Exit Sub
-Err_Renamed:
+W_Value_error:
         ' After the message the stored distance is unchanged, and the overflowing text stays in
         ' the box.
         MsgBox("Float Number required ")
