@@ -11,8 +11,8 @@ Partial Friend Class fouraxisoperate34
     ''' effect on the next stroke.
     ''' </summary>
     Public Sub Thread_repeat_mode_0()
-        Dim comm_pos1 As Double
-        Dim comm_pos2 As Double
+        Dim feedbackPos As Double
+        Dim commandPos As Double
 
         ' The loop has no exit condition. It runs until its thread is ended from outside.
         While (True)
@@ -38,10 +38,10 @@ Partial Friend Class fouraxisoperate34
                                         ' take the ta_move branch even though Math.Abs hands it
                                         ' 100 for both.
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
                                             ' A target equal to the current reading records -1,
                                             ' although no travel is needed.
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 ' move_direction is set before the move call, so it
                                                 ' already shows the new heading while the call runs.
                                                 move_direction(intChoiceAxisNoa(i)) = 1
@@ -50,8 +50,8 @@ Partial Friend Class fouraxisoperate34
                                             End If
                                             Call Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                         Else
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -63,16 +63,16 @@ Partial Friend Class fouraxisoperate34
                                         ' acceleration and deceleration both match. Otherwise
                                         ' tas_move receives all four values.
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i)) And MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                         Else
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -97,16 +97,16 @@ Partial Friend Class fouraxisoperate34
                                 Else
                                     If (Curve_Mode(intChoiceAxisNoa(i)) = 0) Then
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                         Else
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -115,16 +115,16 @@ Partial Friend Class fouraxisoperate34
                                         End If
                                     Else
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i)) And MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                         Else
-                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), comm_pos1)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos1) Then
+                                            Call Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > feedbackPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -145,19 +145,19 @@ Partial Friend Class fouraxisoperate34
                                     If (Curve_Mode(intChoiceAxisNoa(i)) = 0) Then
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
                                             ' Mode 2 decides direction from get_command into
-                                            ' comm_pos2, where mode 1 uses get_position into
-                                            ' comm_pos1. Swapping one call for the other changes
+                                            ' commandPos, where mode 1 uses get_position into
+                                            ' feedbackPos. Swapping one call for the other changes
                                             ' which reading decides move_direction.
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                         Else
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -166,16 +166,16 @@ Partial Friend Class fouraxisoperate34
                                         End If
                                     Else
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i)) And MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                         Else
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position2(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position2(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -193,16 +193,16 @@ Partial Friend Class fouraxisoperate34
                                 Else
                                     If (Curve_Mode(intChoiceAxisNoa(i)) = 0) Then
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                         Else
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
@@ -211,16 +211,16 @@ Partial Friend Class fouraxisoperate34
                                         End If
                                     Else
                                         If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i)) And MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1
                                             End If
                                             Call Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                         Else
-                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), comm_pos2)
-                                            If (OM_Position1(intChoiceAxisNoa(i)) > comm_pos2) Then
+                                            Call Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                            If (OM_Position1(intChoiceAxisNoa(i)) > commandPos) Then
                                                 move_direction(intChoiceAxisNoa(i)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(i)) = -1

@@ -13,8 +13,8 @@ Partial Friend Class fouraxisoperate34
     ''' waits MP_Delay (if still enabled) plus a fixed 100 ms.
     ''' </summary>
     Sub Thread_repeat_mode_2()
-        Dim curr_p As Double
-        Dim curr_c As Double
+        Dim feedbackPos As Double
+        Dim commandPos As Double
         Do
             ' While bolInRWData is True no new move is issued. A leg already started is not
             ' stopped by this check.
@@ -37,13 +37,13 @@ Partial Friend Class fouraxisoperate34
                                     ' difference, however small, switches to ta_move with both
                                     ' rates.
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
                                         ' A target equal to the current reading falls to Else and
                                         ' records -1, even though no travel is needed. Example:
                                         ' with OM_Position1 = 0, OM_Position2 = 1000 and the axis
                                         ' at 1000, this leg records -1 and moves to 0; the next
                                         ' leg records 1 and moves to 1000.
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_p Then
+                                        If OM_Position1(intChoiceAxisNoa(2)) > feedbackPos Then
                                             ' The direction is written before the move call, so
                                             ' anything reading move_direction already sees the new
                                             ' value as the leg starts.
@@ -53,8 +53,8 @@ Partial Friend Class fouraxisoperate34
                                         End If
                                         Call Pci_8134.a_move(intChoiceAxisNoa(2), OM_Position1(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), MP_Acceleration(intChoiceAxisNoa(2)))
                                     Else
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -67,16 +67,16 @@ Partial Friend Class fouraxisoperate34
                                     ' acceleration. Otherwise tas_move receives all four rates.
                                     ' Any nonzero Curve_Mode lands in this branch.
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) And MP_S_Deceleration(intChoiceAxisNoa(2)) = MP_S_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.s_move(intChoiceAxisNoa(2), OM_Position1(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), System.Math.Abs(MP_Acceleration(intChoiceAxisNoa(2))), System.Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(2))))
                                     Else
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -97,16 +97,16 @@ Partial Friend Class fouraxisoperate34
                             Else
                                 If Curve_Mode(intChoiceAxisNoa(2)) = 0 Then
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.a_move(intChoiceAxisNoa(2), OM_Position2(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), MP_Acceleration(intChoiceAxisNoa(2)))
                                     Else
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -115,16 +115,16 @@ Partial Friend Class fouraxisoperate34
                                     End If
                                 Else
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) And MP_S_Deceleration(intChoiceAxisNoa(2)) = MP_S_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.s_move(intChoiceAxisNoa(2), OM_Position2(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), System.Math.Abs(MP_Acceleration(intChoiceAxisNoa(2))), System.Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(2))))
                                     Else
-                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), curr_p)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_p Then
+                                        Call Pci_8134.get_position(intChoiceAxisNoa(2), feedbackPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -144,20 +144,20 @@ Partial Friend Class fouraxisoperate34
                             If switch6 = False Then
                                 If Curve_Mode(intChoiceAxisNoa(2)) = 0 Then
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) Then
-                                        ' Mode 1 reads get_position into curr_p to pick the
-                                        ' direction, while mode 2 reads get_command into curr_c.
+                                        ' Mode 1 reads get_position into feedbackPos to pick the
+                                        ' direction, while mode 2 reads get_command into commandPos.
                                         ' If the two readings disagree near the target, the same
                                         ' move can record a different direction in each mode.
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.a_move(intChoiceAxisNoa(2), OM_Position2(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), MP_Acceleration(intChoiceAxisNoa(2)))
                                     Else
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -166,16 +166,16 @@ Partial Friend Class fouraxisoperate34
                                     End If
                                 Else
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) And MP_S_Deceleration(intChoiceAxisNoa(2)) = MP_S_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.s_move(intChoiceAxisNoa(2), OM_Position2(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), System.Math.Abs(MP_Acceleration(intChoiceAxisNoa(2))), System.Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(2))))
                                     Else
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position2(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position2(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -190,16 +190,16 @@ Partial Friend Class fouraxisoperate34
                             Else
                                 If Curve_Mode(intChoiceAxisNoa(2)) = 0 Then
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.a_move(intChoiceAxisNoa(2), OM_Position1(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), MP_Acceleration(intChoiceAxisNoa(2)))
                                     Else
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
@@ -208,16 +208,16 @@ Partial Friend Class fouraxisoperate34
                                     End If
                                 Else
                                     If MP_Deceleration(intChoiceAxisNoa(2)) = MP_Acceleration(intChoiceAxisNoa(2)) And MP_S_Deceleration(intChoiceAxisNoa(2)) = MP_S_Acceleration(intChoiceAxisNoa(2)) Then
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1
                                         End If
                                         Call Pci_8134.s_move(intChoiceAxisNoa(2), OM_Position1(intChoiceAxisNoa(2)), MP_Start_vel(intChoiceAxisNoa(2)), MP_Max_vel(intChoiceAxisNoa(2)), System.Math.Abs(MP_Acceleration(intChoiceAxisNoa(2))), System.Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(2))))
                                     Else
-                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), curr_c)
-                                        If OM_Position1(intChoiceAxisNoa(2)) > curr_c Then
+                                        Call Pci_8134.get_command(intChoiceAxisNoa(2), commandPos)
+                                        If OM_Position1(intChoiceAxisNoa(2)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(2)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(2)) = -1

@@ -13,8 +13,8 @@ Partial Friend Class fouraxisoperate34
 	''' thread is ended from outside.
 	''' </summary>
 	Sub Thread_repeat_mode_3()
-        Dim ff0 As Double
-        Dim ff00 As Double
+        Dim feedbackPos As Double
+        Dim commandPos As Double
 
 
         While (1)
@@ -44,12 +44,12 @@ Partial Friend Class fouraxisoperate34
                                 ' profiles.
                                 If Curve_Mode(intChoiceAxisNoa(i)) = 0 Then
                                     If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                        Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
+                                        Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
                                         ' move_direction is 1 when the target lies above the
                                         ' current reading and -1 otherwise. A target equal to the
                                         ' current position therefore records -1. Example:
                                         ' Position1 = 1000 and reading = 400 gives 1.
-                                        If OM_Position1(intChoiceAxisNoa(i)) > ff0 Then
+                                        If OM_Position1(intChoiceAxisNoa(i)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
@@ -58,8 +58,8 @@ Partial Friend Class fouraxisoperate34
                                         ' Only the other profile calls here wrap it in Math.Abs.
                                         Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                     Else
-                                        Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                        If OM_Position1(intChoiceAxisNoa(i)) > ff0 Then
+                                        Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                        If OM_Position1(intChoiceAxisNoa(i)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
@@ -67,16 +67,16 @@ Partial Friend Class fouraxisoperate34
                                         Pci_8134.ta_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(i))))
                                     End If
                                 ElseIf (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) And (MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                    Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                    If OM_Position1(intChoiceAxisNoa(i)) > ff0 Then
+                                    Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                    If OM_Position1(intChoiceAxisNoa(i)) > feedbackPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
                                     End If
                                     Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                 Else
-                                    Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                    If OM_Position1(intChoiceAxisNoa(i)) > ff0 Then
+                                    Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                    If OM_Position1(intChoiceAxisNoa(i)) > feedbackPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
@@ -99,16 +99,16 @@ Partial Friend Class fouraxisoperate34
 
                                 If Curve_Mode(intChoiceAxisNoa(i)) = 0 Then
                                     If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                        Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                        If OM_Position2(intChoiceAxisNoa(i)) > ff0 Then
+                                        Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                        If OM_Position2(intChoiceAxisNoa(i)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
                                         End If
                                         Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                     Else
-                                        Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                        If OM_Position2(intChoiceAxisNoa(i)) > ff0 Then
+                                        Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                        If OM_Position2(intChoiceAxisNoa(i)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
@@ -116,16 +116,16 @@ Partial Friend Class fouraxisoperate34
                                         Pci_8134.ta_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(i))))
                                     End If
                                 ElseIf (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) And (MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                    Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                    If OM_Position2(intChoiceAxisNoa(i)) > ff0 Then
+                                    Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                    If OM_Position2(intChoiceAxisNoa(i)) > feedbackPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
                                     End If
                                     Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                 Else
-                                    Pci_8134.get_position(intChoiceAxisNoa(i), ff0)
-                                    If OM_Position2(intChoiceAxisNoa(i)) > ff0 Then
+                                    Pci_8134.get_position(intChoiceAxisNoa(i), feedbackPos)
+                                    If OM_Position2(intChoiceAxisNoa(i)) > feedbackPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
@@ -146,16 +146,16 @@ Partial Friend Class fouraxisoperate34
                                 ' differ from the feedback reading.
                                 If Curve_Mode(intChoiceAxisNoa(i)) = 0 Then
                                     If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                        Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                        If OM_Position2(intChoiceAxisNoa(i)) > ff00 Then
+                                        Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                        If OM_Position2(intChoiceAxisNoa(i)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
                                         End If
                                         Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                     Else
-                                        Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                        If OM_Position2(intChoiceAxisNoa(i)) > ff00 Then
+                                        Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                        If OM_Position2(intChoiceAxisNoa(i)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
@@ -163,16 +163,16 @@ Partial Friend Class fouraxisoperate34
                                         Pci_8134.ta_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(i))))
                                     End If
                                 ElseIf (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) And (MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                    Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                    If OM_Position2(intChoiceAxisNoa(i)) > ff00 Then
+                                    Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                    If OM_Position2(intChoiceAxisNoa(i)) > commandPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
                                     End If
                                     Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position2(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                 Else
-                                    Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                    If OM_Position2(intChoiceAxisNoa(i)) > ff00 Then
+                                    Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                    If OM_Position2(intChoiceAxisNoa(i)) > commandPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
@@ -188,16 +188,16 @@ Partial Friend Class fouraxisoperate34
 
                                 If Curve_Mode(intChoiceAxisNoa(i)) = 0 Then
                                     If (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) Then
-                                        Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                        If OM_Position1(intChoiceAxisNoa(i)) > ff00 Then
+                                        Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                        If OM_Position1(intChoiceAxisNoa(i)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
                                         End If
                                         Pci_8134.a_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), MP_Acceleration(intChoiceAxisNoa(i)))
                                     Else
-                                        Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                        If OM_Position1(intChoiceAxisNoa(i)) > ff00 Then
+                                        Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                        If OM_Position1(intChoiceAxisNoa(i)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(i)) = -1
@@ -205,16 +205,16 @@ Partial Friend Class fouraxisoperate34
                                         Pci_8134.ta_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(i))))
                                     End If
                                 ElseIf (MP_Deceleration(intChoiceAxisNoa(i)) = MP_Acceleration(intChoiceAxisNoa(i))) And (MP_S_Deceleration(intChoiceAxisNoa(i)) = MP_S_Acceleration(intChoiceAxisNoa(i))) Then
-                                    Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                    If OM_Position1(intChoiceAxisNoa(i)) > ff00 Then
+                                    Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                    If OM_Position1(intChoiceAxisNoa(i)) > commandPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1
                                     End If
                                     Pci_8134.s_move(intChoiceAxisNoa(i), OM_Position1(intChoiceAxisNoa(i)), MP_Start_vel(intChoiceAxisNoa(i)), MP_Max_vel(intChoiceAxisNoa(i)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(i))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(i))))
                                 Else
-                                    Pci_8134.get_command(intChoiceAxisNoa(i), ff00)
-                                    If OM_Position1(intChoiceAxisNoa(i)) > ff00 Then
+                                    Pci_8134.get_command(intChoiceAxisNoa(i), commandPos)
+                                    If OM_Position1(intChoiceAxisNoa(i)) > commandPos Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
                                     Else
                                         move_direction(intChoiceAxisNoa(i)) = -1

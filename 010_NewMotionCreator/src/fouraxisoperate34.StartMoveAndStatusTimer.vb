@@ -26,10 +26,10 @@ Partial Friend Class fouraxisoperate34
 			intSelectedIndexa(Index) = cbo_Operation_Mode_4.SelectedIndex
 		End If
 		Dim rc As Short
-		Dim P1_position As Double
-		Dim P2_position As Double
-		Dim position3 As Double
-		Dim position3o As Double
+		Dim commandPos1 As Double
+		Dim commandPos2 As Double
+		Dim feedbackPos1 As Double
+		Dim feedbackPos2 As Double
 		' in_move is per slot. Once repeat mode has been armed for this slot, every later call for
 		' it stops here with a message until in_move is cleared.
 		If in_move(Index) Then
@@ -53,18 +53,18 @@ Partial Friend Class fouraxisoperate34
 							' The direction is taken from the command position against the
 							' feedback position read just after the start. If they are equal, for
 							' example on a zero-length move, the direction is -1.
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P1_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3)
-							If P1_position > position3 Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
 							rc = Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P1_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3)
-							If P1_position > position3 Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -75,18 +75,18 @@ Partial Friend Class fouraxisoperate34
 						' the S rates match. Otherwise all four values go to the asymmetric call.
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) And MP_S_Deceleration(intChoiceAxisNoa(Index)) = MP_S_Acceleration(intChoiceAxisNoa(Index)) Then
 							rc = Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P1_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3)
-							If P1_position > position3 Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
 							rc = Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P1_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3)
-							If P1_position > position3 Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -169,18 +169,18 @@ Partial Friend Class fouraxisoperate34
 							' The second direction uses OM_Position2 as its absolute target, with
 							' the same profile choice as above.
 							rc = Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P2_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3o)
-							If P2_position > position3o Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
 							rc = Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P2_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3o)
-							If P2_position > position3o Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -189,18 +189,18 @@ Partial Friend Class fouraxisoperate34
 					Else
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) And MP_S_Deceleration(intChoiceAxisNoa(Index)) = MP_S_Acceleration(intChoiceAxisNoa(Index)) Then
 							rc = Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P2_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3o)
-							If P2_position > position3o Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
 							rc = Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), P2_position)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), position3o)
-							If P2_position > position3o Then
+							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -273,7 +273,7 @@ Partial Friend Class fouraxisoperate34
 	''' re-enables a slot's controls after its single move ends.
 	''' </summary>
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-		Dim Command_int_Position As Integer         'Command position
+		Dim feedbackPos As Integer         'Feedback position
 		Dim rc As Short
 		' Any runtime error jumps to oo, which clears timer1go. Without that reset, one failed
 		' tick would leave the guard set and stop all later polling.
@@ -289,22 +289,22 @@ Partial Friend Class fouraxisoperate34
 				' inside it.
 				If Not timer1go Then
 					timer1go = True
-					Dim qqio1 As Integer
-					Dim qqio2 As Integer
-					Dim qqio3 As Integer
-					Dim qqio4 As Integer
+					Dim ioStatus1 As Integer
+					Dim ioStatus2 As Integer
+					Dim ioStatus3 As Integer
+					Dim ioStatus4 As Integer
 
-					qqio1 = 0
-					qqio2 = 0
-					qqio3 = 0
-					qqio4 = 0
+					ioStatus1 = 0
+					ioStatus2 = 0
+					ioStatus3 = 0
+					ioStatus4 = 0
 
 					' The extra parentheses pass a copy of the status, so the process routine
-					' cannot change qqio1 even if it takes its argument ByRef.
-					rc = Pci_8134.get_io_status(intChoiceAxisNo1, qqio1) : process_io_status1((qqio1))
-					rc = Pci_8134.get_io_status(intChoiceAxisNo2, qqio2) : process_io_status2((qqio2))
-					rc = Pci_8134.get_io_status(intChoiceAxisNo3, qqio3) : process_io_status3((qqio3))
-					rc = Pci_8134.get_io_status(intChoiceAxisNo4, qqio4) : process_io_status4((qqio4))
+					' cannot change ioStatus1 even if it takes its argument ByRef.
+					rc = Pci_8134.get_io_status(intChoiceAxisNo1, ioStatus1) : process_io_status1((ioStatus1))
+					rc = Pci_8134.get_io_status(intChoiceAxisNo2, ioStatus2) : process_io_status2((ioStatus2))
+					rc = Pci_8134.get_io_status(intChoiceAxisNo3, ioStatus3) : process_io_status3((ioStatus3))
+					rc = Pci_8134.get_io_status(intChoiceAxisNo4, ioStatus4) : process_io_status4((ioStatus4))
 					Dim Current_Speed As Double
 					' The speed is multiplied by the direction recorded when the move started.
 					' Before any move on an axis, move_direction holds 0 for it, so that axis
@@ -319,10 +319,10 @@ Partial Friend Class fouraxisoperate34
 					DChart1.PlotCharts(velcityarray, 4)
 					' The position text boxes show get_position, the feedback position, despite
 					' the Command_Position names.
-					rc = Pci_8134.get_position(intChoiceAxisNo1, Command_int_Position) : Command_Position_1.Text = Str(Command_int_Position)
-					rc = Pci_8134.get_position(intChoiceAxisNo2, Command_int_Position) : Command_Position_2.Text = Str(Command_int_Position)
-					rc = Pci_8134.get_position(intChoiceAxisNo3, Command_int_Position) : Command_Position_3.Text = Str(Command_int_Position)
-					rc = Pci_8134.get_position(intChoiceAxisNo4, Command_int_Position) : Command_Position_4.Text = Str(Command_int_Position)
+					rc = Pci_8134.get_position(intChoiceAxisNo1, feedbackPos) : Command_Position_1.Text = Str(feedbackPos)
+					rc = Pci_8134.get_position(intChoiceAxisNo2, feedbackPos) : Command_Position_2.Text = Str(feedbackPos)
+					rc = Pci_8134.get_position(intChoiceAxisNo3, feedbackPos) : Command_Position_3.Text = Str(feedbackPos)
+					rc = Pci_8134.get_position(intChoiceAxisNo4, feedbackPos) : Command_Position_4.Text = Str(feedbackPos)
 
 					' Controls are re-enabled only when the slot's repeat-off option is checked. A
 					' slot in repeat mode keeps its controls disabled.
