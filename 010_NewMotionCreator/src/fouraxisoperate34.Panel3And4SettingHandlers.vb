@@ -32,13 +32,13 @@ Partial Friend Class fouraxisoperate34
 		If CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_2.Text) And CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_3.Text) And CDbl(Maximum_Velocity_1.Text) >= CDbl(Maximum_Velocity_4.Text) Then
 			' The comparison uses the box text, but the stored array value of the winning panel is
 			' what is passed on.
-			DChartMaxMin((MP_Max_vel(intChoiceAxisNo1)))
+			DChartMaxMin(MP_Max_vel(intChoiceAxisNo1))
 		ElseIf CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_1.Text) And CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_3.Text) And CDbl(Maximum_Velocity_2.Text) >= CDbl(Maximum_Velocity_4.Text) Then 
-			DChartMaxMin((MP_Max_vel(intChoiceAxisNo2)))
+			DChartMaxMin(MP_Max_vel(intChoiceAxisNo2))
 		ElseIf CDbl(Maximum_Velocity_3.Text) >= CDbl(Maximum_Velocity_1.Text) And CDbl(Maximum_Velocity_3.Text) >= CDbl(Maximum_Velocity_2.Text) And CDbl(Maximum_Velocity_3.Text) >= CDbl(Maximum_Velocity_4.Text) Then 
-			DChartMaxMin((MP_Max_vel(intChoiceAxisNo3)))
+			DChartMaxMin(MP_Max_vel(intChoiceAxisNo3))
 		Else
-			DChartMaxMin((MP_Max_vel(intChoiceAxisNo4)))
+			DChartMaxMin(MP_Max_vel(intChoiceAxisNo4))
 		End If
 		
 		Exit Sub

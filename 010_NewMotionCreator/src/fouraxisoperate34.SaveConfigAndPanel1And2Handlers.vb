@@ -195,7 +195,7 @@ Label1:
 		' CheckedChanged fires both on the button being checked and on it being unchecked. Only
 		' the checked transition sets Curve_Mode, so the other radio button in the pair decides
 		' the mode.
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			' Mode 0 is the trapezoid profile. It has no S-curve terms, so the S acceleration and
 			' S deceleration boxes are disabled.
 			Curve_Mode(intChoiceAxisNo1) = 0
@@ -214,7 +214,7 @@ Label1:
 			Exit Sub
 		End If
 		
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			Curve_Mode(intChoiceAxisNo2) = 0
 			If Curve_Mode(intChoiceAxisNo2) = 0 Then
 				S_Acceleration_2.Enabled = False
@@ -231,7 +231,7 @@ Label1:
 			Exit Sub
 		End If
 		
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			' Mode 1 is the S-curve profile. It enables the S acceleration and S deceleration
 			' boxes.
 			Curve_Mode(intChoiceAxisNo1) = 1
@@ -250,7 +250,7 @@ Label1:
 			Exit Sub
 		End If
 		
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			Curve_Mode(intChoiceAxisNo2) = 1
 			If Curve_Mode(intChoiceAxisNo2) = 0 Then
 				S_Acceleration_2.Enabled = False

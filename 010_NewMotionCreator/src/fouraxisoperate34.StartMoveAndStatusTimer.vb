@@ -299,12 +299,10 @@ Partial Friend Class fouraxisoperate34
 					ioStatus3 = 0
 					ioStatus4 = 0
 
-					' The extra parentheses pass a copy of the status, so the process routine
-					' cannot change ioStatus1 even if it takes its argument ByRef.
-					rc = Pci_8134.get_io_status(intChoiceAxisNo1, ioStatus1) : process_io_status1((ioStatus1))
-					rc = Pci_8134.get_io_status(intChoiceAxisNo2, ioStatus2) : process_io_status2((ioStatus2))
-					rc = Pci_8134.get_io_status(intChoiceAxisNo3, ioStatus3) : process_io_status3((ioStatus3))
-					rc = Pci_8134.get_io_status(intChoiceAxisNo4, ioStatus4) : process_io_status4((ioStatus4))
+					rc = Pci_8134.get_io_status(intChoiceAxisNo1, ioStatus1) : process_io_status1(ioStatus1)
+					rc = Pci_8134.get_io_status(intChoiceAxisNo2, ioStatus2) : process_io_status2(ioStatus2)
+					rc = Pci_8134.get_io_status(intChoiceAxisNo3, ioStatus3) : process_io_status3(ioStatus3)
+					rc = Pci_8134.get_io_status(intChoiceAxisNo4, ioStatus4) : process_io_status4(ioStatus4)
 					Dim Current_Speed As Double
 					' The speed is multiplied by the direction recorded when the move started.
 					' Before any move on an axis, move_direction holds 0 for it, so that axis
