@@ -11,7 +11,7 @@ Partial Friend Class fouraxisoperate44
     ''' </summary>
     Public Sub Load_Config44()
         Dim strTmp As String
-        Dim intLangNo As Integer
+        Dim cardNo As Integer
         Dim axis_no As Integer
         Dim Tmp As String, RetVal As Long
         Dim SubKey As String
@@ -54,14 +54,14 @@ Partial Friend Class fouraxisoperate44
 
         ' Each card owns four consecutive axis numbers, 4 * card to 4 * card + 3. For example,
         ' card 2 has sections Axis8 to Axis11.
-        For intLangNo = 0 To MAX_CARDS_PCI_8144 - 1
-            If CARDS_PCI_8144_Status(intLangNo) = True Then
-                SubKey1 = "Card" & CStr(intLangNo)
+        For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
+            If CARDS_PCI_8144_Status(cardNo) = True Then
+                SubKey1 = "Card" & CStr(cardNo)
                 strTmp = New String(Chr(0), 255)
                 StrDefault = "FIRMWARE_Ver"
                 SubKey = "0"
                 RetVal = GetPrivateProfileString(SubKey1, StrDefault, SubKey, strTmp, 256, DesFile)
-                For axis_no = 4 * intLangNo To 4 * intLangNo + 3
+                For axis_no = 4 * cardNo To 4 * cardNo + 3
                     SubKey = "Axis" & CStr(axis_no)
                     '==================================================
                     strTmp = New String(Chr(0), 255)
@@ -102,24 +102,24 @@ Partial Friend Class fouraxisoperate44
 
                 Next axis_no
             End If
-        Next intLangNo
+        Next cardNo
 
         ' The second pass must come after the first. The hardware calls at the end of this loop
         ' use the limit, I/O and pulse values that the first pass loaded.
         DesFile = WinDir & "\8144MC.ini"
 
 
-        For intLangNo = 0 To MAX_CARDS_PCI_8144 - 1
-            If CARDS_PCI_8144_Status(intLangNo) = True Then
-                SubKey1 = "Card" & CStr(intLangNo)
+        For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
+            If CARDS_PCI_8144_Status(cardNo) = True Then
+                SubKey1 = "Card" & CStr(cardNo)
                 strTmp = New String(Chr(0), 255)
                 StrDefault = "di_int_factor"
                 Tmp = "0"
                 RetVal = GetPrivateProfileString(SubKey1, StrDefault, Tmp, strTmp, 256, DesFile)
                 ' di_int_factor is indexed by card number. Every other array here is indexed by
                 ' axis number.
-                di_int_factor(intLangNo) = CInt(strTmp)
-                For axis_no = 4 * intLangNo To 4 * intLangNo + 3
+                di_int_factor(cardNo) = CInt(strTmp)
+                For axis_no = 4 * cardNo To 4 * cardNo + 3
                     SubKey = "Axis" & CStr(axis_no)
                     strTmp = New String(Chr(0), 255)
                     StrDefault = "int_factor"
@@ -192,7 +192,7 @@ Partial Friend Class fouraxisoperate44
                 Next axis_no
 
             End If
-        Next intLangNo
+        Next cardNo
         Me.Cursor = stOrgSave  '指标滑鼠
     End Sub
     ''' <summary>
@@ -216,7 +216,7 @@ Partial Friend Class fouraxisoperate44
         Dim Outmode As Integer
         Dim firmware_ver As Integer
         Dim axis_no As Integer
-        Dim lang_no As Integer
+        Dim cardNo As Integer
 
 
         ' Version values are read from the currently chosen card only.
@@ -240,15 +240,15 @@ Partial Friend Class fouraxisoperate44
         SubKey1 = "System"
         SubKey2 = "DLL_Ver2"
         RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
-        For lang_no = 0 To MAX_CARDS_PCI_8144 - 1
-            If CARDS_PCI_8144_Status(lang_no) = True Then
-                SubKey1 = "Card" & CStr(lang_no)
+        For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
+            If CARDS_PCI_8144_Status(cardNo) = True Then
+                SubKey1 = "Card" & CStr(cardNo)
                 ' Every present card gets the firmware_ver of the card in intChoiceCardNo, not its
                 ' own value.
                 Tmp = CStr(firmware_ver)
                 SubKey2 = "FIRMWARE_Ver"
                 RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
-                For axis_no = 4 * lang_no To 4 * lang_no + 3
+                For axis_no = 4 * cardNo To 4 * cardNo + 3
                     ' SubKey1 is reused as the axis section name once the card's key has been
                     ' written.
                     SubKey1 = "Axis" & CStr(axis_no)
@@ -274,20 +274,20 @@ Partial Friend Class fouraxisoperate44
                     RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
                 Next axis_no
             End If
-        Next lang_no
+        Next cardNo
 
 
         DesFile = WinDir & "\8144MC.ini"
 
-        For lang_no = 0 To MAX_CARDS_PCI_8144 - 1
-            If CARDS_PCI_8144_Status(lang_no) = True Then
-                SubKey1 = "Card" & CStr(lang_no)
+        For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
+            If CARDS_PCI_8144_Status(cardNo) = True Then
+                SubKey1 = "Card" & CStr(cardNo)
                 ' The card-level key goes into the card section before SubKey1 is switched to the
                 ' axis sections.
-                Tmp = CStr(di_int_factor(lang_no))
+                Tmp = CStr(di_int_factor(cardNo))
                 SubKey2 = "di_int_factor"
                 RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
-                For axis_no = 4 * lang_no To 4 * lang_no + 3
+                For axis_no = 4 * cardNo To 4 * cardNo + 3
                     SubKey1 = "Axis" & CStr(axis_no)
                     '-----------------------------------------------------
                     Tmp = CStr(int_factor(axis_no))
@@ -326,7 +326,7 @@ Partial Friend Class fouraxisoperate44
                 Next axis_no
             End If
 
-        Next lang_no
+        Next cardNo
         Me.Cursor = stOrgSave  '指标滑鼠
     End Sub
     Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click

@@ -8,7 +8,7 @@ Partial Friend Class fouraxisoperate44
     ''' Leg marker for the repeat loop. 2 means the next leg uses +distance and 1 means it uses
     ''' -distance. It is a class field, not a local.
     ''' </summary>
-    Private h As Integer
+    Private nextLeg0 As Integer
     Private n As Integer
     Private r As Integer
 
@@ -163,9 +163,9 @@ Partial Friend Class fouraxisoperate44
     ''' to 0.
     ''' </summary>
     Sub Thread_repeat_mode_0()
-        Dim Thread0_plus_all As Integer
+        Dim plusDirection As Integer
         Dim repeat_i As Integer
-        Dim status_done As Integer
+        Dim motionDone As Integer
         Do
             Application.DoEvents()
             ' Settings are read only when no read/write of data is flagged. Otherwise the pass is
@@ -173,24 +173,24 @@ Partial Friend Class fouraxisoperate44
             If bolInRWData = False Then
                 ' Thread0_plus is read once per pass. Changing it during reciprocation has no
                 ' effect until the inner loop exits and a new pass begins.
-                Thread0_plus_all = Thread0_plus
+                plusDirection = Thread0_plus
                 repeat_i = 0
                 If Thread0_go = 1 Then
-                    ' A value of 1 starts with h = 2, so the first leg is +distance. Any other
+                    ' A value of 1 starts with nextLeg0 = 2, so the first leg is +distance. Any other
                     ' value takes the Else branch, where the first leg is -distance.
-                    If Thread0_plus_all = 1 Then
+                    If plusDirection = 1 Then
                         If intSelectedIndexa(repeat_i) = 0 Then
                             '-----reciprocate move---
-                            h = 2
+                            nextLeg0 = 2
                             ' The loop exits only when in_move for the slot is set to 0 or below.
                             ' The settings arrays are read fresh on every leg, so edits apply to
                             ' the next leg.
                             Do While (in_move(repeat_i) > 0)
                                 Application.DoEvents()
-                                ' A new leg is considered only when the card reports status_done
+                                ' A new leg is considered only when the card reports motionDone
                                 ' as 0. The return value is kept in n and never checked.
-                                n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), status_done)
-                                If (status_done = 0 And h = 2) Then
+                                n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), motionDone)
+                                If (motionDone = 0 And nextLeg0 = 2) Then
                                     ' A positive delay pauses this thread before the next leg. A
                                     ' negative delay matches neither this test nor the = 0 test,
                                     ' so in_move stays 1 and no further leg starts.
@@ -215,9 +215,9 @@ Partial Friend Class fouraxisoperate44
                                     ' text. Any other profile value starts no move and leaves
                                     ' in_move at 3.
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        h = 1
+                                        nextLeg0 = 1
                                         in_move(repeat_i) = 1
-                                        ' h is flipped and in_move is set back to 1 before the
+                                        ' nextLeg0 is flipped and in_move is set back to 1 before the
                                         ' call, so the next done poll starts the opposite leg.
                                         ' Arguments are distance, start speed, top speed and
                                         ' acceleration time, read for the mapped card axis.
@@ -230,7 +230,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
-                                        h = 1
+                                        nextLeg0 = 1
                                         in_move(repeat_i) = 1
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
@@ -239,7 +239,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
                                         End If
                                     End If
-                                ElseIf (status_done = 0 And h = 1) Then
+                                ElseIf (motionDone = 0 And nextLeg0 = 1) Then
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(repeat_i))))
@@ -252,7 +252,7 @@ Partial Friend Class fouraxisoperate44
                                     ' -1000, +1000, so the axis swings between its start point and
                                     ' start + 1000.
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        h = 2
+                                        nextLeg0 = 2
                                         in_move(repeat_i) = 1
                                         ' Negating the stored distance reverses the leg without
                                         ' changing the array. The recorded direction is therefore
@@ -264,7 +264,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(repeat_i)) = 1
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
-                                        h = 2
+                                        nextLeg0 = 2
                                         in_move(repeat_i) = 1
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
@@ -278,17 +278,17 @@ Partial Friend Class fouraxisoperate44
                         End If
                         '-----reciprocate move---
                     Else
-                        ' Same state machine as above, but it starts with h = 1, so the first leg
+                        ' Same state machine as above, but it starts with nextLeg0 = 1, so the first leg
                         ' is -distance and the second returns to the start point.
                         If intSelectedIndexa(repeat_i) = 0 Then
                             '-----reciprocate move---
-                            h = 1
+                            nextLeg0 = 1
                             ' As in the branch above, in_move must already be above 0, with a
                             ' value of 3 or a done axis at 1, for the first leg to start.
                             Do While (in_move(repeat_i) > 0)
                                 Application.DoEvents()
-                                n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), status_done)
-                                If (status_done = 0 And h = 2) Then
+                                n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), motionDone)
+                                If (motionDone = 0 And nextLeg0 = 2) Then
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If (Single_axis_move_delay(intChoiceAxisNoa(repeat_i))) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(repeat_i))))
@@ -298,7 +298,7 @@ Partial Friend Class fouraxisoperate44
                                         in_move(repeat_i) = 3
                                     End If
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        h = 1
+                                        nextLeg0 = 1
                                         in_move(repeat_i) = 1
                                         B_8144_start_tr_move(intChoiceAxisNoa(repeat_i), Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
@@ -307,7 +307,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
-                                        h = 1
+                                        nextLeg0 = 1
                                         in_move(repeat_i) = 1
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
@@ -316,7 +316,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
                                         End If
                                     End If
-                                ElseIf (status_done = 0 And h = 1) Then
+                                ElseIf (motionDone = 0 And nextLeg0 = 1) Then
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(repeat_i))))
@@ -326,7 +326,7 @@ Partial Friend Class fouraxisoperate44
                                         in_move(repeat_i) = 3
                                     End If
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        h = 2
+                                        nextLeg0 = 2
                                         in_move(repeat_i) = 1
                                         B_8144_start_tr_move(intChoiceAxisNoa(repeat_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
@@ -335,7 +335,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(repeat_i)) = 1
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
-                                        h = 2
+                                        nextLeg0 = 2
                                         in_move(repeat_i) = 1
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then

@@ -105,7 +105,7 @@ Partial Friend Class fouraxisoperate44
         stratmove(1, 1)
     End Sub
 	
-	Private Sub frmtwoaxesoperate_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub fouraxisoperate44_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         cbo_Operation_Mode_1.SelectedIndex = 0
         cbo_Operation_Mode_2.SelectedIndex = 0
         cbo_Operation_Mode_3.SelectedIndex = 0

@@ -12,9 +12,9 @@ Partial Friend Class fouraxisoperate44
     ''' Each loop keeps its own step flag and return-code field. The three loops run at once and
     ''' would otherwise overwrite one another's state.
     ''' </summary>
-    Dim Var_repeat As Integer
-    Dim Var_repeat2 As Integer
-    Dim Var_repeat3 As Integer
+    Dim nextLeg1 As Integer
+    Dim nextLeg2 As Integer
+    Dim nextLeg3 As Integer
     ''' <summary>
     ''' Hold the last return code from B_8144_motion_done for slots 1, 2 and 3 respectively.
     ''' </summary>
@@ -28,8 +28,8 @@ Partial Friend Class fouraxisoperate44
     ''' intSelectedIndexa(1) is 0; other values leave the slot idle.
     ''' </summary>
     Public Sub Thread_repeat_mode_1()
-        Dim iPlus As Integer, axI As Integer
-        Dim status As Integer
+        Dim plusDirection As Integer, axI As Integer
+        Dim motionDone As Integer
 
         Do While True '1
 
@@ -42,7 +42,7 @@ Partial Friend Class fouraxisoperate44
                 ' Thread1_plus and Thread1_go are read only here, before a cycle starts. Once the
                 ' inner loop runs, changing the start direction or clearing Thread1_go has no
                 ' effect. Only in_move falling to 0 or below ends the cycle.
-                iPlus = Thread1_plus
+                plusDirection = Thread1_plus
                 ' axI is the loop slot. It indexes in_move, intChoiceAxisNoa and
                 ' intSelectedIndexa, so those arrays must hold index 3. The card axis number taken
                 ' from intChoiceAxisNoa indexes the Single_axis_move_ arrays and move_direction.
@@ -50,15 +50,15 @@ Partial Friend Class fouraxisoperate44
                 ' .1           
                 If Thread1_go = 1 Then
                     ' .1.
-                    If iPlus = 1 Then ' direction
+                    If plusDirection = 1 Then ' direction
                         ' .1.1
                         If intSelectedIndexa(axI) = 0 Then ' repeat mode
 
-                            ' Var_repeat 2 means the next move uses the distance as given, and 1
+                            ' nextLeg1 = 2 means the next move uses the distance as given, and 1
                             ' means it uses the negated distance. Thread1_plus = 1 therefore
                             ' starts a cycle with the forward move. Any other value starts it with
                             ' the return move, in the branch below.
-                            Var_repeat = 2
+                            nextLeg1 = 2
                             ' .1.1.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
@@ -67,9 +67,9 @@ Partial Friend Class fouraxisoperate44
                                 ' A status of 0 is taken as motion finished. Any other status
                                 ' changes nothing, so this loop keeps polling with no sleep until
                                 ' the move ends or in_move drops to 0 or below.
-                                Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
+                                Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.1.1.1
-                                If status = 0 And Var_repeat = 2 Then ' finished
+                                If motionDone = 0 And nextLeg1 = 2 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -102,11 +102,11 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        ' Var_repeat is flipped before the move starts. The next
+                                        ' nextLeg1 is flipped before the move starts. The next
                                         ' poll that finds the axis done then takes the other
                                         ' branch and moves back. This flip is what turns single
                                         ' moves into a back-and-forth cycle.
-                                        Var_repeat = 1
+                                        nextLeg1 = 1
                                         ' Setting in_move to 1 marks the move as issued, so the
                                         ' pause runs again once it ends. If 3 were left here, the
                                         ' next finished poll would start the following move with
@@ -129,7 +129,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = -1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat = 1
+                                        nextLeg1 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -141,7 +141,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     End If
 
-                                ElseIf status = 0 And Var_repeat = 1 Then ' finished
+                                ElseIf motionDone = 0 And nextLeg1 = 1 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -161,7 +161,7 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         ' Flip back so the next finished poll starts the forward
                                         ' move again.
-                                        Var_repeat = 2
+                                        nextLeg1 = 2
                                         in_move(axI) = 1
                                         ' The return move uses the negated distance, so each pair
                                         ' of moves ends where it began. With a distance of 5000
@@ -178,7 +178,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = 1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat = 2
+                                        nextLeg1 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -200,15 +200,15 @@ Partial Friend Class fouraxisoperate44
                             ' Starting with 1 makes the first move use the negated distance. Apart
                             ' from that, this block behaves exactly like the one above, and both
                             ' must change together.
-                            Var_repeat = 1
+                            nextLeg1 = 1
                             ' .1.2.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
                                 Application.DoEvents()
 
-                                Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
+                                Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.2.1.1
-                                If status = 0 And Var_repeat = 2 Then ' finished
+                                If motionDone = 0 And nextLeg1 = 2 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -223,7 +223,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat = 1
+                                        nextLeg1 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -234,7 +234,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = -1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat = 1
+                                        nextLeg1 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -246,7 +246,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     End If
 
-                                ElseIf status = 0 And Var_repeat = 1 Then ' finished
+                                ElseIf motionDone = 0 And nextLeg1 = 1 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -261,7 +261,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat = 2
+                                        nextLeg1 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -272,7 +272,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = 1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat = 2
+                                        nextLeg1 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                   -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -300,12 +300,12 @@ Partial Friend Class fouraxisoperate44
         Loop ' 1
     End Sub
     ''' <summary>
-    ''' Same logic as the slot 1 loop, for slot 2, using Thread2_go, Thread2_plus, Var_repeat2 and
+    ''' Same logic as the slot 1 loop, for slot 2, using Thread2_go, Thread2_plus, nextLeg2 and
     ''' Bvital. Changes to one loop must be copied to all three.
     ''' </summary>
     Public Sub Thread_repeat_mode_2()
-        Dim iPlus As Integer, axI As Integer
-        Dim status As Integer
+        Dim plusDirection As Integer, axI As Integer
+        Dim motionDone As Integer
 
         Do While True '1
 
@@ -313,26 +313,26 @@ Partial Friend Class fouraxisoperate44
 
             If bolInRWData = False Then
 
-                iPlus = Thread2_plus
+                plusDirection = Thread2_plus
                 axI = 2
                 ' .1           
                 If Thread2_go = 1 Then
                     ' .1.
-                    If iPlus = 1 Then ' direction
+                    If plusDirection = 1 Then ' direction
                         ' .1.1
                         If intSelectedIndexa(axI) = 0 Then ' repeat mode
 
-                            ' Var_repeat2 has the same meaning for slot 2 as Var_repeat for slot
+                            ' nextLeg2 has the same meaning for slot 2 as nextLeg1 for slot
                             ' 1.
-                            Var_repeat2 = 2
+                            nextLeg2 = 2
                             ' .1.1.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
                                 Application.DoEvents()
 
-                                Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
+                                Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.1.1.1
-                                If status = 0 And Var_repeat2 = 2 Then ' finished
+                                If motionDone = 0 And nextLeg2 = 2 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -349,7 +349,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat2 = 1
+                                        nextLeg2 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -360,7 +360,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = -1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat2 = 1
+                                        nextLeg2 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -372,7 +372,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     End If
 
-                                ElseIf status = 0 And Var_repeat2 = 1 Then ' finished
+                                ElseIf motionDone = 0 And nextLeg2 = 1 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -387,7 +387,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat2 = 2
+                                        nextLeg2 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -398,7 +398,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = 1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat2 = 2
+                                        nextLeg2 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -417,15 +417,15 @@ Partial Friend Class fouraxisoperate44
                         ' .1.2
                         If intSelectedIndexa(axI) = 0 Then ' repeat mode
 
-                            Var_repeat2 = 1
+                            nextLeg2 = 1
                             ' .1.2.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
                                 Application.DoEvents()
 
-                                Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
+                                Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.2.1.1
-                                If status = 0 And Var_repeat2 = 2 Then ' finished
+                                If motionDone = 0 And nextLeg2 = 2 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -440,7 +440,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat2 = 1
+                                        nextLeg2 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -451,7 +451,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = -1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat2 = 1
+                                        nextLeg2 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -463,7 +463,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     End If
 
-                                ElseIf status = 0 And Var_repeat2 = 1 Then ' finished
+                                ElseIf motionDone = 0 And nextLeg2 = 1 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -478,7 +478,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat2 = 2
+                                        nextLeg2 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -489,7 +489,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = 1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat2 = 2
+                                        nextLeg2 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                   -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -515,12 +515,12 @@ Partial Friend Class fouraxisoperate44
         Loop ' 1
     End Sub
     ''' <summary>
-    ''' Same logic as the slot 1 loop, for slot 3, using Thread3_go, Thread3_plus, Var_repeat3 and
+    ''' Same logic as the slot 1 loop, for slot 3, using Thread3_go, Thread3_plus, nextLeg3 and
     ''' Cvital.
     ''' </summary>
     Public Sub Thread_repeat_mode_3()
-        Dim iPlus As Integer, axI As Integer
-        Dim status As Integer
+        Dim plusDirection As Integer, axI As Integer
+        Dim motionDone As Integer
 
         Do While True '1
 
@@ -528,26 +528,26 @@ Partial Friend Class fouraxisoperate44
 
             If bolInRWData = False Then
 
-                iPlus = Thread3_plus
+                plusDirection = Thread3_plus
                 axI = 3
                 ' .1           
                 If Thread3_go = 1 Then
                     ' .1.
-                    If iPlus = 1 Then ' direction
+                    If plusDirection = 1 Then ' direction
                         ' .1.1
                         If intSelectedIndexa(axI) = 0 Then ' repeat mode
 
-                            ' Var_repeat3 has the same meaning for slot 3 as Var_repeat for slot
+                            ' nextLeg3 has the same meaning for slot 3 as nextLeg1 for slot
                             ' 1.
-                            Var_repeat3 = 2
+                            nextLeg3 = 2
                             ' .1.1.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
                                 Application.DoEvents()
 
-                                Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
+                                Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.1.1.1
-                                If status = 0 And Var_repeat3 = 2 Then ' finished
+                                If motionDone = 0 And nextLeg3 = 2 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -564,7 +564,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat3 = 1
+                                        nextLeg3 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -575,7 +575,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = -1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat3 = 1
+                                        nextLeg3 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -587,7 +587,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     End If
 
-                                ElseIf status = 0 And Var_repeat3 = 1 Then ' finished
+                                ElseIf motionDone = 0 And nextLeg3 = 1 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -602,7 +602,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat3 = 2
+                                        nextLeg3 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -613,7 +613,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = 1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat3 = 2
+                                        nextLeg3 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -632,15 +632,15 @@ Partial Friend Class fouraxisoperate44
                         ' .1.2
                         If intSelectedIndexa(axI) = 0 Then ' repeat mode
 
-                            Var_repeat3 = 1
+                            nextLeg3 = 1
                             ' .1.2.1                                               
                             Do While in_move(axI) > 0 '                                             2
 
                                 Application.DoEvents()
 
-                                Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), status)
+                                Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.2.1.1
-                                If status = 0 And Var_repeat3 = 2 Then ' finished
+                                If motionDone = 0 And nextLeg3 = 2 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -655,7 +655,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat3 = 1
+                                        nextLeg3 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -666,7 +666,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = -1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat3 = 1
+                                        nextLeg3 = 1
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -678,7 +678,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     End If
 
-                                ElseIf status = 0 And Var_repeat3 = 1 Then ' finished
+                                ElseIf motionDone = 0 And nextLeg3 = 1 Then ' finished
 
                                     ' delay                                                ( 120304 )
 
@@ -693,7 +693,7 @@ Partial Friend Class fouraxisoperate44
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
-                                        Var_repeat3 = 2
+                                        nextLeg3 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
@@ -704,7 +704,7 @@ Partial Friend Class fouraxisoperate44
                                             move_direction(intChoiceAxisNoa(axI)) = 1
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
-                                        Var_repeat3 = 2
+                                        nextLeg3 = 2
                                         in_move(axI) = 1
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
