@@ -9,7 +9,6 @@ Partial Friend Class fouraxisoperate44
     ''' -distance. It is a class field, not a local.
     ''' </summary>
     Private nextLeg0 As Integer
-    Private n As Integer
     Private r As Integer
 
     Public WithEvents Distance4 As System.Windows.Forms.TextBox
@@ -188,8 +187,8 @@ Partial Friend Class fouraxisoperate44
                             Do While (in_move(repeat_i) > 0)
                                 Application.DoEvents()
                                 ' A new leg is considered only when the card reports motionDone
-                                ' as 0. The return value is kept in n and never checked.
-                                n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), motionDone)
+                                ' as 0. The return value is never checked.
+                                Call B_8144_motion_done(intChoiceAxisNoa(repeat_i), motionDone)
                                 If (motionDone = 0 And nextLeg0 = 2) Then
                                     ' A positive delay pauses this thread before the next leg. A
                                     ' negative delay matches neither this test nor the = 0 test,
@@ -287,7 +286,7 @@ Partial Friend Class fouraxisoperate44
                             ' value of 3 or a done axis at 1, for the first leg to start.
                             Do While (in_move(repeat_i) > 0)
                                 Application.DoEvents()
-                                n = B_8144_motion_done(intChoiceAxisNoa(repeat_i), motionDone)
+                                Call B_8144_motion_done(intChoiceAxisNoa(repeat_i), motionDone)
                                 If (motionDone = 0 And nextLeg0 = 2) Then
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If (Single_axis_move_delay(intChoiceAxisNoa(repeat_i))) <> 0 Then

@@ -42,7 +42,7 @@ Partial Friend Class fouraxisoperate44
 	Private Sub cmd_STOP_1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_1.Click
         in_move(0) = 0
 		Thread0_go = 0
-		PCI_8144.B_8144_emg_stop(CShort(intChoiceAxisNo1))
+		PCI_8144.B_8144_emg_stop(intChoiceAxisNo1)
 		Next_Card_1.Enabled = True
 		If cbo_Operation_Mode.SelectedIndex = 0 Then
 			Next_Axis_1.Enabled = True
@@ -82,7 +82,7 @@ Partial Friend Class fouraxisoperate44
 	Private Sub cmd_STOP_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_2.Click
         in_move(1) = 0
 		Thread1_go = 0
-		PCI_8144.B_8144_emg_stop(CShort(intChoiceAxisNo2))
+		PCI_8144.B_8144_emg_stop(intChoiceAxisNo2)
 		Next_Card_2.Enabled = True
 		Next_Axis_2.Enabled = True
 		Frame8.Enabled = True
@@ -121,7 +121,7 @@ Partial Friend Class fouraxisoperate44
 		intChoiceCardNo4 = MAX_CARDS_PCI_8144 - 1
 		intChoiceAxisNo4 = (MAX_CARDS_PCI_8144 - 1) * 4 + 3
 		Load_Config44()
-        DisplayCardInfoWithCardNo(CShort(intChoiceCardNo1))
+        DisplayCardInfoWithCardNo(intChoiceCardNo1)
         '===Operation panel initializing
         para_flag = 1
         DisplayData() 'speed data
@@ -136,7 +136,6 @@ Partial Friend Class fouraxisoperate44
 	
 	Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
 		Dim i_state As Integer
-		Dim m As Short
 		If cbo_Operation_Mode.SelectedIndex = 0 Then
 			If Index = 0 Then
 				intChoiceAxisNoa(Index) = intChoiceAxisNo1
@@ -152,7 +151,7 @@ Partial Friend Class fouraxisoperate44
 				intSelectedIndexa(Index) = cbo_Operation_Mode_4.SelectedIndex
 			End If
 		
-			m = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNoa(Index)), i_state)
+			Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(Index), i_state)
             
 			If i_state Then
 				MsgBox("Axis is Not Ready or In moving")
@@ -163,14 +162,14 @@ Partial Friend Class fouraxisoperate44
 					If intSelectedIndexa(Index) = 0 Then
 						If Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0 Then
 							If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                PCI_8144.B_8144_start_tr_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
+                                PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                     move_direction(intChoiceAxisNoa(Index)) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa(Index)) = -1
                                 End If
                             Else
-                                PCI_8144.B_8144_start_sr_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
+                                PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                     move_direction(intChoiceAxisNoa(Index)) = 1
                                 Else
@@ -199,14 +198,14 @@ Partial Friend Class fouraxisoperate44
 					If intSelectedIndexa(Index) = 0 Then
 						If Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0 Then
 							If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                PCI_8144.B_8144_start_tr_move(CShort(intChoiceAxisNoa(Index)), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
+                                PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(Index), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                     move_direction(intChoiceAxisNoa(Index)) = -1
                                 Else
                                     move_direction(intChoiceAxisNoa(Index)) = 1
                                 End If
                             Else
-                                PCI_8144.B_8144_start_sr_move(CShort(intChoiceAxisNoa(Index)), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
+                                PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(Index), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                     move_direction(intChoiceAxisNoa(Index)) = -1
                                 Else
@@ -241,7 +240,7 @@ Partial Friend Class fouraxisoperate44
         Dim i_limits As Integer
         Dim i_state As Integer
         Dim i_pulse As Integer
-        Dim i_error, m As Short
+        Dim i_error As Short
         '===Warning re-entrant code!! Identified and prevent re-entrant code
         On Error GoTo Err
         If ChoiceCardType = "PCI-8144" Then
@@ -249,7 +248,7 @@ Partial Friend Class fouraxisoperate44
             If Not timer1go Then
                 timer1go = True
                 'Frame DBoolean5 (list of Axis1 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(CShort(intChoiceAxisNo1), i_limits)
+                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo1, i_limits)
                 DBoolean5.SetState(6, i_limits And 1)
                 DBoolean5.SetState(5, i_limits And 2)
                 DBoolean5.SetState(4, i_limits And 4)
@@ -258,7 +257,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean5.SetState(1, i_limits And 32)
                 DBoolean5.SetState(0, i_limits And 64)
                 'Frame DBoolean8 (list of Axis2 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(CShort(intChoiceAxisNo2), i_limits)
+                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo2, i_limits)
                 DBoolean8.SetState(6, i_limits And 1)
                 DBoolean8.SetState(5, i_limits And 2)
                 DBoolean8.SetState(4, i_limits And 4)
@@ -267,7 +266,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean8.SetState(1, i_limits And 32)
                 DBoolean8.SetState(0, i_limits And 64)
                 'Frame DBoolean9 (list of Axis3 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(CShort(intChoiceAxisNo3), i_limits)
+                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo3, i_limits)
                 DBoolean9.SetState(6, i_limits And 1)
                 DBoolean9.SetState(5, i_limits And 2)
                 DBoolean9.SetState(4, i_limits And 4)
@@ -276,7 +275,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean9.SetState(1, i_limits And 32)
                 DBoolean9.SetState(0, i_limits And 64)
                 'Frame DBoolean10 (list of Axis4 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(CShort(intChoiceAxisNo4), i_limits)
+                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo4, i_limits)
                 DBoolean10.SetState(6, i_limits And 1)
                 DBoolean10.SetState(5, i_limits And 2)
                 DBoolean10.SetState(4, i_limits And 4)
@@ -286,28 +285,28 @@ Partial Friend Class fouraxisoperate44
                 DBoolean10.SetState(0, i_limits And 64)
 
                 'Frame DBoolean11 Axis1  (list of Axis1 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(CShort(intChoiceAxisNo1), i_gets_status)
+                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo1, i_gets_status)
                 DBoolean11.SetState(4, Not i_gets_status And 1)
                 DBoolean11.SetState(3, i_gets_status And 2)
                 DBoolean11.SetState(2, i_gets_status And 4)
                 DBoolean11.SetState(1, i_gets_status And 8)
                 DBoolean11.SetState(0, i_gets_status And 16)
                 'Frame DBoolean12 Axis2  (list of Axis2 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(CShort(intChoiceAxisNo2), i_gets_status)
+                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo2, i_gets_status)
                 DBoolean12.SetState(4, Not i_gets_status And 1)
                 DBoolean12.SetState(3, i_gets_status And 2)
                 DBoolean12.SetState(2, i_gets_status And 4)
                 DBoolean12.SetState(1, i_gets_status And 8)
                 DBoolean12.SetState(0, i_gets_status And 16)
                 'Frame DBoolean13 Axis3  (list of Axis3 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(CShort(intChoiceAxisNo3), i_gets_status)
+                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo3, i_gets_status)
                 DBoolean13.SetState(4, Not i_gets_status And 1)
                 DBoolean13.SetState(3, i_gets_status And 2)
                 DBoolean13.SetState(2, i_gets_status And 4)
                 DBoolean13.SetState(1, i_gets_status And 8)
                 DBoolean13.SetState(0, i_gets_status And 16)
                 'Frame DBoolean14 Axis4  (list of Axis4 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(CShort(intChoiceAxisNo4), i_gets_status)
+                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo4, i_gets_status)
                 DBoolean14.SetState(4, Not i_gets_status And 1)
                 DBoolean14.SetState(3, i_gets_status And 2)
                 DBoolean14.SetState(2, i_gets_status And 4)
@@ -315,7 +314,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean14.SetState(0, i_gets_status And 16)
 
 
-                m = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNo1), i_state)
+                Call PCI_8144.B_8144_motion_done(intChoiceAxisNo1, i_state)
                 If Repeat_Mode_OFF_1.Checked = True And i_state = 0 And Frame6.Enabled = False Then
                     Next_Card_1.Enabled = True
                     If cbo_Operation_Mode.SelectedIndex = 0 Then
@@ -328,7 +327,7 @@ Partial Friend Class fouraxisoperate44
                     Save_Config.Enabled = True
                     Close_Renamed.Enabled = True
                 End If
-                m = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNo2), i_state)
+                Call PCI_8144.B_8144_motion_done(intChoiceAxisNo2, i_state)
                 If Repeat_Mode_OFF_2.Checked = True And i_state = 0 And Frame8.Enabled = False Then
                     Next_Card_2.Enabled = True
                     Next_Axis_2.Enabled = True
@@ -339,7 +338,7 @@ Partial Friend Class fouraxisoperate44
                     Save_Config.Enabled = True
                     Close_Renamed.Enabled = True
                 End If
-                m = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNo3), i_state)
+                Call PCI_8144.B_8144_motion_done(intChoiceAxisNo3, i_state)
                 If Repeat_Mode_OFF_3.Checked = True And i_state = 0 And Frame10.Enabled = False Then
                     Next_Card_3.Enabled = True
                     Next_Axis_3.Enabled = True
@@ -350,7 +349,7 @@ Partial Friend Class fouraxisoperate44
                     Save_Config.Enabled = True
                     Close_Renamed.Enabled = True
                 End If
-                m = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNo4), i_state)
+                Call PCI_8144.B_8144_motion_done(intChoiceAxisNo4, i_state)
                 If Repeat_Mode_OFF_4.Checked = True And i_state = 0 And Frame12.Enabled = False Then
                     Next_Card_4.Enabled = True
                     Next_Axis_4.Enabled = True
@@ -362,13 +361,13 @@ Partial Friend Class fouraxisoperate44
                     Close_Renamed.Enabled = True
                 End If
 
-                PCI_8144.B_8144_get_remaining_pulse(CShort(intChoiceAxisNo1), i_pulse)
+                PCI_8144.B_8144_get_remaining_pulse(intChoiceAxisNo1, i_pulse)
                 Me.RemainingPulse0.Text = CStr(i_pulse)
-                PCI_8144.B_8144_get_remaining_pulse(CShort(intChoiceAxisNo2), i_pulse)
+                PCI_8144.B_8144_get_remaining_pulse(intChoiceAxisNo2, i_pulse)
                 Me.RemainingPulse1.Text = CStr(i_pulse)
-                PCI_8144.B_8144_get_remaining_pulse(CShort(intChoiceAxisNo3), i_pulse)
+                PCI_8144.B_8144_get_remaining_pulse(intChoiceAxisNo3, i_pulse)
                 Me.RemainingPulse2.Text = CStr(i_pulse)
-                PCI_8144.B_8144_get_remaining_pulse(CShort(intChoiceAxisNo4), i_pulse)
+                PCI_8144.B_8144_get_remaining_pulse(intChoiceAxisNo4, i_pulse)
                 Me.RemainingPulse3.Text = CStr(i_pulse)
 
                 timer1go = False

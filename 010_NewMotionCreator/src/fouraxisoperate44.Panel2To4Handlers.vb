@@ -41,8 +41,8 @@ Partial Friend Class fouraxisoperate44
 
         ' Write the result back only after the duplicate passes, so the slot never holds an
         ' intermediate pair.
-        Me.intChoiceCardNo2 = CInt(intChoiceCardNo)
-        Me.intChoiceAxisNo2 = CInt(intChoiceAxisNo)
+        Me.intChoiceCardNo2 = intChoiceCardNo
+        Me.intChoiceAxisNo2 = intChoiceAxisNo
 
         Call DisplayData()
 
@@ -79,8 +79,8 @@ Partial Friend Class fouraxisoperate44
             End If
         Next ll
 
-        Me.intChoiceCardNo3 = CInt(intChoiceCardNo)
-        Me.intChoiceAxisNo3 = CInt(intChoiceAxisNo)
+        Me.intChoiceCardNo3 = intChoiceCardNo
+        Me.intChoiceAxisNo3 = intChoiceAxisNo
 
         Call DisplayData()
 
@@ -114,8 +114,8 @@ Partial Friend Class fouraxisoperate44
                 Call NextChoiceCardNo(CARDS_PCI_8144_Status) '更新下一張選控制卡/軸號
             End If
         Next ll
-        Me.intChoiceCardNo4 = CInt(intChoiceCardNo)
-        Me.intChoiceAxisNo4 = CInt(intChoiceAxisNo)
+        Me.intChoiceCardNo4 = intChoiceCardNo
+        Me.intChoiceAxisNo4 = intChoiceAxisNo
 
 
         Call DisplayData()
@@ -346,7 +346,7 @@ ErrHandler:
 
         ' Only the radio button that becomes checked writes. The unchecked partner's event is
         ' ignored, so each switch writes the mode once.
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo2) = 0 '設定為NO_REPEAT移動模式
         End If
 
@@ -354,7 +354,7 @@ ErrHandler:
     Private Sub Repeat_Mode_OFF_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_OFF_3.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo3) = 0 '設定為NO_REPEAT移動模式
         End If
 
@@ -362,7 +362,7 @@ ErrHandler:
     Private Sub Repeat_Mode_OFF_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_OFF_4.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo4) = 0 '設定為NO_REPEAT移動模式
         End If
 
@@ -374,7 +374,7 @@ ErrHandler:
     Private Sub Repeat_Mode_ON_2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_2.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo2) = 1 '設定為REPEAT_CONTINUOUS移動模式
         End If
 
@@ -382,7 +382,7 @@ ErrHandler:
     Private Sub Repeat_Mode_ON_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_3.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo3) = 1 '設定為REPEAT_CONTINUOUS移動模式
         End If
 
@@ -390,7 +390,7 @@ ErrHandler:
     Private Sub Repeat_Mode_ON_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_4.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo4) = 1 '設定為REPEAT_CONTINUOUS移動模式
         End If
 
@@ -401,7 +401,7 @@ ErrHandler:
     Private Sub Vel_T_Curve_2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_T_Curve_2.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo2) = 0 '設定為MOTION_PROFILE_T_CURVE_MOTION速度曲線
         End If
 
@@ -409,7 +409,7 @@ ErrHandler:
     Private Sub Vel_T_Curve_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_T_Curve_3.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo3) = 0 '設定為MOTION_PROFILE_T_CURVE_MOTION速度曲線
         End If
 
@@ -417,7 +417,7 @@ ErrHandler:
     Private Sub Vel_T_Curve_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_T_Curve_4.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo4) = 0 '設定為MOTION_PROFILE_T_CURVE_MOTION速度曲線
         End If
 
@@ -425,7 +425,7 @@ ErrHandler:
     Private Sub Vel_S_Curve_2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_S_Curve_2.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo2) = 1 '設定為MOTION_PROFILE_S_CURVE_MOTION速度曲線
         End If
 
@@ -433,7 +433,7 @@ ErrHandler:
     Private Sub Vel_S_Curve_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_S_Curve_3.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo3) = 1 '設定為MOTION_PROFILE_S_CURVE_MOTION速度曲線
         End If
 
@@ -441,7 +441,7 @@ ErrHandler:
     Private Sub Vel_S_Curve_4_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_S_Curve_4.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo4) = 1 '設定為MOTION_PROFILE_S_CURVE_MOTION速度曲線
         End If
     End Sub
@@ -497,7 +497,7 @@ ErrHandler:
         Thread2_go = 0 '停止新的thread
 
         ' Only the axis number reaches the card call; the slot's card number is not passed.
-        Call PCI_8144.B_8144_emg_stop(CShort(intChoiceAxisNo3)) '緊急停止
+        Call PCI_8144.B_8144_emg_stop(intChoiceAxisNo3) '緊急停止
 
         Next_Card_3.Enabled = True
         ' The axis selector comes back only in operation mode 0. In other modes it stays disabled
@@ -522,7 +522,7 @@ ErrHandler:
         in_move(3) = 0 '改變為停止狀態
         Thread3_go = 0 '停止新的thread
 
-        Call PCI_8144.B_8144_emg_stop(CShort(intChoiceAxisNo4)) '緊急停止
+        Call PCI_8144.B_8144_emg_stop(intChoiceAxisNo4) '緊急停止
 
         Next_Card_4.Enabled = True
         If cbo_Operation_Mode.SelectedIndex = 0 Then
@@ -655,16 +655,16 @@ ErrHandler:
         ' The button suffixes are zero-based while the slot fields are one-based:
         ' Reset_RemainingPulse0 clears slot 1's axis, and Reset_RemainingPulse3 clears slot 4's.
         ' These handlers run without the IsInitializing test.
-        Call PCI_8144.B_8144_set_remaining_pulse(CShort(intChoiceAxisNo1), 0)
+        Call PCI_8144.B_8144_set_remaining_pulse(intChoiceAxisNo1, 0)
     End Sub
     Private Sub Reset_RemainingPulse1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Reset_RemainingPulse1.Click
-        Call PCI_8144.B_8144_set_remaining_pulse(CShort(intChoiceAxisNo2), 0)
+        Call PCI_8144.B_8144_set_remaining_pulse(intChoiceAxisNo2, 0)
     End Sub
     Private Sub Reset_RemainingPulse2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Reset_RemainingPulse2.Click
-        Call PCI_8144.B_8144_set_remaining_pulse(CShort(intChoiceAxisNo3), 0)
+        Call PCI_8144.B_8144_set_remaining_pulse(intChoiceAxisNo3, 0)
     End Sub
     Private Sub Reset_RemainingPulse3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Reset_RemainingPulse3.Click
-        Call PCI_8144.B_8144_set_remaining_pulse(CShort(intChoiceAxisNo4), 0)
+        Call PCI_8144.B_8144_set_remaining_pulse(intChoiceAxisNo4, 0)
     End Sub
     '重置剩餘脈波數
     Private Sub Reset_RemainingPulse0_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Reset_RemainingPulse0.MouseDown
@@ -744,7 +744,7 @@ ErrHandler:
     Private Sub Repeat_Mode_OFF_1_CheckedChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_OFF_1.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo1) = 0 '設定為NO_REPEAT移動模式
         End If
 
@@ -752,7 +752,7 @@ ErrHandler:
     Private Sub Repeat_Mode_ON_1_CheckedChanged_1(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Repeat_Mode_ON_1.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo1) = 1 '設定為REPEAT_CONTINUOUS移動模式
         End If
 

@@ -9,18 +9,12 @@ Partial Friend Class fouraxisoperate44
     '------------------------------------------------------------------------------
     ' open another loop         at 120304
     ''' <summary>
-    ''' Each loop keeps its own step flag and return-code field. The three loops run at once and
+    ''' Each loop keeps its own step flag. The three loops run at once and
     ''' would otherwise overwrite one another's state.
     ''' </summary>
     Dim nextLeg1 As Integer
     Dim nextLeg2 As Integer
     Dim nextLeg3 As Integer
-    ''' <summary>
-    ''' Hold the last return code from B_8144_motion_done for slots 1, 2 and 3 respectively.
-    ''' </summary>
-    Dim Avital As Integer
-    Dim Bvital As Integer
-    Dim Cvital As Integer
     ''' <summary>
     ''' Background loop for slot 1. It never returns, so the thread that calls it stays here for
     ''' good. Within a cycle, in_move for the slot means: 1 = move issued or pause pending, 3 =
@@ -67,7 +61,7 @@ Partial Friend Class fouraxisoperate44
                                 ' A status of 0 is taken as motion finished. Any other status
                                 ' changes nothing, so this loop keeps polling with no sleep until
                                 ' the move ends or in_move drops to 0 or below.
-                                Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
+                                Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.1.1.1
                                 If motionDone = 0 And nextLeg1 = 2 Then ' finished
 
@@ -206,7 +200,7 @@ Partial Friend Class fouraxisoperate44
 
                                 Application.DoEvents()
 
-                                Avital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
+                                Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.2.1.1
                                 If motionDone = 0 And nextLeg1 = 2 Then ' finished
 
@@ -300,8 +294,8 @@ Partial Friend Class fouraxisoperate44
         Loop ' 1
     End Sub
     ''' <summary>
-    ''' Same logic as the slot 1 loop, for slot 2, using Thread2_go, Thread2_plus, nextLeg2 and
-    ''' Bvital. Changes to one loop must be copied to all three.
+    ''' Same logic as the slot 1 loop, for slot 2, using Thread2_go, Thread2_plus and nextLeg2.
+    ''' Changes to one loop must be copied to all three.
     ''' </summary>
     Public Sub Thread_repeat_mode_2()
         Dim plusDirection As Integer, axI As Integer
@@ -330,7 +324,7 @@ Partial Friend Class fouraxisoperate44
 
                                 Application.DoEvents()
 
-                                Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
+                                Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.1.1.1
                                 If motionDone = 0 And nextLeg2 = 2 Then ' finished
 
@@ -423,7 +417,7 @@ Partial Friend Class fouraxisoperate44
 
                                 Application.DoEvents()
 
-                                Bvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
+                                Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.2.1.1
                                 If motionDone = 0 And nextLeg2 = 2 Then ' finished
 
@@ -515,8 +509,7 @@ Partial Friend Class fouraxisoperate44
         Loop ' 1
     End Sub
     ''' <summary>
-    ''' Same logic as the slot 1 loop, for slot 3, using Thread3_go, Thread3_plus, nextLeg3 and
-    ''' Cvital.
+    ''' Same logic as the slot 1 loop, for slot 3, using Thread3_go, Thread3_plus and nextLeg3.
     ''' </summary>
     Public Sub Thread_repeat_mode_3()
         Dim plusDirection As Integer, axI As Integer
@@ -545,7 +538,7 @@ Partial Friend Class fouraxisoperate44
 
                                 Application.DoEvents()
 
-                                Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
+                                Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.1.1.1
                                 If motionDone = 0 And nextLeg3 = 2 Then ' finished
 
@@ -638,7 +631,7 @@ Partial Friend Class fouraxisoperate44
 
                                 Application.DoEvents()
 
-                                Cvital = PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
+                                Call PCI_8144.B_8144_motion_done(intChoiceAxisNoa(axI), motionDone)
                                 ' .1.2.1.1
                                 If motionDone = 0 And nextLeg3 = 2 Then ' finished
 
