@@ -488,8 +488,7 @@ ErrHand:
     End Sub
 
     ''' <summary>
-    ''' This handler and Repeat_Mode_ON_1_MouseDown have no Handles clause, so they run only if they
-    ''' are attached to an event elsewhere.
+    ''' This handler and Repeat_Mode_ON_1_MouseDown run through their Handles clauses.
     ''' </summary>
     Private Sub Repeat_Mode_OFF_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Repeat_Mode_OFF_1.MouseDown
         If fouraxisoperate44.DefInstance.IsInitializing = False Then Exit Sub

@@ -161,7 +161,7 @@ Partial Friend Class fouraxisoperate44
     Dim intChoiceAxisNo4 As Integer = 0
     Dim para_flag As Integer
     ''' <summary>
-    ''' Starts False, so the timer logic keyed on it is off until something sets it.
+    ''' Starts False; a tick runs its body only while it is False.
     ''' </summary>
     Dim timer1go As Boolean = False
 
