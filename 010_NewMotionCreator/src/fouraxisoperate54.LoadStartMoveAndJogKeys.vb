@@ -203,7 +203,7 @@ Partial Friend Class fouraxisoperate54
 		para_flag = 0
 	End Sub
 
-    Private Sub frmtwoaxesoperate_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub fouraxisoperate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         cbo_Operation_Mode_1.SelectedIndex = 1
         cbo_Operation_Mode_2.SelectedIndex = 1
         cbo_Operation_Mode_3.SelectedIndex = 1

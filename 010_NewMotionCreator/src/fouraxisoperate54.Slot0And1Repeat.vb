@@ -6,11 +6,11 @@ Partial Class fouraxisoperate54
     ''' or -rel. It is flipped before each start call, so the following completion picks the other
     ''' end.
     ''' </summary>
-    Dim aa As Integer
+    Dim nextLeg1 As Integer
     ''' <summary>
     ''' Holds the last B_8154_motion_done result. Only 0 is treated as finished.
     ''' </summary>
-    Dim af As Integer
+    Dim motionDone1 As Integer
 
 
     ''' <summary>
@@ -18,7 +18,7 @@ Partial Class fouraxisoperate54
     ''' forth until in_move is set to 0 or less.
     ''' </summary>
     Sub Thread_repeat_mode_1()
-        Dim intCardNo As Integer
+        Dim plusDirection As Integer
         Dim intAxisNo As Integer
         Dim dblCurrentTarget1 As Double
         Dim dblCurrentPosition1 As Double
@@ -36,17 +36,17 @@ Partial Class fouraxisoperate54
 
             ' Only 1 versus any other value matters here. It decides which end the cycle starts
             ' from.
-            intCardNo = Thread1_plus
+            plusDirection = Thread1_plus
             ' Only axis slot 1 is driven by this loop.
             intAxisNo = 1
 
             If Thread1_go <> 1 Then GoTo loop_end
 
-            ' Both branches below are identical except for the initial value of aa.
-            If intCardNo = 1 Then
+            ' Both branches below are identical except for the initial value of nextLeg1.
+            If plusDirection = 1 Then
                 If intSelectedIndexa(intAxisNo) = 0 Then
                     ' Starting at 2 makes the first leg go to abs1.
-                    aa = 2
+                    nextLeg1 = 2
                     ' This inner loop rechecks neither Thread1_go nor bolInRWData. Only in_move
                     ' dropping to 0 or less ends it. It has no Sleep, so it polls the card
                     ' continuously.
@@ -54,11 +54,11 @@ Partial Class fouraxisoperate54
                         Application.DoEvents()
 
                         ' Polled on every pass. Any non-zero result just loops again.
-                        af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                        motionDone1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
-                        ' aa decides whether this completion starts the abs1 leg or the abs2 leg.
+                        ' nextLeg1 decides whether this completion starts the abs1 leg or the abs2 leg.
                         ' Both halves follow the same dwell-then-start sequence.
-                        If af = 0 And aa = 2 Then
+                        If motionDone1 = 0 And nextLeg1 = 2 Then
                             ' The dwell applies only in state 1. If in_move enters as 3, the first
                             ' leg starts without a dwell.
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
@@ -74,11 +74,11 @@ Partial Class fouraxisoperate54
                                 in_move(intAxisNo) = 3
                             End If
 
-                            ' aa and in_move are updated before the start call. The next time
+                            ' nextLeg1 and in_move are updated before the start call. The next time
                             ' motion_done returns 0, it then triggers a dwell and the opposite
                             ' leg.
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 1
+                                nextLeg1 = 1
                                 in_move(intAxisNo) = 1
 
                                 ' Trapezoidal absolute move to abs1.
@@ -97,7 +97,7 @@ Partial Class fouraxisoperate54
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 1
+                                nextLeg1 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -110,7 +110,7 @@ Partial Class fouraxisoperate54
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             End If
-                        ElseIf af = 0 And aa = 1 Then
+                        ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -121,7 +121,7 @@ Partial Class fouraxisoperate54
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 2
+                                nextLeg1 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -134,7 +134,7 @@ Partial Class fouraxisoperate54
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 2
+                                nextLeg1 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -151,14 +151,14 @@ Partial Class fouraxisoperate54
                     Loop
                 ElseIf intSelectedIndexa(intAxisNo) = 1 Then
                     ' Starting at 2 makes the first leg +rel.
-                    aa = 2
+                    nextLeg1 = 2
                     Do While in_move(intAxisNo) > 0
                         Application.DoEvents()
 
-                        af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                        motionDone1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
 
-                        If af = 0 And aa = 2 Then
+                        If motionDone1 = 0 And nextLeg1 = 2 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -169,7 +169,7 @@ Partial Class fouraxisoperate54
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 1
+                                nextLeg1 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -181,7 +181,7 @@ Partial Class fouraxisoperate54
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 1
+                                nextLeg1 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -192,7 +192,7 @@ Partial Class fouraxisoperate54
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             End If
-                        ElseIf af = 0 And aa = 1 Then
+                        ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -203,7 +203,7 @@ Partial Class fouraxisoperate54
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 2
+                                nextLeg1 = 2
                                 in_move(intAxisNo) = 1
 
                                 ' The negated distance brings the axis back to the start of the
@@ -217,7 +217,7 @@ Partial Class fouraxisoperate54
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 2
+                                nextLeg1 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -233,13 +233,13 @@ Partial Class fouraxisoperate54
                 End If
             ElseIf intSelectedIndexa(intAxisNo) = 0 Then
                 ' Starting at 1 makes the first leg go to abs2.
-                aa = 1
+                nextLeg1 = 1
                 Do While in_move(intAxisNo) > 0
                     Application.DoEvents()
 
-                    af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                    motionDone1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
-                    If af = 0 And aa = 2 Then
+                    If motionDone1 = 0 And nextLeg1 = 2 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -250,7 +250,7 @@ Partial Class fouraxisoperate54
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 1
+                            nextLeg1 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -263,7 +263,7 @@ Partial Class fouraxisoperate54
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 1
+                            nextLeg1 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -276,7 +276,7 @@ Partial Class fouraxisoperate54
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         End If
-                    ElseIf af = 0 And aa = 1 Then
+                    ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -287,7 +287,7 @@ Partial Class fouraxisoperate54
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 2
+                            nextLeg1 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -300,7 +300,7 @@ Partial Class fouraxisoperate54
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 2
+                            nextLeg1 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -317,13 +317,13 @@ Partial Class fouraxisoperate54
                 Loop
             ElseIf intSelectedIndexa(intAxisNo) = 1 Then
                 ' Starting at 1 makes the first leg -rel.
-                aa = 1
+                nextLeg1 = 1
                 Do While in_move(intAxisNo) > 0
                     Application.DoEvents()
 
-                    af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                    motionDone1 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
-                    If af = 0 And aa = 2 Then
+                    If motionDone1 = 0 And nextLeg1 = 2 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -334,7 +334,7 @@ Partial Class fouraxisoperate54
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 1
+                            nextLeg1 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -345,7 +345,7 @@ Partial Class fouraxisoperate54
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 1
+                            nextLeg1 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -356,7 +356,7 @@ Partial Class fouraxisoperate54
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         End If
-                    ElseIf af = 0 And aa = 1 Then
+                    ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -367,7 +367,7 @@ Partial Class fouraxisoperate54
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 2
+                            nextLeg1 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -378,7 +378,7 @@ Partial Class fouraxisoperate54
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 2
+                            nextLeg1 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -395,7 +395,7 @@ Partial Class fouraxisoperate54
 ' Also reached whenever the cycle is disabled, paused by bolInRWData, or finished.
 loop_end:
             ' Limits idle polling to about ten passes per second. After a cycle ends, the next
-            ' pass resets aa, so a restarted cycle begins from its starting end again.
+            ' pass resets nextLeg1, so a restarted cycle begins from its starting end again.
             System.Threading.Thread.Sleep(100)
         End While
 
@@ -405,12 +405,12 @@ loop_end:
 
 
     ''' <summary>
-    ''' Same as Thread_repeat_mode_1, for axis slot 0 (Thread0_go, Thread0_plus). aa and af are its own.
+    ''' Same as Thread_repeat_mode_1, for axis slot 0 (Thread0_go, Thread0_plus). nextLeg0 and motionDone0 are its own.
     ''' </summary>
     Sub Thread_repeat_mode_0()
-        Dim aa As Integer
-        Dim af As Integer
-        Dim intCardNo As Integer
+        Dim nextLeg0 As Integer
+        Dim motionDone0 As Integer
+        Dim plusDirection As Integer
         Dim intAxisNo As Integer
         Dim dblCurrentTarget1 As Double
         Dim dblCurrentPosition1 As Double
@@ -422,20 +422,20 @@ loop_end:
             End If
 
 
-            intCardNo = Thread0_plus
+            plusDirection = Thread0_plus
             intAxisNo = 0
 
             If Thread0_go <> 1 Then GoTo loop_end
 
-            If intCardNo = 1 Then
+            If plusDirection = 1 Then
                 If intSelectedIndexa(intAxisNo) = 0 Then
-                    aa = 2
+                    nextLeg0 = 2
                     Do While in_move(intAxisNo) > 0
                         Application.DoEvents()
 
-                        af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                        motionDone0 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
-                        If af = 0 And aa = 2 Then
+                        If motionDone0 = 0 And nextLeg0 = 2 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
 
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
@@ -447,7 +447,7 @@ loop_end:
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 1
+                                nextLeg0 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -460,7 +460,7 @@ loop_end:
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 1
+                                nextLeg0 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -473,7 +473,7 @@ loop_end:
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             End If
-                        ElseIf af = 0 And aa = 1 Then
+                        ElseIf motionDone0 = 0 And nextLeg0 = 1 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -484,7 +484,7 @@ loop_end:
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 2
+                                nextLeg0 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -497,7 +497,7 @@ loop_end:
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 2
+                                nextLeg0 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -513,14 +513,14 @@ loop_end:
                         End If
                     Loop
                 ElseIf intSelectedIndexa(intAxisNo) = 1 Then
-                    aa = 2
+                    nextLeg0 = 2
                     Do While in_move(intAxisNo) > 0
                         Application.DoEvents()
 
-                        af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                        motionDone0 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
 
-                        If af = 0 And aa = 2 Then
+                        If motionDone0 = 0 And nextLeg0 = 2 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -531,7 +531,7 @@ loop_end:
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 1
+                                nextLeg0 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -542,7 +542,7 @@ loop_end:
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 1
+                                nextLeg0 = 1
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -553,7 +553,7 @@ loop_end:
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                                 End If
                             End If
-                        ElseIf af = 0 And aa = 1 Then
+                        ElseIf motionDone0 = 0 And nextLeg0 = 1 Then
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -564,7 +564,7 @@ loop_end:
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                aa = 2
+                                nextLeg0 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -575,7 +575,7 @@ loop_end:
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                                aa = 2
+                                nextLeg0 = 2
                                 in_move(intAxisNo) = 1
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -590,13 +590,13 @@ loop_end:
                     Loop
                 End If
             ElseIf intSelectedIndexa(intAxisNo) = 0 Then
-                aa = 1
+                nextLeg0 = 1
                 Do While in_move(intAxisNo) > 0
                     Application.DoEvents()
 
-                    af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                    motionDone0 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
-                    If af = 0 And aa = 2 Then
+                    If motionDone0 = 0 And nextLeg0 = 2 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -607,7 +607,7 @@ loop_end:
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 1
+                            nextLeg0 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -620,7 +620,7 @@ loop_end:
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 1
+                            nextLeg0 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -633,7 +633,7 @@ loop_end:
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         End If
-                    ElseIf af = 0 And aa = 1 Then
+                    ElseIf motionDone0 = 0 And nextLeg0 = 1 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -644,7 +644,7 @@ loop_end:
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 2
+                            nextLeg0 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -657,7 +657,7 @@ loop_end:
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 2
+                            nextLeg0 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -673,13 +673,13 @@ loop_end:
                     End If
                 Loop
             ElseIf intSelectedIndexa(intAxisNo) = 1 Then
-                aa = 1
+                nextLeg0 = 1
                 Do While in_move(intAxisNo) > 0
                     Application.DoEvents()
 
-                    af = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
+                    motionDone0 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intAxisNo))
 
-                    If af = 0 And aa = 2 Then
+                    If motionDone0 = 0 And nextLeg0 = 2 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -690,7 +690,7 @@ loop_end:
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 1
+                            nextLeg0 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -701,7 +701,7 @@ loop_end:
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 1
+                            nextLeg0 = 1
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
@@ -712,7 +712,7 @@ loop_end:
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = (-1)
                             End If
                         End If
-                    ElseIf af = 0 And aa = 1 Then
+                    ElseIf motionDone0 = 0 And nextLeg0 = 1 Then
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
@@ -723,7 +723,7 @@ loop_end:
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            aa = 2
+                            nextLeg0 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -734,7 +734,7 @@ loop_end:
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
-                            aa = 2
+                            nextLeg0 = 2
                             in_move(intAxisNo) = 1
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))

@@ -15,8 +15,8 @@ Partial Friend Class fouraxisoperate54
 	''' Holds the leg just sent: 2 means the next start goes to abs1 or +rel, and 1 means it goes to
 	''' abs2 or -rel.
 	''' </summary>
-	Dim AxisTemp As Integer
-	Dim WDStatus As Integer
+	Dim nextLeg2 As Integer
+	Dim motionDone2 As Integer
 	
 	''' <summary>
 	''' Runs forever. When Thread2_go is 1, it moves UI slot 2 back and forth until in_move for that
@@ -25,9 +25,9 @@ Partial Friend Class fouraxisoperate54
 	Public Sub Thread_repeat_mode_2()
 		
 		Dim Axisxx As Integer
-		Dim RTime1 As Integer
-		Dim np As Double
-		Dim ct As Double
+		Dim plusDirection As Integer
+		Dim targetPos As Double
+		Dim currentPos As Double
 		
 		
 		' There is no exit condition, so the thread running this never returns from it.
@@ -37,23 +37,23 @@ Partial Friend Class fouraxisoperate54
 			If Not (bolInRWData) Then
 				' The value is copied here, so a change during the inner loop takes effect only
 				' after in_move reaches 0 and a new pass begins.
-				RTime1 = Thread2_plus
+				plusDirection = Thread2_plus
 				' Only UI slot 2 is driven by this routine.
 				Axisxx = 2
 				If Thread2_go = 1 Then
-					' The starting value of AxisTemp picks the first target. Here it is abs1 or
+					' The starting value of nextLeg2 picks the first target. Here it is abs1 or
 					' +rel.
-					If RTime1 = 1 Then
+					If plusDirection = 1 Then
 						If intSelectedIndexa(Axisxx) = 0 Then
-							AxisTemp = 2
+							nextLeg2 = 2
 							' The loop needs in_move above 0 on entry. It polls with only DoEvents
 							' between calls, so it spins at full rate while the axis moves.
 							Do While in_move(Axisxx) > 0
 								Application.DoEvents()
 								' The branches below act only when this call returns 0; any other
 								' value just polls again.
-								WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
-								If WDStatus = 0 And AxisTemp = 2 Then
+								motionDone2 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
+								If motionDone2 = 0 And nextLeg2 = 2 Then
 									' The delay runs after the previous move is finished and
 									' before the next start. in_move must be 1 for either branch
 									' to act.
@@ -71,35 +71,35 @@ Partial Friend Class fouraxisoperate54
 									' move. Any other value leaves in_move at 3, so the loop spins
 									' without moving.
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-										' AxisTemp and in_move are updated before the start call,
+										' nextLeg2 and in_move are updated before the start call,
 										' so the next completed move reverses the leg.
-										AxisTemp = 1
+										nextLeg2 = 1
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 										' The target and current position are read just after the
 										' start, while the axis is still near its start point. For
 										' example, target 1000 and position 200 give 1. Equal
 										' values give -1.
-										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-										If np > ct Then
+										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(Axisxx)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-										AxisTemp = 1
+										nextLeg2 = 1
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
-										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-										If np > ct Then
+										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(Axisxx)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
 										End If
 									End If
-								ElseIf WDStatus = 0 And AxisTemp = 1 Then
+								ElseIf motionDone2 = 0 And nextLeg2 = 1 Then
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 										If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -109,23 +109,23 @@ Partial Friend Class fouraxisoperate54
 										in_move(Axisxx) = 3
 									End If
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-										AxisTemp = 2
+										nextLeg2 = 2
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
-										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-										If np > ct Then
+										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(Axisxx)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-										AxisTemp = 2
+										nextLeg2 = 2
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
-										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-										If np > ct Then
+										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(Axisxx)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
@@ -136,11 +136,11 @@ Partial Friend Class fouraxisoperate54
 						ElseIf intSelectedIndexa(Axisxx) = 1 Then 'relative
 							' Relative mode begins with the +rel leg, so the loop alternates +rel
 							' and -rel and returns to the start point each cycle.
-							AxisTemp = 2
+							nextLeg2 = 2
 							Do While in_move(Axisxx) > 0
 								Application.DoEvents()
-								WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
-								If WDStatus = 0 And AxisTemp = 2 Then
+								motionDone2 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
+								If motionDone2 = 0 And nextLeg2 = 2 Then
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 										If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -150,7 +150,7 @@ Partial Friend Class fouraxisoperate54
 										in_move(Axisxx) = 3
 									End If
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-										AxisTemp = 1
+										nextLeg2 = 1
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 										' Direction comes from the sign of the distance. For
@@ -161,7 +161,7 @@ Partial Friend Class fouraxisoperate54
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-										AxisTemp = 1
+										nextLeg2 = 1
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
@@ -170,7 +170,7 @@ Partial Friend Class fouraxisoperate54
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
 										End If
 									End If
-								ElseIf WDStatus = 0 And AxisTemp = 1 Then
+								ElseIf motionDone2 = 0 And nextLeg2 = 1 Then
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 										If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -180,7 +180,7 @@ Partial Friend Class fouraxisoperate54
 										in_move(Axisxx) = 3
 									End If
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-										AxisTemp = 2
+										nextLeg2 = 2
 										in_move(Axisxx) = 1
 										' This is the return leg with the distance negated. For
 										' rel 500 it moves -500, and the direction is recorded as
@@ -194,7 +194,7 @@ Partial Friend Class fouraxisoperate54
 											move_direction(intChoiceAxisNoa(Axisxx)) = 1
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-										AxisTemp = 2
+										nextLeg2 = 2
 										in_move(Axisxx) = 1
 										PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
@@ -207,13 +207,13 @@ Partial Friend Class fouraxisoperate54
 							Loop 
 						End If
 					ElseIf intSelectedIndexa(Axisxx) = 0 Then
-						' AxisTemp starts at 1 here, so the first leg goes to abs2. The rest
+						' nextLeg2 starts at 1 here, so the first leg goes to abs2. The rest
 						' mirrors the branch above.
-						AxisTemp = 1
+						nextLeg2 = 1
 						Do While in_move(Axisxx) > 0
 							Application.DoEvents()
-							WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
-							If WDStatus = 0 And AxisTemp = 2 Then
+							motionDone2 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
+							If motionDone2 = 0 And nextLeg2 = 2 Then
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -223,29 +223,29 @@ Partial Friend Class fouraxisoperate54
 									in_move(Axisxx) = 3
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-									AxisTemp = 1
+									nextLeg2 = 1
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
-									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-									If np > ct Then
+									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+									If targetPos > currentPos Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
 									Else
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-									AxisTemp = 1
+									nextLeg2 = 1
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
-									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-									If np > ct Then
+									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+									If targetPos > currentPos Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
 									Else
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
 									End If
 								End If
-							ElseIf WDStatus = 0 And AxisTemp = 1 Then
+							ElseIf motionDone2 = 0 And nextLeg2 = 1 Then
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -255,23 +255,23 @@ Partial Friend Class fouraxisoperate54
 									in_move(Axisxx) = 3
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-									AxisTemp = 2
+									nextLeg2 = 2
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
-									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-									If np > ct Then
+									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+									If targetPos > currentPos Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
 									Else
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-									AxisTemp = 2
+									nextLeg2 = 2
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
-									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), np)
-									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), ct)
-									If np > ct Then
+									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
+									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
+									If targetPos > currentPos Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
 									Else
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
@@ -281,11 +281,11 @@ Partial Friend Class fouraxisoperate54
 						Loop 
 					ElseIf intSelectedIndexa(Axisxx) = 1 Then 'relative
 						' The first leg here is -rel, which is then followed by +rel.
-						AxisTemp = 1
+						nextLeg2 = 1
 						Do While in_move(Axisxx) > 0
 							Application.DoEvents()
-							WDStatus = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
-							If WDStatus = 0 And AxisTemp = 2 Then
+							motionDone2 = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(Axisxx))
+							If motionDone2 = 0 And nextLeg2 = 2 Then
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -295,7 +295,7 @@ Partial Friend Class fouraxisoperate54
 									in_move(Axisxx) = 3
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-									AxisTemp = 1
+									nextLeg2 = 1
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
@@ -304,7 +304,7 @@ Partial Friend Class fouraxisoperate54
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-									AxisTemp = 1
+									nextLeg2 = 1
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
@@ -313,7 +313,7 @@ Partial Friend Class fouraxisoperate54
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
 									End If
 								End If
-							ElseIf WDStatus = 0 And AxisTemp = 1 Then
+							ElseIf motionDone2 = 0 And nextLeg2 = 1 Then
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
@@ -323,7 +323,7 @@ Partial Friend Class fouraxisoperate54
 									in_move(Axisxx) = 3
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
-									AxisTemp = 2
+									nextLeg2 = 2
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(Axisxx), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
@@ -332,7 +332,7 @@ Partial Friend Class fouraxisoperate54
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
-									AxisTemp = 2
+									nextLeg2 = 2
 									in_move(Axisxx) = 1
 									PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then

@@ -16,9 +16,9 @@ Partial Friend Class fouraxisoperate54
     ''' </summary>
     Sub Thread_repeat_mode_3()
         Dim i, j As Integer
-        ' Static, so k and k1 keep their values between calls. k is set again before each inner
+        ' Static, so k and motionDone3 keep their values between calls. k is set again before each inner
         ' loop, so a leftover value never picks the first leg.
-        Static k1, k As Integer
+        Static motionDone3, k As Integer
         Dim current_position As Double
         Dim target_position As Double
 
@@ -54,8 +54,8 @@ Partial Friend Class fouraxisoperate54
                                 Application.DoEvents()
                                 ' The code treats a return of 0 as the point where the next leg
                                 ' may begin. Any other value just polls again.
-                                k1 = B_8154_motion_done(intChoiceAxisNoa(j))
-                                If k1 = 0 And k = 2 Then
+                                motionDone3 = B_8154_motion_done(intChoiceAxisNoa(j))
+                                If motionDone3 = 0 And k = 2 Then
                                     ' A positive delay is passed to Thread.Sleep as milliseconds.
                                     ' Under Option Strict Off the Double is narrowed to Integer,
                                     ' so 1500.6 becomes 1501. A value above Int32.MaxValue throws.
@@ -109,7 +109,7 @@ Partial Friend Class fouraxisoperate54
                                         End If
 
                                     End If
-                                ElseIf k1 = 0 And k = 1 Then
+                                ElseIf motionDone3 = 0 And k = 1 Then
 
 
                                     ' Same pause and stop rule as the first leg. The leg started
@@ -165,8 +165,8 @@ Partial Friend Class fouraxisoperate54
                             k = 2
                             While in_move(j) > 0
                                 Application.DoEvents()
-                                k1 = B_8154_motion_done(intChoiceAxisNoa(j))
-                                If k1 = 0 And k = 2 Then
+                                motionDone3 = B_8154_motion_done(intChoiceAxisNoa(j))
+                                If motionDone3 = 0 And k = 2 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -198,7 +198,7 @@ Partial Friend Class fouraxisoperate54
                                             move_direction(intChoiceAxisNoa(j)) = -1
                                         End If
                                     End If
-                                ElseIf k1 = 0 And k = 1 Then
+                                ElseIf motionDone3 = 0 And k = 1 Then
 
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
@@ -242,8 +242,8 @@ Partial Friend Class fouraxisoperate54
                             k = 1
                             While in_move(j) > 0
                                 Application.DoEvents()
-                                k1 = B_8154_motion_done(intChoiceAxisNoa(j))
-                                If k1 = 0 And k = 2 Then
+                                motionDone3 = B_8154_motion_done(intChoiceAxisNoa(j))
+                                If motionDone3 = 0 And k = 2 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -281,7 +281,7 @@ Partial Friend Class fouraxisoperate54
                                             move_direction(intChoiceAxisNoa(j)) = -1
                                         End If
                                     End If
-                                ElseIf k1 = 0 And k = 1 Then
+                                ElseIf motionDone3 = 0 And k = 1 Then
 
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
@@ -328,8 +328,8 @@ Partial Friend Class fouraxisoperate54
                             k = 1
                             While in_move(j) > 0
                                 Application.DoEvents()
-                                k1 = B_8154_motion_done(intChoiceAxisNoa(j))
-                                If k1 = 0 And k = 2 Then
+                                motionDone3 = B_8154_motion_done(intChoiceAxisNoa(j))
+                                If motionDone3 = 0 And k = 2 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -359,7 +359,7 @@ Partial Friend Class fouraxisoperate54
                                             move_direction(intChoiceAxisNoa(j)) = -1
                                         End If
                                     End If
-                                ElseIf k1 = 0 And k = 1 Then
+                                ElseIf motionDone3 = 0 And k = 1 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))

@@ -24,7 +24,7 @@ Partial Friend Class fouraxisoperate54
         Const Bit0 As Short = 0
         Dim Speed As Double
 
-        Dim DistancePoint As Integer
+        Dim feedbackPos As Integer
 
         On Error GoTo Timer1_Error
         If ChoiceCardType = "PCI-8154" Then
@@ -146,17 +146,17 @@ Partial Friend Class fouraxisoperate54
             objA = velcityarray
             DChart1.PlotCharts(objA, 4)
 
-            B_8154_get_position(intChoiceAxisNo1, DistancePoint)
-            Command_Position_1.Text = Str(DistancePoint)
+            B_8154_get_position(intChoiceAxisNo1, feedbackPos)
+            Command_Position_1.Text = Str(feedbackPos)
 
-            B_8154_get_position(intChoiceAxisNo2, DistancePoint)
-            Command_Position_2.Text = Str(DistancePoint)
+            B_8154_get_position(intChoiceAxisNo2, feedbackPos)
+            Command_Position_2.Text = Str(feedbackPos)
 
-            B_8154_get_position(intChoiceAxisNo3, DistancePoint)
-            Command_Position_3.Text = Str(DistancePoint)
+            B_8154_get_position(intChoiceAxisNo3, feedbackPos)
+            Command_Position_3.Text = Str(feedbackPos)
 
-            B_8154_get_position(intChoiceAxisNo4, DistancePoint)
-            Command_Position_4.Text = Str(DistancePoint)
+            B_8154_get_position(intChoiceAxisNo4, feedbackPos)
+            Command_Position_4.Text = Str(feedbackPos)
 
             ' Completion is only checked when repeat mode is off for this axis. With repeat mode
             ' on, the controls stay in their current state.
