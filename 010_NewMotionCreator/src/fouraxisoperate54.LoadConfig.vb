@@ -413,9 +413,7 @@ T_Deceleration_2_Error:
                     ' for this axis.
                     Call B_8154_set_servo(i, SVON_logic(i))
 
-                    ' CShort narrows the axis index. Axis numbers stay well inside Short range, so
-                    ' this cannot overflow.
-                    Call B_8154_set_motion_int_factor(CShort(i), int_factor(i))
+                    Call B_8154_set_motion_int_factor(i, int_factor(i))
 
                 Next i
 

@@ -87,8 +87,8 @@ Partial Class fouraxisoperate54
                                 ' The target is read after the start call, so it is the new
                                 ' target. The position is read at once, while the axis is still
                                 ' near its start point.
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 ' If the target equals the current position, the direction is
                                 ' recorded as -1.
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
@@ -102,8 +102,8 @@ Partial Class fouraxisoperate54
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -126,8 +126,8 @@ Partial Class fouraxisoperate54
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -139,8 +139,8 @@ Partial Class fouraxisoperate54
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -255,8 +255,8 @@ Partial Class fouraxisoperate54
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -268,8 +268,8 @@ Partial Class fouraxisoperate54
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -292,8 +292,8 @@ Partial Class fouraxisoperate54
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -305,8 +305,8 @@ Partial Class fouraxisoperate54
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -452,8 +452,8 @@ loop_end:
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -465,8 +465,8 @@ loop_end:
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -489,8 +489,8 @@ loop_end:
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -502,8 +502,8 @@ loop_end:
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                                PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                                PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                                PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                                PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                                 If dblCurrentTarget1 > dblCurrentPosition1 Then
                                     move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                                 Else
@@ -612,8 +612,8 @@ loop_end:
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -625,8 +625,8 @@ loop_end:
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -649,8 +649,8 @@ loop_end:
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else
@@ -662,8 +662,8 @@ loop_end:
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
-                            PCI_8154.B_8154_get_target_pos(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentTarget1)
-                            PCI_8154.B_8154_get_position(CShort(intChoiceAxisNoa(intAxisNo)), dblCurrentPosition1)
+                            PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intAxisNo), dblCurrentTarget1)
+                            PCI_8154.B_8154_get_position(intChoiceAxisNoa(intAxisNo), dblCurrentPosition1)
                             If dblCurrentTarget1 > dblCurrentPosition1 Then
                                 move_direction(intChoiceAxisNoa(intAxisNo)) = 1
                             Else

@@ -139,12 +139,10 @@ Partial Friend Class fouraxisoperate54
             velcityarray(3) = Speed * move_direction(intChoiceAxisNo4)
             Show_Vel_4.Text = velcityarray(3)
 
-            Dim objA As Object
 
             ' PlotCharts takes the values as an Object. The 4 is the count of values in
             ' velcityarray.
-            objA = velcityarray
-            DChart1.PlotCharts(objA, 4)
+            DChart1.PlotCharts(velcityarray, 4)
 
             B_8154_get_position(intChoiceAxisNo1, feedbackPos)
             Command_Position_1.Text = Str(feedbackPos)
