@@ -417,7 +417,7 @@ Err_Disp:
 
             ' Twelve groups of four cover indices 0 to 47, the same range the file branch reads.
             ' For example, I = 11 and J = 3 gives index 47.
-            For I = 0 To 11
+            For I = 0 To MAX_PCI_CARDS - 1
                 For J = 0 To 3
                     PLS_outmode_340(I * 4 + J) = 0
                     ' Unlike the other settings, which default to 0, this one defaults to 2.

@@ -18,17 +18,17 @@ Partial Friend Class fouraxisoperate34
         ' The 2048 bit is always subtracted, even when the INP lamp is disabled, or every lower
         ' test would see a value that is too large.
         If INP_Enable_340(intChoiceAxisNo1) = 1 Then
-            If (io_sts >= 2048) Then
+            If (io_sts >= inp_sts) Then
                 ' FromOle takes a BGR value, so &HFF00 is green (bit set) and &HFF is red (bit
                 ' clear).
                 IO_Status_INP1.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP1.BackColor = ColorTranslator.FromOle(&HFF)
             End If
         Else
-            If (io_sts >= 2048) Then
-                io_sts = io_sts - 2048
+            If (io_sts >= inp_sts) Then
+                io_sts = io_sts - inp_sts
             End If
             ' Black marks a lamp whose signal is turned off for this axis, whatever its bit says.
             IO_Status_INP1.BackColor = ColorTranslator.FromOle(0)
@@ -36,12 +36,12 @@ Partial Friend Class fouraxisoperate34
 
         ' Bits 1024 and 512 have no lamp here but must still be stripped before RDY is tested at
         ' 256.
-        If (io_sts >= 1024) Then
-            io_sts = io_sts - 1024
+        If (io_sts >= erc_sts) Then
+            io_sts = io_sts - erc_sts
         End If
       
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
 
         'Add for Mark2_341,sgn_inp,2006.3.9, sgn_inp change to sgn_sftlim !!!! Soft Limit Positive 
@@ -53,37 +53,37 @@ Partial Friend Class fouraxisoperate34
         End If
         'End Add for Mark2_341,sgn_inp,2006.3.9,  !!!!
 
-        If (io_sts >= 256) Then
+        If (io_sts >= rdy_sts) Then
             IO_Status_RDY1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 128) Then
+        If (io_sts >= svon_sts) Then
             IO_Status_SVON1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 64) Then
+        If (io_sts >= alm_switch) Then
             IO_Status_ALM1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 32) Then
+        If (io_sts >= idx_switch) Then
             IO_Status_EZ1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 16) Then
+        If (io_sts >= org_limit) Then
             IO_Status_ORG1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
@@ -91,43 +91,43 @@ Partial Friend Class fouraxisoperate34
         ' MSD and PSD follow the same rule as INP: their bits are removed whether or not their
         ' lamps are enabled, and disabled lamps go black.
         If SD_Enable_340(intChoiceAxisNo1) = 1 Then
-            If (io_sts >= 8) Then
+            If (io_sts >= nsd_switch) Then
                 IO_Status_MSD1.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD1.BackColor = ColorTranslator.FromOle(&HFF)
             End If
 
-            If (io_sts >= 4) Then
+            If (io_sts >= psd_switch) Then
                 IO_Status_PSD1.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD1.BackColor = ColorTranslator.FromOle(&HFF)
             End If
 
         Else
-            If (io_sts >= 8) Then
-                io_sts = io_sts - 8
+            If (io_sts >= nsd_switch) Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD1.BackColor = ColorTranslator.FromOle(0)
 
-            If (io_sts >= 4) Then
-                io_sts = io_sts - 4
+            If (io_sts >= psd_switch) Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD1.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 2) Then
+        If (io_sts >= neg_limit) Then
             IO_Status_MEL1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
      
         ' For a word in 0..4095, io_sts is 0 after this step.
-        If (io_sts >= 1) Then
+        If (io_sts >= pos_limit) Then
             IO_Status_PEL1.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL1.BackColor = ColorTranslator.FromOle(&HFF)
         End If
@@ -139,25 +139,25 @@ Partial Friend Class fouraxisoperate34
     Private Sub process_io_status2(ByVal io_sts As Integer)
 
         If INP_Enable_340(intChoiceAxisNo2) = 1 Then
-            If (io_sts >= 2048) Then
+            If (io_sts >= inp_sts) Then
                 IO_Status_INP2.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP2.BackColor = ColorTranslator.FromOle(&HFF)
             End If
         Else
-            If (io_sts >= 2048) Then
-                io_sts = io_sts - 2048
+            If (io_sts >= inp_sts) Then
+                io_sts = io_sts - inp_sts
             End If
             IO_Status_INP2.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 1024) Then
-            io_sts = io_sts - 1024
+        If (io_sts >= erc_sts) Then
+            io_sts = io_sts - erc_sts
         End If
         
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
 
         'Add for Mark2_341,sgn_inp,2006.3.9, sgn_inp change to sgn_sftlim !!!! Soft Limit Positive 
@@ -167,78 +167,78 @@ Partial Friend Class fouraxisoperate34
         'End Add for Mark2_341,sgn_inp,2006.3.9,  !!!!
 
 
-        If (io_sts >= 256) Then
+        If (io_sts >= rdy_sts) Then
             IO_Status_RDY2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 128) Then
+        If (io_sts >= svon_sts) Then
             IO_Status_SVON2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 64) Then
+        If (io_sts >= alm_switch) Then
             IO_Status_ALM2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 32) Then
+        If (io_sts >= idx_switch) Then
             IO_Status_EZ2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 16) Then
+        If (io_sts >= org_limit) Then
             IO_Status_ORG2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
         If SD_Enable_340(intChoiceAxisNo2) = 1 Then
 
-            If (io_sts >= 8) Then
+            If (io_sts >= nsd_switch) Then
                 IO_Status_MSD2.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD2.BackColor = ColorTranslator.FromOle(&HFF)
             End If
 
-            If (io_sts >= 4) Then
+            If (io_sts >= psd_switch) Then
                 IO_Status_PSD2.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD2.BackColor = ColorTranslator.FromOle(&HFF)
             End If
         Else
-            If (io_sts >= 8) Then
-                io_sts = io_sts - 8
+            If (io_sts >= nsd_switch) Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD2.BackColor = ColorTranslator.FromOle(0)
 
-            If (io_sts >= 4) Then
-                io_sts = io_sts - 4
+            If (io_sts >= psd_switch) Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD2.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 2) Then
+        If (io_sts >= neg_limit) Then
             IO_Status_MEL2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 1) Then
+        If (io_sts >= pos_limit) Then
             IO_Status_PEL2.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL2.BackColor = ColorTranslator.FromOle(&HFF)
         End If
@@ -250,25 +250,25 @@ Partial Friend Class fouraxisoperate34
     Private Sub process_io_status3(ByVal io_sts As Integer)
 
         If INP_Enable_340(intChoiceAxisNo3) = 1 Then
-            If (io_sts >= 2048) Then
+            If (io_sts >= inp_sts) Then
                 IO_Status_INP3.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP3.BackColor = ColorTranslator.FromOle(&HFF)
             End If
         Else
-            If (io_sts >= 2048) Then
-                io_sts = io_sts - 2048
+            If (io_sts >= inp_sts) Then
+                io_sts = io_sts - inp_sts
             End If
             IO_Status_INP3.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 1024) Then
-            io_sts = io_sts - 1024
+        If (io_sts >= erc_sts) Then
+            io_sts = io_sts - erc_sts
         End If
      
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
 
         'Add for Mark2_341,sgn_inp,2006.3.9, sgn_inp change to sgn_sftlim !!!! Soft Limit Positive 
@@ -277,79 +277,79 @@ Partial Friend Class fouraxisoperate34
         End If
         'End Add for Mark2_341,sgn_inp,2006.3.9,  !!!!
 
-        If (io_sts >= 256) Then
+        If (io_sts >= rdy_sts) Then
             IO_Status_RDY3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 128) Then
+        If (io_sts >= svon_sts) Then
             IO_Status_SVON3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 64) Then
+        If (io_sts >= alm_switch) Then
             IO_Status_ALM3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 32) Then
+        If (io_sts >= idx_switch) Then
             IO_Status_EZ3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 16) Then
+        If (io_sts >= org_limit) Then
             IO_Status_ORG3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
         If SD_Enable_340(intChoiceAxisNo3) = 1 Then
 
-            If (io_sts >= 8) Then
+            If (io_sts >= nsd_switch) Then
                 IO_Status_MSD3.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD3.BackColor = ColorTranslator.FromOle(&HFF)
             End If
 
-            If (io_sts >= 4) Then
+            If (io_sts >= psd_switch) Then
                 IO_Status_PSD3.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD3.BackColor = ColorTranslator.FromOle(&HFF)
             End If
 
         Else
-            If (io_sts >= 8) Then
-                io_sts = io_sts - 8
+            If (io_sts >= nsd_switch) Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD3.BackColor = ColorTranslator.FromOle(0)
 
-            If (io_sts >= 4) Then
-                io_sts = io_sts - 4
+            If (io_sts >= psd_switch) Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD3.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 2) Then
+        If (io_sts >= neg_limit) Then
             IO_Status_MEL3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 1) Then
+        If (io_sts >= pos_limit) Then
             IO_Status_PEL3.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL3.BackColor = ColorTranslator.FromOle(&HFF)
         End If
@@ -363,25 +363,25 @@ Partial Friend Class fouraxisoperate34
 
 
         If INP_Enable_340(intChoiceAxisNo4) = 1 Then
-            If (io_sts >= 2048) Then
+            If (io_sts >= inp_sts) Then
                 IO_Status_INP4.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP4.BackColor = ColorTranslator.FromOle(&HFF)
             End If
         Else
-            If (io_sts >= 2048) Then
-                io_sts = io_sts - 2048
+            If (io_sts >= inp_sts) Then
+                io_sts = io_sts - inp_sts
             End If
             IO_Status_INP4.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 1024) Then
-            io_sts = io_sts - 1024
+        If (io_sts >= erc_sts) Then
+            io_sts = io_sts - erc_sts
         End If
      
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
 
         'Add for Mark2_341,sgn_inp,2006.3.9, sgn_inp change to sgn_sftlim !!!! Soft Limit Positive 
@@ -391,78 +391,78 @@ Partial Friend Class fouraxisoperate34
         'End Add for Mark2_341,sgn_inp,2006.3.9,  !!!!
 
 
-        If (io_sts >= 256) Then
+        If (io_sts >= rdy_sts) Then
             IO_Status_RDY4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY4.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 128) Then
+        If (io_sts >= svon_sts) Then
             IO_Status_SVON4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON4.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 64) Then
+        If (io_sts >= alm_switch) Then
             IO_Status_ALM4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM4.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 32) Then
+        If (io_sts >= idx_switch) Then
             IO_Status_EZ4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ4.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 16) Then
+        If (io_sts >= org_limit) Then
             IO_Status_ORG4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG4.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
         If SD_Enable_340(intChoiceAxisNo4) = 1 Then
 
-            If (io_sts >= 8) Then
+            If (io_sts >= nsd_switch) Then
                 IO_Status_MSD4.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD4.BackColor = ColorTranslator.FromOle(&HFF)
             End If
 
-            If (io_sts >= 4) Then
+            If (io_sts >= psd_switch) Then
                 IO_Status_PSD4.BackColor = ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD4.BackColor = ColorTranslator.FromOle(&HFF)
             End If
         Else
-            If (io_sts >= 8) Then
-                io_sts = io_sts - 8
+            If (io_sts >= nsd_switch) Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD4.BackColor = ColorTranslator.FromOle(0)
 
-            If (io_sts >= 4) Then
-                io_sts = io_sts - 4
+            If (io_sts >= psd_switch) Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD4.BackColor = ColorTranslator.FromOle(0)
         End If
 
-        If (io_sts >= 2) Then
+        If (io_sts >= neg_limit) Then
             IO_Status_MEL4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL4.BackColor = ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 1) Then
+        If (io_sts >= pos_limit) Then
             IO_Status_PEL4.BackColor = ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL4.BackColor = ColorTranslator.FromOle(&HFF)
         End If

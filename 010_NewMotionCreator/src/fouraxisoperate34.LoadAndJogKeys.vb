@@ -202,7 +202,7 @@ Partial Friend Class fouraxisoperate34
             ' The file layout is 12 blocks, one per card. Each block has 4 values per field, in
             ' the order below. Reading must follow exactly this order, or every later value lands
             ' in the wrong field.
-            For loop_count = 0 To 11
+            For loop_count = 0 To MAX_PCI_CARDS - 1
                 Input(2, Pos_Err_Range(loop_count * 4 + 0))
                 Input(2, Pos_Err_Range(loop_count * 4 + 1))
                 Input(2, Pos_Err_Range(loop_count * 4 + 2))
@@ -274,7 +274,7 @@ Partial Friend Class fouraxisoperate34
             ' loads.
             FileClose(2)
         Else
-            For loop_count = 0 To 11
+            For loop_count = 0 To MAX_PCI_CARDS - 1
                 For loop_sss = 0 To 3
                     Pos_Err_Range(loop_count * 4 + loop_sss) = 0
                     Move_Mode(loop_count * 4 + loop_sss) = 0

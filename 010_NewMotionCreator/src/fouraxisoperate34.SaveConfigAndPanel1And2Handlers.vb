@@ -25,7 +25,7 @@ Partial Friend Class fouraxisoperate34
 		' Each pass writes one group of fifteen rows, and each row holds four consecutive entries
 		' (index*4 to index*4+3). Twelve passes cover indices 0 to 47, so every array below must
 		' hold at least 48 entries. Changing the row order or count changes the file layout.
-		For index = 0 To 11
+		For index = 0 To MAX_PCI_CARDS - 1
 			PrintLine(2, Pos_Err_Range(index * 4 + 0), Pos_Err_Range(index * 4 + 1), Pos_Err_Range(index * 4 + 2), Pos_Err_Range(index * 4 + 3))
 			PrintLine(2, Move_Mode(index * 4 + 0), Move_Mode(index * 4 + 1), Move_Mode(index * 4 + 2), Move_Mode(index * 4 + 3))
 			PrintLine(2, Repeat_Mode(index * 4 + 0), Repeat_Mode(index * 4 + 1), Repeat_Mode(index * 4 + 2), Repeat_Mode(index * 4 + 3))
