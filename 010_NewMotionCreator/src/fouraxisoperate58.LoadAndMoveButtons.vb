@@ -89,15 +89,15 @@ Partial Friend Class fouraxisoperate58
     End Sub
 
     Private Sub cmd_STOP_1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_1.Click
-        Dim JSID As Short
+        Dim motionDone As Short
         ' Clears the repeat flags that stratmove set for slot 1 before the axis is stopped.
         in_move(0) = 0
         Thread0_go = 0
-        JSID = B_8158_motion_done(intChoiceAxisNo1)
+        motionDone = B_8158_motion_done(intChoiceAxisNo1)
 
         ' A status of 14 gets an emergency stop. Any other status decelerates over the axis's own
         ' deceleration time, which is looked up by axis number, not slot.
-        If JSID = 14 Then
+        If motionDone = 14 Then
             B_8158_emg_stop(intChoiceAxisNo1)
         Else
             B_8158_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
@@ -135,13 +135,13 @@ Partial Friend Class fouraxisoperate58
         stratmove(1, 0)
     End Sub
     Private Sub cmd_STOP_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_2.Click
-        Dim JSID As Short
+        Dim motionDone As Short
         ' Same as cmd_STOP_1_Click, for slot 2.
         in_move(1) = 0
         Thread1_go = 0
-        JSID = B_8158_motion_done(intChoiceAxisNo2)
+        motionDone = B_8158_motion_done(intChoiceAxisNo2)
 
-        If JSID = 14 Then
+        If motionDone = 14 Then
             B_8158_emg_stop(intChoiceAxisNo2)
         Else
             B_8158_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))
@@ -196,7 +196,7 @@ Partial Friend Class fouraxisoperate58
     ''' <summary>
     ''' The combo index 1 picks relative moves, as stratmove reads them (0 absolute, 1 relative).
     ''' </summary>
-    Private Sub frmtwoaxesoperate_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub fouraxisoperate58_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         cbo_Operation_Mode_1.SelectedIndex = 1
         cbo_Operation_Mode_2.SelectedIndex = 1
         cbo_Operation_Mode_3.SelectedIndex = 1
@@ -261,11 +261,11 @@ Partial Friend Class fouraxisoperate58
             intSelectedIndexa(Index) = cbo_Operation_Mode_4.SelectedIndex
         End If
 
-        Dim command_positiona As Double
+        Dim feedbackPos As Double
         ' The status is read before any move command is issued. The check at the end tests this
         ' earlier status.
         Dim cur_sta As Integer = B_8158_motion_done(intChoiceAxisNoa(Index))
-        Dim target_positiona As Double
+        Dim targetPos As Double
 
         ' A running repeat move blocks any new start on this slot until it is stopped.
         If in_move(Index) <> 0 Then
@@ -281,24 +281,24 @@ Partial Friend Class fouraxisoperate58
                     ' which also take the vsacc and vsdec values.
                     If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                         B_8158_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
-                        ' Direction is taken from target against command position after the start:
+                        ' Direction is taken from target against feedback position after the start:
                         ' +1 if the target is above, otherwise -1. Equal positions give -1.
-                        B_8158_get_target_pos(intChoiceAxisNoa(Index), target_positiona)
-                        B_8158_get_position(intChoiceAxisNoa(Index), command_positiona)
+                        B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        B_8158_get_position(intChoiceAxisNoa(Index), feedbackPos)
 
                         ' Repeat mode (Single_axis_move_repeat_mode not 0) does not start a move
                         ' here. It sets the slot's go flag and direction and marks the slot busy.
-                        If target_positiona > command_positiona Then
+                        If targetPos > feedbackPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         End If
                     Else
                         B_8158_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
-                        B_8158_get_target_pos(intChoiceAxisNoa(Index), target_positiona)
-                        B_8158_get_position(intChoiceAxisNoa(Index), command_positiona)
+                        B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        B_8158_get_position(intChoiceAxisNoa(Index), feedbackPos)
 
-                        If target_positiona > command_positiona Then
+                        If targetPos > feedbackPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
@@ -370,20 +370,20 @@ Partial Friend Class fouraxisoperate58
                 If Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0 Then ' 单次运动
                     If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                         B_8158_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
-                        B_8158_get_target_pos(intChoiceAxisNoa(Index), target_positiona)
-                        B_8158_get_position(intChoiceAxisNoa(Index), command_positiona)
+                        B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        B_8158_get_position(intChoiceAxisNoa(Index), feedbackPos)
 
-                        If target_positiona > command_positiona Then
+                        If targetPos > feedbackPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         End If
                     Else
                         B_8158_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
-                        B_8158_get_target_pos(intChoiceAxisNoa(Index), target_positiona)
-                        B_8158_get_position(intChoiceAxisNoa(Index), command_positiona)
+                        B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        B_8158_get_position(intChoiceAxisNoa(Index), feedbackPos)
 
-                        If target_positiona > command_positiona Then
+                        If targetPos > feedbackPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
@@ -487,13 +487,13 @@ Partial Friend Class fouraxisoperate58
     End Sub
 
     Private Sub cmd_STOP_3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_3.Click
-        Dim JSID As Short
+        Dim motionDone As Short
         ' Same as cmd_STOP_1_Click, for slot 3.
         in_move(2) = 0
         Thread2_go = 0
-        JSID = B_8158_motion_done(intChoiceAxisNo3)
+        motionDone = B_8158_motion_done(intChoiceAxisNo3)
 
-        If JSID = 14 Then
+        If motionDone = 14 Then
             B_8158_emg_stop(intChoiceAxisNo3)
         Else
             B_8158_sd_stop(intChoiceAxisNo3, Single_axis_move_time_dec(intChoiceAxisNo3))
@@ -531,13 +531,13 @@ Partial Friend Class fouraxisoperate58
     End Sub
 
     Private Sub cmd_STOP_4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_4.Click
-        Dim JSID As Short
+        Dim motionDone As Short
         ' Same as cmd_STOP_1_Click, for slot 4.
         in_move(3) = 0
         Thread3_go = 0
-        JSID = B_8158_motion_done(intChoiceAxisNo4)
+        motionDone = B_8158_motion_done(intChoiceAxisNo4)
 
-        If JSID = 14 Then
+        If motionDone = 14 Then
             B_8158_emg_stop(intChoiceAxisNo4)
         Else
             B_8158_sd_stop(intChoiceAxisNo4, Single_axis_move_time_dec(intChoiceAxisNo4))

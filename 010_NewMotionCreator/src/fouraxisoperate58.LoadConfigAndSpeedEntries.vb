@@ -559,44 +559,44 @@ ErrHandler:
 
                     ' The axis number is passed as Short. With eight axes per card, the highest
                     ' number is 8 * MAX_CARDS_PCI_8158 - 1.
-                    Call B_8158_set_limit_logic(CShort(j), LIMIT_Logic(j))
-                    Call B_8158_set_pcs_logic(CShort(j), pcs_logic(j))
-                    Call B_8158_set_ltc_logic(CShort(j), ltc_logic(j))
-                    Call B_8158_set_inp(CShort(j), inp_enable(j), inp_logic(j))
-                    Call B_8158_set_erc(CShort(j), erc_logic(j), ERC_Pulse_Width(j), erc_mode(j))
-                    Call B_8158_set_alm(CShort(j), alm_logic(j), alm_mode(j))
-                    Call B_8158_set_pls_iptmode(CShort(j), PLS_Iptmode(j), PLS_logic(j))
-                    Call B_8158_set_pls_outmode(CShort(j), PLS_outmode(j))
-                    Call B_8158_set_move_ratio(CShort(j), move_ratio(j))
-                    Call B_8158_set_latch_source(CShort(j), ltc_src(j))
-                    Call B_8158_set_feedback_src(CShort(j), Feedback_Src(j))
+                    Call B_8158_set_limit_logic(j, LIMIT_Logic(j))
+                    Call B_8158_set_pcs_logic(j, pcs_logic(j))
+                    Call B_8158_set_ltc_logic(j, ltc_logic(j))
+                    Call B_8158_set_inp(j, inp_enable(j), inp_logic(j))
+                    Call B_8158_set_erc(j, erc_logic(j), ERC_Pulse_Width(j), erc_mode(j))
+                    Call B_8158_set_alm(j, alm_logic(j), alm_mode(j))
+                    Call B_8158_set_pls_iptmode(j, PLS_Iptmode(j), PLS_logic(j))
+                    Call B_8158_set_pls_outmode(j, PLS_outmode(j))
+                    Call B_8158_set_move_ratio(j, move_ratio(j))
+                    Call B_8158_set_latch_source(j, ltc_src(j))
+                    Call B_8158_set_feedback_src(j, Feedback_Src(j))
 
-                    Call B_8158_set_home_config(CShort(j), Home_mode(j), org_logic(j), ez_logic(j), ez_count(j), ERC_Out(j))
+                    Call B_8158_set_home_config(j, Home_mode(j), org_logic(j), ez_logic(j), ez_count(j), ERC_Out(j))
 
                     ' CInt rounds to the nearest whole number and takes the even one on a tie. For
                     ' example, 100.5 becomes 100 and 101.5 becomes 102. A limit outside the
                     ' Integer range raises OverflowException.
-                    Call B_8158_set_soft_limit(CShort(j), CInt(PLUS_Limit(j)), CInt(NEG_Limit(j)))
+                    Call B_8158_set_soft_limit(j, CInt(PLUS_Limit(j)), CInt(NEG_Limit(j)))
 
-                    Call B_8158_set_fa_speed(CShort(j), FA_Speed(j))
-                    Call B_8158_set_sd(CShort(j), sd_logic(j), sd_latch(j), sd_mode(j))
-                    Call B_8158_set_limit_mode(CShort(j), Limit_mode(j))
+                    Call B_8158_set_fa_speed(j, FA_Speed(j))
+                    Call B_8158_set_sd(j, sd_logic(j), sd_latch(j), sd_mode(j))
+                    Call B_8158_set_limit_mode(j, Limit_mode(j))
                     ' The limits are always written, but they are enabled only when
                     ' Soft_Limit_enable is 1.
                     If Soft_Limit_enable(j) = 1 Then
-                        Call B_8158_enable_soft_limit(CShort(j), Soft_Limit_mode(j))
+                        Call B_8158_enable_soft_limit(j, Soft_Limit_mode(j))
                     End If
-                    Call B_8158_enable_sd(CShort(j), sd_enable(j))
+                    Call B_8158_enable_sd(j, sd_enable(j))
                     ' Servo logic is set after the alarm, limit and homing settings for the same
                     ' axis.
-                    Call B_8158_set_servo(CShort(j), SVON_logic(j))
-                    Call B_8158_set_motion_int_factor(CShort(j), int_factor(j))
+                    Call B_8158_set_servo(j, SVON_logic(j))
+                    Call B_8158_set_motion_int_factor(j, int_factor(j))
                 Next j
                 ' Interrupts are turned on once per card, after all eight of its axes are set up.
                 ' The entry used is 2 * i, so card 2 uses INT_enable(4).
                 INT_enable(2 * i) = 1
                 ' The card number, not an axis number, is passed here.
-                Call B_8158_int_control(CShort(i), INT_enable(2 * i))
+                Call B_8158_int_control(i, INT_enable(2 * i))
 
             End If
         Next i

@@ -28,7 +28,7 @@ Partial Class fouraxisoperate58
     ''' passed by reference so that each pass reads their current values.
     ''' </summary>
     Sub Thread_repeat_mode(ByVal i As Integer, ByRef go As Integer, ByRef plus As Integer)
-        Dim j As Integer
+        Dim plusDirection As Integer
         Dim int_done As Integer
         Dim move_index As Integer
         Dim current_position As Double
@@ -37,7 +37,7 @@ Partial Class fouraxisoperate58
         While True
             Application.DoEvents()
             If bolInRWData = False Then
-                j = plus
+                plusDirection = plus
                 ' Only slot i is driven here; the card axis it moves is intChoiceAxisNoa(i).
                 ' bolInRWData and go are read only before an inner loop begins. Changing
                 ' them while the axis is cycling does not stop it; only setting in_move(i) to 0
@@ -46,7 +46,7 @@ Partial Class fouraxisoperate58
                     ' plus sets only the starting value of move_index. A value of 1 makes
                     ' the first leg go toward abs1 (or by +rel); any other value starts toward
                     ' abs2 (or by -rel).
-                    If j = 1 Then
+                    If plusDirection = 1 Then
                         ' intSelectedIndexa(i) = 0 cycles between abs1 and abs2, and 1 moves by
                         ' rel and back. Any other value starts nothing, and the outer loop keeps
                         ' polling.

@@ -291,11 +291,11 @@ ErrHandler:
 		
 		
 		If Operate58a.Fix_speed_flag(intChoiceAxisNo) = 0 Then
-			DChart1.YAxis.Maximum = CObj(Math.Abs(DChartMax))
-			DChart1.YAxis.Minimum = CObj((-1.0#) * (Math.Abs(DChartMax)))
+			DChart1.YAxis.Maximum = Math.Abs(DChartMax)
+			DChart1.YAxis.Minimum = (-1.0#) * (Math.Abs(DChartMax))
 		Else
-			DChart1.YAxis.Maximum = CObj(Math.Abs(DChartMax))
-			DChart1.YAxis.Minimum = CObj((-1.0#) * (Math.Abs(DChartMax)))
+			DChart1.YAxis.Maximum = Math.Abs(DChartMax)
+			DChart1.YAxis.Minimum = (-1.0#) * (Math.Abs(DChartMax))
 		End If
 		
 	End Sub

@@ -20,8 +20,8 @@ Partial Friend Class fouraxisoperate58
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 
         Dim TempValue As String
-        Dim inputstatus, outputstatus, motionstatus, StopType As Integer
-        Dim fPosition As Integer
+        Dim inputstatus, ioStatus, motionstatus, StopType As Integer
+        Dim feedbackPos As Integer
         Dim fVelocity As Double
         Dim tickdata As Double
         Dim dValue As Double
@@ -43,77 +43,77 @@ Partial Friend Class fouraxisoperate58
                 If timer1go = False Then
                     timer1go = True
 
-                    ' Bit n of outputstatus goes to lamp index 14 - n, so the order is reversed.
+                    ' Bit n of ioStatus goes to lamp index 14 - n, so the order is reversed.
                     ' For example, a status of 5 (bits 0 and 2) lights indices 14 and 12. Only
                     ' bits 0 to 14 are shown. Each call passes the masked value, which is either 0
                     ' or that bit's weight, not 0 or 1.
-                    B_8158_get_io_status(intChoiceAxisNo1, outputstatus)
-                    DBoolean5.SetState(14, 1 And outputstatus)
-                    DBoolean5.SetState(13, 2 And outputstatus)
-                    DBoolean5.SetState(12, 4 And outputstatus)
-                    DBoolean5.SetState(11, 8 And outputstatus)
-                    DBoolean5.SetState(10, 16 And outputstatus)
-                    DBoolean5.SetState(9, 32 And outputstatus)
-                    DBoolean5.SetState(8, 64 And outputstatus)
-                    DBoolean5.SetState(7, 128 And outputstatus)
-                    DBoolean5.SetState(6, 256 And outputstatus)
-                    DBoolean5.SetState(5, 512 And outputstatus)
-                    DBoolean5.SetState(4, 1024 And outputstatus)
-                    DBoolean5.SetState(3, 2048 And outputstatus)
-                    DBoolean5.SetState(2, 4096 And outputstatus)
-                    DBoolean5.SetState(1, 8192 And outputstatus)
-                    DBoolean5.SetState(0, 16384 And outputstatus)
+                    B_8158_get_io_status(intChoiceAxisNo1, ioStatus)
+                    DBoolean5.SetState(14, 1 And ioStatus)
+                    DBoolean5.SetState(13, 2 And ioStatus)
+                    DBoolean5.SetState(12, 4 And ioStatus)
+                    DBoolean5.SetState(11, 8 And ioStatus)
+                    DBoolean5.SetState(10, 16 And ioStatus)
+                    DBoolean5.SetState(9, 32 And ioStatus)
+                    DBoolean5.SetState(8, 64 And ioStatus)
+                    DBoolean5.SetState(7, 128 And ioStatus)
+                    DBoolean5.SetState(6, 256 And ioStatus)
+                    DBoolean5.SetState(5, 512 And ioStatus)
+                    DBoolean5.SetState(4, 1024 And ioStatus)
+                    DBoolean5.SetState(3, 2048 And ioStatus)
+                    DBoolean5.SetState(2, 4096 And ioStatus)
+                    DBoolean5.SetState(1, 8192 And ioStatus)
+                    DBoolean5.SetState(0, 16384 And ioStatus)
 
-                    B_8158_get_io_status(intChoiceAxisNo2, outputstatus)
-                    DBoolean8.SetState(14, 1 And outputstatus)
-                    DBoolean8.SetState(13, 2 And outputstatus)
-                    DBoolean8.SetState(12, 4 And outputstatus)
-                    DBoolean8.SetState(11, 8 And outputstatus)
-                    DBoolean8.SetState(10, 16 And outputstatus)
-                    DBoolean8.SetState(9, 32 And outputstatus)
-                    DBoolean8.SetState(8, 64 And outputstatus)
-                    DBoolean8.SetState(7, 128 And outputstatus)
-                    DBoolean8.SetState(6, 256 And outputstatus)
-                    DBoolean8.SetState(5, 512 And outputstatus)
-                    DBoolean8.SetState(4, 1024 And outputstatus)
-                    DBoolean8.SetState(3, 2048 And outputstatus)
-                    DBoolean8.SetState(2, 4096 And outputstatus)
-                    DBoolean8.SetState(1, 8192 And outputstatus)
-                    DBoolean8.SetState(0, 16384 And outputstatus)
+                    B_8158_get_io_status(intChoiceAxisNo2, ioStatus)
+                    DBoolean8.SetState(14, 1 And ioStatus)
+                    DBoolean8.SetState(13, 2 And ioStatus)
+                    DBoolean8.SetState(12, 4 And ioStatus)
+                    DBoolean8.SetState(11, 8 And ioStatus)
+                    DBoolean8.SetState(10, 16 And ioStatus)
+                    DBoolean8.SetState(9, 32 And ioStatus)
+                    DBoolean8.SetState(8, 64 And ioStatus)
+                    DBoolean8.SetState(7, 128 And ioStatus)
+                    DBoolean8.SetState(6, 256 And ioStatus)
+                    DBoolean8.SetState(5, 512 And ioStatus)
+                    DBoolean8.SetState(4, 1024 And ioStatus)
+                    DBoolean8.SetState(3, 2048 And ioStatus)
+                    DBoolean8.SetState(2, 4096 And ioStatus)
+                    DBoolean8.SetState(1, 8192 And ioStatus)
+                    DBoolean8.SetState(0, 16384 And ioStatus)
 
-                    B_8158_get_io_status(intChoiceAxisNo3, outputstatus)
-                    DBoolean9.SetState(14, 1 And outputstatus)
-                    DBoolean9.SetState(13, 2 And outputstatus)
-                    DBoolean9.SetState(12, 4 And outputstatus)
-                    DBoolean9.SetState(11, 8 And outputstatus)
-                    DBoolean9.SetState(10, 16 And outputstatus)
-                    DBoolean9.SetState(9, 32 And outputstatus)
-                    DBoolean9.SetState(8, 64 And outputstatus)
-                    DBoolean9.SetState(7, 128 And outputstatus)
-                    DBoolean9.SetState(6, 256 And outputstatus)
-                    DBoolean9.SetState(5, 512 And outputstatus)
-                    DBoolean9.SetState(4, 1024 And outputstatus)
-                    DBoolean9.SetState(3, 2048 And outputstatus)
-                    DBoolean9.SetState(2, 4096 And outputstatus)
-                    DBoolean9.SetState(1, 8192 And outputstatus)
-                    DBoolean9.SetState(0, 16384 And outputstatus)
+                    B_8158_get_io_status(intChoiceAxisNo3, ioStatus)
+                    DBoolean9.SetState(14, 1 And ioStatus)
+                    DBoolean9.SetState(13, 2 And ioStatus)
+                    DBoolean9.SetState(12, 4 And ioStatus)
+                    DBoolean9.SetState(11, 8 And ioStatus)
+                    DBoolean9.SetState(10, 16 And ioStatus)
+                    DBoolean9.SetState(9, 32 And ioStatus)
+                    DBoolean9.SetState(8, 64 And ioStatus)
+                    DBoolean9.SetState(7, 128 And ioStatus)
+                    DBoolean9.SetState(6, 256 And ioStatus)
+                    DBoolean9.SetState(5, 512 And ioStatus)
+                    DBoolean9.SetState(4, 1024 And ioStatus)
+                    DBoolean9.SetState(3, 2048 And ioStatus)
+                    DBoolean9.SetState(2, 4096 And ioStatus)
+                    DBoolean9.SetState(1, 8192 And ioStatus)
+                    DBoolean9.SetState(0, 16384 And ioStatus)
 
-                    B_8158_get_io_status(intChoiceAxisNo4, outputstatus)
-                    DBoolean10.SetState(14, 1 And outputstatus)
-                    DBoolean10.SetState(13, 2 And outputstatus)
-                    DBoolean10.SetState(12, 4 And outputstatus)
-                    DBoolean10.SetState(11, 8 And outputstatus)
-                    DBoolean10.SetState(10, 16 And outputstatus)
-                    DBoolean10.SetState(9, 32 And outputstatus)
-                    DBoolean10.SetState(8, 64 And outputstatus)
-                    DBoolean10.SetState(7, 128 And outputstatus)
-                    DBoolean10.SetState(6, 256 And outputstatus)
-                    DBoolean10.SetState(5, 512 And outputstatus)
-                    DBoolean10.SetState(4, 1024 And outputstatus)
-                    DBoolean10.SetState(3, 2048 And outputstatus)
-                    DBoolean10.SetState(2, 4096 And outputstatus)
-                    DBoolean10.SetState(1, 8192 And outputstatus)
-                    DBoolean10.SetState(0, 16384 And outputstatus)
+                    B_8158_get_io_status(intChoiceAxisNo4, ioStatus)
+                    DBoolean10.SetState(14, 1 And ioStatus)
+                    DBoolean10.SetState(13, 2 And ioStatus)
+                    DBoolean10.SetState(12, 4 And ioStatus)
+                    DBoolean10.SetState(11, 8 And ioStatus)
+                    DBoolean10.SetState(10, 16 And ioStatus)
+                    DBoolean10.SetState(9, 32 And ioStatus)
+                    DBoolean10.SetState(8, 64 And ioStatus)
+                    DBoolean10.SetState(7, 128 And ioStatus)
+                    DBoolean10.SetState(6, 256 And ioStatus)
+                    DBoolean10.SetState(5, 512 And ioStatus)
+                    DBoolean10.SetState(4, 1024 And ioStatus)
+                    DBoolean10.SetState(3, 2048 And ioStatus)
+                    DBoolean10.SetState(2, 4096 And ioStatus)
+                    DBoolean10.SetState(1, 8192 And ioStatus)
+                    DBoolean10.SetState(0, 16384 And ioStatus)
 
                     B_8158_get_current_speed(intChoiceAxisNo1, dSpeed)
 
@@ -139,19 +139,19 @@ Partial Friend Class fouraxisoperate58
                     ' same tick.
                     Call DChart1.PlotCharts(velcityarray, 4)
 
-                    B_8158_get_position(intChoiceAxisNo1, fPosition)
+                    B_8158_get_position(intChoiceAxisNo1, feedbackPos)
                     ' Str puts a leading space before non-negative numbers, so 1500 shows as "
                     ' 1500" and -1500 as "-1500".
-                    Command_Position_1.Text = Str(fPosition)
+                    Command_Position_1.Text = Str(feedbackPos)
 
-                    B_8158_get_position(intChoiceAxisNo2, fPosition)
-                    Command_Position_2.Text = Str(fPosition)
+                    B_8158_get_position(intChoiceAxisNo2, feedbackPos)
+                    Command_Position_2.Text = Str(feedbackPos)
 
-                    B_8158_get_position(intChoiceAxisNo3, fPosition)
-                    Command_Position_3.Text = Str(fPosition)
+                    B_8158_get_position(intChoiceAxisNo3, feedbackPos)
+                    Command_Position_3.Text = Str(feedbackPos)
 
-                    B_8158_get_position(intChoiceAxisNo4, fPosition)
-                    Command_Position_4.Text = Str(fPosition)
+                    B_8158_get_position(intChoiceAxisNo4, feedbackPos)
+                    Command_Position_4.Text = Str(feedbackPos)
 
                     ' Controls are only handed back automatically when repeat mode is off for this
                     ' axis.
