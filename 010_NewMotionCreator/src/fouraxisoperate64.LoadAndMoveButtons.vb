@@ -241,7 +241,7 @@ Partial Friend Class fouraxisoperate64
     End Sub
 
 
-    Private Sub frmtwoaxesoperate_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub fouraxisoperate64_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Index 1 is the relative-move choice in stratmove, and index 0 is absolute. Every panel
         ' opens on relative moves, and the panel as a whole opens in single-axis mode.
         cbo_Operation_Mode_1.SelectedIndex = 1

@@ -5,12 +5,12 @@ Partial Friend Class fouraxisoperate64
     ''' Same as Thread_repeat_mode_1, for slot 0 (in_move(0), Thread0_go, Thread0_plus).
     ''' </summary>
     Public Sub Thread_repeat_mode_0()
-        Static instant_bool As Integer
-        Static instant_done As Integer
-        Dim instant_intTemp As Integer
-        Dim instant_double3 As Double
+        Static nextLeg As Integer
+        Static motionDone As Integer
+        Dim plusDirection As Integer
+        Dim targetPos As Double
         Dim ScanDevice As Integer
-        Dim instant_double2 As Double
+        Dim currentPos As Double
 
 Head1:
         Application.DoEvents()
@@ -18,24 +18,24 @@ Head1:
 
 
 
-            instant_intTemp = Thread0_plus
+            plusDirection = Thread0_plus
 
             For ScanDevice = 0 To 0
 
 
                 If Thread0_go = 1 Then 'When thread0 is ready
-                    Select Case instant_intTemp
+                    Select Case plusDirection
                         Case 1
 
                             If (intSelectedIndexa(ScanDevice) = 0) Then
-                                instant_bool = 2
+                                nextLeg = 2
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -45,29 +45,29 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1 'zta
+                                            nextLeg = 1 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1 'zsa
+                                            nextLeg = 1 'zsa
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -77,23 +77,23 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2 'zta
+                                            nextLeg = 2 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2 'zsa
+                                            nextLeg = 2 'zsa
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -103,14 +103,14 @@ Head1:
 
                                 Loop
                             ElseIf intSelectedIndexa(ScanDevice) = 1 Then
-                                instant_bool = 2
+                                nextLeg = 2
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -120,7 +120,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -129,7 +129,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -138,7 +138,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -148,7 +148,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -157,7 +157,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -174,14 +174,14 @@ Head1:
                         Case Else
 
                             If (intSelectedIndexa(ScanDevice) = 0) Then
-                                instant_bool = 1
+                                nextLeg = 1
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -191,29 +191,29 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1 'zta
+                                            nextLeg = 1 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1 'zsa
+                                            nextLeg = 1 'zsa
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -223,23 +223,23 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2 'zta
+                                            nextLeg = 2 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -249,14 +249,14 @@ Head1:
 
                                 Loop
                             ElseIf intSelectedIndexa(ScanDevice) = 1 Then
-                                instant_bool = 1
+                                nextLeg = 1
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -266,7 +266,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -275,7 +275,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -284,7 +284,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -294,7 +294,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -303,7 +303,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -329,16 +329,16 @@ Head1:
     End Sub
     ''' <summary>
     ''' Runs forever: each pass ends with a 50 ms sleep and a jump back to Head1, so it needs a
-    ''' thread of its own. instant_bool is set again before every polling loop, so no leg order
+    ''' thread of its own. nextLeg is set again before every polling loop, so no leg order
     ''' carries over from an earlier run.
     ''' </summary>
     Public Sub Thread_repeat_mode_1()
-        Static instant_bool As Integer
-        Static instant_done As Integer
-        Dim instant_intTemp As Integer
-        Dim instant_double3 As Double
+        Static nextLeg As Integer
+        Static motionDone As Integer
+        Dim plusDirection As Integer
+        Dim targetPos As Double
         Dim ScanDevice As Integer
-        Dim instant_double2 As Double
+        Dim currentPos As Double
 
 Head1:
         ' Messages are pumped before each pass and on every poll, so the form keeps handling input
@@ -350,9 +350,9 @@ Head1:
 
             ''''''Cotroler 1
 
-            ''''''The instant_intTemp'value compares to Thread1_plus
+            ''''''The plusDirection'value compares to Thread1_plus
 
-            instant_intTemp = Thread1_plus
+            plusDirection = Thread1_plus
 
             ' Only device 1 is scanned. The per-device arrays need index 1, and the axis parameter
             ' arrays are indexed by the axis number held in intChoiceAxisNoa(1).
@@ -361,18 +361,18 @@ Head1:
                 'Go command
 
                 If Thread1_go = 1 Then 'When thread1 is ready
-                    ' The Case only picks the first leg. With 1, instant_bool starts at 2, so the
+                    ' The Case only picks the first leg. With 1, nextLeg starts at 2, so the
                     ' axis first goes to abs1 or by +rel. With any other value it starts at 1, so
                     ' it first goes to abs2 or by -rel. Because the value is copied once per pass,
                     ' changing Thread1_plus during a run takes effect only on the next run.
-                    Select Case instant_intTemp
+                    Select Case plusDirection
                         Case 1
 
                             ' 0 moves between the two absolute positions and 1 moves back and
                             ' forth by the relative distance. Any other value does nothing in this
                             ' pass.
                             If (intSelectedIndexa(ScanDevice) = 0) Then
-                                instant_bool = 2
+                                nextLeg = 2
 
                                 ' in_move works as a small state: 1 means a move was issued and
                                 ' the loop is waiting for it to finish, and 3 means the next leg
@@ -385,9 +385,9 @@ Head1:
                                     ' The branches below act only when this returns 0. Any other
                                     ' value leaves the state as it is, and the loop polls again at
                                     ' once.
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         ' With a negative delay neither branch matches, so in_move
                                         ' stays 1 and no further leg is ever started. The loop
                                         ' then keeps polling until in_move is cleared.
@@ -410,42 +410,42 @@ Head1:
                                         ' call. With any other profile, in_move stays at 3 and
                                         ' nothing moves until in_move is cleared.
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            ' instant_bool is flipped before the start, so the
+                                            ' nextLeg is flipped before the start, so the
                                             ' next finished move takes the other branch and heads
                                             ' for the other end.
-                                            instant_bool = 1 'zta
+                                            nextLeg = 1 'zta
                                             ' Setting 1 again makes the next finish wait for the
                                             ' delay before the following leg.
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             ' Both positions are read right after the start, while
                                             ' the axis is still near where it began. Read after
                                             ' the move, the target and position would be equal and
                                             ' always give -1. Example: at 0 heading to 1000 gives
                                             ' 1, and at 1000 heading to 0 gives -1. A target equal
                                             ' to the current position also gives -1.
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1 'zsa
+                                            nextLeg = 1 'zsa
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -455,25 +455,25 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2 'zta
+                                            nextLeg = 2 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2 'zsa
+                                            nextLeg = 2 'zsa
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -484,14 +484,14 @@ Head1:
                                 Loop
                             ElseIf intSelectedIndexa(ScanDevice) = 1 Then
                                 ' Relative mode: a seed of 2 makes the first leg +rel.
-                                instant_bool = 2
+                                nextLeg = 2
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -501,7 +501,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             ' The direction comes from the sign of rel alone. A
@@ -512,7 +512,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -521,7 +521,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -531,7 +531,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             ' The return leg is the same distance negated, so the
                                             ' axis ends each pair where it started. Example: rel =
@@ -544,7 +544,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -558,20 +558,20 @@ Head1:
                                 Loop
                             End If
 
-                        ' Same as Case 1 except for the starting value of instant_bool, which puts
+                        ' Same as Case 1 except for the starting value of nextLeg, which puts
                         ' the abs2 or -rel leg first.
                         Case Else
 
                             If (intSelectedIndexa(ScanDevice) = 0) Then
                                 ' A seed of 1 makes the first leg go to abs2.
-                                instant_bool = 1
+                                nextLeg = 1
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -581,31 +581,31 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1 'zta
+                                            nextLeg = 1 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1 'zsa
+                                            nextLeg = 1 'zsa
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -615,25 +615,25 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2 'zta
+                                            nextLeg = 2 'zta
                                             in_move(ScanDevice) = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
-                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), instant_double3)
-                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), instant_double2)
-                                            If instant_double3 > instant_double2 Then 'positive direction
+                                            B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
+                                            If targetPos > currentPos Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -644,14 +644,14 @@ Head1:
                                 Loop
                             ElseIf intSelectedIndexa(ScanDevice) = 1 Then
                                 ' A seed of 1 makes the first leg -rel.
-                                instant_bool = 1
+                                nextLeg = 1
 
                                 Do While in_move(ScanDevice) > 0
 
                                     Application.DoEvents()
-                                    instant_done = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa(ScanDevice))
 
-                                    If instant_done = 0 And instant_bool = 2 Then
+                                    If motionDone = 0 And nextLeg = 2 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -661,7 +661,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -670,7 +670,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 1
+                                            nextLeg = 1
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -679,7 +679,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
                                             End If
                                         End If
-                                    ElseIf instant_done = 0 And instant_bool = 1 Then
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then
                                         If in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) > 0 Then
                                             If Not Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                                 System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(ScanDevice))))
@@ -689,7 +689,7 @@ Head1:
                                             in_move(ScanDevice) = 3
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
@@ -698,7 +698,7 @@ Head1:
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
-                                            instant_bool = 2
+                                            nextLeg = 2
                                             in_move(ScanDevice) = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction

@@ -17,11 +17,11 @@ Partial Friend Class fouraxisoperate64
     ''' </summary>
     Public Single_axis_move_profile() As Integer
     ''' <summary>
-    ''' Target of the leg issued while thread_going is 2.
+    ''' Target of the leg issued while nextLeg is 2.
     ''' </summary>
     Public Single_axis_move_position_abs1() As Double
     ''' <summary>
-    ''' Target of the leg issued while thread_going is 1.
+    ''' Target of the leg issued while nextLeg is 1.
     ''' </summary>
     Public Single_axis_move_position_abs2() As Double
     ''' <summary>
@@ -73,10 +73,10 @@ Partial Friend Class fouraxisoperate64
         ' 2 means the next leg goes to abs1 or +rel, and 1 means it goes to abs2 or -rel. Each leg
         ' flips the value. It is reassigned before every cycle, so a value kept from an earlier
         ' cycle has no effect.
-        Static thread_going As Integer
+        Static nextLeg As Integer
         ' Overwritten on every poll before it is read.
-        Static done As Integer
-        Dim thread_plus As Integer
+        Static motionDone As Integer
+        Dim plusDirection As Integer
         Dim axis_i As Integer
 
 
@@ -87,18 +87,18 @@ Partial Friend Class fouraxisoperate64
             If bolInRWData = False Then
                 ' Read once per outer pass, so changing Thread2_plus during a cycle does not
                 ' change that cycle's start side.
-                thread_plus = Thread2_plus
+                plusDirection = Thread2_plus
                 ' Only slot 2 is driven by this loop.
                 axis_i = 2
 
                 If Thread2_go = 1 Then
 
 
-                    If thread_plus = 1 Then
+                    If plusDirection = 1 Then
 
                         If intSelectedIndexa(axis_i) = 0 Then
                             ' Starting at 2 makes the first leg target abs1.
-                            thread_going = 2
+                            nextLeg = 2
                             ' The cycle lasts while in_move is positive. If it is already 0, no
                             ' move is issued and the outer loop keeps polling every 50 ms. If it
                             ' enters as 1, the dwell comes before the very first leg; if it enters
@@ -107,10 +107,10 @@ Partial Friend Class fouraxisoperate64
                                 Application.DoEvents()
                                 ' This poll has no sleep of its own, so between legs motion_done
                                 ' is called as fast as DoEvents allows.
-                                done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
+                                motionDone = B_8164_motion_done(intChoiceAxisNoa(axis_i))
                                 ' The state machine only advances on polls where motion_done
                                 ' returns 0. Any other return value just repeats the poll.
-                                If done = 0 And thread_going = 2 Then
+                                If motionDone = 0 And nextLeg = 2 Then
 
                                     ' Only a delay of zero or more moves in_move from 1 to 3. With
                                     ' a negative delay, in_move stays at 1.
@@ -132,7 +132,7 @@ Partial Friend Class fouraxisoperate64
                                     ' The dwell and the next leg happen in the same pass: in_move
                                     ' is 3 by the time this check runs.
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        thread_going = 1
+                                        nextLeg = 1
                                         ' Back to 1, so the following leg waits for motion_done
                                         ' and the dwell again.
                                         in_move(axis_i) = 1
@@ -158,7 +158,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
 
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
 
                                         ' Uses the same order as the trapezoidal branch: flip the
@@ -183,7 +183,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
 
                                     End If
-                                ElseIf done = 0 And thread_going = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
 
                                     ' The dwell rules are the same as for the abs1 leg.
                                     If in_move(axis_i) = 1 And _
@@ -200,7 +200,7 @@ Partial Friend Class fouraxisoperate64
                                     ' 100, the axis alternates 0, 100, 0, 100.
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         ' Flipping back to 2 makes the next leg target abs1 again.
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
@@ -222,7 +222,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
 
                                         B_8164_start_sa_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
@@ -248,11 +248,11 @@ Partial Friend Class fouraxisoperate64
 
                         ElseIf intSelectedIndexa(axis_i) = 1 Then
                             ' Starting at 2 makes the first leg the +rel one.
-                            thread_going = 2
+                            nextLeg = 2
                             Do While in_move(axis_i) > 0
                                 Application.DoEvents()
-                                done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
-                                If done = 0 And thread_going = 2 Then
+                                motionDone = B_8164_motion_done(intChoiceAxisNoa(axis_i))
+                                If motionDone = 0 And nextLeg = 2 Then
 
                                     If in_move(axis_i) = 1 And _
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
@@ -265,7 +265,7 @@ Partial Friend Class fouraxisoperate64
                                         in_move(axis_i) = 3
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
                                         ' The relative move is measured from wherever the axis
                                         ' stops, so any shortfall in a leg carries into the next
@@ -285,7 +285,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
 
                                         B_8164_start_sr_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
@@ -302,7 +302,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
 
                                     End If
-                                ElseIf done = 0 And thread_going = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
 
 
                                     If in_move(axis_i) = 1 And _
@@ -316,7 +316,7 @@ Partial Friend Class fouraxisoperate64
                                         in_move(axis_i) = 3
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
 
                                         ' The return leg is the negated distance. With rel = -200,
@@ -339,7 +339,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
 
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
 
                                         ' Same negation as the trapezoidal return leg, with the
@@ -369,11 +369,11 @@ Partial Friend Class fouraxisoperate64
                         If intSelectedIndexa(axis_i) = 0 Then
 
                             ' Starting at 1 makes the first leg target abs2.
-                            thread_going = 1
+                            nextLeg = 1
                             Do While in_move(axis_i) > 0
                                 Application.DoEvents()
-                                done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
-                                If done = 0 And thread_going = 2 Then
+                                motionDone = B_8164_motion_done(intChoiceAxisNoa(axis_i))
+                                If motionDone = 0 And nextLeg = 2 Then
 
                                     If in_move(axis_i) = 1 And _
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
@@ -386,7 +386,7 @@ Partial Friend Class fouraxisoperate64
                                         in_move(axis_i) = 3
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs1(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
@@ -406,7 +406,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
 
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
                                         B_8164_start_sa_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs1(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                                , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
@@ -427,7 +427,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
 
                                     End If
-                                ElseIf done = 0 And thread_going = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
 
                                     If in_move(axis_i) = 1 And _
                                     (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
@@ -441,7 +441,7 @@ Partial Friend Class fouraxisoperate64
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         ' Flipping to 2 makes the leg after this one target abs1.
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
@@ -459,7 +459,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
 
                                         B_8164_start_sa_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
@@ -483,11 +483,11 @@ Partial Friend Class fouraxisoperate64
                             Loop
                         ElseIf intSelectedIndexa(axis_i) = 1 Then
                             ' Starting at 1 makes the first leg the -rel one.
-                            thread_going = 1
+                            nextLeg = 1
                             Do While in_move(axis_i) > 0
                                 Application.DoEvents()
-                                done = B_8164_motion_done(intChoiceAxisNoa(axis_i))
-                                If done = 0 And thread_going = 2 Then
+                                motionDone = B_8164_motion_done(intChoiceAxisNoa(axis_i))
+                                If motionDone = 0 And nextLeg = 2 Then
 
                                     If in_move(axis_i) = 1 And _
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
@@ -500,7 +500,7 @@ Partial Friend Class fouraxisoperate64
                                         in_move(axis_i) = 3
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
                                         B_8164_start_tr_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
@@ -516,7 +516,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
 
-                                        thread_going = 1
+                                        nextLeg = 1
                                         in_move(axis_i) = 1
 
                                         B_8164_start_sr_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
@@ -535,7 +535,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
 
                                     End If
-                                ElseIf done = 0 And thread_going = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
 
                                     If in_move(axis_i) = 1 And _
                                     (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
@@ -548,7 +548,7 @@ Partial Friend Class fouraxisoperate64
                                         in_move(axis_i) = 3
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
                                         ' The return leg is the negated distance. For example, 500
                                         ' moves -500 here and +500 on the next leg.
@@ -567,7 +567,7 @@ Partial Friend Class fouraxisoperate64
 
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
-                                        thread_going = 2
+                                        nextLeg = 2
                                         in_move(axis_i) = 1
 
                                         B_8164_start_sr_move(intChoiceAxisNoa(axis_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _

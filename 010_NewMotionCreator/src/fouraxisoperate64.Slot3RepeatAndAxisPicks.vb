@@ -18,10 +18,10 @@ Partial Friend Class fouraxisoperate64
         '> function description:
         '> To handle constant speed repeat mode between point A and B(Use as timer)
         '> Forever running until exit the program
-        Static ax As Integer
-        Static bc As Integer
-        Dim first_i As Integer
-        Dim Command_position As Double
+        Static nextLeg As Integer
+        Static motionDone As Integer
+        Dim plusDirection As Integer
+        Dim targetPos As Double
         Dim Actual_position As Double
         Dim n As Integer
         Do While (True)
@@ -34,27 +34,27 @@ Partial Friend Class fouraxisoperate64
             End If
             ' Read once per outer pass. A value of 1 makes the first leg go to abs1 or by +rel;
             ' any other value sends it to abs2 or by -rel.
-            first_i = Thread3_plus
+            plusDirection = Thread3_plus
             ' Only slot 3 is served here. in_move and intSelectedIndexa are indexed by slot, while
             ' every motion array and move_direction is indexed by the card axis held in
             ' intChoiceAxisNoa(n).
             n = 3
             If (Thread3_go = 1) Then
-                If (first_i = 1) Then
+                If (plusDirection = 1) Then
                     ' Mode 0 swings between the absolute points abs1 and abs2, and mode 1 moves by
                     ' Single_axis_move_position_rel and back. Any other value starts nothing.
                     If (intSelectedIndexa(n) = 0) Then
-                        ' ax names the end the last leg went toward, so 2 here makes the first leg
+                        ' nextLeg names the end the last leg went toward, so 2 here makes the first leg
                         ' go to abs1, point A. With in_move at 1 the first leg waits one pause
                         ' first; at 3 it starts at once.
-                        ax = 2
+                        nextLeg = 2
                         Do While (in_move(n) > 0)
                             Application.DoEvents()
                             ' Only a return of 0 is treated as finished. Any other value leaves
-                            ' in_move and ax unchanged, and the loop polls again with no sleep
+                            ' in_move and nextLeg unchanged, and the loop polls again with no sleep
                             ' between polls.
-                            bc = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
-                            If (bc = 0 And ax = 2) Then
+                            motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
+                            If (motionDone = 0 And nextLeg = 2) Then
                                 ' A negative delay matches neither branch, so in_move stays 1 and
                                 ' no further leg starts. The delay must be 0 or more.
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
@@ -72,25 +72,25 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ' ax is set to 1 so the next finished leg goes to abs2.
-                                    ax = 1
+                                    ' nextLeg is set to 1 so the next finished leg goes to abs2.
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     ' Direction is read back from the card: +1 when the target is
                                     ' above the actual position, otherwise -1, so a leg whose
                                     ' target equals the current position also records -1.
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
-                            ElseIf (bc = 0 And ax = 1) Then
+                            ElseIf (motionDone = 0 And nextLeg = 1) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -101,19 +101,19 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
                             End If
                         Loop
@@ -121,11 +121,11 @@ Partial Friend Class fouraxisoperate64
                         ' Relative mode: the first leg moves by +rel and the next by -rel, so the
                         ' axis swings between its start and start + rel. Example: start 1000 and
                         ' rel 500 give 1000, 1500, 1000, 1500.
-                        ax = 2
+                        nextLeg = 2
                         Do While (in_move(n) > 0)
                             Application.DoEvents()
-                            bc = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
-                            If (bc = 0 And ax = 2) Then
+                            motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
+                            If (motionDone = 0 And nextLeg = 2) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -136,19 +136,19 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     ' Direction follows the sign of rel instead of a card
                                     ' read-back. A rel of 0 records -1.
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
-                            ElseIf (bc = 0 And ax = 1) Then
+                            ElseIf (motionDone = 0 And nextLeg = 1) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -159,7 +159,7 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     ' The return leg negates rel and records the opposite
                                     ' direction, so with rel 500 the outward leg records +1 and
@@ -168,7 +168,7 @@ Partial Friend Class fouraxisoperate64
                                     '----------------------------------------------------------------------
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0 Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     '----------------------------------------------------------------------
@@ -179,13 +179,13 @@ Partial Friend Class fouraxisoperate64
                     End If
                 Else 'go to B point
                     If (intSelectedIndexa(n) = 0) Then
-                        ' ax starts at 1 here, so the first leg goes to abs2, point B. After that
+                        ' nextLeg starts at 1 here, so the first leg goes to abs2, point B. After that
                         ' the legs alternate exactly as when starting at A.
-                        ax = 1
+                        nextLeg = 1
                         Do While (in_move(n) > 0)
                             Application.DoEvents()
-                            bc = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
-                            If (bc = 0 And ax = 2) Then
+                            motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
+                            If (motionDone = 0 And nextLeg = 2) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -196,21 +196,21 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
-                            ElseIf (bc = 0 And ax = 1) Then
+                            ElseIf (motionDone = 0 And nextLeg = 1) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -221,30 +221,30 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
-                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), Command_position)
+                                    Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
-                                    If (Command_position > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
+                                    If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
                             End If
                         Loop
                     ElseIf (intSelectedIndexa(n) = 1) Then
-                        ' Starting with ax = 1 makes the first relative leg -rel. For example,
+                        ' Starting with nextLeg = 1 makes the first relative leg -rel. For example,
                         ' start 1000 and rel 500 give 1000, 500, 1000.
-                        ax = 1
+                        nextLeg = 1
                         Do While (in_move(n) > 0)
                             Application.DoEvents()
-                            bc = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
-                            If (bc = 0 And ax = 2) Then
+                            motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(n))
+                            If (motionDone = 0 And nextLeg = 2) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -255,17 +255,17 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 1
+                                    nextLeg = 1
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
-                            ElseIf (bc = 0 And ax = 1) Then
+                            ElseIf (motionDone = 0 And nextLeg = 1) Then
                                 If (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) > 0) Then
                                     If (Single_axis_move_delay(intChoiceAxisNoa(n)) <> 0) Then
                                         Call System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(n))))
@@ -276,12 +276,12 @@ Partial Friend Class fouraxisoperate64
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(n), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
-                                    ax = 2
+                                    nextLeg = 2
                                     in_move(n) = 1
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1

@@ -7,9 +7,9 @@ Partial Friend Class fouraxisoperate64
     ''' command position, and its controls are unlocked once its single move ends.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim pulse_00 As Integer
+        Dim commandPos As Integer
         Dim CardType As Integer
-        Dim tmpstatus As Integer
+        Dim ioStatus As Integer
         Dim speed_temp1 As Double
         Dim test As Object
         ' Any error jumps to ErrHandler, which only clears timer1go, so one failed card call does
@@ -23,58 +23,58 @@ Partial Friend Class fouraxisoperate64
             ' leaves at once, and it is set before the first card call.
             If timer1go = True Then Exit Sub
             timer1go = True
-            B_8164_get_io_status(intChoiceAxisNo1, tmpstatus)
-            ' "n And tmpstatus" passes the masked value, not 0 or 1, so SetState gets a nonzero
-            ' value when the bit is set. For example, tmpstatus = 8449 (8192 + 256 + 1) gives
+            B_8164_get_io_status(intChoiceAxisNo1, ioStatus)
+            ' "n And ioStatus" passes the masked value, not 0 or 1, so SetState gets a nonzero
+            ' value when the bit is set. For example, ioStatus = 8449 (8192 + 256 + 1) gives
             ' nonzero to states 0, 4 and 9 and zero to the rest.
-            DBoolean5.SetState(9, 1 And tmpstatus)
-            DBoolean5.SetState(8, 2 And tmpstatus)
-            DBoolean5.SetState(7, 4 And tmpstatus)
-            DBoolean5.SetState(6, 8 And tmpstatus)
-            DBoolean5.SetState(5, 16 And tmpstatus)
-            DBoolean5.SetState(4, 256 And tmpstatus)
-            DBoolean5.SetState(3, 512 And tmpstatus)
+            DBoolean5.SetState(9, 1 And ioStatus)
+            DBoolean5.SetState(8, 2 And ioStatus)
+            DBoolean5.SetState(7, 4 And ioStatus)
+            DBoolean5.SetState(6, 8 And ioStatus)
+            DBoolean5.SetState(5, 16 And ioStatus)
+            DBoolean5.SetState(4, 256 And ioStatus)
+            DBoolean5.SetState(3, 512 And ioStatus)
             ' CardType is a local declared in this Sub, and this is the only lamp (state 2, bit
             ' 2048) that depends on it.
-            If CardType > 1 Then DBoolean5.SetState(2, 2048 And tmpstatus)
-            DBoolean5.SetState(1, 4096 And tmpstatus)
-            DBoolean5.SetState(0, 8192 And tmpstatus)
+            If CardType > 1 Then DBoolean5.SetState(2, 2048 And ioStatus)
+            DBoolean5.SetState(1, 4096 And ioStatus)
+            DBoolean5.SetState(0, 8192 And ioStatus)
 
-            B_8164_get_io_status(intChoiceAxisNo2, tmpstatus)
-            DBoolean8.SetState(9, 1 And tmpstatus)
-            DBoolean8.SetState(8, 2 And tmpstatus)
-            DBoolean8.SetState(7, 4 And tmpstatus)
-            DBoolean8.SetState(6, 8 And tmpstatus)
-            DBoolean8.SetState(5, 16 And tmpstatus)
-            DBoolean8.SetState(4, 256 And tmpstatus)
-            DBoolean8.SetState(3, 512 And tmpstatus)
-            If CardType > 1 Then DBoolean8.SetState(2, 2048 And tmpstatus)
-            DBoolean8.SetState(1, 4096 And tmpstatus)
-            DBoolean8.SetState(0, 8192 And tmpstatus)
+            B_8164_get_io_status(intChoiceAxisNo2, ioStatus)
+            DBoolean8.SetState(9, 1 And ioStatus)
+            DBoolean8.SetState(8, 2 And ioStatus)
+            DBoolean8.SetState(7, 4 And ioStatus)
+            DBoolean8.SetState(6, 8 And ioStatus)
+            DBoolean8.SetState(5, 16 And ioStatus)
+            DBoolean8.SetState(4, 256 And ioStatus)
+            DBoolean8.SetState(3, 512 And ioStatus)
+            If CardType > 1 Then DBoolean8.SetState(2, 2048 And ioStatus)
+            DBoolean8.SetState(1, 4096 And ioStatus)
+            DBoolean8.SetState(0, 8192 And ioStatus)
 
-            B_8164_get_io_status(intChoiceAxisNo3, tmpstatus)
-            DBoolean9.SetState(9, 1 And tmpstatus)
-            DBoolean9.SetState(8, 2 And tmpstatus)
-            DBoolean9.SetState(7, 4 And tmpstatus)
-            DBoolean9.SetState(6, 8 And tmpstatus)
-            DBoolean9.SetState(5, 16 And tmpstatus)
-            DBoolean9.SetState(4, 256 And tmpstatus)
-            DBoolean9.SetState(3, 512 And tmpstatus)
-            If CardType > 1 Then DBoolean9.SetState(2, 2048 And tmpstatus)
-            DBoolean9.SetState(1, 4096 And tmpstatus)
-            DBoolean9.SetState(0, 8192 And tmpstatus)
+            B_8164_get_io_status(intChoiceAxisNo3, ioStatus)
+            DBoolean9.SetState(9, 1 And ioStatus)
+            DBoolean9.SetState(8, 2 And ioStatus)
+            DBoolean9.SetState(7, 4 And ioStatus)
+            DBoolean9.SetState(6, 8 And ioStatus)
+            DBoolean9.SetState(5, 16 And ioStatus)
+            DBoolean9.SetState(4, 256 And ioStatus)
+            DBoolean9.SetState(3, 512 And ioStatus)
+            If CardType > 1 Then DBoolean9.SetState(2, 2048 And ioStatus)
+            DBoolean9.SetState(1, 4096 And ioStatus)
+            DBoolean9.SetState(0, 8192 And ioStatus)
 
-            B_8164_get_io_status(intChoiceAxisNo4, tmpstatus)
-            DBoolean10.SetState(9, 1 And tmpstatus)
-            DBoolean10.SetState(8, 2 And tmpstatus)
-            DBoolean10.SetState(7, 4 And tmpstatus)
-            DBoolean10.SetState(6, 8 And tmpstatus)
-            DBoolean10.SetState(5, 16 And tmpstatus)
-            DBoolean10.SetState(4, 256 And tmpstatus)
-            DBoolean10.SetState(3, 512 And tmpstatus)
-            If CardType > 1 Then DBoolean10.SetState(2, 2048 And tmpstatus)
-            DBoolean10.SetState(1, 4096 And tmpstatus)
-            DBoolean10.SetState(0, 8192 And tmpstatus)
+            B_8164_get_io_status(intChoiceAxisNo4, ioStatus)
+            DBoolean10.SetState(9, 1 And ioStatus)
+            DBoolean10.SetState(8, 2 And ioStatus)
+            DBoolean10.SetState(7, 4 And ioStatus)
+            DBoolean10.SetState(6, 8 And ioStatus)
+            DBoolean10.SetState(5, 16 And ioStatus)
+            DBoolean10.SetState(4, 256 And ioStatus)
+            DBoolean10.SetState(3, 512 And ioStatus)
+            If CardType > 1 Then DBoolean10.SetState(2, 2048 And ioStatus)
+            DBoolean10.SetState(1, 4096 And ioStatus)
+            DBoolean10.SetState(0, 8192 And ioStatus)
 
             B_8164_get_current_speed(intChoiceAxisNo1, speed_temp1)
             ' The shown and plotted speed is the card speed times move_direction for that axis;
@@ -98,14 +98,14 @@ Partial Friend Class fouraxisoperate64
             test = velcityarray
             Me.DChart1.PlotCharts(test, 4)
 
-            B_8164_get_command(intChoiceAxisNo1, pulse_00)
-            Me.Command_Position_1.Text = Str(pulse_00)
-            B_8164_get_command(intChoiceAxisNo2, pulse_00)
-            Me.Command_Position_2.Text = Str(pulse_00)
-            B_8164_get_command(intChoiceAxisNo3, pulse_00)
-            Me.Command_Position_3.Text = Str(pulse_00)
-            B_8164_get_command(intChoiceAxisNo4, pulse_00)
-            Me.Command_Position_4.Text = Str(pulse_00)
+            B_8164_get_command(intChoiceAxisNo1, commandPos)
+            Me.Command_Position_1.Text = Str(commandPos)
+            B_8164_get_command(intChoiceAxisNo2, commandPos)
+            Me.Command_Position_2.Text = Str(commandPos)
+            B_8164_get_command(intChoiceAxisNo3, commandPos)
+            Me.Command_Position_3.Text = Str(commandPos)
+            B_8164_get_command(intChoiceAxisNo4, commandPos)
+            Me.Command_Position_4.Text = Str(commandPos)
             ' Unlocking is done here only in repeat-off mode; in repeat mode these controls are
             ' not re-enabled by the tick.
             If Repeat_Mode_OFF_1.Checked = True Then
