@@ -178,15 +178,15 @@ ErrorHandler:
 
     'UPGRADE_WARNING: Event fouraxisoperate64.Closed may fire when form is initialized.
     Private Sub fouraxisoperate64_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
-        ' Each axis is stopped with the deceleration time stored for that axis. CShort narrows the
-        ' Integer index for the card call, so an axis number outside the Short range raises an
+        ' Each axis is stopped with the deceleration time stored for that axis. The Integer index
+        ' is narrowed to Short for the card call, so an axis number outside the Short range raises an
         ' overflow here.
-        PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo1), Single_axis_move_time_dec(intChoiceAxisNo1))
-        PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo2), Single_axis_move_time_dec(intChoiceAxisNo2))
+        PCI_8164.B_8164_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
+        PCI_8164.B_8164_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))
         ' The axes held in intChoiceAxisNo3 and intChoiceAxisNo4 are stopped too, using the same
         ' deceleration array.
-        PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo3), Single_axis_move_time_dec(intChoiceAxisNo3))
-        PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo4), Single_axis_move_time_dec(intChoiceAxisNo4))
+        PCI_8164.B_8164_sd_stop(intChoiceAxisNo3, Single_axis_move_time_dec(intChoiceAxisNo3))
+        PCI_8164.B_8164_sd_stop(intChoiceAxisNo4, Single_axis_move_time_dec(intChoiceAxisNo4))
 
         ' The IsAlive check skips a thread that has already ended. Abort raises a
         ' ThreadAbortException inside a thread that is still running.

@@ -25,119 +25,119 @@ Partial Friend Class fouraxisoperate64
 			' Each FilePut writes the number of bytes set by the array's declared type. Changing
 			' the type or order of any array shifts every field after it and misreads existing
 			' files.
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, hEvent(j))
 			Next j
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Int_count(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Event_int_factor(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Error_int_factor(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, alm_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, alm_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, inp_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, inp_enable(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, SVON_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, el_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, org_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, ez_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, ez_count(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, home_move_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, ERC_output(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, ltc_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, erc_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, ERC_time(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, sd_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, sd_enable(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, sd_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, sd_latch(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Pulse_output_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Pulse_input_source(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Pulse_input_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, Pulse_input_logic(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, move_ratio(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, INT_enable(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(3, int_factor(j))
 			Next 
 		Else
@@ -149,131 +149,131 @@ Partial Friend Class fouraxisoperate64
 		' already stored.
 		Seek(3, 1)
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, hEvent(j))
 		Next j
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			' This value is read only to advance the file position past its bytes, then cleared.
 			' Skipping the read would misalign every later field.
 			FileGet(3, Int_count(j))
 			Int_count(j) = 0
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, Event_int_factor(j))
 			Event_int_factor(j) = 0
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, Error_int_factor(j))
 			Error_int_factor(j) = 0
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, alm_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, alm_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, inp_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, inp_enable(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, SVON_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, el_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, org_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, ez_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, ez_count(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, home_move_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, ERC_output(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, ltc_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, erc_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, ERC_time(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, sd_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, sd_enable(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, sd_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, sd_latch(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, Pulse_output_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, Pulse_input_source(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, Pulse_input_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, Pulse_input_logic(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, move_ratio(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, INT_enable(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(3, int_factor(j))
 		Next 
 		
 		' The first file is closed before file number 1 is opened for the second file.
 		FileClose(3)
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			' A stored ratio of 0 is replaced by 1 before it is sent to the card by
 			' B_8164_set_move_ratio.
 			If move_ratio(j) = 0 Then move_ratio(j) = 1
@@ -293,75 +293,75 @@ Partial Friend Class fouraxisoperate64
 			
 			Seek(1, 1)
 			
-			For j = 0 To 47 'Pulsersetting1 Page File Record
+			For j = 0 To Max_Channel_8164 - 1 'Pulsersetting1 Page File Record
 				FilePut(1, Speed_range(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Fix_speed_flag(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_profile(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_repeat_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_position_abs1(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_position_abs2(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_position_rel(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_speed_min(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_speed_max(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_time_acc(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_time_dec(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_s_vsacc(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_s_vsdec(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Single_axis_move_delay(j))
 			Next 
 			
-			For j = 0 To 47 'Pulsersetting2 Page File Record
+			For j = 0 To Max_Channel_8164 - 1 'Pulsersetting2 Page File Record
 				FilePut(1, Manual_Pulser_move_input_mode(j))
 			Next 
 			
-			For j = 0 To 47
+			For j = 0 To Max_Channel_8164 - 1
 				FilePut(1, Manual_Pulser_move_input_inverse(j))
 			Next 
 			
-			For j = 0 To 47 'PulserSetting3 Page File Record
+			For j = 0 To Max_Channel_8164 - 1 'PulserSetting3 Page File Record
 				' home_move_mode is also stored in 8164.ini. This later read replaces the value
 				' read from that file, so the 8164MC.ini value is the one passed to
 				' B_8164_set_home_config.
@@ -476,75 +476,75 @@ Partial Friend Class fouraxisoperate64
 		' In the create branch this returns to the start after writing, so the newly written
 		' defaults are read straight back.
 		Seek(1, 1)
-		For j = 0 To 47 'Pulsersetting1 Page File Record
+		For j = 0 To Max_Channel_8164 - 1 'Pulsersetting1 Page File Record
 			FileGet(1, Speed_range(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Fix_speed_flag(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_profile(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_repeat_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_position_abs1(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_position_abs2(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_position_rel(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_speed_min(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_speed_max(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_time_acc(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_time_dec(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_s_vsacc(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_s_vsdec(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Single_axis_move_delay(j))
 		Next 
 		
-		For j = 0 To 47 'Pulsersetting2 Page File Record
+		For j = 0 To Max_Channel_8164 - 1 'Pulsersetting2 Page File Record
 			FileGet(1, Manual_Pulser_move_input_mode(j))
 		Next 
 		
-		For j = 0 To 47
+		For j = 0 To Max_Channel_8164 - 1
 			FileGet(1, Manual_Pulser_move_input_inverse(j))
 		Next 
 		
-		For j = 0 To 47 'PulserSetting3 Page File Record
+		For j = 0 To Max_Channel_8164 - 1 'PulserSetting3 Page File Record
 			FileGet(1, home_move_mode(j))
 		Next 
 		

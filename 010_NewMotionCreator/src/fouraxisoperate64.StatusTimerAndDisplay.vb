@@ -11,7 +11,6 @@ Partial Friend Class fouraxisoperate64
         Dim CardType As Integer
         Dim ioStatus As Integer
         Dim speed_temp1 As Double
-        Dim test As Object
         ' Any error jumps to ErrHandler, which only clears timer1go, so one failed card call does
         ' not stop all later ticks from polling.
         On Error GoTo ErrHandler
@@ -93,10 +92,9 @@ Partial Friend Class fouraxisoperate64
             B_8164_get_current_speed(intChoiceAxisNo4, speed_temp1)
             velcityarray(3) = speed_temp1 * move_direction(intChoiceAxisNo4)
             Me.Show_Vel_4.Text = CStr(velcityarray(3))
-            ' The array is passed to the chart through an Object variable, together with a count
-            ' of 4, so only indices 0 to 3 are plotted.
-            test = velcityarray
-            Me.DChart1.PlotCharts(test, 4)
+            ' The array is passed to the chart together with a count of 4, so only indices 0 to 3
+            ' are plotted.
+            Me.DChart1.PlotCharts(velcityarray, 4)
 
             B_8164_get_command(intChoiceAxisNo1, commandPos)
             Me.Command_Position_1.Text = Str(commandPos)
