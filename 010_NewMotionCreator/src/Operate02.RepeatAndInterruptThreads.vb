@@ -4,10 +4,10 @@ Partial Friend Class Operate02
 	Inherits System.Windows.Forms.Form
 	
 	Public Sub Thread_repeat_mode_0()
-		Dim O1 As Integer
-		Static m1 As Integer
-		Static b1 As Integer
-		Dim T1 As Double
+		Dim plusDirection As Integer
+		Static nextLeg As Integer
+		Static motionDone As Integer
+		Dim currentPos As Double
 		Dim target_pos As Double
 		
 		
@@ -18,22 +18,22 @@ Partial Friend Class Operate02
 			' cycles, not inside a running cycle.
 			If bolInRWData Then GoTo Continue_Renamed
 			
-			O1 = Thread0_plus
+			plusDirection = Thread0_plus
 			
 			' Thread0_plus is read once per pass, before this check. A change during a running
 			' cycle takes effect only after in_move drops to 0 and the outer loop comes round
 			' again.
 			If Thread0_go <> 1 Then GoTo Continue_Renamed
 			
-			' When Thread0_plus is 1, m1 starts at 2, so the first move goes to abs1 (absolute) or
-			' by +distance (relative). Any other value starts m1 at 1, so the first move goes to
+			' When Thread0_plus is 1, nextLeg starts at 2, so the first move goes to abs1 (absolute) or
+			' by +distance (relative). Any other value starts nextLeg at 1, so the first move goes to
 			' abs2 or by -distance.
-			If O1 = 1 Then
+			If plusDirection = 1 Then
 				
 				' intSelectedIndexa 0 runs the two-point absolute cycle and 1 runs the relative
 				' back-and-forth. Any other value runs no cycle, and the outer loop only polls.
 				If intSelectedIndexa = 0 Then
-					m1 = 2
+					nextLeg = 2
 					' The cycle runs while in_move > 0, and nothing in this method sets it to 0,
 					' so only a change from outside ends it. bolInRWData and Thread0_go are not
 					' checked inside this loop.
@@ -42,10 +42,10 @@ Partial Friend Class Operate02
 						' A step happens only when motion_done returns 0; any other value just
 						' loops again. The card is polled with no sleep between calls, only
 						' DoEvents.
-						b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
-						' m1 selects the next end: 2 leads to abs1 or +distance, 1 leads to abs2
+						motionDone = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
+						' nextLeg selects the next end: 2 leads to abs1 or +distance, 1 leads to abs2
 						' or -distance. Each start flips it.
-						If b1 = 0 And m1 = 2 Then
+						If motionDone = 0 And nextLeg = 2 Then
 							' A negative delay matches neither branch, so in_move stays 1 and no
 							' next move starts while the loop keeps polling.
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then 
@@ -68,36 +68,36 @@ Partial Friend Class Operate02
 							' takes the two s-curve values. Any other profile leaves in_move at 3
 							' and starts nothing.
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then 
-								m1 = 1
+								nextLeg = 1
                                 in_move = 1
                                 ' in_move returns to 1 so that the next time motion_done returns 0
                                 ' this move counts as finished and the pause runs before the
                                 ' following move.
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
 								
 								' Direction compares the card's stored target with the position
 								' read just after the start. Equal values, as when the axis is
 								' already at the target, give -1.
-								If target_pos > T1 Then 
+								If target_pos > currentPos Then 
                                     move_direction(intChoiceAxisNoa) = 1
 								Else
                                     move_direction(intChoiceAxisNoa) = - 1
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -107,24 +107,24 @@ Partial Friend Class Operate02
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
@@ -133,11 +133,11 @@ Partial Friend Class Operate02
                         End If
 					End While 
 				ElseIf intSelectedIndexa = 1 Then 
-					m1 = 2
+					nextLeg = 2
                     While in_move > 0
                         Application.DoEvents()
-                        b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
-                        If b1 = 0 And m1 = 2 Then
+                        motionDone = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
+                        If motionDone = 0 And nextLeg = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then 
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -147,7 +147,7 @@ Partial Friend Class Operate02
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -156,7 +156,7 @@ Partial Friend Class Operate02
                                     move_direction(intChoiceAxisNoa) = - 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -165,7 +165,7 @@ Partial Friend Class Operate02
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then 
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -175,7 +175,7 @@ Partial Friend Class Operate02
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then 
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 ' The return leg moves by the same distance with the sign flipped,
                                 ' so the axis swings between its start point and start plus
@@ -190,7 +190,7 @@ Partial Friend Class Operate02
                                     move_direction(intChoiceAxisNoa) = 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -204,13 +204,13 @@ Partial Friend Class Operate02
                 End If
             Else
 				
-				' These branches match the ones above; only the starting value of m1 differs.
+				' These branches match the ones above; only the starting value of nextLeg differs.
 				If intSelectedIndexa = 0 Then
-					m1 = 1
+					nextLeg = 1
 					While in_move > 0
 						Application.DoEvents()
-						b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
-						If b1 = 0 And m1 = 2 Then
+						motionDone = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
+						If motionDone = 0 And nextLeg = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then 
 								
 								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then 
@@ -221,30 +221,30 @@ Partial Friend Class Operate02
                                 in_move = 3
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then 
-								m1 = 1
+								nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
 								
-								If target_pos > T1 Then 
+								If target_pos > currentPos Then 
                                     move_direction(intChoiceAxisNoa) = 1
 								Else
                                     move_direction(intChoiceAxisNoa) = - 1
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -254,23 +254,23 @@ Partial Friend Class Operate02
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
-                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
@@ -281,11 +281,11 @@ Partial Friend Class Operate02
                     End While 
 					
 				ElseIf intSelectedIndexa = 1 Then 
-					m1 = 1
+					nextLeg = 1
                     While in_move > 0
                         Application.DoEvents()
-                        b1 = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
-                        If b1 = 0 And m1 = 2 Then
+                        motionDone = HSL_Motion.B_8102_motion_done(intChoiceAxisNoa)
+                        If motionDone = 0 And nextLeg = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then 
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -295,7 +295,7 @@ Partial Friend Class Operate02
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -304,7 +304,7 @@ Partial Friend Class Operate02
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -313,7 +313,7 @@ Partial Friend Class Operate02
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then 
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -323,7 +323,7 @@ Partial Friend Class Operate02
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -332,7 +332,7 @@ Partial Friend Class Operate02
                                     move_direction(intChoiceAxisNoa) = 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then

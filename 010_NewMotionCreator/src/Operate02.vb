@@ -160,7 +160,7 @@ TextErrHandler:
 	End Sub
 	
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim ltmp As Integer
+        Dim commandPos As Integer
         Dim lCUR_pos_dat As Double
         Dim lTar_pos_dat As Double
         Dim lcur_spd_dat As Double
@@ -210,15 +210,15 @@ TextErrHandler:
         End If
         Show_Vel.Text = Str(lcur_spd_dat)
        
-        B_8102_get_command(CShort(intChoiceAxisNo), ltmp)
-        Command_Position.Text = Str(ltmp)
+        B_8102_get_command(CShort(intChoiceAxisNo), commandPos)
+        Command_Position.Text = Str(commandPos)
 
         B_8102_get_position(CShort(intChoiceAxisNo), lCUR_pos_dat)
         Text5_1.Text = Str(lCUR_pos_dat)
 
         ' CInt rounds the feedback position. For example, command 1000 and position 998.6 show an
         ' error of 1.
-        Text5_2.Text = Str(ltmp - CInt(lCUR_pos_dat))
+        Text5_2.Text = Str(commandPos - CInt(lCUR_pos_dat))
 
         B_8102_get_target_pos(CShort(intChoiceAxisNo), lTar_pos_dat)
         Text5_3.Text = Str(lTar_pos_dat)
