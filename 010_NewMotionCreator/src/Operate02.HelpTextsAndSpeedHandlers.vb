@@ -209,7 +209,6 @@ Partial Friend Class Operate02
 
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo L0
-        Dim iErr As Short
 
         ' When the text is numeric, it is stored for the current axis before being sent. When it
         ' is not, the field is reset from the stored value, so FA_Speed always holds the last
@@ -225,7 +224,7 @@ Partial Friend Class Operate02
         End If
         ' This runs on both branches. After a non-numeric entry, the card is sent the stored
         ' previous speed rather than the rejected text.
-        iErr = B_8102_set_fa_speed(CShort(intChoiceAxisNo), FA_Speed(intChoiceAxisNo))
+        Call B_8102_set_fa_speed(intChoiceAxisNo, FA_Speed(intChoiceAxisNo))
         Exit Sub
 
 L0:

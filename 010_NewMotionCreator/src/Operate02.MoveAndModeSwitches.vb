@@ -371,7 +371,7 @@ Partial Friend Class Operate02
             If e.buttonNo < 5 Then
                 Dim dir_0, dir_1 As Boolean
                 Dim dir_2, dir_3, dir_4 As Boolean
-                ' GetState returns an Integer, and any nonzero value becomes True.
+                ' GetState returns a Short, and any nonzero value becomes True.
                 dir_0 = (DBoolean1.GetState(0))
                 dir_1 = (DBoolean1.GetState(1))
                 dir_2 = (DBoolean1.GetState(2))

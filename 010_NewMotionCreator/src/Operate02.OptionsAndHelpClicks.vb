@@ -92,9 +92,9 @@ Partial Friend Class Operate02
             ' This is written before the card call, so the array holds the new value whatever the
             ' call does.
             SVON_logic(intChoiceAxisNo) = 0
-            ' CShort narrows both arguments. An axis number outside -32768 to 32767 raises
+            ' Both arguments are narrowed to Short. An axis number outside -32768 to 32767 raises
             ' OverflowException before the card is reached. The logic values 0 and 1 always fit.
-            HSL_Motion.B_8102_set_servo(CShort(intChoiceAxisNo), CShort(SVON_logic(intChoiceAxisNo)))
+            HSL_Motion.B_8102_set_servo(intChoiceAxisNo, SVON_logic(intChoiceAxisNo))
         End If
     End Sub
 
@@ -105,7 +105,7 @@ Partial Friend Class Operate02
         If Not DefInstance.IsInitializing Then Exit Sub
         If eventSender.Checked Then
             SVON_logic(intChoiceAxisNo) = 1
-            HSL_Motion.B_8102_set_servo(CShort(intChoiceAxisNo), CShort(SVON_logic(intChoiceAxisNo)))
+            HSL_Motion.B_8102_set_servo(intChoiceAxisNo, SVON_logic(intChoiceAxisNo))
         End If
     End Sub
 

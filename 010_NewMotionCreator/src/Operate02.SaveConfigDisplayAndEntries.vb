@@ -322,29 +322,29 @@ Partial Friend Class Operate02
         Select Case 4 - Single_axis_move_mode(intChoiceAxisNo)
             Case 0
                 DBoolean1.SetState(0, True)
-                DBoolean2.ControlMode = CType(1, BelbeLia.enumCtrlMode)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 ' FromOle reads &HFF8080 with red in the low byte, giving red 80, green 80 and
                 ' blue FF.
                 DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8080) 'BGR
                 DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0) 'BGR
             Case 1
                 DBoolean1.SetState(1, True)
-                DBoolean2.ControlMode = CType(1, BelbeLia.enumCtrlMode)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8080) 'BGR
                 DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0) 'BGR
             Case 2
                 DBoolean1.SetState(2, True)
-                DBoolean2.ControlMode = CType(1, BelbeLia.enumCtrlMode)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8080) 'BGR
                 DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0) 'BGR
             Case 3
                 DBoolean1.SetState(3, True)
-                DBoolean2.ControlMode = CType(1, BelbeLia.enumCtrlMode)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8080) 'BGR
                 DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0) 'BGR
             Case 4
                 DBoolean1.SetState(4, True)
-                DBoolean2.ControlMode = CType(1, BelbeLia.enumCtrlMode)
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = ColorTranslator.FromOle(&HFF8080) 'BGR
                 DBoolean2.TopColor = ColorTranslator.FromOle(&HFFC0C0) 'BGR
 
@@ -391,8 +391,8 @@ Partial Friend Class Operate02
 
         End If
 
-        DBoolean2.ControlMode = CType(1, BelbeLia.enumCtrlMode)
-        DBoolean1.ControlMode = CType(1, BelbeLia.enumCtrlMode)
+        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
         ' Both indicators get the same control mode and colours after every refresh, whatever mode
         ' was selected.
         DBoolean1.BackColor = ColorTranslator.FromOle(&HFF8080) 'BGR

@@ -91,8 +91,8 @@ Partial Friend Class Operate02
         Thread_gpio_int.Start()
         ' Pushes the displayed output states to the card, so the hardware matches the screen from
         ' the start.
-        B_8102_set_gpio_output2_n(CShort(intChoiceCardNo), db_8102_GPIO_DO.Value)
-        B_8102_set_gpio_output_n(CShort(intChoiceCardNo), DO_B_Set.Value)
+        B_8102_set_gpio_output2_n(intChoiceCardNo, db_8102_GPIO_DO.Value)
+        B_8102_set_gpio_output_n(intChoiceCardNo, DO_B_Set.Value)
 
         ' Handlers that test this flag stay idle until this point; close clears it again.
         DefInstance.IsInitializing = True
@@ -106,7 +106,7 @@ Partial Friend Class Operate02
         If Text7.Text = "Wait INP" Then
             B_8102_emg_stop(intChoiceAxisNo)
         Else
-            B_8102_sd_stop(CInt(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
+            B_8102_sd_stop(intChoiceAxisNo, Single_axis_move_time_dec(intChoiceAxisNo))
         End If
 
         Velocity02.DefInstance.Close()
@@ -125,10 +125,10 @@ Partial Friend Class Operate02
         ' Position, command and target are all set to the same value and the error counter is
         ' cleared, so the position error reads 0 afterwards. CInt(CDbl()) rounds, and non-numeric
         ' text throws here.
-        B_8102_set_position(CShort(intChoiceAxisNo), Text6.Text)
-        B_8102_set_command(CShort(intChoiceAxisNo), CInt(CDbl(Text6.Text)))
-        B_8102_reset_error_counter(CShort(intChoiceAxisNo))
-        B_8102_reset_target_pos(CShort(intChoiceAxisNo), Text6.Text)
+        B_8102_set_position(intChoiceAxisNo, Text6.Text)
+        B_8102_set_command(intChoiceAxisNo, CInt(CDbl(Text6.Text)))
+        B_8102_reset_error_counter(intChoiceAxisNo)
+        B_8102_reset_target_pos(intChoiceAxisNo, Text6.Text)
 	End Sub
 	
 	Private Sub Text6_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text6.TextChanged
@@ -183,49 +183,49 @@ TextErrHandler:
 
         timer1go = True
 
-        B_8102_get_io_status(CShort(intChoiceAxisNo), io_sts)
+        B_8102_get_io_status(intChoiceAxisNo, io_sts)
         ' Bit 0 of io_sts drives lamp 14 and bit 14 drives lamp 0. Only bits 0 to 14 are shown,
         ' and the largest masked value, 16384, still fits in a Short.
-        DBoolean4.SetState(14, CShort(1 And io_sts))
-        DBoolean4.SetState(13, CShort(2 And io_sts))
-        DBoolean4.SetState(12, CShort(4 And io_sts))
-        DBoolean4.SetState(11, CShort(8 And io_sts))
-        DBoolean4.SetState(10, CShort(16 And io_sts))
-        DBoolean4.SetState(9, CShort(32 And io_sts))
-        DBoolean4.SetState(8, CShort(64 And io_sts))
-        DBoolean4.SetState(7, CShort(128 And io_sts))
-        DBoolean4.SetState(6, CShort(256 And io_sts))
-        DBoolean4.SetState(5, CShort(512 And io_sts))
-        DBoolean4.SetState(4, CShort(1024 And io_sts))
-        DBoolean4.SetState(3, CShort(2048 And io_sts))
-        DBoolean4.SetState(2, CShort(4096 And io_sts))
-        DBoolean4.SetState(1, CShort(8192 And io_sts))
-        DBoolean4.SetState(0, CShort(16384 And io_sts))
+        DBoolean4.SetState(14, 1 And io_sts)
+        DBoolean4.SetState(13, 2 And io_sts)
+        DBoolean4.SetState(12, 4 And io_sts)
+        DBoolean4.SetState(11, 8 And io_sts)
+        DBoolean4.SetState(10, 16 And io_sts)
+        DBoolean4.SetState(9, 32 And io_sts)
+        DBoolean4.SetState(8, 64 And io_sts)
+        DBoolean4.SetState(7, 128 And io_sts)
+        DBoolean4.SetState(6, 256 And io_sts)
+        DBoolean4.SetState(5, 512 And io_sts)
+        DBoolean4.SetState(4, 1024 And io_sts)
+        DBoolean4.SetState(3, 2048 And io_sts)
+        DBoolean4.SetState(2, 4096 And io_sts)
+        DBoolean4.SetState(1, 8192 And io_sts)
+        DBoolean4.SetState(0, 16384 And io_sts)
 
         ' In mode 3 the speed is not read and is shown as 0.
         If (Single_axis_move_mode(intChoiceAxisNo) <> 3) Then
-            B_8102_get_current_speed(CShort(intChoiceAxisNo), lcur_spd_dat)
+            B_8102_get_current_speed(intChoiceAxisNo, lcur_spd_dat)
         Else
             lcur_spd_dat = 0.0#
         End If
         Show_Vel.Text = Str(lcur_spd_dat)
        
-        B_8102_get_command(CShort(intChoiceAxisNo), commandPos)
+        B_8102_get_command(intChoiceAxisNo, commandPos)
         Command_Position.Text = Str(commandPos)
 
-        B_8102_get_position(CShort(intChoiceAxisNo), lCUR_pos_dat)
+        B_8102_get_position(intChoiceAxisNo, lCUR_pos_dat)
         Text5_1.Text = Str(lCUR_pos_dat)
 
         ' CInt rounds the feedback position. For example, command 1000 and position 998.6 show an
         ' error of 1.
         Text5_2.Text = Str(commandPos - CInt(lCUR_pos_dat))
 
-        B_8102_get_target_pos(CShort(intChoiceAxisNo), lTar_pos_dat)
+        B_8102_get_target_pos(intChoiceAxisNo, lTar_pos_dat)
         Text5_3.Text = Str(lTar_pos_dat)
 
         ' io_sts is reused here, so the I/O bits read above are overwritten by the motion-done
         ' result.
-        io_sts = B_8102_motion_done(CShort(intChoiceAxisNo))
+        io_sts = B_8102_motion_done(intChoiceAxisNo)
         Text7.Text = Check_io_sts(io_sts)
 
        
@@ -233,7 +233,7 @@ TextErrHandler:
             ' Next_Card is disabled only while a move started from this screen is running. When
             ' that move is done in repeat mode 0, the release of both DBoolean2 buttons is
             ' replayed to end it.
-            If ((B_8102_motion_done(CShort(intChoiceAxisNo))) = 0) And Next_Card.Enabled = False Then
+            If ((B_8102_motion_done(intChoiceAxisNo)) = 0) And Next_Card.Enabled = False Then
                 DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
@@ -247,30 +247,30 @@ TextErrHandler:
             End If
         End If
 
-        B_8102_get_gpio_output_n(CShort(intChoiceCardNo), Do_Data)
+        B_8102_get_gpio_output_n(intChoiceCardNo, Do_Data)
 
-        B_8102_get_gpio_input_n(CShort(intChoiceCardNo), DI_Data)
-        DO_B.SetState(0, CShort((&H1 And Do_Data)))
-        DO_B.SetState(1, CShort((&H2 And Do_Data)))
+        B_8102_get_gpio_input_n(intChoiceCardNo, DI_Data)
+        DO_B.SetState(0, &H1 And Do_Data)
+        DO_B.SetState(1, &H2 And Do_Data)
 
-        DI_B.SetState(0, CShort((&H1 And DI_Data)))
-        DI_B.SetState(1, CShort((&H2 And DI_Data)))
-        DI_B.SetState(2, CShort((&H4 And DI_Data)))
-        DI_B.SetState(3, CShort((&H8 And DI_Data)))
+        DI_B.SetState(0, &H1 And DI_Data)
+        DI_B.SetState(1, &H2 And DI_Data)
+        DI_B.SetState(2, &H4 And DI_Data)
+        DI_B.SetState(3, &H8 And DI_Data)
 
-        B_8102_get_gpio_input2_n(CShort(intChoiceCardNo), DI_Data)
+        B_8102_get_gpio_input2_n(intChoiceCardNo, DI_Data)
         Dim i As Integer
 
         i = 0
         Do While i <= 15
             Dim lTemp As Integer
             ' Shift binds tighter than And, so this is (1 << i) And DI_Data. The result is reduced
-            ' to 0 or 1 because bit 15 (32768) would overflow CShort.
+            ' to 0 or 1 because bit 15 (32768) would overflow a Short.
             lTemp = 1 << i And DI_Data
             If lTemp <> 0 Then
                 lTemp = 1
             End If
-            db_8102_GPIO_DI.SetState(i, CShort(lTemp))
+            db_8102_GPIO_DI.SetState(i, lTemp)
             i = i + 1
         Loop
 
@@ -349,7 +349,7 @@ TimerErrHandler:
                 B_8102_emg_stop(intChoiceAxisNo)
             Else
                 ' A fixed 0.1 slow-down is used here, not the per-axis value used on close.
-                B_8102_sd_stop(CInt(intChoiceAxisNo), 0.1)
+                B_8102_sd_stop(intChoiceAxisNo, 0.1)
             End If
             in_move = 0
             DBoolean2.SetState(0, 0)
