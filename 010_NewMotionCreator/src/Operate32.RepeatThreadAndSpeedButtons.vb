@@ -7,8 +7,8 @@ Partial Friend Class Operate32
     ''' dwells and polls. Every array used here must be sized past intChoiceAxisNo.
     ''' </summary>
     Sub Thread_repeat_mode_0()
-        Dim repeat_position As Double
-        Dim c_position As Double
+        Dim commandPos As Double
+        Dim feedbackPos As Double
         Do
             ' Handles queued window messages on this thread between legs. A loop on the form's own
             ' thread would freeze the screen without it.
@@ -30,16 +30,16 @@ Partial Friend Class Operate32
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) Then
                                     ' Read just before issuing, so the direction reflects where
                                     ' the axis is at the start of this leg.
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position1(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position1(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_a_move(intChoiceAxisNo, OM_Position1(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo))
                                 Else
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position1(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position1(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -50,16 +50,16 @@ Partial Friend Class Operate32
                                 ' The symmetric S call needs both pairs to match. If either pair
                                 ' differs, all four rates go to the separate-rate call.
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) And MP_S_Deceleration(intChoiceAxisNo) = MP_S_Acceleration(intChoiceAxisNo) Then
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position1(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position1(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_s_move(intChoiceAxisNo, OM_Position1(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_S_Acceleration(intChoiceAxisNo)))
                                 Else
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position1(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position1(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -86,16 +86,16 @@ Partial Friend Class Operate32
                         Else
                             If Curve_Mode(intChoiceAxisNo) = 0 Then
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) Then
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position2(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position2(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_a_move(intChoiceAxisNo, OM_Position2(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo))
                                 Else
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position2(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position2(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -104,16 +104,16 @@ Partial Friend Class Operate32
                                 End If
                             Else
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) And MP_S_Deceleration(intChoiceAxisNo) = MP_S_Acceleration(intChoiceAxisNo) Then
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position2(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position2(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_s_move(intChoiceAxisNo, OM_Position2(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_S_Acceleration(intChoiceAxisNo)))
                                 Else
-                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, c_position)
-                                    If (OM_Position2(intChoiceAxisNo) > c_position) Then
+                                    Call Pci_8132.B_8132_get_position(intChoiceAxisNo, feedbackPos)
+                                    If (OM_Position2(intChoiceAxisNo) > feedbackPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -135,16 +135,16 @@ Partial Friend Class Operate32
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) Then
                                     ' Uses the commanded position rather than feedback, so
                                     ' direction ignores any following error.
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position2(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position2(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_a_move(intChoiceAxisNo, OM_Position2(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo))
                                 Else
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position2(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position2(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -153,16 +153,16 @@ Partial Friend Class Operate32
                                 End If
                             Else
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) And MP_S_Deceleration(intChoiceAxisNo) = MP_S_Acceleration(intChoiceAxisNo) Then
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position2(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position2(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_s_move(intChoiceAxisNo, OM_Position2(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_S_Acceleration(intChoiceAxisNo)))
                                 Else
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position2(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position2(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -179,16 +179,16 @@ Partial Friend Class Operate32
                         Else
                             If Curve_Mode(intChoiceAxisNo) = 0 Then
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) Then
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position1(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position1(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_a_move(intChoiceAxisNo, OM_Position1(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo))
                                 Else
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position1(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position1(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
@@ -197,16 +197,16 @@ Partial Friend Class Operate32
                                 End If
                             Else
                                 If MP_Deceleration(intChoiceAxisNo) = MP_Acceleration(intChoiceAxisNo) And MP_S_Deceleration(intChoiceAxisNo) = MP_S_Acceleration(intChoiceAxisNo) Then
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position1(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position1(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
                                     Call Pci_8132.B_8132_s_move(intChoiceAxisNo, OM_Position1(intChoiceAxisNo), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_S_Acceleration(intChoiceAxisNo)))
                                 Else
-                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, repeat_position)
-                                    If (OM_Position1(intChoiceAxisNo) > repeat_position) Then
+                                    Call Pci_8132.B_8132_get_command(intChoiceAxisNo, commandPos)
+                                    If (OM_Position1(intChoiceAxisNo) > commandPos) Then
                                         move_direction(intChoiceAxisNo) = 1
                                     Else
                                         move_direction(intChoiceAxisNo) = -1

@@ -307,12 +307,12 @@ Partial Friend Class Operate32
     '              Motion Status [] (global SUB)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
     Private Sub get_axis_status()
-        Dim status As Byte
+        Dim motionDone As Byte
         Dim ret As Boolean
-        status = B_8132_motion_done(intChoiceAxisNo)
-        Motion_Status(intChoiceAxisNo) = status
+        motionDone = B_8132_motion_done(intChoiceAxisNo)
+        Motion_Status(intChoiceAxisNo) = motionDone
         ' A motion_done value of 0 is shown as still moving. Any other value counts as finished.
-        If status = 0 Then
+        If motionDone = 0 Then
             In_Motion_Label.ForeColor = System.Drawing.ColorTranslator.FromOle(&H0S)
             In_Motion_Label.Text = "Yes"
         Else
@@ -334,7 +334,7 @@ Partial Friend Class Operate32
             End If
 
         End If
-        Motion_Done_Status.Text = Str(status)
+        Motion_Done_Status.Text = Str(motionDone)
     End Sub
     '>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>> SUBROUTINE  End <<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
 
@@ -359,7 +359,7 @@ Partial Friend Class Operate32
     Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
         ' The whole refresh runs only for the PCI-8132 card type.
         If (ChoiceCardType = "PCI-8132") Then
-            Dim status As Integer
+            Dim ioStatus As Integer
             Dim current_speed As Double
             If Not DefInstance.IsInitializing Then Exit Sub
 
@@ -372,20 +372,20 @@ Partial Friend Class Operate32
 
             Show_Vel.Text = Str(current_speed)
 
-            status = 0
-            Call B_8132_get_io_status(intChoiceAxisNo, status)
-            Call process_io_status(status)
+            ioStatus = 0
+            Call B_8132_get_io_status(intChoiceAxisNo, ioStatus)
+            Call process_io_status(ioStatus)
 
             ' The interrupt check runs before the position and motion-done refresh in each tick.
             Call Display_INT_Status()
             Call get_motion_status()
             Call get_axis_status()
 
-            Dim data_out As Integer
-            B_8132_DI(intChoiceCardNo, data_out)
-            ' For data_out within 0..65535 this equals the bitwise inverse of its low 16 bits.
+            Dim diStatus As Integer
+            B_8132_DI(intChoiceCardNo, diStatus)
+            ' For diStatus within 0..65535 this equals the bitwise inverse of its low 16 bits.
             ' Example: 65534 gives 1.
-            DI_B.Value = 65535 - data_out
+            DI_B.Value = 65535 - diStatus
 
         End If
     End Sub
