@@ -104,7 +104,7 @@ Partial Friend Class Operate32
 			' Index i * 2 + j covers 12 cards with 2 axes each. For example, card 3, axis 1 is
 			' slot 7. Every setting defaults to 0, except pulse input mode (2) and the scaling
 			' ratio (1.0).
-			For i = 0 To 11
+			For i = 0 To MAX_PCI_CARDS - 1
 				For j = 0 To 1
 					PLS_outmode_320(i * 2 + j) = 0
 					PLS_iptmode_320(i * 2 + j) = 2
@@ -422,9 +422,7 @@ Partial Friend Class Operate32
 	
 	Private Sub DBoolean3_MouseDownEvent(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
 		If Not DefInstance.IsInitializing Then Exit Sub
-		' 2097152 (&H200000) is the numeric value of MouseButtons.Right, so this matches the
-		' right-button test in the other handlers.
-		If e.button = 2097152 Then
+		If e.button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("DBoolean3")
 		End If
 	End Sub

@@ -32,8 +32,7 @@ Partial Friend Class Operate32
 
     Private Sub Next_Card_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card.Click
         'stop all motion
-        Dim state_mode As Integer
-        state_mode = Pci_8132.B_8132_v_stop(intChoiceAxisNo, 0.1)
+        Call Pci_8132.B_8132_v_stop(intChoiceAxisNo, 0.1)
         in_move = 0
 
         NextChoiceCardNo(CARDS_PCI_8132_Status)
@@ -43,8 +42,7 @@ Partial Friend Class Operate32
     End Sub
 
     Private Sub DO_B_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DO_B.ButtonClick
-        Dim Status As Integer
-        Status = Pci_8132.B_8132_DO(intChoiceCardNo, DO_B.Value)
+        Call Pci_8132.B_8132_DO(intChoiceCardNo, DO_B.Value)
     End Sub
 
     Private Sub Operate32_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -67,7 +65,7 @@ Partial Friend Class Operate32
 
         If Dir(DesFile) <> "" Then
             FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
-            For temp1 = 0 To 11
+            For temp1 = 0 To MAX_PCI_CARDS - 1
                 Input(2, Pos_Err_Range(temp1 * 2 + 0))
                 Input(2, Pos_Err_Range(temp1 * 2 + 1))
 
@@ -105,7 +103,7 @@ Partial Friend Class Operate32
             FileClose(2)
         Else
 
-            For temp1 = 0 To 11
+            For temp1 = 0 To MAX_PCI_CARDS - 1
                 For temp2 = 0 To 1
                     Pos_Err_Range(temp1 * 2 + temp2) = 0
                     Move_Mode(temp1 * 2 + temp2) = 0
@@ -131,7 +129,7 @@ Partial Friend Class Operate32
         End If
 
         ConfigurateData()
-        For temp1 = 0 To 11
+        For temp1 = 0 To MAX_PCI_CARDS - 1
             For temp2 = 0 To 1
                 Move_Play(temp1 * 2 + temp2) = 0
             Next temp2
@@ -173,7 +171,7 @@ Partial Friend Class Operate32
             S_Accel_Label.Enabled = True  '---S curve----
             S_Decel_Label.Enabled = True
             Select Case (Move_Mode(intChoiceAxisNo))
-                Case 2
+                Case RELATIVE_MODE
                     S_Acceleration.Enabled = True  '---S curve----
                     S_Deceleration.Enabled = False
                     Acceleration.Enabled = True
@@ -224,15 +222,15 @@ Partial Friend Class Operate32
             DBoolean1.SetState(i, 0)
         Next i
         Select Case Move_Mode(intChoiceAxisNo)
-            Case 1
+            Case ABSOLUTE_MODE
                 DBoolean1.SetState(4, -1)
-            Case 2
+            Case RELATIVE_MODE
                 DBoolean1.SetState(3, -1)
-            Case 3
+            Case CONTINUOUS_MOVE_MODE
                 DBoolean1.SetState(2, -1)
-            Case 4
+            Case MANUAL_MOVE_MODE
                 DBoolean1.SetState(1, -1)
-            Case 5
+            Case home_move_mode2
                 DBoolean1.SetState(0, -1)
         End Select
 
@@ -251,7 +249,7 @@ Partial Friend Class Operate32
         Dim temp1 As Byte
         DesFile = WinDir + "\8132.par"
         FileOpen(2, DesFile, OpenMode.Output)
-        For temp1 = 0 To 11
+        For temp1 = 0 To MAX_PCI_CARDS - 1
             PrintLine(2, Pos_Err_Range(temp1 * 2 + 0), Pos_Err_Range(temp1 * 2 + 1))
             PrintLine(2, Move_Mode(temp1 * 2 + 0), Move_Mode(temp1 * 2 + 1))
             PrintLine(2, Repeat_Mode(temp1 * 2 + 0), Repeat_Mode(temp1 * 2 + 1))
@@ -274,9 +272,8 @@ Partial Friend Class Operate32
 
     Private Sub Next_Axis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis.Click
 
-        Dim state_mode As Integer
 
-        state_mode = Pci_8132.B_8132_v_stop(intChoiceAxisNo, 0.1)
+        Call Pci_8132.B_8132_v_stop(intChoiceAxisNo, 0.1)
 
         NextCoiceAxisNo(CARDS_PCI_8132_Status)
         in_move = 0
@@ -296,8 +293,7 @@ Partial Friend Class Operate32
     End Sub
 
     Private Sub Operate32_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
-        Dim state_mode As Integer
-        state_mode = Pci_8132.B_8132_v_stop(intChoiceAxisNo, 0.1)
+        Call Pci_8132.B_8132_v_stop(intChoiceAxisNo, 0.1)
         Close_Thread32()
         IntThread_0.Abort()
         Thread_0.Abort()
@@ -311,26 +307,25 @@ Partial Friend Class Operate32
     End Sub
 
     Private Sub ConfigurateData()
-        Dim state_mode As Integer
 
-        state_mode = Pci_8132.B_8132_set_cnt_src(intChoiceAxisNo, CNT_src_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_pls_iptmode(intChoiceAxisNo, PLS_iptmode_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_move_ratio(intChoiceAxisNo, SCALING_factor_ratio_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_home_config(intChoiceAxisNo, _
+        Call Pci_8132.B_8132_set_cnt_src(intChoiceAxisNo, CNT_src_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_pls_iptmode(intChoiceAxisNo, PLS_iptmode_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_move_ratio(intChoiceAxisNo, SCALING_factor_ratio_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_home_config(intChoiceAxisNo, _
             HOME_mode_320(intChoiceAxisNo), _
             ORG_logic_320(intChoiceAxisNo), _
             ORG_Latch_320(intChoiceAxisNo), _
             EZ_logic_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_sd_logic(intChoiceAxisNo, SD_logic_320(intChoiceAxisNo), 0, SD_Enable_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_pls_outmode(intChoiceAxisNo, PLS_outmode_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_inp_logic(intChoiceAxisNo, INP_logic_320(intChoiceAxisNo), INP_Enable_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_alm_logic(intChoiceAxisNo, ALM_logic_320(intChoiceAxisNo), ALM_mode_320(intChoiceAxisNo))
-        state_mode = Pci_8132.B_8132_set_manu_iptmode(intChoiceAxisNo, MANU_iptmode_320(intChoiceAxisNo), 1)
-        state_mode = Pci_8132.B_8132_set_int_factor(intChoiceAxisNo, INT_factor_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_sd_logic(intChoiceAxisNo, SD_logic_320(intChoiceAxisNo), 0, SD_Enable_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_pls_outmode(intChoiceAxisNo, PLS_outmode_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_inp_logic(intChoiceAxisNo, INP_logic_320(intChoiceAxisNo), INP_Enable_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_alm_logic(intChoiceAxisNo, ALM_logic_320(intChoiceAxisNo), ALM_mode_320(intChoiceAxisNo))
+        Call Pci_8132.B_8132_set_manu_iptmode(intChoiceAxisNo, MANU_iptmode_320(intChoiceAxisNo), 1)
+        Call Pci_8132.B_8132_set_int_factor(intChoiceAxisNo, INT_factor_320(intChoiceAxisNo))
         If (SVON_State(intChoiceAxisNo) = 1) Then
-            state_mode = Pci_8132.B_8132_Set_SVON(intChoiceAxisNo, 1)
+            Call Pci_8132.B_8132_Set_SVON(intChoiceAxisNo, 1)
         Else
-            state_mode = Pci_8132.B_8132_Set_SVON(intChoiceAxisNo, 0)
+            Call Pci_8132.B_8132_Set_SVON(intChoiceAxisNo, 0)
         End If
         enc_ratio32(intChoiceAxisNo) = enc_ratio32(intChoiceAxisNo) * SCALING_factor_ratio_320(intChoiceAxisNo)
     End Sub
@@ -396,7 +391,7 @@ Partial Friend Class Operate32
             S_Decel_Label.Enabled = True
             S_Accel_Label.Enabled = True
             Select Case (Move_Mode(intChoiceAxisNo))
-                Case 2
+                Case RELATIVE_MODE
                     S_Acceleration.Enabled = True  '---S curve----
                     S_Deceleration.Enabled = False
                     Acceleration.Enabled = True

@@ -17,7 +17,7 @@ Partial Friend Class Operate32
             If in_move = 1 Then
                 ' Move_Mode 1 drives to OM_Position1/OM_Position2, and 2 moves by plus or minus
                 ' OM_Distance. Any other value issues nothing.
-                If Move_Mode(intChoiceAxisNo) = 1 Then
+                If Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE Then
 
                     ' Mode 1 takes direction from the feedback position and goes to Position1
                     ' first. Mode 2 uses the command position and goes to Position2 first.
@@ -223,7 +223,7 @@ Partial Friend Class Operate32
                         End If
                     End If
 
-                ElseIf Move_Mode(intChoiceAxisNo) = 2 Then
+                ElseIf Move_Mode(intChoiceAxisNo) = RELATIVE_MODE Then
 
                     ' Relative legs alternate the sign of one distance, so the commanded start
                     ' point is returned to. With OM_Distance 500 this mode issues +500, then -500,
@@ -431,7 +431,7 @@ Partial Friend Class Operate32
             Select Case Move_Mode(intChoiceAxisNo)
                 ' Relative S-curve moves pass acceleration values only, so the deceleration inputs
                 ' are disabled.
-                Case 2
+                Case RELATIVE_MODE
                     S_Acceleration.Enabled = True
                     S_Deceleration.Enabled = False
                     Acceleration.Enabled = True

@@ -114,111 +114,111 @@ Partial Friend Class Operate32
         ' 2305 = 2048 + 256 + 1 with INP enabled turns INP, RDY and PEL green and every other lamp
         ' red.
         If (INP_Enable_320(intChoiceAxisNo) = 1) Then
-            If (io_sts >= 2048) Then
+            If (io_sts >= inp_sts) Then
                 ' The OLE colour is 0x00BBGGRR. So &HFF00 is green (bit set), &HFF is red (bit
                 ' clear) and &H0 is black (the input is disabled for this axis).
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
         Else
             ' With INP disabled the 2048 bit is still subtracted. Otherwise it would make the 1024
             ' test below read ERC as set.
-            If (io_sts >= 2048) Then
-                io_sts = io_sts - 2048
+            If (io_sts >= inp_sts) Then
+                io_sts = io_sts - inp_sts
             End If
             IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
 
-        If (io_sts >= 1024) Then
+        If (io_sts >= erc_sts) Then
             IO_Status_ERC.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1024
+            io_sts = io_sts - erc_sts
         Else
             IO_Status_ERC.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
         ' Bit 512 has no lamp and is only removed here so the RDY test at 256 is not misread.
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
 
-        If (io_sts >= 256) Then
+        If (io_sts >= rdy_sts) Then
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 128) Then
+        If (io_sts >= svon_sts) Then
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 64) Then
+        If (io_sts >= alm_switch) Then
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 32) Then
+        If (io_sts >= idx_switch) Then
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 16) Then
+        If (io_sts >= org_limit) Then
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
         If (SD_Enable_320(intChoiceAxisNo) = 1) Then
-            If (io_sts >= 8) Then
+            If (io_sts >= nsd_switch) Then
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
 
-            If (io_sts >= 4) Then
+            If (io_sts >= psd_switch) Then
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
         Else
             ' With SD disabled, bits 8 and 4 are still removed so the MEL and PEL tests at 2 and 1
             ' stay correct.
-            If (io_sts >= 8) Then
-                io_sts = io_sts - 8
+            If (io_sts >= nsd_switch) Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 
-            If (io_sts >= 4) Then
-                io_sts = io_sts - 4
+            If (io_sts >= psd_switch) Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
 
-        If (io_sts >= 2) Then
+        If (io_sts >= neg_limit) Then
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 1) Then
+        If (io_sts >= pos_limit) Then
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
@@ -239,7 +239,7 @@ Partial Friend Class Operate32
         Dim rounded_value As Integer
         ' The command position is read only in absolute (1) and relative (2) modes. In the other
         ' modes cmd is 0, so the error shown is the negated actual position.
-        If (Move_Mode(intChoiceAxisNo) = 1) Or (Move_Mode(intChoiceAxisNo) = 2) Then
+        If (Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE) Or (Move_Mode(intChoiceAxisNo) = RELATIVE_MODE) Then
             Call B_8132_get_command(intChoiceAxisNo, cmd)
         Else
             cmd = 0
@@ -364,7 +364,7 @@ Partial Friend Class Operate32
             If Not DefInstance.IsInitializing Then Exit Sub
 
             ' In velocity mode (3) the card is not queried and speed is shown as 0.
-            If (Move_Mode(intChoiceAxisNo) <> 3) Then
+            If (Move_Mode(intChoiceAxisNo) <> CONTINUOUS_MOVE_MODE) Then
                 Call B_8132_get_current_speed(intChoiceAxisNo, current_speed)
             Else
                 current_speed = 0
@@ -488,7 +488,7 @@ Partial Friend Class Operate32
         ' profile button and leaves Move_Mode unchanged.
         If (ret4 = True And ret3 = False And ret2 = False And ret1 = False And ret0 = False) Then
             CMD_Speed_Profile.Enabled = True
-            Move_Mode(intChoiceAxisNo) = 1
+            Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE
             Call S_Curve_Enable_Disable()
             ' Only modes 1 and 2 relabel the run keys. Modes 3 to 5 keep the labels from the
             ' previous mode.
@@ -497,19 +497,19 @@ Partial Friend Class Operate32
         ElseIf (ret4 = False And ret3 = True And ret2 = False And ret1 = False And ret0 = False) Then
 
             CMD_Speed_Profile.Enabled = True
-            Move_Mode(intChoiceAxisNo) = 2
+            Move_Mode(intChoiceAxisNo) = RELATIVE_MODE
             Call S_Curve_Enable_Disable()
 
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
         ElseIf (ret4 = False And ret3 = False And ret2 = True And ret1 = False And ret0 = False) Then
             CMD_Speed_Profile.Enabled = False
-            Move_Mode(intChoiceAxisNo) = 3
+            Move_Mode(intChoiceAxisNo) = CONTINUOUS_MOVE_MODE
             Call S_Curve_Enable_Disable()
 
         ElseIf (ret4 = False And ret3 = False And ret2 = False And ret1 = True And ret0 = False) Then
             CMD_Speed_Profile.Enabled = False
-            Move_Mode(intChoiceAxisNo) = 4
+            Move_Mode(intChoiceAxisNo) = MANUAL_MOVE_MODE
             Call S_Curve_Enable_Disable()
             ' Selecting manual mode cancels any repeat and starts the manual move immediately at
             ' MP_Max_vel, without a run key press.
@@ -518,7 +518,7 @@ Partial Friend Class Operate32
             Call B_8132_manu_move(intChoiceAxisNo, MP_Max_vel(intChoiceAxisNo))
         ElseIf (ret4 = False And ret3 = False And ret2 = False And ret1 = False And ret0 = True) Then
             CMD_Speed_Profile.Enabled = False
-            Move_Mode(intChoiceAxisNo) = 5
+            Move_Mode(intChoiceAxisNo) = home_move_mode2
             Call S_Curve_Enable_Disable()
         Else
             CMD_Speed_Profile.Enabled = False
@@ -578,7 +578,7 @@ Partial Friend Class Operate32
         If (ret1 = True And ret0 = False) Then
             Move_Play(intChoiceAxisNo) = 1
             Select Case Move_Mode(intChoiceAxisNo)
-                Case 1
+                Case ABSOLUTE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         ' The single-rate call is used only when deceleration equals acceleration.
@@ -638,7 +638,7 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 2
+                Case RELATIVE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -675,17 +675,17 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 3
+                Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     ' The forward key runs at the positive start and maximum speeds. The other key
                     ' runs at the same speeds negated.
                     Call B_8132_v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * 1, MP_Max_vel(intChoiceAxisNo) * 1, System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
                     move_direction(intChoiceAxisNo) = -1
-                Case 4
+                Case MANUAL_MOVE_MODE
                     ' In manual mode no command is issued here, because the manual move was
                     ' already started when the mode was selected.
                     move_direction(intChoiceAxisNo) = 0
-                Case 5
+                Case home_move_mode2
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     ' Home uses the same call for both keys. The direction comes from the sign of
                     ' MP_Max_vel.
@@ -701,7 +701,7 @@ Partial Friend Class Operate32
         ElseIf (ret1 = False And ret0 = True) Then
             Move_Play(intChoiceAxisNo) = 2
             Select Case Move_Mode(intChoiceAxisNo)
-                Case 1
+                Case ABSOLUTE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
 
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
@@ -755,7 +755,7 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 2
+                Case RELATIVE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -789,13 +789,13 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 3
+                Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call B_8132_v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * -1, MP_Max_vel(intChoiceAxisNo) * -1, System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
                     move_direction(intChoiceAxisNo) = 1
-                Case 4
+                Case MANUAL_MOVE_MODE
                     move_direction(intChoiceAxisNo) = 0
-                Case 5
+                Case home_move_mode2
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call B_8132_home_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
                     If (MP_Max_vel(intChoiceAxisNo) > 0) Then
