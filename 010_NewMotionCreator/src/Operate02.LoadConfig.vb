@@ -20,7 +20,7 @@ Partial Friend Class Operate02
         ' cannot trail a shorter one.
         Dim tmp1 As String = New String(Chr(0), 255)
         Dim lret As Int64
-        Dim tmp2, tmp3 As String
+        Dim tmp2 As String
         lret = GetPrivateProfileString("System", "MOTIONCREATOR_Ver", "0", tmp1, 256, DesFile)
         tmp1 = New String(Chr(0), 255)
         lret = GetPrivateProfileString("System", "DRVIER_Ver", "0", tmp1, 256, DesFile)
@@ -30,7 +30,6 @@ Partial Friend Class Operate02
         ' values they already held.
         For i = 0 To MAX_CARDS_PCI_8102 - 1
             If CARDS_PCI_8102_Status(i) Then
-                tmp3 = "Card" + CStr(i)
                 ' Card i owns axes 2*i and 2*i+1. For example, card 1 reads the Axis2 and Axis3
                 ' sections.
                 For k = 2 * i To 2 * i + 1
@@ -140,7 +139,6 @@ Partial Friend Class Operate02
         DesFile = WinDir & "\8102MC.ini"
         For i = 0 To MAX_CARDS_PCI_8102 - 1
             If CARDS_PCI_8102_Status(i) Then
-                tmp3 = "Card" + CStr(i)
                 For k = 2 * i To 2 * i + 1
                     tmp2 = "Axis" + CStr(k)
                     tmp1 = New String(Chr(0), 255)

@@ -369,18 +369,18 @@ Partial Friend Class Operate02
             End If
             '設定值
             If e.buttonNo < 5 Then
-                Dim dir_0, dir_1 As Boolean
-                Dim dir_2, dir_3, dir_4 As Boolean
+                Dim homeOn, jogOn As Boolean
+                Dim velocityOn, stepOn, positionOn As Boolean
                 ' GetState returns a Short, and any nonzero value becomes True.
-                dir_0 = (DBoolean1.GetState(0))
-                dir_1 = (DBoolean1.GetState(1))
-                dir_2 = (DBoolean1.GetState(2))
-                dir_3 = (DBoolean1.GetState(3))
-                dir_4 = (DBoolean1.GetState(4))
+                homeOn = (DBoolean1.GetState(0))
+                jogOn = (DBoolean1.GetState(1))
+                velocityOn = (DBoolean1.GetState(2))
+                stepOn = (DBoolean1.GetState(3))
+                positionOn = (DBoolean1.GetState(4))
                 ' A mode is stored only when exactly one of the five states is on. Otherwise
                 ' Single_axis_move_mode keeps its old value. The mode numbers are: home 4, jog 3,
                 ' velocity 2, step 1, position 1 and 2 as 0.
-                If dir_0 And (Not dir_1) And (Not dir_2) And (Not dir_3) And (Not dir_4) Then
+                If homeOn And (Not jogOn) And (Not velocityOn) And (Not stepOn) And (Not positionOn) Then
                     CMD_Speed_Profile.Enabled = False
                     Play_Key2.Text = "Home Move-"
                     Play_Key1.Text = "Home Move+"
@@ -388,24 +388,24 @@ Partial Friend Class Operate02
                     ' ShowDialog blocks this handler until the home settings form is closed.
                     ' HomeMove02.Text3 is read later by the home search.
                     HomeMove02.DefInstance.ShowDialog()
-                ElseIf (Not dir_0) And (dir_1) And (Not dir_2) And (Not dir_3) And (Not dir_4) Then
+                ElseIf (Not homeOn) And (jogOn) And (Not velocityOn) And (Not stepOn) And (Not positionOn) Then
                     ' Jog leaves the Play_Key captions as they were.
                     CMD_Speed_Profile.Enabled = False
                     Single_axis_move_mode(intChoiceAxisNo) = 3
                     MPconfig02.DefInstance.ShowDialog()
-                ElseIf (Not dir_0) And (Not dir_1) And (dir_2) And (Not dir_3) And (Not dir_4) Then
+                ElseIf (Not homeOn) And (Not jogOn) And (velocityOn) And (Not stepOn) And (Not positionOn) Then
                     CMD_Speed_Profile.Enabled = False
                     Single_axis_move_mode(intChoiceAxisNo) = 2
                     Play_Key2.Text = "Backward Move"
                     Play_Key1.Text = "Forward Move"
-                ElseIf (Not dir_0) And (Not dir_1) And (Not dir_2) And (dir_3) And (Not dir_4) Then
+                ElseIf (Not homeOn) And (Not jogOn) And (Not velocityOn) And (stepOn) And (Not positionOn) Then
                     ' The speed profile button is enabled only for step and position moves, the
                     ' two modes that use the acceleration and deceleration profile.
                     CMD_Speed_Profile.Enabled = True
                     Play_Key2.Text = "Backward Move"
                     Play_Key1.Text = "Forward Move"
                     Single_axis_move_mode(intChoiceAxisNo) = 1
-                ElseIf (Not dir_0) And (Not dir_1) And (Not dir_2) And (Not dir_3) And (dir_4) Then
+                ElseIf (Not homeOn) And (Not jogOn) And (Not velocityOn) And (Not stepOn) And (positionOn) Then
                     CMD_Speed_Profile.Enabled = True
                     Play_Key2.Text = "Move to Position2"
                     Play_Key1.Text = "Move to Position1"

@@ -12,8 +12,8 @@ Partial Friend Class Operate02
     Public Sub Save_Config02()
 
         Dim temp_short_str As String
-        Dim temp_Long As Integer
-        Dim dummy_short, dll_Version_No As Integer
+        Dim driverVersion As Integer
+        Dim firmwareVersion, dll_Version_No As Integer
         Dim cBuf As Long
 
         Dim i, j As Integer
@@ -26,7 +26,7 @@ Partial Friend Class Operate02
 
         ' Only the selected card is queried, so the firmware value written below for every active
         ' card is the one read from intChoiceCardNo.
-        B_8102_get_version(intChoiceCardNo, dummy_short, temp_Long, dll_Version_No)
+        B_8102_get_version(intChoiceCardNo, firmwareVersion, driverVersion, dll_Version_No)
 
         DummyStr = "System"
         S = "MOTIONCREATOR_Ver"
@@ -39,7 +39,7 @@ Partial Friend Class Operate02
         S = "DRVIER_Ver"
         ' With Option Strict Off the number becomes text implicitly. Fractional values follow the
         ' current culture's decimal separator.
-        temp_short_str = temp_Long
+        temp_short_str = driverVersion
         cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
 
         DummyStr = "System"
@@ -52,7 +52,7 @@ Partial Friend Class Operate02
             If CARDS_PCI_8102_Status(i) = True Then
                 DummyStr = "Card" & i
                 S = "FIRMWARE_Ver"
-                temp_short_str = dummy_short
+                temp_short_str = firmwareVersion
                 cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
                 ' Card i owns axes 2*i and 2*i+1, so card 1 writes sections Axis2 and Axis3.
                 For j = (2 * i) To (2 * i + 1)
@@ -309,7 +309,7 @@ Partial Friend Class Operate02
     ''' back from the indicator state.
     ''' </summary>
     Private Sub DisplayData() 'PCI-8102 output
-        Dim CTR_Up, CTR_Down, CTR_RING, CTR_UD, CTR_PULSE As Boolean
+        Dim positionOn, jogOn, velocityOn, stepOn, homeOn As Boolean
 
 
         DBoolean1.InternalTest(144020276) 'optional test function
@@ -353,24 +353,24 @@ Partial Friend Class Operate02
 
         ' States are read back in the reverse of the order the Select above wrote them, so each
         ' branch below restores the mode it started from.
-        CTR_PULSE = DBoolean1.GetState(0)
-        CTR_Down = DBoolean1.GetState(1)
-        CTR_RING = DBoolean1.GetState(2)
-        CTR_UD = DBoolean1.GetState(3)
-        CTR_Up = DBoolean1.GetState(4)
+        homeOn = DBoolean1.GetState(0)
+        jogOn = DBoolean1.GetState(1)
+        velocityOn = DBoolean1.GetState(2)
+        stepOn = DBoolean1.GetState(3)
+        positionOn = DBoolean1.GetState(4)
 
 
         ' A branch matches only when exactly one state is set. If none matches, the stored mode
         ' and the button captions stay as they were.
-        If CTR_PULSE = True And CTR_Up = False And CTR_Down = False And CTR_UD = False And CTR_RING = False Then
+        If homeOn = True And positionOn = False And jogOn = False And stepOn = False And velocityOn = False Then
             Play_Key2.Text = "Home Move"
             Play_Key1.Text = "Home Move"
             Single_axis_move_mode(intChoiceAxisNo) = 4
             CMD_Speed_Profile.Enabled = False
-        ElseIf CTR_Up = False And CTR_Down = True And CTR_UD = False And CTR_RING = False And CTR_PULSE = False Then
+        ElseIf positionOn = False And jogOn = True And stepOn = False And velocityOn = False And homeOn = False Then
             Single_axis_move_mode(intChoiceAxisNo) = 3
             CMD_Speed_Profile.Enabled = False
-        ElseIf CTR_Up = False And CTR_Down = False And CTR_UD = False And CTR_RING = True And CTR_PULSE = False Then
+        ElseIf positionOn = False And jogOn = False And stepOn = False And velocityOn = True And homeOn = False Then
 
             Single_axis_move_mode(intChoiceAxisNo) = 2
 
@@ -378,12 +378,12 @@ Partial Friend Class Operate02
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             CMD_Speed_Profile.Enabled = False
-        ElseIf CTR_Up = False And CTR_Down = False And CTR_UD = True And CTR_RING = False And CTR_PULSE = False Then
+        ElseIf positionOn = False And jogOn = False And stepOn = True And velocityOn = False And homeOn = False Then
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             Single_axis_move_mode(intChoiceAxisNo) = 1
             CMD_Speed_Profile.Enabled = True
-        ElseIf CTR_Up = True And CTR_Down = False And CTR_UD = False And CTR_RING = False And CTR_PULSE = False Then
+        ElseIf positionOn = True And jogOn = False And stepOn = False And velocityOn = False And homeOn = False Then
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
             Single_axis_move_mode(intChoiceAxisNo) = 0
