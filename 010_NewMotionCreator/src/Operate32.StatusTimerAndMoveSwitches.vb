@@ -308,7 +308,7 @@ Partial Friend Class Operate32
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
     Private Sub get_axis_status()
         Dim motionDone As Byte
-        Dim ret As Boolean
+        Dim runKeyOn As Boolean
         motionDone = B_8132_motion_done(intChoiceAxisNo)
         Motion_Status(intChoiceAxisNo) = motionDone
         ' A motion_done value of 0 is shown as still moving. Any other value counts as finished.
@@ -321,14 +321,14 @@ Partial Friend Class Operate32
 
             ' When the move has finished, whichever run key is still held is released and
             ' Move_Play is reset to 0, so the next press starts a new move.
-            ret = DBoolean2.GetState(1)
-            If ret = True Then
+            runKeyOn = DBoolean2.GetState(1)
+            If runKeyOn = True Then
                 DBoolean2.SetState(1, 0)
                 Move_Play(intChoiceAxisNo) = 0
             End If
 
-            ret = DBoolean2.GetState(0)
-            If ret = True Then
+            runKeyOn = DBoolean2.GetState(0)
+            If runKeyOn = True Then
                 DBoolean2.SetState(0, 0)
                 Move_Play(intChoiceAxisNo) = 0
             End If
@@ -477,16 +477,16 @@ Partial Friend Class Operate32
     '              Call S_Curve_Enable_Disable Subroutine (based on the play mode set the curve)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
     Private Sub DBoolean1_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-        Dim ret4, ret3, ret2, ret1, ret0 As Boolean
-        ret4 = DBoolean1.GetState(4)
-        ret3 = DBoolean1.GetState(3)
-        ret2 = DBoolean1.GetState(2)
-        ret1 = DBoolean1.GetState(1)
-        ret0 = DBoolean1.GetState(0)
+        Dim absoluteOn, relativeOn, velocityOn, manualOn, homeOn As Boolean
+        absoluteOn = DBoolean1.GetState(4)
+        relativeOn = DBoolean1.GetState(3)
+        velocityOn = DBoolean1.GetState(2)
+        manualOn = DBoolean1.GetState(1)
+        homeOn = DBoolean1.GetState(0)
 
         ' Exactly one of the five mode keys must be down. Any other combination disables the speed
         ' profile button and leaves Move_Mode unchanged.
-        If (ret4 = True And ret3 = False And ret2 = False And ret1 = False And ret0 = False) Then
+        If (absoluteOn = True And relativeOn = False And velocityOn = False And manualOn = False And homeOn = False) Then
             CMD_Speed_Profile.Enabled = True
             Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE
             Call S_Curve_Enable_Disable()
@@ -494,7 +494,7 @@ Partial Friend Class Operate32
             ' previous mode.
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
-        ElseIf (ret4 = False And ret3 = True And ret2 = False And ret1 = False And ret0 = False) Then
+        ElseIf (absoluteOn = False And relativeOn = True And velocityOn = False And manualOn = False And homeOn = False) Then
 
             CMD_Speed_Profile.Enabled = True
             Move_Mode(intChoiceAxisNo) = RELATIVE_MODE
@@ -502,12 +502,12 @@ Partial Friend Class Operate32
 
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
-        ElseIf (ret4 = False And ret3 = False And ret2 = True And ret1 = False And ret0 = False) Then
+        ElseIf (absoluteOn = False And relativeOn = False And velocityOn = True And manualOn = False And homeOn = False) Then
             CMD_Speed_Profile.Enabled = False
             Move_Mode(intChoiceAxisNo) = CONTINUOUS_MOVE_MODE
             Call S_Curve_Enable_Disable()
 
-        ElseIf (ret4 = False And ret3 = False And ret2 = False And ret1 = True And ret0 = False) Then
+        ElseIf (absoluteOn = False And relativeOn = False And velocityOn = False And manualOn = True And homeOn = False) Then
             CMD_Speed_Profile.Enabled = False
             Move_Mode(intChoiceAxisNo) = MANUAL_MOVE_MODE
             Call S_Curve_Enable_Disable()
@@ -516,7 +516,7 @@ Partial Friend Class Operate32
             ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
 
             Call B_8132_manu_move(intChoiceAxisNo, MP_Max_vel(intChoiceAxisNo))
-        ElseIf (ret4 = False And ret3 = False And ret2 = False And ret1 = False And ret0 = True) Then
+        ElseIf (absoluteOn = False And relativeOn = False And velocityOn = False And manualOn = False And homeOn = True) Then
             CMD_Speed_Profile.Enabled = False
             Move_Mode(intChoiceAxisNo) = home_move_mode2
             Call S_Curve_Enable_Disable()
@@ -552,7 +552,7 @@ Partial Friend Class Operate32
 
     Private Sub DBoolean2_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
         Dim pos, cmd As Double
-        Dim ret1, ret0 As Boolean
+        Dim forwardOn, backwardOn As Boolean
 
         ' While a repeat move is active (in_move set), no new start is accepted. Only the stop
         ' button clears in_move.
@@ -570,12 +570,12 @@ Partial Friend Class Operate32
             Exit Sub
         End If
 
-        ret1 = DBoolean2.GetState(1)
-        ret0 = DBoolean2.GetState(0)
+        forwardOn = DBoolean2.GetState(1)
+        backwardOn = DBoolean2.GetState(0)
 
         ' Key 1 alone gives Move_Play 1 and key 0 alone gives Move_Play 2. Both pressed or neither
         ' pressed starts nothing.
-        If (ret1 = True And ret0 = False) Then
+        If (forwardOn = True And backwardOn = False) Then
             Move_Play(intChoiceAxisNo) = 1
             Select Case Move_Mode(intChoiceAxisNo)
                 Case ABSOLUTE_MODE
@@ -698,7 +698,7 @@ Partial Friend Class Operate32
             End Select
             ' Play is set after every mode, including manual mode, which starts nothing here.
             Play = True
-        ElseIf (ret1 = False And ret0 = True) Then
+        ElseIf (forwardOn = False And backwardOn = True) Then
             Move_Play(intChoiceAxisNo) = 2
             Select Case Move_Mode(intChoiceAxisNo)
                 Case ABSOLUTE_MODE
