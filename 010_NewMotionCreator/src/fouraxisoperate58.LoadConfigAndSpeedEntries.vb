@@ -245,7 +245,6 @@ ErrHandler:
         Dim KeyName As String
         Dim KeyDefault As String
 
-        Dim Cardstr As String
         SavedCursor = Me.Cursor
         ' The wait cursor stays until the last card is set up. The saved cursor is put back at the
         ' end.
@@ -276,7 +275,6 @@ ErrHandler:
         ' arrays already hold.
         For i = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(i) = True Then
-                Cardstr = "Card" & CStr(i)
                 ' Card i owns axes 8*i to 8*i+7. For example, card 1 reads sections Axis8 to
                 ' Axis15.
                 For j = 8 * i To 8 * i + 7
@@ -449,7 +447,6 @@ ErrHandler:
 
         For i = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(i) = True Then
-                Cardstr = "Card" & CStr(i)
                 For j = 8 * i To 8 * i + 7
                     Section = "Axis" & CStr(j)
 
