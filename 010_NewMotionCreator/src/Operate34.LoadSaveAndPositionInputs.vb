@@ -66,7 +66,7 @@ Partial Friend Class Operate34
             ' indices 8 to 11 of every array. Input reads value by value, so one missing or extra
             ' value shifts every later field onto the wrong array.
             FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
-            For X = 0 To 11
+            For X = 0 To MAX_PCI_CARDS - 1
                 Input(2, Pos_Err_Range(X * 4 + 0))
                 Input(2, Pos_Err_Range(X * 4 + 1))
                 Input(2, Pos_Err_Range(X * 4 + 2))
@@ -138,7 +138,7 @@ Partial Friend Class Operate34
         Else
             ' When there is no parameter file, every axis defaults to zero, except SVON_State,
             ' which defaults to 1.
-            For X = 0 To 11
+            For X = 0 To MAX_PCI_CARDS - 1
                 For k = 0 To 3
                     Pos_Err_Range(X * 4 + k) = 0
                     Move_Mode(X * 4 + k) = 0
@@ -164,7 +164,7 @@ Partial Friend Class Operate34
         End If
 
         Call ConfigurateData()
-        For X = 0 To 11
+        For X = 0 To MAX_PCI_CARDS - 1
             For k = 0 To 3
                 Move_Play(X * 4 + k) = 0
             Next
@@ -254,15 +254,15 @@ Partial Friend Class Operate34
         ' Move_Mode 1 to 5 maps to DBoolean1 states 4 down to 0, in reverse order. Any other value
         ' leaves every state cleared.
         Select Case Move_Mode(intChoiceAxisNo)
-            Case 1
+            Case ABSOLUTE_MODE
                 DBoolean1.SetState(4, True)
-            Case 2
+            Case RELATIVE_MODE
                 DBoolean1.SetState(3, True)
-            Case 3
+            Case CONTINUOUS_MOVE_MODE
                 DBoolean1.SetState(2, True)
-            Case 4
+            Case MANUAL_MOVE_MODE
                 DBoolean1.SetState(1, True)
-            Case 5
+            Case home_move_mode2
                 DBoolean1.SetState(0, True)
         End Select
         For I = 0 To 1 Step 1
@@ -286,7 +286,7 @@ Partial Friend Class Operate34
         ' 2 is also used by Load and must not be open elsewhere.
         FileOpen(2, DesFile, OpenMode.Output)
 
-        For X = 0 To 11
+        For X = 0 To MAX_PCI_CARDS - 1
             PrintLine(2, Pos_Err_Range(X * 4 + 0), Pos_Err_Range(X * 4 + 1), Pos_Err_Range(X * 4 + 2), Pos_Err_Range(X * 4 + 3)) 'Range of position error check
             ' Move_Mode is saved, but Load resets it to zero after reading.
             PrintLine(2, Move_Mode(X * 4 + 0), Move_Mode(X * 4 + 1), Move_Mode(X * 4 + 2), Move_Mode(X * 4 + 3))

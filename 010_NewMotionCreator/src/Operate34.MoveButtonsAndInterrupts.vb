@@ -34,7 +34,7 @@ Partial Friend Class Operate34
             Move_Play(intChoiceAxisNo) = 1
 			
 			Select Case Move_Mode(intChoiceAxisNo)
-				Case 1
+				Case ABSOLUTE_MODE
 					If Repeat_Mode(intChoiceAxisNo) = 0 Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -84,7 +84,7 @@ Partial Friend Class Operate34
                         switch2 = False
                         in_move = 1
                     End If
-				Case 2
+				Case RELATIVE_MODE
 					If Repeat_Mode(intChoiceAxisNo) = 0 Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -123,17 +123,17 @@ Partial Friend Class Operate34
                         switch2 = False
                         in_move = 1
                     End If
-				Case 3
+				Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     ' Continuous velocity move; the reverse branch negates both the start and the
                     ' maximum velocity.
                     Call Pci_8134.v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * 1, MP_Max_vel(intChoiceAxisNo) * 1, Math.Abs(MP_Acceleration(intChoiceAxisNo)))
 					move_direction(intChoiceAxisNo) = -1
-				Case 4
+				Case MANUAL_MOVE_MODE
 					' Mode 4 makes no card call and only clears the direction; Play is still set
 					' True below.
 					move_direction(intChoiceAxisNo) = 0
-				Case 5
+				Case home_move_mode2
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     ' Homing issues the same call from either side of the button. The recorded
                     ' direction follows the sign of MP_Max_vel, not which side was pressed.
@@ -152,7 +152,7 @@ Partial Friend Class Operate34
 			
 			Move_Play(intChoiceAxisNo) = 2
 			Select Case Move_Mode(intChoiceAxisNo)
-				Case 1
+				Case ABSOLUTE_MODE
 					If Repeat_Mode(intChoiceAxisNo) = 0 Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -193,7 +193,7 @@ Partial Friend Class Operate34
                         switch2 = False
                         in_move = 1
                     End If
-				Case 2
+				Case RELATIVE_MODE
 					If Repeat_Mode(intChoiceAxisNo) = 0 Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -231,13 +231,13 @@ Partial Friend Class Operate34
                         switch2 = False
                         in_move = 1
                     End If
-				Case 3
+				Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call Pci_8134.v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * (-1), MP_Max_vel(intChoiceAxisNo) * (-1), Math.Abs(MP_Acceleration(intChoiceAxisNo)))
 					move_direction(intChoiceAxisNo) = 1
-				Case 4
+				Case MANUAL_MOVE_MODE
 					move_direction(intChoiceAxisNo) = 0
-				Case 5
+				Case home_move_mode2
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call Pci_8134.home_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)))
 					If MP_Max_vel(intChoiceAxisNo) > 0.0# Then
@@ -361,7 +361,7 @@ Partial Friend Class Operate34
 			' Defaults for 12 cards of 4 axes, at index card * 4 + axis; card 2, axis 3 is entry
 			' 11. Pulse input mode defaults to 2 and scaling ratio to 1, and every other setting
 			' to 0.
-			For i = 0 To 11
+			For i = 0 To MAX_PCI_CARDS - 1
 				For j = 0 To 3
                     PLS_outmode_340((i * 4) + j) = 0
                     PLS_iptmode_340((i * 4) + j) = 2

@@ -23,7 +23,7 @@ Partial Friend Class Operate34
 				' Move_Mode 1 moves to the fixed targets OM_Position1 and OM_Position2. Move_Mode
 				' 2 moves by OM_Distance from wherever the axis is. Any other value issues
 				' nothing.
-				If Move_Mode(intChoiceAxisNo) = 1 Then
+				If Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE Then
 					' Repeat mode 1 starts toward OM_Position1 and returns to OM_Position2. Repeat
 					' mode 2 starts toward OM_Position2. Each mode keeps its own phase flag, so
 					' switching modes does not reset the other one.
@@ -207,7 +207,7 @@ Partial Friend Class Operate34
 							If in_move = 1 Then Sleep(Math.Round(MP_Delay(intChoiceAxisNo)))
 						End If
 					End If
-				ElseIf Move_Mode(intChoiceAxisNo) = 2 Then
+				ElseIf Move_Mode(intChoiceAxisNo) = RELATIVE_MODE Then
 					' For relative moves, repeat mode 1 goes +OM_Distance first and then
 					' -OM_Distance. Repeat mode 2 goes -OM_Distance first. Over one full cycle the
 					' net travel is zero.
@@ -344,7 +344,6 @@ Partial Friend Class Operate34
     ''' Fixes the speed limit of the selected axis to the value typed in WMaxSpeed.
     ''' </summary>
     Private Sub FixSpeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FixSpeed.Click
-        Dim ret As Short
         ' The text-to-Double conversion below throws if WMaxSpeed is empty or not a number, so no
         ' limit is set in that case.
         Dim MaxSpeed As Double
@@ -352,7 +351,7 @@ Partial Friend Class Operate34
         MaxSpeed = WMaxSpeed.Text
 
 
-        ret = PCI_8134.fix_max_speed(intChoiceAxisNo, MaxSpeed)
+        Call PCI_8134.fix_max_speed(intChoiceAxisNo, MaxSpeed)
 
     End Sub
 
@@ -360,9 +359,8 @@ Partial Friend Class Operate34
     ''' Releases the speed limit of the selected axis only.
     ''' </summary>
     Private Sub UnFixSpeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnFixSpeed.Click
-        Dim ret As Short
 
-        ret = PCI_8134.unfix_max_speed(intChoiceAxisNo)
+        Call PCI_8134.unfix_max_speed(intChoiceAxisNo)
 
     End Sub
 
@@ -371,16 +369,15 @@ Partial Friend Class Operate34
     ''' axes per card; for example, card 1 and i = 2 gives axis 6.
     ''' </summary>
     Private Sub Close_Fix_Speed_Range()
-        Dim AxisNum, i As Integer
-        Dim temp_ret As Short
+        Dim CardNum, i As Integer
 
-        ' AxisNum counts cards here, not axes. The axis number is built in the inner loop.
-        For AxisNum = 0 To [Global].MAX_CARDS_PCI_8134 - 1
+        ' The axis number is built in the inner loop.
+        For CardNum = 0 To [Global].MAX_CARDS_PCI_8134 - 1
             For i = 0 To 3
                 ' Set unfix speed range.
-                temp_ret = PCI_8134.unfix_max_speed(CShort(AxisNum * 4 + i))
+                Call PCI_8134.unfix_max_speed(CardNum * 4 + i)
             Next i
-        Next AxisNum
+        Next CardNum
     End Sub
     
     ''' <summary>

@@ -226,99 +226,99 @@ Partial Friend Class Operate34
     Private Sub process_io_status(ByVal io_sts As Integer)
 
         If INP_Enable_340(intChoiceAxisNo) = 1 Then       'added to show the In Position Status LED
-            If io_sts >= 2048 Then
+            If io_sts >= inp_sts Then
                 ' FromOle takes a BGR value, so &HFF00 is green, &HFF is red and &H0 is black.
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
         Else
             ' With the INP lamp disabled the 2048 bit is still subtracted, otherwise every lower
             ' test would see it as set. The lamp shows black instead.
-            If io_sts >= 2048 Then
-                io_sts = io_sts - 2048
+            If io_sts >= inp_sts Then
+                io_sts = io_sts - inp_sts
             End If
             IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
 
-        If io_sts >= 1024 Then
+        If io_sts >= erc_sts Then
             IO_Status_ERC.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1024
+            io_sts = io_sts - erc_sts
         Else
             IO_Status_ERC.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
         ' Bit 512 has no lamp. It is removed so the RDY test at 256 sees only lower bits.
-        If io_sts >= 512 Then
-            io_sts = io_sts - 512
+        If io_sts >= int_sts Then
+            io_sts = io_sts - int_sts
         End If
-        If io_sts >= 512 Then
-            io_sts = io_sts - 512
+        If io_sts >= int_sts Then
+            io_sts = io_sts - int_sts
         End If
-        If io_sts >= 256 Then
+        If io_sts >= rdy_sts Then
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
-        If io_sts >= 128 Then
+        If io_sts >= svon_sts Then
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
-        If io_sts >= 64 Then
+        If io_sts >= alm_switch Then
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
-        If io_sts >= 32 Then
+        If io_sts >= idx_switch Then
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
-        If io_sts >= 16 Then
+        If io_sts >= org_limit Then
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
         If SD_Enable_340(intChoiceAxisNo) = 1 Then
-            If io_sts >= 8 Then
+            If io_sts >= nsd_switch Then
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
-            If io_sts >= 4 Then
+            If io_sts >= psd_switch Then
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
         Else
             ' As with INP, the SD bits are stripped even when SD is disabled, and both SD lamps
             ' show black.
-            If io_sts >= 8 Then
-                io_sts = io_sts - 8
+            If io_sts >= nsd_switch Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
-            If io_sts >= 4 Then
-                io_sts = io_sts - 4
+            If io_sts >= psd_switch Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
-        If io_sts >= 2 Then
+        If io_sts >= neg_limit Then
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
-        If io_sts >= 1 Then
+        If io_sts >= pos_limit Then
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
@@ -331,7 +331,7 @@ Partial Friend Class Operate34
 
         ' Command position is read only in modes 1 and 2. In other modes it is 0, so the error
         ' shown is the negated actual position.
-        If Move_Mode(intChoiceAxisNo) = 1 Or Move_Mode(intChoiceAxisNo) = 2 Then
+        If Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE Or Move_Mode(intChoiceAxisNo) = RELATIVE_MODE Then
             Call get_command(intChoiceAxisNo, Command_Pos)
         Else
             Command_Pos = 0
@@ -392,13 +392,13 @@ Partial Friend Class Operate34
 	
 	Private Sub get_axis_status()
 		Dim Move_Play_Key As Boolean
-        Dim Axis_Does_Moving As Byte
+        Dim motionDone As Byte
 
 		' motion_done returns 0 while the axis is moving. Any non-zero value counts as finished
 		' and is shown raw in Motion_Done_Status.
-		Axis_Does_Moving = motion_done(intChoiceAxisNo)
-        Motion_Status(intChoiceAxisNo) = Axis_Does_Moving
-		If Axis_Does_Moving = 0 Then 'is moving
+		motionDone = motion_done(intChoiceAxisNo)
+        Motion_Status(intChoiceAxisNo) = motionDone
+		If motionDone = 0 Then 'is moving
 			In_Motion_Label.ForeColor = System.Drawing.ColorTranslator.FromOle(&H0)
 			In_Motion_Label.Text = "Yes"
 		Else
@@ -408,16 +408,16 @@ Partial Friend Class Operate34
 			' axis is cleared.
 			Move_Play_Key = DBoolean2.GetState(1)
 			If Move_Play_Key Then
-				DBoolean2.SetState((1), (0))
+				DBoolean2.SetState(1, 0)
 				Move_Play(intChoiceAxisNo) = 0
 			End If
-			Move_Play_Key = DBoolean2.GetState((0))
+			Move_Play_Key = DBoolean2.GetState(0)
 			If Move_Play_Key Then
-				DBoolean2.SetState((0), (0))
+				DBoolean2.SetState(0, 0)
 				Move_Play(intChoiceAxisNo) = 0
 			End If
 		End If
-        Motion_Done_Status.Text = Str(Axis_Does_Moving)
+        Motion_Done_Status.Text = Str(motionDone)
     End Sub
 	
     Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
@@ -428,18 +428,18 @@ Partial Friend Class Operate34
         If ChoiceCardType = "PCI-8134" Then       'added to ensure process correct card
             If Not DefInstance.IsInitializing Then Exit Sub
             ' In mode 3 the speed is not read from the card and 0 is shown.
-            If Move_Mode(intChoiceAxisNo) <> 3 Then
+            If Move_Mode(intChoiceAxisNo) <> CONTINUOUS_MOVE_MODE Then
                 Call B_8134_get_current_speed(intChoiceAxisNo, Axis_Vel)
             Else
                 Axis_Vel = 0
             End If
             Show_Vel.Text = Str(Axis_Vel)
-            Dim r As Integer
-            ' r starts at 0, so if get_io_status leaves it unchanged every lamp reads off: red, or
+            Dim ioStatus As Integer
+            ' ioStatus starts at 0, so if get_io_status leaves it unchanged every lamp reads off: red, or
             ' black where disabled.
-            r = 0
-            Call get_io_status(intChoiceAxisNo, r)
-            process_io_status(r)
+            ioStatus = 0
+            Call get_io_status(intChoiceAxisNo, ioStatus)
+            process_io_status(ioStatus)
             Call Display_INT_Status()
             Call get_motion_status()
             Call get_axis_status()
@@ -499,18 +499,18 @@ Partial Friend Class Operate34
 		' A mode is chosen only when exactly one of the five DBoolean1 buttons is set. With none
 		' or several set, Move_Mode keeps its old value.
 		If (Play_Boolean = True) And (Right_Boolean = False) And (Left_Boolean = False) And (Down_Boolean = False) And (Up_Boolean = False) Then
-            Move_Mode(intChoiceAxisNo) = 1
+            Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE
 			' Only modes 1 and 2 relabel the play keys. Modes 3 to 5 leave the previous captions.
 			Play_Key2.Text = "Move to Position2"
 			Play_Key1.Text = "Move to Position1"
 		ElseIf (Play_Boolean = False) And (Right_Boolean = True) And (Left_Boolean = False) And (Down_Boolean = False) And (Up_Boolean = False) Then 
-            Move_Mode(intChoiceAxisNo) = 2
+            Move_Mode(intChoiceAxisNo) = RELATIVE_MODE
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
 		ElseIf (Play_Boolean = False) And (Right_Boolean = False) And (Left_Boolean = True) And (Down_Boolean = False) And (Up_Boolean = False) Then 
-            Move_Mode(intChoiceAxisNo) = 3
+            Move_Mode(intChoiceAxisNo) = CONTINUOUS_MOVE_MODE
 		ElseIf (Play_Boolean = False) And (Right_Boolean = False) And (Left_Boolean = False) And (Down_Boolean = True) And (Up_Boolean = False) Then 
-            Move_Mode(intChoiceAxisNo) = 4
+            Move_Mode(intChoiceAxisNo) = MANUAL_MOVE_MODE
             ' Repeat mode is cleared first so Display_INT_Status will not stop this move with
             ' v_stop.
             ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0 'add for manual move
@@ -518,7 +518,7 @@ Partial Friend Class Operate34
             ' here.
             Call manu_move(intChoiceAxisNo, MP_Max_vel(intChoiceAxisNo))
         ElseIf (Play_Boolean = False) And (Right_Boolean = False) And (Left_Boolean = False) And (Down_Boolean = False) And (Up_Boolean = True) Then 
-            Move_Mode(intChoiceAxisNo) = 5
+            Move_Mode(intChoiceAxisNo) = home_move_mode2
         End If
     End Sub
 
