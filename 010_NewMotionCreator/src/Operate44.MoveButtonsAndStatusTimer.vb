@@ -47,11 +47,11 @@ Partial Friend Class Operate44
 		' The move buttons (DBoolean2) can be used only while a mode button is on. Switching it
 		' off greys them out and stops here.
 		If e.state = 1 Then
-			DBoolean2.ControlMode = 1
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 			DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 		Else
-			DBoolean2.ControlMode = 0
+			DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			Exit Sub
@@ -77,7 +77,7 @@ Partial Friend Class Operate44
 	End Sub
 
 	Private Sub DBoolean2_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
-		Dim io As Short
+		Dim motionDone As Short
 		If DefInstance.IsInitializing = False Then
 			Exit Sub
 		End If
@@ -100,7 +100,7 @@ Partial Friend Class Operate44
 			Next_Axis.Enabled = True
 			Save_Config.Enabled = True
 			Close_Renamed.Enabled = True
-			DBoolean1.ControlMode = 1
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -119,7 +119,7 @@ Partial Friend Class Operate44
 			Next_Axis.Enabled = False
 			Save_Config.Enabled = False
 			Close_Renamed.Enabled = False
-			DBoolean1.ControlMode = 0
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HC0C0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = False
@@ -130,10 +130,10 @@ Partial Friend Class Operate44
 			Distance.Enabled = False
 			Start_Velocity.Enabled = False
 		End If
-		' A nonzero io from motion_done means the axis is not finished, so no new move is issued
-		' and both buttons are reset.
-		io_sts = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNo), io)
-		If io Then
+		' A nonzero motionDone from motion_done means the axis is not finished, so no new move is
+		' issued and both buttons are reset.
+		io_sts = PCI_8144.B_8144_motion_done(intChoiceAxisNo, motionDone)
+		If motionDone Then
 			MsgBox("Axis " & CStr(intChoiceAxisNo) & " is Not Ready or In moving:" & Check_io_sts(io_sts))
 			DBoolean2.SetState(0, 0)
 			DBoolean2.SetState(1, 0)
@@ -155,7 +155,7 @@ Partial Friend Class Operate44
 				If Single_axis_move_repeat_mode(intChoiceAxisNo) = 0 Then
 					If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 						Start_Wait_Interrupt()
-						PCI_8144.B_8144_start_tr_move(CShort(intChoiceAxisNo), Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+						PCI_8144.B_8144_start_tr_move(intChoiceAxisNo, Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 						' The direction follows the sign of the distance, and zero counts as -1.
 						' For example, position_rel = -500 gives direction -1.
 						If Single_axis_move_position_rel(intChoiceAxisNo) > 0 Then
@@ -165,7 +165,7 @@ Partial Friend Class Operate44
 						End If
 					Else
 						Start_Wait_Interrupt()
-						PCI_8144.B_8144_start_sr_move(CShort(intChoiceAxisNo), Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+						PCI_8144.B_8144_start_sr_move(intChoiceAxisNo, Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 						If Single_axis_move_position_rel(intChoiceAxisNo) > 0 Then
 							move_direction(intChoiceAxisNo) = 1
 						Else
@@ -185,10 +185,10 @@ Partial Friend Class Operate44
 				If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 					' A velocity move in the positive direction always records direction 1, and
 					' the distance is not used.
-					PCI_8144.B_8144_tv_move(CShort(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+					PCI_8144.B_8144_tv_move(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 					move_direction(intChoiceAxisNo) = 1
 				Else
-					PCI_8144.B_8144_sv_move(CShort(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+					PCI_8144.B_8144_sv_move(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 					move_direction(intChoiceAxisNo) = 1
 				End If
 			Else
@@ -204,7 +204,7 @@ Partial Friend Class Operate44
 						' For a backward move the distance is negated, so the direction is the
 						' opposite of its sign. position_rel = 1000 moves by -1000 with direction
 						' -1.
-						PCI_8144.B_8144_start_tr_move(CShort(intChoiceAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+						PCI_8144.B_8144_start_tr_move(intChoiceAxisNo, (-1) * Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 						If Single_axis_move_position_rel(intChoiceAxisNo) > 0 Then
 							move_direction(intChoiceAxisNo) = -1
 						Else
@@ -212,7 +212,7 @@ Partial Friend Class Operate44
 						End If
 					Else
 						Start_Wait_Interrupt()
-						PCI_8144.B_8144_start_sr_move(CShort(intChoiceAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+						PCI_8144.B_8144_start_sr_move(intChoiceAxisNo, (-1) * Single_axis_move_position_rel(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 						If Single_axis_move_position_rel(intChoiceAxisNo) > 0 Then
 							move_direction(intChoiceAxisNo) = -1
 						Else
@@ -230,10 +230,10 @@ Partial Friend Class Operate44
 			ElseIf DBoolean1.GetState(0) = 1 Then
 				If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 					' A backward velocity move negates both the start and the maximum speed.
-					PCI_8144.B_8144_tv_move(CShort(intChoiceAxisNo), -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+					PCI_8144.B_8144_tv_move(intChoiceAxisNo, -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 					move_direction(intChoiceAxisNo) = -1
 				Else
-					PCI_8144.B_8144_sv_move(CShort(intChoiceAxisNo), -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+					PCI_8144.B_8144_sv_move(intChoiceAxisNo, -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
 					move_direction(intChoiceAxisNo) = -1
 				End If
 			Else
@@ -251,7 +251,7 @@ Partial Friend Class Operate44
 		' cards that is card 1, axis 4.
 		intChoiceCardNo = MAX_CARDS_PCI_8144 - 1
 		intChoiceAxisNo = (MAX_CARDS_PCI_8144 - 1) * 4
-		Call DisplayCardInfoWithCardNo(CShort(intChoiceCardNo))
+		Call DisplayCardInfoWithCardNo(intChoiceCardNo)
 		Load_Config44()
 		DBoolean1.RadioButton = True
 		DO_B_Set.ButtonNum = 8
@@ -268,13 +268,13 @@ Partial Friend Class Operate44
 		' This is set last, after the data is shown and the threads are started, so no button or
 		' timer event runs on a half-loaded form.
 		DefInstance.IsInitializing = True
-		PCI_8144.B_8144_enable_get_command(CShort(intChoiceAxisNo), 1)
+		PCI_8144.B_8144_enable_get_command(intChoiceAxisNo, 1)
 	End Sub
 
 	Private Sub Operate44_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 
 		' Only the currently selected axis gets an emergency stop before the threads are aborted.
-		PCI_8144.B_8144_emg_stop(CShort(intChoiceAxisNo))
+		PCI_8144.B_8144_emg_stop(intChoiceAxisNo)
 		SpeedProfile44b.DefInstance.Close()
 		Thread_0.Abort()
 		Thread_normal_int.Abort()
@@ -284,9 +284,8 @@ Partial Friend Class Operate44
 	End Sub
 
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-		Dim coloraxis As Integer
-		Dim io As Integer
-		Dim abool As Short
+		Dim motionStatus As Integer
+		Dim motionDone As Integer
 		Dim command_pos As Integer
 		Dim di16 As Integer
 		Dim remain_pulse As Integer
@@ -309,11 +308,11 @@ Partial Friend Class Operate44
 			Exit Sub
 		End If
 		timer1go = True
-		PCI_8144.B_8144_get_remaining_pulse(CShort(intChoiceAxisNo), remain_pulse)
-		Remain_Pulses.Text = CStr((remain_pulse))
-		PCI_8144.B_8144_get_command(CShort(intChoiceAxisNo), command_pos)
-		Get_Command_Position.Text = CStr((command_pos))
-		PCI_8144.B_8144_get_mio_status(CShort(intChoiceAxisNo), io_sts)
+		PCI_8144.B_8144_get_remaining_pulse(intChoiceAxisNo, remain_pulse)
+		Remain_Pulses.Text = CStr(remain_pulse)
+		PCI_8144.B_8144_get_command(intChoiceAxisNo, command_pos)
+		Get_Command_Position.Text = CStr(command_pos)
+		PCI_8144.B_8144_get_mio_status(intChoiceAxisNo, io_sts)
 		' The bits are shown in reverse order: bit 0 goes to lamp 6 and bit 6 to lamp 0. SetState
 		' receives the masked value, such as 32 for &H20, not 0 or 1.
 		DBoolean4.SetState(6, io_sts And &H1)
@@ -324,22 +323,22 @@ Partial Friend Class Operate44
 		DBoolean4.SetState(1, io_sts And &H20)
 		DBoolean4.SetState(0, io_sts And &H40)
 
-		abool = PCI_8144.B_8144_motion_status(CShort(intChoiceAxisNo), coloraxis)
-		' Lamp 4 shows bit 0 inverted. It is nonzero when bit 0 of coloraxis is clear.
-		DBoolean5.SetState(4, (Not coloraxis) And &H1)
-		DBoolean5.SetState(3, coloraxis And &H2)
-		DBoolean5.SetState(2, coloraxis And &H4)
-		DBoolean5.SetState(1, coloraxis And &H8)
-		DBoolean5.SetState(0, coloraxis And &H10)
+		PCI_8144.B_8144_motion_status(intChoiceAxisNo, motionStatus)
+		' Lamp 4 shows bit 0 inverted. It is nonzero when bit 0 of motionStatus is clear.
+		DBoolean5.SetState(4, (Not motionStatus) And &H1)
+		DBoolean5.SetState(3, motionStatus And &H2)
+		DBoolean5.SetState(2, motionStatus And &H4)
+		DBoolean5.SetState(1, motionStatus And &H8)
+		DBoolean5.SetState(0, motionStatus And &H10)
 		' Only in single-move mode, a finished move is detected here and the panel is unlocked by
 		' calling the release path for buttons 0 and 1.
 		If grp_Single_axis_move_repeat_mode_0.Checked = True Then
-			abool = PCI_8144.B_8144_motion_done(CShort(intChoiceAxisNo), io)
+			PCI_8144.B_8144_motion_done(intChoiceAxisNo, motionDone)
 			' A disabled Next_Card serves as the mark of a move in progress, because the move
 			' handler disables it when a move starts.
-			If io = 0 And Next_Card.Enabled = False Then
-				DBoolean2.ControlMode = 1
-				DBoolean1.ControlMode = 1
+			If motionDone = 0 And Next_Card.Enabled = False Then
+				DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+				DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 				DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 				DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
@@ -351,7 +350,7 @@ Partial Friend Class Operate44
 
 			End If
 		End If
-		PCI_8144.B_8144_get_gpio_input(CShort(intChoiceCardNo), di16)
+		PCI_8144.B_8144_get_gpio_input(intChoiceCardNo, di16)
 		' Only the low 8 GPIO input bits are shown.
 		DI_B.SetState(0, 1 And di16)
 		DI_B.SetState(1, 2 And di16)
@@ -376,7 +375,7 @@ Timer1to:
 			Exit Sub
 		End If
 		If e.state = 1 Then
-			PCI_8144.B_8144_emg_stop(CShort(intChoiceAxisNo))
+			PCI_8144.B_8144_emg_stop(intChoiceAxisNo)
 			in_move = 0
 			DBoolean2.SetState(0, 0)
 			DBoolean2.SetState(1, 0)
@@ -386,7 +385,7 @@ Timer1to:
 			Next_Axis.Enabled = True
 			Save_Config.Enabled = True
 			Close_Renamed.Enabled = True
-			DBoolean1.ControlMode = 1
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 			grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -541,15 +540,15 @@ Timer1to:
 					result = GetPrivateProfileString(keyname, "Single_axis_move_delay", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_delay(temp_axis_no) = CDbl(Keyvalue)
 
-					PCI_8144.B_8144_set_limit_logic(CShort(temp_axis_no), CShort(LIMIT_Logic(temp_axis_no)))
-					PCI_8144.B_8144_enable_org_stop(CShort(temp_axis_no), CShort(org_enable(temp_axis_no)))
-					PCI_8144.B_8144_set_mio_sensitivity(CShort(temp_axis_no), CShort(io_sensitivity(temp_axis_no)))
-					PCI_8144.B_8144_set_pls_outmode(CShort(temp_axis_no), CShort(PLS_output_logic(temp_axis_no)))
-					PCI_8144.B_8144_set_motion_interrupt_factor(CShort(temp_axis_no), CShort(int_factor(temp_axis_no)))
-					PCI_8144.B_8144_set_pls_outmode2(CShort(temp_axis_no), CShort(PLS_outmode(temp_axis_no)), CShort(PLS_output_logic(temp_axis_no)))
+					PCI_8144.B_8144_set_limit_logic(temp_axis_no, LIMIT_Logic(temp_axis_no))
+					PCI_8144.B_8144_enable_org_stop(temp_axis_no, org_enable(temp_axis_no))
+					PCI_8144.B_8144_set_mio_sensitivity(temp_axis_no, io_sensitivity(temp_axis_no))
+					PCI_8144.B_8144_set_pls_outmode(temp_axis_no, PLS_output_logic(temp_axis_no))
+					PCI_8144.B_8144_set_motion_interrupt_factor(temp_axis_no, int_factor(temp_axis_no))
+					PCI_8144.B_8144_set_pls_outmode2(temp_axis_no, PLS_outmode(temp_axis_no), PLS_output_logic(temp_axis_no))
 				Next
 				' The GPIO interrupt factor is set per card, after that card's four axes.
-				PCI_8144.B_8144_set_gpio_interrupt_factor(CShort(i), di_int_factor(i))
+				PCI_8144.B_8144_set_gpio_interrupt_factor(i, di_int_factor(i))
 			End If
 		Next
 

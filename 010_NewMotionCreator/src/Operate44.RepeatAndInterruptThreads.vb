@@ -8,42 +8,40 @@ Partial Friend Class Operate44
 
     Sub Thread_repeat_mode_0()
 
-        Dim nPlusVolume As Integer
-        ' Static keeps bRtn and NowDir between calls, but NowDir is set again before each inner
-        ' loop.
-        Static bRtn As Integer
-        Static NowDir As Integer
-        Dim TempNoArray As Short
+        Dim plusDirection As Integer
+        ' Static keeps nextLeg between calls, but it is set again before each inner loop.
+        Static nextLeg As Integer
+        Dim motionDone As Short
         Do While True
             Application.DoEvents()
             ' While bolInRWData is True the whole pass is skipped and only the 50 ms sleep runs.
             If Not bolInRWData Then
                 ' Thread0_plus is read once per outer pass, so changing it while the inner loop
                 ' runs has no effect until that loop ends.
-                nPlusVolume = Thread0_plus 'when using "OnClick",it will be false'
+                plusDirection = Thread0_plus 'when using "OnClick",it will be false'
 
                 'when clicked the plus will be add 1'
                 If Thread0_go = 1 Then
 
 
-                    If nPlusVolume = 1 Then
+                    If plusDirection = 1 Then
                         If intSelectedIndexa = 1 Then 'it means single '
 
 
-                            ' With Thread0_plus equal to 1, NowDir starts at 2, so the first
+                            ' With Thread0_plus equal to 1, nextLeg starts at 2, so the first
                             ' finished move is followed by a leg of
                             ' +Single_axis_move_position_rel.
-                            NowDir = 2
+                            nextLeg = 2
                             ' in_move above 0 keeps this loop polling, and setting it to 0 is the
                             ' only way out. This inner loop has no Sleep, only DoEvents.
                             Do While in_move > 0
                                 Application.DoEvents()
 
-                                bRtn = PCI_8144.B_8144_motion_done(intChoiceAxisNoa, TempNoArray)
+                                PCI_8144.B_8144_motion_done(intChoiceAxisNoa, motionDone)
 
-                                ' Only TempNoArray = 0 is taken as a finished move. Any other
-                                ' value leaves NowDir and in_move unchanged for this pass.
-                                If TempNoArray = 0 And NowDir = 2 Then ' if move forward finished ,and variable"NowDir" points to go forward, then turn around and move backward
+                                ' Only motionDone = 0 is taken as a finished move. Any other
+                                ' value leaves nextLeg and in_move unchanged for this pass.
+                                If motionDone = 0 And nextLeg = 2 Then ' if move forward finished ,and variable"nextLeg" points to go forward, then turn around and move backward
                                     If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                             ' Thread.Sleep takes milliseconds. CInt rounds to
@@ -67,9 +65,9 @@ Partial Friend Class Operate44
                                     ' other profile starts nothing, so in_move stays 3 and the
                                     ' loop keeps polling until in_move drops to 0.
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then ' equal 3 means that the delay is finished,so can start another backward movement'
-                                        NowDir = 1
+                                        nextLeg = 1
                                         in_move = 1
-                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, (Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             ' move_direction holds the sign of the leg just
                                             ' started, taken from the distance sent. With rel 500
@@ -81,9 +79,9 @@ Partial Friend Class Operate44
                                             move_direction(intChoiceAxisNoa) = -1
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                        NowDir = 1
+                                        nextLeg = 1
                                         in_move = 1
-                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, (Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
 
 
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -92,7 +90,7 @@ Partial Friend Class Operate44
                                             move_direction(intChoiceAxisNoa) = -1
                                         End If
                                     End If
-                                ElseIf TempNoArray = 0 And NowDir = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
                                     If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa)))
@@ -104,21 +102,21 @@ Partial Friend Class Operate44
                                         in_move = 3
                                     End If
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                        NowDir = 2
+                                        nextLeg = 2
                                         in_move = 1
                                         ' The return leg sends the negated distance, so rel 500
                                         ' becomes -500 and the axis swings between two points rel
                                         ' apart.
-                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, (-1 * Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
                                         Else
                                             move_direction(intChoiceAxisNoa) = 1
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                        NowDir = 2
+                                        nextLeg = 2
                                         in_move = 1
-                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, (-1 * Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
                                         Else
@@ -130,15 +128,15 @@ Partial Friend Class Operate44
                         End If
                     Else
                         If intSelectedIndexa = 1 Then 'it means single '
-                            ' Here NowDir starts at 1, so the first leg started after a finished
+                            ' Here nextLeg starts at 1, so the first leg started after a finished
                             ' move is the negated distance.
-                            NowDir = 1
+                            nextLeg = 1
                             Do While in_move > 0
                                 Application.DoEvents()
 
-                                bRtn = PCI_8144.B_8144_motion_done(intChoiceAxisNoa, TempNoArray)
+                                PCI_8144.B_8144_motion_done(intChoiceAxisNoa, motionDone)
 
-                                If TempNoArray = 0 And NowDir = 2 Then ' if move forward finished ,and variable"NowDir" points to go forward, then turn around and move backward
+                                If motionDone = 0 And nextLeg = 2 Then ' if move forward finished ,and variable"nextLeg" points to go forward, then turn around and move backward
                                     If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa)))
@@ -150,18 +148,18 @@ Partial Friend Class Operate44
                                         in_move = 3
                                     End If
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then ' equal 3 means that the delay is finished,so can start another backward movement'
-                                        NowDir = 1
+                                        nextLeg = 1
                                         in_move = 1
-                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, (Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa) = -1
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                        NowDir = 1
+                                        nextLeg = 1
                                         in_move = 1
-                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, (Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
 
 
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -170,7 +168,7 @@ Partial Friend Class Operate44
                                             move_direction(intChoiceAxisNoa) = -1
                                         End If
                                     End If
-                                ElseIf TempNoArray = 0 And NowDir = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
                                     If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa)))
@@ -182,18 +180,18 @@ Partial Friend Class Operate44
                                         in_move = 3
                                     End If
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                        NowDir = 2
+                                        nextLeg = 2
                                         in_move = 1
-                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, (-1 * Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
                                         Else
                                             move_direction(intChoiceAxisNoa) = 1
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                        NowDir = 2
+                                        nextLeg = 2
                                         in_move = 1
-                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, (-1 * Single_axis_move_position_rel(intChoiceAxisNoa)), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
+                                        PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
                                         Else
@@ -275,9 +273,9 @@ EXIT_PROC:
     End Sub
 
     Public Sub Start_Wait_Interrupt()
-        ' CShort throws an overflow exception for factors outside -32768 to 32767, before anything
-        ' reaches the card.
-        PCI_8144.B_8144_set_motion_interrupt_factor(intChoiceAxisNo, CShort(int_factor(intChoiceAxisNo)))
+        ' The conversion to Short throws an overflow exception for factors outside -32768 to 32767,
+        ' before anything reaches the card.
+        PCI_8144.B_8144_set_motion_interrupt_factor(intChoiceAxisNo, int_factor(intChoiceAxisNo))
 
 
         ' Only a factor of exactly 1 arms the wait. Any other value, including 0, leaves it
@@ -340,7 +338,7 @@ EXIT_PROC:
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Help opens only for this button value and only while DefInstance.IsInitializing is True.
         ' Every other press does nothing.
-        If e.button = 2097152 Then
+        If e.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DBoolean3")
             Exit Sub
         End If
@@ -358,7 +356,7 @@ EXIT_PROC:
 
     Private Sub DBoolean4_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean4.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = 2097152 Then
+        If e.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DBoolean4")
             Exit Sub
         End If
@@ -367,7 +365,7 @@ EXIT_PROC:
 
     Private Sub DBoolean5_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean5.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = 2097152 Then
+        If e.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DBoolean5")
             Exit Sub
         End If
@@ -376,7 +374,7 @@ EXIT_PROC:
 
     Private Sub DI_B_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DI_B.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = 2097152 Then
+        If e.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DI_B")
             Exit Sub
         End If
@@ -385,7 +383,7 @@ EXIT_PROC:
 
     Private Sub DO_B_Set_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DO_B_Set.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = 2097152 Then
+        If e.button = System.Windows.Forms.MouseButtons.Right Then
             frmhelp_txt("DO_B_Set")
             Exit Sub
         End If

@@ -104,12 +104,12 @@ Partial Friend Class Operate44
         Select Case (1 - Single_axis_move_mode(intChoiceAxisNo))
             Case 0
                 DBoolean1.SetState(0, -1)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 1
                 DBoolean1.SetState(1, -1)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         End Select
@@ -131,8 +131,8 @@ Partial Friend Class Operate44
             Single_axis_move_mode(intChoiceAxisNo) = 0
         End If
 
-        DBoolean2.ControlMode = 1
-        DBoolean1.ControlMode = 1
+        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
         DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
         DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
@@ -258,28 +258,28 @@ ErrorHandler:
     ''' </summary>
     Private Sub grp_Single_axis_move_repeat_mode_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_repeat_mode_0.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo) = 0
         End If
     End Sub
 
     Private Sub grp_Single_axis_move_repeat_mode_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_repeat_mode_1.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_repeat_mode(intChoiceAxisNo) = 1
         End If
     End Sub
 
     Private Sub grp_Single_axis_move_profile_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_profile_0.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo) = 0
         End If
     End Sub
 
     Private Sub grp_Single_axis_move_profile_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles grp_Single_axis_move_profile_1.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo) = 1
         End If
     End Sub
@@ -287,7 +287,7 @@ ErrorHandler:
     Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent)
         If Not DefInstance.IsInitializing Then Exit Sub
         With eventArgs
-            If (.button = &H200000) Then 'right mouse
+            If (.button = System.Windows.Forms.MouseButtons.Right) Then 'right mouse
                 frmhelp_txt("DBoolean3")
 
             End If
