@@ -6,9 +6,9 @@ Partial Friend Class Operate54
     Inherits System.Windows.Forms.Form
 
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim tmpCmd As Integer
-        Dim tmppos As Double
-        Dim tmpTPos As Double
+        Dim commandPos As Integer
+        Dim feedbackPos As Double
+        Dim targetPos As Double
         Dim tmpVel As Double
         Dim tmpStr As String
 
@@ -63,17 +63,17 @@ Partial Friend Class Operate54
             End If
 
             Show_Vel.Text = Str(tmpVel)
-            B_8154_get_command(intChoiceAxisNo, tmpCmd)
-            Command_Position.Text = Str(tmpCmd)
+            B_8154_get_command(intChoiceAxisNo, commandPos)
+            Command_Position.Text = Str(commandPos)
 
-            B_8154_get_position(intChoiceAxisNo, tmppos)
-            Text5_1.Text = Str(tmppos)
+            B_8154_get_position(intChoiceAxisNo, feedbackPos)
+            Text5_1.Text = Str(feedbackPos)
             ' The difference is command minus feedback, with the feedback rounded by CInt (half to
             ' even). For example, command 1000 and position 997.6 gives 1000 - 998 = 2.
-            Text5_2.Text = Str(tmpCmd - CInt(tmppos))
+            Text5_2.Text = Str(commandPos - CInt(feedbackPos))
 
-            B_8154_get_target_pos(intChoiceAxisNo, tmpTPos)
-            Text5_3.Text = Str(tmpTPos)
+            B_8154_get_target_pos(intChoiceAxisNo, targetPos)
+            Text5_3.Text = Str(targetPos)
 
             ' io_sts is reused here for the motion-done code. The I/O bits must be drawn before
             ' this line, because their raw value is overwritten. The next tick reads them again.
@@ -271,7 +271,6 @@ Timer1Err:
         Dim i As Integer
         Dim j As Integer
         Dim len_str As Long
-        Dim Path As String
         Dim Buffer As String
         Dim tmpCursor As System.Windows.Forms.Cursor
         ' The caller's cursor is restored at the end, once every enabled card has been configured.
@@ -302,7 +301,6 @@ Timer1Err:
         ' status is False keep whatever values their arrays already held.
         For i = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(i) = True Then
-                Path = "Card" & i
 
                 For j = 4 * i To 4 * i + 3
 
@@ -437,7 +435,6 @@ Timer1Err:
 
         For i = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(i) = True Then
-                Path = "Card" & i
 
                 ' The driver is configured only in this second pass, after both 8154.ini and
                 ' 8154MC.ini have been read for the axis.

@@ -110,8 +110,8 @@ Partial Friend Class Operate54
 	End Sub
 
 	Private Sub DBoolean2_ButtonClick(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
-		Dim B4_xio_sts, done As Integer
-		Dim dblPresent_Position, dblTR As Double
+		Dim ioStatus, done As Integer
+		Dim dblPresent_Position, targetPos As Double
 		If DefInstance.IsInitializing = False Then Exit Sub
 		' DBoolean2go blocks re-entry while a press is being handled. Every exit path must clear
 		' it, or every later press is ignored.
@@ -196,11 +196,11 @@ Partial Friend Class Operate54
 						' The same order is kept in every profile branch.
 						Start_Wait_Interrupt()
 						PCI_8154.B_8154_start_ta_move(intChoiceAxisNo, Single_axis_move_position_abs1(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
-						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, dblTR)
+						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, targetPos)
 						PCI_8154.B_8154_get_position(intChoiceAxisNo, dblPresent_Position)
 						' Absolute moves take their direction from the target against the position
 						' read just after the start. Equal values give -1.
-						If dblTR > dblPresent_Position Then
+						If targetPos > dblPresent_Position Then
 							move_direction(intChoiceAxisNo) = 1
 						Else
 							move_direction(intChoiceAxisNo) = -1
@@ -210,9 +210,9 @@ Partial Friend Class Operate54
 						intTimeOut_ms = (dblTacc + dblTx + dblTdec) * 1200
 						Start_Wait_Interrupt()
 						PCI_8154.B_8154_start_sa_move(intChoiceAxisNo, Single_axis_move_position_abs1(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, dblTR)
+						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, targetPos)
 						PCI_8154.B_8154_get_position(intChoiceAxisNo, dblPresent_Position)
-						If dblTR > dblPresent_Position Then
+						If targetPos > dblPresent_Position Then
 							move_direction(intChoiceAxisNo) = 1
 						Else
 							move_direction(intChoiceAxisNo) = -1
@@ -313,9 +313,9 @@ Partial Friend Class Operate54
 						intTimeOut_ms = (dblTacc + dblTx + dblTdec) * 1200
 						Start_Wait_Interrupt()
 						PCI_8154.B_8154_start_ta_move(intChoiceAxisNo, Single_axis_move_position_abs2(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
-						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, dblTR)
+						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, targetPos)
 						PCI_8154.B_8154_get_position(intChoiceAxisNo, dblPresent_Position)
-						If dblTR > dblPresent_Position Then
+						If targetPos > dblPresent_Position Then
 							move_direction(intChoiceAxisNo) = 1
 						Else
 							move_direction(intChoiceAxisNo) = -1
@@ -325,9 +325,9 @@ Partial Friend Class Operate54
 						intTimeOut_ms = (dblTacc + dblTx + dblTdec) * 1200
 						Start_Wait_Interrupt()
 						PCI_8154.B_8154_start_sa_move(intChoiceAxisNo, Single_axis_move_position_abs2(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, dblTR)
+						PCI_8154.B_8154_get_target_pos(intChoiceAxisNo, targetPos)
 						PCI_8154.B_8154_get_position(intChoiceAxisNo, dblPresent_Position)
-						If dblTR > dblPresent_Position Then
+						If targetPos > dblPresent_Position Then
 							move_direction(intChoiceAxisNo) = 1
 						Else
 							move_direction(intChoiceAxisNo) = -1
@@ -406,11 +406,11 @@ Partial Friend Class Operate54
 		DBoolean2go = False
 
 		'-----------------------------------------------------------------
-		PCI_8154.B_8154_get_io_status(intChoiceAxisNo, B4_xio_sts)
+		PCI_8154.B_8154_get_io_status(intChoiceAxisNo, ioStatus)
 		' And binds tighter than Or here, so this tests two pairs: bit &H20 clear with done = 17,
 		' or bit &H20 set with done = 18. done was read before the move command was issued, so it
 		' reflects the axis state from before this press.
-		If (B4_xio_sts And &H20) = 0 And done = 17 Or (B4_xio_sts And &H20) > 1 And done = 18 Then
+		If (ioStatus And &H20) = 0 And done = 17 Or (ioStatus And &H20) > 1 And done = 18 Then
 			Velocity54.DefInstance.TopMost = False
 			MsgBox("Axis " & CStr(intChoiceAxisNo) & " is Not Ready or In moving:" & Check_io_sts(io_sts))
 			Velocity54.DefInstance.TopMost = True
