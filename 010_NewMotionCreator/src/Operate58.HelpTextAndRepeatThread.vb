@@ -299,10 +299,10 @@ L0:
 
 
 	Public Sub Thread_repeat_mode_0()
-		Dim O1 As Integer
-		Static m1 As Integer
-		Static b1 As Integer
-		Dim T1 As Double
+		Dim plusDirection As Integer
+		Static nextLeg As Integer
+		Static motionDone As Integer
+		Dim currentPos As Double
 		Dim target_pos As Double
 
 		Do
@@ -310,18 +310,18 @@ L0:
 
 			If bolInRWData Then GoTo Continue_Renamed
 
-			O1 = Thread0_plus
+			plusDirection = Thread0_plus
 
 			If Thread0_go <> 1 Then GoTo Continue_Renamed
 
-			If O1 = 1 Then
+			If plusDirection = 1 Then
 
 				If intSelectedIndexa = 0 Then
-					m1 = 2
+					nextLeg = 2
 					While in_move > 0
 						Application.DoEvents()
-						b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
-						If b1 = 0 And m1 = 2 Then
+						motionDone = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+						If motionDone = 0 And nextLeg = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
 
 								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -332,30 +332,30 @@ L0:
                                 in_move = 3
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-								m1 = 1
+								nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
 
-								If target_pos > T1 Then
+								If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
 								Else
                                     move_direction(intChoiceAxisNoa) = - 1
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -365,24 +365,24 @@ L0:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
@@ -391,11 +391,11 @@ L0:
                         End If
 					End While
 				ElseIf intSelectedIndexa = 1 Then
-					m1 = 2
+					nextLeg = 2
                     While in_move > 0
                         Application.DoEvents()
-                        b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
-                        If b1 = 0 And m1 = 2 Then
+                        motionDone = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+                        If motionDone = 0 And nextLeg = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -405,7 +405,7 @@ L0:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -414,7 +414,7 @@ L0:
                                     move_direction(intChoiceAxisNoa) = - 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -423,7 +423,7 @@ L0:
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -433,7 +433,7 @@ L0:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -442,7 +442,7 @@ L0:
                                     move_direction(intChoiceAxisNoa) = 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -457,11 +457,11 @@ L0:
             Else
 
 				If intSelectedIndexa = 0 Then
-					m1 = 1
+					nextLeg = 1
 					While in_move > 0
 						Application.DoEvents()
-						b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
-						If b1 = 0 And m1 = 2 Then
+						motionDone = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+						If motionDone = 0 And nextLeg = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
 
 								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -472,30 +472,30 @@ L0:
                                 in_move = 3
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-								m1 = 1
+								nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
 
-								If target_pos > T1 Then
+								If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
 								Else
                                     move_direction(intChoiceAxisNoa) = - 1
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -505,23 +505,23 @@ L0:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
@@ -532,11 +532,11 @@ L0:
                     End While
 
 				ElseIf intSelectedIndexa = 1 Then
-					m1 = 1
+					nextLeg = 1
                     While in_move > 0
                         Application.DoEvents()
-                        b1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
-                        If b1 = 0 And m1 = 2 Then
+                        motionDone = PCI_8158.B_8158_motion_done(intChoiceAxisNoa)
+                        If motionDone = 0 And nextLeg = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -546,7 +546,7 @@ L0:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -555,7 +555,7 @@ L0:
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -564,7 +564,7 @@ L0:
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -574,7 +574,7 @@ L0:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -583,7 +583,7 @@ L0:
                                     move_direction(intChoiceAxisNoa) = 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -626,7 +626,7 @@ Continue_Renamed:
 		Do
 			Application.DoEvents()
 			If Not bolInRWData AndAlso bolwait_Normal_interrupt Then
-				retwait_Normal_interrupt = PCI_8158.B_8158_wait_motion_interrupt(intChoiceAxisNo, CShort(txtint_factor.Text), intTimeOut_ms)
+				retwait_Normal_interrupt = PCI_8158.B_8158_wait_motion_interrupt(intChoiceAxisNo, txtint_factor.Text, intTimeOut_ms)
 				bolwait_Normal_interrupt = False
 			End If
 			System.Threading.Thread.Sleep(50)

@@ -186,7 +186,6 @@ Partial Friend Class Operate58
         S_Deceleration.Enabled = False
 
         Dim sStatus As Integer
-        Dim iResult As Integer
         ' The done status is read before any move command is sent, so the readiness check near the
         ' end reflects the axis as it was when the button was pressed.
         sStatus = B_8158_motion_done(intChoiceAxisNo)
@@ -295,7 +294,7 @@ Partial Friend Class Operate58
                 End If
             ElseIf DBoolean1.GetState(2) = 1 Then
                 If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
-                    iResult = B_8158_tv_move(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+                    Call B_8158_tv_move(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
                     move_direction(intChoiceAxisNo) = 1
                 Else
                     Call B_8158_sv_move(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo))
@@ -419,7 +418,7 @@ Partial Friend Class Operate58
                 If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                     ' Backward continuous motion negates both speeds but keeps the acceleration
                     ' time.
-                    iResult = B_8158_tv_move(intChoiceAxisNo, -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
+                    Call B_8158_tv_move(intChoiceAxisNo, -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo))
                     move_direction(intChoiceAxisNo) = -1
                 Else
                     Call B_8158_sv_move(intChoiceAxisNo, -1 * Single_axis_move_speed_min(intChoiceAxisNo), -1 * Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo))

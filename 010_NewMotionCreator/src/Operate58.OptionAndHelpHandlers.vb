@@ -89,9 +89,9 @@ Partial Friend Class Operate58
 			' The value is stored before the call so the card receives exactly what the array now
 			' holds for this axis.
 			SVON_logic(intChoiceAxisNo) = 0
-			' CShort narrows both arguments to Short. An axis number above 32767 throws
+			' Both arguments are narrowed to Short. An axis number above 32767 throws
 			' OverflowException before the card is called.
-			PCI_8158.B_8158_set_servo(CShort(intChoiceAxisNo), CShort(SVON_logic(intChoiceAxisNo)))
+			PCI_8158.B_8158_set_servo(intChoiceAxisNo, SVON_logic(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -101,7 +101,7 @@ Partial Friend Class Operate58
 		' set_servo call, not two.
 		If sender.Checked Then
 			SVON_logic(intChoiceAxisNo) = 1
-			PCI_8158.B_8158_set_servo(CShort(intChoiceAxisNo), CShort(SVON_logic(intChoiceAxisNo)))
+			PCI_8158.B_8158_set_servo(intChoiceAxisNo, SVON_logic(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -236,12 +236,12 @@ Partial Friend Class Operate58
 	
 	''' <summary>
 	''' The ActiveX control's event passes the button as a number instead of a MouseButtons value.
-	''' 2097152 equals MouseButtons.Right, so this test matches the right-click check used by the
-	''' other handlers.
+	''' It is compared with MouseButtons.Right, the same right-click check used by the other
+	''' handlers.
 	''' </summary>
 	Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
 		If Not DefInstance.IsInitializing Then Exit Sub
-		If eventArgs.button = 2097152 Then
+		If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
 			frmhelp_txt("DBoolean3")
 		End If
 	End Sub

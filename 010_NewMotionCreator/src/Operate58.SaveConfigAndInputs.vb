@@ -266,40 +266,40 @@ Partial Friend Class Operate58
 				DBoolean1.SetState(0, -1)
 				DBoolean2.ControlMode = enumCtrlMode.dbControl
 				'set back color for select
-				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
+				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
 
 			Case 3
                 DBoolean1.SetState(1, -1)
 				DBoolean2.ControlMode = enumCtrlMode.dbControl
-				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
+				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
 
 			Case 2
                 DBoolean1.SetState(2, -1)
 				DBoolean2.ControlMode = enumCtrlMode.dbControl
-				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
+				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
 
 			Case 1
                 DBoolean1.SetState(3, -1)
 				DBoolean2.ControlMode = enumCtrlMode.dbControl
-				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
+				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
 
 			Case 0
                 DBoolean1.SetState(4, -1)
 				DBoolean2.ControlMode = enumCtrlMode.dbControl
-				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
+				DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+				DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
 		End Select
 
 		'set mode for WRITE
-		HmKey = CBool(DBoolean1.GetState((0)))
-		FwdKey = CBool(DBoolean1.GetState((1)))
-		BwdKey = CBool(DBoolean1.GetState((2)))
-		JgfKey = CBool(DBoolean1.GetState((3)))
-		PTPKey = CBool(DBoolean1.GetState((4)))
+		HmKey = CBool(DBoolean1.GetState(0))
+		FwdKey = CBool(DBoolean1.GetState(1))
+		BwdKey = CBool(DBoolean1.GetState(2))
+		JgfKey = CBool(DBoolean1.GetState(3))
+		PTPKey = CBool(DBoolean1.GetState(4))
 
 		' The mode is read back from the buttons and stored again: button index k gives mode 4
 		' minus k. A branch matches only when exactly one button is lit. With none or several lit,
@@ -336,10 +336,10 @@ Partial Friend Class Operate58
 		DBoolean1.ControlMode = enumCtrlMode.dbControl
 		' An OLE colour is R + 256*G + 65536*B, so the back colour is RGB(128,128,255) and the top
 		' colour is RGB(192,192,255).
-		DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-		DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
-		DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(CInt(128 + 256 * 128 + 256 * 256 * 255))
-		DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(CInt(192 + 256 * 192 + 256 * 256 * 255))
+		DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+		DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
+		DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(128 + 256 * 128 + 256 * 256 * 255)
+		DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(192 + 256 * 192 + 256 * 256 * 255)
 
 		' Any nonzero stored value checks the _1 button and only 0 checks _0, so exactly one
 		' button of each pair is on.
@@ -395,7 +395,7 @@ Partial Friend Class Operate58
         ' Empty or partial text such as "" or "-" is not numeric, so the box snaps back to the
         ' stored value at once. That reassignment raises TextChanged again, which then stores the
         ' same value and stops.
-        If IsNumeric((Position1.Text)) Then
+        If IsNumeric(Position1.Text) Then
             Single_axis_move_position_abs1(intChoiceAxisNo) = CDbl(Position1.Text)
         Else
             Position1.Text = Single_axis_move_position_abs1(intChoiceAxisNo)
@@ -410,7 +410,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((Position2.Text)) Then
+        If IsNumeric(Position2.Text) Then
             Single_axis_move_position_abs2(intChoiceAxisNo) = CDbl(Position2.Text)
         Else
             Position2.Text = Single_axis_move_position_abs2(intChoiceAxisNo)
@@ -425,7 +425,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((Distance.Text)) Then
+        If IsNumeric(Distance.Text) Then
             Single_axis_move_position_rel(intChoiceAxisNo) = CDbl(Distance.Text)
         Else
             Distance.Text = Single_axis_move_position_rel(intChoiceAxisNo)
@@ -440,7 +440,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((Start_Velocity.Text)) Then
+        If IsNumeric(Start_Velocity.Text) Then
             Single_axis_move_speed_min(intChoiceAxisNo) = CDbl(Start_Velocity.Text)
         Else
             Start_Velocity.Text = Single_axis_move_speed_min(intChoiceAxisNo)
@@ -455,7 +455,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((Maximum_Velocity.Text)) Then
+        If IsNumeric(Maximum_Velocity.Text) Then
             Single_axis_move_speed_max(intChoiceAxisNo) = CDbl(Maximum_Velocity.Text)
         Else
             Maximum_Velocity.Text = Single_axis_move_speed_max(intChoiceAxisNo)
@@ -470,7 +470,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((T_Acceleration.Text)) Then
+        If IsNumeric(T_Acceleration.Text) Then
             Single_axis_move_time_acc(intChoiceAxisNo) = CDbl(T_Acceleration.Text)
         Else
             T_Acceleration.Text = Single_axis_move_time_acc(intChoiceAxisNo)
@@ -485,7 +485,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((T_Deceleration.Text)) Then
+        If IsNumeric(T_Deceleration.Text) Then
             Single_axis_move_time_dec(intChoiceAxisNo) = CDbl(T_Deceleration.Text)
         Else
             T_Deceleration.Text = Single_axis_move_time_dec(intChoiceAxisNo)
@@ -500,7 +500,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((S_Acceleration.Text)) Then
+        If IsNumeric(S_Acceleration.Text) Then
             Single_axis_move_s_vsacc(intChoiceAxisNo) = CDbl(S_Acceleration.Text)
         Else
             S_Acceleration.Text = Single_axis_move_s_vsacc(intChoiceAxisNo)
@@ -515,7 +515,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((S_Deceleration.Text)) Then
+        If IsNumeric(S_Deceleration.Text) Then
             Single_axis_move_s_vsdec(intChoiceAxisNo) = CDbl(S_Deceleration.Text)
         Else
             S_Deceleration.Text = Single_axis_move_s_vsdec(intChoiceAxisNo)
@@ -530,7 +530,7 @@ L0:
         If para_flag = 1 Then
             Exit Sub
         End If
-        If IsNumeric((Move_Delay.Text)) Then
+        If IsNumeric(Move_Delay.Text) Then
             ' Entering 0.25 stores 250. The revert branch divides by 1000 again, so the box keeps
             ' the same scale.
             Single_axis_move_delay(intChoiceAxisNo) = CDbl(Move_Delay.Text) * 1000

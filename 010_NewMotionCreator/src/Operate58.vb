@@ -4,8 +4,8 @@ Partial Friend Class Operate58
 	Inherits System.Windows.Forms.Form
 	
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim targ As Integer
-        Dim apos, cpos, cspd As Double
+        Dim commandPos As Integer
+        Dim targetPos, feedbackPos, cspd As Double
 
         On Error GoTo Err_Handler
 
@@ -50,15 +50,15 @@ Partial Friend Class Operate58
                     End If
                     Show_Vel.Text = Str(cspd)
 
-                    PCI_8158.B_8158_get_command(intChoiceAxisNo, targ)
-                    Command_Position.Text = Str(targ)
-                    PCI_8158.B_8158_get_position(intChoiceAxisNo, cpos)
-                    Text5_1.Text = Str(cpos)
-                    ' This is the gap between command and feedback position. cpos is rounded to an
-                    ' integer first, so targ 1000 with cpos 997.6 shows 2.
-                    Text5_2.Text = Str(targ - CInt(cpos))
-                    PCI_8158.B_8158_get_target_pos(intChoiceAxisNo, apos)
-                    Text5_3.Text = Str(apos)
+                    PCI_8158.B_8158_get_command(intChoiceAxisNo, commandPos)
+                    Command_Position.Text = Str(commandPos)
+                    PCI_8158.B_8158_get_position(intChoiceAxisNo, feedbackPos)
+                    Text5_1.Text = Str(feedbackPos)
+                    ' This is the gap between command and feedback position. feedbackPos is rounded
+                    ' to an integer first, so commandPos 1000 with feedbackPos 997.6 shows 2.
+                    Text5_2.Text = Str(commandPos - CInt(feedbackPos))
+                    PCI_8158.B_8158_get_target_pos(intChoiceAxisNo, targetPos)
+                    Text5_3.Text = Str(targetPos)
 
                     ' io_sts is reused for the motion-done code because the axis I/O lamps have
                     ' already been set.
@@ -72,8 +72,8 @@ Partial Friend Class Operate58
                         ' Motion-done values 0 and 16 through 21 are treated as the end of a
                         ' repeat cycle.
                         If (io_sts = 0 Or (16 <= io_sts And io_sts <= 21)) And Not Next_Card.Enabled Then
-                            DBoolean2.ControlMode = 1
-                            DBoolean1.ControlMode = 1
+                            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+                            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
                             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
@@ -178,7 +178,7 @@ Err_Handler:
             Next_Axis.Enabled = True
             Save_Config.Enabled = True
             Close_Renamed.Enabled = True
-            DBoolean1.ControlMode = 1
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
             grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -228,12 +228,11 @@ Err_Handler:
 
     Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
 
-        Dim retval As Integer
         ' The flag stays set through the modal message box, so the timer skips all hardware reads
         ' until OK is pressed.
         bolInRWData = True
         Save_Config58()
-        retval = MsgBox("Save to " & WinDir & "\8158.ini & 8158MC.ini", MsgBoxStyle.OkOnly)
+        MsgBox("Save to " & WinDir & "\8158.ini & 8158MC.ini", MsgBoxStyle.OkOnly)
         bolInRWData = False
 
     End Sub
@@ -250,7 +249,7 @@ Err_Handler:
 
         Dim i, axisIndex As Integer
         Dim DefStr As String
-        Dim CardStr, ChoiceStr As String
+        Dim ChoiceStr As String
         Dim RetVal As Long
 
         Dim myCursor As System.Windows.Forms.Cursor
@@ -273,7 +272,6 @@ Err_Handler:
 
         For i = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(i) Then
-                CardStr = "Card" & i
                 ' Each card owns eight consecutive axis numbers. For example, card 1 covers Axis8
                 ' to Axis15. Cards not flagged in CARDS_PCI_8158_Status are skipped in both
                 ' passes.
@@ -396,7 +394,6 @@ Err_Handler:
         DesFile = WinDir & "\8158MC.ini"
         For i = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(i) Then
-                CardStr = "Card" & i
                 For axisIndex = 8 * i To 8 * i + 7
                     ChoiceStr = "Axis" & axisIndex
                     DefStr = New String(Chr(0), 255)
