@@ -74,11 +74,11 @@ Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
         End If
         ' Releasing a mode button disables the start/stop control until a mode is pressed again.
         If e.state = 1 Then
-            DBoolean2.ControlMode = 1
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
         Else
-            DBoolean2.ControlMode = 0
+            DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(12632256)
             DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(12632256)
             Exit Sub
@@ -161,7 +161,7 @@ Private Sub DBoolean2_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
             Next_Axis.Enabled = True
             Save_Config.Enabled = True
             Close_Renamed.Enabled = True
-            DBoolean1.ControlMode = 1
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
             grp_Single_axis_move_repeat_mode_0.Enabled = True
@@ -180,7 +180,7 @@ Private Sub DBoolean2_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
             Next_Axis.Enabled = False
             Save_Config.Enabled = False
             Close_Renamed.Enabled = False
-            DBoolean1.ControlMode = 0
+            DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbIndicator
             DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(12632256)
             DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(12632256)
             grp_Single_axis_move_repeat_mode_0.Enabled = False
@@ -491,9 +491,9 @@ L0:
     End Sub
 
 Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim l, Int_status As Integer
-        Dim temo_pos As Double
-        Dim Err_counter As Integer
+        Dim errorCounter, motionDone As Integer
+        Dim feedbackPos, targetPos As Double
+        Dim commandPos As Integer
         Dim IO_status As Integer
         Dim Current_Vel As Double
         On Error GoTo L0
@@ -539,7 +539,7 @@ Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As S
         DBoolean4.SetState(5, 16 And IO_status)  'EZ
         DBoolean4.SetState(4, 256 And IO_status)    'SPEL
         DBoolean4.SetState(3, 512 And IO_status)    'SMEL
-        If l > 1 Then
+        If errorCounter > 1 Then
             DBoolean4.SetState(2, 2048 And IO_status)  'SSD1
         End If
         DBoolean4.SetState(1, 4096 And IO_status)  'SSD2
@@ -554,26 +554,23 @@ Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As S
         Text3_2.Text = Hex(Event_int_factor(intChoiceAxisNo))
         Text3_1.Text = Hex(Error_int_factor(intChoiceAxisNo))
         Text3_0.Text = CStr(Int_count(intChoiceAxisNo))
-        Call B_8164_get_command(intChoiceAxisNo, Err_counter)
-        Command_Position.Text = Str(Err_counter)
-        Call B_8164_get_position(intChoiceAxisNo, temo_pos)
-        Text5_1.Text = Str(temo_pos)
-        ' Short copy of the axis number for get_error_counter. This local hides the shared
-        ' intChoiceAxisNoa set when a move starts.
-        Dim intChoiceAxisNoa As Short = intChoiceAxisNo
-        Dim Int_Position As Integer = l
-        Call B_8164_get_error_counter(intChoiceAxisNoa, Int_Position)
-        l = Int_Position
-        Text5_2.Text = Str(l)
-        Call B_8164_get_target_pos(intChoiceAxisNo, temo_pos)
-        Text5_3.Text = Str(temo_pos)
-        Int_status = B_8164_motion_done(intChoiceAxisNo)
-        Text7.Text = Str(Int_status)
+        Call B_8164_get_command(intChoiceAxisNo, commandPos)
+        Command_Position.Text = Str(commandPos)
+        Call B_8164_get_position(intChoiceAxisNo, feedbackPos)
+        Text5_1.Text = Str(feedbackPos)
+        Dim Int_Position As Integer = errorCounter
+        Call B_8164_get_error_counter(intChoiceAxisNo, Int_Position)
+        errorCounter = Int_Position
+        Text5_2.Text = Str(errorCounter)
+        Call B_8164_get_target_pos(intChoiceAxisNo, targetPos)
+        Text5_3.Text = Str(targetPos)
+        motionDone = B_8164_motion_done(intChoiceAxisNo)
+        Text7.Text = Str(motionDone)
 
         If grp_Single_axis_move_repeat_mode_0.Checked = True Then
             If B_8164_motion_done(intChoiceAxisNo) = 0 And Next_Card.Enabled = False Then
-                DBoolean2.ControlMode = 1
-                DBoolean1.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+                DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)
                 DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(16761024)
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(16744576)

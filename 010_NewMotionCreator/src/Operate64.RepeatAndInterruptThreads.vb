@@ -15,9 +15,9 @@ Partial Friend Class Operate64
         Dim getTargetPosition As Double
         Dim getPosition As Double
 
-        ' Static values persist between calls. intProfile is still set again before each move
+        ' Static values persist between calls. nextLeg is still set again before each move
         ' loop, so only MotionDoneStatus carries over.
-        Static MotionDoneStatus, intProfile As Integer
+        Static MotionDoneStatus, nextLeg As Integer
         Do While 1
 
             Application.DoEvents()
@@ -27,10 +27,10 @@ Partial Friend Class Operate64
                     Case 1 'run
                         If (Thread0_go = 1) Then
                             If intSelectedIndexa = 0 Then 'Single Axis Move
-                                ' intProfile starts at 2 here, so the first leg of a Thread0_plus
+                                ' nextLeg starts at 2 here, so the first leg of a Thread0_plus
                                 ' = 1 run goes to abs1 and the next goes to abs2. The Case Else
                                 ' path below starts at 1, so its first leg goes to abs2 instead.
-                                intProfile = 2
+                                nextLeg = 2
                                 ' This loop only leaves when in_move becomes 0. It polls with
                                 ' DoEvents and no sleep, and bolInRWData is checked only before
                                 ' entering, so setting it during a run does not pause the moves.
@@ -39,7 +39,7 @@ Partial Friend Class Operate64
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
                                     ' A done status of 0 is taken as "axis stopped". Any other
                                     ' value makes this pass do nothing, and the loop polls again.
-                                    If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
+                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         ' The pause runs before every leg, including the first one
                                         ' when in_move starts at 1. Only a delay of zero or more
                                         ' moves in_move on to 3. The delay is a Double rounded to
@@ -60,11 +60,11 @@ Partial Friend Class Operate64
                                         ' Any other value leaves in_move at 3, and the loop polls
                                         ' without moving until in_move is set to 0.
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            ' Flipping intProfile makes the next finished move
+                                            ' Flipping nextLeg makes the next finished move
                                             ' start the opposite leg. Setting in_move to 1 makes
                                             ' the next pass wait for this move to finish and then
                                             ' pause again.
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             ' The direction comes from the target read after the
@@ -79,7 +79,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -90,7 +90,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And intProfile = 1 Then 'Back to original position
+                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -100,7 +100,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -111,7 +111,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -131,11 +131,11 @@ Partial Friend Class Operate64
                                 ' Starting at 2 makes the first leg +rel and the next -rel. With
                                 ' rel = 1000 the axis goes +1000, pauses, then goes -1000 back to
                                 ' its start, and repeats.
-                                intProfile = 2
+                                nextLeg = 2
                                 Do While in_move > 0
                                     Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
-                                    If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
+                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -146,7 +146,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             ' The direction follows the sign of the relative
@@ -157,7 +157,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -166,7 +166,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And intProfile = 1 Then 'Back to original position
+                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -177,7 +177,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             ' The return leg uses the negated distance, so the
                                             ' direction is the inverse of the outbound leg. With
@@ -190,7 +190,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = 1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -209,13 +209,13 @@ Partial Friend Class Operate64
 
                         If (Thread0_go = 1) Then
                             If intSelectedIndexa = 0 Then
-                                ' intProfile starts at 1 here, so the first leg goes to abs2 and
+                                ' nextLeg starts at 1 here, so the first leg goes to abs2 and
                                 ' the second to abs1, the reverse of the Thread0_plus = 1 path.
-                                intProfile = 1
+                                nextLeg = 1
                                 Do While in_move > 0
                                     Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
-                                    If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
+                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -226,7 +226,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -237,7 +237,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -248,7 +248,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And intProfile = 1 Then 'Back to original position
+                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -258,7 +258,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -269,7 +269,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
@@ -288,12 +288,12 @@ Partial Friend Class Operate64
 
                                 ' Starting at 1 makes the first leg -rel and the next +rel, the
                                 ' reverse of the Thread0_plus = 1 path.
-                                intProfile = 1
+                                nextLeg = 1
                                 Do While in_move > 0
                                     Application.DoEvents()
                                     MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
 
-                                    If MotionDoneStatus = 0 And intProfile = 2 Then          'check the axis is not running and check first time
+                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -304,7 +304,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -313,7 +313,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                            intProfile = 1
+                                            nextLeg = 1
                                             in_move = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -322,7 +322,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And intProfile = 1 Then 'Back to original position
+                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -333,7 +333,7 @@ Partial Friend Class Operate64
                                             in_move = 3
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_tr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -342,7 +342,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = 1
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                            intProfile = 2
+                                            nextLeg = 2
                                             in_move = 1
                                             B_8164_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then

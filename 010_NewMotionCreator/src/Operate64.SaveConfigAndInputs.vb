@@ -296,7 +296,7 @@ Partial Friend Class Operate64
         End Select
         Dim TPBOOL, HomeBOOL, PulBOOL, FixBOOL, JogBOOL As Boolean
         ' The mode is read back from the buttons and stored again. For example, state 3 gives
-        ' PulBOOL and writes mode 1 again. If exactly one state is not set, no branch matches and
+        ' PulBOOL and writes mode 1 again. If not exactly one state is set, no branch matches and
         ' the stored mode keeps its value.
         HomeBOOL = DBoolean1.GetState(0)
         JogBOOL = DBoolean1.GetState(1)

@@ -25,15 +25,15 @@ Partial Friend Class Operate64
 		If e.state = 1 Then
 			' Text7 equal to 14 selects an emergency stop; any other number selects a slow-down
 			' stop. Non-numeric text makes CInt throw.
-			If CInt(Text7.Text) = 14 Then PCI_8164.B_8164_emg_stop(CShort(intChoiceAxisNo)) Else PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo), 0.1)
+			If CInt(Text7.Text) = 14 Then PCI_8164.B_8164_emg_stop(intChoiceAxisNo) Else PCI_8164.B_8164_sd_stop(intChoiceAxisNo, 0.1)
             in_move = 0
 
-            DBoolean2.SetState(CShort(0), CShort(0))
-            DBoolean2.SetState(CShort(1), CShort(0))
+            DBoolean2.SetState(0, 0)
+            DBoolean2.SetState(1, 0)
 			
             ' This blocks the UI thread for 300 ms before DBoolean3 is cleared.
             System.Threading.Thread.Sleep(300)
-			DBoolean3.SetState(CShort(0), CShort(0))
+			DBoolean3.SetState(0, 0)
 			
 			
             Next_Card.Enabled = True
@@ -41,13 +41,13 @@ Partial Friend Class Operate64
             Save_Config.Enabled = True
             Close_Renamed.Enabled = True
 			
-			DBoolean1.ControlMode = 1
+			DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
 			DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8040)
 			DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
 			
             ' Repeat-mode options come back only when state 3 or 4 of DBoolean1 is set; the other
             ' settings are always re-enabled.
-            If (DBoolean1.GetState(CShort(3)) Or DBoolean1.GetState(CShort(4))) Then
+            If (DBoolean1.GetState(3) Or DBoolean1.GetState(4)) Then
                 grp_Single_axis_move_repeat_mode_0.Enabled = True
                 grp_Single_axis_move_repeat_mode_1.Enabled = True
             End If
