@@ -200,7 +200,7 @@ Partial Friend Class Operate74
     Private Sub Set_FA_Speed_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Set_FA_Speed.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Any run-time error below jumps to the message and nothing more is sent. This includes an
-        ' axis number outside the bounds of FA_Speed and a value too large for CShort. The user
+        ' axis number outside the bounds of FA_Speed and a value too large for Short. The user
         ' sees the same float-number prompt whatever the cause.
         On Error GoTo Set_FA_Speed_Change_Err
         ' IsNumeric and CDbl both follow the current culture, so input passes this test only in
@@ -216,7 +216,7 @@ Partial Friend Class Operate74
 
         ' This runs after either branch, so the card gets the stored speed even when the input was
         ' rejected and restored.
-        B_8174_set_fa_speed(CShort(intChoiceAxisNo), FA_Speed(intChoiceAxisNo))
+        B_8174_set_fa_speed(intChoiceAxisNo, FA_Speed(intChoiceAxisNo))
         Exit Sub
 
 Set_FA_Speed_Change_Err:
@@ -226,10 +226,10 @@ Set_FA_Speed_Change_Err:
 
 
 	Public Sub Thread_repeat_mode_0()
-		Dim O1 As Integer
-		Static m1 As Integer
-		Static b1 As Integer
-		Dim T1 As Double
+		Dim plusDirection As Integer
+		Static nextLeg As Integer
+		Static motionDone As Integer
+		Dim currentPos As Double
 		Dim target_pos As Double
 
 		Do
@@ -237,18 +237,18 @@ Set_FA_Speed_Change_Err:
 
 			If bolInRWData Then GoTo Continue_Renamed
 
-			O1 = Thread0_plus
+			plusDirection = Thread0_plus
 
 			If Thread0_go <> 1 Then GoTo Continue_Renamed
 
-			If O1 = 1 Then
+			If plusDirection = 1 Then
 
 				If intSelectedIndexa = 0 Then
-					m1 = 2
+					nextLeg = 2
 					While in_move > 0
 						Application.DoEvents()
-						b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
-						If b1 = 0 And m1 = 2 Then
+						motionDone = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+						If motionDone = 0 And nextLeg = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
 
 								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -259,30 +259,30 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-								m1 = 1
+								nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
 
-								If target_pos > T1 Then
+								If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
 								Else
                                     move_direction(intChoiceAxisNoa) = - 1
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -292,24 +292,24 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
@@ -318,11 +318,11 @@ Set_FA_Speed_Change_Err:
                         End If
 					End While
 				ElseIf intSelectedIndexa = 1 Then
-					m1 = 2
+					nextLeg = 2
                     While in_move > 0
                         Application.DoEvents()
-                        b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
-                        If b1 = 0 And m1 = 2 Then
+                        motionDone = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+                        If motionDone = 0 And nextLeg = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -332,7 +332,7 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -341,7 +341,7 @@ Set_FA_Speed_Change_Err:
                                     move_direction(intChoiceAxisNoa) = - 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -350,7 +350,7 @@ Set_FA_Speed_Change_Err:
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -360,7 +360,7 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -369,7 +369,7 @@ Set_FA_Speed_Change_Err:
                                     move_direction(intChoiceAxisNoa) = 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -384,11 +384,11 @@ Set_FA_Speed_Change_Err:
             Else
 
 				If intSelectedIndexa = 0 Then
-					m1 = 1
+					nextLeg = 1
 					While in_move > 0
 						Application.DoEvents()
-						b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
-						If b1 = 0 And m1 = 2 Then
+						motionDone = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+						If motionDone = 0 And nextLeg = 2 Then
 							If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
 
 								If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -399,30 +399,30 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-								m1 = 1
+								nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
 
-								If target_pos > T1 Then
+								If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
 								Else
                                     move_direction(intChoiceAxisNoa) = - 1
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -432,23 +432,23 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
-                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, T1)
-                                If target_pos > T1 Then
+                                PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
+                                If target_pos > currentPos Then
                                     move_direction(intChoiceAxisNoa) = 1
                                 Else
                                     move_direction(intChoiceAxisNoa) = -1
@@ -459,11 +459,11 @@ Set_FA_Speed_Change_Err:
                     End While
 
 				ElseIf intSelectedIndexa = 1 Then
-					m1 = 1
+					nextLeg = 1
                     While in_move > 0
                         Application.DoEvents()
-                        b1 = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
-                        If b1 = 0 And m1 = 2 Then
+                        motionDone = PCI_8174.B_8174_motion_done(intChoiceAxisNoa)
+                        If motionDone = 0 And nextLeg = 2 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -473,7 +473,7 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -482,7 +482,7 @@ Set_FA_Speed_Change_Err:
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 1
+                                nextLeg = 1
                                 in_move = 1
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -491,7 +491,7 @@ Set_FA_Speed_Change_Err:
                                     move_direction(intChoiceAxisNoa) = -1
                                 End If
                             End If
-                        ElseIf b1 = 0 And m1 = 1 Then
+                        ElseIf motionDone = 0 And nextLeg = 1 Then
                             If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -501,7 +501,7 @@ Set_FA_Speed_Change_Err:
                                 in_move = 3
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
@@ -510,7 +510,7 @@ Set_FA_Speed_Change_Err:
                                     move_direction(intChoiceAxisNoa) = 1
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
-                                m1 = 2
+                                nextLeg = 2
                                 in_move = 1
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then

@@ -27,11 +27,11 @@ Partial Friend Class Operate74
 	''' <summary>
 	''' Reads both configuration files for every card whose status is True, four axes per card, and
 	''' sends the settings to the card. Entries for other cards are left as they were. A missing key
-	''' reads as "0". Text that does not convert, or a value outside the Short range in a CShort
-	''' call, raises an exception.
+	''' reads as "0". Text that does not convert, or a value outside the Short range passed to a
+	''' Short parameter, raises an exception.
 	''' </summary>
 	Public Sub Load_Config74()
-		Dim temp, section, axis As String
+		Dim temp, axis As String
 		Dim i, j As Integer
 		Dim temp1 As Long
 		Dim OrgCursor As System.Windows.Forms.Cursor
@@ -52,7 +52,6 @@ Partial Friend Class Operate74
 		' The first pass reads 8174.ini for each card whose status is True.
 		For i = 0 To MAX_CARDS_PCI_8174 - 1
 			If CARDS_PCI_8174_Status(i) = True Then
-				section = "Card" & CStr(i)
 				' Card i owns global axes 4*i to 4*i+3, so card 2 covers axes 8 to 11. Every
 				' per-axis array needs at least 4 * MAX_CARDS_PCI_8174 entries.
 				For j = 4 * i To 4 * i + 3
@@ -193,7 +192,6 @@ Partial Friend Class Operate74
 
 		For i = 0 To MAX_CARDS_PCI_8174 - 1
 			If CARDS_PCI_8174_Status(i) = True Then
-				section = "Card" & CStr(i)
 				For j = 4 * i To 4 * i + 3
 					axis = "Axis" & CStr(j)
 					temp = New String(Chr(0), 255)
@@ -286,30 +284,30 @@ Partial Friend Class Operate74
 					temp1 = GetPrivateProfileString(axis, "Home_mode", "0", temp, 256, DesFile)
 					Home_mode(j) = CInt(temp)
 					'-------------------------------------------------------------------------------------------------------
-					B_8174_set_limit_logic(CShort(j), CShort(LIMIT_Logic(j)))
-					B_8174_set_pcs_logic(CShort(j), CShort(pcs_logic(j)))
-					B_8174_set_ltc_logic(CShort(j), CShort(ltc_logic(j)))
-					B_8174_set_inp(CShort(j), CShort(inp_enable(j)), CShort(inp_logic(j)))
-					B_8174_set_erc(CShort(j), CShort(erc_logic(j)), CShort(ERC_Pulse_Width(j)), CShort(erc_mode(j)))
-					B_8174_set_alm(CShort(j), CShort(alm_logic(j)), CShort(alm_mode(j)))
+					B_8174_set_limit_logic(j, LIMIT_Logic(j))
+					B_8174_set_pcs_logic(j, pcs_logic(j))
+					B_8174_set_ltc_logic(j, ltc_logic(j))
+					B_8174_set_inp(j, inp_enable(j), inp_logic(j))
+					B_8174_set_erc(j, erc_logic(j), ERC_Pulse_Width(j), erc_mode(j))
+					B_8174_set_alm(j, alm_logic(j), alm_mode(j))
 
-					B_8174_set_pls_iptmode(CShort(j), CShort(PLS_Iptmode(j)), CShort(PLS_logic(j)))
-					B_8174_set_pls_outmode(CShort(j), CShort(PLS_outmode(j)))
-					B_8174_set_move_ratio(CShort(j), move_ratio(j))
-					B_8174_set_latch_source(CShort(j), CShort(ltc_src(j)))
-					B_8174_set_feedback_src(CShort(j), CShort(Feedback_Src(j)))
-					B_8174_set_home_config(CShort(j), CShort(Home_mode(j)), CShort(org_logic(j)), CShort(ez_logic(j)), CShort(ez_count(j)), CShort(ERC_Out(j)))
+					B_8174_set_pls_iptmode(j, PLS_Iptmode(j), PLS_logic(j))
+					B_8174_set_pls_outmode(j, PLS_outmode(j))
+					B_8174_set_move_ratio(j, move_ratio(j))
+					B_8174_set_latch_source(j, ltc_src(j))
+					B_8174_set_feedback_src(j, Feedback_Src(j))
+					B_8174_set_home_config(j, Home_mode(j), org_logic(j), ez_logic(j), ez_count(j), ERC_Out(j))
 					' CInt rounds the limits to the nearest integer, with halves going to the even
 					' neighbour: 2.5 becomes 2 and 3.5 becomes 4.
-					B_8174_set_soft_limit(CShort(j), CInt(PLUS_Limit(j)), CInt(NEG_Limit(j)))
-					B_8174_set_fa_speed(CShort(j), FA_Speed(j))
-					B_8174_set_sd(CShort(j), CShort(sd_logic(j)), CShort(sd_latch(j)), CShort(sd_mode(j)))
-					B_8174_set_limit_mode(CShort(j), CShort(Limit_mode(j)))
+					B_8174_set_soft_limit(j, CInt(PLUS_Limit(j)), CInt(NEG_Limit(j)))
+					B_8174_set_fa_speed(j, FA_Speed(j))
+					B_8174_set_sd(j, sd_logic(j), sd_latch(j), sd_mode(j))
+					B_8174_set_limit_mode(j, Limit_mode(j))
 					' The enable call is made only when the value is exactly 1. For any other
 					' value, no soft-limit enable or disable call is made here.
-					If Soft_Limit_enable(j) = 1 Then B_8174_enable_soft_limit(CShort(j), CShort(Soft_Limit_mode(j)))
-					B_8174_enable_sd(CShort(j), CShort(sd_enable(j)))
-					B_8174_set_servo(CShort(j), CShort(SVON_logic(j)))
+					If Soft_Limit_enable(j) = 1 Then B_8174_enable_soft_limit(j, Soft_Limit_mode(j))
+					B_8174_enable_sd(j, sd_enable(j))
+					B_8174_set_servo(j, SVON_logic(j))
 					'-------------------------------------------------------------------------------------------------------
 				Next
 			End If

@@ -111,7 +111,7 @@ Partial Friend Class Operate74
     End Sub
 	
 	Private Sub DBoolean2_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
-		Dim i_Initial_pos, i_Center_pos As Double
+		Dim targetPos, currentPos As Double
 		If DefInstance.IsInitializing = False Then Exit Sub
 		' Re-entry guard: a press that arrives while an earlier one is still being handled is
 		' ignored. Every exit path below must clear DBoolean2go, or Timer1_Tick stops refreshing
@@ -191,18 +191,18 @@ Partial Friend Class Operate74
 							' Read right after the start, so the position is still near the start
 							' point. The direction is the sign of target minus position: target
 							' 500 and position 200 give 1. Equal values give -1.
-							B_8174_get_target_pos(intChoiceAxisNo, i_Initial_pos)
-							B_8174_get_position(intChoiceAxisNo, i_Center_pos)
-							If i_Initial_pos > i_Center_pos Then
+							B_8174_get_target_pos(intChoiceAxisNo, targetPos)
+							B_8174_get_position(intChoiceAxisNo, currentPos)
+							If targetPos > currentPos Then
 								move_direction(intChoiceAxisNo) = 1
 							Else
 								move_direction(intChoiceAxisNo) = -1
 							End If
 						Else
                             B_8174_start_sa_move(intChoiceAxisNo, Single_axis_move_position_abs1(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-							B_8174_get_target_pos(intChoiceAxisNo, i_Initial_pos)
-							B_8174_get_position(intChoiceAxisNo, i_Center_pos)
-							If i_Initial_pos > i_Center_pos Then
+							B_8174_get_target_pos(intChoiceAxisNo, targetPos)
+							B_8174_get_position(intChoiceAxisNo, currentPos)
+							If targetPos > currentPos Then
 								move_direction(intChoiceAxisNo) = 1
 							Else
 								move_direction(intChoiceAxisNo) = -1
@@ -284,18 +284,18 @@ Partial Friend Class Operate74
 					If Single_axis_move_repeat_mode(intChoiceAxisNo) = 0 Then
 						If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                             B_8174_start_ta_move(intChoiceAxisNo, Single_axis_move_position_abs2(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
-							B_8174_get_target_pos(intChoiceAxisNo, i_Initial_pos)
-							B_8174_get_position(intChoiceAxisNo, i_Center_pos)
-							If i_Initial_pos > i_Center_pos Then
+							B_8174_get_target_pos(intChoiceAxisNo, targetPos)
+							B_8174_get_position(intChoiceAxisNo, currentPos)
+							If targetPos > currentPos Then
 								move_direction(intChoiceAxisNo) = 1
 							Else
 								move_direction(intChoiceAxisNo) = -1
 							End If
 						Else
                             B_8174_start_sa_move(intChoiceAxisNo, Single_axis_move_position_abs2(intChoiceAxisNo), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-							B_8174_get_target_pos(intChoiceAxisNo, i_Initial_pos)
-							B_8174_get_position(intChoiceAxisNo, i_Center_pos)
-							If i_Initial_pos > i_Center_pos Then
+							B_8174_get_target_pos(intChoiceAxisNo, targetPos)
+							B_8174_get_position(intChoiceAxisNo, currentPos)
+							If targetPos > currentPos Then
 								move_direction(intChoiceAxisNo) = 1
 							Else
 								move_direction(intChoiceAxisNo) = -1
@@ -431,9 +431,8 @@ M_Error:
 	
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Dim intCommandValue As Integer
-        Dim io_1, i_Position As Double
-        Dim io_2 As Double
-        Dim io_ret As Integer
+        Dim currentSpeed, feedbackPos As Double
+        Dim targetPos As Double
         On Error GoTo Errextmp0
 		If ChoiceCardType <> "PCI-8174" Then Exit Sub
 		If DefInstance.IsInitializing = False Then Exit Sub
@@ -464,20 +463,20 @@ M_Error:
 		DBoolean4.SetState(0, 16384 And io_sts)
 		' In mode 3 (pulser) the speed is shown as 0 instead of being read from the card.
 		If Single_axis_move_mode(intChoiceAxisNo) <> 3 Then
-            io_ret = B_8174_get_current_speed(intChoiceAxisNo, io_1)
+            Call B_8174_get_current_speed(intChoiceAxisNo, currentSpeed)
         Else
-            io_1 = 0
+            currentSpeed = 0
         End If
-		Show_Vel.Text = Str(io_1)
-		io_ret = B_8174_get_command(intChoiceAxisNo, intCommandValue)
+		Show_Vel.Text = Str(currentSpeed)
+		Call B_8174_get_command(intChoiceAxisNo, intCommandValue)
 		Command_Position.Text = Str(intCommandValue)
-        io_ret = B_8174_get_position(intChoiceAxisNo, i_Position)
-		Text5_1.Text = Str(i_Position)
+        Call B_8174_get_position(intChoiceAxisNo, feedbackPos)
+		Text5_1.Text = Str(feedbackPos)
 		' Command minus position, with the position rounded by CInt. For example, command 1000 and
 		' position 998.6 show 1.
-		Text5_2.Text = Str(intCommandValue - CInt(i_Position))
-        io_ret = B_8174_get_target_pos(intChoiceAxisNo, io_2)
-		Text5_3.Text = Str(io_2)
+		Text5_2.Text = Str(intCommandValue - CInt(feedbackPos))
+        Call B_8174_get_target_pos(intChoiceAxisNo, targetPos)
+		Text5_3.Text = Str(targetPos)
 		io_sts = B_8174_motion_done(intChoiceAxisNo)
 		Text7.Text = Check_io_sts(io_sts)
 		
@@ -518,7 +517,7 @@ Errextmp0:
                 Call B_8174_emg_stop(intChoiceAxisNo)
             Else
                 ' The Stop button uses a fixed 0.1 deceleration time, not the configured one.
-                Call B_8174_sd_stop(intChoiceAxisNo, (0.1))
+                Call B_8174_sd_stop(intChoiceAxisNo, 0.1)
             End If
 			in_move = 0
             DBoolean2.SetState(0, 0)

@@ -294,9 +294,9 @@ changeERR:
     Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        ' &H200000 has the same value as MouseButtons.Right. This ActiveX event gives the button
-        ' as a plain number, so it is compared against that number.
-        If eventArgs.button = &H200000 Then
+        ' This ActiveX event gives the button as a plain number, which is compared with
+        ' MouseButtons.Right.
+        If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
             Call frmhelp_txt("DBoolean3")
         End If
     End Sub

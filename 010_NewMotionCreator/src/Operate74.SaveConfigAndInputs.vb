@@ -237,88 +237,88 @@ Partial Friend Class Operate74
 
             Case 0
                 DBoolean1.SetState(0, True)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 1
                 DBoolean1.SetState(1, True)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 2
                 DBoolean1.SetState(2, True)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 3
                 DBoolean1.SetState(3, True)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
             Case 4
                 DBoolean1.SetState(4, True)
-                DBoolean2.ControlMode = 1
+                DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         End Select
 
-        Dim pos_type, neg_type, pos_limit, neg_limit, home_type As Boolean
+        Dim home_key, pulser_key, velocity_key, relative_key, absolute_key As Boolean
 
-        pos_type = CBool(DBoolean1.GetState(0))
-        neg_type = CBool(DBoolean1.GetState(1))
-        pos_limit = CBool(DBoolean1.GetState(2))
-        neg_limit = CBool(DBoolean1.GetState(3))
-        home_type = CBool(DBoolean1.GetState(4))
+        home_key = CBool(DBoolean1.GetState(0))
+        pulser_key = CBool(DBoolean1.GetState(1))
+        velocity_key = CBool(DBoolean1.GetState(2))
+        relative_key = CBool(DBoolean1.GetState(3))
+        absolute_key = CBool(DBoolean1.GetState(4))
 
         ' Reads the states back and rewrites Single_axis_move_mode with the inverse mapping (state
         ' 0 gives 4, state 4 gives 0), so the mode and the radio stay paired. A branch matches
         ' only when exactly one state is set; otherwise the mode, the captions and
         ' CMD_Speed_Profile keep their earlier values.
-        If pos_type And (Not neg_type) And (Not pos_limit) And (Not neg_limit) And (Not home_type) Then
+        If home_key And (Not pulser_key) And (Not velocity_key) And (Not relative_key) And (Not absolute_key) Then
 
             Play_Key2.Text = "Home Move"
             Play_Key1.Text = "Home Move"
             Single_axis_move_mode(intChoiceAxisNo) = 4
             CMD_Speed_Profile.Enabled = False
-        ElseIf (Not pos_type) And neg_type And (Not pos_limit) And (Not neg_limit) And (Not home_type) Then
+        ElseIf (Not home_key) And pulser_key And (Not velocity_key) And (Not relative_key) And (Not absolute_key) Then
 
             ' Mode 3 leaves the Play_Key captions as they were.
             Single_axis_move_mode(intChoiceAxisNo) = 3
             CMD_Speed_Profile.Enabled = False
-        ElseIf (Not pos_type) And (Not neg_type) And pos_limit And (Not neg_limit) And (Not home_type) Then
+        ElseIf (Not home_key) And (Not pulser_key) And velocity_key And (Not relative_key) And (Not absolute_key) Then
 
             Single_axis_move_mode(intChoiceAxisNo) = 2
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             CMD_Speed_Profile.Enabled = False
-        ElseIf (Not pos_type) And (Not neg_type) And (Not pos_limit) And neg_limit And (Not home_type) Then
+        ElseIf (Not home_key) And (Not pulser_key) And (Not velocity_key) And relative_key And (Not absolute_key) Then
 
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             Single_axis_move_mode(intChoiceAxisNo) = 1
             ' CMD_Speed_Profile is enabled only for modes 1 and 0.
             CMD_Speed_Profile.Enabled = True
-        ElseIf (Not pos_type) And (Not neg_type) And (Not pos_limit) And (Not neg_limit) And home_type Then
+        ElseIf (Not home_key) And (Not pulser_key) And (Not velocity_key) And (Not relative_key) And absolute_key Then
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
             Single_axis_move_mode(intChoiceAxisNo) = 0
             CMD_Speed_Profile.Enabled = True
         End If
 
-        DBoolean2.ControlMode = 1
-        DBoolean1.ControlMode = 1
+        DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
+        DBoolean1.ControlMode = BelbeLia.enumCtrlMode.dbControl
         DBoolean1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
         DBoolean1.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
         DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         ' Each pair is set from one test, so exactly one button of the pair ends up checked. Any
         ' nonzero value counts as the _1 choice.
-        grp_Single_axis_move_repeat_mode_1.Checked = CBool(Single_axis_move_repeat_mode(intChoiceAxisNo) <> 0)
-        grp_Single_axis_move_repeat_mode_0.Checked = Not CBool(Single_axis_move_repeat_mode(intChoiceAxisNo) <> 0)
-        grp_Single_axis_move_profile_1.Checked = CBool(Single_axis_move_profile(intChoiceAxisNo) <> 0)
-        grp_Single_axis_move_profile_0.Checked = Not CBool(Single_axis_move_profile(intChoiceAxisNo) <> 0)
-        grp_SVON_logic_1.Checked = CBool(SVON_logic(intChoiceAxisNo) <> 0)
-        grp_SVON_logic_0.Checked = Not CBool(SVON_logic(intChoiceAxisNo) <> 0)
+        grp_Single_axis_move_repeat_mode_1.Checked = Single_axis_move_repeat_mode(intChoiceAxisNo) <> 0
+        grp_Single_axis_move_repeat_mode_0.Checked = Not (Single_axis_move_repeat_mode(intChoiceAxisNo) <> 0)
+        grp_Single_axis_move_profile_1.Checked = Single_axis_move_profile(intChoiceAxisNo) <> 0
+        grp_Single_axis_move_profile_0.Checked = Not (Single_axis_move_profile(intChoiceAxisNo) <> 0)
+        grp_SVON_logic_1.Checked = SVON_logic(intChoiceAxisNo) <> 0
+        grp_SVON_logic_0.Checked = Not (SVON_logic(intChoiceAxisNo) <> 0)
 
         ' Str puts a leading space before a non-negative number, so 100 shows as " 100". The
         ' revert in the edit handlers uses CStr, which adds no space.
