@@ -67,14 +67,14 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             int cookie;
             // If Advise throws, nothing is added to the list and the finally block still releases
             // the lock. A connection point found by Init stays cached for the next attempt.
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             // The cookie is what Unadvise needs later. Without it this sink could not be
             // disconnected on its own.
             esh.m_dwCookie = cookie;
             esh.m_ButtonClickDelegate = value;
             // Recorded only after Advise succeeded, so every list entry corresponds to a live
             // connection.
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -152,10 +152,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_ClickDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -219,10 +219,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_DblClickDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -285,10 +285,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_KeyDownDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -351,10 +351,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_KeyPressDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -417,10 +417,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_KeyUpDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -483,10 +483,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_MouseDownDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -549,10 +549,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_MouseMoveDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -615,10 +615,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_MouseUpDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -681,10 +681,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_ReadyStateChangeDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -747,10 +747,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_LinkCloseDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -813,10 +813,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_LinkNotifyDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -879,10 +879,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_LinkOpenDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {
@@ -945,10 +945,10 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
             }
             BelbeLia._DDBooleanEvents_SinkHelper esh = new BelbeLia._DDBooleanEvents_SinkHelper();
             int cookie;
-            m_ConnectionPoint.Advise(((object)(esh)), out cookie);
+            m_ConnectionPoint.Advise(esh, out cookie);
             esh.m_dwCookie = cookie;
             esh.m_LinkErrorDelegate = value;
-            this.m_aEventSinkHelpers.Add(((object)(esh)));
+            this.m_aEventSinkHelpers.Add(esh);
         }
         finally
         {

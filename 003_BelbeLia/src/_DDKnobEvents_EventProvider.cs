@@ -58,7 +58,7 @@ namespace BelbeLia {
             // A failure HRESULT comes back as an exception. The fields below are then left unset,
             // so the next add retries Init.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out cp);
-            this.m_ConnectionPoint = ((IConnectionPoint)(cp));
+            this.m_ConnectionPoint = cp;
             // The list is created after the connection point is obtained. If FindConnectionPoint
             // throws, both fields therefore stay null together.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
