@@ -30,7 +30,7 @@ Partial Friend Class twoaxisoperate02
         DesFile = WinDir & "\8102.ini"
 
         ' new addDll & Firmware Version 2005/01/28
-        B_8102_get_version(CShort(intChoiceCardNo), TmpFirmware, IntFirmware, ret)
+        B_8102_get_version(intChoiceCardNo, TmpFirmware, IntFirmware, ret)
         '-------------------------------------------------
         pstrSection = "System"
         ' The three System values and every card's FIRMWARE_Ver come from the single version call

@@ -448,9 +448,7 @@ Partial Friend Class twoaxisoperate02
 
                     Show_Vel_2.Text = velcityarray(1)
 
-                    Dim PlotData As Object
-                    PlotData = velcityarray
-                    DChart1.PlotCharts((PlotData), 2)
+                    DChart1.PlotCharts(velcityarray, 2)
 
                     'The position of 1st/2nd  axis
                     B_8102_get_position(intChoiceAxisNo1, pos)

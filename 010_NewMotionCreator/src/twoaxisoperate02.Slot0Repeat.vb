@@ -16,14 +16,14 @@ Partial Friend Class twoaxisoperate02
         Dim m_ab_position As Double
         Dim m_ab_target_pos As Double
 
-        Dim thread_move_plus As Integer
+        Dim plusDirection As Integer
 
         Dim thread_axis_no As Integer
 
-        ' Static keeps these between calls on the same form instance. Thread0_go2 = 2 sends the
+        ' Static keeps these between calls on the same form instance. nextLeg = 2 sends the
         ' next leg to abs1 or +rel, and 1 sends it to abs2 or -rel.
-        Static TASmtion_done As Integer    'new dim 20091009
-        Static Thread0_go2 As Integer      'new dim 20091009
+        Static motionDone As Integer    'new dim 20091009
+        Static nextLeg As Integer      'new dim 20091009
 
         Do
 
@@ -37,18 +37,18 @@ Partial Friend Class twoaxisoperate02
 
                 ' Copied once per outer pass, so a change to Thread0_plus mid-cycle takes effect
                 ' only after in_move(0) drops to 0 and a new cycle starts.
-                thread_move_plus = Thread0_plus
+                plusDirection = Thread0_plus
                 ' in_move, intSelectedIndexa and intChoiceAxisNoa are indexed by this slot. Every
                 ' Single_axis_move_* array and move_direction is indexed by the axis number
                 ' intChoiceAxisNoa(0), so those arrays must be long enough to hold that index.
                 thread_axis_no = 0
 
                 If Thread0_go = 1 Then
-                    If thread_move_plus = 1 Then
+                    If plusDirection = 1 Then
                         ' 0 selects absolute cycling between abs1 and abs2, and 1 selects relative
                         ' cycling. Any other value starts nothing and the pass just sleeps.
                         If intSelectedIndexa(thread_axis_no) = 0 Then 'new 20091009
-                            Thread0_go2 = 2
+                            nextLeg = 2
                             ' This method only ever writes 1 or 3, so the loop ends only when
                             ' another writer sets in_move(0) to 0 or below. Entering with 3 starts
                             ' the first leg at once. Entering with 1 waits the dwell first.
@@ -56,8 +56,8 @@ Partial Friend Class twoaxisoperate02
                                 Application.DoEvents()
                                 ' The next leg is prepared only when this returns 0. Any other
                                 ' value leaves the state unchanged and the loop keeps polling.
-                                TASmtion_done = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
-                                If (TASmtion_done = 0) And (Thread0_go2 = 2) Then
+                                motionDone = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
+                                If (motionDone = 0) And (nextLeg = 2) Then
                                     ' The delay is converted to Integer milliseconds for Sleep, so
                                     ' 1500 gives a 1.5 s pause at this end. A negative delay
                                     ' matches neither branch, so in_move stays 1 and no further
@@ -75,12 +75,12 @@ Partial Friend Class twoaxisoperate02
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
                                     End If
-                                    ' in_move and Thread0_go2 are set before the start call, so
+                                    ' in_move and nextLeg are set before the start call, so
                                     ' the next poll waits on this new leg and then heads for the
                                     ' other end. If the profile is neither 0 nor 1, in_move stays
                                     ' 3 and nothing moves.
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         ' Target and current position are read right after the
@@ -95,7 +95,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -106,7 +106,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     End If
-                                ElseIf (TASmtion_done = 0 And Thread0_go2 = 1) Then
+                                ElseIf (motionDone = 0 And nextLeg = 1) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -118,7 +118,7 @@ Partial Friend Class twoaxisoperate02
                                     ' The leg to abs2 with the six-argument call. Its direction is
                                     ' worked out from positions, as on the leg to abs1.
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -129,7 +129,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -143,12 +143,12 @@ Partial Friend Class twoaxisoperate02
                                 End If
                             End While
                         ElseIf intSelectedIndexa(thread_axis_no) = 1 Then 'new 20091009
-                            ' Relative mode starts toward +rel because Thread0_go2 begins at 2.
-                            Thread0_go2 = 2
+                            ' Relative mode starts toward +rel because nextLeg begins at 2.
+                            nextLeg = 2
                             While (in_move(thread_axis_no) > 0)
                                 Application.DoEvents()
-                                TASmtion_done = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
-                                If (TASmtion_done = 0) And (Thread0_go2 = 2) Then
+                                motionDone = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
+                                If (motionDone = 0) And (nextLeg = 2) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -158,7 +158,7 @@ Partial Friend Class twoaxisoperate02
                                         in_move(thread_axis_no) = 3
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         ' Relative moves are measured from wherever the axis
                                         ' stopped. The two legs cancel only when both complete as
@@ -173,7 +173,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)) > 0 Then
@@ -182,7 +182,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     End If
-                                ElseIf (TASmtion_done = 0 And Thread0_go2 = 1) Then
+                                ElseIf (motionDone = 0 And nextLeg = 1) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -192,7 +192,7 @@ Partial Friend Class twoaxisoperate02
                                         in_move(thread_axis_no) = 3
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         ' rel = 2000 commands -2000 and records -1. rel = 0
                                         ' records 1 here, the opposite of the forward leg.
@@ -203,7 +203,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         ' S-curve version of the negated leg. Its direction rule
                                         ' matches the trapezoid case above.
@@ -218,14 +218,14 @@ Partial Friend Class twoaxisoperate02
                             End While
                         End If
                     Else
-                        ' Mirror of the plus = 1 block. Thread0_go2 starts at 1, so the first leg
+                        ' Mirror of the plus = 1 block. nextLeg starts at 1, so the first leg
                         ' goes to abs2 and later legs alternate as before.
                         If intSelectedIndexa(thread_axis_no) = 0 Then 'new 20091009
-                            Thread0_go2 = 1
+                            nextLeg = 1
                             While (in_move(thread_axis_no) > 0)
                                 Application.DoEvents()
-                                TASmtion_done = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
-                                If (TASmtion_done = 0) And (Thread0_go2 = 2) Then
+                                motionDone = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
+                                If (motionDone = 0) And (nextLeg = 2) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -237,7 +237,7 @@ Partial Friend Class twoaxisoperate02
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         ' After the first leg to abs2 completes and its dwell
                                         ' ends, this sends the axis to abs1.
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -248,7 +248,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -259,7 +259,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     End If
-                                ElseIf (TASmtion_done = 0 And Thread0_go2 = 1) Then
+                                ElseIf (motionDone = 0 And nextLeg = 1) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -269,9 +269,9 @@ Partial Friend Class twoaxisoperate02
                                         in_move(thread_axis_no) = 3
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        ' The first leg of this block, since Thread0_go2 starts at
+                                        ' The first leg of this block, since nextLeg starts at
                                         ' 1.
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -282,7 +282,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
@@ -298,11 +298,11 @@ Partial Friend Class twoaxisoperate02
                         ElseIf intSelectedIndexa(thread_axis_no) = 1 Then 'new 20091009
                             ' Starting at 1 makes the first relative leg -rel, followed by +rel
                             ' and so on.
-                            Thread0_go2 = 1
+                            nextLeg = 1
                             While (in_move(thread_axis_no) > 0)
                                 Application.DoEvents()
-                                TASmtion_done = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
-                                If (TASmtion_done = 0) And (Thread0_go2 = 2) Then
+                                motionDone = B_8102_motion_done(intChoiceAxisNoa(thread_axis_no))
+                                If (motionDone = 0) And (nextLeg = 2) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -312,7 +312,7 @@ Partial Friend Class twoaxisoperate02
                                         in_move(thread_axis_no) = 3
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         ' Reached after the first -rel leg and its dwell, so this
                                         ' leg returns the axis by +rel.
@@ -323,7 +323,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 1
+                                        nextLeg = 1
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)) > 0 Then
@@ -332,7 +332,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
                                         End If
                                     End If
-                                ElseIf (TASmtion_done = 0 And Thread0_go2 = 1) Then
+                                ElseIf (motionDone = 0 And nextLeg = 1) Then
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
@@ -342,7 +342,7 @@ Partial Friend Class twoaxisoperate02
                                         in_move(thread_axis_no) = 3
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         ' The first relative leg when Thread0_plus is not 1. rel =
                                         ' 2000 moves -2000 and records -1.
@@ -353,7 +353,7 @@ Partial Friend Class twoaxisoperate02
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
-                                        Thread0_go2 = 2
+                                        nextLeg = 2
                                         in_move(thread_axis_no) = 1
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)) > 0 Then

@@ -7,13 +7,13 @@ Partial Friend Class twoaxisoperate02
     ''' </summary>
     Public Sub Thread_repeat_mode_1()
         Dim Index As Integer
-        Dim WorkSel As Integer
+        Dim plusDirection As Integer
         ' Names the leg last commanded: 1 means abs1 or +rel, so the next move goes to abs2 or by
         ' -rel; 2 means the reverse. It is reset on entry to each mode block.
-        Static cmdA As Integer
+        Static nextLeg As Integer
         Dim current_pos As Double
         Dim target_pos As Double
-        Static CurRet1 As Integer
+        Static motionDone As Integer
 
         ' Each outer pass ends with a 50 ms sleep at sleep01. Only that sleep and the delay sleeps
         ' bound the polling rate.
@@ -25,19 +25,19 @@ Partial Friend Class twoaxisoperate02
 
             ' Read once per outer pass. A change to Thread1_plus while the inner loop runs has no
             ' effect until in_move drops to 0.
-            WorkSel = Thread1_plus
+            plusDirection = Thread1_plus
 
             ' This loop serves slot 1 only. Slot 1's axis comes from intChoiceAxisNoa(1).
             Index = 1
 
             If Thread1_go = 1 Then
-                If WorkSel = 1 Then
+                If plusDirection = 1 Then
                     '++++++++++++++++++++++++++SEL=1+++++SEL=1++++++++++++++++++++++++++++++++++++
 
 
                     If intSelectedIndexa(Index) = 0 Then
                         '++++++++++++++++++++++++++++++Absolute Move Mode ++++++++++++++++++++++++++++++++++
-                        cmdA = 2
+                        nextLeg = 2
                         ' Runs until in_move(1) is set to 0 elsewhere. Neither Thread1_go nor
                         ' bolInRWData is checked inside, so clearing them does not end a running
                         ' cycle.
@@ -45,10 +45,10 @@ Partial Friend Class twoaxisoperate02
                             Application.DoEvents()
                             ' Only a return of 0 counts as done and lets the cycle advance. Any
                             ' other value polls again on the next pass.
-                            CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
-                            ' The block starts with cmdA = 2, so the first completed poll commands
+                            motionDone = B_8102_motion_done(intChoiceAxisNoa(Index))
+                            ' The block starts with nextLeg = 2, so the first completed poll commands
                             ' abs1.
-                            If CurRet1 = 0 And cmdA = 2 Then
+                            If motionDone = 0 And nextLeg = 2 Then
                                 '++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     ' The sleep blocks this loop, including DoEvents, for the
@@ -70,7 +70,7 @@ Partial Friend Class twoaxisoperate02
                                 ' The state is moved back to 1 before the start call, so the new
                                 ' move is awaited before another is issued.
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     ' Direction comes from the target and the position read just
@@ -86,7 +86,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -97,7 +97,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 End If
-                            ElseIf CurRet1 = 0 And cmdA = 1 Then
+                            ElseIf motionDone = 0 And nextLeg = 1 Then
                                 '+++++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -107,10 +107,10 @@ Partial Friend Class twoaxisoperate02
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
                                 End If
-                                ' cmdA = 1 means abs1 was last commanded, so this leg goes to abs2
-                                ' and sets cmdA back to 2.
+                                ' nextLeg = 1 means abs1 was last commanded, so this leg goes to abs2
+                                ' and sets nextLeg back to 2.
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -121,7 +121,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -138,11 +138,11 @@ Partial Friend Class twoaxisoperate02
 
                     ElseIf intSelectedIndexa(Index) = 1 Then
                         '+++++++++++++++++++++++++++++ Relative Move Mode +++++++++++++++++++++++++++++++++++
-                        cmdA = 2
+                        nextLeg = 2
                         While in_move(Index) > 0
                             Application.DoEvents()
-                            CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
-                            If CurRet1 = 0 And cmdA = 2 Then
+                            motionDone = B_8102_motion_done(intChoiceAxisNoa(Index))
+                            If motionDone = 0 And nextLeg = 2 Then
                                 '++++++++++++++++++++++++++++++ Motion Done +++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -153,7 +153,7 @@ Partial Friend Class twoaxisoperate02
                                     in_move(Index) = 3
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     ' Relative legs take their direction from the sign of rel, not
                                     ' from reading positions. A rel of 0 gives -1.
@@ -164,7 +164,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
@@ -173,7 +173,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 End If
-                            ElseIf CurRet1 = 0 And cmdA = 1 Then
+                            ElseIf motionDone = 0 And nextLeg = 1 Then
                                 '+++++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -188,7 +188,7 @@ Partial Friend Class twoaxisoperate02
                                 ' Return leg of the relative cycle. It moves by the negated
                                 ' distance and flips the direction.
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     ' Example: rel = 500 moves +500 with direction 1, then -500
                                     ' here with direction -1. With rel = -500 the signs swap.
@@ -200,7 +200,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = 1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
@@ -220,13 +220,13 @@ Partial Friend Class twoaxisoperate02
 
                     If intSelectedIndexa(Index) = 0 Then
                         '++++++++++++++++++++++++++++++Absolute Move Mode ++++++++++++++++++++++++++++++++++
-                        cmdA = 1
-                        ' Here cmdA starts at 1, so the first completed poll commands abs2 rather
+                        nextLeg = 1
+                        ' Here nextLeg starts at 1, so the first completed poll commands abs2 rather
                         ' than abs1. Otherwise this block matches the first absolute block.
                         While in_move(Index) > 0
                             Application.DoEvents()
-                            CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
-                            If CurRet1 = 0 And cmdA = 2 Then
+                            motionDone = B_8102_motion_done(intChoiceAxisNoa(Index))
+                            If motionDone = 0 And nextLeg = 2 Then
                                 '++++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -239,7 +239,7 @@ Partial Friend Class twoaxisoperate02
 
 
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -250,7 +250,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -261,7 +261,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 End If
-                            ElseIf CurRet1 = 0 And cmdA = 1 Then
+                            ElseIf motionDone = 0 And nextLeg = 1 Then
                                 '+++++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -272,7 +272,7 @@ Partial Friend Class twoaxisoperate02
                                     in_move(Index) = 3
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -283,7 +283,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
@@ -300,13 +300,13 @@ Partial Friend Class twoaxisoperate02
 
                     ElseIf intSelectedIndexa(Index) = 1 Then
                         '+++++++++++++++++++++++++++++ Relative Move Mode +++++++++++++++++++++++++++++++++++
-                        cmdA = 1
-                        ' Starting with cmdA = 1 makes the first relative move go by -rel, then
+                        nextLeg = 1
+                        ' Starting with nextLeg = 1 makes the first relative move go by -rel, then
                         ' +rel, reversing the order used when Thread1_plus is 1.
                         While in_move(Index) > 0
                             Application.DoEvents()
-                            CurRet1 = B_8102_motion_done(intChoiceAxisNoa(Index))
-                            If CurRet1 = 0 And cmdA = 2 Then
+                            motionDone = B_8102_motion_done(intChoiceAxisNoa(Index))
+                            If motionDone = 0 And nextLeg = 2 Then
                                 '++++++++++++++++++++++++++++++ Motion Done +++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -317,7 +317,7 @@ Partial Friend Class twoaxisoperate02
                                     in_move(Index) = 3
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
@@ -326,7 +326,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 1
+                                    nextLeg = 1
                                     in_move(Index) = 1
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
@@ -335,7 +335,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = -1
                                     End If
                                 End If
-                            ElseIf CurRet1 = 0 And cmdA = 1 Then
+                            ElseIf motionDone = 0 And nextLeg = 1 Then
                                 '+++++++++++++++++++++++++++Motion Done++++++++++++++++++++++++++++++++++++++
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
@@ -346,7 +346,7 @@ Partial Friend Class twoaxisoperate02
                                     in_move(Index) = 3
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
@@ -355,7 +355,7 @@ Partial Friend Class twoaxisoperate02
                                         move_direction(intChoiceAxisNoa(Index)) = 1
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
-                                    cmdA = 2
+                                    nextLeg = 2
                                     in_move(Index) = 1
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then

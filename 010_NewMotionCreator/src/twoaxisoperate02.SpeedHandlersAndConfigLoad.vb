@@ -169,8 +169,7 @@ ErrHandler:
 
         Dim ch_temp As String
         Dim nSize As Long
-        Dim Axis_List As String
-        Dim Axis As Integer, k As Integer
+        Dim cardIndex As Integer, k As Integer
         Dim mystr As String
         Dim Curcor_bak As System.Windows.Forms.Cursor
         Curcor_bak = Me.Cursor
@@ -187,18 +186,16 @@ ErrHandler:
         nSize = GetPrivateProfileString("System", "DLL_Ver", "0", ch_temp, 256, DesFile)
 
 
-        ' The loop variable Axis counts cards, not axes. Each card owns two axes, e.g. card 1
+        ' cardIndex counts cards, not axes. Each card owns two axes, e.g. card 1
         ' covers sections "Axis2" and "Axis3".
-        For Axis = 0 To MAX_CARDS_PCI_8102 - 1
+        For cardIndex = 0 To MAX_CARDS_PCI_8102 - 1
 
             ' Cards whose status is False are skipped, so their axes keep whatever the arrays
             ' already held.
-            If CARDS_PCI_8102_Status(Axis) Then
-
-                Axis_List = "Card" & Axis
+            If CARDS_PCI_8102_Status(cardIndex) Then
 
 
-                For k = 2 * Axis To 2 * Axis + 1
+                For k = 2 * cardIndex To 2 * cardIndex + 1
 
                     ' Read Driver Configuration File
 
@@ -334,14 +331,12 @@ ErrHandler:
         ' The second file holds the per-axis move settings. It is read inside the same card and
         ' axis loop, so the card calls below see the values read from both files.
         DesFile = WinDir & "\8102MC.ini"
-        For Axis = 0 To MAX_CARDS_PCI_8102 - 1
+        For cardIndex = 0 To MAX_CARDS_PCI_8102 - 1
 
-            If CARDS_PCI_8102_Status(Axis) Then
-
-                Axis_List = "Card" & Axis
+            If CARDS_PCI_8102_Status(cardIndex) Then
 
 
-                For k = 2 * Axis To 2 * Axis + 1
+                For k = 2 * cardIndex To 2 * cardIndex + 1
 
                     ' Read Driver Configuration File
 
@@ -432,46 +427,46 @@ ErrHandler:
                     nSize = GetPrivateProfileString(mystr, "Home_mode", "0", ch_temp, 256, DesFile)
                     Home_mode(k) = CInt(ch_temp)
 
-                    ' Every CShort raises OverflowException for values outside -32768 to 32767.
+                    ' Every conversion to Short raises OverflowException outside -32768 to 32767.
                     ' The method then stops partway, and the cursor is not restored.
-                    Call B_8102_set_limit_logic(CShort(k), CShort(LIMIT_Logic(k)))
-                    Call B_8102_set_pcs_logic(CShort(k), CShort(pcs_logic(k)))
-                    Call B_8102_set_ltc_logic(CShort(k), CShort(ltc_logic(k)))
-                    Call B_8102_set_inp(CShort(k), CShort(inp_enable(k)), CShort(inp_logic(k)))
+                    Call B_8102_set_limit_logic(k, LIMIT_Logic(k))
+                    Call B_8102_set_pcs_logic(k, pcs_logic(k))
+                    Call B_8102_set_ltc_logic(k, ltc_logic(k))
+                    Call B_8102_set_inp(k, inp_enable(k), inp_logic(k))
 
-                    Call B_8102_set_erc(CShort(k), CShort(erc_logic(k)), CShort(ERC_Pulse_Width(k)))
-                    Call B_8102_set_alm(CShort(k), CShort(alm_logic(k)), CShort(alm_mode(k)))
-                    Call B_8102_set_pls_iptmode(CShort(k), CShort(PLS_Iptmode(k)), CShort(PLS_logic(k)))
-                    Call B_8102_set_pls_outmode(CShort(k), CShort(PLS_outmode(k)))
+                    Call B_8102_set_erc(k, erc_logic(k), ERC_Pulse_Width(k))
+                    Call B_8102_set_alm(k, alm_logic(k), alm_mode(k))
+                    Call B_8102_set_pls_iptmode(k, PLS_Iptmode(k), PLS_logic(k))
+                    Call B_8102_set_pls_outmode(k, PLS_outmode(k))
 
-                    Call B_8102_set_move_ratio(CShort(k), move_ratio(k))
+                    Call B_8102_set_move_ratio(k, move_ratio(k))
 
-                    Call B_8102_set_latch_source(CShort(k), CShort(ltc_src(k)))
-                    Call B_8102_set_feedback_src(CShort(k), CShort(Feedback_Src(k)))
-                    Call B_8102_set_home_config(CShort(k), CShort(Home_mode(k)), CShort(org_logic(k)), CShort(ez_logic(k)), CShort(ez_count(k)), CShort(ERC_Out(k)))
+                    Call B_8102_set_latch_source(k, ltc_src(k))
+                    Call B_8102_set_feedback_src(k, Feedback_Src(k))
+                    Call B_8102_set_home_config(k, Home_mode(k), org_logic(k), ez_logic(k), ez_count(k), ERC_Out(k))
 
                     ' CInt rounds the Double limits half to even, e.g. 100.5 becomes 100 and 101.5
                     ' becomes 102. Values beyond the Int32 range raise OverflowException.
-                    Call B_8102_set_soft_limit(CShort(k), CInt(PLUS_Limit(k)), CInt(NEG_Limit(k)))
-                    Call B_8102_set_fa_speed(CShort(k), FA_Speed(k))
-                    Call B_8102_set_sd(CShort(k), CShort(sd_logic(k)), CShort(sd_latch(k)), CShort(sd_mode(k)))
-                    Call B_8102_set_limit_mode(CShort(k), CShort(Limit_mode(k)))
+                    Call B_8102_set_soft_limit(k, CInt(PLUS_Limit(k)), CInt(NEG_Limit(k)))
+                    Call B_8102_set_fa_speed(k, FA_Speed(k))
+                    Call B_8102_set_sd(k, sd_logic(k), sd_latch(k), sd_mode(k))
+                    Call B_8102_set_limit_mode(k, Limit_mode(k))
 
                     ' The soft limit is enabled only when the flag is exactly 1. Any other value
                     ' makes no call at all, so the card's soft limit state is left as it was.
                     If Soft_Limit_enable(k) = 1 Then
-                        Call B_8102_enable_soft_limit(CShort(k), CShort(Soft_Limit_mode(k)))
+                        Call B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
                     End If
                     ' Unlike the soft limit, the SD enable value is always sent, so 0 disables it.
-                    Call B_8102_enable_sd(CShort(k), CShort(sd_enable(k)))
-                    Call B_8102_set_servo(CShort(k), CShort(SVON_logic(k)))
-                    Call B_8102_set_motion_int_factor(CShort(k), int_factor(k))
+                    Call B_8102_enable_sd(k, sd_enable(k))
+                    Call B_8102_set_servo(k, SVON_logic(k))
+                    Call B_8102_set_motion_int_factor(k, int_factor(k))
 
                 Next
                 ' The interrupt flag is stored at the card's first axis index. The call itself is
-                ' passed the card number Axis, not an axis number.
-                INT_enable(2 * Axis) = 1
-                Call B_8102_int_control(CShort(Axis), CShort(INT_enable(2 * Axis)))
+                ' passed the card number cardIndex, not an axis number.
+                INT_enable(2 * cardIndex) = 1
+                Call B_8102_int_control(cardIndex, INT_enable(2 * cardIndex))
 
             End If
 
