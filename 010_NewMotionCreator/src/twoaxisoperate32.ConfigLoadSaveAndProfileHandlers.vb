@@ -107,7 +107,7 @@ err_T_Deceleration_2_TextChanged:
             ' Without the file, defaults are filled for 12 cards of 2 axes, indexed card * 2 +
             ' axis. For example, card 3, axis 1 is entry 7. PLS_iptmode defaults to 2 and
             ' SCALING_factor_ratio to 1, and all other fields default to 0.
-            For iCardNo = 0 To 11
+            For iCardNo = 0 To MAX_PCI_CARDS - 1
                 For iAxisNo = 0 To 1
                     PLS_outmode_320(iCardNo * 2 + iAxisNo) = 0
                     PLS_iptmode_320(iCardNo * 2 + iAxisNo) = 2
@@ -141,7 +141,7 @@ err_T_Deceleration_2_TextChanged:
         ' The layout is card by card: 15 lines per card, each holding that field's axis 0 and axis
         ' 1 values. That makes 180 lines for 12 cards. Any reader must follow this exact line
         ' order.
-        For iCardNo = 0 To 11
+        For iCardNo = 0 To MAX_PCI_CARDS - 1
             ' Each PrintLine writes the pair for axis 0 and axis 1 of one card on one line,
             ' separated by a print zone.
             PrintLine(2, Pos_Err_Range(iCardNo * 2 + 0), Pos_Err_Range(iCardNo * 2 + 1))

@@ -29,75 +29,75 @@ Partial Friend Class twoaxisoperate32
 		' Only a flag value of exactly 1 enables the INP indicator. The array must be allocated
 		' with intChoiceAxisNo1 in range, or this line throws.
 		If INP_Enable_320(intChoiceAxisNo1) = 1 Then
-			If io_sts >= 2048 Then
+			If io_sts >= inp_sts Then
 				'INP
 				IO_Status_INP1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = io_sts - 2048
+				io_sts = io_sts - inp_sts
 			Else 
 				IO_Status_INP1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 			End If
 		Else
 			' Bit 2048 is still removed when INP is off, so it cannot be mistaken for ERC and the
 			' lower bits.
-			If io_sts >= 2048 Then
-				io_sts = io_sts - 2048
+			If io_sts >= inp_sts Then
+				io_sts = io_sts - inp_sts
 			End If
 			IO_Status_INP1.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 		
-		If io_sts >= 1024 Then
+		If io_sts >= erc_sts Then
 			'ERC
 			IO_Status_ERC1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 1024
+			io_sts = io_sts - erc_sts
 		Else 
 			IO_Status_ERC1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
 		' Bit 512 has no indicator but is removed so the RDY test below sees only bits under 512.
-		If io_sts >= 512 Then
-			io_sts = io_sts - 512
+		If io_sts >= int_sts Then
+			io_sts = io_sts - int_sts
 		End If
-		If io_sts >= 512 Then
-			io_sts = io_sts - 512
+		If io_sts >= int_sts Then
+			io_sts = io_sts - int_sts
 		End If
 		
 		
-		If io_sts >= 256 Then
+		If io_sts >= rdy_sts Then
 			'RDY
 			IO_Status_RDY1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 256
+			io_sts = io_sts - rdy_sts
 		Else 
 			IO_Status_RDY1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 128 Then
+		If io_sts >= svon_sts Then
 			'SVON
 			IO_Status_SVON1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 128
+			io_sts = io_sts - svon_sts
 		Else 
 			IO_Status_SVON1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 64 Then
+		If io_sts >= alm_switch Then
 			'ALM
 			IO_Status_ALM1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 64
+			io_sts = io_sts - alm_switch
 		Else 
 			IO_Status_ALM1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 32 Then
+		If io_sts >= idx_switch Then
 			'EZ
 			IO_Status_EZ1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 32
+			io_sts = io_sts - idx_switch
 		Else 
 			IO_Status_EZ1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 16 Then
+		If io_sts >= org_limit Then
 			'ORG
 			IO_Status_ORG1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 16
+			io_sts = io_sts - org_limit
 		Else 
 			IO_Status_ORG1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
@@ -105,46 +105,46 @@ Partial Friend Class twoaxisoperate32
 		' As with INP, only a flag of exactly 1 shows the slow-down inputs.
 		If SD_Enable_320(intChoiceAxisNo1) = 1 Then
 			
-			If io_sts >= 8 Then
+			If io_sts >= nsd_switch Then
 				'MSD
 				IO_Status_MSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = io_sts - 8
+				io_sts = io_sts - nsd_switch
 			Else 
 				IO_Status_MSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 			End If
 			
-			If io_sts >= 4 Then 
+			If io_sts >= psd_switch Then 
 				'PSD
 				IO_Status_PSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = io_sts - 4
+				io_sts = io_sts - psd_switch
 			Else 
 				IO_Status_PSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 			End If
 		Else 
 			' Bits 8 and 4 are still removed when slow-down is off, so MEL and PEL read correctly.
-			If io_sts >= 8 Then
-				io_sts = io_sts - 8
+			If io_sts >= nsd_switch Then
+				io_sts = io_sts - nsd_switch
 			End If
 			IO_Status_MSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 			
-			If io_sts >= 4 Then
-				io_sts = io_sts - 4
+			If io_sts >= psd_switch Then
+				io_sts = io_sts - psd_switch
 			End If
 			IO_Status_PSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 		
-		If io_sts >= 2 Then 
+		If io_sts >= neg_limit Then 
 			'MEL
 			IO_Status_MEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 2
+			io_sts = io_sts - neg_limit
 		Else 
 			IO_Status_MEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 1 Then
+		If io_sts >= pos_limit Then
 			'PEL
 			IO_Status_PEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 1
+			io_sts = io_sts - pos_limit
 		Else 
 			IO_Status_PEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
@@ -159,75 +159,75 @@ Partial Friend Class twoaxisoperate32
 		' Only a flag value of exactly 1 enables the INP indicator. The array must be allocated
 		' with intChoiceAxisNo2 in range, or this line throws.
 		If INP_Enable_320(intChoiceAxisNo2) = 1 Then
-			If io_sts >= 2048 Then
+			If io_sts >= inp_sts Then
 				'INP
 				IO_Status_INP2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = io_sts - 2048
+				io_sts = io_sts - inp_sts
 			Else 
 				IO_Status_INP2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 			End If
 		Else
 			' Bit 2048 is still removed when INP is off, so it cannot be mistaken for ERC and the
 			' lower bits.
-			If io_sts >= 2048 Then
-				io_sts = io_sts - 2048
+			If io_sts >= inp_sts Then
+				io_sts = io_sts - inp_sts
 			End If
 			IO_Status_INP2.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 		
-		If io_sts >= 1024 Then
+		If io_sts >= erc_sts Then
 			'ERC
 			IO_Status_ERC2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 1024
+			io_sts = io_sts - erc_sts
 		Else 
 			IO_Status_ERC2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
 		' Bit 512 has no indicator but is removed so the RDY test below sees only bits under 512.
-		If io_sts >= 512 Then
-			io_sts = io_sts - 512
+		If io_sts >= int_sts Then
+			io_sts = io_sts - int_sts
 		End If
-		If io_sts >= 512 Then
-			io_sts = io_sts - 512
+		If io_sts >= int_sts Then
+			io_sts = io_sts - int_sts
 		End If
 		
 		
-		If io_sts >= 256 Then
+		If io_sts >= rdy_sts Then
 			'RDY
 			IO_Status_RDY2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 256
+			io_sts = io_sts - rdy_sts
 		Else 
 			IO_Status_RDY2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 128 Then
+		If io_sts >= svon_sts Then
 			'SVON
 			IO_Status_SVON2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 128
+			io_sts = io_sts - svon_sts
 		Else 
 			IO_Status_SVON2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 64 Then
+		If io_sts >= alm_switch Then
 			'ALM
 			IO_Status_ALM2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 64
+			io_sts = io_sts - alm_switch
 		Else 
 			IO_Status_ALM2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 32 Then
+		If io_sts >= idx_switch Then
 			'EZ
 			IO_Status_EZ2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 32
+			io_sts = io_sts - idx_switch
 		Else 
 			IO_Status_EZ2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 16 Then
+		If io_sts >= org_limit Then
 			'ORG
 			IO_Status_ORG2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 16
+			io_sts = io_sts - org_limit
 		Else 
 			IO_Status_ORG2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
@@ -235,46 +235,46 @@ Partial Friend Class twoaxisoperate32
 		' As with INP, only a flag of exactly 1 shows the slow-down inputs.
 		If SD_Enable_320(intChoiceAxisNo2) = 1 Then
 			
-			If io_sts >= 8 Then
+			If io_sts >= nsd_switch Then
 				'MSD
 				IO_Status_MSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = io_sts - 8
+				io_sts = io_sts - nsd_switch
 			Else 
 				IO_Status_MSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 			End If
 			
-			If io_sts >= 4 Then 
+			If io_sts >= psd_switch Then 
 				'PSD
 				IO_Status_PSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = io_sts - 4
+				io_sts = io_sts - psd_switch
 			Else 
 				IO_Status_PSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 			End If
 		Else 
 			' Bits 8 and 4 are still removed when slow-down is off, so MEL and PEL read correctly.
-			If io_sts >= 8 Then
-				io_sts = io_sts - 8
+			If io_sts >= nsd_switch Then
+				io_sts = io_sts - nsd_switch
 			End If
 			IO_Status_MSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 			
-			If io_sts >= 4 Then
-				io_sts = io_sts - 4
+			If io_sts >= psd_switch Then
+				io_sts = io_sts - psd_switch
 			End If
 			IO_Status_PSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 		
-		If io_sts >= 2 Then 
+		If io_sts >= neg_limit Then 
 			'MEL
 			IO_Status_MEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 2
+			io_sts = io_sts - neg_limit
 		Else 
 			IO_Status_MEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If
 		
-		If io_sts >= 1 Then
+		If io_sts >= pos_limit Then
 			'PEL
 			IO_Status_PEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = io_sts - 1
+			io_sts = io_sts - pos_limit
 		Else 
 			IO_Status_PEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF&)
 		End If

@@ -200,7 +200,7 @@ Partial Friend Class twoaxisoperate32
 			' The layout is 12 cards times 2 axes, 24 slots, read field by field in pairs. The
 			' order must match the writer exactly or every later value shifts.
 			FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read, OpenShare.Default)
-			For i = 0 To 11
+			For i = 0 To MAX_PCI_CARDS - 1
 				Input(2, Pos_Err_Range(i * 2 + 0))
 				Input(2, Pos_Err_Range(i * 2 + 1))
 				' Move_Mode is still read to keep the file position aligned, but it is always
@@ -240,7 +240,7 @@ Partial Friend Class twoaxisoperate32
 		Else
 			' When no parameter file exists, every axis gets zero motion values and SVON_State 1,
 			' so ConfigurateData turns the servo on.
-			For i = 0 To 11
+			For i = 0 To MAX_PCI_CARDS - 1
 				For j = 0 To 1
 					Pos_Err_Range(i * 2 + j) = 0.0#
 					Move_Mode(i * 2 + j) = 0

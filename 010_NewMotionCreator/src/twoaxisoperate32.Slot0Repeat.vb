@@ -16,7 +16,6 @@ Partial Friend Class twoaxisoperate32
             ' same pass.
             If bolInRWData = False Then
                 Dim stepx As Integer
-                Dim plusCount As Integer = Thread0_plus
                 'No1 axis X
                 stepx = 0 'X
                 ' When the slot is not running, the pass does nothing except the 100 ms sleep

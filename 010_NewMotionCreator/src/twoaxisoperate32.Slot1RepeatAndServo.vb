@@ -9,13 +9,11 @@ Partial Friend Class twoaxisoperate32
     ''' not run on the UI thread.
     ''' </summary>
     Sub Thread_repeat_mode_1()
-        Dim outputa As Double
-        Dim command_b As Double
+        Dim feedbackPos As Double
+        Dim commandPos As Double
         Do
             If bolInRWData = False Then
                 Dim an As Integer
-                Dim x1 As Integer
-                x1 = Thread1_plus
                 ' Only slot 1 is serviced here.
                 an = 1 '1個
                 '多步運動：
@@ -32,11 +30,11 @@ Partial Friend Class twoaxisoperate32
                                     ' by rounding take the asymmetric call.
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸T曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
                                         ' Mode 1 decides direction from the encoder reading, so a
                                         ' lag between feedback and command can change the sign
                                         ' near the target.
-                                        If OM_Position1(intChoiceAxisNoa(an)) > outputa Then
+                                        If OM_Position1(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -45,8 +43,8 @@ Partial Friend Class twoaxisoperate32
                                         ' rising and falling ramps.
                                         Pci_8132.B_8132_a_move(intChoiceAxisNoa(an), OM_Position1(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
                                     Else '非對稱單軸T曲線運動指令
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -59,8 +57,8 @@ Partial Friend Class twoaxisoperate32
                                     ' tas_move.
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) And MP_S_Deceleration(intChoiceAxisNoa(an)) = MP_S_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸S曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -68,8 +66,8 @@ Partial Friend Class twoaxisoperate32
                                         Pci_8132.B_8132_s_move(intChoiceAxisNoa(an), OM_Position1(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(an)))) 'S曲線運動運動
                                     Else
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -89,16 +87,16 @@ Partial Friend Class twoaxisoperate32
                                 If Curve_Mode(intChoiceAxisNoa(an)) = 0 Then 'T Curve Mode
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸T曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
                                         End If
                                         Pci_8132.B_8132_a_move(intChoiceAxisNoa(an), OM_Position2(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
                                     Else '非對稱單軸T曲線運動指令
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -108,8 +106,8 @@ Partial Friend Class twoaxisoperate32
                                 Else 'S Curve Mode
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) And MP_S_Deceleration(intChoiceAxisNoa(an)) = MP_S_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸S曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -117,8 +115,8 @@ Partial Friend Class twoaxisoperate32
                                         Pci_8132.B_8132_s_move(intChoiceAxisNoa(an), OM_Position2(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(an)))) 'S曲線運動運動
                                     Else
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), outputa) '讀取當前編碼器值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > outputa Then
+                                        Pci_8132.B_8132_get_position(intChoiceAxisNoa(an), feedbackPos) '讀取當前編碼器值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > feedbackPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -138,11 +136,11 @@ Partial Friend Class twoaxisoperate32
                                 If Curve_Mode(intChoiceAxisNoa(an)) = 0 Then 'T Curve Mode
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸T曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
                                         ' Mode 2 compares against the command value, not the
                                         ' encoder as mode 1 does. Both counters need zeroing
                                         ' together (see Button1) for the two modes to agree.
-                                        If OM_Position2(intChoiceAxisNoa(an)) > command_b Then
+                                        If OM_Position2(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -150,8 +148,8 @@ Partial Friend Class twoaxisoperate32
                                         Pci_8132.B_8132_a_move(intChoiceAxisNoa(an), OM_Position2(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
                                     Else '非對稱單軸T曲線運動指令
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -161,8 +159,8 @@ Partial Friend Class twoaxisoperate32
                                 Else 'S Curve Mode
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) And MP_S_Deceleration(intChoiceAxisNoa(an)) = MP_S_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸S曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -170,8 +168,8 @@ Partial Friend Class twoaxisoperate32
                                         Pci_8132.B_8132_s_move(intChoiceAxisNoa(an), OM_Position2(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(an)))) 'S曲線運動運動
                                     Else
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position2(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position2(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -189,8 +187,8 @@ Partial Friend Class twoaxisoperate32
                                     ' switch4 returns to False.
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸T曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -198,8 +196,8 @@ Partial Friend Class twoaxisoperate32
                                         Pci_8132.B_8132_a_move(intChoiceAxisNoa(an), OM_Position1(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
                                     Else '非對稱單軸T曲線運動指令
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -209,8 +207,8 @@ Partial Friend Class twoaxisoperate32
                                 Else 'S Curve Mode
                                     If MP_Deceleration(intChoiceAxisNoa(an)) = MP_Acceleration(intChoiceAxisNoa(an)) And MP_S_Deceleration(intChoiceAxisNoa(an)) = MP_S_Acceleration(intChoiceAxisNoa(an)) Then '對稱單軸S曲線運動
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
@@ -218,8 +216,8 @@ Partial Friend Class twoaxisoperate32
                                         Pci_8132.B_8132_s_move(intChoiceAxisNoa(an), OM_Position1(intChoiceAxisNoa(an)), MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(an)))) 'S曲線運動運動
                                     Else
                                         '確定運動方向
-                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), command_b) '讀取當前命令值
-                                        If OM_Position1(intChoiceAxisNoa(an)) > command_b Then
+                                        Pci_8132.B_8132_get_command(intChoiceAxisNoa(an), commandPos) '讀取當前命令值
+                                        If OM_Position1(intChoiceAxisNoa(an)) > commandPos Then
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1

@@ -337,12 +337,10 @@ Partial Friend Class twoaxisoperate32
         ' Axis 2 uses its own direction, so the two traces can have opposite signs.
         velcityarray(1) = dbl_st1 * move_direction(intChoiceAxisNo2)
         Show_Vel_2.Text = velcityarray(1)
-        Dim objDataSrc As Object
-        objDataSrc = velcityarray
 
         ' Both axes are plotted from one two-element array, with element 0 for axis 1 and element
         ' 1 for axis 2.
-        DChart1.PlotCharts(objDataSrc, 2)
+        DChart1.PlotCharts(velcityarray, 2)
 
         ' The position is read into an Integer, so the display shows whole counts.
         Call B_8132_get_position(intChoiceAxisNo1, int_pos)
