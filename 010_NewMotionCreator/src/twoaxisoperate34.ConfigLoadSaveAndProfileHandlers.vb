@@ -126,7 +126,7 @@ End Sub
             ' With no file, all 48 entries get defaults: 12 groups of 4, index i * 4 + j, so i =
             ' 11 and j = 3 gives 47. PLS_iptmode_340 defaults to 2 and SCALING_factor_ratio_340 to
             ' 1. Everything else defaults to 0.
-            For i = 0 To 11
+            For i = 0 To MAX_PCI_CARDS - 1
                 For j = 0 To 3
                     PLS_outmode_340(i * 4 + j) = 0
                     PLS_iptmode_340(i * 4 + j) = 2
@@ -162,7 +162,7 @@ End Sub
         ' For each of 12 groups of 4 axes it writes 15 lines, one per array, each holding the 4
         ' values of that group. That makes 180 lines. Any reader must expect this line order
         ' inside each group.
-        For i = 0 To 11
+        For i = 0 To MAX_PCI_CARDS - 1
             ' PrintLine puts the four values in separate print zones on one line.
             PrintLine(2, Pos_Err_Range(i * 4 + 0), Pos_Err_Range(i * 4 + 1), Pos_Err_Range(i * 4 + 2), Pos_Err_Range(i * 4 + 3))
             PrintLine(2, Move_Mode(i * 4 + 0), Move_Mode(i * 4 + 1), Move_Mode(i * 4 + 2), Move_Mode(i * 4 + 3))

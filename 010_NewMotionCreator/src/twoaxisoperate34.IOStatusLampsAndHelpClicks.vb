@@ -29,116 +29,116 @@ Partial Friend Class twoaxisoperate34
 		' Any value other than 1 counts as disabled. intChoiceAxisNo1 must be a valid index into
 		' INP_Enable_340 and SD_Enable_340.
 		If INP_Enable_340(intChoiceAxisNo1) = 1 Then '啟用INP訊號時
-			If (io_sts >= &H800) Then
+			If (io_sts >= inp_sts) Then
 				' FromOle reads &H00BBGGRR, so &HFF00 is green (bit set), &HFF is red (bit clear)
 				' and &H0 is black (signal disabled).
 				IO_Status_INP1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = (io_sts - &H800)
+				io_sts = (io_sts - inp_sts)
 			Else
 				IO_Status_INP1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 		Else '未啟用INP訊號,bit顯示關閉
 			' The bit is still removed while disabled; otherwise &H800 would stay in io_sts and
 			' every lower test would read as set.
-			If (io_sts >= &H800) Then
-				io_sts = (io_sts - &H800)
+			If (io_sts >= inp_sts) Then
+				io_sts = (io_sts - inp_sts)
 			End If
 			IO_Status_INP1.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 		
 		' Every branch below either takes its bit off io_sts or leaves io_sts below that bit, so
 		' later tests are never skewed by higher bits.
-		If (io_sts >= &H400) Then
+		If (io_sts >= erc_sts) Then
 			IO_Status_ERC1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H400)
+			io_sts = (io_sts - erc_sts)
 		Else
 			IO_Status_ERC1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
 		' Bit &H200 has no light. It is only removed so the &H100 test below sees the lower bits.
-		If (io_sts >= &H200) Then
-			io_sts = (io_sts - &H200)
+		If (io_sts >= int_sts) Then
+			io_sts = (io_sts - int_sts)
 		End If
 		
-		If (io_sts >= &H200) Then
-			io_sts = (io_sts - &H200)
+		If (io_sts >= int_sts) Then
+			io_sts = (io_sts - int_sts)
 		End If
 		
-		If (io_sts >= &H100) Then
+		If (io_sts >= rdy_sts) Then
 			IO_Status_RDY1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H100)
+			io_sts = (io_sts - rdy_sts)
 		Else
 			IO_Status_RDY1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H80) Then
+		If (io_sts >= svon_sts) Then
 			IO_Status_SVON1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H80)
+			io_sts = (io_sts - svon_sts)
 		Else
 			IO_Status_SVON1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H40) Then
+		If (io_sts >= alm_switch) Then
 			IO_Status_ALM1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H40)
+			io_sts = (io_sts - alm_switch)
 		Else
 			IO_Status_ALM1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H20) Then
+		If (io_sts >= idx_switch) Then
 			IO_Status_EZ1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H20)
+			io_sts = (io_sts - idx_switch)
 		Else
 			IO_Status_EZ1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H10) Then
+		If (io_sts >= org_limit) Then
 			IO_Status_ORG1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H10)
+			io_sts = (io_sts - org_limit)
 		Else
 			IO_Status_ORG1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
 		' MSD and PSD share one enable. Both use the same entry of SD_Enable_340 for this axis.
 		If SD_Enable_340(intChoiceAxisNo1) = 1 Then '啟用SD訊號時
-			If (io_sts >= &H8) Then
+			If (io_sts >= nsd_switch) Then
 				IO_Status_MSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = (io_sts - &H8)
+				io_sts = (io_sts - nsd_switch)
 			Else
 				IO_Status_MSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 			
-			If (io_sts >= &H4) Then
+			If (io_sts >= psd_switch) Then
 				IO_Status_PSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = (io_sts - &H4)
+				io_sts = (io_sts - psd_switch)
 			Else
 				IO_Status_PSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 		Else '未啟用SD訊號,bit顯示關閉
 			' As with INP, the disabled branch still removes &H8 and &H4, so MEL and PEL below are
 			' decoded from the right bits.
-			If (io_sts >= &H8) Then
-				io_sts = (io_sts - &H8)
+			If (io_sts >= nsd_switch) Then
+				io_sts = (io_sts - nsd_switch)
 			End If
 			IO_Status_MSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
-			If (io_sts >= &H4) Then
-				io_sts = (io_sts - &H4)
+			If (io_sts >= psd_switch) Then
+				io_sts = (io_sts - psd_switch)
 			End If
 			IO_Status_PSD1.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 			
 		End If
 		
 		' MEL and PEL have no enable. They are always shown green or red.
-		If (io_sts >= &H2) Then
+		If (io_sts >= neg_limit) Then
 			IO_Status_MEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H2)
+			io_sts = (io_sts - neg_limit)
 		Else
 			IO_Status_MEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H1) Then
+		If (io_sts >= pos_limit) Then
 			IO_Status_PEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H1)
+			io_sts = (io_sts - pos_limit)
 		Else
 			IO_Status_PEL1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
@@ -154,106 +154,106 @@ Partial Friend Class twoaxisoperate34
 		
 		
 		If INP_Enable_340(intChoiceAxisNo2) = 1 Then '啟用INP訊號時
-			If (io_sts >= &H800) Then
+			If (io_sts >= inp_sts) Then
 				IO_Status_INP2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = (io_sts - &H800)
+				io_sts = (io_sts - inp_sts)
 			Else
 				IO_Status_INP2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 		Else '未啟用INP訊號,bit顯示關閉
-			If (io_sts >= &H800) Then
-				io_sts = (io_sts - &H800)
+			If (io_sts >= inp_sts) Then
+				io_sts = (io_sts - inp_sts)
 			End If
 			IO_Status_INP2.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 		End If
 		
 		
-		If (io_sts >= &H400) Then
+		If (io_sts >= erc_sts) Then
 			IO_Status_ERC2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H400)
+			io_sts = (io_sts - erc_sts)
 		Else
 			IO_Status_ERC2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H200) Then
-			io_sts = (io_sts - &H200)
+		If (io_sts >= int_sts) Then
+			io_sts = (io_sts - int_sts)
 		End If
 		
-		If (io_sts >= &H200) Then
-			io_sts = (io_sts - &H200)
+		If (io_sts >= int_sts) Then
+			io_sts = (io_sts - int_sts)
 		End If
 		
-		If (io_sts >= &H100) Then
+		If (io_sts >= rdy_sts) Then
 			IO_Status_RDY2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H100)
+			io_sts = (io_sts - rdy_sts)
 		Else
 			IO_Status_RDY2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H80) Then
+		If (io_sts >= svon_sts) Then
 			IO_Status_SVON2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H80)
+			io_sts = (io_sts - svon_sts)
 		Else
 			IO_Status_SVON2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H40) Then
+		If (io_sts >= alm_switch) Then
 			IO_Status_ALM2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H40)
+			io_sts = (io_sts - alm_switch)
 		Else
 			IO_Status_ALM2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H20) Then
+		If (io_sts >= idx_switch) Then
 			IO_Status_EZ2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H20)
+			io_sts = (io_sts - idx_switch)
 		Else
 			IO_Status_EZ2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H10) Then
+		If (io_sts >= org_limit) Then
 			IO_Status_ORG2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H10)
+			io_sts = (io_sts - org_limit)
 		Else
 			IO_Status_ORG2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
 		If SD_Enable_340(intChoiceAxisNo2) = 1 Then '啟用SD訊號時
-			If (io_sts >= &H8) Then
+			If (io_sts >= nsd_switch) Then
 				IO_Status_MSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = (io_sts - &H8)
+				io_sts = (io_sts - nsd_switch)
 			Else
 				IO_Status_MSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 			
-			If (io_sts >= &H4) Then
+			If (io_sts >= psd_switch) Then
 				IO_Status_PSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-				io_sts = (io_sts - &H4)
+				io_sts = (io_sts - psd_switch)
 			Else
 				IO_Status_PSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 			End If
 		Else '未啟用SD訊號,bit顯示關閉
-			If (io_sts >= &H8) Then
-				io_sts = (io_sts - &H8)
+			If (io_sts >= nsd_switch) Then
+				io_sts = (io_sts - nsd_switch)
 			End If
 			IO_Status_MSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
-			If (io_sts >= &H4) Then
-				io_sts = (io_sts - &H4)
+			If (io_sts >= psd_switch) Then
+				io_sts = (io_sts - psd_switch)
 			End If
 			IO_Status_PSD2.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 			
 		End If
 		
-		If (io_sts >= &H2) Then
+		If (io_sts >= neg_limit) Then
 			IO_Status_MEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H2)
+			io_sts = (io_sts - neg_limit)
 		Else
 			IO_Status_MEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If
 		
-		If (io_sts >= &H1) Then
+		If (io_sts >= pos_limit) Then
 			IO_Status_PEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-			io_sts = (io_sts - &H1)
+			io_sts = (io_sts - pos_limit)
 		Else
 			IO_Status_PEL2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
 		End If

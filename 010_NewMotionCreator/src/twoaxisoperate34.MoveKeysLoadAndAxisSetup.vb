@@ -97,7 +97,7 @@ Partial Friend Class twoaxisoperate34
 		
 		' Repeat mode is cleared before v_stop so the axis is not restarted by a repeat.
 		ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo1) = 0
-		v_stop((intChoiceAxisNo1), 0.1)
+		v_stop(intChoiceAxisNo1, 0.1)
 		
 		' Both side 1 flags are reset, whichever direction was running.
 		switch1 = False
@@ -155,7 +155,7 @@ Partial Friend Class twoaxisoperate34
 		in_move(1) = 0
 		
 		ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo2) = 0
-		v_stop((intChoiceAxisNo2), 0.1)
+		v_stop(intChoiceAxisNo2, 0.1)
 		
 		switch3 = False
 		switch4 = False
@@ -235,7 +235,7 @@ Partial Friend Class twoaxisoperate34
 		If Dir(DesFile, vbNormal) <> "" Then
 			FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
 			
-			For varCardId = 0 To 11
+			For varCardId = 0 To MAX_PCI_CARDS - 1
 				Input(2, Pos_Err_Range(varCardId * 4 + 0))
 				Input(2, Pos_Err_Range(varCardId * 4 + 1))
 				Input(2, Pos_Err_Range(varCardId * 4 + 2))
@@ -324,7 +324,7 @@ Partial Friend Class twoaxisoperate34
 		Else
 			' No file means defaults: servo on and everything else 0. Motion and interrupt status
 			' are only reset on this path.
-			For varCardId = 0 To 11
+			For varCardId = 0 To MAX_PCI_CARDS - 1
 				For varAxisId = 0 To 3
 					
 					Pos_Err_Range(varCardId * 4 + varAxisId) = 0
@@ -369,9 +369,9 @@ Partial Friend Class twoaxisoperate34
 		' The chart range follows the side with the larger maximum velocity. CDbl throws if either
 		' box holds text that is not a number.
 		If CDbl(Maximum_Velocity_1.Text) > CDbl(Maximum_Velocity_2.Text) Then
-			DChartMaxMin((MP_Max_vel(intChoiceAxisNo1)))
+			DChartMaxMin(MP_Max_vel(intChoiceAxisNo1))
 		Else
-			DChartMaxMin((MP_Max_vel(intChoiceAxisNo2)))
+			DChartMaxMin(MP_Max_vel(intChoiceAxisNo2))
 		End If
 		
 		para_flag = 0

@@ -15,7 +15,6 @@ Partial Friend Class twoaxisoperate34
         ' While bolInRWData is True no move is sent and neither switch changes. Once it clears,
         ' the cycle resumes toward the same end it was heading for.
         If Not bolInRWData Then
-            Dim Threadnow_plus As Integer = Thread0_plus
             ' Only slot 0 of in_move, intChoiceAxisNoa and intSelectedIndexa is read. The axis
             ' number in intChoiceAxisNoa(0) indexes every per-axis parameter array, so each of
             ' those arrays must be long enough to hold that index.

@@ -38,7 +38,7 @@ Partial Friend Class twoaxisoperate34
 							' Otherwise the ta variant takes both values. Magnitudes are passed,
 							' so a negative entry still gives a positive rate.
 							If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) Then 
-								Call Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))) 'start move
+								Call Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))) 'start move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								' The card does not report an absolute move's direction, so it is
@@ -51,7 +51,7 @@ Partial Friend Class twoaxisoperate34
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								End If
 							Else
-								Call Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))) 'start ta move
+								Call Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index)))) 'start ta move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -64,7 +64,7 @@ Partial Friend Class twoaxisoperate34
 							' The symmetric S call needs both the linear and the S parts to match.
 							' If either pair differs, the tas variant is used.
 							If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) And MP_S_Deceleration(intChoiceAxisNoa(Index)) = MP_S_Acceleration(intChoiceAxisNoa(Index)) Then 
-								Call Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))) 'start s move
+								Call Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index)))) 'start s move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -73,7 +73,7 @@ Partial Friend Class twoaxisoperate34
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								End If
 							Else
-								Call Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))) 'start tas move
+								Call Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index)))) 'start tas move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -107,14 +107,14 @@ Partial Friend Class twoaxisoperate34
 							If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) Then 
 								' For relative moves the direction sign comes from the distance's
 								' sign. A zero distance gives -1 here and +1 in the minus branch.
-								Call Pci_8134.start_r_move(intChoiceAxisNoa(Index), (OM_Distance(intChoiceAxisNoa(Index)) * 1), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))) 'start move
+								Call Pci_8134.start_r_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))) 'start move
 								If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 									move_direction(intChoiceAxisNoa(Index)) = 1
 								Else
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								End If
 							Else
-                                Call Pci_8134.start_t_move(intChoiceAxisNoa(Index), (OM_Distance(intChoiceAxisNoa(Index)) * 1), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (MP_Acceleration(intChoiceAxisNoa(Index))), (MP_Deceleration(intChoiceAxisNoa(Index)))) 'start ta move
+                                Call Pci_8134.start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index))) 'start ta move
 								If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 									move_direction(intChoiceAxisNoa(Index)) = 1
 								Else
@@ -124,7 +124,7 @@ Partial Friend Class twoaxisoperate34
                         Else
                             ' A relative S-curve move always uses start_rs_move with acceleration
                             ' and S-acceleration only. The deceleration values are not passed.
-                            Call Pci_8134.start_rs_move(intChoiceAxisNoa(Index), (OM_Distance(intChoiceAxisNoa(Index)) * 1), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))) 'start rs move
+                            Call Pci_8134.start_rs_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index)))) 'start rs move
                             If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
                                 move_direction(intChoiceAxisNoa(Index)) = 1
                             Else
@@ -147,7 +147,7 @@ Partial Friend Class twoaxisoperate34
 						ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNoa(Index)) = 0
 						If Curve_Mode(intChoiceAxisNoa(Index)) = 0 Then
 							If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) Then 
-								Call Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))) 'start move
+								Call Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))) 'start move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -156,7 +156,7 @@ Partial Friend Class twoaxisoperate34
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								End If
 							Else
-								Call Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))) 'start ta move
+								Call Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index)))) 'start ta move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -167,7 +167,7 @@ Partial Friend Class twoaxisoperate34
 							End If
 						Else
 							If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) And MP_S_Deceleration(intChoiceAxisNoa(Index)) = MP_S_Acceleration(intChoiceAxisNoa(Index)) Then 
-								Call Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))) 'start s move
+								Call Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index)))) 'start s move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -176,7 +176,7 @@ Partial Friend Class twoaxisoperate34
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								End If
 							Else
-								Call Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))) 'start tas move
+								Call Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index)))) 'start tas move
 								Call Pci_8134.get_command(intChoiceAxisNoa(Index), pulse_command)
 								Call Pci_8134.get_position(intChoiceAxisNoa(Index), current_value)
 								If pulse_command > current_value Then
@@ -204,14 +204,14 @@ Partial Friend Class twoaxisoperate34
 								' The minus direction reuses the same distance with its sign
 								' flipped, so a distance of 300 moves -300. A negative entered
 								' distance therefore moves positive.
-								Call Pci_8134.start_r_move(intChoiceAxisNoa(Index), (OM_Distance(intChoiceAxisNoa(Index)) * - 1), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))) 'start move
+								Call Pci_8134.start_r_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * - 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))) 'start move
 								If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								Else
 									move_direction(intChoiceAxisNoa(Index)) = 1
 								End If
 							Else
-                                Call Pci_8134.start_t_move(intChoiceAxisNoa(Index), (OM_Distance(intChoiceAxisNoa(Index)) * - 1), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (MP_Acceleration(intChoiceAxisNoa(Index))), (MP_Deceleration(intChoiceAxisNoa(Index)))) 'start ta move
+                                Call Pci_8134.start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * - 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index))) 'start ta move
 								If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 									move_direction(intChoiceAxisNoa(Index)) = - 1
 								Else
@@ -220,7 +220,7 @@ Partial Friend Class twoaxisoperate34
 							End If
 						Else
 
-                            Call Pci_8134.start_rs_move(intChoiceAxisNoa(Index), (OM_Distance(intChoiceAxisNoa(Index)) * - 1), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), (Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index)))), (Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))) 'start rs move
+                            Call Pci_8134.start_rs_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * - 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index)))) 'start rs move
 
                             If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 									move_direction(intChoiceAxisNoa(Index)) = - 1
@@ -263,12 +263,12 @@ Partial Friend Class twoaxisoperate34
             ' running.
             If timer1go = True Then Exit Sub
             timer1go = True
-            Dim value1 As Integer = 0
-            Dim value2 As Integer = 0
-            Call Pci_8134.get_io_status(intChoiceAxisNo1, value1)
-            Call process_io_status1(value1)
-            Call Pci_8134.get_io_status(intChoiceAxisNo2, value2)
-            Call process_io_status2(value2)
+            Dim ioStatus1 As Integer = 0
+            Dim ioStatus2 As Integer = 0
+            Call Pci_8134.get_io_status(intChoiceAxisNo1, ioStatus1)
+            Call process_io_status1(ioStatus1)
+            Call Pci_8134.get_io_status(intChoiceAxisNo2, ioStatus2)
+            Call process_io_status2(ioStatus2)
             Call Pci_8134.B_8134_get_current_speed(intChoiceAxisNo1, current_value)
             ' The speed is multiplied by the stored direction sign. For example, a speed of 500 on
             ' an axis moving with direction -1 is charted as -500.
@@ -277,8 +277,7 @@ Partial Friend Class twoaxisoperate34
             Call Pci_8134.B_8134_get_current_speed(intChoiceAxisNo2, current_value)
             velcityarray(1) = current_value * move_direction(intChoiceAxisNo2)
             Show_Vel_2.Text = velcityarray(1)
-            Dim strptr As Object = velcityarray 'get the address of structure
-            DChart1.PlotCharts((strptr), 2)
+            DChart1.PlotCharts(velcityarray, 2)
             ' The position is read into the Integer i, so the shown value holds whole counts only.
             Call Pci_8134.get_position(intChoiceAxisNo1, i)
             Command_Position_1.Text = Str(i)
@@ -396,7 +395,7 @@ TimerErrorHander_Renamed:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((Start_Velocity_1.Text)) Then
+		If IsNumeric(Start_Velocity_1.Text) Then
 			MP_Start_vel(intChoiceAxisNo1) = CDbl(Start_Velocity_1.Text)
 		Else
 			' A non-numeric entry is replaced by the stored value. That raises TextChanged again,
@@ -420,7 +419,7 @@ eventErrorHandler:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((Maximum_Velocity_1.Text)) Then
+		If IsNumeric(Maximum_Velocity_1.Text) Then
 			MP_Max_vel(intChoiceAxisNo1) = CDbl(Maximum_Velocity_1.Text)
 		Else
 			Maximum_Velocity_1.Text = MP_Max_vel(intChoiceAxisNo1)
@@ -463,7 +462,7 @@ eventErrorHandler:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((T_Deceleration_1.Text)) Then
+		If IsNumeric(T_Deceleration_1.Text) Then
 			MP_Deceleration(intChoiceAxisNo1) = CDbl(T_Deceleration_1.Text)
 		Else
 			T_Deceleration_1.Text = MP_Deceleration(intChoiceAxisNo1)
@@ -483,7 +482,7 @@ eventErrorHandler:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((T_Acceleration_1.Text)) Then
+		If IsNumeric(T_Acceleration_1.Text) Then
 			MP_Acceleration(intChoiceAxisNo1) = CDbl(T_Acceleration_1.Text)
 		Else
 			T_Acceleration_1.Text = MP_Acceleration(intChoiceAxisNo1)
@@ -503,7 +502,7 @@ eventErrorHandler:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((Start_Velocity_2.Text)) Then
+		If IsNumeric(Start_Velocity_2.Text) Then
 			MP_Start_vel(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)
 		Else
 			Start_Velocity_2.Text = MP_Start_vel(intChoiceAxisNo2)
@@ -523,7 +522,7 @@ eventErrorHandler:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((Maximum_Velocity_2.Text)) Then
+		If IsNumeric(Maximum_Velocity_2.Text) Then
 			MP_Max_vel(intChoiceAxisNo2) = CDbl(Maximum_Velocity_2.Text)
 		Else
 			Maximum_Velocity_2.Text = MP_Max_vel(intChoiceAxisNo2)
@@ -549,7 +548,7 @@ eventErrorHandler:
 		If para_flag = 1 Then
 			Exit Sub
 		End If
-		If IsNumeric((T_Acceleration_2.Text)) Then
+		If IsNumeric(T_Acceleration_2.Text) Then
 			MP_Acceleration(intChoiceAxisNo2) = CDbl(T_Acceleration_2.Text)
 		Else
 			T_Acceleration_2.Text = MP_Acceleration(intChoiceAxisNo2)
