@@ -494,10 +494,10 @@ err_handle:
     Private Sub twoaxisoperate54_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 
         ' Each axis decelerates over its own stored deceleration time, so this relies on that
-        ' entry being set for the selected axis. CShort narrows the axis number, which must fit in
-        ' 16 bits.
-        Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), Single_axis_move_time_dec(intChoiceAxisNo1))
-        Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), Single_axis_move_time_dec(intChoiceAxisNo2))
+        ' entry being set for the selected axis. The axis number is narrowed to Short, so it must
+        ' fit in 16 bits.
+        Call PCI_8154.B_8154_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
+        Call PCI_8154.B_8154_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))
         ' Aborting comes after the stop commands, so the threads are ended only once both axes
         ' have been told to slow down. Abort raises a ThreadAbortException inside each thread
         ' rather than waiting for it to finish.

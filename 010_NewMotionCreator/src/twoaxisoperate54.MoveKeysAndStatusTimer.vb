@@ -76,10 +76,10 @@ Partial Friend Class twoaxisoperate54
 		Thread0_go = 0
         ' Motion status 14 gets an immediate stop. Any other status gets a decelerating stop that
         ' uses this axis's deceleration time.
-        If (B_8154_motion_done(CShort(intChoiceAxisNo1)) = 14) Then
-            Call B_8154_emg_stop(CShort(intChoiceAxisNo1))
+        If (B_8154_motion_done(intChoiceAxisNo1) = 14) Then
+            Call B_8154_emg_stop(intChoiceAxisNo1)
         Else
-            Call B_8154_sd_stop(CShort(intChoiceAxisNo1), Single_axis_move_time_dec(intChoiceAxisNo1))
+            Call B_8154_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
         End If
 		Next_Card_1.Enabled = True
 		Next_Axis_1.Enabled = True
@@ -121,10 +121,10 @@ Partial Friend Class twoaxisoperate54
 	Private Sub cmd_STOP_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_2.Click
 		in_move(1) = 0
 		Thread1_go = 0
-        If (B_8154_motion_done(CShort(intChoiceAxisNo2)) = 14) Then
-            Call B_8154_emg_stop(CShort(intChoiceAxisNo2))
+        If (B_8154_motion_done(intChoiceAxisNo2) = 14) Then
+            Call B_8154_emg_stop(intChoiceAxisNo2)
         Else
-            Call B_8154_sd_stop(CShort(intChoiceAxisNo2), Single_axis_move_time_dec(intChoiceAxisNo2))
+            Call B_8154_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))
         End If
 		Next_Card_2.Enabled = True
 		Next_Axis_2.Enabled = True
@@ -210,7 +210,7 @@ Partial Friend Class twoaxisoperate54
 	''' nothing.
 	''' </summary>
 	Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
-		Dim SWstatus_TOD As Integer
+		Dim motionDone As Integer
 		Dim CPosition As Double
 		Dim TPosition As Double
 		
@@ -225,26 +225,26 @@ Partial Friend Class twoaxisoperate54
 		
 		' The status is read before the move is started, so the check at the end judges the state
 		' the axis was in when the command was given.
-		SWstatus_TOD = B_8154_motion_done(CShort(intChoiceAxisNoa(Index)))
+		motionDone = B_8154_motion_done(intChoiceAxisNoa(Index))
 		If (in_move(Index) = 0) Then
 			If (plus = 1) Then
 				If (intSelectedIndexa(Index) = 0) Then
 					If (Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0) Then
 						If (Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0) Then
-                            B_8154_start_ta_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                            B_8154_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                             ' For absolute moves the direction comes from the target compared with
                             ' the current position after the start. Equal positions count as -1.
-                            B_8154_get_target_pos(CShort(intChoiceAxisNoa(Index)), TPosition)
-                            B_8154_get_position(CShort(intChoiceAxisNoa(Index)), CPosition)
+                            B_8154_get_target_pos(intChoiceAxisNoa(Index), TPosition)
+                            B_8154_get_position(intChoiceAxisNoa(Index), CPosition)
                             If TPosition > CPosition Then
                                 move_direction(intChoiceAxisNoa(Index)) = 1
                             Else
                                 move_direction(intChoiceAxisNoa(Index)) = -1
                             End If
 						Else
-                            B_8154_start_sa_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
-                            B_8154_get_target_pos(CShort(intChoiceAxisNoa(Index)), TPosition)
-                            B_8154_get_position(CShort(intChoiceAxisNoa(Index)), CPosition)
+                            B_8154_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                            B_8154_get_target_pos(intChoiceAxisNoa(Index), TPosition)
+                            B_8154_get_position(intChoiceAxisNoa(Index), CPosition)
                             If TPosition > CPosition Then
                                 move_direction(intChoiceAxisNoa(Index)) = 1
                             Else
@@ -268,7 +268,7 @@ Partial Friend Class twoaxisoperate54
 				ElseIf (intSelectedIndexa(Index) = 1) Then 
 					If (Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0) Then
 						If (Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0) Then
-							B_8154_start_tr_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+							B_8154_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
 							
 							' For relative moves the sign of the set distance gives the direction.
 							' A distance of 0 counts as -1 here.
@@ -278,7 +278,7 @@ Partial Friend Class twoaxisoperate54
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
-							B_8154_start_sr_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+							B_8154_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
 							
 							If (Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0) Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
@@ -302,18 +302,18 @@ Partial Friend Class twoaxisoperate54
 				If (intSelectedIndexa(Index) = 0) Then
 					If (Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0) Then
 						If (Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0) Then
-                            B_8154_start_ta_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
-                            B_8154_get_target_pos(CShort(intChoiceAxisNoa(Index)), TPosition)
-                            B_8154_get_position(CShort(intChoiceAxisNoa(Index)), CPosition)
+                            B_8154_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                            B_8154_get_target_pos(intChoiceAxisNoa(Index), TPosition)
+                            B_8154_get_position(intChoiceAxisNoa(Index), CPosition)
                             If TPosition > CPosition Then
                                 move_direction(intChoiceAxisNoa(Index)) = 1
                             Else
                                 move_direction(intChoiceAxisNoa(Index)) = -1
                             End If
 						Else
-                            B_8154_start_sa_move(CShort(intChoiceAxisNoa(Index)), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
-                            B_8154_get_target_pos(CShort(intChoiceAxisNoa(Index)), TPosition)
-							B_8154_get_position(CShort(intChoiceAxisNoa(Index)), CPosition)
+                            B_8154_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                            B_8154_get_target_pos(intChoiceAxisNoa(Index), TPosition)
+							B_8154_get_position(intChoiceAxisNoa(Index), CPosition)
 							If (TPosition > CPosition) Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
@@ -337,14 +337,14 @@ Partial Friend Class twoaxisoperate54
 						If (Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0) Then
                             ' The down button negates the distance, e.g. a set distance of 500
                             ' moves by -500 and gives direction -1.
-                            B_8154_start_tr_move(CShort(intChoiceAxisNoa(Index)), (-1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index))), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                            B_8154_start_tr_move(intChoiceAxisNoa(Index), (-1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index))), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
 							If (Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0) Then
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							End If
 						Else
-                            B_8154_start_sr_move(CShort(intChoiceAxisNoa(Index)), (-1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index))), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                            B_8154_start_sr_move(intChoiceAxisNoa(Index), (-1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index))), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
 							If (Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0) Then
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							Else
@@ -364,11 +364,11 @@ Partial Friend Class twoaxisoperate54
 					End If
 				End If
 			End If
-            B_8154_get_io_status(CShort(intChoiceAxisNoa(Index)), io_sts)
+            B_8154_get_io_status(intChoiceAxisNoa(Index), io_sts)
             ' Warns when the pre-move status is 17 with bit &H20 clear, or when it is 18 with that
             ' bit set.
-            If ((((io_sts And &H20S) = 0) And (SWstatus_TOD = 17)) Or (((io_sts And &H20S) > &H1S) And (SWstatus_TOD = 18))) Then
-                MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(SWstatus_TOD)) 'stop occured, in moving, not enable
+            If ((((io_sts And &H20S) = 0) And (motionDone = 17)) Or (((io_sts And &H20S) > &H1S) And (motionDone = 18))) Then
+                MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(motionDone)) 'stop occured, in moving, not enable
             End If
 		Else
 			MsgBox("In repreat mode moving") 'may no affect
@@ -442,14 +442,14 @@ Partial Friend Class twoaxisoperate54
                     Show_Vel_2.Text = CStr(velcityarray(1))
                     DChart1.PlotCharts(velcityarray, 2)
 
-                    B_8154_get_position(CShort(intChoiceAxisNo1), intTemp)
+                    B_8154_get_position(intChoiceAxisNo1, intTemp)
                     Command_Position_1.Text = Str(intTemp)
-                    B_8154_get_position(CShort(intChoiceAxisNo2), intTemp)
+                    B_8154_get_position(intChoiceAxisNo2, intTemp)
                     Command_Position_2.Text = Str(intTemp)
 
-                    t1_mostatus = B_8154_motion_done(CShort(intChoiceAxisNo1))
+                    t1_mostatus = B_8154_motion_done(intChoiceAxisNo1)
                     txtMostat1.Text = Check_io_sts(t1_mostatus)
-                    t1_mostatus = B_8154_motion_done(CShort(intChoiceAxisNo2))
+                    t1_mostatus = B_8154_motion_done(intChoiceAxisNo2)
                     txtMostat2.Text = Check_io_sts(t1_mostatus)
 
 
@@ -457,7 +457,7 @@ Partial Friend Class twoaxisoperate54
 					' once the status is 0 or in 16 to 21. Frame6 being disabled marks a move
 					' started from this panel, so the block runs once per move.
 					If Repeat_Mode_OFF_1.Checked = True Then
-						t1_mostatus = B_8154_motion_done(CShort(intChoiceAxisNo1))
+						t1_mostatus = B_8154_motion_done(intChoiceAxisNo1)
 						If (((t1_mostatus = 0) Or ((16 <= t1_mostatus) And (t1_mostatus <= 21))) And (Frame6.Enabled = False)) Then
 							Next_Card_1.Enabled = True
 							Next_Axis_1.Enabled = True
@@ -472,7 +472,7 @@ Partial Friend Class twoaxisoperate54
 					
 					' Same rule for panel 2, with Frame8 as the marker that a move was started.
 					If Repeat_Mode_OFF_2.Checked = True Then
-                        t1_mostatus = B_8154_motion_done(CShort(intChoiceAxisNo2))
+                        t1_mostatus = B_8154_motion_done(intChoiceAxisNo2)
 						If (((t1_mostatus = 0) Or ((16 <= t1_mostatus) And (t1_mostatus <= 21))) And (Frame8.Enabled = False)) Then
 							Next_Card_2.Enabled = True
 							Next_Axis_2.Enabled = True

@@ -11,12 +11,12 @@ Partial Class twoaxisoperate54
         '單軸獨立運動
 
         Dim intLoop As Integer
-        Dim intPlus As Integer
-        ' Despite its name this holds which stroke comes next: 2 sends the axis to abs1 or by
+        Dim plusDirection As Integer
+        ' Holds which stroke comes next: 2 sends the axis to abs1 or by
         ' +rel, 1 to abs2 or by -rel. It is set before every run, so the value Static keeps
         ' between calls is never used.
-        Static lngError As Integer
-        Static lngDone As Integer
+        Static nextLeg As Integer
+        Static motionDone As Integer
         Dim db_current_pos, db_target_pos As Double
 
         Do
@@ -26,17 +26,17 @@ Partial Class twoaxisoperate54
             If bolInRWData = False Then
 
                 'thread 0 :組合motion 邏輯 CH 0~3
-                intPlus = Thread0_plus
+                plusDirection = Thread0_plus
 
                 ' Only slot 0 is ever driven; intLoop stays 0 throughout.
                 intLoop = 0
 
                 If Thread0_go = 1 Then
 
-                    If intPlus = 1 Then    'add 1
+                    If plusDirection = 1 Then    'add 1
                         If intSelectedIndexa(intLoop) = 0 Then '絕對式
                             ' Starting at 2 makes the first stroke of this run go to abs1.
-                            lngError = 2 'abs
+                            nextLeg = 2 'abs
 
                             ' in_move(0) must already be 1 or 3 when the run begins. With 1 the
                             ' delay is taken before the first stroke; with 3 the first stroke
@@ -47,9 +47,9 @@ Partial Class twoaxisoperate54
                                 ' Only a return of 0 is treated as the axis at rest. Any other
                                 ' value means the stroke is still running and the loop polls
                                 ' again.
-                                lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
+                                motionDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 
-                                If lngDone = 0 And lngError = 2 Then
+                                If motionDone = 0 And nextLeg = 2 Then
                                     ' in_move of 1 with the axis at rest means the stroke just
                                     ' finished. The pause therefore always falls between strokes,
                                     ' never during motion.
@@ -71,10 +71,10 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        ' Flipping lngError before starting makes the next
+                                        ' Flipping nextLeg before starting makes the next
                                         ' completed stroke go to the other endpoint. in_move goes
                                         ' back to 1 so that completion triggers the delay again.
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -91,7 +91,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -104,9 +104,9 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     End If
-                                ElseIf lngDone = 0 And lngError = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
                                     ' Same steps with the roles swapped: this stroke ends at abs2
-                                    ' and sets lngError back to 2.
+                                    ' and sets nextLeg back to 2.
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intLoop)))
@@ -122,7 +122,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
 
@@ -135,7 +135,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -151,13 +151,13 @@ Partial Class twoaxisoperate54
                             Loop
                         ElseIf intSelectedIndexa(intLoop) = 1 Then '相對式
                             ' Starting at 2 makes the first relative stroke go by +rel.
-                            lngError = 2
+                            nextLeg = 2
                             Do While in_move(intLoop) > 0
                                 Application.DoEvents()
 
-                                lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
+                                motionDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 
-                                If lngDone = 0 And lngError = 2 Then
+                                If motionDone = 0 And nextLeg = 2 Then
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             ' 作延遲時間行程
@@ -173,7 +173,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -187,7 +187,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -198,7 +198,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     End If
-                                ElseIf lngDone = 0 And lngError = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             ' 作延遲時間行程
@@ -214,7 +214,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         ' The return stroke negates the distance. For example, rel
                                         ' = -20 gives a first stroke of -20 with direction -1,
@@ -228,7 +228,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = 1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -247,15 +247,15 @@ Partial Class twoaxisoperate54
                         ' Starting at 1 makes the first stroke go to abs2; otherwise this branch
                         ' repeats the absolute loop above.
                         If intSelectedIndexa(intLoop) = 0 Then '絕對式
-                            lngError = 1
+                            nextLeg = 1
 
                             Do While in_move(intLoop) > 0
                                 Application.DoEvents()
 
-                                lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
+                                motionDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 
 
-                                If lngDone = 0 And lngError = 2 Then
+                                If motionDone = 0 And nextLeg = 2 Then
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             ' 作延遲時間行程
@@ -271,7 +271,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -284,7 +284,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -297,7 +297,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     End If
-                                ElseIf lngDone = 0 And lngError = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             ' 作延遲時間行程
@@ -313,7 +313,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -326,7 +326,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -344,13 +344,13 @@ Partial Class twoaxisoperate54
                             Loop
                         ElseIf intSelectedIndexa(intLoop) = 1 Then '相對式
                             ' Starting at 1 makes the first relative stroke go by -rel, then +rel.
-                            lngError = 1
+                            nextLeg = 1
                             Do While in_move(intLoop) > 0
                                 Application.DoEvents()
 
-                                lngDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
+                                motionDone = PCI_8154.B_8154_motion_done(intChoiceAxisNoa(intLoop))
 
-                                If lngDone = 0 And lngError = 2 Then
+                                If motionDone = 0 And nextLeg = 2 Then
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             ' 作延遲時間行程
@@ -366,7 +366,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -377,7 +377,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 1
+                                        nextLeg = 1
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -388,7 +388,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = -1
                                         End If
                                     End If
-                                ElseIf lngDone = 0 And lngError = 1 Then
+                                ElseIf motionDone = 0 And nextLeg = 1 Then
                                     If in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(intLoop)) <> 0 Then
                                             ' 作延遲時間行程
@@ -404,7 +404,7 @@ Partial Class twoaxisoperate54
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intLoop), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
@@ -415,7 +415,7 @@ Partial Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(intLoop)) = 1
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
-                                        lngError = 2
+                                        nextLeg = 2
                                         in_move(intLoop) = 1
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷

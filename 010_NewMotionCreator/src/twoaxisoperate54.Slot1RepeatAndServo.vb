@@ -1,7 +1,7 @@
 Partial Friend Class twoaxisoperate54
     Inherits System.Windows.Forms.Form
-    Dim cl As Integer
-    Dim co As Integer
+    Dim nextLeg1 As Integer
+    Dim motionDone1 As Integer
 
     ''' <summary>
     ''' Repeat-mode driver for axis slot 1. The Do loop has no exit, so this method never returns. A
@@ -12,8 +12,8 @@ Partial Friend Class twoaxisoperate54
     ''' intChoiceAxisNoa(axisIndex).
     ''' </summary>
     Sub Thread_repeat_mode_1()
-        Dim ii, axisIndex As Integer
-        Dim Pres_Pos, Pres_Command As Double
+        Dim plusDirection, axisIndex As Integer
+        Dim currentPos, targetPos As Double
 
         Do
             ' Lets queued UI events run each pass, including handlers that can change the flags
@@ -22,28 +22,28 @@ Partial Friend Class twoaxisoperate54
             ' While bolInRWData is True the whole pass is skipped. Once the inner While is
             ' entered, neither this flag nor Thread1_go is checked again until that While ends.
             If bolInRWData = False Then
-                ii = Thread1_plus
+                plusDirection = Thread1_plus
                 axisIndex = 1
                 If Thread1_go = 1 Then
 
-                    ' Thread1_plus picks the first leg. With 1, cl starts at 2, so the first leg
-                    ' goes to abs1, or +rel in relative mode. Any other value starts cl at 1, so
+                    ' Thread1_plus picks the first leg. With 1, nextLeg1 starts at 2, so the first leg
+                    ' goes to abs1, or +rel in relative mode. Any other value starts nextLeg1 at 1, so
                     ' the first leg goes to abs2, or -rel.
-                    If ii = 1 Then
+                    If plusDirection = 1 Then
                         ' intSelectedIndexa 0 runs absolute legs between abs1 and abs2, and 1 runs
                         ' relative legs of plus and minus rel. Any other value starts no motion,
                         ' and the pass only reaches the 100 ms wait.
                         If intSelectedIndexa(axisIndex) = 0 Then
-                            ' cl names the leg to start next. With 2 the next leg goes to abs1 and
-                            ' cl becomes 1; with 1 it goes to abs2 and cl becomes 2. Each
+                            ' nextLeg1 names the leg to start next. With 2 the next leg goes to abs1 and
+                            ' nextLeg1 becomes 1; with 1 it goes to abs2 and nextLeg1 becomes 2. Each
                             ' completed motion therefore flips between the two targets.
-                            cl = 2 'using for feedback pcl4154 move status (0:move end) (1:move now)
+                            nextLeg1 = 2 'using for feedback pcl4154 move status (0:move end) (1:move now)
                             While in_move(axisIndex) > 0
                                 Application.DoEvents()
                                 ' A new leg starts only when this returns 0. Any other value
-                                ' leaves cl and in_move unchanged, and the loop polls again.
-                                co = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
-                                If (co = 0) And (cl = 2) Then
+                                ' leaves nextLeg1 and in_move unchanged, and the loop polls again.
+                                motionDone1 = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
+                                If (motionDone1 = 0) And (nextLeg1 = 2) Then
                                     ' in_move is a small state machine. 1 means a leg was issued
                                     ' and the dwell is still due. 3 means the dwell is over and
                                     ' the next leg may start. Only 1 and 3 make progress. A
@@ -67,7 +67,7 @@ Partial Friend Class twoaxisoperate54
                                     ' than 0 or 1 leaves in_move at 3 with no move started, so the
                                     ' loop polls without moving.
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then 'move_profile: 0 for T curve start_ta move: 1 for S curve start_sa move
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         ' The direction comes from reading back the target right
@@ -75,26 +75,26 @@ Partial Friend Class twoaxisoperate54
                                         ' present feedback position. For example, at position 200
                                         ' with abs1 = 1000, 1000 > 200 gives 1. A target equal to
                                         ' the present position is recorded as -1.
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     End If
-                                ElseIf (co = 0) And (cl = 1) Then
+                                ElseIf (motionDone1 = 0) And (nextLeg1 = 1) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -104,23 +104,23 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
@@ -129,11 +129,11 @@ Partial Friend Class twoaxisoperate54
                                 End If
                             End While
                         ElseIf intSelectedIndexa(axisIndex) = 1 Then
-                            cl = 2
+                            nextLeg1 = 2
                             While in_move(axisIndex) > 0
                                 Application.DoEvents()
-                                co = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
-                                If (co = 0) And (cl = 2) Then
+                                motionDone1 = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
+                                If (motionDone1 = 0) And (nextLeg1 = 2) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -143,7 +143,7 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         ' Relative legs take their direction from the sign of rel,
                                         ' not from reading positions. rel > 0 gives 1; zero or a
@@ -155,7 +155,7 @@ Partial Friend Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
@@ -164,7 +164,7 @@ Partial Friend Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     End If
-                                ElseIf (co = 0) And (cl = 1) Then
+                                ElseIf (motionDone1 = 0) And (nextLeg1 = 1) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -174,7 +174,7 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         ' The return leg commands the same distance back. With rel
                                         ' = 500 the axis is sent +500 and then -500, so the
@@ -188,7 +188,7 @@ Partial Friend Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
@@ -201,14 +201,14 @@ Partial Friend Class twoaxisoperate54
                             End While
                         End If
                     Else
-                        ' Same as the branch above, except cl starts at 1. The first leg therefore
+                        ' Same as the branch above, except nextLeg1 starts at 1. The first leg therefore
                         ' goes to abs2, or -rel in relative mode.
                         If intSelectedIndexa(axisIndex) = 0 Then
-                            cl = 1 'using for feedback pcl4154 move status (0:move end) (1:move now)
+                            nextLeg1 = 1 'using for feedback pcl4154 move status (0:move end) (1:move now)
                             While in_move(axisIndex) > 0
                                 Application.DoEvents()
-                                co = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
-                                If (co = 0) And (cl = 2) Then
+                                motionDone1 = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
+                                If (motionDone1 = 0) And (nextLeg1 = 2) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -218,29 +218,29 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then 'move_profile: 0 for T curve start_ta move: 1 for S curve start_sa move
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     End If
-                                ElseIf (co = 0) And (cl = 1) Then
+                                ElseIf (motionDone1 = 0) And (nextLeg1 = 1) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -250,23 +250,23 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
-                                        B_8154_get_target_pos((intChoiceAxisNoa(axisIndex)), Pres_Command)
-                                        B_8154_get_position((intChoiceAxisNoa(axisIndex)), Pres_Pos)
-                                        If Pres_Command > Pres_Pos Then
+                                        B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
+                                        B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
+                                        If targetPos > currentPos Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
@@ -275,11 +275,11 @@ Partial Friend Class twoaxisoperate54
                                 End If
                             End While
                         ElseIf intSelectedIndexa(axisIndex) = 1 Then
-                            cl = 1
+                            nextLeg1 = 1
                             While in_move(axisIndex) > 0
                                 Application.DoEvents()
-                                co = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
-                                If (co = 0) And (cl = 2) Then
+                                motionDone1 = B_8154_motion_done(intChoiceAxisNoa(axisIndex))
+                                If (motionDone1 = 0) And (nextLeg1 = 2) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -289,7 +289,7 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_tr_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
@@ -298,7 +298,7 @@ Partial Friend Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 1
+                                        nextLeg1 = 1
                                         in_move(axisIndex) = 1
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
@@ -307,7 +307,7 @@ Partial Friend Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
                                         End If
                                     End If
-                                ElseIf (co = 0) And (cl = 1) Then
+                                ElseIf (motionDone1 = 0) And (nextLeg1 = 1) Then
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
@@ -317,7 +317,7 @@ Partial Friend Class twoaxisoperate54
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_tr_move(intChoiceAxisNoa(axisIndex), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
@@ -326,7 +326,7 @@ Partial Friend Class twoaxisoperate54
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
-                                        cl = 2
+                                        nextLeg1 = 2
                                         in_move(axisIndex) = 1
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
@@ -359,7 +359,7 @@ Partial Friend Class twoaxisoperate54
         B_8154_set_position(intChoiceAxisNo1, 0)
         B_8154_set_command(intChoiceAxisNo1, 0)
         B_8154_reset_error_counter(intChoiceAxisNo1)
-        B_8154_reset_target_pos((intChoiceAxisNo1), 0)
+        B_8154_reset_target_pos(intChoiceAxisNo1, 0)
     End Sub
 
     ''' <summary>
@@ -369,7 +369,7 @@ Partial Friend Class twoaxisoperate54
         B_8154_set_position(intChoiceAxisNo2, 0)
         B_8154_set_command(intChoiceAxisNo2, 0)
         B_8154_reset_error_counter(intChoiceAxisNo2)
-        B_8154_reset_target_pos((intChoiceAxisNo2), 0)
+        B_8154_reset_target_pos(intChoiceAxisNo2, 0)
     End Sub
 
     ''' <summary>
