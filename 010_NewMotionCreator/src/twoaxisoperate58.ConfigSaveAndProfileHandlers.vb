@@ -12,20 +12,20 @@ Partial Friend Class twoaxisoperate58
     ''' </summary>
     Sub Save_Config58()
         Dim msg As String
-        Dim i_version, outl, temp2 As Integer
+        Dim driverVer, dllVer, firmwareVer As Integer
         Dim axis_temp As Integer
-        Dim temp_Flag As System.Windows.Forms.Cursor
+        Dim oldCursor As System.Windows.Forms.Cursor
         Dim Temp_name, Temp_svar As String
         Dim Temp_val As Long
         Dim s As Integer
         ' The previous cursor is restored at the end rather than forcing the default one.
-        temp_Flag = Me.Cursor
+        oldCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         DesFile = WinDir & "\8158.ini"
         ' The version query uses only the currently chosen card. The firmware value returned in
-        ' temp2 is then written under every present card's section, not read per card.
-        Call B_8158_get_version(CShort(intChoiceCardNo), temp2, i_version, outl)
+        ' firmwareVer is then written under every present card's section, not read per card.
+        Call B_8158_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
 
         Temp_Svar = "System"
         Temp_name = "MOTIONCREATOR_Ver"
@@ -33,12 +33,12 @@ Partial Friend Class twoaxisoperate58
         ' card query above.
         Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, MOTIONCREATOR_Ver, DesFile)
 
-        msg = CStr(i_version)
+        msg = CStr(driverVer)
         Temp_Svar = "System"
         Temp_name = "DRVIER_Ver"
         Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
 
-        msg = CStr(outl)
+        msg = CStr(dllVer)
         Temp_Svar = "System"
         Temp_name = "DLL_Ver"
         Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
@@ -48,7 +48,7 @@ Partial Friend Class twoaxisoperate58
                 'Save System
                 Temp_Svar = "Card" & s
                 Temp_name = "FIRMWARE_Ver"
-                Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, CStr(temp2), DesFile)
+                Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, CStr(firmwareVer), DesFile)
 
                 ' Card s owns axes 8*s through 8*s+7. For example, card 1 writes sections Axis8 to
                 ' Axis15. The per-axis arrays must therefore hold at least 8 * MAX_CARDS_PCI_8158
@@ -274,7 +274,7 @@ Partial Friend Class twoaxisoperate58
                 Next axis_temp
             End If
         Next s
-        Me.Cursor = temp_Flag
+        Me.Cursor = oldCursor
     End Sub
     Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
         ' bolInRWData stays True for the whole save and through the confirmation box, and is

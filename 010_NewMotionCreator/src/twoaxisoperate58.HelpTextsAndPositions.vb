@@ -481,10 +481,10 @@ ErrHandler:
     ''' </summary>
     Private Sub twoaxisoperate58_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         ' Each axis decelerates over its own stored deceleration time. If both panels point at the
-        ' same axis, it receives two stop calls. CShort raises an overflow error if an axis number
-        ' does not fit in a Short, and the steps after it are then skipped.
-        Call B_8158_sd_stop(CShort(intChoiceAxisNo1), Single_axis_move_time_dec(intChoiceAxisNo1))
-        Call B_8158_sd_stop(CShort(intChoiceAxisNo2), Single_axis_move_time_dec(intChoiceAxisNo2))
+        ' same axis, it receives two stop calls. An axis number that does not fit in a Short raises
+        ' an overflow error, and the steps after it are then skipped.
+        Call B_8158_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
+        Call B_8158_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))
 
         ' Abort raises a ThreadAbortException inside each thread. If either thread was never
         ' assigned, this call fails, and the two flags below are not reset.

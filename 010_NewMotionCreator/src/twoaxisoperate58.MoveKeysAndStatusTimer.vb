@@ -188,11 +188,10 @@ Partial Friend Class twoaxisoperate58
 	''' profile uses the S-curve calls (sa/sr).
 	''' </summary>
 	Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
-		Dim intBuf2 As Double
-		Dim intBuf As Integer
-		Dim op As Double
-		Dim mc As Integer
-		Dim sts As Integer
+		Dim currentPos As Double
+		Dim ioStatus As Integer
+		Dim targetPos As Double
+		Dim motionDone As Integer
 
         If Index = 0 Then
             intChoiceAxisNoa(Index) = intChoiceAxisNo1
@@ -203,7 +202,7 @@ Partial Friend Class twoaxisoperate58
 		End If
 		' Sampled before any start call so the readiness check at the end sees the axis state at
 		' the moment of the request.
-		mc = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Index))
+		motionDone = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Index))
 		' A repeat cycle owns this panel until its stop button clears in_move, so no single move
 		' may start over it.
 		If (in_move(Index) <> 0) Then
@@ -214,21 +213,21 @@ Partial Friend Class twoaxisoperate58
 			If intSelectedIndexa(Index) = 0 Then
                 If Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0 Then
                     If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                        sts = PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                        Call PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                         ' The direction is taken from target versus current position right after
                         ' the start. It only signs the speed plot, so equal positions give -1.
-                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), op)
-                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), intBuf2)
-                        If op > intBuf2 Then
+                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), currentPos)
+                        If targetPos > currentPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         End If
                     Else
-                        sts = PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
-                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), op)
-                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), intBuf2)
-                        If op > intBuf2 Then
+                        Call PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), currentPos)
+                        If targetPos > currentPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
@@ -250,7 +249,7 @@ Partial Friend Class twoaxisoperate58
 			ElseIf intSelectedIndexa(Index) = 1 Then
 				If Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0 Then
                     If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                        sts = PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                        Call PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                         ' A zero distance counts as negative (-1).
                         If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
@@ -258,7 +257,7 @@ Partial Friend Class twoaxisoperate58
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         End If
                     Else
-                        sts = PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                        Call PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                         If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
@@ -281,19 +280,19 @@ Partial Friend Class twoaxisoperate58
             If intSelectedIndexa(Index) = 0 Then
                 If Single_axis_move_repeat_mode(intChoiceAxisNoa(Index)) = 0 Then
                     If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
-                        sts = PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
-                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), op)
-                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), intBuf2)
-                        If op > intBuf2 Then
+                        Call PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), currentPos)
+                        If targetPos > currentPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         End If
                     Else
-                        sts = PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
-                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), op)
-                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), intBuf2)
-                        If op > intBuf2 Then
+                        Call PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                        PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Index), targetPos)
+                        PCI_8158.B_8158_get_position(intChoiceAxisNoa(Index), currentPos)
+                        If targetPos > currentPos Then
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = -1
@@ -315,14 +314,14 @@ Partial Friend Class twoaxisoperate58
                     If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                         ' The downward relative move negates the distance, so the direction sign
                         ' is flipped too. For example, a distance of 200 moves -200 and sets -1.
-                        sts = PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Index), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
+                        Call PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Index), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                         If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         Else
                             move_direction(intChoiceAxisNoa(Index)) = 1
                         End If
                     Else
-                        sts = PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Index), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
+                        Call PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Index), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                         If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                             move_direction(intChoiceAxisNoa(Index)) = -1
                         Else
@@ -342,13 +341,14 @@ Partial Friend Class twoaxisoperate58
                 End If
             End If
         End If
-        ' Runs after the start call but tests the status in mc, captured before the move began. VB
-        ' binds And tighter than Or, so this warns when (io bit 32 clear And mc = 17) Or (io bit
-        ' 32 set And mc = 18); "> 1" holds when the bit is set, since the masked value is then 32.
-        PCI_8158.B_8158_get_io_status(intChoiceAxisNoa(Index), intBuf)
-        If (((intBuf And 32) = 0) And (mc = 17) Or _
-        ((intBuf And 32) > 1) And (mc = 18)) Then
-            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(mc))
+        ' Runs after the start call but tests the status in motionDone, captured before the move
+        ' began. VB binds And tighter than Or, so this warns when (io bit 32 clear And motionDone =
+        ' 17) Or (io bit 32 set And motionDone = 18); "> 1" holds when the bit is set, since the
+        ' masked value is then 32.
+        PCI_8158.B_8158_get_io_status(intChoiceAxisNoa(Index), ioStatus)
+        If (((ioStatus And 32) = 0) And (motionDone = 17) Or _
+        ((ioStatus And 32) > 1) And (motionDone = 18)) Then
+            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(motionDone))
         End If
 	End Sub
 
@@ -370,38 +370,38 @@ Partial Friend Class twoaxisoperate58
         PCI_8158.B_8158_get_io_status(axis, ists)
         ' IO bits 0..14 map onto indicator states 14..0 in reverse. Value 1 drives state 14 and
         ' 16384 drives state 0. Each state gets the masked value (for example 32), not 0/1.
-        DBoolean5.SetState(14, (1 And ists))
-        DBoolean5.SetState(13, (2 And ists))
-        DBoolean5.SetState(12, (4 And ists))
-        DBoolean5.SetState(11, (8 And ists))
-        DBoolean5.SetState(10, (16 And ists))
-        DBoolean5.SetState(9, (32 And ists))
-        DBoolean5.SetState(8, (64 And ists))
-        DBoolean5.SetState(7, (128 And ists))
-        DBoolean5.SetState(6, (256 And ists))
-        DBoolean5.SetState(5, (512 And ists))
-        DBoolean5.SetState(4, (1024 And ists))
-        DBoolean5.SetState(3, (2048 And ists))
-        DBoolean5.SetState(2, (4096 And ists))
-        DBoolean5.SetState(1, (8192 And ists))
-        DBoolean5.SetState(0, (16384 And ists))
+        DBoolean5.SetState(14, 1 And ists)
+        DBoolean5.SetState(13, 2 And ists)
+        DBoolean5.SetState(12, 4 And ists)
+        DBoolean5.SetState(11, 8 And ists)
+        DBoolean5.SetState(10, 16 And ists)
+        DBoolean5.SetState(9, 32 And ists)
+        DBoolean5.SetState(8, 64 And ists)
+        DBoolean5.SetState(7, 128 And ists)
+        DBoolean5.SetState(6, 256 And ists)
+        DBoolean5.SetState(5, 512 And ists)
+        DBoolean5.SetState(4, 1024 And ists)
+        DBoolean5.SetState(3, 2048 And ists)
+        DBoolean5.SetState(2, 4096 And ists)
+        DBoolean5.SetState(1, 8192 And ists)
+        DBoolean5.SetState(0, 16384 And ists)
         axis = intChoiceAxisNo2
         PCI_8158.B_8158_get_io_status(axis, ists)
-        DBoolean8.SetState(14, (1 And ists))
-        DBoolean8.SetState(13, (2 And ists))
-        DBoolean8.SetState(12, (4 And ists))
-        DBoolean8.SetState(11, (8 And ists))
-        DBoolean8.SetState(10, (16 And ists))
-        DBoolean8.SetState(9, (32 And ists))
-        DBoolean8.SetState(8, (64 And ists))
-        DBoolean8.SetState(7, (128 And ists))
-        DBoolean8.SetState(6, (256 And ists))
-        DBoolean8.SetState(5, (512 And ists))
-        DBoolean8.SetState(4, (1024 And ists))
-        DBoolean8.SetState(3, (2048 And ists))
-        DBoolean8.SetState(2, (4096 And ists))
-        DBoolean8.SetState(1, (8192 And ists))
-        DBoolean8.SetState(0, (16384 And ists))
+        DBoolean8.SetState(14, 1 And ists)
+        DBoolean8.SetState(13, 2 And ists)
+        DBoolean8.SetState(12, 4 And ists)
+        DBoolean8.SetState(11, 8 And ists)
+        DBoolean8.SetState(10, 16 And ists)
+        DBoolean8.SetState(9, 32 And ists)
+        DBoolean8.SetState(8, 64 And ists)
+        DBoolean8.SetState(7, 128 And ists)
+        DBoolean8.SetState(6, 256 And ists)
+        DBoolean8.SetState(5, 512 And ists)
+        DBoolean8.SetState(4, 1024 And ists)
+        DBoolean8.SetState(3, 2048 And ists)
+        DBoolean8.SetState(2, 4096 And ists)
+        DBoolean8.SetState(1, 8192 And ists)
+        DBoolean8.SetState(0, 16384 And ists)
         PCI_8158.B_8158_get_current_speed(intChoiceAxisNo1, feedrate)
         ' The card speed is signed by the stored direction so reverse moves plot below zero. For
         ' example, 5000 * -1 gives -5000.
@@ -411,7 +411,7 @@ Partial Friend Class twoaxisoperate58
         velcityarray(1) = feedrate * move_direction(intChoiceAxisNo2)
         Show_Vel_2.Text = velcityarray(1)
 
-        DChart1.PlotCharts((velcityarray), 2)
+        DChart1.PlotCharts(velcityarray, 2)
 
         PCI_8158.B_8158_get_position(intChoiceAxisNo1, position)
         Command_Position_1.Text = Str(position)

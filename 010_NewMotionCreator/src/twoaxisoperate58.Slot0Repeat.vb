@@ -3,18 +3,18 @@ Option Explicit On
 Partial Friend Class twoaxisoperate58
 	Inherits System.Windows.Forms.Form
 	''' <summary>
-	''' Side of the next stroke: 2 goes to abs1 (or +rel), 1 goes to abs2 (or -rel). ct holds the
-	''' last motion-done result, and the run only steps forward when it is 0.
+	''' Side of the next stroke: 2 goes to abs1 (or +rel), 1 goes to abs2 (or -rel). motionDone0
+	''' holds the last motion-done result, and the run only steps forward when it is 0.
 	''' </summary>
-	Dim cq As Integer
-	Dim ct As Integer
+	Dim nextLeg0 As Integer
+	Dim motionDone0 As Integer
 	
 	''' <summary>
 	''' Loops forever. Each pass runs at most one complete repeat run for slot 0, then sleeps 100 ms
 	''' before checking again.
 	''' </summary>
 	Public Sub Thread_repeat_mode_0()
-		Dim m, t As Integer
+		Dim plusDirection, t As Integer
 		Dim pos_abs, start_pos As Double
 		Do 
 			Application.DoEvents()
@@ -23,21 +23,21 @@ Partial Friend Class twoaxisoperate58
 			Else
 				' Read once, so the starting side stays fixed for the whole run even if
 				' Thread0_plus changes mid-run.
-				m = Thread0_plus
+				plusDirection = Thread0_plus
 				' Only slot 0 is handled.
 				For t = 0 To 0 Step 1
 					If Thread0_go = 1 Then
-						If m = 1 Then
+						If plusDirection = 1 Then
 							If intSelectedIndexa(t) = 0 Then
-								' Starting with cq = 2 makes the first stroke go to abs1.
-								cq = 2
+								' Starting with nextLeg0 = 2 makes the first stroke go to abs1.
+								nextLeg0 = 2
 								' The run lasts until in_move(t) drops to 0 or below. Polling has
 								' no sleep between checks, so each stroke follows as soon as the
 								' axis reports 0.
 								Do While in_move(t) > 0
 									Application.DoEvents()
-									ct = B_8158_motion_done(CShort(intChoiceAxisNoa(t)))
-									If ct = 0 And cq = 2 Then
+									motionDone0 = B_8158_motion_done(intChoiceAxisNoa(t))
+									If motionDone0 = 0 And nextLeg0 = 2 Then
 										' This pause runs after every stroke, and also before the
 										' first one when the run begins with in_move at 1. The
 										' delay passes through CInt, so 12.5 ms becomes 12 because
@@ -54,29 +54,29 @@ Partial Friend Class twoaxisoperate58
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
 											in_move(t) = 3
 										End If
-										' cq flips before the move starts, so the next idle poll
+										' nextLeg0 flips before the move starts, so the next idle poll
 										' targets the other end.
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_ta_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											' Direction compares the reported target with the
 											' position read right after the start. A target equal
 											' to that position records -1. Example: an axis at 0
 											' moving to abs1 = 100 records 1.
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_sa_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
@@ -84,7 +84,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										End If
 										
-									ElseIf ct = 0 And cq = 1 Then 
+									ElseIf motionDone0 = 0 And nextLeg0 = 1 Then 
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -96,22 +96,22 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_ta_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_sa_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
@@ -125,11 +125,11 @@ Partial Friend Class twoaxisoperate58
 								' Relative mode: strokes alternate between +rel and -rel, so each
 								' completed pair ends where it began. Example: with rel = 50
 								' starting from 200, the axis goes to 250, then back to 200.
-								cq = 2
+								nextLeg0 = 2
 								Do While in_move(t) > 0
 									Application.DoEvents()
-									ct = B_8158_motion_done(CShort(intChoiceAxisNoa(t)))
-									If ct = 0 And cq = 2 Then
+									motionDone0 = B_8158_motion_done(intChoiceAxisNoa(t))
+									If motionDone0 = 0 And nextLeg0 = 2 Then
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -141,9 +141,9 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_tr_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_start_tr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											' Direction follows the sign of rel. A rel of 0
 											' records -1 here and 1 on the return stroke.
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
@@ -152,16 +152,16 @@ Partial Friend Class twoaxisoperate58
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_sr_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_start_sr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										End If
-									ElseIf ct = 0 And cq = 1 Then 
+									ElseIf motionDone0 = 0 And nextLeg0 = 1 Then 
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -173,20 +173,20 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
 											' Return stroke: the same distance negated, with the
 											' recorded direction flipped to match.
-											B_8158_start_tr_move(CShort(intChoiceAxisNoa(t)), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_start_tr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = 1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_sr_move(CShort(intChoiceAxisNoa(t)), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_start_sr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
 											Else
@@ -198,13 +198,13 @@ Partial Friend Class twoaxisoperate58
 							End If
 						Else
 							If intSelectedIndexa(t) = 0 Then
-								' Starting with cq = 1 makes the first stroke go to abs2, or -rel
+								' Starting with nextLeg0 = 1 makes the first stroke go to abs2, or -rel
 								' in relative mode.
-								cq = 1
+								nextLeg0 = 1
 								Do While in_move(t) > 0
 									Application.DoEvents()
-									ct = B_8158_motion_done(CShort(intChoiceAxisNoa(t)))
-									If ct = 0 And cq = 2 Then
+									motionDone0 = B_8158_motion_done(intChoiceAxisNoa(t))
+									If motionDone0 = 0 And nextLeg0 = 2 Then
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -216,29 +216,29 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_ta_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_sa_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										End If
-									ElseIf ct = 0 And cq = 1 Then 
+									ElseIf motionDone0 = 0 And nextLeg0 = 1 Then 
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -250,22 +250,22 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_ta_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_sa_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(CShort(intChoiceAxisNoa(t)), pos_abs)
-											B_8158_get_position(CShort(intChoiceAxisNoa(t)), start_pos)
+											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
+											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
 											If pos_abs > start_pos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
@@ -275,11 +275,11 @@ Partial Friend Class twoaxisoperate58
 									End If
 								Loop 
 							ElseIf intSelectedIndexa(t) = 1 Then 
-								cq = 1
+								nextLeg0 = 1
 								Do While in_move(t) > 0
 									Application.DoEvents()
-									ct = B_8158_motion_done(CShort(intChoiceAxisNoa(t)))
-									If ct = 0 And cq = 2 Then
+									motionDone0 = B_8158_motion_done(intChoiceAxisNoa(t))
+									If motionDone0 = 0 And nextLeg0 = 2 Then
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -291,25 +291,25 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_tr_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_start_tr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 1
+											nextLeg0 = 1
 											in_move(t) = 1
-											B_8158_start_sr_move(CShort(intChoiceAxisNoa(t)), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_start_sr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
 											End If
 										End If
-									ElseIf ct = 0 And cq = 1 Then 
+									ElseIf motionDone0 = 0 And nextLeg0 = 1 Then 
 										If in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) > 0 Then
 											If Single_axis_move_delay(intChoiceAxisNoa(t)) <> 0 Then
 												System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(t))))
@@ -321,18 +321,18 @@ Partial Friend Class twoaxisoperate58
 											in_move(t) = 3
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_tr_move(CShort(intChoiceAxisNoa(t)), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
+											B_8158_start_tr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = 1
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
-											cq = 2
+											nextLeg0 = 2
 											in_move(t) = 1
-											B_8158_start_sr_move(CShort(intChoiceAxisNoa(t)), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
+											B_8158_start_sr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
 											Else

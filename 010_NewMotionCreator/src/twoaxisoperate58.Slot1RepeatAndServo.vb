@@ -2,21 +2,21 @@ Option Strict Off
 Option Explicit On
 Partial Friend Class twoaxisoperate58
 	Inherits System.Windows.Forms.Form
-    Dim Start_time As Integer
-    Dim thetav As Integer
+    Dim nextLeg1 As Integer
+    Dim motionDone1 As Integer
     '*******************************************************************
     Public Sub Thread_repeat_mode_1()
 
         ' Runs the back-and-forth cycle for channel slot 1. It never returns, so whoever calls it
         ' gives up that thread for good.
-        Dim temp_data_B As Double
-        Dim temp_data_E As Double
+        Dim targetPos As Double
+        Dim currentPos As Double
         While True
             Application.DoEvents()
             ' While bolInRWData is set, the whole pass is skipped, but the 100 ms sleep at nextEnd
             ' still runs.
             If bolInRWData Then GoTo nextEnd
-            Dim O = Thread1_plus
+            Dim plusDirection = Thread1_plus
             Dim Ch As Integer
             ' Slot 1 of the channel arrays (in_move, intSelectedIndexa, intChoiceAxisNoa). The
             ' per-axis settings are indexed by the axis number intChoiceAxisNoa(Ch), not by Ch.
@@ -26,18 +26,18 @@ Partial Friend Class twoaxisoperate58
             ' running has no effect until the inner loop exits.
             If Thread1_go = 1 Then
 
-                ' Thread1_plus = 1 starts with Start_time 2, so the first leg goes to abs1 or
-                ' +rel. Any other value starts with Start_time 1, so it goes to abs2 or -rel
+                ' Thread1_plus = 1 starts with nextLeg1 2, so the first leg goes to abs1 or
+                ' +rel. Any other value starts with nextLeg1 1, so it goes to abs2 or -rel
                 ' first.
-                Select Case O
+                Select Case plusDirection
                     Case 1
                         Select Case intSelectedIndexa(Ch)
                             Case 0 'ABS
-                                ' Start_time picks the next leg. When it is 2, the next finished
+                                ' nextLeg1 picks the next leg. When it is 2, the next finished
                                 ' poll moves to abs1 and sets it to 1. When it is 1, the next move
                                 ' goes to abs2 and sets it back to 2. The first leg here is
                                 ' therefore toward abs1.
-                                Start_time = 2 'we need to start only one time which is case 2 and then case 1 will ve set base on value of thetav
+                                nextLeg1 = 2 'we need to start only one time which is case 2 and then case 1 will ve set base on value of motionDone1
                                 ' The loop ends only when in_move(Ch) drops to 0 or below. Nothing
                                 ' in this method sets that, and bolInRWData and Thread1_go are not
                                 ' read again until it happens.
@@ -45,9 +45,9 @@ Partial Friend Class twoaxisoperate58
                                     Application.DoEvents()
                                     ' The code treats a return of 0 as the end of the previous
                                     ' move. Any other value just polls again on the next pass.
-                                    thetav = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
+                                    motionDone1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
 
-                                    If thetav = 0 And Start_time = 2 Then
+                                    If motionDone1 = 0 And nextLeg1 = 2 Then
 
                                         ' A negative delay matches neither branch, so in_move(Ch)
                                         ' stays 1. No further move is started and the loop keeps
@@ -68,7 +68,7 @@ Partial Friend Class twoaxisoperate58
                                         ' any other value, in_move(Ch) stays 3 and the axis is
                                         ' never sent to the next end.
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             ' Both flags change before the start call. The next
                                             ' poll that sees the motion finished then takes the
                                             ' opposite branch and starts the other end, instead of
@@ -80,27 +80,27 @@ Partial Friend Class twoaxisoperate58
                                             ' position. Example: target 1000 with the axis at 200
                                             ' gives 1. An axis already sitting at its target gives
                                             ' -1, because the test is strictly greater.
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         End If
 
-                                    ElseIf thetav = 0 And Start_time = 1 Then
+                                    ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
@@ -109,27 +109,27 @@ Partial Friend Class twoaxisoperate58
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
                                         End If
-                                        ' This second leg goes to abs2 and returns Start_time to
+                                        ' This second leg goes to abs2 and returns nextLeg1 to
                                         ' 2, so the cycle alternates abs1, abs2, abs1 for as long
                                         ' as in_move(Ch) stays above 0.
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
@@ -140,11 +140,11 @@ Partial Friend Class twoaxisoperate58
                                 Loop
 
                             Case 1 'REL              
-                                Start_time = 2 'we need to start only one time which is case 2 and then case 1 will ve set base on value of thetav
+                                nextLeg1 = 2 'we need to start only one time which is case 2 and then case 1 will ve set base on value of motionDone1
                                 Do While in_move(Ch) > 0 'for case "YES"
                                     Application.DoEvents()
-                                    thetav = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
-                                    If thetav = 0 And Start_time = 2 Then
+                                    motionDone1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
+                                    If motionDone1 = 0 And nextLeg1 = 2 Then
 
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
@@ -156,7 +156,7 @@ Partial Friend Class twoaxisoperate58
                                         End If
 
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             ' Relative legs move by a distance, not to a point.
                                             ' Example: rel = 500 starting at 0 goes to 500, and
@@ -172,7 +172,7 @@ Partial Friend Class twoaxisoperate58
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
@@ -181,7 +181,7 @@ Partial Friend Class twoaxisoperate58
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         End If
-                                    ElseIf thetav = 0 And Start_time = 1 Then
+                                    ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
@@ -191,7 +191,7 @@ Partial Friend Class twoaxisoperate58
                                             in_move(Ch) = 3
                                         End If
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             ' The same distance is negated, so each pair of legs
                                             ' returns to the leg's starting point.
@@ -204,7 +204,7 @@ Partial Friend Class twoaxisoperate58
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
@@ -222,14 +222,14 @@ Partial Friend Class twoaxisoperate58
                         ' for this pass, and the outer loop just sleeps and checks again.
                         Select Case intSelectedIndexa(Ch)
                             Case 0 'ABS
-                                ' Start_time begins at 1, so this branch moves to abs2 or -rel
+                                ' nextLeg1 begins at 1, so this branch moves to abs2 or -rel
                                 ' first and to abs1 or +rel second.
-                                Start_time = 1
+                                nextLeg1 = 1
                                 Do While in_move(Ch) > 0 'for case "YES"
                                     Application.DoEvents()
-                                    thetav = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
+                                    motionDone1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
 
-                                    If thetav = 0 And Start_time = 2 Then
+                                    If motionDone1 = 0 And nextLeg1 = 2 Then
 
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
@@ -241,32 +241,32 @@ Partial Friend Class twoaxisoperate58
                                         End If
 
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
 
-                                            If temp_data_B > temp_data_E Then
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
 
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         End If
 
-                                    ElseIf thetav = 0 And Start_time = 1 Then
+                                    ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
@@ -276,23 +276,23 @@ Partial Friend Class twoaxisoperate58
                                             in_move(Ch) = 3
                                         End If
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
-                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), temp_data_B)
-                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), temp_data_E)
-                                            If temp_data_B > temp_data_E Then
+                                            PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
+                                            PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             Else
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
@@ -303,11 +303,11 @@ Partial Friend Class twoaxisoperate58
                                 Loop
 
                             Case 1 'REL
-                                Start_time = 1
+                                nextLeg1 = 1
                                 Do While in_move(Ch) > 0 'for case "YES"
                                     Application.DoEvents()
-                                    thetav = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
-                                    If thetav = 0 And Start_time = 2 Then
+                                    motionDone1 = PCI_8158.B_8158_motion_done(intChoiceAxisNoa(Ch))
+                                    If motionDone1 = 0 And nextLeg1 = 2 Then
 
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
@@ -319,7 +319,7 @@ Partial Friend Class twoaxisoperate58
                                         End If
 
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Ch), Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
 
@@ -329,7 +329,7 @@ Partial Friend Class twoaxisoperate58
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 1
+                                            nextLeg1 = 1
                                             in_move(Ch) = 1 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
@@ -338,7 +338,7 @@ Partial Friend Class twoaxisoperate58
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
                                             End If
                                         End If
-                                    ElseIf thetav = 0 And Start_time = 1 Then
+                                    ElseIf motionDone1 = 0 And nextLeg1 = 1 Then
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
@@ -348,7 +348,7 @@ Partial Friend Class twoaxisoperate58
                                             in_move(Ch) = 3
                                         End If
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
@@ -357,7 +357,7 @@ Partial Friend Class twoaxisoperate58
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
-                                            Start_time = 2
+                                            nextLeg1 = 2
                                             in_move(Ch) = 1
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then

@@ -216,7 +216,6 @@ Err_Handler:
     Sub Load_Config58()
         Dim crd, axis As Integer
         Dim AxisStr As String
-        Dim CardStr As String
         Dim RetVal As Long
         Dim strData As String
         Dim SaveCursor As System.Windows.Forms.Cursor
@@ -239,7 +238,6 @@ Err_Handler:
             ' Cards whose status is False are skipped, and their axis entries keep whatever the
             ' arrays held before.
             If CARDS_PCI_8158_Status(crd) = True Then
-                CardStr = "Card" & CStr(crd)
                 ' Card crd owns eight consecutive axis numbers, so card 1 covers Axis8 to Axis15,
                 ' and every per-axis array must hold at least 8 * MAX_CARDS_PCI_8158 entries.
                 For axis = (8 * crd) To (8 * crd + 7)
@@ -349,7 +347,6 @@ Err_Handler:
 
         For crd = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(crd) = True Then
-                CardStr = "Card" & CStr(crd)
                 For axis = (8 * crd) To (8 * crd + 7)
                     AxisStr = "Axis" & (CStr(axis))
                     strData = New String(Chr(0), 255)
