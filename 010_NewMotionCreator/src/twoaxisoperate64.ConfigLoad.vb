@@ -505,23 +505,23 @@ Partial Friend Class twoaxisoperate64
         ' only while k is at most 11.
         For k As Integer = 0 To MAX_CARDS_PCI_8164 - 1
             For i As Integer = 0 To 1
-                B_8164_set_el(CShort(i + 4 * k), el_mode(i + 4 * k))
-                B_8164_set_home_config(CShort(i + 4 * k), home_move_mode(i + 4 * k), _
+                B_8164_set_el(i + 4 * k, el_mode(i + 4 * k))
+                B_8164_set_home_config(i + 4 * k, home_move_mode(i + 4 * k), _
                                         org_logic(i + 4 * k), ez_logic(i + 4 * k), _
                                         ez_count(i + 4 * k), ERC_output(i + 4 * k))
                 If i > 1 Then
-                    B_8164_set_ltc_logic(CShort(i + 4 * k), ltc_logic(i + 4 * k))
+                    B_8164_set_ltc_logic(i + 4 * k, ltc_logic(i + 4 * k))
                 End If
-                B_8164_set_erc(CShort(i + 4 * k), erc_logic(i + 4 * k), ERC_time(i + 4 * k))
-                B_8164_set_sd(CShort(i + 4 * k), sd_enable(i + 4 * k), sd_logic(i + 4 * k), sd_latch(i + 4 * k), sd_mode(i + 4 * k))
-                B_8164_set_servo(CShort(i + 4 * k), SVON_logic(i + 4 * k))
-                B_8164_set_alm(CShort(i + 4 * k), alm_logic(i + 4 * k), alm_mode(i + 4 * k))
-                B_8164_set_inp(CShort(i + 4 * k), inp_enable(i + 4 * k), inp_logic(i + 4 * k))
-                B_8164_set_int_factor(CShort(i + 4 * k), int_factor(i + 4 * k))
-                B_8164_set_pls_outmode(CShort(i + 4 * k), Pulse_output_mode(i + 4 * k))
-                B_8164_set_feedback_src(CShort(i + 4 * k), Pulse_input_source(i + 4 * k))
-                B_8164_set_pls_iptmode(CShort(i + 4 * k), Pulse_input_mode(i + 4 * k), Pulse_input_logic(i + 4 * k))
-                B_8164_set_move_ratio(CShort(i + 4 * k), move_ratio(i + 4 * k))
+                B_8164_set_erc(i + 4 * k, erc_logic(i + 4 * k), ERC_time(i + 4 * k))
+                B_8164_set_sd(i + 4 * k, sd_enable(i + 4 * k), sd_logic(i + 4 * k), sd_latch(i + 4 * k), sd_mode(i + 4 * k))
+                B_8164_set_servo(i + 4 * k, SVON_logic(i + 4 * k))
+                B_8164_set_alm(i + 4 * k, alm_logic(i + 4 * k), alm_mode(i + 4 * k))
+                B_8164_set_inp(i + 4 * k, inp_enable(i + 4 * k), inp_logic(i + 4 * k))
+                B_8164_set_int_factor(i + 4 * k, int_factor(i + 4 * k))
+                B_8164_set_pls_outmode(i + 4 * k, Pulse_output_mode(i + 4 * k))
+                B_8164_set_feedback_src(i + 4 * k, Pulse_input_source(i + 4 * k))
+                B_8164_set_pls_iptmode(i + 4 * k, Pulse_input_mode(i + 4 * k), Pulse_input_logic(i + 4 * k))
+                B_8164_set_move_ratio(i + 4 * k, move_ratio(i + 4 * k))
             Next i
         Next k
     End Sub

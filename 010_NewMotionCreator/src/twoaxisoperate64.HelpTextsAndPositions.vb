@@ -363,11 +363,11 @@ errline_Sub:
     ''' </summary>
     Private Sub twoaxisoperate64_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
 
-        ' CShort throws an overflow if an axis number lies outside the Short range. The axis
+        ' An axis number outside the Short range throws an overflow. The axis
         ' number must also lie within Single_axis_move_time_dec. Either error ends this handler
         ' before the threads are aborted and the flags are cleared.
-        Call PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo1), Single_axis_move_time_dec(intChoiceAxisNo1))
-        Call PCI_8164.B_8164_sd_stop(CShort(intChoiceAxisNo2), Single_axis_move_time_dec(intChoiceAxisNo2))
+        Call PCI_8164.B_8164_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
+        Call PCI_8164.B_8164_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))
         ' Thread_0 is used without a Nothing check, so it has to be set before the form can close.
         ' Thread_1 is checked and may be Nothing.
         If Thread_0.IsAlive Then

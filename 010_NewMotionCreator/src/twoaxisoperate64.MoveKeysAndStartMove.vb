@@ -226,7 +226,7 @@ Partial Friend Class twoaxisoperate64
 	''' one side's axis; mode 1 moves both axes together.
 	''' </summary>
 	Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
-		Dim ff As Double
+		Dim currentPos As Double
 		Dim intSelectedMode As Integer
 		Dim target_pos As Double
 		If cbo_Operation_Mode.SelectedIndex = 0 Then
@@ -253,11 +253,11 @@ Partial Friend Class twoaxisoperate64
 						If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
 							B_8164_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
 							B_8164_get_target_pos(intChoiceAxisNoa(Index), target_pos)
-							B_8164_get_position(intChoiceAxisNoa(Index), ff)
+							B_8164_get_position(intChoiceAxisNoa(Index), currentPos)
 							' The direction is read back after the move starts. A target above the
 							' current position gives 1; equal or below gives -1, so a zero-length
 							' absolute move is recorded as -1.
-							If target_pos > ff Then
+							If target_pos > currentPos Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -265,8 +265,8 @@ Partial Friend Class twoaxisoperate64
 						Else
 							B_8164_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
 							B_8164_get_target_pos(intChoiceAxisNoa(Index), target_pos)
-							B_8164_get_position(intChoiceAxisNoa(Index), ff)
-							If target_pos > ff Then
+							B_8164_get_position(intChoiceAxisNoa(Index), currentPos)
+							If target_pos > currentPos Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -324,8 +324,8 @@ Partial Friend Class twoaxisoperate64
 						If Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
 							B_8164_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
 							B_8164_get_target_pos(intChoiceAxisNoa(Index), target_pos)
-							B_8164_get_position(intChoiceAxisNoa(Index), ff)
-							If target_pos > ff Then
+							B_8164_get_position(intChoiceAxisNoa(Index), currentPos)
+							If target_pos > currentPos Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -333,8 +333,8 @@ Partial Friend Class twoaxisoperate64
 						Else
 							B_8164_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
 							B_8164_get_target_pos(intChoiceAxisNoa(Index), target_pos)
-							B_8164_get_position(intChoiceAxisNoa(Index), ff)
-							If target_pos > ff Then
+							B_8164_get_position(intChoiceAxisNoa(Index), currentPos)
+							If target_pos > currentPos Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
@@ -410,15 +410,15 @@ Partial Friend Class twoaxisoperate64
 					If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 						B_8164_start_ta_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
 						B_8164_get_target_pos(intChoiceAxisNo1, target_pos)
-						B_8164_get_position(intChoiceAxisNo1, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo1, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = -1
 						End If
 						B_8164_get_target_pos(intChoiceAxisNo2, target_pos)
-						B_8164_get_position(intChoiceAxisNo2, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo2, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = -1
@@ -426,15 +426,15 @@ Partial Friend Class twoaxisoperate64
 					Else
 						B_8164_start_sa_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
 						B_8164_get_target_pos(intChoiceAxisNo1, target_pos)
-						B_8164_get_position(intChoiceAxisNo1, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo1, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = -1
 						End If
 						B_8164_get_target_pos(intChoiceAxisNo2, target_pos)
-						B_8164_get_position(intChoiceAxisNo2, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo2, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = -1
@@ -472,15 +472,15 @@ Partial Friend Class twoaxisoperate64
 					If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 						B_8164_start_ta_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
 						B_8164_get_target_pos(intChoiceAxisNo1, target_pos)
-						B_8164_get_position(intChoiceAxisNo1, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo1, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = -1
 						End If
 						B_8164_get_target_pos(intChoiceAxisNo2, target_pos)
-						B_8164_get_position(intChoiceAxisNo2, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo2, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = -1
@@ -488,15 +488,15 @@ Partial Friend Class twoaxisoperate64
 					Else
 						B_8164_start_sa_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
 						B_8164_get_target_pos(intChoiceAxisNo1, target_pos)
-						B_8164_get_position(intChoiceAxisNo1, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo1, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = -1
 						End If
 						B_8164_get_target_pos(intChoiceAxisNo2, target_pos)
-						B_8164_get_position(intChoiceAxisNo2, ff)
-						If target_pos > ff Then
+						B_8164_get_position(intChoiceAxisNo2, currentPos)
+						If target_pos > currentPos Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = -1

@@ -9,10 +9,10 @@ Partial Friend Class twoaxisoperate64
 	Public Sub Thread_repeat_mode_0()
 		' Static, but reset on every cycle entry below, so no leg order carries over from a
 		' previous cycle.
-		Static move_s As Integer
-		Static AxisNo As Integer
-		Dim IntLoop2 As Integer, plus As Integer
-		Dim speed As Double, position1 As Double
+		Static nextLeg As Integer
+		Static motionDone As Integer
+		Dim IntLoop2 As Integer, plusDirection As Integer
+		Dim currentPos As Double, targetPos As Double
 		Do
 			Application.DoEvents()
 
@@ -20,19 +20,19 @@ Partial Friend Class twoaxisoperate64
 			' by it.
 			If bolInRWData = False Then
 
-				' plus is read once per pass, so changing Thread0_plus during a running cycle has
+				' plusDirection is read once per pass, so changing Thread0_plus during a running cycle has
 				' no effect until the cycle ends and starts again.
-				plus = Thread0_plus
+				plusDirection = Thread0_plus
 
 				' Always 0, so only the first entry of the slot arrays is used.
 				IntLoop2 = 0
 
 				If Me.Thread0_go = 1 Then
-					If plus = 1 Then
+					If plusDirection = 1 Then
 						If intSelectedIndexa(IntLoop2) = 0 Then 'Single Axis Move (Absolute )
-							' move_s names the next leg: 2 issues the abs1 leg and 1 issues the
-							' abs2 leg. With plus = 1 the cycle starts toward abs1.
-							move_s = 2
+							' nextLeg names the next leg: 2 issues the abs1 leg and 1 issues the
+							' abs2 leg. With plusDirection = 1 the cycle starts toward abs1.
+							nextLeg = 2
 							' The cycle ends only when in_move(0) drops to 0 or below. Thread0_go
 							' and bolInRWData are not rechecked inside this loop, so clearing them
 							' alone does not stop a running cycle. An in_move of 1 means a leg is
@@ -41,8 +41,8 @@ Partial Friend Class twoaxisoperate64
 								Application.DoEvents()
 								' The state machine advances only when this returns 0; any other
 								' value keeps it polling.
-								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
-								If AxisNo = 0 And move_s = 2 Then
+								motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
+								If motionDone = 0 And nextLeg = 2 Then
 									' The dwell starts only after the axis reports done. A
 									' negative delay matches neither this test nor the = 0 test
 									' below, so in_move stays 1 and no further leg is issued until
@@ -66,39 +66,39 @@ Partial Friend Class twoaxisoperate64
 									' value leaves in_move at 3, so no leg is ever started and the
 									' loop keeps polling.
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										' move_s flips before the call, so the next finished leg
+										' nextLeg flips before the call, so the next finished leg
 										' issues the other endpoint.
-										move_s = 1
+										nextLeg = 1
 										' Set back to 1 before the move is started, so the next
 										' poll waits for this leg to finish instead of issuing
 										' another.
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										' Direction comes from the target compared with the
-										' current position, read right after the start; speed
-										' receives the current position here. For example, target
-										' 100 and position 20 give 1. Equal values give -1.
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										' current position, read right after the start. For
+										' example, target 100 and position 20 give 1. Equal
+										' values give -1.
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 									End If
-								ElseIf AxisNo = 0 And move_s = 1 Then
+								ElseIf motionDone = 0 And nextLeg = 1 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -108,24 +108,24 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
@@ -135,12 +135,12 @@ Partial Friend Class twoaxisoperate64
 							End While
 
 						ElseIf intSelectedIndexa(IntLoop2) = 1 Then ' Single Axis Move (Relative)
-							' A move_s of 2 issues the +rel leg first.
-							move_s = 2
+							' A nextLeg of 2 issues the +rel leg first.
+							nextLeg = 2
 							While in_move(IntLoop2) > 0
 								Application.DoEvents()
-								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
-								If AxisNo = 0 And move_s = 2 Then
+								motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
+								If motionDone = 0 And nextLeg = 2 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -150,7 +150,7 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										' Relative legs take their direction from the sign of the
@@ -162,7 +162,7 @@ Partial Friend Class twoaxisoperate64
 										End If
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -171,7 +171,7 @@ Partial Friend Class twoaxisoperate64
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 									End If
-								ElseIf AxisNo = 0 And move_s = 1 Then
+								ElseIf motionDone = 0 And nextLeg = 1 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -181,7 +181,7 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										' The return leg moves by the negated distance, so each
 										' pair of legs nets zero commanded travel, for example
@@ -195,7 +195,7 @@ Partial Friend Class twoaxisoperate64
 										End If
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), -Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -208,14 +208,14 @@ Partial Friend Class twoaxisoperate64
 							End While
 						End If
 					Else
-						' Same cycle as the plus = 1 branch, but move_s starts at 1, so the first
+						' Same cycle as the plusDirection = 1 branch, but nextLeg starts at 1, so the first
 						' leg goes to abs2, or to -rel in the relative branch.
 						If intSelectedIndexa(IntLoop2) = 0 Then 'Single Axis Move (Absolute )
-							move_s = 1
+							nextLeg = 1
 							While in_move(IntLoop2) > 0
 								Application.DoEvents()
-								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
-								If AxisNo = 0 And move_s = 2 Then
+								motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
+								If motionDone = 0 And nextLeg = 2 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -225,30 +225,30 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 									End If
-								ElseIf AxisNo = 0 And move_s = 1 Then
+								ElseIf motionDone = 0 And nextLeg = 1 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -258,24 +258,24 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
-										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), position1)
-										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), speed)
-										If position1 > speed Then
+										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
+										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
+										If targetPos > currentPos Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										Else
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
@@ -285,11 +285,11 @@ Partial Friend Class twoaxisoperate64
 							End While
 
 						ElseIf intSelectedIndexa(IntLoop2) = 1 Then ' Single Axis Move (Relative)
-							move_s = 1
+							nextLeg = 1
 							While in_move(IntLoop2) > 0
 								Application.DoEvents()
-								AxisNo = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
-								If AxisNo = 0 And move_s = 2 Then
+								motionDone = PCI_8164.B_8164_motion_done(intChoiceAxisNoa(IntLoop2))
+								If motionDone = 0 And nextLeg = 2 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -299,7 +299,7 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -308,7 +308,7 @@ Partial Friend Class twoaxisoperate64
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 1
+										nextLeg = 1
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -317,7 +317,7 @@ Partial Friend Class twoaxisoperate64
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
 										End If
 									End If
-								ElseIf AxisNo = 0 And move_s = 1 Then
+								ElseIf motionDone = 0 And nextLeg = 1 Then
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
@@ -327,7 +327,7 @@ Partial Friend Class twoaxisoperate64
 										in_move(IntLoop2) = 3
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(IntLoop2), -Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
@@ -336,7 +336,7 @@ Partial Friend Class twoaxisoperate64
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
 										End If
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
-										move_s = 2
+										nextLeg = 2
 										in_move(IntLoop2) = 1
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), -Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then

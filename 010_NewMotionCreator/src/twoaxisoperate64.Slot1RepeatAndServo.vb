@@ -2,23 +2,23 @@ Partial Friend Class twoaxisoperate64
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' cx = 1 means the last leg went to abs1 or +rel, so the next goes to abs2 or -rel. cx = 2
+    ''' nextLeg1 = 1 means the last leg went to abs1 or +rel, so the next goes to abs2 or -rel. nextLeg1 = 2
     ''' means the opposite.
     ''' </summary>
-    Private cx As Integer
+    Private nextLeg1 As Integer
     ''' <summary>
     ''' Last value returned by motion_done. The repeat loop treats 0 as the signal to go on to the
     ''' next leg.
     ''' </summary>
-    Private da As Integer
+    Private motionDone1 As Integer
 
     ' Thread1 , 執行緒一副程式
     Public Sub Thread_repeat_mode_1()
 
         ' Repeat-stroke loop for the axis in intChoiceAxisNoa(1). It drives that axis back and
         ' forth between abs1 and abs2, or by +rel and -rel, with an optional pause after each leg.
-        ' wt is a copy of Thread1_plus taken once per pass.
-        Dim j, wt As Integer
+        ' plusDirection is a copy of Thread1_plus taken once per pass.
+        Dim j, plusDirection As Integer
 
         Dim current_position As Double
 
@@ -36,11 +36,11 @@ Partial Friend Class twoaxisoperate64
             End If
 
 
-            ' Thread1_plus picks the first leg. 1 sets cx to 2, so the first leg goes to abs1 or
-            ' +rel. Any other value sets cx to 1, so the first leg goes to abs2 or -rel. It is
+            ' Thread1_plus picks the first leg. 1 sets nextLeg1 to 2, so the first leg goes to abs1 or
+            ' +rel. Any other value sets nextLeg1 to 1, so the first leg goes to abs2 or -rel. It is
             ' read once per outer pass, so changing it does not reorder a sequence already in its
             ' inner loop.
-            wt = Thread1_plus
+            plusDirection = Thread1_plus
             ' j is always 1. Only element 1 of in_move, intSelectedIndexa and intChoiceAxisNoa is
             ' used, and every per-axis parameter array is then indexed by the axis number held in
             ' intChoiceAxisNoa(1).
@@ -52,11 +52,11 @@ Partial Friend Class twoaxisoperate64
             If Thread1_go = 1 Then
 
                 ''''' PTP
-                If wt = 1 Then
+                If plusDirection = 1 Then
 
                     ' intSelectedIndexa(1) = 0 alternates between the absolute targets abs1 and
                     ' abs2. 1 alternates +rel and -rel from wherever the axis stands. Any other
-                    ' value runs no inner loop this pass. This branch starts with cx = 2, so the
+                    ' value runs no inner loop this pass. This branch starts with nextLeg1 = 2, so the
                     ' first leg goes to abs1.
                     If intSelectedIndexa(j) = 0 Then
                         '''' ABS
@@ -66,7 +66,7 @@ Partial Friend Class twoaxisoperate64
                         ''' 等待一段時間後再往下執行
                         ''' 第二段,向後或向右或向下或向外或第二工作模式移動
 
-                        cx = 2
+                        nextLeg1 = 2
                         ' in_move(j) works as a small state. 1 means a leg is running or its pause
                         ' is still due. 3 means the next leg may start. 0 ends this loop. If it is
                         ' 0 when this point is reached, nothing moves and the outer loop just
@@ -75,12 +75,12 @@ Partial Friend Class twoaxisoperate64
                         Do While in_move(j) > 0
                             Application.DoEvents()
 
-                            da = B_8164_motion_done(intChoiceAxisNoa(j))
-                            ' A leg is issued only when motion_done returns 0, and cx tells which
-                            ' end was targeted last. cx is flipped in the same step that starts
+                            motionDone1 = B_8164_motion_done(intChoiceAxisNoa(j))
+                            ' A leg is issued only when motion_done returns 0, and nextLeg1 tells which
+                            ' end was targeted last. nextLeg1 is flipped in the same step that starts
                             ' the move, so the next completion takes the other branch and heads
                             ' the other way.
-                            If da = 0 And cx = 2 Then
+                            If motionDone1 = 0 And nextLeg1 = 2 Then
                                 If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                         ' The delay is in milliseconds. Thread.Sleep takes an
@@ -110,7 +110,7 @@ Partial Friend Class twoaxisoperate64
                                 ' keeps polling without moving.
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
-                                    cx = 1
+                                    nextLeg1 = 1
                                     in_move(j) = 1
                                     Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     ' Target and position are read right after the start call, and
@@ -128,7 +128,7 @@ Partial Friend Class twoaxisoperate64
                                 Else
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
-                                        cx = 1
+                                        nextLeg1 = 1
                                         in_move(j) = 1
                                         Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -141,7 +141,7 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 End If
                             Else
-                                If da = 0 And cx = 1 Then
+                                If motionDone1 = 0 And nextLeg1 = 1 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -157,7 +157,7 @@ Partial Friend Class twoaxisoperate64
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
-                                        cx = 2
+                                        nextLeg1 = 2
                                         in_move(j) = 1
                                         Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -170,7 +170,7 @@ Partial Friend Class twoaxisoperate64
                                     Else
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
-                                            cx = 2
+                                            nextLeg1 = 2
                                             in_move(j) = 1
                                             Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -194,12 +194,12 @@ Partial Friend Class twoaxisoperate64
                         ''' 等待一段時間後再往下執行
                         ''' 第二段,向後或向右或向下或向外或第二工作模式移動
 
-                        cx = 2
+                        nextLeg1 = 2
                         Do While in_move(j) > 0
                             Application.DoEvents()
 
-                            da = B_8164_motion_done(intChoiceAxisNoa(j))
-                            If da = 0 And cx = 2 Then
+                            motionDone1 = B_8164_motion_done(intChoiceAxisNoa(j))
+                            If motionDone1 = 0 And nextLeg1 = 2 Then
                                 If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -215,7 +215,7 @@ Partial Friend Class twoaxisoperate64
 
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
-                                    cx = 1
+                                    nextLeg1 = 1
                                     in_move(j) = 1
                                     Call B_8164_start_tr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     ' Direction follows only the sign of rel. rel = 0 gives -1 on
@@ -230,7 +230,7 @@ Partial Friend Class twoaxisoperate64
                                 Else
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
-                                        cx = 1
+                                        nextLeg1 = 1
                                         in_move(j) = 1
                                         Call B_8164_start_sr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
@@ -241,7 +241,7 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 End If
                             Else
-                                If da = 0 And cx = 1 Then
+                                If motionDone1 = 0 And nextLeg1 = 1 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -257,7 +257,7 @@ Partial Friend Class twoaxisoperate64
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
-                                        cx = 2
+                                        nextLeg1 = 2
                                         in_move(j) = 1
                                         ' The return leg uses the negated distance, so each pair
                                         ' of legs nets to zero. Its direction is therefore the
@@ -271,7 +271,7 @@ Partial Friend Class twoaxisoperate64
                                     Else
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
-                                            cx = 2
+                                            nextLeg1 = 2
                                             in_move(j) = 1
                                             Call B_8164_start_sr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
@@ -287,7 +287,7 @@ Partial Friend Class twoaxisoperate64
                     End If
 
                 Else
-                    ' This branch mirrors the one above but begins with cx = 1, so the first
+                    ' This branch mirrors the one above but begins with nextLeg1 = 1, so the first
                     ' absolute leg goes to abs2 and the second to abs1.
                     If intSelectedIndexa(j) = 0 Then
                         '''' ABS
@@ -296,12 +296,12 @@ Partial Friend Class twoaxisoperate64
                         ''' 第一段,向前或向左或向上或向內或第一工作模式移動
                         ''' 等待一段時間後再往下執行
                         ''' 第二段,向後或向右或向下或向外或第二工作模式移動
-                        cx = 1
+                        nextLeg1 = 1
                         Do While in_move(j) > 0
                             Application.DoEvents()
 
-                            da = B_8164_motion_done(intChoiceAxisNoa(j))
-                            If da = 0 And cx = 2 Then
+                            motionDone1 = B_8164_motion_done(intChoiceAxisNoa(j))
+                            If motionDone1 = 0 And nextLeg1 = 2 Then
                                 If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -317,7 +317,7 @@ Partial Friend Class twoaxisoperate64
 
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
-                                    cx = 1
+                                    nextLeg1 = 1
                                     in_move(j) = 1
                                     Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -330,7 +330,7 @@ Partial Friend Class twoaxisoperate64
                                 Else
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
-                                        cx = 1
+                                        nextLeg1 = 1
                                         in_move(j) = 1
                                         Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -343,7 +343,7 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 End If
                             Else
-                                If da = 0 And cx = 1 Then
+                                If motionDone1 = 0 And nextLeg1 = 1 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -359,7 +359,7 @@ Partial Friend Class twoaxisoperate64
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
-                                        cx = 2
+                                        nextLeg1 = 2
                                         in_move(j) = 1
                                         Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -372,7 +372,7 @@ Partial Friend Class twoaxisoperate64
                                     Else
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
-                                            cx = 2
+                                            nextLeg1 = 2
                                             in_move(j) = 1
                                             Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
@@ -395,14 +395,14 @@ Partial Friend Class twoaxisoperate64
                         ''' 等待一段時間後再往下執行
                         ''' 第二段,向後或向右或向下或向外或第二工作模式移動
 
-                        cx = 1
-                        ' Begins with cx = 1, so the relative sequence opens with the negated
+                        nextLeg1 = 1
+                        ' Begins with nextLeg1 = 1, so the relative sequence opens with the negated
                         ' distance and only then moves by +rel.
                         Do While in_move(j) > 0
                             Application.DoEvents()
 
-                            da = B_8164_motion_done(intChoiceAxisNoa(j))
-                            If da = 0 And cx = 2 Then
+                            motionDone1 = B_8164_motion_done(intChoiceAxisNoa(j))
+                            If motionDone1 = 0 And nextLeg1 = 2 Then
                                 If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -418,7 +418,7 @@ Partial Friend Class twoaxisoperate64
 
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
-                                    cx = 1
+                                    nextLeg1 = 1
                                     in_move(j) = 1
                                     Call B_8164_start_tr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
@@ -429,7 +429,7 @@ Partial Friend Class twoaxisoperate64
                                 Else
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
-                                        cx = 1
+                                        nextLeg1 = 1
                                         in_move(j) = 1
                                         Call B_8164_start_sr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
@@ -440,7 +440,7 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 End If
                             Else
-                                If da = 0 And cx = 1 Then
+                                If motionDone1 = 0 And nextLeg1 = 1 Then
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
@@ -456,7 +456,7 @@ Partial Friend Class twoaxisoperate64
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
-                                        cx = 2
+                                        nextLeg1 = 2
                                         in_move(j) = 1
                                         Call B_8164_start_tr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
@@ -467,7 +467,7 @@ Partial Friend Class twoaxisoperate64
                                     Else
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
-                                            cx = 2
+                                            nextLeg1 = 2
                                             in_move(j) = 1
                                             Call B_8164_start_sr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then

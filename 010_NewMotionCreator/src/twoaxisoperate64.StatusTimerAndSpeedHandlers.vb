@@ -24,8 +24,8 @@ Partial Friend Class twoaxisoperate64
 	
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 		
-		Dim current_pos As Integer
-		Dim ioport As Integer
+		Dim commandPos As Integer
+		Dim ioStatus As Integer
 		Dim signal_mode As Integer
 		Dim vel As Double
 		
@@ -41,58 +41,56 @@ Partial Friend Class twoaxisoperate64
             Else
                 Exit Sub
             End If
-            Call B_8164_get_io_status(CShort(intChoiceAxisNo1), ioport)
+            Call B_8164_get_io_status(intChoiceAxisNo1, ioStatus)
             ' Input bits 0-4 map to lamps 9 down to 5, bits 8-9 to lamps 4-3, bit 11 to lamp 2 and
             ' bits 12-13 to lamps 1-0. Bits 5-7 and 10 are not shown. The masked value is passed
-            ' as is, so with ioport = &H101, lamp 9 gets 1 and lamp 4 gets 256.
-            DBoolean5.SetState(9, CShort(ioport And 1))
-            DBoolean5.SetState(8, CShort(ioport And 2))
-            DBoolean5.SetState(7, CShort(ioport And 4))
-            DBoolean5.SetState(6, CShort(ioport And 8))
-            DBoolean5.SetState(5, CShort(ioport And 16))
-            DBoolean5.SetState(4, CShort(ioport And 256))
-            DBoolean5.SetState(3, CShort(ioport And 512))
-            If Not signal_mode <= 1 Then DBoolean5.SetState(2, CShort(ioport And 2048))
-            DBoolean5.SetState(1, CShort(ioport And 4096))
-            DBoolean5.SetState(0, CShort(ioport And 8192))
-            Call B_8164_get_io_status(CShort(intChoiceAxisNo2), ioport)
-            DBoolean8.SetState(9, CShort(ioport And 1))
-            DBoolean8.SetState(8, CShort(ioport And 2))
-            DBoolean8.SetState(7, CShort(ioport And 4))
-            DBoolean8.SetState(6, CShort(ioport And 8))
-            DBoolean8.SetState(5, CShort(ioport And 16))
-            DBoolean8.SetState(4, CShort(ioport And 256))
-            DBoolean8.SetState(3, CShort(ioport And 512))
-            If Not signal_mode <= 1 Then DBoolean8.SetState(2, CShort(ioport And 2048))
-            DBoolean8.SetState(1, CShort(ioport And 4096))
-            DBoolean8.SetState(0, CShort(ioport And 8192))
+            ' as is, so with ioStatus = &H101, lamp 9 gets 1 and lamp 4 gets 256.
+            DBoolean5.SetState(9, ioStatus And 1)
+            DBoolean5.SetState(8, ioStatus And 2)
+            DBoolean5.SetState(7, ioStatus And 4)
+            DBoolean5.SetState(6, ioStatus And 8)
+            DBoolean5.SetState(5, ioStatus And 16)
+            DBoolean5.SetState(4, ioStatus And 256)
+            DBoolean5.SetState(3, ioStatus And 512)
+            If Not signal_mode <= 1 Then DBoolean5.SetState(2, ioStatus And 2048)
+            DBoolean5.SetState(1, ioStatus And 4096)
+            DBoolean5.SetState(0, ioStatus And 8192)
+            Call B_8164_get_io_status(intChoiceAxisNo2, ioStatus)
+            DBoolean8.SetState(9, ioStatus And 1)
+            DBoolean8.SetState(8, ioStatus And 2)
+            DBoolean8.SetState(7, ioStatus And 4)
+            DBoolean8.SetState(6, ioStatus And 8)
+            DBoolean8.SetState(5, ioStatus And 16)
+            DBoolean8.SetState(4, ioStatus And 256)
+            DBoolean8.SetState(3, ioStatus And 512)
+            If Not signal_mode <= 1 Then DBoolean8.SetState(2, ioStatus And 2048)
+            DBoolean8.SetState(1, ioStatus And 4096)
+            DBoolean8.SetState(0, ioStatus And 8192)
             
-            Call B_8164_get_current_speed(CShort(intChoiceAxisNo1), vel)
+            Call B_8164_get_current_speed(intChoiceAxisNo1, vel)
             ' The sign from move_direction makes the readout and chart show direction, e.g. a
             ' speed of 5000 with direction -1 is shown as -5000. velcityarray must hold at least
             ' two elements, one per axis.
             velcityarray(0) = vel * move_direction(intChoiceAxisNo1)
             Show_Vel_1.Text = CStr(velcityarray(0))
-            Call B_8164_get_current_speed(CShort(intChoiceAxisNo2), vel)
+            Call B_8164_get_current_speed(intChoiceAxisNo2, vel)
             velcityarray(1) = vel * move_direction(intChoiceAxisNo2)
             Show_Vel_2.Text = CStr(velcityarray(1))
-            Dim number As Object
-            number = velcityarray
             ' The Double array is passed as an Object because PlotCharts takes a variant, and 2 is
             ' the series count, one per axis.
-            DChart1.PlotCharts(number, 2)
+            DChart1.PlotCharts(velcityarray, 2)
             
-            Call B_8164_get_command(CShort(intChoiceAxisNo1), current_pos)
+            Call B_8164_get_command(intChoiceAxisNo1, commandPos)
             ' Str puts a leading space before non-negative numbers, so 1200 shows as " 1200".
-            Command_Position_1.Text = Str(current_pos)
-            Call B_8164_get_command(CShort(intChoiceAxisNo2), current_pos)
-            Command_Position_2.Text = Str(current_pos)
+            Command_Position_1.Text = Str(commandPos)
+            Call B_8164_get_command(intChoiceAxisNo2, commandPos)
+            Command_Position_2.Text = Str(commandPos)
             
             If Repeat_Mode_OFF_1.Checked = True Then
                 ' A motion_done result of 0 is taken as the move being finished. Frame6 being
                 ' disabled marks a move in progress, so the controls are re-enabled only once per
                 ' move rather than on every tick.
-                If B_8164_motion_done(CShort(intChoiceAxisNo1)) = 0 And Frame6.Enabled = False Then
+                If B_8164_motion_done(intChoiceAxisNo1) = 0 And Frame6.Enabled = False Then
                     Next_Card_1.Enabled = True
                     ' Next_Axis_1 comes back only in operation mode index 0, while Next_Axis_2
                     ' below is always re-enabled.
@@ -107,7 +105,7 @@ Partial Friend Class twoaxisoperate64
             End If
             
             If Repeat_Mode_OFF_2.Checked = True Then
-                If B_8164_motion_done(CShort(intChoiceAxisNo2)) = 0 And Frame8.Enabled = False Then
+                If B_8164_motion_done(intChoiceAxisNo2) = 0 And Frame8.Enabled = False Then
                     Next_Card_2.Enabled = True
                     Next_Axis_2.Enabled = True
                     Frame8.Enabled = True
