@@ -22,94 +22,94 @@ Partial Friend Class twoaxisoperate64
         Dim i As Integer
         ' Each per-axis array is written as entries 0 to 47. A different bound shifts every block
         ' after it.
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, hEvent(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Int_count(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Event_int_factor(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Error_int_factor(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, alm_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, alm_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, inp_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, inp_enable(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, SVON_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, el_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, org_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ez_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ez_count(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             ' home_move_mode also goes into 8164MC.ini below, so both files hold it, and each
             ' file's layout counts on it.
             FilePut(3, home_move_mode(i))
         Next i
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ERC_output(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ltc_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, erc_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ERC_time(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_enable(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_latch(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_output_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_input_source(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_input_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_input_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, move_ratio(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, INT_enable(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, int_factor(i))
         Next i
         ' This must close before file number 1 is used for the second file. Both numbers must be
@@ -122,76 +122,76 @@ Partial Friend Class twoaxisoperate64
         'regular axes parameters
         FileOpen(1, DesFile, OpenMode.Binary)
         Seek(1, 1)
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Speed_range(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Fix_speed_flag(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_profile(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_repeat_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_position_abs1(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_position_abs2(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_position_rel(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_speed_min(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_speed_max(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_time_acc(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_time_dec(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_s_vsacc(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_s_vsdec(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Single_axis_move_delay(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Manual_Pulser_move_input_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             FilePut(1, Manual_Pulser_move_input_inverse(i))
         Next i
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
 
             ' This second copy of home_move_mode keeps the 8164MC.ini layout whole. It sits
             ' between the single-axis and the linear blocks.
