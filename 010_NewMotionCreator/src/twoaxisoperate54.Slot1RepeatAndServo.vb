@@ -34,9 +34,9 @@ Partial Friend Class twoaxisoperate54
                         ' relative legs of plus and minus rel. Any other value starts no motion,
                         ' and the pass only reaches the 100 ms wait.
                         If intSelectedIndexa(axisIndex) = 0 Then
-                            ' nextLeg1 names the leg to start next. With 2 the next leg goes to abs1 and
-                            ' nextLeg1 becomes 1; with 1 it goes to abs2 and nextLeg1 becomes 2. Each
-                            ' completed motion therefore flips between the two targets.
+                            ' nextLeg1 names the leg to start next. With 2 the next leg goes to abs1
+                            ' and nextLeg1 becomes 1; with 1 it goes to abs2 and nextLeg1 becomes 2.
+                            ' Each completed motion therefore flips between the two targets.
                             nextLeg1 = 2 'using for feedback pcl4154 move status (0:move end) (1:move now)
                             While in_move(axisIndex) > 0
                                 Application.DoEvents()
@@ -201,8 +201,8 @@ Partial Friend Class twoaxisoperate54
                             End While
                         End If
                     Else
-                        ' Same as the branch above, except nextLeg1 starts at 1. The first leg therefore
-                        ' goes to abs2, or -rel in relative mode.
+                        ' Same as the branch above, except nextLeg1 starts at 1. The first leg
+                        ' therefore goes to abs2, or -rel in relative mode.
                         If intSelectedIndexa(axisIndex) = 0 Then
                             nextLeg1 = 1 'using for feedback pcl4154 move status (0:move end) (1:move now)
                             While in_move(axisIndex) > 0
