@@ -20,8 +20,8 @@ Partial Friend Class twoaxisoperate64
 			' by it.
 			If bolInRWData = False Then
 
-				' plusDirection is read once per pass, so changing Thread0_plus during a running cycle has
-				' no effect until the cycle ends and starts again.
+				' plusDirection is read once per pass, so changing Thread0_plus during a running
+				' cycle has no effect until the cycle ends and starts again.
 				plusDirection = Thread0_plus
 
 				' Always 0, so only the first entry of the slot arrays is used.
@@ -208,8 +208,8 @@ Partial Friend Class twoaxisoperate64
 							End While
 						End If
 					Else
-						' Same cycle as the plusDirection = 1 branch, but nextLeg starts at 1, so the first
-						' leg goes to abs2, or to -rel in the relative branch.
+						' Same cycle as the plusDirection = 1 branch, but nextLeg starts at 1, so the
+						' first leg goes to abs2, or to -rel in the relative branch.
 						If intSelectedIndexa(IntLoop2) = 0 Then 'Single Axis Move (Absolute )
 							nextLeg = 1
 							While in_move(IntLoop2) > 0

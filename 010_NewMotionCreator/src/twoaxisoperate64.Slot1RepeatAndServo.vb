@@ -2,8 +2,8 @@ Partial Friend Class twoaxisoperate64
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' nextLeg1 = 1 means the last leg went to abs1 or +rel, so the next goes to abs2 or -rel. nextLeg1 = 2
-    ''' means the opposite.
+    ''' nextLeg1 = 1 means the last leg went to abs1 or +rel, so the next goes to abs2 or -rel.
+    ''' nextLeg1 = 2 means the opposite.
     ''' </summary>
     Private nextLeg1 As Integer
     ''' <summary>
