@@ -34,20 +34,17 @@ Partial Friend Class TwoDMotion02
         ' The return value is only stored, so a missing key quietly gives the default "0".
         ret_Val = GetPrivateProfileString(Section, key, DefaultStr, MotionInitStr, 256, DesFile)
 
-        ' In this read and the next, DefaultStr holds the section name and Section holds the
-        ' default. The call still gets section, key, default in that order. Section is set again
-        ' per card before it is used as a section.
         MotionInitStr = New String(Chr(0), 255)
-        DefaultStr = "System"
+        Section = "System"
         key = "DRVIER_Ver"
-        Section = "0"
-        ret_Val = GetPrivateProfileString(DefaultStr, key, Section, MotionInitStr, 256, DesFile)
+        DefaultStr = "0"
+        ret_Val = GetPrivateProfileString(Section, key, DefaultStr, MotionInitStr, 256, DesFile)
 
         MotionInitStr = New String(Chr(0), 255)
-        DefaultStr = "System"
+        Section = "System"
         key = "DLL_Ver"
-        Section = "0"
-        ret_Val = GetPrivateProfileString(DefaultStr, key, Section, MotionInitStr, 256, DesFile)
+        DefaultStr = "0"
+        ret_Val = GetPrivateProfileString(Section, key, DefaultStr, MotionInitStr, 256, DesFile)
         'Load card setting from 8102.ini
 
 

@@ -180,7 +180,7 @@ Partial Friend Class TwoDMotion02
     Private Sub Distance1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance1.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             ' para_flag is 1 while Next_Card_Click refreshes the boxes through DisplayData. This
             ' keeps the freshly loaded text from being written back.
@@ -195,7 +195,7 @@ Partial Friend Class TwoDMotion02
             End If
             Exit Sub
 ' Reached when the conversion raises an error. The stored value is left unchanged.
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -207,7 +207,7 @@ Err_Renamed:
     Private Sub Distance2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance2.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             If para_flag = 1 Then Return
 
@@ -217,7 +217,7 @@ Err_Renamed:
                 Distance2.Text = CStr(Two_axis_circular_move_end_pos2(intChoiceCardNo2))
             End If
             Exit Sub
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -229,7 +229,7 @@ Err_Renamed:
     Private Sub Pos_Center_X_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pos_Center_X.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             If para_flag = 1 Then Return
 
@@ -240,7 +240,7 @@ Err_Renamed:
                 Pos_Center_X.Text = CStr(Two_axis_circular_move_center_pos1(intChoiceCardNo1))
             End If
             Exit Sub
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -252,7 +252,7 @@ Err_Renamed:
     Private Sub Pos_Center_Y_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pos_Center_Y.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             If para_flag = 1 Then Return
 
@@ -263,7 +263,7 @@ Err_Renamed:
                 Pos_Center_Y.Text = CStr(Two_axis_circular_move_center_pos2(intChoiceCardNo2))
             End If
             Exit Sub
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -274,7 +274,7 @@ Err_Renamed:
     Private Sub T_Tdec_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Tdec.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             If para_flag = 1 Then Return
 
@@ -284,7 +284,7 @@ Err_Renamed:
                 T_Tdec.Text = CStr(Two_axis_circular_move_time_dec(intChoiceCardNo1))
             End If
             Exit Sub
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -296,7 +296,7 @@ Err_Renamed:
     Private Sub S_Sacc_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Sacc.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             If para_flag = 1 Then Return
 
@@ -306,7 +306,7 @@ Err_Renamed:
                 S_Sacc.Text = CStr(Two_axis_circular_move_s_vsacc(intChoiceCardNo1))
             End If
             Exit Sub
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -318,7 +318,7 @@ Err_Renamed:
     Private Sub S_Sdec_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Sdec.TextChanged
         If (PPdataCount >= 2000) Then btnClearPlots_Click(btnClearPlots, New System.EventArgs())
         If DefInstance.IsInitializing Then
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             If para_flag = 1 Then Return
 
@@ -328,7 +328,7 @@ Err_Renamed:
                 S_Sdec.Text = CStr(Two_axis_circular_move_s_vsdec(intChoiceCardNo1))
             End If
             Exit Sub
-Err_Renamed:
+ErrHandler:
             MsgBox("Float Number required ")
         End If
     End Sub
@@ -341,7 +341,7 @@ Err_Renamed:
         If DefInstance.IsInitializing Then
             ' Only the button being checked acts. The one being unchecked in the same switch is
             ' ignored, so the profile is set once.
-            If CBool(eventSender.Checked) Then
+            If eventSender.Checked Then
                 Single_axis_move_profile(intChoiceAxisNo1) = 0
                 If Single_axis_move_profile(intChoiceAxisNo1) = 0 Then
                     S_Sacc.Enabled = False
@@ -359,7 +359,7 @@ Err_Renamed:
     ''' </summary>
     Private Sub Vel_S_Curve_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_S_Curve.CheckedChanged
         If DefInstance.IsInitializing Then
-            If CBool(eventSender.Checked) Then
+            If eventSender.Checked Then
                 Single_axis_move_profile(intChoiceAxisNo1) = 1
                 If Single_axis_move_profile(intChoiceAxisNo1) = 0 Then
                     S_Sacc.Enabled = False
@@ -377,7 +377,7 @@ Err_Renamed:
     ''' </summary>
     Private Sub DIR_CW_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DIR_CW.CheckedChanged
         If DefInstance.IsInitializing Then
-            If CBool(eventSender.Checked) Then
+            If eventSender.Checked Then
                 srtDIR = 0
             End If
         End If
@@ -388,7 +388,7 @@ Err_Renamed:
     ''' </summary>
     Private Sub DIR_CCW_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DIR_CCW.CheckedChanged
         If DefInstance.IsInitializing Then
-            If CBool(eventSender.Checked) Then
+            If eventSender.Checked Then
                 srtDIR = 1
             End If
         End If

@@ -101,14 +101,14 @@ Partial Friend Class TwoDMotion02
 			If B_8102_motion_done(intChoiceAxisNo1) = 0 And B_8102_motion_done(intChoiceAxisNo2) = 0 Then
 				RunButton = True
 			End If
-			DBoolean1.SetState((0), (-1))
+			DBoolean1.SetState(0, -1)
 		End If
 	End Sub
 	
 	
 	Private Sub DBoolean1_MouseUpEvent(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_MouseUpEvent) Handles DBoolean1.MouseUpEvent
 		RunButton = False
-		DBoolean1.SetState((0), (0))
+		DBoolean1.SetState(0, 0)
 	End Sub
 	
 	
@@ -132,14 +132,14 @@ Partial Friend Class TwoDMotion02
 			End If
 			
 			StopButton = True
-			DBoolean2.SetState((0), (-1))
+			DBoolean2.SetState(0, -1)
 		End If
 	End Sub
 	
 	
 	Private Sub DBoolean2_MouseUpEvent(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_MouseUpEvent) Handles DBoolean2.MouseUpEvent
 		StopButton = False
-		DBoolean2.SetState((0), (0))
+		DBoolean2.SetState(0, 0)
 	End Sub
 	
 	Private Sub JogWindow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -322,7 +322,7 @@ Partial Friend Class TwoDMotion02
 	
 	Private Sub SSTab1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SSTab1.SelectedIndexChanged
 		If Not DefInstance.IsInitializing Then Exit Sub
-		Static db As Integer = SSTab1.SelectedIndex
+		Static prevTabIndex As Integer = SSTab1.SelectedIndex
 		
 		If Page = 0 Then
 			' Page flips between 0 and 1 on every tab change; it is not read from SelectedIndex.
@@ -330,7 +330,7 @@ Partial Friend Class TwoDMotion02
 		Else
 			Page = 0
 		End If
-		db = SSTab1.SelectedIndex
+		prevTabIndex = SSTab1.SelectedIndex
 	End Sub
 	
 	
