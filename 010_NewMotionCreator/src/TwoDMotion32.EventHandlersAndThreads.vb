@@ -22,12 +22,8 @@ Partial Friend Class TwoDMotion32
 	Public WithEvents Scope As AxDBGRAPHLib.AxDXYGraph
 
 	Private Sub C_XF_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_XF.MouseUp
-		' MouseButtons.Left is &H100000, so this yields 1 for left, 2 for right; ModifierKeys \
-		' &H10000 yields 1 for Shift, 2 for Ctrl, 4 for Alt.
-		Dim Button As Integer = eventArgs.Button \ &H100000
-		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
-		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Call PixelsToTwipsX(eventArgs.X, g)
+		Call PixelsToTwipsY(eventArgs.Y, g)
 		Jog = 0
 		' Only JogType 2 needs an explicit stop; clearing Jog alone ends the jog thread loop.
 		If JogType = 2 Then
@@ -38,10 +34,8 @@ Partial Friend Class TwoDMotion32
 	End Sub
 
 	Private Sub C_YF_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_YF.MouseUp
-		Dim Button As Integer = eventArgs.Button \ &H100000
-		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
-		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Call PixelsToTwipsX(eventArgs.X, g)
+		Call PixelsToTwipsY(eventArgs.Y, g)
 		Jog = 0
 		If JogType = 2 Then
 			Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
@@ -49,10 +43,8 @@ Partial Friend Class TwoDMotion32
 	End Sub
 
 	Private Sub C_XB_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_XB.MouseUp
-		Dim Button As Integer = eventArgs.Button \ &H100000
-		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
-		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Call PixelsToTwipsX(eventArgs.X, g)
+		Call PixelsToTwipsY(eventArgs.Y, g)
 		Jog = 0
 		If JogType = 2 Then
 			Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
@@ -60,10 +52,8 @@ Partial Friend Class TwoDMotion32
 	End Sub
 
 	Private Sub C_YB_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles C_YB.MouseUp
-		Dim Button As Integer = eventArgs.Button \ &H100000
-		Dim Shift As Integer = System.Windows.Forms.Control.ModifierKeys \ &H10000
-		Dim X As Single = PixelsToTwipsX(eventArgs.X, g)
-		Dim Y As Single = PixelsToTwipsY(eventArgs.Y, g)
+		Call PixelsToTwipsX(eventArgs.X, g)
+		Call PixelsToTwipsY(eventArgs.Y, g)
 		Jog = 0
 		If JogType = 2 Then
 			Pci_8134.v_stop(4 * cardNo + 2 * Pair + 1, 0.1)
@@ -72,17 +62,16 @@ Partial Friend Class TwoDMotion32
 
 	Private Sub JogWindow_KeyDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Integer = eventArgs.KeyCode
-		Dim Shift As Integer = eventArgs.KeyData \ &H10000
 		If OpMode <> 2 Then Exit Sub
 		' Held keys repeat KeyDown; this check keeps one jog thread per press.
 		If Jog <> 0 Then Exit Sub
 		Select Case KeyCode
-			Case 69 'E
+			Case Keys.E
 				' The handle of the previous jog thread is closed before a new one is made.
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 1
 				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
-			Case 81 'Q
+			Case Keys.Q
 				If hJogThread Then CloseHandle(hJogThread)
 				Jog = 2
 				hJogThread = CreateThread(0, 0, JogRoutine, 0, 0, ThreadID)
@@ -115,7 +104,6 @@ Partial Friend Class TwoDMotion32
 
 	Private Sub JogWindow_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
-		Dim Shift As Integer = eventArgs.KeyData \ &H10000
 		If Jog = 0 Then Exit Sub
 		' Clearing Jog ends the thread loop. Step jogs just finish their last move; the four
 		' single-axis keys also need v_stop, since a velocity move runs on by itself.
@@ -262,7 +250,6 @@ Partial Friend Class TwoDMotion32
 	End Sub
 
 	Private Sub Timer1_Tick(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-		Dim Temp As Object
 		Dim TempPos() As Double
 		' Positions are read and plotted only for the PCI-8132 card type.
 		If ChoiceCardType = "PCI-8132" Then
@@ -276,32 +263,29 @@ Partial Friend Class TwoDMotion32
 				If JogStart = True Then
 					TempPos(0) = CurPosX
 					TempPos(1) = CurPosY
-					Temp = TempPos
 					' Jog mode shows only the current point, so the previous one is cleared first.
 					Scope.ClearPlots()
-					Scope.PlotXY(Temp, 0)
+					Scope.PlotXY(TempPos, 0)
 				ElseIf Pci_8134.motion_done(4 * cardNo + 2 * Pair) = 0 Or Pci_8134.motion_done(4 * cardNo + 2 * Pair + 1) = 0 Then
 					TempPos(0) = CurPosX
 					TempPos(1) = CurPosY
-					Temp = TempPos
 					Scope.ClearPlots()
-					Scope.PlotXY(Temp, 0)
+					Scope.PlotXY(TempPos, 0)
 				End If
 			ElseIf InterStart = True Then
 				' Point 0 is the start of the move; later ticks append the live position. k stops
 				' at 10000, after which each tick overwrites the last pair.
 				If k = 0 Then
-					PI(0) = StartX
-					PI(1) = StartY
+					PathPoints(0) = StartX
+					PathPoints(1) = StartY
 				Else
-					PI(2 * k) = CurPosX
-					PI(2 * k + 1) = CurPosY
-					Temp = PI
-					Scope.PlotXY(Temp, 1)
+					PathPoints(2 * k) = CurPosX
+					PathPoints(2 * k + 1) = CurPosY
+					Scope.PlotXY(PathPoints, 1)
 				End If
 				If k < 10000 Then k += 1
 				' Grow by one pair so the next tick's index 2k and 2k+1 already exist.
-				ReDim Preserve PI(2 * k + 1)
+				ReDim Preserve PathPoints(2 * k + 1)
 			End If 'If OpMode = 2 Then ElseIf...
 		Else
 			Exit Sub
@@ -412,7 +396,7 @@ Partial Friend Class TwoDMotion32
 			StartX = CurPosX
 			StartY = CurPosY
 			k = 0
-			ReDim PI(1)
+			ReDim PathPoints(1)
 			If hInterThread Then CloseHandle(hInterThread)
 			hInterThread = CreateThread(0, 0, InterRoutine, 0, 0, iThreadID)
 			RunButton = True
@@ -759,29 +743,21 @@ Partial Friend Class TwoDMotion32
 	End Function
 
 	Public Function PixelsToTwipsX(ByVal p As Single, ByVal gSDG As System.Drawing.Graphics) As Single
-		Dim G As System.Drawing.Graphics
-		G = gSDG
 		' 1440 twips per inch. Example: at 96 DPI one pixel is 15 twips, so 10 pixels give 150.
-		PixelsToTwipsX = p * (1440 / G.DpiX)
+		PixelsToTwipsX = p * (1440 / gSDG.DpiX)
 	End Function
 
 	Public Function PixelsToTwipsY(ByVal p As Single, ByVal gSDG As System.Drawing.Graphics) As Single
-		Dim G As System.Drawing.Graphics
-		G = gSDG
-		PixelsToTwipsY = p * (1440 / G.DpiY)
+		PixelsToTwipsY = p * (1440 / gSDG.DpiY)
 	End Function
 
 	Public Function TwipsToPixelsX(ByVal t As Single, ByVal gSDG As System.Drawing.Graphics) As Single
-		Dim G As System.Drawing.Graphics
-		G = gSDG
-		TwipsToPixelsX = t / (1440 / G.DpiX)
-		G.Dispose()
+		TwipsToPixelsX = t / (1440 / gSDG.DpiX)
+		gSDG.Dispose()
 	End Function
 
 	Public Function TwipsToPixelsY(ByVal t As Single, ByVal gSDG As System.Drawing.Graphics) As Single
-		Dim G As System.Drawing.Graphics
-		G = gSDG
-		TwipsToPixelsY = t / (1440 / G.DpiY)
-		G.Dispose()
+		TwipsToPixelsY = t / (1440 / gSDG.DpiY)
+		gSDG.Dispose()
 	End Function
 End Class

@@ -16,7 +16,7 @@ Partial Friend Class TwoDMotion32
     Dim XRatio As Object
     Dim YRatio As Double
     Dim RoomFactor As Integer
-    Dim PI() As Integer
+    Dim PathPoints() As Integer
     Dim k As Integer
     Dim StopButton As Object
     Dim RunButton As Boolean
