@@ -49,37 +49,34 @@ Partial Friend Class TwoDMotion54
 	End Sub
 	
 	Private Sub C_Clear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles C_Clear.Click
-		Dim i As Integer
 		' Zeroes both axis positions and the trace count, so recording restarts at slot 1 on an
 		' empty graph.
-		i = PCI_8154.B_8154_set_position(CShort(intChoiceAxisNo1), 0)
-		i = PCI_8154.B_8154_set_position(CShort(intChoiceAxisNo2), 0)
+		Call PCI_8154.B_8154_set_position(CShort(intChoiceAxisNo1), 0)
+		Call PCI_8154.B_8154_set_position(CShort(intChoiceAxisNo2), 0)
 		PPdataCount = 0
 		Scope.ClearPlots()
 	End Sub
 	
 	Private Sub Home_Forward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Home_Forward.Click
-		Dim Temp As Double
-		Dim OK As Short
+		Dim motionDone As Short
 		
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' HomeSel is 0 or 1 and is added to the first axis number, so homing axis Y assumes axis 2
 		' is axis 1 plus one, as set in Load. Homing is skipped unless the axis reports done (0).
-		OK = PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1 + HomeSel))
-		If OK <> 0 Then Exit Sub
-		Temp = PCI_8154.B_8154_home_move(CShort(intChoiceAxisNo1 + HomeSel), Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
+		motionDone = PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1 + HomeSel))
+		If motionDone <> 0 Then Exit Sub
+		Call PCI_8154.B_8154_home_move(CShort(intChoiceAxisNo1 + HomeSel), Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
 	End Sub
 	
 	Private Sub Home_Backward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Home_Backward.Click
-		Dim Temp As Double
-		Dim OK As Short
+		Dim motionDone As Short
 		
 		If Not DefInstance.IsInitializing Then Exit Sub
-		OK = PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1 + HomeSel))
-		If OK <> 0 Then Exit Sub
+		motionDone = PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1 + HomeSel))
+		If motionDone <> 0 Then Exit Sub
 		' Both speeds are forced negative here and positive in Home_Forward, so the sign stored in
 		' the speed arrays does not matter.
-		Temp = PCI_8154.B_8154_home_move(CShort(intChoiceAxisNo1 + HomeSel), -Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), -Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
+		Call PCI_8154.B_8154_home_move(CShort(intChoiceAxisNo1 + HomeSel), -Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), -Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
 	End Sub
 	
 	Private Sub DBoolean1_MouseDownEvent(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean1.MouseDownEvent
@@ -102,7 +99,6 @@ Partial Friend Class TwoDMotion54
 	End Sub
 	
 	Private Sub DBoolean2_MouseDownEvent(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean2.MouseDownEvent
-		Dim Temp As Double
 		' StopButton latches until MouseUp, so holding or repeating the press does not send the
 		' stop commands again.
 		If StopButton = False Then
@@ -110,14 +106,14 @@ Partial Friend Class TwoDMotion54
 			' When motion_done reports 10 the axis gets an emergency stop. Otherwise it gets a
 			' decelerated stop using T_Tdec. CDbl raises an error if T_Tdec is not numeric.
 			If PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 10 Then
-				Temp = PCI_8154.B_8154_emg_stop(CShort(intChoiceAxisNo1))
+				Call PCI_8154.B_8154_emg_stop(CShort(intChoiceAxisNo1))
 			Else
-				Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), CDbl(T_Tdec.Text))
+				Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), CDbl(T_Tdec.Text))
 			End If
 			If PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 10 Then
-				Temp = PCI_8154.B_8154_emg_stop(CShort(intChoiceAxisNo2))
+				Call PCI_8154.B_8154_emg_stop(CShort(intChoiceAxisNo2))
 			Else
-				Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), CDbl(T_Tdec.Text))
+				Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), CDbl(T_Tdec.Text))
 			End If
 			StopButton = True
 			DBoolean2.SetState(0, True)
@@ -130,9 +126,6 @@ Partial Friend Class TwoDMotion54
 	End Sub
 	
 	Private Sub JogWindow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim Temp As Double
-		Dim i As Integer
-		
 		' The last card index is used, with its first two axes. Card number times 4 gives the
 		' first axis: with MAX_CARDS_PCI_8154 = 2 the card is 1 and the axes are 4 and 5.
 		intChoiceCardNo1 = MAX_CARDS_PCI_8154 - 1
@@ -199,10 +192,9 @@ Partial Friend Class TwoDMotion54
 	End Sub
 	
 	Private Sub JogWindow_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
-		Dim Temp As Double
 		' Both axes get a decelerated stop before the worker threads are aborted.
-		Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
-		Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+		Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+		Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
 		Thread_InterThread32.Abort()
 		Thread_JogThread32.Abort()
 		bolTwoDMotion54a = False
@@ -351,40 +343,32 @@ Partial Friend Class TwoDMotion54
     End Sub
 	
 	Private Sub C_XF_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C_XF.MouseUp
-		Dim Temp As Double
-		
 		Jog = 0
         ' As with the keys, releasing the button stops the axis only in continuous jog, with a 0.1
         ' deceleration time.
         If JogType = 2 Then
-            Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+            Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
         End If
 	End Sub
 	
 	Private Sub C_YF_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C_YF.MouseUp
-		Dim Temp As Double
-		
 		Jog = 0
         If JogType = 2 Then
-            Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+            Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
         End If
 	End Sub
 	
 	Private Sub C_XB_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C_XB.MouseUp
-		Dim Temp As Double
-		
 		Jog = 0
 		If JogType = 2 Then
-			Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+			Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
 		End If
 	End Sub
 	
 	Private Sub C_YB_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C_YB.MouseUp
-		Dim Temp As Double
-		
 		Jog = 0
 		If JogType = 2 Then
-			Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+			Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
 		End If
 	End Sub
 	
@@ -424,7 +408,6 @@ Partial Friend Class TwoDMotion54
 	
 	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
-		Dim Temp As Double
 		
         'UPGRADE_WARNING: Couldn't resolve default property of object Jog. 按一下以取得詳細資訊: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         If Jog = 0 Then
@@ -438,25 +421,25 @@ Partial Friend Class TwoDMotion54
         End If
         Select Case KeyCode
             Case System.Windows.Forms.Keys.E
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
             Case System.Windows.Forms.Keys.Q
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
             Case System.Windows.Forms.Keys.Z
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
             Case System.Windows.Forms.Keys.C
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
             Case System.Windows.Forms.Keys.D
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
             Case System.Windows.Forms.Keys.W
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
             Case System.Windows.Forms.Keys.A
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
             Case System.Windows.Forms.Keys.X
-                Temp = PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
+                Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
             Case Else
         End Select
 	End Sub
@@ -541,7 +524,7 @@ Fvel_chk:
         ' bolInRWData is held True in Load around Button1_Click, so no card polling overlaps that
         ' call.
         If Not bolInRWData Then
-            Dim data1(1) As Double
+            Dim currentPos(1) As Double
             Call PCI_8154.B_8154_get_command(CShort(intChoiceAxisNo1), CurPosX)
             Call PCI_8154.B_8154_get_command(CShort(intChoiceAxisNo2), CurPosY)
             ' Writing T_CmdX and T_CmdY fires their TextChanged handlers on every tick, which
@@ -562,13 +545,13 @@ Fvel_chk:
             io_sts = PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2))
             txtMostat2.Text = Check_io_sts(io_sts)
             If SSTab1.SelectedIndex = 1 Then
-                data1(0) = CurPosX
-                data1(1) = CurPosY
+                currentPos(0) = CurPosX
+                currentPos(1) = CurPosY
                 If Not bolcenter Then
                     ' A point is recorded only when the position differs from the last stored
                     ' slot, so a still axis adds nothing. Positions are divided by 1000 for the
                     ' graph: 12500 becomes 12.5.
-                    If PPdataX(PPdataCount) <> data1(0) / 1000 Or PPdataY(PPdataCount) <> data1(1) / 1000 Then
+                    If PPdataX(PPdataCount) <> currentPos(0) / 1000 Or PPdataY(PPdataCount) <> currentPos(1) / 1000 Then
                         PPdataCount = PPdataCount + 1
                         ' PPdataX and PPdataY form a ring using slots 1 to 255. After wrapping,
                         ' the count restarts at 1, so slot 0 is compared only before the first
@@ -576,12 +559,12 @@ Fvel_chk:
                         If PPdataCount > 255 Then
                             PPdataCount = 1
                         End If
-                        PPdataX(PPdataCount) = data1(0) / 1000
-                        PPdataY(PPdataCount) = data1(1) / 1000
+                        PPdataX(PPdataCount) = currentPos(0) / 1000
+                        PPdataY(PPdataCount) = currentPos(1) / 1000
                         ' Points outside the current Scope axis range are still stored but are not
                         ' drawn.
-                        If ((data1(0) / 1000) >= Scope.XAxis.Minimum) And ((data1(0) / 1000) <= Scope.XAxis.Maximum) And ((data1(1) / 1000) >= Scope.YAxis.Minimum) And (data1(1) / 1000 <= Scope.YAxis.Maximum) Then
-                            Scope.AppendXY(data1(0) / 1000, data1(1) / 1000)
+                        If ((currentPos(0) / 1000) >= Scope.XAxis.Minimum) And ((currentPos(0) / 1000) <= Scope.XAxis.Maximum) And ((currentPos(1) / 1000) >= Scope.YAxis.Minimum) And (currentPos(1) / 1000 <= Scope.YAxis.Maximum) Then
+                            Scope.AppendXY(currentPos(0) / 1000, currentPos(1) / 1000)
                         End If
                     End If
                 Else

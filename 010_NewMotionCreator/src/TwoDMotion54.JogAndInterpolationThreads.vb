@@ -11,15 +11,15 @@ Loop0:
         Application.DoEvents()
 
         If bolInRWData = True Then GoTo Jog_Exit
-        Dim strJogSVel, strJogMVel, strJogTacc As Double
+        Dim jogSVel, jogMVel, jogTacc As Double
         Dim JogChangeMode As Boolean
         JogStart = True
         JogChangeMode = False
 
         ' CDbl throws on empty or non-numeric text, which ends this loop.
-        strJogSVel = CDbl(T_JogSVel.Text)
-        strJogMVel = CDbl(T_JogMVel.Text)
-        strJogTacc = CDbl(T_JogTacc.Text)
+        jogSVel = CDbl(T_JogSVel.Text)
+        jogMVel = CDbl(T_JogMVel.Text)
+        jogTacc = CDbl(T_JogTacc.Text)
         StepSize = CDbl(T_Step.Text)
 
 Loop1:
@@ -32,35 +32,35 @@ Loop1:
         ' steps every 200 ms poll.
         If Jog = 1 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize, StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize, StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
                 ' Coarse step: StepSize 0.5 gives a relative move of 500 on each axis.
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize * 1000, StepSize * 1000, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize * 1000, StepSize * 1000, jogSVel, jogMVel, jogTacc, jogTacc)
             End If
             GoTo Loop3
         End If
 
         If Jog = 2 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize, StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize, StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize * 1000, StepSize * 1000, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize * 1000, StepSize * 1000, jogSVel, jogMVel, jogTacc, jogTacc)
             End If
             GoTo Loop3
         End If
         If Jog = 3 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize, -StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize, -StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize * 1000, -StepSize * 1000, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), -StepSize * 1000, -StepSize * 1000, jogSVel, jogMVel, jogTacc, jogTacc)
             End If
             GoTo Loop3
         End If
         If Jog = 4 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize, -StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize, -StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize * 1000, -StepSize * 1000, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move_xy(CShort(intChoiceCardNo1), StepSize * 1000, -StepSize * 1000, jogSVel, jogMVel, jogTacc, jogTacc)
             End If
             GoTo Loop3
         End If
@@ -68,12 +68,12 @@ Loop1:
         If Jog = 5 Then
             ' Single-axis steps still wait for motion_done to return 0 on both axes.
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo1), StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo1), StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 Then
                 ' JogChangeMode makes the continuous move start only once per session, and the
                 ' motion_done check is not applied here.
                 If JogChangeMode = False Then
-                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo1), strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo1), jogSVel, jogMVel, jogTacc, jogTacc)
                 End If
                 JogChangeMode = True
             End If
@@ -82,10 +82,10 @@ Loop1:
 
         If Jog = 6 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo2), StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo2), StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 Then
                 If JogChangeMode = False Then
-                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo2), strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo2), jogSVel, jogMVel, jogTacc, jogTacc)
                 End If
                 JogChangeMode = True
             End If
@@ -94,11 +94,11 @@ Loop1:
 
         If Jog = 7 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo1), -StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo1), -StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 Then
                 If JogChangeMode = False Then
                     ' Negative start and maximum speeds give motion in the minus direction.
-                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo1), -strJogSVel, -strJogMVel, strJogTacc, strJogTacc)
+                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo1), -jogSVel, -jogMVel, jogTacc, jogTacc)
                 End If
                 JogChangeMode = True
             End If
@@ -107,10 +107,10 @@ Loop1:
 
         If Jog = 8 Then
             If JogType = 1 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1)) = 0 And PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo2)) = 0 Then
-                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo2), -StepSize, strJogSVel, strJogMVel, strJogTacc, strJogTacc)
+                PCI_8154.B_8154_start_tr_move(CShort(intChoiceAxisNo2), -StepSize, jogSVel, jogMVel, jogTacc, jogTacc)
             ElseIf JogType = 2 Then
                 If JogChangeMode = False Then
-                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo2), -strJogSVel, -strJogMVel, strJogTacc, strJogTacc)
+                    PCI_8154.B_8154_sv_move(CShort(intChoiceAxisNo2), -jogSVel, -jogMVel, jogTacc, jogTacc)
                 End If
                 JogChangeMode = True
             End If

@@ -17,13 +17,13 @@ Partial Friend Class TwoDMotion54
 	''' INT_enable index 2 * (MAX_CARDS_PCI_8154 - 1).
 	''' </summary>
 	Sub Load_Config54()
-		Dim strdefault As String
+		Dim section As String
 		Dim lpReturnedString As String
 		Dim nsize As Long
 		Dim ax As Integer
         Dim nfun As Integer
 		Dim cur As System.Windows.Forms.Cursor
-		Dim sectionname As String
+		Dim keyName As String
 		' Saved so the caller's cursor comes back once loading ends.
 		cur = Me.Cursor
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -32,184 +32,181 @@ Partial Friend Class TwoDMotion54
 		
 		lpReturnedString = New String(Chr(0), 255)
 		
-		strdefault = "System"
+		section = "System"
 		
-		sectionname = "MOTIONCREATOR_Ver"
-		' In the System and card sections, strdefault holds the section and sectionname holds the
-		' key. In the axis loops the roles swap: strdefault holds "AxisN" as the section and
-		' sectionname holds the key.
-		nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+		keyName = "MOTIONCREATOR_Ver"
+		nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
 		
 		lpReturnedString = New String(Chr(0), 255)
 		
-		strdefault = "System"
+		section = "System"
 		
-		sectionname = "DRVIER_Ver"
-        nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+		keyName = "DRVIER_Ver"
+        nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
 		lpReturnedString = New String(Chr(0), 255)
 		
-		strdefault = "System"
+		section = "System"
 		
-		sectionname = "DLL_Ver"
-        nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+		keyName = "DLL_Ver"
+        nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
 		
         For nfun = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(nfun) = True Then
-                sectionname = "Card" & CStr(nfun)
+                section = "Card" & CStr(nfun)
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "FIRMWARE_Ver"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "FIRMWARE_Ver"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 ' Each card covers only the first two of a block of four axis numbers. Card 0
                 ' reads Axis0 and Axis1, and card 1 reads Axis4 and Axis5.
                 For ax = 4 * nfun To 4 * nfun + 1
-                    strdefault = "Axis" & CStr(ax)
+                    section = "Axis" & CStr(ax)
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ALM_logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ALM_logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ' Every read passes "0" as the default, so a missing key stores 0 in the
                     ' array.
                     alm_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ALM_Mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ALM_Mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     alm_mode(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "INP_Enable"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "INP_Enable"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     inp_enable(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "INP_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "INP_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     inp_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "LIMIT_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "LIMIT_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     LIMIT_Logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "PCS_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "PCS_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     pcs_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "LTC_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "LTC_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ltc_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ERC_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ERC_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     erc_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ERC_Pulse_Width"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ERC_Pulse_Width"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ERC_Pulse_Width(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ERC_Mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ERC_Mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     erc_mode(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "PLS_Iptmode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "PLS_Iptmode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     PLS_Iptmode(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "PLS_logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "PLS_logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     PLS_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "PLS_outmode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "PLS_outmode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     PLS_outmode(ax) = CInt(lpReturnedString)
                     lpReturnedString = New String(Chr(0), 255)
 
-                    sectionname = "Move_Ratio"
+                    keyName = "Move_Ratio"
 
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ' CDbl parses with the current culture's decimal separator, so a fractional
                     ' ratio depends on the machine's regional settings.
                     move_ratio(ax) = CDbl(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "LTC_Src"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "LTC_Src"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ltc_src(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Feedback_Src"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Feedback_Src"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Feedback_Src(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Home_mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Home_mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Home_mode(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ORG_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ORG_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     org_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "EZ_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "EZ_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ez_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "EZ_Count"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "EZ_Count"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ez_count(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "ERC_Out"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "ERC_Out"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ERC_Out(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "PLUS_Limit"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "PLUS_Limit"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     PLUS_Limit(ax) = CDbl(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "NEG_Limit"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "NEG_Limit"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     NEG_Limit(ax) = CDbl(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "FA_Speed"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "FA_Speed"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     FA_Speed(ax) = CDbl(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "SD_Mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "SD_Mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     sd_mode(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "SD_Logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "SD_Logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     sd_logic(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "SD_Latch"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "SD_Latch"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     sd_latch(ax) = CInt(lpReturnedString)
 
 
-                    sectionname = "SVON_logic"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "SVON_logic"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     SVON_logic(ax) = CInt(lpReturnedString)
 
-                    sectionname = "Limit_mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Limit_mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Limit_mode(ax) = CInt(lpReturnedString)
 
                     ' A missing Move_Ratio key reads as 0, so the ratio falls back to 1 before it
@@ -229,100 +226,100 @@ Partial Friend Class TwoDMotion54
 		
         For nfun = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(nfun) = True Then
-                sectionname = "Card" & CStr(nfun)
+                section = "Card" & CStr(nfun)
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_end_pos1"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_end_pos1"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 ' Circular-move values are stored once per card at index nfun. They are read but
                 ' not sent to the card here.
                 Two_axis_circular_move_end_pos1(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_end_pos2"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_end_pos2"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_end_pos2(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_center_pos1"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_center_pos1"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_center_pos1(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_center_pos2"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_center_pos2"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_center_pos2(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_speed_min"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_speed_min"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_speed_min(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_speed_max"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_speed_max"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_speed_max(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_time_acc"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_time_acc"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_time_acc(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_time_dec"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_time_dec"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_time_dec(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_s_vsacc"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_s_vsacc"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_s_vsacc(nfun) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
-                strdefault = "Two_axis_circular_move_s_vsdec"
-                nsize = GetPrivateProfileString(sectionname, strdefault, "0", lpReturnedString, 256, DesFile)
+                keyName = "Two_axis_circular_move_s_vsdec"
+                nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 Two_axis_circular_move_s_vsdec(nfun) = CDbl(lpReturnedString)
 
                 ' Same two axes per card as the first pass. The values read from 8154.ini for
                 ' these axes are still held in the arrays.
                 For ax = 4 * nfun To (4 * nfun + 1)
-                    strdefault = "Axis" & CStr(ax)
+                    section = "Axis" & CStr(ax)
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "int_factor"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "int_factor"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     int_factor(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Soft_Limit_enable"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Soft_Limit_enable"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Soft_Limit_enable(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Soft_Limit_mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Soft_Limit_mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Soft_Limit_mode(ax) = CInt(lpReturnedString)
 
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "sd_enable"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "sd_enable"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     sd_enable(ax) = CInt(lpReturnedString)
 
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Speed_range"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Speed_range"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ' Speed_range is read only from this file, after the fallback check in the
                     ' first pass has already run for this axis.
                     Speed_range(ax) = CDbl(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Single_axis_move_profile"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Single_axis_move_profile"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Single_axis_move_profile(ax) = CInt(lpReturnedString)
 
                     lpReturnedString = New String(Chr(0), 255)
-                    sectionname = "Home_mode"
-                    nsize = GetPrivateProfileString(strdefault, sectionname, "0", lpReturnedString, 256, DesFile)
+                    keyName = "Home_mode"
+                    nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     ' This read replaces the Home_mode value taken from 8154.ini. If the key is
                     ' missing here, the axis gets 0 even when 8154.ini held a different value.
                     Home_mode(ax) = CInt(lpReturnedString)

@@ -9,10 +9,10 @@ Public Sub Save_Config54()
     Dim i, j, Firmware_Ver, Driver_Ver, DLL_Ver As Integer
     Dim AxisStr, SelCardStr As String
     Dim r As Long
-    Dim FO_Wait As System.Windows.Forms.Cursor
+    Dim OldCursor As System.Windows.Forms.Cursor
 
         'assign the wait cursor to the application
-    FO_Wait = Cursor
+    OldCursor = Cursor
     ' The previous cursor is kept and put back once both files are written.
     Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -164,14 +164,14 @@ Public Sub Save_Config54()
 
     Next
 
-    Cursor = FO_Wait
+    Cursor = OldCursor
 End Sub
 
     Private Sub Distance1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance1.TextChanged
         ' These handlers act only while IsInitializing is True. While it is False, every edit is
         ' ignored and nothing is stored.
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         ' Next_Card sets para_flag to 1 while DisplayData refills the boxes, so the reload does
         ' not write values back into the arrays.
@@ -185,14 +185,14 @@ End Sub
         Exit Sub
 ' Any runtime error in the conversion lands here. A failed CDbl never reaches the assignment, so
 ' the array keeps its previous value while the box keeps the typed text.
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
 
     Private Sub Distance2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance2.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         If para_flag = 1 Then Exit Sub
 
@@ -204,14 +204,14 @@ LateralColumn_Error_Renamed:
             Distance2.Text = CStr(Two_axis_circular_move_end_pos2(intChoiceCardNo2))
         End If
         Exit Sub
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
 
     Private Sub Pos_Center_X_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pos_Center_X.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         If para_flag = 1 Then Exit Sub
 
@@ -221,13 +221,13 @@ LateralColumn_Error_Renamed:
             Pos_Center_X.Text = CStr(Two_axis_circular_move_center_pos1(intChoiceCardNo1))
         End If
         Exit Sub
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
     End Sub
 
     Private Sub Pos_Center_Y_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pos_Center_Y.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         If para_flag = 1 Then Exit Sub
 
@@ -237,13 +237,13 @@ LateralColumn_Error_Renamed:
             Pos_Center_Y.Text = CStr(Two_axis_circular_move_center_pos2(intChoiceCardNo2))
         End If
         Exit Sub
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
     End Sub
 
     Private Sub T_Tdec_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles T_Tdec.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         If para_flag = 1 Then Exit Sub
 
@@ -253,13 +253,13 @@ LateralColumn_Error_Renamed:
             T_Tdec.Text = CStr(Two_axis_circular_move_time_dec(intChoiceCardNo1))
         End If
         Exit Sub
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
     End Sub
 
     Private Sub S_Sacc_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Sacc.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         If para_flag = 1 Then Exit Sub
 
@@ -269,13 +269,13 @@ LateralColumn_Error_Renamed:
             S_Sacc.Text = CStr(Two_axis_circular_move_s_vsacc(intChoiceCardNo1))
         End If
         Exit Sub
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
     End Sub
 
     Private Sub S_Sdec_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Sdec.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo LateralColumn_Error_Renamed
+        On Error GoTo ErrHandler
 
         If para_flag = 1 Then Exit Sub
 
@@ -285,7 +285,7 @@ LateralColumn_Error_Renamed:
             S_Sdec.Text = CStr(Two_axis_circular_move_s_vsdec(intChoiceCardNo1))
         End If
         Exit Sub
-LateralColumn_Error_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
     End Sub
 
@@ -293,7 +293,7 @@ LateralColumn_Error_Renamed:
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Both radio buttons raise CheckedChanged on a switch. Only the one becoming checked
         ' changes the profile.
-        If CBool(eventSender.Checked) = True Then
+        If eventSender.Checked Then
             ' The profile is kept per axis, under the X axis intChoiceAxisNo1. Save_Config54
             ' writes it per axis to 8154MC.ini.
             Single_axis_move_profile(intChoiceAxisNo1) = 0
@@ -312,7 +312,7 @@ LateralColumn_Error_Renamed:
 
     Private Sub Vel_S_Curve_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Vel_S_Curve.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) = True Then
+        If eventSender.Checked Then
             Single_axis_move_profile(intChoiceAxisNo1) = 1
             If Single_axis_move_profile(intChoiceAxisNo1) = 0 Then
                 S_Sacc.Enabled = False
@@ -328,7 +328,7 @@ LateralColumn_Error_Renamed:
 
     Private Sub DIR_CW_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DIR_CW.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) = True Then
+        If eventSender.Checked Then
             ' srtDIR is 0 for clockwise and 1 for counter-clockwise.
             srtDIR = 0
         End If
@@ -336,7 +336,7 @@ LateralColumn_Error_Renamed:
 
     Private Sub DIR_CCW_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DIR_CCW.CheckedChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        If CBool(eventSender.Checked) = True Then
+        If eventSender.Checked Then
             srtDIR = 1
         End If
     End Sub
