@@ -53,7 +53,7 @@ Partial Class TwoDMotion74
 	End Sub
 
 	Private Sub Home_Forward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Home_Forward.Click
-		Dim io_sts As Integer
+		Dim motionDone As Integer
 
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
@@ -61,24 +61,24 @@ Partial Class TwoDMotion74
 
 		' HomeSel, 0 or 1 from O_HX/O_HY, picks the first or second axis. Homing starts only if
 		' that axis reports motion_done 0.
-		io_sts = PCI_8174.B_8174_motion_done(CShort((intChoiceAxisNo1 + HomeSel)))
-		If io_sts = 0 Then
-			PCI_8174.B_8174_home_move(CShort((intChoiceAxisNo1 + HomeSel)), Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
+		motionDone = PCI_8174.B_8174_motion_done(CShort(intChoiceAxisNo1 + HomeSel))
+		If motionDone = 0 Then
+			PCI_8174.B_8174_home_move(CShort(intChoiceAxisNo1 + HomeSel), Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
 		End If
 	End Sub
 
 	Private Sub Home_Backward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Home_Backward.Click
-		Dim io_sts As Integer
+		Dim motionDone As Integer
 
 		If Not DefInstance.IsInitializing Then
 			Exit Sub
 		End If
 
-		io_sts = PCI_8174.B_8174_motion_done(CShort((intChoiceAxisNo1 + HomeSel)))
-		If io_sts = 0 Then
+		motionDone = PCI_8174.B_8174_motion_done(CShort(intChoiceAxisNo1 + HomeSel))
+		If motionDone = 0 Then
 			' Speeds are forced negative here and positive in Home_Forward, so the button alone
 			' decides direction, whatever sign is stored.
-			PCI_8174.B_8174_home_move(CShort((intChoiceAxisNo1 + HomeSel)), -Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), -Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
+			PCI_8174.B_8174_home_move(CShort(intChoiceAxisNo1 + HomeSel), -Math.Abs(Two_axis_circular_move_speed_min(intChoiceCardNo1)), -Math.Abs(Two_axis_circular_move_speed_max(intChoiceCardNo1)), Two_axis_circular_move_time_acc(intChoiceCardNo1))
 		End If
 	End Sub
 
@@ -93,7 +93,7 @@ Partial Class TwoDMotion74
 				RunButton = True
 			End If
 
-			DBoolean1.SetState(0, CShort(-1))
+			DBoolean1.SetState(0, -1)
 		End If
 	End Sub
 
@@ -123,7 +123,7 @@ Partial Class TwoDMotion74
 			End If
 
 			StopButton = True
-			DBoolean2.SetState(0, CShort(-1))
+			DBoolean2.SetState(0, -1)
 		End If
 	End Sub
 
@@ -575,7 +575,7 @@ ErrT_Tacc:
 
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Dim Pos(1) As Double
-        Dim i, x As Integer
+        Dim i, curSpeed As Integer
 
 
 		If ChoiceCardType = "PCI-8174" Then
@@ -611,11 +611,11 @@ ErrT_Tacc:
             T_CurY.Text = Str(CurPosY)
 
 
-            PCI_8174.B_8174_get_current_speed(CShort(intChoiceAxisNo1), x)
-			Speed_X.Text = CStr(x)
+            PCI_8174.B_8174_get_current_speed(CShort(intChoiceAxisNo1), curSpeed)
+			Speed_X.Text = CStr(curSpeed)
 
-            PCI_8174.B_8174_get_current_speed(CShort(intChoiceAxisNo2), x)
-			Speed_Y.Text = CStr(x)
+            PCI_8174.B_8174_get_current_speed(CShort(intChoiceAxisNo2), curSpeed)
+			Speed_Y.Text = CStr(curSpeed)
 
             io_sts = PCI_8174.B_8174_motion_done(CShort(intChoiceAxisNo1))
 			txtMostat1.Text = Check_io_sts(io_sts)

@@ -12,7 +12,7 @@ Partial Friend Class TwoDMotion74
             Application.DoEvents()
             If bolInRWData = False Then
                 JogStart = True
-                Dim bolBrk As Boolean = False
+                Dim bolSvMoveSent As Boolean = False
                 ' CDbl throws on blank or non-numeric text, and nothing here catches it.
                 Dim dblJ_VS As Double = CDbl(T_JogSVel.Text)
                 Dim dblJ_V As Double = CDbl(T_JogMVel.Text)
@@ -59,19 +59,19 @@ Partial Friend Class TwoDMotion74
                                 ' CShort throws OverflowException for an axis number above 32767.
                                 B_8174_start_tr_move(CShort(intChoiceAxisNo1), StepSize, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
                             ElseIf JogType = 2 Then
-                                ' sv_move is sent only once per jog session. bolBrk stays True
+                                ' sv_move is sent only once per jog session. bolSvMoveSent stays True
                                 ' until Jog returns to 0 and the outer loop declares a fresh
-                                ' bolBrk, so a held jog does not resend the speed command every
+                                ' bolSvMoveSent, so a held jog does not resend the speed command every
                                 ' 200 ms.
-                                If bolBrk = False Then B_8174_sv_move(intChoiceAxisNo1, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
-                                bolBrk = True
+                                If bolSvMoveSent = False Then B_8174_sv_move(intChoiceAxisNo1, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
+                                bolSvMoveSent = True
                             End If
                         Case 6
                             If JogType = 1 And B_8174_motion_done(intChoiceAxisNo1) = 0 And B_8174_motion_done(intChoiceAxisNo2) = 0 Then
                                 B_8174_start_tr_move(CShort(intChoiceAxisNo2), StepSize, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
                             ElseIf JogType = 2 Then
-                                If bolBrk = False Then B_8174_sv_move(intChoiceAxisNo2, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
-                                bolBrk = True
+                                If bolSvMoveSent = False Then B_8174_sv_move(intChoiceAxisNo2, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
+                                bolSvMoveSent = True
                             End If
                         Case 7
                             If JogType = 1 And B_8174_motion_done(intChoiceAxisNo1) = 0 And B_8174_motion_done(intChoiceAxisNo2) = 0 Then
@@ -79,15 +79,15 @@ Partial Friend Class TwoDMotion74
                             ElseIf JogType = 2 Then
                                 ' The negative direction comes from negating both the start and
                                 ' maximum speed; the acceleration times stay positive.
-                                If bolBrk = False Then B_8174_sv_move(intChoiceAxisNo1, -dblJ_VS, -dblJ_V, dblJ_acc, dblJ_acc)
-                                bolBrk = True
+                                If bolSvMoveSent = False Then B_8174_sv_move(intChoiceAxisNo1, -dblJ_VS, -dblJ_V, dblJ_acc, dblJ_acc)
+                                bolSvMoveSent = True
                             End If
                         Case 8
                             If JogType = 1 And B_8174_motion_done(intChoiceAxisNo1) = 0 And B_8174_motion_done(intChoiceAxisNo2) = 0 Then
                                 B_8174_start_tr_move(CShort(intChoiceAxisNo2), -StepSize, dblJ_VS, dblJ_V, dblJ_acc, dblJ_acc)
                             ElseIf JogType = 2 Then
-                                If bolBrk = False Then B_8174_sv_move(intChoiceAxisNo2, -dblJ_VS, -dblJ_V, dblJ_acc, dblJ_acc)
-                                bolBrk = True
+                                If bolSvMoveSent = False Then B_8174_sv_move(intChoiceAxisNo2, -dblJ_VS, -dblJ_V, dblJ_acc, dblJ_acc)
+                                bolSvMoveSent = True
                             End If
                     End Select
                     ' The 200 ms wait sets how often a held step jog can issue its next step.

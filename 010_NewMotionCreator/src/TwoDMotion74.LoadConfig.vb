@@ -15,7 +15,7 @@ Partial Friend Class TwoDMotion74
     ''' </summary>
     Sub Load_Config74()
         Dim IniStr As String
-        Dim PrivateProfileString As Long
+        Dim retVal As Long
         Dim i As Integer, j As Integer
 
         Dim OldCursor As System.Windows.Forms.Cursor
@@ -28,13 +28,13 @@ Partial Friend Class TwoDMotion74
         DesFile = WinDir & "\8174.ini"
 
         IniStr = New String(Chr(0), 255)
-        PrivateProfileString = GetPrivateProfileString("System", "MOTIONCREATOR_Ver", "0", IniStr, 256, DesFile)
+        retVal = GetPrivateProfileString("System", "MOTIONCREATOR_Ver", "0", IniStr, 256, DesFile)
 
         IniStr = New String(Chr(0), 255)
-        PrivateProfileString = GetPrivateProfileString("System", "DRVIER_Ver", "0", IniStr, 256, DesFile)
+        retVal = GetPrivateProfileString("System", "DRVIER_Ver", "0", IniStr, 256, DesFile)
 
         IniStr = New String(Chr(0), 255)
-        PrivateProfileString = GetPrivateProfileString("System", "DLL_Ver", "0", IniStr, 256, DesFile)
+        retVal = GetPrivateProfileString("System", "DLL_Ver", "0", IniStr, 256, DesFile)
 
         ' Cards whose status is not True are skipped in both passes. Their array slots keep the
         ' values they held before this call.
@@ -45,132 +45,132 @@ Partial Friend Class TwoDMotion74
                 ' Each read starts from a fresh null-filled buffer, so a shorter value is not
                 ' followed by characters left over from the previous one.
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "FIRMWARE_Ver", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "FIRMWARE_Ver", "0", IniStr, 256, DesFile)
                 ' Axis numbers advance by four per card, but only the first two of each block are
                 ' read and configured. For example, card 1 covers Axis4 and Axis5. Each per-axis
                 ' array must reach index 4*i+1 for the highest installed card.
                 For j = 4 * i To ((4 * i) + 1)
                     section = "Axis" & j
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ALM_logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ALM_logic", "0", IniStr, 256, DesFile)
                     ' A missing key gives the default "0". Text that is not a number makes CInt
                     ' throw InvalidCastException.
                     alm_logic(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ALM_Mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ALM_Mode", "0", IniStr, 256, DesFile)
                     alm_mode(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "INP_Enable", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "INP_Enable", "0", IniStr, 256, DesFile)
                     inp_enable(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "INP_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "INP_Logic", "0", IniStr, 256, DesFile)
                     inp_logic(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "LIMIT_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "LIMIT_Logic", "0", IniStr, 256, DesFile)
                     LIMIT_Logic(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "PCS_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PCS_Logic", "0", IniStr, 256, DesFile)
                     pcs_logic(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "LTC_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "LTC_Logic", "0", IniStr, 256, DesFile)
                     ltc_logic(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ERC_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Logic", "0", IniStr, 256, DesFile)
                     erc_logic(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ERC_Pulse_Width", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Pulse_Width", "0", IniStr, 256, DesFile)
                     ERC_Pulse_Width(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ERC_Mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Mode", "0", IniStr, 256, DesFile)
                     erc_mode(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "PLS_Iptmode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLS_Iptmode", "0", IniStr, 256, DesFile)
                     PLS_Iptmode(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "PLS_logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLS_logic", "0", IniStr, 256, DesFile)
                     PLS_logic(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "PLS_outmode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLS_outmode", "0", IniStr, 256, DesFile)
                     PLS_outmode(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Move_Ratio", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Move_Ratio", "0", IniStr, 256, DesFile)
                     ' CDbl parses with the current culture, so the decimal separator in the file
                     ' must match the machine's regional settings.
                     move_ratio(j) = CDbl(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "LTC_Src", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "LTC_Src", "0", IniStr, 256, DesFile)
                     ltc_src(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Feedback_Src", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Feedback_Src", "0", IniStr, 256, DesFile)
                     Feedback_Src(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Home_mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Home_mode", "0", IniStr, 256, DesFile)
                     Home_mode(j) = CInt(IniStr)
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ORG_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ORG_Logic", "0", IniStr, 256, DesFile)
                     org_logic(j) = CInt(IniStr)
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "EZ_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "EZ_Logic", "0", IniStr, 256, DesFile)
                     ez_logic(j) = CInt(IniStr)
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "EZ_Count", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "EZ_Count", "0", IniStr, 256, DesFile)
                     ez_count(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "ERC_Out", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Out", "0", IniStr, 256, DesFile)
                     ERC_Out(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "PLUS_Limit", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLUS_Limit", "0", IniStr, 256, DesFile)
                     PLUS_Limit(j) = CDbl(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "NEG_Limit", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "NEG_Limit", "0", IniStr, 256, DesFile)
                     NEG_Limit(j) = CDbl(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "FA_Speed", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "FA_Speed", "0", IniStr, 256, DesFile)
                     FA_Speed(j) = CDbl(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "SD_Mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SD_Mode", "0", IniStr, 256, DesFile)
                     sd_mode(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "SD_Logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SD_Logic", "0", IniStr, 256, DesFile)
                     sd_logic(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "SD_Latch", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SD_Latch", "0", IniStr, 256, DesFile)
                     sd_latch(j) = CInt(IniStr)
 
 
-                    PrivateProfileString = GetPrivateProfileString(section, "SVON_logic", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SVON_logic", "0", IniStr, 256, DesFile)
                     SVON_logic(j) = CInt(IniStr)
 
-                    PrivateProfileString = GetPrivateProfileString(section, "Limit_mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Limit_mode", "0", IniStr, 256, DesFile)
                     Limit_mode(j) = CInt(IniStr)
 
                     ' A missing Move_Ratio key yields the default "0", so an unset ratio is sent
@@ -193,43 +193,43 @@ Partial Friend Class TwoDMotion74
                 Dim section As String = "Card" & i
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_end_pos1", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_end_pos1", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_end_pos1(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_end_pos2", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_end_pos2", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_end_pos2(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_center_pos1", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_center_pos1", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_center_pos1(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_center_pos2", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_center_pos2", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_center_pos2(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_speed_min", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_speed_min", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_speed_min(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_speed_max", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_speed_max", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_speed_max(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_time_acc", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_time_acc", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_time_acc(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_time_dec", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_time_dec", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_time_dec(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_s_vsacc", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_s_vsacc", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_s_vsacc(i) = CDbl(IniStr)
 
                 IniStr = New String(Chr(0), 255)
-                PrivateProfileString = GetPrivateProfileString(section, "Two_axis_circular_move_s_vsdec", "0", IniStr, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_s_vsdec", "0", IniStr, 256, DesFile)
                 Two_axis_circular_move_s_vsdec(i) = CDbl(IniStr)
 
                 ' No board setting is applied until this second loop. Values from both files are
@@ -239,28 +239,28 @@ Partial Friend Class TwoDMotion74
                     section = "Axis" & j
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "int_factor", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "int_factor", "0", IniStr, 256, DesFile)
                     int_factor(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Soft_Limit_enable", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Soft_Limit_enable", "0", IniStr, 256, DesFile)
                     Soft_Limit_enable(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Soft_Limit_mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Soft_Limit_mode", "0", IniStr, 256, DesFile)
                     Soft_Limit_mode(j) = CInt(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "sd_enable", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "sd_enable", "0", IniStr, 256, DesFile)
                     sd_enable(j) = CInt(IniStr)
 
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Speed_range", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Speed_range", "0", IniStr, 256, DesFile)
                     Speed_range(j) = CDbl(IniStr)
 
                     IniStr = New String(Chr(0), 255)
-                    PrivateProfileString = GetPrivateProfileString(section, "Single_axis_move_profile", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Single_axis_move_profile", "0", IniStr, 256, DesFile)
                     Single_axis_move_profile(j) = CInt(IniStr)
 
 
@@ -268,7 +268,7 @@ Partial Friend Class TwoDMotion74
                     ' This read always replaces the Home_mode taken from 8174.ini, and a missing
                     ' key here sets it to 0, so only the 8174MC.ini value reaches
                     ' B_8174_set_home_config.
-                    PrivateProfileString = GetPrivateProfileString(section, "Home_mode", "0", IniStr, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Home_mode", "0", IniStr, 256, DesFile)
                     Home_mode(j) = CInt(IniStr)
 
                     ' Logic levels and pulse modes are set before the home, soft-limit and SD
