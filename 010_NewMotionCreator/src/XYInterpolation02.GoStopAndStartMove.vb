@@ -111,7 +111,7 @@ Partial Friend Class XYInterpolation02
     End Sub
     Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
         Dim pos As Double
-        Dim m_direction As Integer
+        Dim moveMode As Integer
         Dim target_pos As Double
         If cbo_Operation_Mode.SelectedIndex = 0 Then
 
@@ -131,9 +131,9 @@ Partial Friend Class XYInterpolation02
 
             intChoiceCardNo = intChoiceCardNo1
             intChoiceAxisNo = intChoiceAxisNo1
-            m_direction = cbo_Operation_Mode_1.SelectedIndex
+            moveMode = cbo_Operation_Mode_1.SelectedIndex
             If plus = 1 Then
-                If m_direction = 0 Then
+                If moveMode = 0 Then
 
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_ta_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
@@ -168,7 +168,7 @@ Partial Friend Class XYInterpolation02
                             move_direction(intChoiceAxisNo2) = -1
                         End If
                     End If
-                ElseIf m_direction = 1 Then
+                ElseIf moveMode = 1 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_tr_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         If Single_axis_move_position_rel(intChoiceAxisNo1) > 0 Then
@@ -196,7 +196,7 @@ Partial Friend Class XYInterpolation02
                     End If
                 End If
             Else
-                If m_direction = 0 Then
+                If moveMode = 0 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_ta_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         Call B_8102_get_target_pos(intChoiceAxisNo1, target_pos)
@@ -230,7 +230,7 @@ Partial Friend Class XYInterpolation02
                             move_direction(intChoiceAxisNo2) = -1
                         End If
                     End If
-                ElseIf m_direction = 1 Then
+                ElseIf moveMode = 1 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 
                         Call B_8102_start_tr_move_xy(intChoiceCardNo, -1 * Single_axis_move_position_rel(intChoiceAxisNo1), -1 * Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
@@ -280,7 +280,7 @@ Partial Friend Class XYInterpolation02
             intChoiceCardNo = intChoiceCardNo1
             intChoiceAxisNo = intChoiceAxisNo1
 
-            m_direction = cbo_Operation_Mode_1.SelectedIndex
+            moveMode = cbo_Operation_Mode_1.SelectedIndex
             dblCenterX = CDbl(Pos_Center_X.Text)
             dblCenterY = CDbl(Pos_Center_Y.Text)
 
@@ -291,7 +291,7 @@ Partial Friend Class XYInterpolation02
             End If
 
             If plus = 1 Then
-                If m_direction = 0 Then
+                If moveMode = 0 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_ta_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         Call B_8102_get_target_pos(intChoiceAxisNo1, target_pos)
@@ -325,7 +325,7 @@ Partial Friend Class XYInterpolation02
                             move_direction(intChoiceAxisNo2) = -1
                         End If
                     End If
-                ElseIf m_direction = 1 Then
+                ElseIf moveMode = 1 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_tr_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         If Single_axis_move_position_rel(intChoiceAxisNo1) > 0 Then
@@ -353,7 +353,7 @@ Partial Friend Class XYInterpolation02
                     End If
                 End If
             Else
-                If m_direction = 0 Then
+                If moveMode = 0 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_ta_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         Call B_8102_get_target_pos(intChoiceAxisNo1, target_pos)
@@ -387,7 +387,7 @@ Partial Friend Class XYInterpolation02
                             move_direction(intChoiceAxisNo2) = -1
                         End If
                     End If
-                ElseIf m_direction = 1 Then
+                ElseIf moveMode = 1 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                         Call B_8102_start_tr_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         If Single_axis_move_position_rel(intChoiceAxisNo1) > 0 Then

@@ -288,8 +288,7 @@ Partial Friend Class XYInterpolation02
     ''' again.
     ''' </summary>
     Private Sub frmhelp_txt(ByVal sendbox As String)
-        Dim strcase As String = sendbox
-        Select Case strcase
+        Select Case sendbox
             Case "Vel_T_Curve"
 				txtfrmhelp="Single_axis_move_profile(intChoiceAxisNo1) = 0"
 			Case "Vel_S_Curve"

@@ -44,18 +44,17 @@ Partial Friend Class XYInterpolation02
     End Property
 
     Private Sub cbo_Operation_Mode_1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbo_Operation_Mode_1.SelectedIndexChanged
-        Dim Index As Integer = cbo_Operation_Mode_1.SelectedIndex
 
     End Sub
 
     Private Sub Command9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         'clear the current graph
-        On Error GoTo test
+        On Error GoTo ErrHandler
         DXYGraph1.ClearPlots()
-test:
+ErrHandler:
     End Sub
 
-    Private Sub xygraph_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub XYInterpolation02_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         cbo_Operation_Mode.SelectedIndex = 0
         cbo_Operation_Mode_1.SelectedIndex = 0
@@ -68,8 +67,6 @@ test:
         intChoiceAxisNo2 = (MAX_CARDS_PCI_8102 - 1) * 2 + 1
 
         Load_Config02()
-
-        Dim bolApply As Boolean
 
         ' While para_flag is 1, the TextChanged handlers ignore the text that DisplayData writes,
         ' so loading values does not write them back into the arrays.
@@ -189,7 +186,7 @@ ErrHandler:
                 ' error handler clears it so that a failed read does not stop all later ticks.
                 If timer1go = False Then
                     timer1go = True
-                    Dim value As Integer
+                    Dim commandPos As Integer
                     Dim velocity As Double
                     B_8102_get_current_speed(intChoiceAxisNo1, velocity)
                     ' move_direction gives the reported speed its sign for display.
@@ -200,18 +197,15 @@ ErrHandler:
                     velcityarray(1) = velocity * move_direction(intChoiceAxisNo2)
                     Show_Vel_2.Text = velcityarray(1)
 
-                    B_8102_get_command(intChoiceAxisNo1, value)
-                    Command_Position_1.Text = Str(value)
+                    B_8102_get_command(intChoiceAxisNo1, commandPos)
+                    Command_Position_1.Text = Str(commandPos)
                     ' The same array is reused here. The command positions overwrite the speeds,
                     ' so the graph plots position, not velocity.
-                    velcityarray(0) = value
+                    velcityarray(0) = commandPos
 
-                    B_8102_get_command(intChoiceAxisNo2, value)
-                    Command_Position_2.Text = Str(value)
-                    velcityarray(1) = value
-
-                    Dim h As Object
-                    h = velcityarray
+                    B_8102_get_command(intChoiceAxisNo2, commandPos)
+                    Command_Position_2.Text = Str(commandPos)
+                    velcityarray(1) = commandPos
 
                     varx = velcityarray(0)
                     vary = velcityarray(1)

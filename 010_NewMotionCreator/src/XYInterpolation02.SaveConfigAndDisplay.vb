@@ -14,7 +14,7 @@ Partial Friend Class XYInterpolation02
 	''' </summary>
 	Sub Save_Config02()
 		Dim DriverVersion As Integer
-		Dim card_no As Integer
+		Dim FirmwareVersion As Integer
 		Dim i As Integer
 		Dim a As Integer
 		
@@ -25,12 +25,11 @@ Partial Friend Class XYInterpolation02
 		
 		DesFile = WinDir & "\8102.ini"
 		
-		Dim ChCard As Short = intChoiceCardNo
 		Dim lpRet As Long
         Dim DllVersion As Integer
-        ' This one call, for the chosen card only, fills card_no, DriverVersion and DllVersion.
+        ' This one call, for the chosen card only, fills FirmwareVersion, DriverVersion and DllVersion.
         ' The value stored as FIRMWARE_Ver below is therefore the same for every present card.
-        B_8102_get_version(ChCard, card_no, DriverVersion, DllVersion)
+        B_8102_get_version(intChoiceCardNo, FirmwareVersion, DriverVersion, DllVersion)
         lpRet = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
         lpRet = WritePrivateProfileString("System", "DRVIER_Ver", CStr(DriverVersion), DesFile)
 		lpRet = WritePrivateProfileString("System", "DLL_Ver", CStr(DllVersion), DesFile)
@@ -39,7 +38,7 @@ Partial Friend Class XYInterpolation02
 		' to MAX_CARDS_PCI_8102 - 1.
 		For i = 0 To MAX_CARDS_PCI_8102 - 1
 			If CARDS_PCI_8102_Status(i) Then
-				lpRet = WritePrivateProfileString("Card" & CStr(i), "FIRMWARE_Ver", CStr(card_no), DesFile)
+				lpRet = WritePrivateProfileString("Card" & CStr(i), "FIRMWARE_Ver", CStr(FirmwareVersion), DesFile)
 				lpRet = WritePrivateProfileString("Card" & CStr(i), "PIN23", CStr(PIN23(i)), DesFile)
 				lpRet = WritePrivateProfileString("Card" & CStr(i), "PIN57", CStr(PIN57(i)), DesFile)
 				' Each card owns two axes, so card i writes axes 2*i and 2*i+1. For example, card
