@@ -174,100 +174,86 @@ Partial Class XYInterpolation64
     Private Sub Vel_T_Curve_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Vel_T_Curve.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Vel_T_Curve"
         ' Only the right button shows help; other buttons do nothing in this handler.
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Vel_T_Curve")
     End Sub
 
     Private Sub Vel_S_Curve_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Vel_S_Curve.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Vel_S_Curve"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Vel_S_Curve")
     End Sub
 
     Private Sub DIR_CW_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles DIR_CW.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "DIR_CW"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("DIR_CW")
     End Sub
 
     Private Sub DIR_CCW_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles DIR_CCW.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "DIR_CCW"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("DIR_CCW")
     End Sub
 
     Private Sub Start_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Start_Velocity.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Start_Velocity"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Start_Velocity")
     End Sub
 
     Private Sub Maximum_Velocity_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Maximum_Velocity.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Maximum_Velocity"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Maximum_Velocity")
     End Sub
 
     Private Sub Pos_Center_X_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Pos_Center_X.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Pos_Center_X"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Pos_Center_X")
     End Sub
 
     Private Sub Pos_Center_Y_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Pos_Center_Y.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Pos_Center_Y"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Pos_Center_Y")
     End Sub
 
     Private Sub T_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "T_Acceleration"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("T_Acceleration")
     End Sub
 
     Private Sub T_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles T_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "T_Deceleration"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("T_Deceleration")
     End Sub
 
     Private Sub S_Acceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Acceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "S_Acceleration"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("S_Acceleration")
     End Sub
 
     Private Sub S_Deceleration_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles S_Deceleration.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "S_Deceleration"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("S_Deceleration")
     End Sub
 
     Private Sub Distance1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Distance1.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Distance1"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Distance1")
     End Sub
 
     Private Sub Distance2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Distance2.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Distance2"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Distance2")
     End Sub
 
 
@@ -479,50 +465,43 @@ Partial Class XYInterpolation64
     Private Sub XY_Enlargement_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles XY_Enlargement.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "XY_Enlargement"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("XY_Enlargement")
     End Sub
 
     Private Sub XY_Reduce_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles XY_Reduce.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "XY_Reduce"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("XY_Reduce")
     End Sub
 
     Private Sub XY_Move_Def_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles XY_Move_Def.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "XY_Move_Def"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("XY_Move_Def")
     End Sub
 
     Private Sub X_Move_UP_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles X_Move_UP.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "X_Move_UP"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("X_Move_UP")
     End Sub
 
     Private Sub X_Move_DOWN_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles X_Move_DOWN.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "X_Move_DOWN"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("X_Move_DOWN")
     End Sub
 
     Private Sub Y_Move_UP_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Y_Move_UP.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Y_Move_UP"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Y_Move_UP")
     End Sub
 
     Private Sub Y_Move_DOWN_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Y_Move_DOWN.MouseDown
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        Dim TxtSendBox As String = "Y_Move_DOWN"
-        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt(TxtSendBox)
+        If (eventArgs.Button = System.Windows.Forms.MouseButtons.Right) Then Call frmhelp_txt("Y_Move_DOWN")
     End Sub
 
     Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click

@@ -22,93 +22,93 @@ Partial Friend Class XYInterpolation64
             ' array shifts every later field.
             FileOpen(3, DesFile, OpenMode.Binary)
             Seek(3, 1)
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 ' Whatever the arrays hold at this moment becomes the stored default, since
                 ' nothing is assigned before writing.
                 FilePut(3, hEvent(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Int_count(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Event_int_factor(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Error_int_factor(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, alm_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, alm_mode(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, inp_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, inp_enable(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, SVON_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, el_mode(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, org_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ez_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ez_count(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, home_move_mode(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ERC_output(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ltc_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, erc_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, ERC_time(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_enable(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_mode(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, sd_latch(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_output_mode(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_input_source(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_input_mode(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, Pulse_input_logic(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, move_ratio(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, INT_enable(i))
             Next i
-            For i = 0 To 47
+            For i = 0 To Max_Channel_8164 - 1
                 FilePut(3, int_factor(i))
             Next i
         Else
@@ -117,67 +117,67 @@ Partial Friend Class XYInterpolation64
         End If
         '-----------------Pulse I/O Parameter--------------------
         Seek(3, 1)
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, hEvent(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             ' The stored counter is read only so the file position moves past it; every channel's
             ' count is then reset to 0, so saved values never survive a load.
             FileGet(3, Int_count(i)) : Int_count(i) = 0
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             ' Read and discarded the same way, so each load starts with no pending event interrupt
             ' factors.
             FileGet(3, Event_int_factor(i)) : Event_int_factor(i) = 0
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             ' Read and discarded the same way, so each load starts with no pending error interrupt
             ' factors.
             FileGet(3, Error_int_factor(i)) : Error_int_factor(i) = 0
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, alm_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, alm_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, inp_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, inp_enable(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, SVON_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, el_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, org_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ez_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ez_count(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, home_move_mode(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ERC_output(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ltc_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, erc_logic(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, ERC_time(i))
         Next i
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FileGet(3, sd_logic(i))
         Next i
         For i = 0 To Max_Channel_8164 - 1

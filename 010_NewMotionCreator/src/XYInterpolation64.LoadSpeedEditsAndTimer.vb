@@ -54,11 +54,10 @@ Partial Friend Class XYInterpolation64
 	End Property
 
 	Private Sub cbo_Operation_Mode_1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbo_Operation_Mode_1.SelectedIndexChanged
-		Dim Index As Integer = cbo_Operation_Mode_1.SelectedIndex
 	End Sub
 	
 	
-	Private Sub xygraph_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub XYInterpolation64_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		cbo_Operation_Mode.SelectedIndex = 0
 		cbo_Operation_Mode_1.SelectedIndex = 0
 
@@ -179,7 +178,7 @@ InvalidEntry1: MsgBox("Float Number required ")
 	
 	'For motion done
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        Dim cmdps As Integer
+        Dim commandPos As Integer
         Dim fltSpeed As Double
 		
         On Error GoTo error_handler
@@ -205,19 +204,18 @@ InvalidEntry1: MsgBox("Float Number required ")
 				Show_Vel_2.Text = velcityarray(1)
 				
 				' Show axis 1 command position
-				B_8164_get_command(intChoiceAxisNo1, cmdps) ' Read current command position
-				Command_Position_1.Text = Str(cmdps)
+				B_8164_get_command(intChoiceAxisNo1, commandPos) ' Read current command position
+				Command_Position_1.Text = Str(commandPos)
 				' The array is reused here: the speeds are overwritten by command positions, and
 				' the positions are what gets plotted.
-				velcityarray(0) = cmdps
+				velcityarray(0) = commandPos
 				
 				' Show axis 2 command position
-				B_8164_get_command(intChoiceAxisNo2, cmdps) ' Read current command position
-				Command_Position_2.Text = Str(cmdps)
-				velcityarray(1) = cmdps
+				B_8164_get_command(intChoiceAxisNo2, commandPos) ' Read current command position
+				Command_Position_2.Text = Str(commandPos)
+				velcityarray(1) = commandPos
 				
 				' Plot the profile
-                Dim Tmp_obj As Object = velcityarray
                 varx = velcityarray(0)
                 vary = velcityarray(1)
 				

@@ -20,96 +20,96 @@ Partial Friend Class XYInterpolation64
 		Dim ax_id As Integer
 		' Per-axis blocks always cover indexes 0 to 47, so every per-axis array needs at least 48
 		' elements.
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, hEvent(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Int_count(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Event_int_factor(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Error_int_factor(ax_id))
 		Next 
 		
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, alm_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, alm_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, inp_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, inp_enable(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, SVON_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, el_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, org_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, ez_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, ez_count(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, home_move_mode(ax_id))
 		Next 
 		
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, ERC_output(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, ltc_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, erc_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, ERC_time(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_logic(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_enable(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, sd_latch(ax_id))
 		Next 
 		
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_output_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_input_source(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_input_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, Pulse_input_logic(ax_id))
 		Next 
 		' The only Double block in this file. It starts after 26 Integer blocks, at byte 26*48*4 +
 		' 1 = 4993.
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, move_ratio(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, INT_enable(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(3, int_factor(ax_id))
 		Next 
 		FileClose(3)
@@ -119,61 +119,61 @@ Partial Friend Class XYInterpolation64
 		[Global].DesFile = [Global].WinDir & "\8164MC.ini"
 		FileOpen(1, [Global].DesFile, OpenMode.Binary, OpenAccess.Default, OpenShare.Default)
 		Seek(1, 1)
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Speed_range(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Fix_speed_flag(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_profile(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_repeat_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_position_abs1(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_position_abs2(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_position_rel(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_speed_min(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_speed_max(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_time_acc(ax_id))
 		Next 
 		
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_time_dec(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_s_vsacc(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_s_vsdec(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Single_axis_move_delay(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Manual_Pulser_move_input_mode(ax_id))
 		Next 
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, Manual_Pulser_move_input_inverse(ax_id))
 		Next 
 		' home_move_mode also appears in 8164.ini. Both copies come from the same array, so they
 		' match after a save.
-		For ax_id = 0 To 47
+		For ax_id = 0 To Max_Channel_8164 - 1
 			FilePut(1, home_move_mode(ax_id))
 		Next 
 		' Two-axis blocks cover indexes 0 to 11 only, so these arrays need at least 12 elements.

@@ -12,7 +12,7 @@ Partial Friend Class XYInterpolation64
 	Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
 		
 		Dim current_pos As Double
-		Dim tp As Double
+		Dim targetPos As Double
 		
 		' Line mode. The speed, time and profile values are all read from the first axis's slot,
 		' so the second axis only contributes its own distance.
@@ -50,32 +50,32 @@ Partial Friend Class XYInterpolation64
 							' In absolute mode the direction comes from comparing the target
 							' position with the current position, both read after the start call.
 							' If they are equal, the axis is recorded as -1.
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo1) = 1
 							Else
 								move_direction(intChoiceAxisNo1) = - 1
 							End If
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo2) = 1
 							Else
 								move_direction(intChoiceAxisNo2) = - 1
 							End If
 						Else
 							Call PCI_8164.B_8164_start_sa_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo1) = 1
 							Else
 								move_direction(intChoiceAxisNo1) = - 1
 							End If
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo2) = 1
 							Else
 								move_direction(intChoiceAxisNo2) = - 1
@@ -83,32 +83,32 @@ Partial Friend Class XYInterpolation64
 						End If
 					ElseIf (Single_axis_move_profile(intChoiceAxisNo) = 0) Then
 						Call PCI_8164.B_8164_start_ta_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = - 1
 						End If
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = - 1
 						End If
 					Else
 						Call PCI_8164.B_8164_start_sa_move_xy(intChoiceCardNo, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = - 1
 						End If
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = - 1
@@ -208,32 +208,32 @@ Partial Friend Class XYInterpolation64
 							' Same argument order as the line call, with the center inserted
 							' before the end point and srtDIR after it.
 							Call PCI_8164.B_8164_start_ta_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo1) = 1
 							Else
 								move_direction(intChoiceAxisNo1) = - 1
 							End If
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo2) = 1
 							Else
 								move_direction(intChoiceAxisNo2) = - 1
 							End If
 						Else
 							Call PCI_8164.B_8164_start_sa_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo1) = 1
 							Else
 								move_direction(intChoiceAxisNo1) = - 1
 							End If
-							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+							Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 							Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-							If (tp > current_pos) Then
+							If (targetPos > current_pos) Then
 								move_direction(intChoiceAxisNo2) = 1
 							Else
 								move_direction(intChoiceAxisNo2) = - 1
@@ -241,32 +241,32 @@ Partial Friend Class XYInterpolation64
 						End If
 					ElseIf (Single_axis_move_profile(intChoiceAxisNo) = 0) Then
 						Call PCI_8164.B_8164_start_ta_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = - 1
 						End If
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = - 1
 						End If
 					Else
 						Call PCI_8164.B_8164_start_sa_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo1, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo1, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo1) = 1
 						Else
 							move_direction(intChoiceAxisNo1) = - 1
 						End If
-						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, tp)
+						Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNo2, targetPos)
 						Call PCI_8164.B_8164_get_position(intChoiceAxisNo2, current_pos)
-						If (tp > current_pos) Then
+						If (targetPos > current_pos) Then
 							move_direction(intChoiceAxisNo2) = 1
 						Else
 							move_direction(intChoiceAxisNo2) = - 1
