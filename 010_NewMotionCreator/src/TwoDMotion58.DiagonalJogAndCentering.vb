@@ -210,9 +210,9 @@ Partial Friend Class TwoDMotion58
         ' since there is no Finally to reset it.
         bolInRWData = True
 
-        ' Index 0 of cbo_Operation_Mode selects single step mode, which uses the larger scale
+        ' Index 0 of cbo_Operation_Mode selects absolute mode, which uses the larger scale
         ' factor.
-        If cbo_Operation_Mode.SelectedIndex = 0 Then 'Single Step Mode
+        If cbo_Operation_Mode.SelectedIndex = 0 Then 'Absolute Mode
             '//////X Scaling
             If CInt(4 * (Math.Abs((CDbl(Distance1.Text) + CDbl(T_CurX.Text)) / 1000)) + 1) >= 100 Then
                 SX.Value = 100
