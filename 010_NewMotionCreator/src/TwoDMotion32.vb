@@ -49,8 +49,8 @@ Partial Friend Class TwoDMotion32
     Public InterStart As Boolean
     Public cardNo As Integer
     Public JogStart As Boolean 'Jog start flag
-    Public JogType As Integer '0=triggerd by Up, 1=Triggered by Down 
-    Public MaxSpeedLimit As Double  'For type 1 Jog
+    Public JogType As Integer '1=Step, 2=Continuous
+    Public MaxSpeedLimit As Double  'For type 2 Jog
     ''' <summary>
     ''' Shared, so one default instance is held for every use of this form type in the process, and
     ''' it stays referenced until it is replaced.
