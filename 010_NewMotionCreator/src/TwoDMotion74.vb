@@ -139,12 +139,12 @@ Partial Friend Class TwoDMotion74
 	Public CurPosX As Double
 	Public CurPosY As Double
 	Public StepSize As Double
-	Public OpMode As Integer 'Continuous or step operation
+	Public OpMode As Integer '0:Line 1:Arc 2:Jog
 	Public CmdX
 	Public CmdY As Double
 	Public InterStart As Boolean
 	Public JogStart As Boolean
-	Public JogType As Integer '0:Continuous 1:Step
+	Public JogType As Integer '1:Step 2:Continuous
 	Public MaxSpeedLimit As Double
 	''' <summary>
 	''' Both Thread objects are built when the form is constructed, and each can be started only
