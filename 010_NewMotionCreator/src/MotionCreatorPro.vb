@@ -26,15 +26,15 @@ Public Class MotionCreatorPro
     ''' directory before the card is initialised. Otherwise the total and maximum for that type are
     ''' zeroed.
     ''' </summary>
-    Private Sub NewMotionCreator_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim statuss As String
+    Private Sub MotionCreatorPro_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Dim foundDll As String
         Dim Dpci8144 As String
         Dim Dpci8158 As String
         Dim Dpci8154 As String
         Dim line As Integer
-        Dim AA As Short
+        Dim cardCount As Short
 
-        statuss = ""
+        foundDll = ""
         WinDir = Space(64)
         GetSystemDirectory(WinDir, 64)
         ' GetSystemDirectory writes a Chr(0)-terminated path into the 64-space buffer, and the
@@ -48,8 +48,8 @@ Public Class MotionCreatorPro
             DesFile = WinDir & "\8132.DLL"
             ' Dir returns an empty string when the driver DLL is absent from the system directory,
             ' and then this card type is not initialised.
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 B_8132_InitialA(Total_CARDS_PCI_8132)
                 ' Cards of the 8132, 8134 and 8164 types go through CARDS_Status_Old, while the
                 ' other types use CARDS_Status.
@@ -64,13 +64,13 @@ Public Class MotionCreatorPro
 
         If Detect_CARDS_PCI_8134 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8134.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 ' A Short local is passed to the initial call and its value is copied back into
                 ' the total, which the status check then starts from.
-                AA = Total_CARDS_PCI_8134
-                W_8134_InitialA(AA)
-                Total_CARDS_PCI_8134 = AA
+                cardCount = Total_CARDS_PCI_8134
+                W_8134_InitialA(cardCount)
+                Total_CARDS_PCI_8134 = cardCount
                 Total_CARDS_PCI_8134 = CARDS_Status_Old(Total_CARDS_PCI_8134, MAX_CARDS_PCI_8134, CARDS_PCI_8134_Status)
             Else
                 Total_CARDS_PCI_8134 = 0
@@ -80,8 +80,8 @@ Public Class MotionCreatorPro
 
         If Detect_CARDS_PCI_8102 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8102.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 B_8102_initial(Total_CARDS_PCI_8102, 0)
                 Total_CARDS_PCI_8102 = CARDS_Status(Total_CARDS_PCI_8102, MAX_CARDS_PCI_8102, CARDS_PCI_8102_Status)
             Else
@@ -92,8 +92,8 @@ Public Class MotionCreatorPro
 
         If Detect_CARDS_PCI_8144 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8144.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 B_8144_initial(Total_CARDS_PCI_8144, 0)
                 ' The user is asked only when the first, system-numbered initial call found cards.
                 ' With none found, the mode-0 call stands and no prompt appears.
@@ -124,8 +124,8 @@ Public Class MotionCreatorPro
 
         If Detect_CARDS_PCI_8158 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8158.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 B_8158_initial(Total_CARDS_PCI_8158, 0)
                 If Total_CARDS_PCI_8158 <> 0 Then
                     B_8158_close()
@@ -149,8 +149,8 @@ Public Class MotionCreatorPro
 
         If Detect_CARDS_PCI_8154 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8154.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 B_8154_initial(Total_CARDS_PCI_8154, 0)
                 If Total_CARDS_PCI_8154 <> 0 Then
                     B_8154_close()
@@ -173,11 +173,11 @@ Public Class MotionCreatorPro
         End If
         If Detect_CARDS_PCI_8164 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8164.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
-                AA = Total_CARDS_PCI_8164
-                B_8164_initial(AA)
-                Total_CARDS_PCI_8164 = AA
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
+                cardCount = Total_CARDS_PCI_8164
+                B_8164_initial(cardCount)
+                Total_CARDS_PCI_8164 = cardCount
                 Total_CARDS_PCI_8164 = CARDS_Status_Old(Total_CARDS_PCI_8164, MAX_CARDS_PCI_8164, CARDS_PCI_8164_Status)
             Else
                 Total_CARDS_PCI_8164 = 0
@@ -187,8 +187,8 @@ Public Class MotionCreatorPro
 
         If Detect_CARDS_PCI_8174 Then
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8174.DLL"
-            statuss = Dir(DesFile, FileAttribute.Normal)
-            If statuss <> "" Then
+            foundDll = Dir(DesFile, FileAttribute.Normal)
+            If foundDll <> "" Then
                 line = &H1999
                 B_8174_initial(Total_CARDS_PCI_8174, 0, line)
                 Total_CARDS_PCI_8174 = CARDS_Status(Total_CARDS_PCI_8174, MAX_CARDS_PCI_8174, CARDS_PCI_8174_Status)
@@ -284,7 +284,7 @@ Public Class MotionCreatorPro
     ''' Both the Exit menu item and the exit toolbar button call Me.Close, so this handler runs on
     ''' either path. A window is closed only when its flag is set.
     ''' </summary>
-    Private Sub NewMotionCreator_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub MotionCreatorPro_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         frmTreeView0.Close()
         If bolfrmhelpa Then
             frmhelpa.Close()
