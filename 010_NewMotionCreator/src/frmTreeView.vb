@@ -41,7 +41,7 @@ Partial Public Class frmTreeView
     ''' sections run in a fixed order: 8132, 8134, 8102, 8144, 8158, 8154, 8164, 8174. That order is
     ''' the order of the model nodes under Motion.
     ''' </summary>
-    Private Sub TreeViewFind_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTreeView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Node_Root As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
         Dim i As Integer
         Dim j As Integer
