@@ -7,7 +7,7 @@ Friend Partial Class HomeMove02
 	Private Shared m_InitializingDefInstance As Boolean
 	
 	Dim para_flag As Integer
-	Dim load_jpg_flag As Integer
+	Dim shownMode As Integer
 	
 	Private m_IsInitializing As Boolean = False
 	
@@ -76,10 +76,10 @@ Friend Partial Class HomeMove02
 			' re-sent from Operate02a unchanged.
 			B_8102_set_home_config(intChoiceAxisNo, Operate02a.Home_mode(intChoiceAxisNo), Operate02a.org_logic(intChoiceAxisNo), Operate02a.ez_logic(intChoiceAxisNo), Operate02a.ez_count(intChoiceAxisNo), Operate02a.ERC_Out(intChoiceAxisNo))
 			
-			load_jpg_flag = Operate02a.Home_mode(intChoiceAxisNo)
+			shownMode = Operate02a.Home_mode(intChoiceAxisNo)
 			' Str gives a leading space to a non-negative number, so mode 3 loads "mode 3.jpg"
 			' from the current directory.
-			Me.Image1.Image = Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+			Me.Image1.Image = Image.FromFile("mode" & Str(shownMode) & ".jpg")
 		End If
 	End Sub
 	
@@ -100,8 +100,8 @@ Friend Partial Class HomeMove02
 		Text1.Text = Str(Operate02a.ez_count(intChoiceAxisNo))
 		para_flag = 0
 		
-		load_jpg_flag = Operate02a.Home_mode(intChoiceAxisNo)
-		Me.Image1.Image = Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+		shownMode = Operate02a.Home_mode(intChoiceAxisNo)
+		Me.Image1.Image = Image.FromFile("mode" & Str(shownMode) & ".jpg")
 	End Sub
 	
     Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.TextChanged
@@ -125,9 +125,9 @@ err_Renamed:
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 		
 		' Redraws only when Home_mode was changed somewhere else than this form's picture update.
-		If load_jpg_flag <> Operate02a.Home_mode(intChoiceAxisNo) Then
-			load_jpg_flag = Operate02a.Home_mode(intChoiceAxisNo)
-			Me.Image1.Image = Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+		If shownMode <> Operate02a.Home_mode(intChoiceAxisNo) Then
+			shownMode = Operate02a.Home_mode(intChoiceAxisNo)
+			Me.Image1.Image = Image.FromFile("mode" & Str(shownMode) & ".jpg")
 		End If
 		
 	End Sub
