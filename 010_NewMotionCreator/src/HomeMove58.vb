@@ -4,7 +4,7 @@ Partial Friend Class HomeMove58
     Private Shared m_vb6FormDefInstance As HomeMove58
     Private Shared m_InitializingDefInstance As Boolean
     Private para_flag As Integer
-    Private load_jpg_flag As Integer
+    Private shownMode As Integer
     Private m_IsInitializing As Boolean = False
 
     Public Sub New()
@@ -71,11 +71,11 @@ Partial Friend Class HomeMove58
         Operate58a.Home_mode(intChoiceAxisNo) = 12 - eventArgs.buttonNo
         ' All six home settings are sent on every change, with the stored values for the ones not
         ' edited here.
-        B_8158_set_home_config(CShort(intChoiceAxisNo), CShort(Operate58a.Home_mode(intChoiceAxisNo)), CShort(Operate58a.org_logic(intChoiceAxisNo)), CShort(Operate58a.ez_logic(intChoiceAxisNo)), CShort(Operate58a.ez_count(intChoiceAxisNo)), CShort(Operate58a.ERC_Out(intChoiceAxisNo)))
-        load_jpg_flag = Operate58a.Home_mode(intChoiceAxisNo)
+        B_8158_set_home_config(intChoiceAxisNo, Operate58a.Home_mode(intChoiceAxisNo), Operate58a.org_logic(intChoiceAxisNo), Operate58a.ez_logic(intChoiceAxisNo), Operate58a.ez_count(intChoiceAxisNo), Operate58a.ERC_Out(intChoiceAxisNo))
+        shownMode = Operate58a.Home_mode(intChoiceAxisNo)
         ' Str puts a leading space before a non-negative number, so mode 3 loads "mode 3.jpg" from
         ' the current directory.
-        Image1.Image = Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+        Image1.Image = Image.FromFile("mode" & Str(shownMode) & ".jpg")
 
     End Sub
 
@@ -89,15 +89,15 @@ Partial Friend Class HomeMove58
         DBoolean1.RadioButton = True
 
         ' Same reversal as the click handler: mode 3 lights button 9.
-        DBoolean1.SetState(CShort(12 - Operate58a.Home_mode(intChoiceAxisNo)), CShort(1))
+        DBoolean1.SetState(12 - Operate58a.Home_mode(intChoiceAxisNo), 1)
 
         grp_ERC_output_1.Checked = CBool(Operate58a.ERC_Out(intChoiceAxisNo))
         grp_ERC_output_0.Checked = Not CBool(Operate58a.ERC_Out(intChoiceAxisNo))
         Text1.Text = Str(Operate58a.ez_count(intChoiceAxisNo))
         para_flag = 0
 
-        load_jpg_flag = Operate58a.Home_mode(intChoiceAxisNo)
-        Image1.Image = Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+        shownMode = Operate58a.Home_mode(intChoiceAxisNo)
+        Image1.Image = Image.FromFile("mode" & Str(shownMode) & ".jpg")
 
     End Sub
 
@@ -106,7 +106,7 @@ Partial Friend Class HomeMove58
         ' stored or sent.
         If HomeMove58.DefInstance.IsInitializing = False Then Exit Sub
 
-        ' Non-numeric text, or a count too large for CInt or CShort, jumps to L0 and shows the
+        ' Non-numeric text, or a count too large for CInt or a Short, jumps to L0 and shows the
         ' message.
         On Error GoTo L0
         If para_flag = 1 Then
@@ -117,7 +117,7 @@ Partial Friend Class HomeMove58
             Exit Sub
         End If
         Operate58a.ez_count(intChoiceAxisNo) = CInt(Text1.Text)
-        B_8158_set_home_config(CShort(intChoiceAxisNo), CShort(Operate58a.Home_mode(intChoiceAxisNo)), CShort(Operate58a.org_logic(intChoiceAxisNo)), CShort(Operate58a.ez_logic(intChoiceAxisNo)), CShort(Operate58a.ez_count(intChoiceAxisNo)), CShort(Operate58a.ERC_Out(intChoiceAxisNo)))
+        B_8158_set_home_config(intChoiceAxisNo, Operate58a.Home_mode(intChoiceAxisNo), Operate58a.org_logic(intChoiceAxisNo), Operate58a.ez_logic(intChoiceAxisNo), Operate58a.ez_count(intChoiceAxisNo), Operate58a.ERC_Out(intChoiceAxisNo))
         Exit Sub
 L0:
         MsgBox("Positive Integer Number required ")
@@ -127,9 +127,9 @@ L0:
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         ' Polls Home_mode so the diagram also follows changes made outside this dialog, and
         ' reloads only when the mode differs.
-        If (load_jpg_flag <> Operate58a.Home_mode(intChoiceAxisNo)) Then
-            load_jpg_flag = Operate58a.Home_mode(intChoiceAxisNo)
-            Image1.Image = Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+        If (shownMode <> Operate58a.Home_mode(intChoiceAxisNo)) Then
+            shownMode = Operate58a.Home_mode(intChoiceAxisNo)
+            Image1.Image = Image.FromFile("mode" & Str(shownMode) & ".jpg")
         End If
 
     End Sub
@@ -140,7 +140,7 @@ L0:
         ' sends the setting.
         If sender.Checked Then
             Operate58a.ERC_Out(intChoiceAxisNo) = 1
-            B_8158_set_home_config(CShort(intChoiceAxisNo), CShort(Operate58a.Home_mode(intChoiceAxisNo)), CShort(Operate58a.org_logic(intChoiceAxisNo)), CShort(Operate58a.ez_logic(intChoiceAxisNo)), CShort(Operate58a.ez_count(intChoiceAxisNo)), CShort(Operate58a.ERC_Out(intChoiceAxisNo)))
+            B_8158_set_home_config(intChoiceAxisNo, Operate58a.Home_mode(intChoiceAxisNo), Operate58a.org_logic(intChoiceAxisNo), Operate58a.ez_logic(intChoiceAxisNo), Operate58a.ez_count(intChoiceAxisNo), Operate58a.ERC_Out(intChoiceAxisNo))
         End If
     End Sub
 
@@ -148,7 +148,7 @@ L0:
         If HomeMove58.DefInstance.IsInitializing = False Then Exit Sub
         If sender.Checked Then
             Operate58a.ERC_Out(intChoiceAxisNo) = 0
-            B_8158_set_home_config(CShort(intChoiceAxisNo), CShort(Operate58a.Home_mode(intChoiceAxisNo)), CShort(Operate58a.org_logic(intChoiceAxisNo)), CShort(Operate58a.ez_logic(intChoiceAxisNo)), CShort(Operate58a.ez_count(intChoiceAxisNo)), CShort(Operate58a.ERC_Out(intChoiceAxisNo)))
+            B_8158_set_home_config(intChoiceAxisNo, Operate58a.Home_mode(intChoiceAxisNo), Operate58a.org_logic(intChoiceAxisNo), Operate58a.ez_logic(intChoiceAxisNo), Operate58a.ez_count(intChoiceAxisNo), Operate58a.ERC_Out(intChoiceAxisNo))
         End If
 
     End Sub
