@@ -13,7 +13,7 @@ Partial Friend Class HomeMove64
 	''' Mode whose picture is on screen; Timer1 compares it with the stored mode to decide whether
 	''' to reload.
 	''' </summary>
-	Private load_jpg_flag As Integer
+	Private shownMode As Integer
 
 	Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
 		Me.Close()
@@ -28,10 +28,10 @@ Partial Friend Class HomeMove64
                 ' Buttons run in reverse: button 0 selects mode 12, and button 12 selects mode 0.
                 Operate64a.home_move_mode(intChoiceAxisNo) = 12 - eventArgs.buttonNo
                 B_8164_set_home_config(intChoiceAxisNo, Operate64a.home_move_mode(intChoiceAxisNo), Operate64a.org_logic(intChoiceAxisNo), Operate64a.ez_logic(intChoiceAxisNo), Operate64a.ez_count(intChoiceAxisNo), Operate64a.ERC_output(intChoiceAxisNo))
-                load_jpg_flag = Operate64a.home_move_mode(intChoiceAxisNo)
+                shownMode = Operate64a.home_move_mode(intChoiceAxisNo)
                 ' Str puts a space before a non-negative number, so mode 3 loads "mode 3.jpg" from
                 ' the current directory.
-                Image1.Image = System.Drawing.Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+                Image1.Image = System.Drawing.Image.FromFile("mode" & Str(shownMode) & ".jpg")
             End If
         End If
     End Sub
@@ -53,8 +53,8 @@ Partial Friend Class HomeMove64
 		
 		para_flag = 0
 		
-		load_jpg_flag = Operate64a.home_move_mode(intChoiceAxisNo)
-        Image1.Image = System.Drawing.Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+		shownMode = Operate64a.home_move_mode(intChoiceAxisNo)
+        Image1.Image = System.Drawing.Image.FromFile("mode" & Str(shownMode) & ".jpg")
     End Sub
 
     Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.TextChanged
@@ -75,9 +75,9 @@ CheckErr:
 
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         ' Reloads the picture only when the mode changes, such as when another form changes it.
-        If load_jpg_flag <> Operate64a.home_move_mode(NewMotionCreator.intChoiceAxisNo) Then
-            load_jpg_flag = Operate64a.home_move_mode(intChoiceAxisNo)
-            Image1.Image = System.Drawing.Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+        If shownMode <> Operate64a.home_move_mode(NewMotionCreator.intChoiceAxisNo) Then
+            shownMode = Operate64a.home_move_mode(intChoiceAxisNo)
+            Image1.Image = System.Drawing.Image.FromFile("mode" & Str(shownMode) & ".jpg")
         End If
     End Sub
     Private Sub grp_ERC_output_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp_ERC_output_1.CheckedChanged
