@@ -7,7 +7,7 @@ Partial Friend Class HomeMove74
 	Private Shared m_vb6FormDefInstance As HomeMove74
 	Private Shared m_InitializingDefInstance As Boolean
 	Private para_flag As Integer
-	Private load_jpg_flag As Integer
+	Private shownMode As Integer
 	Private m_IsInitializing As Boolean = False
 	
 	Public Sub New()
@@ -69,11 +69,11 @@ Partial Friend Class HomeMove74
             Operate74a.Home_mode(intChoiceAxisNo) = 12 - eventArgs.buttonNo
             PCI_8174.B_8174_set_home_config(intChoiceAxisNo, Operate74a.Home_mode(intChoiceAxisNo), Operate74a.org_logic(intChoiceAxisNo), Operate74a.ez_logic(intChoiceAxisNo), Operate74a.ez_count(intChoiceAxisNo), Operate74a.ERC_Out(intChoiceAxisNo))
 			
-			load_jpg_flag = Operate74a.Home_mode(intChoiceAxisNo)
+			shownMode = Operate74a.Home_mode(intChoiceAxisNo)
 			
 			' Str puts a leading space before a non-negative number, so mode 5 loads "mode 5.jpg"
 			' from the current working directory.
-			Image1.Image = System.Drawing.Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+			Image1.Image = System.Drawing.Image.FromFile("mode" & Str(shownMode) & ".jpg")
 		End If
 		
 	End Sub
@@ -98,8 +98,8 @@ Partial Friend Class HomeMove74
 		
 		para_flag = 0
 		
-        load_jpg_flag = Operate74a.Home_mode(intChoiceAxisNo)
-        Image1.Image = System.Drawing.Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+        shownMode = Operate74a.Home_mode(intChoiceAxisNo)
+        Image1.Image = System.Drawing.Image.FromFile("mode" & Str(shownMode) & ".jpg")
 	End Sub
 	
 	Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.TextChanged
@@ -124,9 +124,9 @@ Text1_Change_err:
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         ' Redraws the picture only when the stored mode differs from the mode last shown, which
         ' also catches changes made outside this form.
-        If load_jpg_flag <> Operate74a.Home_mode(intChoiceAxisNo) Then
-            load_jpg_flag = Operate74a.Home_mode(intChoiceAxisNo)
-            Image1.Image = System.Drawing.Image.FromFile("mode" & Str(load_jpg_flag) & ".jpg")
+        If shownMode <> Operate74a.Home_mode(intChoiceAxisNo) Then
+            shownMode = Operate74a.Home_mode(intChoiceAxisNo)
+            Image1.Image = System.Drawing.Image.FromFile("mode" & Str(shownMode) & ".jpg")
         End If
 	End Sub
 	
