@@ -95,7 +95,7 @@ Partial Friend Class MPconfig64
 			' Store before the call, because every call sends both the mode and the inverse
 			' setting of the axis.
 			Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 0
-			B_8164_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8164_set_pulser_iptmode(intChoiceAxisNo, Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -104,7 +104,7 @@ Partial Friend Class MPconfig64
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 1
-			B_8164_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8164_set_pulser_iptmode(intChoiceAxisNo, Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -113,7 +113,7 @@ Partial Friend Class MPconfig64
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 2
-			B_8164_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8164_set_pulser_iptmode(intChoiceAxisNo, Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -122,7 +122,7 @@ Partial Friend Class MPconfig64
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 3
-			B_8164_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8164_set_pulser_iptmode(intChoiceAxisNo, Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -131,7 +131,7 @@ Partial Friend Class MPconfig64
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo) = 1
-			B_8164_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8164_set_pulser_iptmode(intChoiceAxisNo, Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -140,7 +140,7 @@ Partial Friend Class MPconfig64
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo) = 0
-			B_8164_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8164_set_pulser_iptmode(intChoiceAxisNo, Operate64a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate64a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 
