@@ -95,7 +95,7 @@ Partial Friend Class MPconfig74
 			' Store before the call, because every call sends both the mode and the inverse
 			' setting of the axis.
 			Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 0
-			B_8174_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8174_set_pulser_iptmode(intChoiceAxisNo, Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -104,7 +104,7 @@ Partial Friend Class MPconfig74
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 1
-			B_8174_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8174_set_pulser_iptmode(intChoiceAxisNo, Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -113,7 +113,7 @@ Partial Friend Class MPconfig74
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 2
-			B_8174_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8174_set_pulser_iptmode(intChoiceAxisNo, Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -122,7 +122,7 @@ Partial Friend Class MPconfig74
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo) = 3
-			B_8174_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8174_set_pulser_iptmode(intChoiceAxisNo, Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -131,7 +131,7 @@ Partial Friend Class MPconfig74
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo) = 1
-			B_8174_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8174_set_pulser_iptmode(intChoiceAxisNo, Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 	
@@ -140,7 +140,7 @@ Partial Friend Class MPconfig74
 		If DefInstance.IsInitializing = False Then Exit Sub
 		If sender.Checked Then 
 			Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo) = 0
-			B_8174_set_pulser_iptmode(CShort(intChoiceAxisNo), CShort(Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo)), CShort(Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo)))
+			B_8174_set_pulser_iptmode(intChoiceAxisNo, Operate74a.Manual_Pulser_move_input_mode(intChoiceAxisNo), Operate74a.Manual_Pulser_move_input_inverse(intChoiceAxisNo))
 		End If
 	End Sub
 
