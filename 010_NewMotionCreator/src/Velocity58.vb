@@ -14,11 +14,11 @@ Partial Friend Class Velocity58
 
                 AxDChart1.ClearPlots()
                 If (Operate58a.Fix_speed_flag(intChoiceAxisNo) = 0) Then
-                    AxDChart1.YAxis.Maximum = Math.Abs(CDbl(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo)))
-                    AxDChart1.YAxis.Minimum = -1 * Math.Abs(CDbl(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo)))
+                    AxDChart1.YAxis.Maximum = Math.Abs(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo))
+                    AxDChart1.YAxis.Minimum = -1 * Math.Abs(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo))
                 Else
-                    AxDChart1.YAxis.Maximum = Math.Abs(CDbl(Operate58a.Speed_range(intChoiceAxisNo)))
-                    AxDChart1.YAxis.Minimum = -1 * Math.Abs(CDbl(Operate58a.Speed_range(intChoiceAxisNo)))
+                    AxDChart1.YAxis.Maximum = Math.Abs(Operate58a.Speed_range(intChoiceAxisNo))
+                    AxDChart1.YAxis.Minimum = -1 * Math.Abs(Operate58a.Speed_range(intChoiceAxisNo))
                 End If
 
             End If
@@ -32,11 +32,11 @@ Partial Friend Class Velocity58
         ' The range is symmetric about zero so both directions fit. Abs keeps it valid if the
         ' limit is stored negative, e.g. a limit of 5000 gives -5000 to 5000.
         If (Operate58a.Fix_speed_flag(intChoiceAxisNo) = 0) Then
-            AxDChart1.YAxis.Maximum = Math.Abs(CDbl(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = -1 * Math.Abs(CDbl(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo)))
+            AxDChart1.YAxis.Maximum = Math.Abs(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = -1 * Math.Abs(Operate58a.Single_axis_move_speed_max(intChoiceAxisNo))
         Else
-            AxDChart1.YAxis.Maximum = Math.Abs(CDbl(Operate58a.Speed_range(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = -1 * Math.Abs(CDbl(Operate58a.Speed_range(intChoiceAxisNo)))
+            AxDChart1.YAxis.Maximum = Math.Abs(Operate58a.Speed_range(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = -1 * Math.Abs(Operate58a.Speed_range(intChoiceAxisNo))
         End If
 
         ' Str puts a leading space before non-negative numbers, so card 0 shows as " 0".
