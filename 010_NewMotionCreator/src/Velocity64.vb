@@ -61,11 +61,11 @@ Partial Friend Class Velocity64
 
         AxDChart1.ClearPlots()
         If Operate64a.Fix_speed_flag(intChoiceAxisNo) = 0 Then
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo)) * -1
         Else
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate64a.Speed_range(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate64a.Speed_range(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate64a.Speed_range(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate64a.Speed_range(intChoiceAxisNo)) * -1
         End If
     End Sub
 
@@ -73,11 +73,11 @@ Partial Friend Class Velocity64
         ' The limits are mirrored around zero, so a speed_max of -3000 gives -3000 to 3000.
         ' Negative plotted values then stay on the chart.
         If Operate64a.Fix_speed_flag(intChoiceAxisNo) = 0 Then
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate64a.Single_axis_move_speed_max(intChoiceAxisNo)) * -1
         Else
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate64a.Speed_range(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate64a.Speed_range(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate64a.Speed_range(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate64a.Speed_range(intChoiceAxisNo)) * -1
         End If
 
         ' Str adds a leading space to non-negative numbers, so Str(0) gives " 0".
