@@ -62,11 +62,11 @@ Partial Friend Class Velocity74
         ' The range is read again so that changed limits apply after clearing.
         AxDChart1.ClearPlots()
         If Operate74a.Fix_speed_flag(intChoiceAxisNo) = 0 Then
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo)) * -1
         Else
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate74a.Speed_range(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate74a.Speed_range(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate74a.Speed_range(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate74a.Speed_range(intChoiceAxisNo)) * -1
         End If
     End Sub
 
@@ -74,11 +74,11 @@ Partial Friend Class Velocity74
         ' The range is symmetric and built from the absolute value. A limit of 5000 or -5000 both
         ' give -5000 to 5000, which leaves room for reverse-direction samples.
         If Operate74a.Fix_speed_flag(intChoiceAxisNo) = 0 Then
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate74a.Single_axis_move_speed_max(intChoiceAxisNo)) * -1
         Else
-            AxDChart1.YAxis.Maximum = System.Math.Abs(CDbl(Operate74a.Speed_range(intChoiceAxisNo)))
-            AxDChart1.YAxis.Minimum = System.Math.Abs(CDbl(Operate74a.Speed_range(intChoiceAxisNo))) * -1
+            AxDChart1.YAxis.Maximum = System.Math.Abs(Operate74a.Speed_range(intChoiceAxisNo))
+            AxDChart1.YAxis.Minimum = System.Math.Abs(Operate74a.Speed_range(intChoiceAxisNo)) * -1
         End If
 
         ' Str puts a leading space before non-negative numbers, so Str(2) gives " 2".
