@@ -100,11 +100,11 @@ Partial Friend Class SpeedProfile58
     Public Sub show_Speed_Profile()
         Dim i As Integer
         Dim dblP() As Double
-        Dim d1, d2, out1, out2 As Point
-        Dim p1, p2, out3, out4 As Point
-        Dim t1, t2 As Point
-        Dim w1, w2, out5, out6 As Point
-        Dim v1, out7, out8 As Point
+        Dim I0, I16, I1, I2 As Point
+        Dim I9, I10, I3, I4 As Point
+        Dim I11, I12 As Point
+        Dim I13, I14, I5, I6 As Point
+        Dim I15, I7, I8 As Point
         Dim buf As String
         Dim dblStep As Double
         ' dblVmax stays 0 until Load stores a profile, so nothing is drawn when Load exited early.
@@ -166,27 +166,27 @@ Partial Friend Class SpeedProfile58
         If dblVSvacc = 0 Or dblTa = 0 Then
             g.DrawLine(pp, x1, y1, x2, y2)
         Else
-            d1 = New Point(x1, y1)
+            I0 = New Point(x1, y1)
             ' Seventeen points at 1/16 steps trace v = Vmin + VSvacc*(t/Ta)^2. The span
             ' Pend(0)-Pstart(0) equals dblTa here, so the last point lands on Vmin + VSvacc.
             ' DrawCurve smooths between the points.
-            out1 = New Point(x1 + (x2 - x1) * dblStep * 1, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out2 = New Point(x1 + (x2 - x1) * dblStep * 2, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out3 = New Point(x1 + (x2 - x1) * dblStep * 3, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out4 = New Point(x1 + (x2 - x1) * dblStep * 4, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out5 = New Point(x1 + (x2 - x1) * dblStep * 5, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out6 = New Point(x1 + (x2 - x1) * dblStep * 6, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out7 = New Point(x1 + (x2 - x1) * dblStep * 7, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out8 = New Point(x1 + (x2 - x1) * dblStep * 8, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p1 = New Point(x1 + (x2 - x1) * dblStep * 9, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p2 = New Point(x1 + (x2 - x1) * dblStep * 10, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t1 = New Point(x1 + (x2 - x1) * dblStep * 11, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t2 = New Point(x1 + (x2 - x1) * dblStep * 12, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w1 = New Point(x1 + (x2 - x1) * dblStep * 13, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w2 = New Point(x1 + (x2 - x1) * dblStep * 14, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            v1 = New Point(x1 + (x2 - x1) * dblStep * 15, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            d2 = New Point(x2, y2)
-            g.DrawCurve(pp, New Point() {d1, out1, out2, out3, out4, out5, out6, out7, out8, p1, p2, t1, t2, w1, w2, v1, d2})
+            I1 = New Point(x1 + (x2 - x1) * dblStep * 1, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * dblStep * 2, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * dblStep * 3, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * dblStep * 4, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * dblStep * 5, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * dblStep * 6, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * dblStep * 7, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * dblStep * 8, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I9 = New Point(x1 + (x2 - x1) * dblStep * 9, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * dblStep * 10, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * dblStep * 11, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * dblStep * 12, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * dblStep * 13, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * dblStep * 14, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * dblStep * 15, y1 - (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I16 = New Point(x2, y2)
+            g.DrawCurve(pp, New Point() {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16})
         End If
         ' Guide lines run through both ends of each segment and span the axes.
         g.DrawLine(pp2, x1, 530, x1, 20)
@@ -227,26 +227,26 @@ Partial Friend Class SpeedProfile58
         If dblVSvacc = 0 Or dblTa = 0 Then
             g.DrawLine(pp, x1, y1, x2, y2)
         Else
-            d1 = New Point(x1, y1)
+            I0 = New Point(x1, y1)
             ' Mirror of the first curve: point k sits below Vmax by VSvacc*((16-k)/16)^2, so the
             ' curve flattens as it reaches Vmax.
-            out1 = New Point(x1 + (x2 - x1) * dblStep * 1, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out2 = New Point(x1 + (x2 - x1) * dblStep * 2, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out3 = New Point(x1 + (x2 - x1) * dblStep * 3, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out4 = New Point(x1 + (x2 - x1) * dblStep * 4, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out5 = New Point(x1 + (x2 - x1) * dblStep * 5, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out6 = New Point(x1 + (x2 - x1) * dblStep * 6, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out7 = New Point(x1 + (x2 - x1) * dblStep * 7, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out8 = New Point(x1 + (x2 - x1) * dblStep * 8, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p1 = New Point(x1 + (x2 - x1) * dblStep * 9, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p2 = New Point(x1 + (x2 - x1) * dblStep * 10, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t1 = New Point(x1 + (x2 - x1) * dblStep * 11, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t2 = New Point(x1 + (x2 - x1) * dblStep * 12, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w1 = New Point(x1 + (x2 - x1) * dblStep * 13, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w2 = New Point(x1 + (x2 - x1) * dblStep * 14, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            v1 = New Point(x1 + (x2 - x1) * dblStep * 15, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            d2 = New Point(x2, y2)
-            g.DrawCurve(pp, New Point() {d1, out1, out2, out3, out4, out5, out6, out7, out8, p1, p2, t1, t2, w1, w2, v1, d2})
+            I1 = New Point(x1 + (x2 - x1) * dblStep * 1, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * dblStep * 2, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * dblStep * 3, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * dblStep * 4, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * dblStep * 5, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * dblStep * 6, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * dblStep * 7, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * dblStep * 8, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I9 = New Point(x1 + (x2 - x1) * dblStep * 9, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * dblStep * 10, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * dblStep * 11, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * dblStep * 12, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * dblStep * 13, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * dblStep * 14, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * dblStep * 15, y2 + (dblVSvacc / (dblTa ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I16 = New Point(x2, y2)
+            g.DrawCurve(pp, New Point() {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16})
         End If
         g.DrawLine(pp2, x1, 530, x1, 20)
         g.DrawLine(pp2, 40, y1, 760, y1)
@@ -279,25 +279,25 @@ Partial Friend Class SpeedProfile58
         If dblVSvdec = 0 Or dblTd = 0 Then
             g.DrawLine(pp, x1, y1, x2, y2)
         Else
-            d1 = New Point(x1, y1)
+            I0 = New Point(x1, y1)
             ' Deceleration starts bending downward: point k drops VSvdec*(k/16)^2 below Vmax.
-            out1 = New Point(x1 + (x2 - x1) * dblStep * 1, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out2 = New Point(x1 + (x2 - x1) * dblStep * 2, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out3 = New Point(x1 + (x2 - x1) * dblStep * 3, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out4 = New Point(x1 + (x2 - x1) * dblStep * 4, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out5 = New Point(x1 + (x2 - x1) * dblStep * 5, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out6 = New Point(x1 + (x2 - x1) * dblStep * 6, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out7 = New Point(x1 + (x2 - x1) * dblStep * 7, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out8 = New Point(x1 + (x2 - x1) * dblStep * 8, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p1 = New Point(x1 + (x2 - x1) * dblStep * 9, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p2 = New Point(x1 + (x2 - x1) * dblStep * 10, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t1 = New Point(x1 + (x2 - x1) * dblStep * 11, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t2 = New Point(x1 + (x2 - x1) * dblStep * 12, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w1 = New Point(x1 + (x2 - x1) * dblStep * 13, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w2 = New Point(x1 + (x2 - x1) * dblStep * 14, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            v1 = New Point(x1 + (x2 - x1) * dblStep * 15, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            d2 = New Point(x2, y2)
-            g.DrawCurve(pp, New Point() {d1, out1, out2, out3, out4, out5, out6, out7, out8, p1, p2, t1, t2, w1, w2, v1, d2})
+            I1 = New Point(x1 + (x2 - x1) * dblStep * 1, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * dblStep * 2, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * dblStep * 3, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * dblStep * 4, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * dblStep * 5, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * dblStep * 6, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * dblStep * 7, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * dblStep * 8, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I9 = New Point(x1 + (x2 - x1) * dblStep * 9, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * dblStep * 10, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * dblStep * 11, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * dblStep * 12, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * dblStep * 13, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * dblStep * 14, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * dblStep * 15, y1 + (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I16 = New Point(x2, y2)
+            g.DrawCurve(pp, New Point() {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16})
         End If
         g.DrawLine(pp2, x1, 530, x1, 20)
         g.DrawLine(pp2, 40, y1, 760, y1)
@@ -332,26 +332,26 @@ Partial Friend Class SpeedProfile58
         If dblVSvdec = 0 Or dblTd = 0 Then
             g.DrawLine(pp, x1, y1, x2, y2)
         Else
-            d1 = New Point(x1, y1)
+            I0 = New Point(x1, y1)
             ' The final S segment: point k lies VSvdec*((16-k)/16)^2 above Vmin, flattening into
             ' Vmin at the end of the move.
-            out1 = New Point(x1 + (x2 - x1) * dblStep * 1, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out2 = New Point(x1 + (x2 - x1) * dblStep * 2, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out3 = New Point(x1 + (x2 - x1) * dblStep * 3, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out4 = New Point(x1 + (x2 - x1) * dblStep * 4, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out5 = New Point(x1 + (x2 - x1) * dblStep * 5, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out6 = New Point(x1 + (x2 - x1) * dblStep * 6, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out7 = New Point(x1 + (x2 - x1) * dblStep * 7, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            out8 = New Point(x1 + (x2 - x1) * dblStep * 8, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p1 = New Point(x1 + (x2 - x1) * dblStep * 9, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            p2 = New Point(x1 + (x2 - x1) * dblStep * 10, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t1 = New Point(x1 + (x2 - x1) * dblStep * 11, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            t2 = New Point(x1 + (x2 - x1) * dblStep * 12, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w1 = New Point(x1 + (x2 - x1) * dblStep * 13, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            w2 = New Point(x1 + (x2 - x1) * dblStep * 14, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            v1 = New Point(x1 + (x2 - x1) * dblStep * 15, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
-            d2 = New Point(x2, y2)
-            g.DrawCurve(pp, New Point() {d1, out1, out2, out3, out4, out5, out6, out7, out8, p1, p2, t1, t2, w1, w2, v1, d2})
+            I1 = New Point(x1 + (x2 - x1) * dblStep * 1, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 15 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * dblStep * 2, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 14 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * dblStep * 3, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 13 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * dblStep * 4, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 12 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * dblStep * 5, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 11 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * dblStep * 6, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 10 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * dblStep * 7, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 9 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * dblStep * 8, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 8 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I9 = New Point(x1 + (x2 - x1) * dblStep * 9, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 7 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * dblStep * 10, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 6 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * dblStep * 11, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 5 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * dblStep * 12, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 4 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * dblStep * 13, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 3 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * dblStep * 14, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 2 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * dblStep * 15, y2 - (dblVSvdec / (dblTd ^ 2)) * ((dblStep * 1 * (Pend(0) - Pstart(0))) ^ 2) * Pdiff(1))
+            I16 = New Point(x2, y2)
+            g.DrawCurve(pp, New Point() {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16})
         End If
         g.DrawLine(pp2, x1, 530, x1, 20)
         g.DrawLine(pp2, 40, y1, 760, y1)
@@ -391,7 +391,7 @@ Partial Friend Class SpeedProfile58
             If Operate58a.Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                 dblVSvacc = 0
                 dblVSvdec = 0
-                intret = PCI_8158.B_8158_get_ta_move_profile(CShort(intAxisNo), _
+                intret = PCI_8158.B_8158_get_ta_move_profile(intAxisNo, _
                                        SdblDistance, _
                                        SdblVmin, _
                                        SdblVmax, _
@@ -405,7 +405,7 @@ Partial Friend Class SpeedProfile58
                 dblTa = 0
                 dblTd = 0
             Else
-                intret = PCI_8158.B_8158_get_sa_move_profile(CShort(intAxisNo), _
+                intret = PCI_8158.B_8158_get_sa_move_profile(intAxisNo, _
                                        SdblDistance, _
                                        SdblVmin, _
                                        SdblVmax, _
@@ -442,7 +442,7 @@ Partial Friend Class SpeedProfile58
             If Operate58a.Single_axis_move_profile(intChoiceAxisNo) = 0 Then
                 dblVSvacc = 0
                 dblVSvdec = 0
-                intret = PCI_8158.B_8158_get_tr_move_profile(CShort(intAxisNo), _
+                intret = PCI_8158.B_8158_get_tr_move_profile(intAxisNo, _
                                        SdblDistance, _
                                        SdblVmin, _
                                        SdblVmax, _
@@ -455,7 +455,7 @@ Partial Friend Class SpeedProfile58
                 dblTa = 0
                 dblTd = 0
             Else
-                intret = PCI_8158.B_8158_get_sr_move_profile(CShort(intAxisNo), _
+                intret = PCI_8158.B_8158_get_sr_move_profile(intAxisNo, _
                                        SdblDistance, _
                                        SdblVmin, _
                                        SdblVmax, _
