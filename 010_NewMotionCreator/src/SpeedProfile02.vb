@@ -408,7 +408,7 @@ Partial Friend Class SpeedProfile02
     End Property
 
     Private Sub SpeedProfile02_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error GoTo Err_Timer1_tick
+        On Error GoTo Disp_Error
         intAxisNo = intChoiceAxisNo
         SdblVmax = CDbl(Operate02a.Maximum_Velocity.Text)
         SdblVmin = CDbl(Operate02a.Start_Velocity.Text)
@@ -492,7 +492,7 @@ Partial Friend Class SpeedProfile02
         SpeedProfile02.DefInstance.IsInitializing = True
         Exit Sub
 
-Err_Timer1_tick:
+Disp_Error:
         ' Shows intret, the last library return code. It may be left from an earlier call, or zero
         ' when the failure is a text conversion before any call.
         MsgBox(intret)
