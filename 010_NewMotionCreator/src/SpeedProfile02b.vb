@@ -116,17 +116,17 @@ Partial Friend Class SpeedProfile02b
     ''' This runs only after a successful load. It restores the main screen's button caption and
     ''' clears the flag.
     ''' </summary>
-    Private Sub SpeedProfile02_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
+    Private Sub SpeedProfile02b_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
         If SpeedProfile02b.DefInstance.IsInitializing = False Then Exit Sub
         ' Close Form
         Operate02a.CMD_Speed_Profile.Text = "Show Speed_Profile"
         ' This clears the field of this instance, while the test above reads the default instance.
         m_IsInitializing = False
     End Sub
-    Private Sub SpeedProfile02_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub SpeedProfile02b_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
     End Sub
 
-    Private Sub SpeedProfile02_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub SpeedProfile02b_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
     End Sub
     Public Sub show_Speed_Profile()
 
@@ -794,7 +794,7 @@ Partial Friend Class SpeedProfile02b
 
     End Sub
 
-    Private Sub SpeedProfile02_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub SpeedProfile02b_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         If ChoiceCardType = "PCI-8102" Then
             If SpeedProfile02b.DefInstance.IsInitializing = False Then
             End If
@@ -802,11 +802,11 @@ Partial Friend Class SpeedProfile02b
     End Sub
 
 
-    Private Sub SpeedProfile02_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile02b_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any runtime error jumps to the handler. This includes a box whose text does not convert
         ' to Double, and a CInt overflow below. The handler skips the plot and leaves
         ' IsInitializing False.
-        On Error GoTo SpeedProfile02_Load_Error
+        On Error GoTo SpeedProfile02b_Load_Error
 
         ' The axis is re-read here, but intCardNo keeps the value it had when the form was built.
         intAxisNo = intChoiceAxisNo
@@ -951,7 +951,7 @@ Partial Friend Class SpeedProfile02b
         ' handlers return at once while the default instance's flag is False.
         SpeedProfile02b.DefInstance.IsInitializing = True
         Exit Sub
-SpeedProfile02_Load_Error:
+SpeedProfile02b_Load_Error:
         ' This shows intret, the last driver return value, not the error that occurred. An error
         ' raised before the driver call shows whatever intret already held.
         MsgBox(intret)
@@ -1070,7 +1070,7 @@ Button1_Click_Error:
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
         XAxis_Mintemp = 0 + XAxis_Maximum * DisplayZoomFactor
         If XAxis_Mintemp < XAxis_Maxtemp Then
-            AxDXYGraph1.XAxis.Minimum = CDbl(XAxis_Mintemp)
+            AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             ' The redraw keeps the new limit because Autocount is already 1 after the first plot.
             show_Speed_Profile()
         End If
@@ -1086,7 +1086,7 @@ Button1_Click_Error:
         ' which starts at 0 and changes only when the minimum bar moves.
         XAxis_Maxtemp = XAxis_Maximum * DisplayZoomFactor
         If XAxis_Maxtemp > XAxis_Mintemp Then
-            AxDXYGraph1.XAxis.Maximum = CDbl(XAxis_Maxtemp)
+            AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
             show_Speed_Profile()
         End If
 
@@ -1102,7 +1102,7 @@ Button1_Click_Error:
         ' limits.
         YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * DisplayZoomFactor
         If YAxis_Mintemp < YAxis_Maxtemp Then
-            AxDXYGraph1.YAxis.Minimum = CDbl(YAxis_Mintemp)
+            AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
 
@@ -1115,7 +1115,7 @@ Button1_Click_Error:
         DisplayZoomFactor = 1 - ScrollYMax.Value / ScrollYMax.Maximum
         YAxis_Maxtemp = YAxis_Maximum * DisplayZoomFactor
         If YAxis_Maxtemp > YAxis_Mintemp Then
-            AxDXYGraph1.YAxis.Maximum = CDbl(YAxis_Maxtemp)
+            AxDXYGraph1.YAxis.Maximum = YAxis_Maxtemp
             show_Speed_Profile()
         End If
 
