@@ -134,7 +134,7 @@ Partial Friend Class SpeedProfile32b
     ''' Only a form that got through Load resets the caller's button caption. Closing before that
     ''' leaves Operate32a untouched.
     ''' </summary>
-    Private Sub SpeedProfile32_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub SpeedProfile32b_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         If DefInstance.IsInitializing Then
         Else
             Exit Sub
@@ -144,11 +144,11 @@ Partial Friend Class SpeedProfile32b
         m_IsInitializing = False
     End Sub
 
-    Private Sub SpeedProfile32_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub SpeedProfile32b_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 
     End Sub
 
-    Private Sub SpeedProfile32_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub SpeedProfile32b_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 
     End Sub
 
@@ -833,7 +833,7 @@ startEndAll:
         xax = AxDXYGraph1.PlotXY(dataval2, 0)
     End Sub
 
-    Private Sub SpeedProfile32_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub SpeedProfile32b_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If ChoiceCardType = "PCI-8132" Then
             If DefInstance.IsInitializing Then
             Else
@@ -843,7 +843,7 @@ startEndAll:
         End If
     End Sub
 
-    Private Sub SpeedProfile32_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile32b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Any runtime error here ends at ErrHandler. Examples are text that does not convert to
         ' Double and a CInt overflow. The message shows whatever intret holds at that moment, not
         ' the error itself.
