@@ -82,7 +82,7 @@ Partial Friend Class SpeedProfile44b
         End Set
     End Property
 
-    Private Sub SpeedProfile44_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub SpeedProfile44b_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         With DefInstance
             ' Only a form that finished Load resets the caller's button caption and its own flag.
             If Not .IsInitializing Then Exit Sub
@@ -90,10 +90,10 @@ Partial Friend Class SpeedProfile44b
         Operate44a.CMD_Speed_Profile.Text = "Show Speed_Profile"
         m_IsInitializing = False
     End Sub
-    Private Sub SpeedProfile44_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub SpeedProfile44b_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 
     End Sub
-    Private Sub SpeedProfile44_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub SpeedProfile44b_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 
     End Sub
     Public Sub show_Speed_Profile()
@@ -104,10 +104,10 @@ Partial Friend Class SpeedProfile44b
         Dim SpeedProfile_PlotNum As Object
         Dim i As Int32
         Dim shape2(), shape3(), shape4(), shape5() As Point
-        ' This is the pixel frame for the Point arrays. graphMaxY is the y of zero speed and
-        ' graphMaxX the x of time zero. Pixel y shrinks as speed grows.
-        Const graphMaxY As Integer = 520
-        Const graphMaxX As Integer = 50
+        ' This is the pixel frame for the Point arrays. originY is the y of zero speed and
+        ' originX the x of time zero. Pixel y shrinks as speed grows.
+        Const originY As Integer = 520
+        Const originX As Integer = 50
         Dim P1, P2, P3, P4, P5, P6, P7, P8, P9, P10, P11, P12, P13, P14, P15 As Point
         Dim StartP, EndP As Point
         ' Each curved piece is cut into 16 equal time slices, giving 15 interior points between
@@ -335,10 +335,10 @@ Partial Friend Class SpeedProfile44b
         Pstart(1) = dblVmin
         Pend(0) = dblTa
         Pend(1) = (dblVmin + dblVSvacc)
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
 
         Dim tempShape() As Point
 
@@ -431,10 +431,10 @@ Partial Friend Class SpeedProfile44b
         ' Piece 2 is the straight acceleration from Ta to Tacc-Ta, rising to Vmax-VSvacc.
         Pend(0) = dblTacc - dblTa
         Pend(1) = dblVmax - dblVSvacc
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
         dataval(datavalnum + 2) = Pend(0) * Pdiffval(0)
@@ -447,10 +447,10 @@ Partial Friend Class SpeedProfile44b
         Pstart(1) = Pend(1)
         Pend(0) = dblTacc
         Pend(1) = dblVmax
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
 
         If (dblVSvacc = 0) Or (dblTa = 0) Then
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
@@ -528,10 +528,10 @@ Partial Friend Class SpeedProfile44b
         ' Piece 4 is the cruise at Vmax for Tx seconds.
         Pend(0) = dblTacc + dblTx
         Pend(1) = dblVmax
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
         dataval(datavalnum + 2) = Pend(0) * Pdiffval(0)
@@ -546,10 +546,10 @@ Partial Friend Class SpeedProfile44b
         ' cruise ended. In pixels the term is added, for the same downward-y reason.
         Pend(0) = dblTacc + dblTx + dblTd
         Pend(1) = dblVmax - dblVSvdec
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
 
         If (dblVSvdec = 0) Or (dblTd = 0) Then
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
@@ -623,10 +623,10 @@ Partial Friend Class SpeedProfile44b
         ' Vmin+VSvdec.
         Pend(0) = dblTacc + dblTx + dblTdec - dblTd
         Pend(1) = dblVmin + dblVSvdec
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
         dataval(datavalnum + 2) = Pend(0) * Pdiffval(0)
@@ -640,10 +640,10 @@ Partial Friend Class SpeedProfile44b
         Pend(0) = dblTacc + dblTx + dblTdec
         Pend(1) = dblVmin
 
-        x1 = graphMaxX + Pstart(0) * Pdiff(0)
-        y1 = graphMaxY - Pstart(1) * Pdiff(1)
-        x2 = graphMaxX + Pend(0) * Pdiff(0)
-        y2 = graphMaxY - Pend(1) * Pdiff(1)
+        x1 = originX + Pstart(0) * Pdiff(0)
+        y1 = originY - Pstart(1) * Pdiff(1)
+        x2 = originX + Pend(0) * Pdiff(0)
+        y2 = originY - Pend(1) * Pdiff(1)
 
         If (dblVSvdec = 0) Or (dblTd = 0) Then
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
@@ -720,12 +720,12 @@ Partial Friend Class SpeedProfile44b
         temp = dataval2
         SpeedProfile_PlotNum = AxDXYGraph1.PlotXY(temp, 0)
     End Sub
-    Private Sub SpeedProfile44_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub SpeedProfile44b_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If ChoiceCardType <> "PCI-8144" Then GoTo SkipAll
         If Not DefInstance.IsInitializing Then GoTo SkipAll
 SkipAll:
     End Sub
-    Private Sub SpeedProfile44_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile44b_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo Err_Renamed
 
         intAxisNo = intChoiceAxisNo
@@ -888,7 +888,7 @@ Err_Renamed:
         ' The change is applied only while the lower limit stays below the upper one, so the axis
         ' never inverts or collapses. A rejected position leaves the graph as it was.
         If XAxis_Mintemp < XAxis_Maxtemp Then
-            AxDXYGraph1.XAxis.Minimum = CDbl(XAxis_Mintemp)
+            AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             ' Autocount is already nonzero here, so the redraw keeps the limit just set.
             show_Speed_Profile()
         End If
@@ -906,7 +906,7 @@ Err_Renamed:
         ' This compares against the last lower limit the X-Min bar set, which is 0 until that bar
         ' is moved.
         If XAxis_Maxtemp > XAxis_Mintemp Then
-            AxDXYGraph1.XAxis.Maximum = CDbl(XAxis_Maxtemp)
+            AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
             show_Speed_Profile()
         End If
     End Sub
@@ -920,7 +920,7 @@ Err_Renamed:
         ' YAxis_Minimum is always 0, so this is the same fraction of SdblVmax as on the X axis.
         YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * ratemin
         If YAxis_Mintemp < YAxis_Maxtemp Then
-            AxDXYGraph1.YAxis.Minimum = CDbl(YAxis_Mintemp)
+            AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
     End Sub
@@ -934,7 +934,7 @@ Err_Renamed:
         ratemax = 1 - ScrollYMax.Value / ScrollYMax.Maximum
         YAxis_Maxtemp = YAxis_Maximum * ratemax
         If YAxis_Maxtemp > YAxis_Mintemp Then
-            AxDXYGraph1.YAxis.Maximum = CDbl(YAxis_Maxtemp)
+            AxDXYGraph1.YAxis.Maximum = YAxis_Maxtemp
             show_Speed_Profile()
         End If
     End Sub
