@@ -136,7 +136,7 @@ Partial Friend Class SpeedProfile54b
     ''' Acts only if Load finished. It restores the main window's button caption so the profile can
     ''' be opened again, then clears the ready flag.
     ''' </summary>
-    Private Sub SpeedProfile54_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub SpeedProfile54b_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         If SpeedProfile54b.DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -144,9 +144,9 @@ Partial Friend Class SpeedProfile54b
         m_IsInitializing = False
     End Sub
 
-    Private Sub SpeedProfile54_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub SpeedProfile54b_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
     End Sub
-    Private Sub SpeedProfile54_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub SpeedProfile54b_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
     End Sub
     ''' <summary>
     ''' Builds up to seven segments and plots them: curved rise from Vmin, straight rise, curved
@@ -163,9 +163,9 @@ Partial Friend Class SpeedProfile54b
         ' top speed is 0.
         If SdblDistance = 0 Or dblVmax = 0 Then Exit Sub
         Dim maxdattimer As Integer = 0
-        Dim tempx, tempx1, tempy1, tempx2, tempy2, tempx3, tempy3, tempx4, tempy4, tempx5, tempy5 As Point
-        Dim tempx6, tempy6, tempx7, tempy7, tempx8, tempy8 As Point
-        Dim Temp2x() As Point
+        Dim I0, I1, I9, I2, I10, I3, I11, I4, I12, I5, I13 As Point
+        Dim I6, I14, I7, I15, I8, I16 As Point
+        Dim curvePoints() As Point
 
         Dim rtn As Object
         Dim SScale As Double
@@ -409,24 +409,24 @@ Partial Friend Class SpeedProfile54b
 
         Else
 
-            tempx = New Point(x1, y1)
-            tempx1 = New Point(x1 + (x2 - x1) * SScale * 1, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx2 = New Point(x1 + (x2 - x1) * SScale * 2, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx3 = New Point(x1 + (x2 - x1) * SScale * 3, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx4 = New Point(x1 + (x2 - x1) * SScale * 4, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx5 = New Point(x1 + (x2 - x1) * SScale * 5, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx6 = New Point(x1 + (x2 - x1) * SScale * 6, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx7 = New Point(x1 + (x2 - x1) * SScale * 7, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx8 = New Point(x1 + (x2 - x1) * SScale * 8, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy1 = New Point(x1 + (x2 - x1) * SScale * 9, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy2 = New Point(x1 + (x2 - x1) * SScale * 10, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy3 = New Point(x1 + (x2 - x1) * SScale * 11, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy4 = New Point(x1 + (x2 - x1) * SScale * 12, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy5 = New Point(x1 + (x2 - x1) * SScale * 13, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy6 = New Point(x1 + (x2 - x1) * SScale * 14, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy7 = New Point(x1 + (x2 - x1) * SScale * 15, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy8 = New Point(x2, y2)
-            Temp2x = {tempx, tempx1, tempx2, tempx3, tempx4, tempx5, tempx6, tempx7, tempx8, tempy1, tempy2, tempy3, tempy4, tempy5, tempy6, tempy7, tempy8}
+            I0 = New Point(x1, y1)
+            I1 = New Point(x1 + (x2 - x1) * SScale * 1, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * SScale * 2, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * SScale * 3, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * SScale * 4, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * SScale * 5, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * SScale * 6, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * SScale * 7, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * SScale * 8, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I9 = New Point(x1 + (x2 - x1) * SScale * 9, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * SScale * 10, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * SScale * 11, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * SScale * 12, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * SScale * 13, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * SScale * 14, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * SScale * 15, y1 - (dblVSvacc / (dblTa ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I16 = New Point(x2, y2)
+            curvePoints = {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16}
 
             ' dataval is a flat list of time/speed pairs: an even index holds time in seconds and
             ' an odd index holds speed. A curved part writes 17 pairs (its start, 15 samples at
@@ -516,28 +516,28 @@ Partial Friend Class SpeedProfile54b
 
         Else
 
-            tempx = New Point(x1, y1)
+            I0 = New Point(x1, y1)
 
-            tempx1 = New Point(x1 + (x2 - x1) * SScale * 1, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I1 = New Point(x1 + (x2 - x1) * SScale * 1, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
 
-            tempx2 = New Point(x1 + (x2 - x1) * SScale * 2, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx3 = New Point(x1 + (x2 - x1) * SScale * 3, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx4 = New Point(x1 + (x2 - x1) * SScale * 4, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx5 = New Point(x1 + (x2 - x1) * SScale * 5, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx6 = New Point(x1 + (x2 - x1) * SScale * 6, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx7 = New Point(x1 + (x2 - x1) * SScale * 7, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx8 = New Point(x1 + (x2 - x1) * SScale * 8, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * SScale * 2, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * SScale * 3, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * SScale * 4, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * SScale * 5, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * SScale * 6, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * SScale * 7, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * SScale * 8, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
 
-            tempy1 = New Point(x1 + (x2 - x1) * SScale * 9, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy2 = New Point(x1 + (x2 - x1) * SScale * 10, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy3 = New Point(x1 + (x2 - x1) * SScale * 11, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy4 = New Point(x1 + (x2 - x1) * SScale * 12, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy5 = New Point(x1 + (x2 - x1) * SScale * 13, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy6 = New Point(x1 + (x2 - x1) * SScale * 14, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy7 = New Point(x1 + (x2 - x1) * SScale * 15, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I9 = New Point(x1 + (x2 - x1) * SScale * 9, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * SScale * 10, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * SScale * 11, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * SScale * 12, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * SScale * 13, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * SScale * 14, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * SScale * 15, y2 + (dblVSvacc / (dblTa ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
 
-            tempy8 = New Point(x2, y2)
-            Temp2x = {tempx, tempx1, tempx2, tempx3, tempx4, tempx5, tempx6, tempx7, tempx8, tempy1, tempy2, tempy3, tempy4, tempy5, tempy6, tempy7, tempy8}
+            I16 = New Point(x2, y2)
+            curvePoints = {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16}
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
             dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * SScale * 1) * Pdiffval(0)
@@ -617,26 +617,26 @@ Partial Friend Class SpeedProfile54b
 
         Else
 
-            tempx = New Point(x1, y1)
+            I0 = New Point(x1, y1)
 
-            tempx1 = New Point(x1 + (x2 - x1) * SScale * 1, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx2 = New Point(x1 + (x2 - x1) * SScale * 2, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx3 = New Point(x1 + (x2 - x1) * SScale * 3, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx4 = New Point(x1 + (x2 - x1) * SScale * 4, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx5 = New Point(x1 + (x2 - x1) * SScale * 5, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx6 = New Point(x1 + (x2 - x1) * SScale * 6, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx7 = New Point(x1 + (x2 - x1) * SScale * 7, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx8 = New Point(x1 + (x2 - x1) * SScale * 8, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I1 = New Point(x1 + (x2 - x1) * SScale * 1, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * SScale * 2, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * SScale * 3, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * SScale * 4, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * SScale * 5, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * SScale * 6, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * SScale * 7, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * SScale * 8, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
 
-            tempy1 = New Point(x1 + (x2 - x1) * SScale * 9, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy2 = New Point(x1 + (x2 - x1) * SScale * 10, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy3 = New Point(x1 + (x2 - x1) * SScale * 11, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy4 = New Point(x1 + (x2 - x1) * SScale * 12, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy5 = New Point(x1 + (x2 - x1) * SScale * 13, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy6 = New Point(x1 + (x2 - x1) * SScale * 14, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy7 = New Point(x1 + (x2 - x1) * SScale * 15, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy8 = New Point(x2, y2)
-            Temp2x = {tempx, tempx1, tempx2, tempx3, tempx4, tempx5, tempx6, tempx7, tempx8, tempy1, tempy2, tempy3, tempy4, tempy5, tempy6, tempy7, tempy8}
+            I9 = New Point(x1 + (x2 - x1) * SScale * 9, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * SScale * 10, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * SScale * 11, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * SScale * 12, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * SScale * 13, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * SScale * 14, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * SScale * 15, y1 + (dblVSvdec / (dblTd ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I16 = New Point(x2, y2)
+            curvePoints = {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16}
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
             dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * SScale * 1) * Pdiffval(0)
@@ -716,26 +716,26 @@ Partial Friend Class SpeedProfile54b
 
         Else
 
-            tempx = New Point(x1, y1)
+            I0 = New Point(x1, y1)
 
-            tempx1 = New Point(x1 + (x2 - x1) * SScale * 1, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx2 = New Point(x1 + (x2 - x1) * SScale * 2, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx3 = New Point(x1 + (x2 - x1) * SScale * 3, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx4 = New Point(x1 + (x2 - x1) * SScale * 4, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx5 = New Point(x1 + (x2 - x1) * SScale * 5, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx6 = New Point(x1 + (x2 - x1) * SScale * 6, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx7 = New Point(x1 + (x2 - x1) * SScale * 7, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempx8 = New Point(x1 + (x2 - x1) * SScale * 8, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I1 = New Point(x1 + (x2 - x1) * SScale * 1, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 15 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I2 = New Point(x1 + (x2 - x1) * SScale * 2, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 14 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I3 = New Point(x1 + (x2 - x1) * SScale * 3, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 13 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I4 = New Point(x1 + (x2 - x1) * SScale * 4, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 12 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I5 = New Point(x1 + (x2 - x1) * SScale * 5, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 11 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I6 = New Point(x1 + (x2 - x1) * SScale * 6, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 10 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I7 = New Point(x1 + (x2 - x1) * SScale * 7, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 9 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I8 = New Point(x1 + (x2 - x1) * SScale * 8, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 8 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
 
-            tempy1 = New Point(x1 + (x2 - x1) * SScale * 9, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy2 = New Point(x1 + (x2 - x1) * SScale * 10, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy3 = New Point(x1 + (x2 - x1) * SScale * 11, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy4 = New Point(x1 + (x2 - x1) * SScale * 12, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy5 = New Point(x1 + (x2 - x1) * SScale * 13, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy6 = New Point(x1 + (x2 - x1) * SScale * 14, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy7 = New Point(x1 + (x2 - x1) * SScale * 15, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
-            tempy8 = New Point(x2, y2)
-            Temp2x = {tempx, tempx1, tempx2, tempx3, tempx4, tempx5, tempx6, tempx7, tempx8, tempy1, tempy2, tempy3, tempy4, tempy5, tempy6, tempy7, tempy8}
+            I9 = New Point(x1 + (x2 - x1) * SScale * 9, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 7 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I10 = New Point(x1 + (x2 - x1) * SScale * 10, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 6 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I11 = New Point(x1 + (x2 - x1) * SScale * 11, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 5 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I12 = New Point(x1 + (x2 - x1) * SScale * 12, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 4 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I13 = New Point(x1 + (x2 - x1) * SScale * 13, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 3 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I14 = New Point(x1 + (x2 - x1) * SScale * 14, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 2 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I15 = New Point(x1 + (x2 - x1) * SScale * 15, y2 - (dblVSvdec / (dblTd ^ 2)) * (SScale * 1 * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1))
+            I16 = New Point(x2, y2)
+            curvePoints = {I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16}
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
             dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * SScale * 1) * Pdiffval(0)
@@ -791,7 +791,7 @@ Partial Friend Class SpeedProfile54b
     End Sub
 
 
-	Private Sub SpeedProfile54_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+	Private Sub SpeedProfile54b_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 
         If ChoiceCardType <> "PCI-8154" Then Exit Sub
         If SpeedProfile54b.DefInstance.IsInitializing = False Then Exit Sub
@@ -803,11 +803,11 @@ Partial Friend Class SpeedProfile54b
     ''' values and draws the curve. IsInitializing is set True only at the end and serves as the
     ''' ready flag that every other handler checks.
     ''' </summary>
-    Private Sub SpeedProfile54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile54b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         ' Any error jumps to the handler below before IsInitializing is set, so after that Run and
         ' the scroll bars do nothing.
-        On Error GoTo SpeedProfile54_Load_Error
+        On Error GoTo SpeedProfile54b_Load_Error
 
         intAxisNo = [Global].intChoiceAxisNo
 
@@ -956,7 +956,7 @@ Partial Friend Class SpeedProfile54b
         DefInstance.IsInitializing = True
         Exit Sub
 
-SpeedProfile54_Load_Error:
+SpeedProfile54b_Load_Error:
 
         ' Shows the number in intret, the return code of the last library call made before the
         ' error. The ready flag stays False.
@@ -1083,7 +1083,7 @@ Button1_Click_Error:
         ' Only a minimum below the maximum is applied, so the axis never collapses or inverts.
         ' Otherwise the bar moves with no redraw.
         If XAxis_Mintemp < XAxis_Maxtemp Then
-            AxDXYGraph1.XAxis.Minimum = CDbl(XAxis_Mintemp)
+            AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
 
             show_Speed_Profile()
         End If
@@ -1098,7 +1098,7 @@ Button1_Click_Error:
 
         ' XAxis_Mintemp holds the last minimum set by ScrollXMin and is 0 until then.
         If XAxis_Maxtemp > XAxis_Mintemp Then
-            AxDXYGraph1.XAxis.Maximum = CDbl(XAxis_Maxtemp)
+            AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
             show_Speed_Profile()
         End If
     End Sub
@@ -1111,7 +1111,7 @@ Button1_Click_Error:
         ' YAxis_Minimum is always 0, so the minimum is a fraction of the full Y range.
         YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * NewScrollpro
         If YAxis_Mintemp < YAxis_Maxtemp Then
-            AxDXYGraph1.YAxis.Minimum = CDbl(YAxis_Mintemp)
+            AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
     End Sub
@@ -1124,7 +1124,7 @@ Button1_Click_Error:
         ' YAxis_Mintemp is 0 until ScrollYMin is moved, so the top may then drop to anything above
         ' 0.
         If YAxis_Maxtemp > YAxis_Mintemp Then
-            AxDXYGraph1.YAxis.Maximum = CDbl(YAxis_Maxtemp)
+            AxDXYGraph1.YAxis.Maximum = YAxis_Maxtemp
             show_Speed_Profile()
         End If
     End Sub
