@@ -82,7 +82,7 @@ Partial Friend Class SpeedProfile58b
 	''' True once Load has computed and plotted a profile; False before that and after Close. Run,
 	''' the scroll bars and the close handler all test it.
 	''' </summary>
-	Private m_IsInitializing As Boolean = False ' holds the need-to-initialize state
+	Private m_IsInitializing As Boolean = False ' True once Load has finished
 	'UPGRADE_NOTE: IsInitializing は Visual Basic 6.0 から抽出されました。 元のインスタンスを参照するコードを更新します。"A6B4A02C-217D-48B9-8492-A50174E87B35"をクリックしてください。
 	Public Property IsInitializing() As Boolean
 		Get
@@ -97,7 +97,7 @@ Partial Friend Class SpeedProfile58b
 	''' Closing after a successful Load restores the main screen's button caption and clears the
 	''' ready flag.
 	''' </summary>
-	Private Sub SpeedProfile58_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+	Private Sub SpeedProfile58b_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 		' The flag read is the default instance's. A close before a successful Load changes
 		' nothing.
 		If DefInstance.IsInitializing = False Then Exit Sub
@@ -105,10 +105,10 @@ Partial Friend Class SpeedProfile58b
 		m_IsInitializing = False
 	End Sub
 	
-	Private Sub SpeedProfile58_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+	Private Sub SpeedProfile58b_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 	End Sub
 	
-	Private Sub SpeedProfile58_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+	Private Sub SpeedProfile58b_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 	End Sub
 	
 	Sub show_Speed_Profile()
@@ -778,14 +778,14 @@ Partial Friend Class SpeedProfile58b
 		AxDXYGraph1.PlotXY(dataval2, 0)
 	End Sub
 	
-	Private Sub SpeedProfile58_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+	Private Sub SpeedProfile58b_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 		If ChoiceCardType = "PCI-8158" Then
 			If DefInstance.IsInitializing = False Then
 			End If
 		End If
 	End Sub
 	
-	Private Sub SpeedProfile58_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub SpeedProfile58b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' Errors here jump to ErrHandler and leave IsInitializing False, which disables Run and
 		' the scroll bars. Sources include CDbl on non-numeric text, CInt overflow in the displays
 		' and errors inside show_Speed_Profile.
@@ -823,7 +823,7 @@ Partial Friend Class SpeedProfile58b
 				dblVSvdec = 0
 				' The S-prefixed values are the requested inputs. Only the values returned into
 				' dblVmin, dblVmax, dblTacc, dblTdec and dblTx are displayed and plotted.
-				intret = B_8158_get_ta_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
+				intret = B_8158_get_ta_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
 				dblTa = 0
 				dblTd = 0
 			Else
@@ -836,7 +836,7 @@ Partial Friend Class SpeedProfile58b
 				WTacc.Text = CStr(SdblTacc)
 				WTdec.Text = CStr(SdblTdec)
 				WDistance.Text = CStr(SdblDistance)
-				intret = B_8158_get_sa_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
+				intret = B_8158_get_sa_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
 				' A returned VSvacc of 0 is replaced by half the speed span, which makes Ta =
 				' Tacc/2. The two curves then meet in the middle with no straight part. Example: a
 				' span of 10000 gives VSvacc 5000. Both branches use the same Ta formula.
@@ -875,7 +875,7 @@ Partial Friend Class SpeedProfile58b
 				WDistance.Text = CStr(SdblDistance)
 				dblVSvacc = 0
 				dblVSvdec = 0
-				intret = B_8158_get_tr_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
+				intret = B_8158_get_tr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
 				dblTa = 0
 				dblTd = 0
 			Else
@@ -888,7 +888,7 @@ Partial Friend Class SpeedProfile58b
 				WTacc.Text = CStr(SdblTacc)
 				WTdec.Text = CStr(SdblTdec)
 				WDistance.Text = CStr(SdblDistance)
-				intret = B_8158_get_sr_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
+				intret = B_8158_get_sr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
 				If dblVSvacc = 0 Then
 					dblVSvacc = (dblVmax - dblVmin) / 2
 					dblTa = (2 * dblVSvacc * dblTacc) / (dblVmax - dblVmin + (2 * dblVSvacc))
@@ -964,11 +964,11 @@ ErrHandler:
 			If Operate58a.Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 				dblVSvacc = 0
 				dblVSvdec = 0
-				intret = B_8158_get_ta_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
+				intret = B_8158_get_ta_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
 				dblTa = 0
 				dblTd = 0
 			Else
-				intret = B_8158_get_sa_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
+				intret = B_8158_get_sa_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
 				' Same VSvacc and VSvdec substitution and Ta/Td formula as in Load.
 				If dblVSvacc = 0 Then
 					dblVSvacc = (dblVmax - dblVmin) / 2
@@ -992,11 +992,11 @@ ErrHandler:
 			If Operate58a.Single_axis_move_profile(intChoiceAxisNo) = 0 Then
 				dblVSvacc = 0
 				dblVSvdec = 0
-				intret = B_8158_get_tr_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
+				intret = B_8158_get_tr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
 				dblTa = 0
 				dblTd = 0
 			Else
-				intret = B_8158_get_sr_move_profile(CShort(intAxisNo), SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
+				intret = B_8158_get_sr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, SdblVSvacc, SdblVSvdec, dblVmin, dblVmax, dblTacc, dblTdec, dblVSvacc, dblVSvdec, dblTx)
 				' Same substitution and formula as in Load.
 				If dblVSvacc = 0 Then
 					dblVSvacc = (dblVmax - dblVmin) / 2
@@ -1056,7 +1056,7 @@ ErrHandler:
 		' A minimum at or above the maximum is ignored: the bar moves but the axis keeps its old
 		' range.
 		If XAxis_Mintemp < XAxis_Maxtemp Then
-			AxDXYGraph1.XAxis.Minimum = CDbl(XAxis_Mintemp)
+			AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
 			' Redraws the same data. Since Autocount is no longer 0, the new axis limit stays in
 			' place.
 			show_Speed_Profile()
@@ -1075,7 +1075,7 @@ ErrHandler:
 		XAxis_Maxtemp = XAxis_Maximum * Sval
 		
 		If XAxis_Maxtemp > XAxis_Mintemp Then
-			AxDXYGraph1.XAxis.Maximum = CDbl(XAxis_Maxtemp)
+			AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
 			show_Speed_Profile()
 		End If
 	End Sub
@@ -1093,7 +1093,7 @@ ErrHandler:
 		YAxis_Mintemp = YAxis_Minimum + (YAxis_Maximum * Sval)
 		
 		If YAxis_Mintemp < YAxis_Maxtemp Then
-			AxDXYGraph1.YAxis.Minimum = CDbl(YAxis_Mintemp)
+			AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
 			show_Speed_Profile()
 		End If
 	End Sub
@@ -1109,7 +1109,7 @@ ErrHandler:
 		
 		' A maximum at or below the last Y minimum is ignored.
 		If YAxis_Maxtemp > YAxis_Mintemp Then
-			AxDXYGraph1.YAxis.Maximum = CDbl(YAxis_Maxtemp)
+			AxDXYGraph1.YAxis.Maximum = YAxis_Maxtemp
 			show_Speed_Profile()
 		End If
 	End Sub
