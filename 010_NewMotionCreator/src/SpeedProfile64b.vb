@@ -897,13 +897,13 @@ Partial Friend Class SpeedProfile64b
 
     End Sub
 
-    Private Sub SpeedProfile64_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub SpeedProfile64b_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 
     End Sub
-    Private Sub SpeedProfile64_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub SpeedProfile64b_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 
     End Sub
-    Private Sub SpeedProfile64_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
+    Private Sub SpeedProfile64b_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
 
         ' The caller's button text is restored only if Load finished. A window closed after a
         ' failed or skipped load leaves it unchanged.
@@ -913,7 +913,7 @@ Partial Friend Class SpeedProfile64b
 
     End Sub
 
-    Private Sub SpeedProfile64_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub SpeedProfile64b_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 
         If ChoiceCardType <> "PCI-8164" OrElse DefInstance.IsInitializing Then Exit Sub
 
@@ -923,7 +923,7 @@ Partial Friend Class SpeedProfile64b
     ''' Reads the requested profile from Operate64a, asks the card for the resulting profile, fills
     ''' the parameter and result boxes, and draws the graph.
     ''' </summary>
-    Private Sub SpeedProfile64_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile64b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Any conversion or call failure jumps to the message box. It shows the last intret, which
         ' is the previous call's result, or 0 if the failure came before any card call.
         On Error GoTo Err_Renamed
