@@ -58,16 +58,16 @@ Partial Friend Class SpeedProfile74b
     ''' Runs only after a successful Load. It restores the caption of Operate74a's button and clears
     ''' the flag.
     ''' </summary>
-    Private Sub SpeedProfile74_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub SpeedProfile74b_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         If Not DefInstance.IsInitializing Then Exit Sub
         Operate74a.CMD_Speed_Profile.Text = "Show Speed_Profile"
         m_IsInitializing = False
     End Sub
 
-    Private Sub SpeedProfile74_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub SpeedProfile74b_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
     End Sub
 
-    Private Sub SpeedProfile74_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub SpeedProfile74b_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
     End Sub
 
     ''' <summary>
@@ -773,7 +773,7 @@ showprofile6:
     End Sub
 
 
-    Private Sub SpeedProfile74_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub SpeedProfile74b_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If ChoiceCardType = "PCI-8174" AndAlso DefInstance.IsInitializing = False Then
             Exit Sub
         End If
@@ -784,7 +784,7 @@ showprofile6:
     ''' Reads the move settings from Operate74a, asks the driver for the planned profile, fills both
     ''' parameter columns and draws. Any error jumps to L0.
     ''' </summary>
-    Private Sub SpeedProfile74_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile74b_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
         intAxisNo = intChoiceAxisNo
         ' Text is converted to Double implicitly, so empty or non-numeric text raises and goes to
