@@ -301,42 +301,42 @@ Partial Friend Class SpeedProfile74b
             GoTo showprofile2
         End If
 
-        Dim p1 As New Point(CInt(x1), CInt(y1))
-        Dim p2a As New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y1 - dblVSvacc / (dblTa ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2b As New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2c As New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2d As New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2e As New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2f As New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2g As New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2h As New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2i As New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2j As New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2k As New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2L As New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2m As New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2n As New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p2o As New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim p3 As New Point(x2, y2)
+        Dim I0 As New Point(x1, y1)
+        Dim I1 As New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y1 - dblVSvacc / (dblTa ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I2 As New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I3 As New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I4 As New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I5 As New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I6 As New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I7 As New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I8 As New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I9 As New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I10 As New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I11 As New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I12 As New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I13 As New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I14 As New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I15 As New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I16 As New Point(x2, y2)
         Dim linearray(16) As Point
         Dim pointarray() As Point
-        linearray(0) = p1
-        linearray(1) = p2a
-        linearray(2) = p2b
-        linearray(3) = p2c
-        linearray(4) = p2d
-        linearray(5) = p2e
-        linearray(6) = p2f
-        linearray(7) = p2g
-        linearray(8) = p2h
-        linearray(9) = p2i
-        linearray(10) = p2j
-        linearray(11) = p2k
-        linearray(12) = p2L
-        linearray(13) = p2m
-        linearray(14) = p2n
-        linearray(15) = p2o
-        linearray(16) = p3
+        linearray(0) = I0
+        linearray(1) = I1
+        linearray(2) = I2
+        linearray(3) = I3
+        linearray(4) = I4
+        linearray(5) = I5
+        linearray(6) = I6
+        linearray(7) = I7
+        linearray(8) = I8
+        linearray(9) = I9
+        linearray(10) = I10
+        linearray(11) = I11
+        linearray(12) = I12
+        linearray(13) = I13
+        linearray(14) = I14
+        linearray(15) = I15
+        linearray(16) = I16
         pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
@@ -426,41 +426,41 @@ showprofile2:
             GoTo showprofile3
         End If
 
-        p1 = New Point(CInt(x1), CInt(y1))
-        p2a = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y2 + dblVSvacc / (dblTa ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2b = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2c = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2d = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2e = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2f = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2g = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2h = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2i = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2j = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2k = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2L = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2m = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2n = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2o = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p3 = New Point(x2, y2)
+        I0 = New Point(x1, y1)
+        I1 = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y2 + dblVSvacc / (dblTa ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I2 = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I3 = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I4 = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I5 = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I6 = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I7 = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I8 = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I9 = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I10 = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I11 = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I12 = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I13 = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I14 = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I15 = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I16 = New Point(x2, y2)
         ReDim linearray(16)
-        linearray(0) = p1
-        linearray(1) = p2a
-        linearray(2) = p2b
-        linearray(3) = p2c
-        linearray(4) = p2d
-        linearray(5) = p2e
-        linearray(6) = p2f
-        linearray(7) = p2g
-        linearray(8) = p2h
-        linearray(9) = p2i
-        linearray(10) = p2j
-        linearray(11) = p2k
-        linearray(12) = p2L
-        linearray(13) = p2m
-        linearray(14) = p2n
-        linearray(15) = p2o
-        linearray(16) = p3
+        linearray(0) = I0
+        linearray(1) = I1
+        linearray(2) = I2
+        linearray(3) = I3
+        linearray(4) = I4
+        linearray(5) = I5
+        linearray(6) = I6
+        linearray(7) = I7
+        linearray(8) = I8
+        linearray(9) = I9
+        linearray(10) = I10
+        linearray(11) = I11
+        linearray(12) = I12
+        linearray(13) = I13
+        linearray(14) = I14
+        linearray(15) = I15
+        linearray(16) = I16
         pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
@@ -551,41 +551,41 @@ showprofile4:
             GoTo showprofile5
         End If
 
-        p1 = New Point(CInt(x1), CInt(y1))
-        p2a = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y1 + dblVSvdec / (dblTd ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2b = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2c = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2d = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2e = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2f = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2g = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2h = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2i = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2j = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2k = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2L = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2m = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2n = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2o = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p3 = New Point(x2, y2)
+        I0 = New Point(x1, y1)
+        I1 = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y1 + dblVSvdec / (dblTd ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I2 = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I3 = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I4 = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I5 = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I6 = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I7 = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I8 = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I9 = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I10 = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I11 = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I12 = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I13 = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I14 = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I15 = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I16 = New Point(x2, y2)
         ReDim linearray(16)
-        linearray(0) = p1
-        linearray(1) = p2a
-        linearray(2) = p2b
-        linearray(3) = p2c
-        linearray(4) = p2d
-        linearray(5) = p2e
-        linearray(6) = p2f
-        linearray(7) = p2g
-        linearray(8) = p2h
-        linearray(9) = p2i
-        linearray(10) = p2j
-        linearray(11) = p2k
-        linearray(12) = p2L
-        linearray(13) = p2m
-        linearray(14) = p2n
-        linearray(15) = p2o
-        linearray(16) = p3
+        linearray(0) = I0
+        linearray(1) = I1
+        linearray(2) = I2
+        linearray(3) = I3
+        linearray(4) = I4
+        linearray(5) = I5
+        linearray(6) = I6
+        linearray(7) = I7
+        linearray(8) = I8
+        linearray(9) = I9
+        linearray(10) = I10
+        linearray(11) = I11
+        linearray(12) = I12
+        linearray(13) = I13
+        linearray(14) = I14
+        linearray(15) = I15
+        linearray(16) = I16
         pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
@@ -672,41 +672,41 @@ showprofile5:
             GoTo showprofile6
         End If
 
-        p1 = New Point(CInt(x1), CInt(y1))
-        p2a = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y2 - dblVSvdec / (dblTd ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2b = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2c = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2d = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2e = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2f = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2g = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2h = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2i = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2j = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2k = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2L = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2m = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2n = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p2o = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        p3 = New Point(x2, y2)
+        I0 = New Point(x1, y1)
+        I1 = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y2 - dblVSvdec / (dblTd ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I2 = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I3 = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I4 = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I5 = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I6 = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I7 = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I8 = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I9 = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I10 = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I11 = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I12 = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I13 = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I14 = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I15 = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I16 = New Point(x2, y2)
         ReDim linearray(16)
-        linearray(0) = p1
-        linearray(1) = p2a
-        linearray(2) = p2b
-        linearray(3) = p2c
-        linearray(4) = p2d
-        linearray(5) = p2e
-        linearray(6) = p2f
-        linearray(7) = p2g
-        linearray(8) = p2h
-        linearray(9) = p2i
-        linearray(10) = p2j
-        linearray(11) = p2k
-        linearray(12) = p2L
-        linearray(13) = p2m
-        linearray(14) = p2n
-        linearray(15) = p2o
-        linearray(16) = p3
+        linearray(0) = I0
+        linearray(1) = I1
+        linearray(2) = I2
+        linearray(3) = I3
+        linearray(4) = I4
+        linearray(5) = I5
+        linearray(6) = I6
+        linearray(7) = I7
+        linearray(8) = I8
+        linearray(9) = I9
+        linearray(10) = I10
+        linearray(11) = I11
+        linearray(12) = I12
+        linearray(13) = I13
+        linearray(14) = I14
+        linearray(15) = I15
+        linearray(16) = I16
         pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
