@@ -133,8 +133,6 @@ Partial Friend Class SpeedProfile02b
         Dim i As Integer
         Dim test As Integer = 0
         Dim strTemp As String = ""
-        Dim plotData As Object
-        Dim plotResult As Object
         datavalnum = 0
 
         ' With a distance of 0 or a dblVmax of 0, nothing is plotted and the graph keeps its
@@ -789,8 +787,7 @@ Partial Friend Class SpeedProfile02b
         ' The graph gets one flat array of alternating time and speed values. Four curved parts of
         ' 34 values and three straight parts of 4 make at most 148 values, well inside the
         ' 65536-slot buffer.
-        plotData = dataval2
-        plotResult = AxDXYGraph1.PlotXY(plotData, 0)
+        AxDXYGraph1.PlotXY(dataval2, 0)
 
     End Sub
 
