@@ -176,7 +176,7 @@ Partial Friend Class SpeedProfile32b
         Dim p14 As Point
         Dim p15 As Point
         Dim p16 As Point
-        Dim xax As Object, xaxnum As Integer
+        Dim xaxnum As Integer
         Dim strCurve_Mode As String = ""
         ' Reset first, because every piece appends at datavalnum.
         datavalnum = 0
@@ -830,7 +830,7 @@ startEndAll:
             dataval3(xaxnum) = dataval(xaxnum)
         Next
         dataval2 = dataval3
-        xax = AxDXYGraph1.PlotXY(dataval2, 0)
+        AxDXYGraph1.PlotXY(dataval2, 0)
     End Sub
 
     Private Sub SpeedProfile32b_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
