@@ -101,7 +101,6 @@ Partial Friend Class SpeedProfile44b
         ' Nothing is plotted while the distance or the planned Vmax is zero. datavalnum is reset
         ' first so every plot starts from an empty buffer.
         If SdblDistance = 0 Or dblVmax = 0 Then Exit Sub
-        Dim SpeedProfile_PlotNum As Object
         Dim i As Int32
         Dim shape2(), shape3(), shape4(), shape5() As Point
         ' This is the pixel frame for the Point arrays. originY is the y of zero speed and
@@ -116,7 +115,6 @@ Partial Friend Class SpeedProfile44b
 
         DefInstance.Text = "PCI-8144 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
 
-        Dim temp As Object
 
         pp.Color = Color.Red
         pp.Width = 2
@@ -717,8 +715,7 @@ Partial Friend Class SpeedProfile44b
             dataval2(i) = dataval(i)
         Next
         ' The array goes through an Object so the ActiveX method receives it as a Variant.
-        temp = dataval2
-        SpeedProfile_PlotNum = AxDXYGraph1.PlotXY(temp, 0)
+        AxDXYGraph1.PlotXY(dataval2, 0)
     End Sub
     Private Sub SpeedProfile44b_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If ChoiceCardType <> "PCI-8144" Then GoTo SkipAll
