@@ -167,7 +167,6 @@ Partial Friend Class SpeedProfile54b
         Dim I6, I14, I7, I15, I8, I16 As Point
         Dim curvePoints() As Point
 
-        Dim rtn As Object
         Dim SScale As Double
         Dim buf As String
         buf = ""
@@ -785,7 +784,7 @@ Partial Friend Class SpeedProfile54b
             dataval2(z) = dataval(z)
         Next z
 
-        rtn = AxDXYGraph1.PlotXY(dataval2, 0)
+        AxDXYGraph1.PlotXY(dataval2, 0)
 
 
     End Sub
