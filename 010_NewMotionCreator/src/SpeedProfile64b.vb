@@ -168,7 +168,6 @@ Partial Friend Class SpeedProfile64b
 
 
         Dim p(3) As Double
-        Dim num As Object
         ' This is 1/16, so each curved segment is cut into 16 equal time steps, giving 17 points
         ' including both ends.
         ratio = 0.0625
@@ -888,12 +887,10 @@ Partial Friend Class SpeedProfile64b
             dataval2(i) = dataval(i)
         Next
 
-        Dim n As Object
 
         ' The array is passed through an Object so the ActiveX graph receives it as a Variant. It
         ' holds pairs of time and speed.
-        num = dataval2
-        n = AxDXYGraph1.PlotXY(num, 0)
+        AxDXYGraph1.PlotXY(dataval2, 0)
 
     End Sub
 
