@@ -83,8 +83,6 @@ Partial Friend Class SpeedProfile74b
         Dim i As Integer = 0
         Dim k(3) As Double
         Dim axis As String = ""
-        Dim plotData As Object
-        Dim plotResult As Object
         ' 1/16: each curve is sampled at 16 equal steps, giving 15 inner points plus both ends.
         Dim position As Double = 0.0625
         pp.Color = Color.Red
@@ -768,8 +766,7 @@ showprofile6:
             dataval2(i) = dataval(i)
         Next
         ' PlotXY is given the interleaved x,y array as an Object.
-        plotData = dataval2
-        plotResult = AxDXYGraph1.PlotXY(plotData)
+        AxDXYGraph1.PlotXY(dataval2)
     End Sub
 
 
