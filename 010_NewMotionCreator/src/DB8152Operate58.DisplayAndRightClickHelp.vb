@@ -45,8 +45,8 @@ Partial Friend Class DB8152Operate58
         ' whatever they showed before.
         Select Case 1 - DB8152_Mode(intChoiceCardNo)
             Case 0            ' Single Axis Mode
-                ' The active selector uses Boolean mode with blue colours. The inactive one
-                ' (DBoolean5 here) becomes an adjuster in grey and keeps its old state.
+                ' The active selector uses dbControl with blue colours. The inactive one
+                ' (DBoolean5 here) becomes a dbIndicator in grey and keeps its old state.
                 DBoolean6.ControlMode = BelbeLia.enumCtrlMode.dbControl
                 ' OLE colours are stored as &H00BBGGRR, so &HFF8080 is red 128, green 128, blue
                 ' 255, and &HC0C0C0 is grey 192 on all three channels.
@@ -185,7 +185,7 @@ Partial Friend Class DB8152Operate58
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Catches text that IsNumeric accepts but that does not fit an Integer, such as
         ' "3000000000", and shows the message instead.
-        On Error GoTo Err_Renamed
+        On Error GoTo W_Value_error
         If para_flag = 1 Then Exit Sub
         ' Empty or non-numeric text fails IsNumeric and falls through to the restore branch.
         If IsNumeric(Distance.Text) Then
@@ -198,7 +198,7 @@ Partial Friend Class DB8152Operate58
             Distance.Text = DB8152_Distance(intChoiceCardNo)
         End If
         Exit Sub
-Err_Renamed:
+W_Value_error:
         ' After the message the stored distance is unchanged, and the overflowing text stays in
         ' the box.
         MsgBox("Float Number required ")

@@ -114,111 +114,111 @@ Partial Friend Class Operate32
         ' 2305 = 2048 + 256 + 1 with INP enabled turns INP, RDY and PEL green and every other lamp
         ' red.
         If (INP_Enable_320(intChoiceAxisNo) = 1) Then
-            If (io_sts >= 2048) Then
+            If (io_sts >= inp_sts) Then
                 ' The OLE colour is 0x00BBGGRR. So &HFF00 is green (bit set), &HFF is red (bit
                 ' clear) and &H0 is black (the input is disabled for this axis).
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 2048
+                io_sts = io_sts - inp_sts
             Else
                 IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
         Else
             ' With INP disabled the 2048 bit is still subtracted. Otherwise it would make the 1024
             ' test below read ERC as set.
-            If (io_sts >= 2048) Then
-                io_sts = io_sts - 2048
+            If (io_sts >= inp_sts) Then
+                io_sts = io_sts - inp_sts
             End If
             IO_Status_INP.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
 
-        If (io_sts >= 1024) Then
+        If (io_sts >= erc_sts) Then
             IO_Status_ERC.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1024
+            io_sts = io_sts - erc_sts
         Else
             IO_Status_ERC.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
         ' Bit 512 has no lamp and is only removed here so the RDY test at 256 is not misread.
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
-        If (io_sts >= 512) Then
-            io_sts = io_sts - 512
+        If (io_sts >= int_sts) Then
+            io_sts = io_sts - int_sts
         End If
 
-        If (io_sts >= 256) Then
+        If (io_sts >= rdy_sts) Then
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 256
+            io_sts = io_sts - rdy_sts
         Else
             IO_Status_RDY.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 128) Then
+        If (io_sts >= svon_sts) Then
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 128
+            io_sts = io_sts - svon_sts
         Else
             IO_Status_SVON.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 64) Then
+        If (io_sts >= alm_switch) Then
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 64
+            io_sts = io_sts - alm_switch
         Else
             IO_Status_ALM.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 32) Then
+        If (io_sts >= idx_switch) Then
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 32
+            io_sts = io_sts - idx_switch
         Else
             IO_Status_EZ.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 16) Then
+        If (io_sts >= org_limit) Then
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 16
+            io_sts = io_sts - org_limit
         Else
             IO_Status_ORG.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
         If (SD_Enable_320(intChoiceAxisNo) = 1) Then
-            If (io_sts >= 8) Then
+            If (io_sts >= nsd_switch) Then
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 8
+                io_sts = io_sts - nsd_switch
             Else
                 IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
 
-            If (io_sts >= 4) Then
+            If (io_sts >= psd_switch) Then
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-                io_sts = io_sts - 4
+                io_sts = io_sts - psd_switch
             Else
                 IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             End If
         Else
             ' With SD disabled, bits 8 and 4 are still removed so the MEL and PEL tests at 2 and 1
             ' stay correct.
-            If (io_sts >= 8) Then
-                io_sts = io_sts - 8
+            If (io_sts >= nsd_switch) Then
+                io_sts = io_sts - nsd_switch
             End If
             IO_Status_MSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
 
-            If (io_sts >= 4) Then
-                io_sts = io_sts - 4
+            If (io_sts >= psd_switch) Then
+                io_sts = io_sts - psd_switch
             End If
             IO_Status_PSD.BackColor = System.Drawing.ColorTranslator.FromOle(&H0)
         End If
 
-        If (io_sts >= 2) Then
+        If (io_sts >= neg_limit) Then
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 2
+            io_sts = io_sts - neg_limit
         Else
             IO_Status_MEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
 
-        If (io_sts >= 1) Then
+        If (io_sts >= pos_limit) Then
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00)
-            io_sts = io_sts - 1
+            io_sts = io_sts - pos_limit
         Else
             IO_Status_PEL.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF)
         End If
@@ -239,7 +239,7 @@ Partial Friend Class Operate32
         Dim rounded_value As Integer
         ' The command position is read only in absolute (1) and relative (2) modes. In the other
         ' modes cmd is 0, so the error shown is the negated actual position.
-        If (Move_Mode(intChoiceAxisNo) = 1) Or (Move_Mode(intChoiceAxisNo) = 2) Then
+        If (Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE) Or (Move_Mode(intChoiceAxisNo) = RELATIVE_MODE) Then
             Call B_8132_get_command(intChoiceAxisNo, cmd)
         Else
             cmd = 0
@@ -307,12 +307,12 @@ Partial Friend Class Operate32
     '              Motion Status [] (global SUB)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
     Private Sub get_axis_status()
-        Dim status As Byte
-        Dim ret As Boolean
-        status = B_8132_motion_done(intChoiceAxisNo)
-        Motion_Status(intChoiceAxisNo) = status
+        Dim motionDone As Byte
+        Dim runKeyOn As Boolean
+        motionDone = B_8132_motion_done(intChoiceAxisNo)
+        Motion_Status(intChoiceAxisNo) = motionDone
         ' A motion_done value of 0 is shown as still moving. Any other value counts as finished.
-        If status = 0 Then
+        If motionDone = 0 Then
             In_Motion_Label.ForeColor = System.Drawing.ColorTranslator.FromOle(&H0S)
             In_Motion_Label.Text = "Yes"
         Else
@@ -321,20 +321,20 @@ Partial Friend Class Operate32
 
             ' When the move has finished, whichever run key is still held is released and
             ' Move_Play is reset to 0, so the next press starts a new move.
-            ret = DBoolean2.GetState(1)
-            If ret = True Then
+            runKeyOn = DBoolean2.GetState(1)
+            If runKeyOn = True Then
                 DBoolean2.SetState(1, 0)
                 Move_Play(intChoiceAxisNo) = 0
             End If
 
-            ret = DBoolean2.GetState(0)
-            If ret = True Then
+            runKeyOn = DBoolean2.GetState(0)
+            If runKeyOn = True Then
                 DBoolean2.SetState(0, 0)
                 Move_Play(intChoiceAxisNo) = 0
             End If
 
         End If
-        Motion_Done_Status.Text = Str(status)
+        Motion_Done_Status.Text = Str(motionDone)
     End Sub
     '>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>> SUBROUTINE  End <<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
 
@@ -359,12 +359,12 @@ Partial Friend Class Operate32
     Private Sub Timer_Renamed_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer_Renamed.Tick
         ' The whole refresh runs only for the PCI-8132 card type.
         If (ChoiceCardType = "PCI-8132") Then
-            Dim status As Integer
+            Dim ioStatus As Integer
             Dim current_speed As Double
             If Not DefInstance.IsInitializing Then Exit Sub
 
             ' In velocity mode (3) the card is not queried and speed is shown as 0.
-            If (Move_Mode(intChoiceAxisNo) <> 3) Then
+            If (Move_Mode(intChoiceAxisNo) <> CONTINUOUS_MOVE_MODE) Then
                 Call B_8132_get_current_speed(intChoiceAxisNo, current_speed)
             Else
                 current_speed = 0
@@ -372,20 +372,20 @@ Partial Friend Class Operate32
 
             Show_Vel.Text = Str(current_speed)
 
-            status = 0
-            Call B_8132_get_io_status(intChoiceAxisNo, status)
-            Call process_io_status(status)
+            ioStatus = 0
+            Call B_8132_get_io_status(intChoiceAxisNo, ioStatus)
+            Call process_io_status(ioStatus)
 
             ' The interrupt check runs before the position and motion-done refresh in each tick.
             Call Display_INT_Status()
             Call get_motion_status()
             Call get_axis_status()
 
-            Dim data_out As Integer
-            B_8132_DI(intChoiceCardNo, data_out)
-            ' For data_out within 0..65535 this equals the bitwise inverse of its low 16 bits.
+            Dim diStatus As Integer
+            B_8132_DI(intChoiceCardNo, diStatus)
+            ' For diStatus within 0..65535 this equals the bitwise inverse of its low 16 bits.
             ' Example: 65534 gives 1.
-            DI_B.Value = 65535 - data_out
+            DI_B.Value = 65535 - diStatus
 
         End If
     End Sub
@@ -477,48 +477,48 @@ Partial Friend Class Operate32
     '              Call S_Curve_Enable_Disable Subroutine (based on the play mode set the curve)
     '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
     Private Sub DBoolean1_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-        Dim ret4, ret3, ret2, ret1, ret0 As Boolean
-        ret4 = DBoolean1.GetState(4)
-        ret3 = DBoolean1.GetState(3)
-        ret2 = DBoolean1.GetState(2)
-        ret1 = DBoolean1.GetState(1)
-        ret0 = DBoolean1.GetState(0)
+        Dim absoluteOn, relativeOn, velocityOn, manualOn, homeOn As Boolean
+        absoluteOn = DBoolean1.GetState(4)
+        relativeOn = DBoolean1.GetState(3)
+        velocityOn = DBoolean1.GetState(2)
+        manualOn = DBoolean1.GetState(1)
+        homeOn = DBoolean1.GetState(0)
 
         ' Exactly one of the five mode keys must be down. Any other combination disables the speed
         ' profile button and leaves Move_Mode unchanged.
-        If (ret4 = True And ret3 = False And ret2 = False And ret1 = False And ret0 = False) Then
+        If (absoluteOn = True And relativeOn = False And velocityOn = False And manualOn = False And homeOn = False) Then
             CMD_Speed_Profile.Enabled = True
-            Move_Mode(intChoiceAxisNo) = 1
+            Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE
             Call S_Curve_Enable_Disable()
             ' Only modes 1 and 2 relabel the run keys. Modes 3 to 5 keep the labels from the
             ' previous mode.
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
-        ElseIf (ret4 = False And ret3 = True And ret2 = False And ret1 = False And ret0 = False) Then
+        ElseIf (absoluteOn = False And relativeOn = True And velocityOn = False And manualOn = False And homeOn = False) Then
 
             CMD_Speed_Profile.Enabled = True
-            Move_Mode(intChoiceAxisNo) = 2
+            Move_Mode(intChoiceAxisNo) = RELATIVE_MODE
             Call S_Curve_Enable_Disable()
 
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
-        ElseIf (ret4 = False And ret3 = False And ret2 = True And ret1 = False And ret0 = False) Then
+        ElseIf (absoluteOn = False And relativeOn = False And velocityOn = True And manualOn = False And homeOn = False) Then
             CMD_Speed_Profile.Enabled = False
-            Move_Mode(intChoiceAxisNo) = 3
+            Move_Mode(intChoiceAxisNo) = CONTINUOUS_MOVE_MODE
             Call S_Curve_Enable_Disable()
 
-        ElseIf (ret4 = False And ret3 = False And ret2 = False And ret1 = True And ret0 = False) Then
+        ElseIf (absoluteOn = False And relativeOn = False And velocityOn = False And manualOn = True And homeOn = False) Then
             CMD_Speed_Profile.Enabled = False
-            Move_Mode(intChoiceAxisNo) = 4
+            Move_Mode(intChoiceAxisNo) = MANUAL_MOVE_MODE
             Call S_Curve_Enable_Disable()
             ' Selecting manual mode cancels any repeat and starts the manual move immediately at
             ' MP_Max_vel, without a run key press.
             ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
 
             Call B_8132_manu_move(intChoiceAxisNo, MP_Max_vel(intChoiceAxisNo))
-        ElseIf (ret4 = False And ret3 = False And ret2 = False And ret1 = False And ret0 = True) Then
+        ElseIf (absoluteOn = False And relativeOn = False And velocityOn = False And manualOn = False And homeOn = True) Then
             CMD_Speed_Profile.Enabled = False
-            Move_Mode(intChoiceAxisNo) = 5
+            Move_Mode(intChoiceAxisNo) = home_move_mode2
             Call S_Curve_Enable_Disable()
         Else
             CMD_Speed_Profile.Enabled = False
@@ -552,7 +552,7 @@ Partial Friend Class Operate32
 
     Private Sub DBoolean2_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
         Dim pos, cmd As Double
-        Dim ret1, ret0 As Boolean
+        Dim forwardOn, backwardOn As Boolean
 
         ' While a repeat move is active (in_move set), no new start is accepted. Only the stop
         ' button clears in_move.
@@ -570,15 +570,15 @@ Partial Friend Class Operate32
             Exit Sub
         End If
 
-        ret1 = DBoolean2.GetState(1)
-        ret0 = DBoolean2.GetState(0)
+        forwardOn = DBoolean2.GetState(1)
+        backwardOn = DBoolean2.GetState(0)
 
         ' Key 1 alone gives Move_Play 1 and key 0 alone gives Move_Play 2. Both pressed or neither
         ' pressed starts nothing.
-        If (ret1 = True And ret0 = False) Then
+        If (forwardOn = True And backwardOn = False) Then
             Move_Play(intChoiceAxisNo) = 1
             Select Case Move_Mode(intChoiceAxisNo)
-                Case 1
+                Case ABSOLUTE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         ' The single-rate call is used only when deceleration equals acceleration.
@@ -638,7 +638,7 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 2
+                Case RELATIVE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -675,17 +675,17 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 3
+                Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     ' The forward key runs at the positive start and maximum speeds. The other key
                     ' runs at the same speeds negated.
                     Call B_8132_v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * 1, MP_Max_vel(intChoiceAxisNo) * 1, System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
                     move_direction(intChoiceAxisNo) = -1
-                Case 4
+                Case MANUAL_MOVE_MODE
                     ' In manual mode no command is issued here, because the manual move was
                     ' already started when the mode was selected.
                     move_direction(intChoiceAxisNo) = 0
-                Case 5
+                Case home_move_mode2
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     ' Home uses the same call for both keys. The direction comes from the sign of
                     ' MP_Max_vel.
@@ -698,10 +698,10 @@ Partial Friend Class Operate32
             End Select
             ' Play is set after every mode, including manual mode, which starts nothing here.
             Play = True
-        ElseIf (ret1 = False And ret0 = True) Then
+        ElseIf (forwardOn = False And backwardOn = True) Then
             Move_Play(intChoiceAxisNo) = 2
             Select Case Move_Mode(intChoiceAxisNo)
-                Case 1
+                Case ABSOLUTE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
 
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
@@ -755,7 +755,7 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 2
+                Case RELATIVE_MODE
                     If (Repeat_Mode(intChoiceAxisNo) = 0) Then
                         ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                         If Curve_Mode(intChoiceAxisNo) = 0 Then
@@ -789,13 +789,13 @@ Partial Friend Class Operate32
                         switch2 = False
                         in_move = 1
                     End If
-                Case 3
+                Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call B_8132_v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * -1, MP_Max_vel(intChoiceAxisNo) * -1, System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
                     move_direction(intChoiceAxisNo) = 1
-                Case 4
+                Case MANUAL_MOVE_MODE
                     move_direction(intChoiceAxisNo) = 0
-                Case 5
+                Case home_move_mode2
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call B_8132_home_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
                     If (MP_Max_vel(intChoiceAxisNo) > 0) Then

@@ -168,7 +168,6 @@ Partial Friend Class SpeedProfile64b
 
 
         Dim p(3) As Double
-        Dim num As Object
         ' This is 1/16, so each curved segment is cut into 16 equal time steps, giving 17 points
         ' including both ends.
         ratio = 0.0625
@@ -888,22 +887,20 @@ Partial Friend Class SpeedProfile64b
             dataval2(i) = dataval(i)
         Next
 
-        Dim n As Object
 
         ' The array is passed through an Object so the ActiveX graph receives it as a Variant. It
         ' holds pairs of time and speed.
-        num = dataval2
-        n = AxDXYGraph1.PlotXY(num, 0)
+        AxDXYGraph1.PlotXY(dataval2, 0)
 
     End Sub
 
-    Private Sub SpeedProfile64_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub SpeedProfile64b_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
 
     End Sub
-    Private Sub SpeedProfile64_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub SpeedProfile64b_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 
     End Sub
-    Private Sub SpeedProfile64_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
+    Private Sub SpeedProfile64b_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Closed
 
         ' The caller's button text is restored only if Load finished. A window closed after a
         ' failed or skipped load leaves it unchanged.
@@ -913,7 +910,7 @@ Partial Friend Class SpeedProfile64b
 
     End Sub
 
-    Private Sub SpeedProfile64_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub SpeedProfile64b_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
 
         If ChoiceCardType <> "PCI-8164" OrElse DefInstance.IsInitializing Then Exit Sub
 
@@ -923,7 +920,7 @@ Partial Friend Class SpeedProfile64b
     ''' Reads the requested profile from Operate64a, asks the card for the resulting profile, fills
     ''' the parameter and result boxes, and draws the graph.
     ''' </summary>
-    Private Sub SpeedProfile64_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub SpeedProfile64b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Any conversion or call failure jumps to the message box. It shows the last intret, which
         ' is the previous call's result, or 0 if the failure came before any card call.
         On Error GoTo Err_Renamed

@@ -25,7 +25,7 @@ Partial Friend Class fouraxisoperate34
 		' Each pass writes one group of fifteen rows, and each row holds four consecutive entries
 		' (index*4 to index*4+3). Twelve passes cover indices 0 to 47, so every array below must
 		' hold at least 48 entries. Changing the row order or count changes the file layout.
-		For index = 0 To 11
+		For index = 0 To MAX_PCI_CARDS - 1
 			PrintLine(2, Pos_Err_Range(index * 4 + 0), Pos_Err_Range(index * 4 + 1), Pos_Err_Range(index * 4 + 2), Pos_Err_Range(index * 4 + 3))
 			PrintLine(2, Move_Mode(index * 4 + 0), Move_Mode(index * 4 + 1), Move_Mode(index * 4 + 2), Move_Mode(index * 4 + 3))
 			PrintLine(2, Repeat_Mode(index * 4 + 0), Repeat_Mode(index * 4 + 1), Repeat_Mode(index * 4 + 2), Repeat_Mode(index * 4 + 3))
@@ -195,7 +195,7 @@ Label1:
 		' CheckedChanged fires both on the button being checked and on it being unchecked. Only
 		' the checked transition sets Curve_Mode, so the other radio button in the pair decides
 		' the mode.
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			' Mode 0 is the trapezoid profile. It has no S-curve terms, so the S acceleration and
 			' S deceleration boxes are disabled.
 			Curve_Mode(intChoiceAxisNo1) = 0
@@ -214,7 +214,7 @@ Label1:
 			Exit Sub
 		End If
 		
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			Curve_Mode(intChoiceAxisNo2) = 0
 			If Curve_Mode(intChoiceAxisNo2) = 0 Then
 				S_Acceleration_2.Enabled = False
@@ -231,7 +231,7 @@ Label1:
 			Exit Sub
 		End If
 		
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			' Mode 1 is the S-curve profile. It enables the S acceleration and S deceleration
 			' boxes.
 			Curve_Mode(intChoiceAxisNo1) = 1
@@ -250,7 +250,7 @@ Label1:
 			Exit Sub
 		End If
 		
-		If CBool(eventSender.Checked) Then
+		If eventSender.Checked Then
 			Curve_Mode(intChoiceAxisNo2) = 1
 			If Curve_Mode(intChoiceAxisNo2) = 0 Then
 				S_Acceleration_2.Enabled = False
