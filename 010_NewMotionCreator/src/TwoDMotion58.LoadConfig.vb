@@ -149,9 +149,11 @@ Partial Friend Class TwoDMotion58
                     retVal = GetPrivateProfileString(Axis_Str, "SD_Latch", "0", Config, 256, DesFile)
                     sd_latch(ax) = CInt(Config)
 
+                    Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "SVON_logic", "0", Config, 256, DesFile)
                     SVON_logic(ax) = CInt(Config)
 
+                    Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "Limit_mode", "0", Config, 256, DesFile)
                     Limit_mode(ax) = CInt(Config)
 
@@ -232,6 +234,9 @@ Partial Friend Class TwoDMotion58
                     Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "Speed_range", "0", Config, 256, DesFile)
                     Speed_range(ax) = CDbl(Config)
+                    If Speed_range(ax) = 0 Then
+                        Speed_range(ax) = 100000
+                    End If
                     Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "Single_axis_move_profile", "0", Config, 256, DesFile)
                     Single_axis_move_profile(ax) = CInt(Config)
