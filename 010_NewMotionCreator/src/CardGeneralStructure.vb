@@ -359,5 +359,11 @@ Public Structure sTdecA8
 
     Public TdecA1 As Double
     Public TdecA2 As Double
+    Public TdecA3 As Double
+    Public TdecA4 As Double
+    Public TdecA5 As Double
+    Public TdecA6 As Double
+    Public TdecA7 As Double
+    Public TdecA8 As Double
 
 End Structure
