@@ -178,8 +178,10 @@ Partial Friend Class Config02
 					ret = GetPrivateProfileString(iAxisNo, "SD_Latch", "0", tempStr, 256, DesFile)
 					sd_latch(k) = CInt(tempStr)
 
+					tempStr = New String(Chr(0), 255)
 					ret = GetPrivateProfileString(iAxisNo, "SVON_logic", "0", tempStr, 256, DesFile)
 					SVON_logic(k) = CInt(tempStr)
+					tempStr = New String(Chr(0), 255)
 					ret = GetPrivateProfileString(iAxisNo, "Limit_mode", "0", tempStr, 256, DesFile)
 					Limit_mode(k) = CInt(tempStr)
 
@@ -187,12 +189,6 @@ Partial Friend Class Config02
 					' that B_8102_set_move_ratio never receives a zero ratio.
 					If move_ratio(k) = 0 Then
 						move_ratio(k) = 1
-					End If
-
-					' A zero Speed_range is replaced with 100000. Speed_range is read only from
-					' 8102MC.ini in the second loop, which assigns it again.
-					If Speed_range(k) = 0 Then
-						Speed_range(k) = 100000
 					End If
 
                 Next k
@@ -224,6 +220,9 @@ Partial Friend Class Config02
                     tempStr = New String(Chr(0), 255)
                     ret = GetPrivateProfileString(iAxisNo, "Speed_range", "0", tempStr, 256, DesFile)
                     Speed_range(k) = CDbl(tempStr)
+                    If Speed_range(k) = 0 Then
+                        Speed_range(k) = 100000
+                    End If
 
                     tempStr = New String(Chr(0), 255)
                     ' This overwrites the Home_mode just read from 8102.ini, so the 8102MC.ini
