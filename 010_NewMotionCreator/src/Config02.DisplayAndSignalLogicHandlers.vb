@@ -162,7 +162,7 @@ Partial Friend Class Config02
 		
 		' check1_flag is 1 only while the interrupt checkboxes are set from int_factor, and
 		' returns to 0 afterwards. Checkbox n maps to masks 1, 2, 4, 16, 32, 64, 128, 1024, 2048,
-		' 4096, 16384, -32768 and 65536 in turn. Masks 8, 256, 512 and 8192 have no checkbox. For
+		' 4096, 16384, 32768 and 65536 in turn. Masks 8, 256, 512 and 8192 have no checkbox. For
 		' example, int_factor 17 (1 + 16) checks boxes 0 and 3 only.
 		check1_flag = 1
 		
@@ -233,7 +233,7 @@ Partial Friend Class Config02
 			grp_chk_int_factor_10.CheckState = 0
 		End If
 		
-		If (int_factor(intChoiceAxisNo) And -32768) > &H0S Then
+		If (int_factor(intChoiceAxisNo) And 32768) > &H0S Then
 			grp_chk_int_factor_11.CheckState = 1
 		Else
 			grp_chk_int_factor_11.CheckState = 0
