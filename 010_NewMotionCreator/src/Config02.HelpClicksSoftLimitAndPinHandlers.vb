@@ -442,12 +442,12 @@ Partial Friend Class Config02
         If DefInstance.IsInitializing Then
             On Error GoTo set_soft_PLUS_Limit_err
 
-            ' Text that is not numeric is never stored; the box is rewritten from
-            ' PLUS_Limit(intChoiceAxisNo) instead. For example, a stray "a" typed after 200 leaves
+            ' Text that is not numeric is never stored; unless the box is empty, it is rewritten
+            ' from PLUS_Limit(intChoiceAxisNo). For example, a stray "a" typed after 200 leaves
             ' PLUS_Limit at 200 and puts the stored value back in the box.
             If IsNumeric(set_soft_PLUS_Limit.Text) Then
                 PLUS_Limit(intChoiceAxisNo) = CDbl(set_soft_PLUS_Limit.Text)
-            Else
+            ElseIf set_soft_PLUS_Limit.Text <> "" Then
                 ' Assigning Text here raises TextChanged again and re-enters this handler before
                 ' this pass reaches the card call. The call below runs on both branches, so
                 ' rejected text still re-sends the stored, unchanged pair.
@@ -471,7 +471,8 @@ set_soft_PLUS_Limit_err: : MsgBox("Float Number required ")
 
     ''' <summary>
     ''' Follows the same rules as the plus-limit box: per-keystroke updates, reset of non-numeric
-    ''' text from NEG_Limit, re-entry when Text is rewritten, and both limits sent together.
+    ''' text other than an empty box or a lone minus sign from NEG_Limit, re-entry when Text is
+    ''' rewritten, and both limits sent together.
     ''' </summary>
     Private Sub set_soft_NEG_Limit_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles set_soft_NEG_Limit.TextChanged
         If DefInstance.IsInitializing Then
@@ -479,7 +480,7 @@ set_soft_PLUS_Limit_err: : MsgBox("Float Number required ")
 
             If IsNumeric(set_soft_NEG_Limit.Text) Then
                 NEG_Limit(intChoiceAxisNo) = CDbl(set_soft_NEG_Limit.Text)
-            Else
+            ElseIf set_soft_NEG_Limit.Text <> "-" And set_soft_NEG_Limit.Text <> "" Then
                 set_soft_NEG_Limit.Text = Format(NEG_Limit(intChoiceAxisNo), "")
             End If
 
