@@ -631,7 +631,7 @@ Partial Friend Class Config02
 				
 				txtfrmhelp = txtfrmhelp & "FA_Speed(intChoiceAxisNo) = CDbl(Set_FA_Speed.Text)               " & Chr(13) & Chr(10)
 				txtfrmhelp = txtfrmhelp & "                                                                  " & Chr(13) & Chr(10)
-				txtfrmhelp = txtfrmhelp & "B_8102_set_fa_speed(intChoiceAxisNo, strFA_Speed(intChoiceAxisNo))" & Chr(13) & Chr(10)
+				txtfrmhelp = txtfrmhelp & "B_8102_set_fa_speed(intChoiceAxisNo, FA_Speed(intChoiceAxisNo))" & Chr(13) & Chr(10)
 				
 			' Pin settings belong to the card, so they are indexed by intChoiceCardNo rather than
 			' the axis number.
