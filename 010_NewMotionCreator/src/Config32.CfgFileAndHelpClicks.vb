@@ -17,6 +17,7 @@ Partial Friend Class Config32
 			' File number 1 is fixed in both Load_Config32 and Save_Config32, so it must not
 			' already be open on another file when either runs.
 			FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+			Try
 			Dim i As Byte
 			' The file holds 17 blocks of 24 values, one value per line. That is 17 × 24 = 408
 			' values in all. The blocks are read in the same order Save_Config32 writes them, so
@@ -76,9 +77,11 @@ Partial Friend Class Config32
 				Input(1, SCALING_factor_ratio_320(i))
 			Next
 
-			' The file is closed only after all 408 values are read, which frees number 1 for the
-			' next open.
+			Finally
+			' The file is closed after the values are read, or when a read fails, which frees
+			' number 1 for the next open.
 			FileClose(1)
+			End Try
 		Else
 			' With no file, all 24 entries get fixed defaults. Pulse input mode is 2 and the
 			' scaling ratio is 1; every other setting is 0.
