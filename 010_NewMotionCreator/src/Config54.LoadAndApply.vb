@@ -226,6 +226,7 @@ Partial Friend Class Config54
 
 
                     Entry = "Limit_mode"
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, Entry, "0", rtnStr, 256, DesFile)
                     Limit_mode(j) = CInt(rtnStr)
@@ -233,9 +234,6 @@ Partial Friend Class Config54
                     ' ratio of 0.
                     If move_ratio(j) = 0 Then
                         move_ratio(j) = 1
-                    End If
-                    If Speed_range(j) = 0 Then
-                        Speed_range(j) = 100000
                     End If
 
                 Next j
@@ -275,6 +273,9 @@ Partial Friend Class Config54
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, Entry, "0", rtnStr, 256, DesFile)
                     Speed_range(j) = CDbl(rtnStr)
+                    If Speed_range(j) = 0 Then
+                        Speed_range(j) = 100000
+                    End If
                     ' Home_mode is also read from 8154.ini above; this value from 8154MC.ini
                     ' overwrites it, so the 8154MC.ini setting is the one sent to the card.
                     Entry = "Home_mode"
@@ -314,9 +315,11 @@ Partial Friend Class Config54
                     Call PCI_8154.B_8154_set_gpio_input_function(i, j, PIN23(j), gpio_logic(j))
                     Call PCI_8154.B_8154_set_limit_mode(j, Limit_mode(j))    'SW+- Stop Mode 0: ALL 1:DEC
                     ' Only a value of exactly 1 enables the soft limit here. Any other value
-                    ' leaves the card's soft-limit state as it was.
+                    ' disables it.
                     If Soft_Limit_enable(j) = 1 Then    'Enable Soft Limit PLIMIT NLIMIT
                         Call PCI_8154.B_8154_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        Call PCI_8154.B_8154_disable_soft_limit(j)
                     End If
                     Call PCI_8154.B_8154_enable_sd(j, sd_enable(j))
                     Call PCI_8154.B_8154_set_motion_int_factor(j, int_factor(j))
