@@ -328,13 +328,14 @@ Partial Friend Class Config54
 		' Any run-time error below ends at ErrHandler with the same message. This includes an
 		' unsized array or a failing driver call, not only a bad number.
 		On Error GoTo ErrHandler
-		' Only the exact text "-" is caught. It is neither stored nor sent, and the box keeps the
-		' dash.
+		' The exact text "-" is neither stored nor sent, and the box keeps the dash.
 		If txt_move_ratio.Text = "-" Then MsgBox("Move Ratio must be grater than '0' ") : Exit Sub
 		
 		' IsNumeric and CDbl both follow the current culture's number format, so whether "1,5" is
 		' accepted depends on the machine's locale.
 		If IsNumeric(txt_move_ratio.Text) Then
+			' A zero or negative ratio, as in "0" while "0.5" is typed, is neither stored nor sent.
+			If CDbl(txt_move_ratio.Text) <= 0 Then Exit Sub
 			move_ratio(intChoiceAxisNo) = CDbl(txt_move_ratio.Text)
 		Else
             ' Non-numeric text, including an empty box, is replaced by the stored value. This
