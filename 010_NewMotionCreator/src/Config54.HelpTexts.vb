@@ -539,7 +539,7 @@ Partial Friend Class Config54
                 txtfrmhelp = ""
                 txtfrmhelp = txtfrmhelp + "FA_Speed(intChoiceAxisNo) = CDbl(Set_FA_Speed.Text)               " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
-                txtfrmhelp = txtfrmhelp + "B_8154_set_fa_speed(intChoiceAxisNo, strFA_Speed(intChoiceAxisNo))" & vbCrLf
+                txtfrmhelp = txtfrmhelp + "B_8154_set_fa_speed(intChoiceAxisNo, FA_Speed(intChoiceAxisNo))" & vbCrLf
             Case "pin23_input"
                 txtfrmhelp = ""
                 txtfrmhelp = txtfrmhelp + "PIN32(intChoiceCardNo) = CDbl(pin23_input.Text)               " & vbCrLf
@@ -587,32 +587,32 @@ Partial Friend Class Config54
             ' the card number and the axis number.
             Case "Set_gpio_input_0"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 0                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 0                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
             Case "Set_gpio_input_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 1                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 1                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
             Case "Set_gpio_input_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 2                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 2                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
             Case "Set_gpio_input_3"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 3                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 3                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
             Case "Set_gpio_input_4"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 4                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 4                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
             Case "Set_gpio_input_5"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 5                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 5                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
             ' A logic change shows the same B_8154_set_gpio_input_function line as a function
