@@ -71,6 +71,7 @@ Partial Friend Class Config58
         ' The previous cursor is restored at the end of the load.
         Dim oldCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         DesFile = WinDir & "\8158.ini"
         lpAllData = New String(Chr(0), 255)
         ini_entry = "System"
@@ -330,7 +331,6 @@ Partial Friend Class Config58
 					' A missing key comes back as the default "0". A move ratio of 0 is therefore
 					' replaced by 1 before B_8158_set_move_ratio receives it.
 					If move_ratio(j) = 0 Then move_ratio(j) = 1
-					If Speed_range(j) = 0 Then Speed_range(j) = 100000
 				Next
 			End If
 		Next
@@ -380,6 +380,7 @@ Partial Friend Class Config58
 					ini_result = GetPrivateProfileString(ini_entry, ini_item, ini_default, _
 						lpAllData, 256, DesFile)
 					Speed_range(j) = CDbl(lpAllData) '** scale 
+					If Speed_range(j) = 0 Then Speed_range(j) = 100000
 					
 					lpAllData = New String(Chr(0), 255)
 					' Home_mode is read a second time here, so the 8158MC.ini value replaces the
@@ -430,7 +431,9 @@ Partial Friend Class Config58
                 B_8158_int_control(i, INT_enable(8 * i))
             End If
         Next
-        Me.Cursor = oldCursor
+        Finally
+            Me.Cursor = oldCursor
+        End Try
     End Sub
 	
 	''' <summary>
