@@ -307,7 +307,7 @@ Partial Friend Class Config58
             grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
         '#####################################################################################       
-        If (int_factor(intChoiceAxisNo) And &H8000S) > 0 Then
+        If (int_factor(intChoiceAxisNo) And 32768) > 0 Then
             grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Checked
         Else
             grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Unchecked
