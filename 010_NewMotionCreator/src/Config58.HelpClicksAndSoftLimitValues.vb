@@ -550,6 +550,9 @@ Partial Friend Class Config58
             ' The value is stored before it is converted for the card. If CInt below overflows,
             ' PLUS_Limit keeps this value even though the card never received it.
             PLUS_Limit(intChoiceAxisNo) = CDbl(set_soft_PLUS_Limit.Text)
+        ElseIf Trim(set_soft_PLUS_Limit.Text) = "" Then
+            ' An empty box is left as it is while the operator types a new value.
+            Exit Sub
         Else
             ' Writing Text raises TextChanged again. That nested call parses the restored value
             ' and sends it, and then this call sends it a second time.
@@ -579,6 +582,9 @@ ErrHandler:
             ' Stored before the CInt conversion, so an overflow leaves NEG_Limit holding a value
             ' the card never received.
             NEG_Limit(intChoiceAxisNo) = CDbl(set_soft_NEG_Limit.Text)
+        ElseIf Trim(set_soft_NEG_Limit.Text) = "" OrElse Trim(set_soft_NEG_Limit.Text) = "-" Then
+            ' An empty box or a lone minus sign is left as it is while the operator types.
+            Exit Sub
         Else
             ' Restoring the text re-enters this handler, which sends the old pair once from the
             ' nested call and once more below.
