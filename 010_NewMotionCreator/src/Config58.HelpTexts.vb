@@ -668,7 +668,7 @@ Partial Friend Class Config58
                 ' As with the move-ratio sample, the speed text is read with CDbl.
                 txtfrmhelp = txtfrmhelp + "FA_Speed(intChoiceAxisNo) = CDbl(Set_FA_Speed.Text)               " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
-                txtfrmhelp = txtfrmhelp + "B_8158_set_fa_speed(intChoiceAxisNo, strFA_Speed(intChoiceAxisNo))" & vbCrLf
+                txtfrmhelp = txtfrmhelp + "B_8158_set_fa_speed(intChoiceAxisNo, FA_Speed(intChoiceAxisNo))" & vbCrLf
 
             Case "pin23_input"     '設定gpio input pin23
 
@@ -733,37 +733,37 @@ Partial Friend Class Config58
             ' Input values 0 to 5 and logic values 0 and 1 all show this same call.
             Case "Set_gpio_input_0"        '設定gpio input
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 0                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 0                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
 
             Case "Set_gpio_input_1"        '設定gpio input
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 1                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 1                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
 
             Case "Set_gpio_input_2"        '設定gpio input
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 2                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 2                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
 
             Case "Set_gpio_input_3"        '設定gpio input
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 3                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 3                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
 
             Case "Set_gpio_input_4"        '設定gpio input
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 4                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 4                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
 
             Case "Set_gpio_input_5"        '設定gpio input
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceCardNo) = 5                           " & vbCrLf
+                txtfrmhelp = txtfrmhelp + "PIN23(intChoiceAxisNo) = 5                           " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "                                                                  " & vbCrLf
                 txtfrmhelp = txtfrmhelp + "B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))" & vbCrLf
 
