@@ -434,7 +434,7 @@ Partial Friend Class Config64
 		Else
 			grp_chk_int_factor_10.CheckState = CheckState.Unchecked
 		End If
-		If (int_factor(intChoiceAxisNo) And &H8000S) > 0 Then
+		If (int_factor(intChoiceAxisNo) And &H8000) > 0 Then
 			grp_chk_int_factor_11.CheckState = CheckState.Checked
 		Else
 			grp_chk_int_factor_11.CheckState = CheckState.Unchecked
