@@ -18,8 +18,9 @@ Partial Friend Class Config74
 		' Any runtime error jumps to the empty SysErr label and the handler returns without a
 		' message. An example is an axis index outside PIN23 or gpio_logic.
 		On Error GoTo SysErr
-		' The option's index is the pin function code, 0 to 5. There is no Checked test, so this
-		' handler also runs when the option is cleared and sends its own number.
+		' The option's index is the pin function code, 0 to 5. Only the newly checked option
+		' stores and sends its number. The cleared option does nothing.
+		If Not eventSender.Checked Then Exit Sub
 		PIN23(intChoiceAxisNo) = 0
 		B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 		Exit Sub
@@ -31,6 +32,7 @@ SysErr:
 		
 		
 		On Error GoTo SysErr
+		If Not eventSender.Checked Then Exit Sub
 		PIN23(intChoiceAxisNo) = 1
 		B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 		Exit Sub
@@ -42,6 +44,7 @@ SysErr:
 		
 		
 		On Error GoTo SysErr
+		If Not eventSender.Checked Then Exit Sub
 		PIN23(intChoiceAxisNo) = 2
 		B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 		Exit Sub
@@ -53,6 +56,7 @@ SysErr:
 		
 		
 		On Error GoTo SysErr
+		If Not eventSender.Checked Then Exit Sub
 		PIN23(intChoiceAxisNo) = 3
 		B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 		Exit Sub
@@ -64,6 +68,7 @@ SysErr:
 		
 		
 		On Error GoTo SysErr
+		If Not eventSender.Checked Then Exit Sub
 		PIN23(intChoiceAxisNo) = 4
 		B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 		Exit Sub
@@ -75,6 +80,7 @@ SysErr:
 		
 		
 		On Error GoTo SysErr
+		If Not eventSender.Checked Then Exit Sub
 		PIN23(intChoiceAxisNo) = 5
 		B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 		Exit Sub
