@@ -16,7 +16,10 @@ Partial Class DB8152EcamTab54
 
         ' An out-of-range master jumps to ECAM_SET_ERROR, which also skips the DisplayData
         ' refresh.
-        If CInt(Set_Master_axis.Text) <= 0 Then
+        If Not IsNumeric(Set_Master_axis.Text) OrElse Not IsNumeric(Set_Slave_axis.Text) Then
+            MsgBox("Set_Master_axis / Set_Slave_axis Error !!!")
+            GoTo ECAM_SET_ERROR
+        ElseIf CInt(Set_Master_axis.Text) <= 0 Then
             MsgBox("Set_Master_axis <= 0 !!!")
             GoTo ECAM_SET_ERROR
         ElseIf CInt(Set_Master_axis.Text) > 16383 Then
@@ -124,9 +127,13 @@ ECAM_SET_ERROR:
         ' Dir returns an empty string when the file does not exist.
         If Dir(DesFile) <> "" Then
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             ' The file layout is the count, then master and slave lines alternating, as written by
             ' Btn_Save_files_Click. At most 128 pairs are read.
             Input(1, DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo))
+            If DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) > 128 Then
+                DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) = 128
+            End If
 
             If DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo) > 0 Then
                 For i = 0 To 128 - 1
@@ -153,8 +160,10 @@ ECAM_SET_ERROR:
                 MsgBox("Data Error!!!")
             End If
 
+            Finally
             ' The file is closed before DataCompositor and DisplayData run.
             FileClose(1)
+            End Try
             DataCompositor()
 
             DisplayData()
