@@ -48,7 +48,7 @@ Partial Friend Class DB8152EcamTab58
             For i = 0 To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2
                 ' The earlier point is overwritten by the later one, so the later point's slave
                 ' value is kept.
-                If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
+                If i < DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1 AndAlso DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
                     DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
                     For k = i To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 1
                         DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, k) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, k + 1)
