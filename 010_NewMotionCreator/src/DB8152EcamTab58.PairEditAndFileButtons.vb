@@ -168,6 +168,7 @@ Partial Friend Class DB8152EcamTab58
         If Dir(DesFile) <> "" Then
 
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             Input(1, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
 
             ' A count of zero or less resets the table to a single row of 360 and 20000.
@@ -203,7 +204,9 @@ Partial Friend Class DB8152EcamTab58
             End If
 
 
-            FileClose(1)
+            Finally
+                FileClose(1)
+            End Try
             DataCompositor()
             DisplayData()
         Else
