@@ -91,6 +91,7 @@ Partial Friend Class DB8152Operate54
     End Sub
     Private Sub DBoolean2_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean2.ButtonClick
         If DefInstance.IsInitializing = False Then Exit Sub
+        On Error GoTo moveErr
         ' DBoolean2go guards against re-entry and makes Timer1_Tick skip its pass. Every path out
         ' of this block must clear it again.
         If DBoolean2go = False Then
@@ -231,7 +232,25 @@ Partial Friend Class DB8152Operate54
 
         End If
 
-
+moveReleased:
+        ' Both move buttons are released when nothing was started, so the setup buttons are
+        ' enabled again.
+        If DBoolean2.GetState(0) = 0 And DBoolean2.GetState(1) = 0 Then
+            Next_Card.Enabled = True
+            Setup_Config.Enabled = True
+            Save_Config.Enabled = True
+            Set_ECAM_Tab_Bn.Enabled = True
+            Set_Comp_data_Bn.Enabled = True
+            Set_Master_Position_Bn.Enabled = True
+            Set_Slave_Position_Bn.Enabled = True
+            Set_Slave_Comm_Bn.Enabled = True
+        End If
+        Exit Sub
+moveErr:
+        DBoolean2.SetState(0, 0)
+        DBoolean2.SetState(1, 0)
+        DBoolean2go = False
+        Resume moveReleased
     End Sub
 
     Private Sub DB8152Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
