@@ -102,6 +102,7 @@ Partial Friend Class DB8152Operate58
         ' False.
         If Not DBoolean2go Then
             DBoolean2go = True
+            Try
             If (e.buttonNo <= 1) Then
                 ' State 0 means the direction button was released. That re-enables the
                 ' configuration buttons that are disabled below for the length of a move.
@@ -246,11 +247,26 @@ Partial Friend Class DB8152Operate58
                             End If
                         End If
                     End If
+                    ' Both direction buttons are released when nothing was started, so the
+                    ' configuration buttons are enabled again.
+                    If Me.DBoolean2.GetState(0) = 0 And Me.DBoolean2.GetState(1) = 0 Then
+                        Me.Next_Card.Enabled = True
+                        Me.Setup_Config.Enabled = True
+                        Me.Save_Config.Enabled = True
+                        Me.Set_ECAM_Tab_Bn.Enabled = True
+                        Me.Set_Comp_data_Bn.Enabled = True
+                        Me.Set_Master_Position_Bn.Enabled = True
+                        Me.Set_Slave_Position_Bn.Enabled = True
+                        Me.Set_Slave_Comm_Bn.Enabled = True
+                    End If
                     DBoolean2go = False
                 End If
             Else
                 DBoolean2go = False
             End If
+            Finally
+                DBoolean2go = False
+            End Try
         End If
     End Sub
 
