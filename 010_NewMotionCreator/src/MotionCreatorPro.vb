@@ -707,6 +707,9 @@ Public Class MotionCreatorPro
         DB8152Operate54a.Size = New System.Drawing.Size(760, 650)
         DB8152Operate54a.Show()
     End If
+    If bolfrmhelpa Then
+        frmhelpa.BringToFront()
+    End If
 
     Me.Cursor = oldCursor
 End Sub
@@ -741,9 +744,9 @@ End Function
                     frmhelpa.Show()
                     bolfrmhelpa = True
 				Else
-                    ' Hiding leaves bolfrmhelpa set, so the help window is still closed on
-                    ' shutdown and placed by ResetForm.
+                    ' Hiding clears bolfrmhelpa, so ResetForm does not show the help window again.
                     frmhelpa.Hide()
+                    bolfrmhelpa = False
 
                 End If
             Case "btnExit"
