@@ -128,9 +128,9 @@ Partial Friend Class TwoDMotion02
                                           "posy_c = min(1) + (rangeY / 2)             " & vbCrLf & _
                                           "                                           " & vbCrLf & _
                                           "DXYGraph1.XAxis.Maximum = CInt(CDbl(Command_Position_1.Text) / 1000) + (rangeX / 2)" & vbCrLf & _
-                                          "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2) & Chr(10)" & _
-                                          "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2) & Chr(10)" & _
-                                          "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2) & Chr(10)"
+                                          "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2)" & vbCrLf & _
+                                          "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2)" & vbCrLf & _
+                                          "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2)" & vbCrLf
 
             Case "Y_Move_UP"
 
@@ -354,7 +354,7 @@ Partial Friend Class TwoDMotion02
                                           "    If (CJog = False) Then B_8102_sv_move(intChoiceAxisNo1, -JogSVel, -JogMVel, JogTacc, JogTacc) " & vbCrLf & _
                                           "    CJog = True                                                                                   " & vbCrLf & _
                                           "    If JogMVel * i ^ 2 < MaxSpeedLimit Then                                                       " & vbCrLf & _
-                                          "                                                                                                  " & vbCrLf & _
+                                          "        i = i + 1                                                                                 " & vbCrLf & _
                                           "    End If                                                                                        " & vbCrLf & _
                                           "End If                                                                                            " & vbCrLf
 
