@@ -13,6 +13,7 @@ Partial Friend Class Operate02
         Dim i, k As Integer
         Dim oldCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
+        Try
         ' 8102.ini holds the signal, homing, limit and pulse settings. It is read for every axis
         ' before anything is sent to a card.
         DesFile = WinDir & "\8102.ini"
@@ -116,11 +117,13 @@ Partial Friend Class Operate02
                     lret = GetPrivateProfileString(tmp2, "SD_Latch", "0", tmp1, 256, DesFile)
                     sd_latch(k) = CInt(tmp1)
                     'CFG Setting
+                    tmp1 = New String(Chr(0), 255)
                     lret = GetPrivateProfileString(tmp2, "SVON_logic", "0", tmp1, 256, DesFile)
                     ' SVON_logic and Limit_mode are only stored here. They reach the card in the
                     ' second pass.
                     SVON_logic(k) = CInt(tmp1)
 
+                    tmp1 = New String(Chr(0), 255)
                     lret = GetPrivateProfileString(tmp2, "Limit_mode", "0", tmp1, 256, DesFile)
                     Limit_mode(k) = CInt(tmp1)
 
@@ -161,6 +164,9 @@ Partial Friend Class Operate02
                     tmp1 = New String(Chr(0), 255)
                     lret = GetPrivateProfileString(tmp2, "Speed_range", "0", tmp1, 256, DesFile)
                     Speed_range(k) = CDbl(tmp1)
+                    If Speed_range(k) = 0 Then
+                        Speed_range(k) = 100000
+                    End If
 
                     tmp1 = New String(Chr(0), 255)
                     lret = GetPrivateProfileString(tmp2, "Fix_speed_flag", "0", tmp1, 256, DesFile)
@@ -279,7 +285,9 @@ Partial Friend Class Operate02
                 HSL_Motion.B_8102_int_control(i, INT_enable(2 * i))
             End If
         Next i
+        Finally
         ' Restores the cursor that was saved on entry.
         Me.Cursor = oldCursor
+        End Try
     End Sub
 End Class
