@@ -653,7 +653,7 @@ Partial Friend Class Operate32
                                     move_direction(intChoiceAxisNo) = -1
                                 End If
                             Else
-                                Call B_8132_start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                Call B_8132_start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), System.Math.Abs(MP_Acceleration(intChoiceAxisNo)), System.Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 If (OM_Distance(intChoiceAxisNo) > 0) Then
                                     move_direction(intChoiceAxisNo) = 1
                                 Else
@@ -680,7 +680,7 @@ Partial Friend Class Operate32
                     ' The forward key runs at the positive start and maximum speeds. The other key
                     ' runs at the same speeds negated.
                     Call B_8132_v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * 1, MP_Max_vel(intChoiceAxisNo) * 1, System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
-                    move_direction(intChoiceAxisNo) = -1
+                    move_direction(intChoiceAxisNo) = 1
                 Case MANUAL_MOVE_MODE
                     ' In manual mode no command is issued here, because the manual move was
                     ' already started when the mode was selected.
@@ -768,7 +768,7 @@ Partial Friend Class Operate32
                                     move_direction(intChoiceAxisNo) = 1
                                 End If
                             Else
-                                Call B_8132_start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * -1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                Call B_8132_start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * -1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), System.Math.Abs(MP_Acceleration(intChoiceAxisNo)), System.Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 If (OM_Distance(intChoiceAxisNo) > 0) Then
                                     move_direction(intChoiceAxisNo) = -1
                                 Else
@@ -792,7 +792,7 @@ Partial Friend Class Operate32
                 Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call B_8132_v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * -1, MP_Max_vel(intChoiceAxisNo) * -1, System.Math.Abs(MP_Acceleration(intChoiceAxisNo)))
-                    move_direction(intChoiceAxisNo) = 1
+                    move_direction(intChoiceAxisNo) = -1
                 Case MANUAL_MOVE_MODE
                     move_direction(intChoiceAxisNo) = 0
                 Case home_move_mode2
