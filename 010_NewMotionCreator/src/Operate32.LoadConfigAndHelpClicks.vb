@@ -25,6 +25,7 @@ Partial Friend Class Operate32
 		If Dir(DesFile) <> "" Then
 			' File number 1 is fixed, so it must not already be open elsewhere when this runs.
 			FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read, OpenShare.Default, -1)
+			Try
 			
 			' The file holds 17 blocks of 24 values, one block per array, in exactly this order.
 			' Reordering these loops, or writing the file in a different order, shifts every later
@@ -99,7 +100,9 @@ Partial Friend Class Operate32
 				Input(1, SCALING_factor_ratio_320(i))
 			Next i
 			
-			FileClose(1)
+			Finally
+				FileClose(1)
+			End Try
 		Else
 			' Index i * 2 + j covers 12 cards with 2 axes each. For example, card 3, axis 1 is
 			' slot 7. Every setting defaults to 0, except pulse input mode (2) and the scaling
