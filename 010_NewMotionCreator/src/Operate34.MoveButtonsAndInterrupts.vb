@@ -128,7 +128,7 @@ Partial Friend Class Operate34
                     ' Continuous velocity move; the reverse branch negates both the start and the
                     ' maximum velocity.
                     Call Pci_8134.v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * 1, MP_Max_vel(intChoiceAxisNo) * 1, Math.Abs(MP_Acceleration(intChoiceAxisNo)))
-					move_direction(intChoiceAxisNo) = -1
+					move_direction(intChoiceAxisNo) = 1
 				Case MANUAL_MOVE_MODE
 					' Mode 4 makes no card call and only clears the direction; Play is still set
 					' True below.
@@ -234,7 +234,7 @@ Partial Friend Class Operate34
 				Case CONTINUOUS_MOVE_MODE
                     ABSOLUTE_Move_Repeat_Mode(intChoiceAxisNo) = 0
                     Call Pci_8134.v_move(intChoiceAxisNo, MP_Start_vel(intChoiceAxisNo) * (-1), MP_Max_vel(intChoiceAxisNo) * (-1), Math.Abs(MP_Acceleration(intChoiceAxisNo)))
-					move_direction(intChoiceAxisNo) = 1
+					move_direction(intChoiceAxisNo) = -1
 				Case MANUAL_MOVE_MODE
 					move_direction(intChoiceAxisNo) = 0
 				Case home_move_mode2
@@ -285,8 +285,9 @@ Partial Friend Class Operate34
 			
 			' The file holds 17 blocks of 48 values, read in this fixed order: all axes of one
 			' setting before the next setting. Whatever writes the file must use the same order. A
-			' file that ends early raises an error out of Input, and FileClose below is then
-			' skipped.
+			' file that ends early raises an error out of Input, which is passed on after
+			' FileClose below has run.
+			Try
 			For i = 0 To 47
                 Input(1, PLS_outmode_340(i))
             Next i
@@ -356,7 +357,9 @@ Partial Friend Class Operate34
                 Input(1, SCALING_factor_ratio_340(i))
             Next i
 
-            FileClose(1)
+            Finally
+                FileClose(1)
+            End Try
 		Else
 			' Defaults for 12 cards of 4 axes, at index card * 4 + axis; card 2, axis 3 is entry
 			' 11. Pulse input mode defaults to 2 and scaling ratio to 1, and every other setting
