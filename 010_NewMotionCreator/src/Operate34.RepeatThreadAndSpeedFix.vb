@@ -344,11 +344,11 @@ Partial Friend Class Operate34
     ''' Fixes the speed limit of the selected axis to the value typed in WMaxSpeed.
     ''' </summary>
     Private Sub FixSpeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FixSpeed.Click
-        ' The text-to-Double conversion below throws if WMaxSpeed is empty or not a number, so no
+        ' The text-to-Double conversion below fails if WMaxSpeed is empty or not a number, so no
         ' limit is set in that case.
         Dim MaxSpeed As Double
         'UPGRADE_WARNING: Couldn't resolve default property of object WMaxSpeed.Text. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        MaxSpeed = WMaxSpeed.Text
+        If Not Double.TryParse(WMaxSpeed.Text, MaxSpeed) Then Exit Sub
 
 
         Call PCI_8134.fix_max_speed(intChoiceAxisNo, MaxSpeed)
