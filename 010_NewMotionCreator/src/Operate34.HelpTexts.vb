@@ -51,9 +51,9 @@ Partial Friend Class Operate34
 		'-------------------------------------------------------
 		'啟動絕對定位模式下的重複模式
 		If Not DefInstance.IsInitializing Then Exit Sub
-		' The ActiveX event arguments carry the button in a lowercase button member. It is
-		' compared with the same Windows Forms value as in the other handlers.
-		If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
+		' The ActiveX event arguments carry the button in a lowercase button member. It holds
+		' the ActiveX button code, where 2 is the right button.
+		If eventArgs.button = 2 Then
 			Call frmhelp_txt("DBoolean3")
 		End If
 		
