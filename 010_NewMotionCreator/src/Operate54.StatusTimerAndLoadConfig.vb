@@ -461,6 +461,9 @@ Timer1Err:
                     Buffer = New String(CChar(vbNullChar), 255)
                     len_str = GetPrivateProfileString(tmpStr, "Speed_range", "0", Buffer, 256, DesFile)
                     Speed_range(j) = Buffer
+                    If Speed_range(j) = 0.0# Then
+                        Speed_range(j) = 100000
+                    End If
 
                     Buffer = New String(CChar(vbNullChar), 255)
                     len_str = GetPrivateProfileString(tmpStr, "Fix_speed_flag", "0", Buffer, 256, DesFile)
