@@ -458,8 +458,8 @@ Partial Friend Class Operate58
         Call B_8158_get_io_status(intChoiceAxisNo, sts_value)
         ' (sts_value And &H20) is either 0 or 32, so "> 1" means that bit is set.
         If ((sts_value And &H20) = 0 And sStatus = &H11) Or ((sts_value And &H20) > 1 And sStatus = &H12) Then
-            MsgBox("Axis " & Str(intChoiceAxisNo) & " is Not Ready or In moving:" & Check_io_sts(sStatus))
             Velocity58.DefInstance.TopMost = 0
+            MsgBox("Axis " & Str(intChoiceAxisNo) & " is Not Ready or In moving:" & Check_io_sts(sStatus))
             Velocity58.DefInstance.TopMost = 1
             DBoolean2.SetState(0, 0)
             DBoolean2.SetState(1, 0)
