@@ -412,6 +412,7 @@ Err_Handler:
                     DefStr = New String(Chr(0), 255)
                     RetVal = GetPrivateProfileString(ChoiceStr, "Speed_range", "0", DefStr, 256, DesFile)
                     Speed_range(axisIndex) = CDbl(DefStr)
+                    If Speed_range(axisIndex) = 0.0# Then Speed_range(axisIndex) = 100000.0#
                     DefStr = New String(Chr(0), 255)
                     RetVal = GetPrivateProfileString(ChoiceStr, "Fix_speed_flag", "0", DefStr, 256, DesFile)
                     Fix_speed_flag(axisIndex) = CInt(DefStr)
