@@ -407,8 +407,8 @@ Partial Friend Class Operate64
                 INT_occur64 = True
 
                 If INT_occur64 = True Then
-                    Int_count(intChoiceAxisNo) = Int_count(intChoiceAxisNo) + 1
-                    B_8164_get_int_status(intChoiceAxisNo, Error_int_factor(intChoiceAxisNo), Event_int_factor(intChoiceAxisNo))
+                    Int_count(INT_Axis64) = Int_count(INT_Axis64) + 1
+                    B_8164_get_int_status(INT_Axis64, Error_int_factor(INT_Axis64), Event_int_factor(INT_Axis64))
                 End If
                 ' Without this reset, a manual-reset event would stay signalled and the next wait
                 ' would return at once for the same interrupt.
