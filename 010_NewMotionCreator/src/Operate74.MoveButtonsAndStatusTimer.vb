@@ -351,7 +351,7 @@ Partial Friend Class Operate74
 					Else
                         B_8174_home_search(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), -System.Math.Abs(Single_axis_move_speed_max(intChoiceAxisNo)), Single_axis_move_time_acc(intChoiceAxisNo), CDbl(HomeMove74.DefInstance.Text3.Text))
 					End If
-					If Single_axis_move_speed_max(intChoiceAxisNo) > 0 Then
+					If Single_axis_move_speed_max(intChoiceAxisNo) > 0 And Check1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
 						move_direction(intChoiceAxisNo) = 1
 					Else
 						move_direction(intChoiceAxisNo) = -1
