@@ -117,6 +117,7 @@ Partial Friend Class SpeedProfile02
 
         ' Drawing goes straight onto the form surface outside Paint, so any repaint erases it.
         ' Only Activated and the first timer tick draw it again.
+        If g IsNot Nothing Then g.Dispose()
         g = Me.CreateGraphics()
 
 
@@ -479,6 +480,11 @@ Partial Friend Class SpeedProfile02
             Exit Sub
         End If
 
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
+
         txtMode.Text = strMode
         txtVmax.Text = CStr(dblVmax)
         txtVmin.Text = CStr(dblVmin)
@@ -493,9 +499,8 @@ Partial Friend Class SpeedProfile02
         Exit Sub
 
 Disp_Error:
-        ' Shows intret, the last library return code. It may be left from an earlier call, or zero
-        ' when the failure is a text conversion before any call.
-        MsgBox(intret)
+        ' Shows the description of the error that stopped Load.
+        MsgBox(Err.Description)
         Exit Sub
     End Sub
 
@@ -515,6 +520,8 @@ Disp_Error:
         Exit Sub
 
 Err_Timer1_tick:
+        Timer1.Enabled = False
+        MsgBox(Err.Description)
         Exit Sub
     End Sub
 
