@@ -364,11 +364,15 @@ Partial Friend Class SpeedProfile32b
                 Me.MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf (dblTacc + dblTx + dblTdec) <= 0.001 Then
+                Me.MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                Me.MaxX.Text = CInt(dblTacc + dblTx + dblTdec)
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                Me.MaxX.Text = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
 
             ' The Y axis spans 0 to the requested SdblVmax, not the computed dblVmax.
@@ -845,8 +849,7 @@ startEndAll:
 
     Private Sub SpeedProfile32b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Any runtime error here ends at ErrHandler. Examples are text that does not convert to
-        ' Double and a CInt overflow. The message shows whatever intret holds at that moment, not
-        ' the error itself.
+        ' Double and a CInt overflow. The message shows the error's description.
         On Error GoTo ErrHandler
         intAxisNo = intChoiceAxisNo
         SdblVmax = Operate32a.Maximum_Velocity.Text
@@ -983,7 +986,7 @@ startEndAll:
         DefInstance.IsInitializing = True
         Exit Sub
 ErrHandler:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -1077,7 +1080,7 @@ ErrHandler:
         show_Speed_Profile()
         Exit Sub
 ErrHandler:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub ScrollXMax_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollXMax.Scroll
