@@ -300,13 +300,17 @@ Partial Friend Class SpeedProfile44b
                 MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf (dblTacc + dblTx + dblTdec <= 0.001) Then
+                MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
-                ' Beyond 40 s the axis ends at the total rounded by CInt to a whole second, using
-                ' round-half-to-even. For example, 52.6 gives 53.
+                ' Beyond 40 s the axis ends at the total rounded up to a whole second. For
+                ' example, 52.4 gives 53.
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                MaxX.Text = CStr(CInt(dblTacc + dblTx + dblTdec))
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                MaxX.Text = CStr(Math.Ceiling(dblTacc + dblTx + dblTdec))
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
 
             ' The Y axis spans 0 to the requested SdblVmax. Y-Max scales from this same value.
@@ -749,6 +753,7 @@ SkipAll:
                 ' from this call. SdblTacc is the requested time and dblTacc the planned one.
                 ' intret is shown only by the error handler.
                 intret = B_8144_get_start_tr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, dblVmin, dblVmax, dblTacc, dblTx, dblTdec, 0)
+                If intret <> 0 Then GoTo Err_Renamed
                 ' This is the trapezoidal plan. A Ta and Td of 0 turn every curved piece in
                 ' show_Speed_Profile into a zero-length straight piece. VSvacc and VSvdec must
                 ' also be 0 here, because the straight pieces subtract them from Vmax. On Load
@@ -761,6 +766,7 @@ SkipAll:
                 WTacc.Text = CStr(SdblTacc)
                 WDistance.Text = CStr(SdblDistance)
                 intret = B_8144_get_start_sr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, dblVmin, dblVmax, dblTacc, dblTx, dblTdec, 0)
+                If intret <> 0 Then GoTo Err_Renamed
                 dblVSvacc = 0
                 dblVSvdec = 0
                 ' The two zero assignments just above make this branch always run. So VSvacc is
@@ -802,9 +808,13 @@ SkipAll:
         DefInstance.IsInitializing = True
         Exit Sub
 Err_Renamed:
-        ' Any runtime error lands here. intret is the last library return code stored, not the
-        ' error that was raised.
-        MsgBox(intret)
+        ' Any runtime error lands here and shows its own description. A rejected library call
+        ' shows its return code.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description)
+        Else
+            MsgBox(intret)
+        End If
     End Sub
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
 
@@ -828,10 +838,12 @@ Err_Renamed:
                 dblVSvacc = 0
                 dblVSvdec = 0
                 intret = B_8144_get_start_tr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, dblVmin, dblVmax, dblTacc, dblTx, dblTdec, 0)
+                If intret <> 0 Then GoTo Err_Renamed
                 dblTa = 0
                 dblTd = 0
             Else
                 intret = B_8144_get_start_sr_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, dblVmin, dblVmax, dblTacc, dblTx, dblTdec, 0)
+                If intret <> 0 Then GoTo Err_Renamed
                 dblVSvacc = 0
                 dblVSvdec = 0
                 ' As in Load, this branch always runs, because both values were just set to 0.
@@ -866,8 +878,12 @@ Err_Renamed:
 
         Exit Sub
 Err_Renamed:
-        ' As in Load, the message shows the last stored library return code.
-        MsgBox(intret)
+        ' As in Load, a raised error shows its description and a rejected call its return code.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description)
+        Else
+            MsgBox(intret)
+        End If
 
     End Sub
     Private Sub ScrollXMin_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollXMin.Scroll
