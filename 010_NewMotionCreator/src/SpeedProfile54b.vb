@@ -360,13 +360,17 @@ Partial Friend Class SpeedProfile54b
                 MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+                MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
-                ' A total above 40 uses the total rounded by CInt as the axis top; 55.3 s gives
-                ' 55.
+                ' A total above 40 uses the total rounded up to a whole second as the axis top;
+                ' 55.3 s gives 56.
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                MaxX.Text = CInt(dblTacc + dblTx + dblTdec)
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                MaxX.Text = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
 
             ' The Y axis spans 0 to the requested Vmax, not the planned dblVmax, so a planned top
@@ -938,6 +942,7 @@ Partial Friend Class SpeedProfile54b
 
         End If
 
+        If intret <> 0 Then GoTo SpeedProfile54b_Load_Error
         txtMode.Text = strMode
         ' Speeds and distance are truncated toward zero by Fix and cut to 10 characters. Times are
         ' cut to their first 6 characters, so 0.123456 shows as 0.1234.
@@ -957,9 +962,9 @@ Partial Friend Class SpeedProfile54b
 
 SpeedProfile54b_Load_Error:
 
-        ' Shows the number in intret, the return code of the last library call made before the
-        ' error. The ready flag stays False.
-        intret = MsgBox(intret)
+        ' Shows the number in intret, the return code of the last library call, together with the
+        ' description of any runtime error. The ready flag stays False.
+        intret = MsgBox(intret & " " & Err.Description)
 
 
 	End Sub
@@ -1050,6 +1055,7 @@ SpeedProfile54b_Load_Error:
             Exit Sub
         End If
 
+        If intret <> 0 Then GoTo Button1_Click_Error
         txtMode.Text = strMode
         txtVmax.Text = Mid(Fix(dblVmax), 1, 10)
         txtVmin.Text = Mid(Fix(dblVmin), 1, 10)
@@ -1065,7 +1071,7 @@ SpeedProfile54b_Load_Error:
 
 Button1_Click_Error:
 
-        intret = MsgBox(intret)
+        intret = MsgBox(intret & " " & Err.Description)
 
 
 	End Sub
