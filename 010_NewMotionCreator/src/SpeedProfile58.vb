@@ -6,15 +6,15 @@ Partial Friend Class SpeedProfile58
     Dim intret As Integer, intCardNo As Integer = intChoiceCardNo, intAxisNo As Integer = intChoiceAxisNo
 
     ''' <summary>
-    ''' These initializers read Operate58a when the form is constructed, so construction needs
-    ''' numbers in those text boxes; Load reads them again.
+    ''' These initializers read Operate58a when the form is constructed; Val gives 0 for text that
+    ''' is not a number. Load reads them again.
     ''' </summary>
-    Dim SdblVmax As Double = CDbl(Operate58a.Maximum_Velocity.Text), _
-        SdblVmin As Double = CDbl(Operate58a.Start_Velocity.Text), _
-        SdblVSvacc As Double = CDbl(Operate58a.S_Acceleration.Text), _
-        SdblVSvdec As Double = CDbl(Operate58a.S_Deceleration.Text), _
-        SdblTacc As Double = CDbl(Operate58a.T_Acceleration.Text), _
-        SdblTdec As Double = CDbl(Operate58a.T_Deceleration.Text), _
+    Dim SdblVmax As Double = Val(Operate58a.Maximum_Velocity.Text), _
+        SdblVmin As Double = Val(Operate58a.Start_Velocity.Text), _
+        SdblVSvacc As Double = Val(Operate58a.S_Acceleration.Text), _
+        SdblVSvdec As Double = Val(Operate58a.S_Deceleration.Text), _
+        SdblTacc As Double = Val(Operate58a.T_Acceleration.Text), _
+        SdblTdec As Double = Val(Operate58a.T_Deceleration.Text), _
         SdblDistance As Double
     Dim dblVmax, dblVmin, dblVSvacc, dblVSvdec, dblTacc, dblTdec As Double
     Dim dblTa, dblTd As Double
@@ -115,6 +115,7 @@ Partial Friend Class SpeedProfile58
 
         ' The window does not keep drawing made through CreateGraphics; any repaint erases the
         ' plot, which is why Activated draws again.
+        If g IsNot Nothing Then g.Dispose()
         g = Me.CreateGraphics()
         g.DrawLine(pp2, 40, 520, 760, 520)
         g.DrawLine(pp2, 50, 530, 50, 20)
