@@ -13,15 +13,15 @@ Partial Friend Class SpeedProfile58b
 	Dim intCardNo As Integer = intChoiceCardNo
 	Dim intAxisNo As Integer = intChoiceAxisNo
 	''' <summary>
-	''' These run at construction, outside Load's error handler, so non-numeric main-screen text
-	''' fails while the form is being created.
+	''' These run at construction, outside Load's error handler; Val gives 0 for non-numeric
+	''' main-screen text, and Load reads the boxes again.
 	''' </summary>
-	Dim SdblVmax As Double = CDbl(Operate58a.Maximum_Velocity.Text)
-	Dim SdblVmin As Double = CDbl(Operate58a.Start_Velocity.Text)
-	Dim SdblVSvacc As Double = CDbl(Operate58a.S_Acceleration.Text)
-	Dim SdblVSvdec As Double = CDbl(Operate58a.S_Deceleration.Text)
-	Dim SdblTacc As Double = CDbl(Operate58a.T_Acceleration.Text)
-	Dim SdblTdec As Double = CDbl(Operate58a.T_Deceleration.Text)
+	Dim SdblVmax As Double = Val(Operate58a.Maximum_Velocity.Text)
+	Dim SdblVmin As Double = Val(Operate58a.Start_Velocity.Text)
+	Dim SdblVSvacc As Double = Val(Operate58a.S_Acceleration.Text)
+	Dim SdblVSvdec As Double = Val(Operate58a.S_Deceleration.Text)
+	Dim SdblTacc As Double = Val(Operate58a.T_Acceleration.Text)
+	Dim SdblTdec As Double = Val(Operate58a.T_Deceleration.Text)
 	Dim SdblDistance As Double
 	''' <summary>
 	''' Values returned by the driver, plus dblTa and dblTd, the lengths of each curved part of
@@ -310,11 +310,15 @@ Partial Friend Class SpeedProfile58b
 				MaxX.Text = "40"
 				AxDXYGraph1.XAxis.Maximum = 40
 				XAxis_Maximum = 40
+			ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+				MaxX.Text = "0.001"
+				AxDXYGraph1.XAxis.Maximum = 0.001
+				XAxis_Maximum = 0.001
 			Else
 				Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-				MaxX.Text = CStr(CInt(dblTacc + dblTx + dblTdec))
-				AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-				XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+				MaxX.Text = CStr(Math.Ceiling(dblTacc + dblTx + dblTdec))
+				AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+				XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
 			End If
 			
 			' The Y range runs from 0 to the requested SdblVmax, not the returned dblVmax.
@@ -932,9 +936,8 @@ Partial Friend Class SpeedProfile58b
 		Exit Sub
 
 ErrHandler: 
-		' Shows intret, the value left by the most recent driver call, not the runtime error
-		' itself.
-		MsgBox(intret)
+		' Shows the description of the runtime error.
+		MsgBox(Err.Description)
 	End Sub
 
 	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
@@ -1034,7 +1037,7 @@ ErrHandler:
 		Exit Sub
 		
 ErrHandler: 
-		MsgBox(intret)
+		MsgBox(Err.Description)
 	End Sub
 	
 	
