@@ -83,14 +83,14 @@ Partial Friend Class SpeedProfile64b
 
     ''' <summary>
     ''' These hold the requested values, converted from Operate64a's text when the form is built.
-    ''' Option Strict Off makes a non-numeric text throw here. Load reads them again.
+    ''' Val gives 0 for a non-numeric text here. Load reads them again.
     ''' </summary>
-    Dim SdblVmax As Double = Operate64a.Maximum_Velocity.Text
-    Dim SdblVmin As Double = Operate64a.Start_Velocity.Text
-    Dim SdblVSvacc As Double = Operate64a.S_Acceleration.Text
-    Dim SdblVSvdec As Double = Operate64a.S_Deceleration.Text
-    Dim SdblTacc As Double = Operate64a.T_Acceleration.Text
-    Dim SdblTdec As Double = Operate64a.T_Deceleration.Text
+    Dim SdblVmax As Double = Val(Operate64a.Maximum_Velocity.Text)
+    Dim SdblVmin As Double = Val(Operate64a.Start_Velocity.Text)
+    Dim SdblVSvacc As Double = Val(Operate64a.S_Acceleration.Text)
+    Dim SdblVSvdec As Double = Val(Operate64a.S_Deceleration.Text)
+    Dim SdblTacc As Double = Val(Operate64a.T_Acceleration.Text)
+    Dim SdblTdec As Double = Val(Operate64a.T_Deceleration.Text)
     Dim SdblDistance As Double
     ''' <summary>
     ''' These are the profile values the card returns. dblTa and dblTd are the lengths of each
@@ -921,8 +921,8 @@ Partial Friend Class SpeedProfile64b
     ''' the parameter and result boxes, and draws the graph.
     ''' </summary>
     Private Sub SpeedProfile64b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        ' Any conversion or call failure jumps to the message box. It shows the last intret, which
-        ' is the previous call's result, or 0 if the failure came before any card call.
+        ' Any conversion or call failure jumps to the message box. It shows the description of
+        ' that error.
         On Error GoTo Err_Renamed
 
         intAxisNo = intChoiceAxisNo
@@ -1097,7 +1097,7 @@ Partial Friend Class SpeedProfile64b
 
 Err_Renamed:
 
-        MsgBox(intret)
+        MsgBox(Err.Description)
 
     End Sub
 
@@ -1238,11 +1238,12 @@ Err_Renamed:
         ' The current maximum is recomputed from the other bar, so this comparison never relies on
         ' a value from before that bar was moved.
         XAxis_Maxtemp = XAxis_Maximum * (1 - CDbl(ScrollXMax.Value) / CDbl(ScrollXMax.Maximum))
-        XAxis_Mintemp = 0 + XAxis_Maximum * fScrollin
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * fScrollin
 
         ' A move that would put the minimum at or above the maximum is ignored, but the thumb
         ' stays where it was dragged.
-        If XAxis_Mintemp < XAxis_Maxtemp Then
+        If dblMintemp < XAxis_Maxtemp Then
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             ' Autocount is already 1, so this redraw keeps the new axis limits.
             show_Speed_Profile()
@@ -1275,9 +1276,10 @@ Err_Renamed:
         YAxis_Maxtemp = YAxis_Maximum * (1 - CDbl(ScrollYMax.Value) / CDbl(ScrollYMax.Maximum))
         ' YAxis_Minimum is 0 after auto-scaling, so the minimum is the thumb's fraction of the Y
         ' maximum.
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * fScrollin
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * fScrollin
 
-        If YAxis_Mintemp < YAxis_Maxtemp Then
+        If dblMintemp < YAxis_Maxtemp Then
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
