@@ -260,11 +260,15 @@ Partial Friend Class SpeedProfile74b
                 MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+                MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                MaxX.Text = CStr(CInt(dblTacc + dblTx + dblTdec))
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                MaxX.Text = CStr(Math.Ceiling(dblTacc + dblTx + dblTdec))
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
             ' The Y range uses the requested SdblVmax, not the driver's dblVmax, and starts at 0
             ' whatever Vmin is.
