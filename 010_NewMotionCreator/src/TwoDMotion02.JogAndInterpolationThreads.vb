@@ -36,10 +36,9 @@ Partial Friend Class TwoDMotion02
                 ' Reset only here, before a held jog starts, so each hold issues at most one
                 ' velocity move.
                 inDemand1 = False
-                ' An empty start-velocity box keeps the previous values, which are zero before the
-                ' first read. The other boxes are not checked, so a non-numeric entry makes CDbl
-                ' throw.
-                If T_JogSVel.Text <> "" Then
+                ' An empty or non-numeric entry in any of these boxes keeps the previous values,
+                ' which are zero before the first read.
+                If IsNumeric(T_JogSVel.Text) AndAlso IsNumeric(T_JogMVel.Text) AndAlso IsNumeric(T_JogTacc.Text) AndAlso IsNumeric(T_Step.Text) Then
                     jogvel = CDbl(T_JogSVel.Text)
                     jogvm = CDbl(T_JogMVel.Text)
                     jogacc = CDbl(T_JogTacc.Text)
@@ -155,8 +154,8 @@ Partial Friend Class TwoDMotion02
                     Close_Renamed.Enabled = False
                     If OpMode = 0 Then
                         ' A nonzero done status on either axis clears the run request without
-                        ' starting a move. After a move starts, RunButton stays set, and the next
-                        ' pass clears it once an axis reports busy.
+                        ' starting a move. Starting a move also clears it, so each request starts
+                        ' one move.
                         io_sts = B_8102_motion_done(intChoiceAxisNo1)
                         If io_sts <> 0 Then
                             RunButton = False
@@ -226,6 +225,7 @@ Partial Friend Class TwoDMotion02
                                         move_direction(intChoiceAxisNo2) = -1
                                     End If
                                 End If
+                                RunButton = False
                             End If
                         End If
                     ElseIf OpMode = 1 Then
@@ -245,8 +245,7 @@ Partial Friend Class TwoDMotion02
                                 intChoiceCardNo = intChoiceCardNo1
                                 intChoiceAxisNo = intChoiceAxisNo1
                                 ' The center is read from the text boxes on every arc start and
-                                ' stored, replacing any earlier value. An empty or non-numeric box
-                                ' makes CDbl throw.
+                                ' stored, replacing any earlier value.
                                 Two_axis_circular_move_center_pos1(intChoiceCardNo) = CDbl(Pos_Center_X.Text)
                                 Two_axis_circular_move_center_pos2(intChoiceCardNo) = CDbl(Pos_Center_Y.Text)
                                 If DIR_CW.Checked Then
@@ -302,6 +301,7 @@ Partial Friend Class TwoDMotion02
                                         move_direction(intChoiceAxisNo2) = -1
                                     End If
                                 End If
+                                RunButton = False
                             End If
                         End If
                     End If
