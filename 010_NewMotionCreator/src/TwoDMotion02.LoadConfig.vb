@@ -19,6 +19,7 @@ Partial Friend Class TwoDMotion02
         ' The caller's cursor is kept so it can be put back once loading ends.
         Dim myCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         'Load setting from 8102.ini
 
@@ -396,6 +397,9 @@ Partial Friend Class TwoDMotion02
                     ret_Val = GetPrivateProfileString(Section, key, DefaultStr, MotionInitStr, 256, DesFile)
                     ' This overwrites any Speed_range value set during the first pass.
                     Speed_range(ii) = CDbl(MotionInitStr)
+                    If (Speed_range(ii) = 0) Then
+                        Speed_range(ii) = 100000
+                    End If
 
                     MotionInitStr = New String(Chr(0), 255)
                     DefaultStr = "0"
@@ -478,8 +482,10 @@ Partial Friend Class TwoDMotion02
             End If
         Next i
 
-        ' Restored only when the method reaches its end.
+        Finally
+        ' Restored however the method ends.
         Me.Cursor = myCursor
+        End Try
     End Sub
 
 End Class
