@@ -194,8 +194,9 @@ Partial Friend Class TwoDMotion02
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         '暫解決20070312,this one is not work on some pc
         bolInRWData = True
-        ' Any non-numeric Distance or position text makes CDbl throw here, and the handler then
-        ' ends with bolInRWData still True.
+        Try
+        ' A distance too large for CInt (1E+20, say) throws here; the Finally block still sets
+        ' bolInRWData back to False.
         If cbo_Operation_Mode.SelectedIndex = 0 Then
             ' Scale is |target distance + current position| / 1000, times 4 when the first
             ' operation mode is selected (times 2 otherwise), plus 1, held to 1..100. Example:
@@ -295,7 +296,9 @@ Partial Friend Class TwoDMotion02
         ' the new axes.
         RunPPdataCount = 0  '24jan2007
         bolcenter = True
+        Finally
         bolInRWData = False
+        End Try
 
     End Sub
 End Class
