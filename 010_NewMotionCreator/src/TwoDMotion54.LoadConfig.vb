@@ -308,9 +308,10 @@ Partial Friend Class TwoDMotion54
                     lpReturnedString = New String(Chr(0), 255)
                     keyName = "Speed_range"
                     nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                    ' Speed_range is read only from this file, after the fallback check in the
-                    ' first pass has already run for this axis.
+                    ' Speed_range is read only from this file. A missing key reads as 0 and falls
+                    ' back to 100000 here.
                     Speed_range(ax) = CDbl(lpReturnedString)
+                    If Speed_range(ax) = 0 Then Speed_range(ax) = 100000
 
                     lpReturnedString = New String(Chr(0), 255)
                     keyName = "Single_axis_move_profile"
