@@ -275,6 +275,11 @@ Partial Friend Class TwoDMotion54
             End If
         End If
 
+        '=======Lock1=======
+        If Lock1.Checked = True Then
+            SX.Value = (SX.Value + SY.Value) / 2
+            SY.Value = SX.Value
+        End If
         ' Offsets run after SX and SY are set so they use the new span. Example: T_CurX 3000 with
         ' SX 21 gives 3/21*50+50 = 57.1, stored as 57; 50 means the trace is centred on zero.
         If (CDbl(T_CurX.Text) / 1000 / SX.Value * 50 + 50) >= 100 Then
@@ -291,11 +296,6 @@ Partial Friend Class TwoDMotion54
             SYO.Value = 0
         Else
             SYO.Value = (CDbl(T_CurY.Text) / 1000 / SY.Value * 50 + 50)
-        End If
-        '=======Lock1=======
-        If Lock1.Checked = True Then
-            SX.Value = (SX.Value + SY.Value) / 2
-            SY.Value = SX.Value
         End If
         '=======Lock2=======
         If Lock2.Checked = True Then
