@@ -27,12 +27,17 @@ Partial Class TwoDMotion58
                 LastCommand = False
                 ' The four boxes are read once per outer pass, before the inner loop. Edits made
                 ' while Jog is nonzero take effect only in the next session. CDbl raises an
-                ' exception on an empty or non-numeric box, and nothing here catches it, so this
-                ' loop ends.
-                SFrequency = CDbl(T_JogSVel.Text)
-                Frequency = CDbl(T_JogMVel.Text)
-                Acc = CDbl(T_JogTacc.Text)
-                StepSize = CDbl(T_Step.Text)
+                ' exception on an empty or non-numeric box, and the pass then starts no jog.
+                Try
+                    SFrequency = CDbl(T_JogSVel.Text)
+                    Frequency = CDbl(T_JogMVel.Text)
+                    Acc = CDbl(T_JogTacc.Text)
+                    StepSize = CDbl(T_Step.Text)
+                Catch ex As InvalidCastException
+                    JogStart = False
+                    System.Threading.Thread.Sleep(100)
+                    Continue Do
+                End Try
                 ' Runs until Jog becomes 0. Nothing in this loop changes Jog.
                 Do While Not (Jog = 0)
                     Select Case Jog
@@ -144,10 +149,8 @@ Partial Class TwoDMotion58
             Application.DoEvents()
             If bolInRWData Then
             Else
-                ' RunButton is not cleared after a move starts. It goes back to False only on a
-                ' later pass, when motion_done reports a nonzero state for either axis or in_move
-                ' is set. Until then, every pass that finds both axes at 0 reaches the start
-                ' branch again.
+                ' RunButton goes back to False when a move is issued, when motion_done reports a
+                ' nonzero state for either axis, or when in_move is set.
                 If RunButton Then
                     InterStart = True
                     ' These controls are disabled again on every pass while RunButton stays True.
@@ -177,6 +180,7 @@ Partial Class TwoDMotion58
                                     ' to stand for both axes.
                                     intChoiceCardNo = intChoiceCardNo1
                                     intChoiceAxisNo = intChoiceAxisNo1
+                                    RunButton = False
 
                                     ' Any nonzero profile value selects the S-curve branch.
                                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then       'Trapezoidal Profile
@@ -255,9 +259,7 @@ Partial Class TwoDMotion58
                                     intChoiceCardNo = intChoiceCardNo1
                                     intChoiceAxisNo = intChoiceAxisNo1
 
-                                    ' The implicit string-to-Double conversion raises an exception
-                                    ' on an empty or non-numeric box, and nothing here catches it,
-                                    ' so this loop ends.
+                                    RunButton = False
                                     Two_axis_circular_move_center_pos1(intChoiceCardNo) = Pos_Center_X.Text
                                     Two_axis_circular_move_center_pos2(intChoiceCardNo) = Pos_Center_Y.Text
                                     ' CW checked passes 0 to the arc call, otherwise 1.
