@@ -206,9 +206,10 @@ Partial Friend Class TwoDMotion58
 #End Region
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' This flag stays True while the plot is rescaled. An exception from CDbl leaves it True,
-        ' since there is no Finally to reset it.
+        ' This flag stays True while the plot is rescaled. The Finally block resets it, even when
+        ' a distance too large for CInt (1E+20, say) throws.
         bolInRWData = True
+        Try
 
         ' Index 0 of cbo_Operation_Mode selects absolute mode, which uses the larger scale
         ' factor.
@@ -298,6 +299,8 @@ Partial Friend Class TwoDMotion58
         ' plot is cleared.
         RunPPdataCount = 0 'Initialize the run_PP data counter
         bolcenter = True
+        Finally
         bolInRWData = False
+        End Try
     End Sub
 End Class
