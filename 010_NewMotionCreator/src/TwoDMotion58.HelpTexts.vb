@@ -118,9 +118,9 @@ Partial Friend Class TwoDMotion58
 				' 12500 gives 12.5, which becomes 12; with rangeX of 100 the X limits become 62
 				' and -38.
 				txtfrmhelp = txtfrmhelp & "DXYGraph1.XAxis.Maximum = CInt(CDbl(Command_Position_1.Text) / 1000) + (rangeX / 2)" & vbCrLf
-				txtfrmhelp = txtfrmhelp & "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2) & Chr(10)"
-				txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2) & Chr(10)"
-				txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2) & Chr(10)"
+				txtfrmhelp = txtfrmhelp & "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2)" & vbCrLf
+				txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2)" & vbCrLf
+				txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2)" & vbCrLf
 			Case "Y_Move_UP"
 				txtfrmhelp = ""
 				txtfrmhelp = txtfrmhelp & "'Y_Move_UP                                  " & vbCrLf
@@ -306,7 +306,7 @@ Partial Friend Class TwoDMotion58
 				txtfrmhelp = txtfrmhelp & "    If (CJog = False) Then B_8158_sv_move(intChoiceAxisNo1, -JogSVel, -JogMVel, JogTacc, JogTacc) " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "    CJog = True                                                                                   " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "    If JogMVel * i ^ 2 < MaxSpeedLimit Then                                                       " & vbCrLf
-				txtfrmhelp = txtfrmhelp & "                                                                                                  " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "        i = i + 1                                                                                 " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "    End If                                                                                        " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "End If                                                                                            " & vbCrLf
 			Case "C_XF"
