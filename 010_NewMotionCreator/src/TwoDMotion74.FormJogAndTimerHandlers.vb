@@ -108,8 +108,7 @@ Partial Class TwoDMotion74
 
 			Jog = 0
 			' An axis whose motion_done is 10 is stopped with emg_stop. Any other status gets a
-			' slow-down stop using the T_Tdec time. T_Tdec must hold a number, or CDbl raises an
-			' error.
+			' slow-down stop using the T_Tdec time.
 			If PCI_8174.B_8174_motion_done(CShort(intChoiceAxisNo1)) = 10 Then
 				PCI_8174.B_8174_emg_stop(CShort(intChoiceAxisNo1))
 			Else
@@ -447,7 +446,7 @@ Partial Class TwoDMotion74
 	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 
-		If Jog <> 0 Then
+		If Jog <> 0 OrElse OpMode = 2 Then
 			Jog = 0
 			' Only continuous jog (JogType 2) is stopped on release. An incremental jog is left to
 			' finish its step.
