@@ -13,11 +13,20 @@ Partial Friend Class TwoDMotion74
             If bolInRWData = False Then
                 JogStart = True
                 Dim bolSvMoveSent As Boolean = False
-                ' CDbl throws on blank or non-numeric text, and nothing here catches it.
-                Dim dblJ_VS As Double = CDbl(T_JogSVel.Text)
-                Dim dblJ_V As Double = CDbl(T_JogMVel.Text)
-                Dim dblJ_acc As Double = CDbl(T_JogTacc.Text)
-                StepSize = CDbl(T_Step.Text)
+                ' Blank or non-numeric text skips this pass until the text is corrected.
+                Dim dblJ_VS As Double
+                Dim dblJ_V As Double
+                Dim dblJ_acc As Double
+                Try
+                    dblJ_VS = CDbl(T_JogSVel.Text)
+                    dblJ_V = CDbl(T_JogMVel.Text)
+                    dblJ_acc = CDbl(T_JogTacc.Text)
+                    StepSize = CDbl(T_Step.Text)
+                Catch ex As InvalidCastException
+                    JogStart = False
+                    System.Threading.Thread.Sleep(100)
+                    Continue Do
+                End Try
 
                 ' Speeds, acceleration and step are read once before this loop, so text edits
                 ' apply only after Jog drops to 0. Jog 1 to 4 are diagonals with signs (+,+),
@@ -111,6 +120,7 @@ Partial Friend Class TwoDMotion74
                 ' InterStart stays True until label 7, which every path reaches, including each
                 ' abort.
                 InterStart = True
+                RunButton = False
 
                 ' These controls are disabled before any check runs, so mode, card and
                 ' configuration cannot change while a start is being decided.
@@ -217,8 +227,7 @@ Partial Friend Class TwoDMotion74
                     intChoiceCardNo = intChoiceCardNo1
                     intChoiceAxisNo = intChoiceAxisNo1
                     ' The centre is re-read from the text boxes on every start and stored per
-                    ' card. Blank or non-numeric text makes CDbl throw here, after the controls
-                    ' above were disabled.
+                    ' card.
                     Two_axis_circular_move_center_pos1(intChoiceCardNo) = CDbl(Pos_Center_X.Text)        '--Axis1 center of circular move
                     Two_axis_circular_move_center_pos2(intChoiceCardNo) = CDbl(Pos_Center_Y.Text)
 
