@@ -12,8 +12,8 @@ Partial Friend Class TwoDMotion74
         ' Both INI files are written under WinDir, and the same paths are shown to the user after
         ' a save.
         DesFile = WinDir & "\8174.ini"
-        ' The version query uses intChoiceCardNo, so every enabled card's section below gets the
-        ' firmware version of this one card.
+        ' The version query uses intChoiceCardNo for the driver and DLL versions; each enabled
+        ' card's section below queries its own firmware version.
         PCI_8174.B_8174_get_version(intChoiceCardNo, firmware_version, driver_version, dll_version)
         recode = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
         ' The Integer is turned into a String by implicit conversion, because
@@ -27,6 +27,7 @@ Partial Friend Class TwoDMotion74
         For i = 0 To MAX_CARDS_PCI_8174 - 1
             If CARDS_PCI_8174_Status(i) = True Then
                 SecName = "Card" & i
+                PCI_8174.B_8174_get_version(i, firmware_version, driver_version, dll_version)
                 Des = firmware_version
                 recode = WritePrivateProfileString(SecName, "FIRMWARE_Ver", Des, DesFile)
                 ' Axes are numbered globally at four per card, and only the first two of each
