@@ -224,9 +224,10 @@ Partial Friend Class TwoDMotion74
         End If
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' bolInRWData stays True for the whole rescale. CDbl throws on a non-numeric text box, and
-        ' nothing on that path resets the flag, so it stays True.
+        ' bolInRWData stays True for the whole rescale. A distance too large for CInt (1E+20, say)
+        ' throws, and the Finally block resets the flag on that path too.
         bolInRWData = True
+        Try
 
         ' Index 0 uses four scale steps per 1000 counts, and every other index uses two. Example:
         ' Distance1 5000 and T_CurX 2000 give 4 * 7 + 1 = 29 at index 0, or 2 * 7 + 1 = 15
@@ -328,8 +329,10 @@ Partial Friend Class TwoDMotion74
         RunPPdataCount = 0
 
         bolcenter = True
-        ' The flag is cleared only after the axes, plot and counters are reset.
+        ' The flag is cleared after the axes, plot and counters are reset, or when the rescale throws.
+        Finally
         bolInRWData = False
+        End Try
     End Sub
 
 End Class
