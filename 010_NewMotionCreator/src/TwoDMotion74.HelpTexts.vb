@@ -109,9 +109,9 @@ Partial Friend Class TwoDMotion74
                 ' rangeX 100 the X axis becomes -38 to 62. CDbl in the sample throws on text that
                 ' is not a number.
                 txtfrmhelp &= "DXYGraph1.XAxis.Maximum = CInt(CDbl(Command_Position_1.Text) / 1000) + (rangeX / 2)" & vbCrLf
-                txtfrmhelp &= "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2) & Chr(10)"
-                txtfrmhelp &= "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2) & Chr(10)"
-                txtfrmhelp &= "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2) & Chr(10)"
+                txtfrmhelp &= "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2)" & vbCrLf
+                txtfrmhelp &= "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2)" & vbCrLf
+                txtfrmhelp &= "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2)" & vbCrLf
             Case "Y_Move_UP"
                 txtfrmhelp = ""
                 txtfrmhelp &= "'Y_Move_UP                                  " & vbCrLf
@@ -295,7 +295,7 @@ Partial Friend Class TwoDMotion74
                 txtfrmhelp &= "    If (CJog = False) Then B_8174_sv_move(intChoiceAxisNo1, -JogSVel, -JogMVel, JogTacc, JogTacc) " & vbCrLf
                 txtfrmhelp &= "    CJog = True                                                                                   " & vbCrLf
                 txtfrmhelp &= "    If JogMVel * i ^ 2 < MaxSpeedLimit Then                                                       " & vbCrLf
-                txtfrmhelp &= "                                                                                                  " & vbCrLf
+                txtfrmhelp &= "        i = i + 1                                                                                 " & vbCrLf
                 txtfrmhelp &= "    End If                                                                                        " & vbCrLf
                 txtfrmhelp &= "End If                                                                                            " & vbCrLf
             Case "C_XF"
@@ -340,7 +340,7 @@ Partial Friend Class TwoDMotion74
                 txtfrmhelp &= "        i = i + 1                                                                                 " & vbCrLf
                 txtfrmhelp &= "    End If                                                                                        " & vbCrLf
                 txtfrmhelp &= "End If                                                                                            " & vbCrLf
-            Case "C_XBYF"
+            Case "C_XFYF"
                 txtfrmhelp = ""
                 txtfrmhelp &= "Jog = 1                                                                                           " & vbCrLf
                 txtfrmhelp &= "                                                                                                  " & vbCrLf
