@@ -848,6 +848,9 @@ Partial Friend Class XYInterpolation02
                     '讀取字串
 
                     Speed_range(axis) = CDbl(strPath)
+                    If Speed_range(axis) = 0 Then
+                        Speed_range(axis) = 100000
+                    End If
 
                     strPath = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
