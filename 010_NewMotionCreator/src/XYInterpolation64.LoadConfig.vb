@@ -509,8 +509,8 @@ Partial Friend Class XYInterpolation64
         ' Each card owns four consecutive channel indices, so channel = i + 4 * j. For example,
         ' card 2, axis 1 is channel 9.
         For j = 0 To MAX_CARDS_PCI_8164 - 1
-            ' Only local axes 0 and 1 of each card's group of four are configured in this loop.
-            For i = 0 To 1 'PCI8X32_Init_Channel_Setting
+            ' All four local axes of each card's group are configured in this loop.
+            For i = 0 To 3 'PCI8X32_Init_Channel_Setting
                 ' Settings go to the cards only after both files are closed, so each call uses the
                 ' final values, including the ratio default and the home mode from 8164MC.ini.
                 B_8164_set_el(i + 4 * j, el_mode(i + 4 * j))
