@@ -303,7 +303,7 @@ Partial Friend Class XYInterpolation64
 							End If
 						End If
 					ElseIf (Single_axis_move_profile(intChoiceAxisNo) = 0) Then
-						Call PCI_8164.B_8164_start_tr_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
+						Call PCI_8164.B_8164_start_tr_arc_xy(intChoiceCardNo, -1 * dblCenterX, -1 * dblCenterY, -1 * Single_axis_move_position_rel(intChoiceAxisNo1), -1 * Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
 						If (Single_axis_move_position_rel(intChoiceAxisNo1) > 0) Then
 							move_direction(intChoiceAxisNo1) = - 1
 						Else
@@ -315,7 +315,7 @@ Partial Friend Class XYInterpolation64
 							move_direction(intChoiceAxisNo2) = 1
 						End If
 					Else
-						Call PCI_8164.B_8164_start_sr_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
+						Call PCI_8164.B_8164_start_sr_arc_xy(intChoiceCardNo, -1 * dblCenterX, -1 * dblCenterY, -1 * Single_axis_move_position_rel(intChoiceAxisNo1), -1 * Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
 						If (Single_axis_move_position_rel(intChoiceAxisNo1) > 0) Then
 							move_direction(intChoiceAxisNo1) = - 1
 						Else
