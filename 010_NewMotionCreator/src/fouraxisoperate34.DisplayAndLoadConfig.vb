@@ -357,7 +357,8 @@ Err_Disp:
             ' The file must list all 48 values of one array before the next array starts, in
             ' exactly the order of these loops. Reordering the loops would put every value into
             ' the wrong array. A short or malformed file makes Input raise an error. This method
-            ' has no error handler, so that error reaches the caller and file 1 stays open.
+            ' does not handle it, so that error reaches the caller, but file 1 is still closed.
+            Try
             For I = 0 To 47
                 Input(1, PLS_outmode_340(I))
             Next I
@@ -410,8 +411,10 @@ Err_Disp:
                 Input(1, SCALING_factor_ratio_340(I))
             Next I
 
+            Finally
             ' Closing releases file number 1 so the next load can open it again.
             FileClose(1)
+            End Try
 
         Else
 
