@@ -314,6 +314,9 @@ T_Deceleration_2_Error:
                     ProfileStr = New String(Chr(0), 255)
                     temp = GetPrivateProfileString(mesg, "Speed_range", "0", ProfileStr, 256, DesFile)
                     Speed_range(i) = CDbl(ProfileStr)
+                    If Speed_range(i) = 0 Then
+                        Speed_range(i) = 100000
+                    End If
 
                     ProfileStr = New String(Chr(0), 255)
                     temp = GetPrivateProfileString(mesg, "Fix_speed_flag", "0", ProfileStr, 256, DesFile)
