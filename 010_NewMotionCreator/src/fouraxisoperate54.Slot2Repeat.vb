@@ -62,7 +62,8 @@ Partial Friend Class fouraxisoperate54
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
 											' This keeps a 0 written to in_move during the pause,
 											' so the stop is not overwritten and the loop can end.
-											If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+											Dim curMove As Integer = in_move(Axisxx)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 										in_move(Axisxx) = 3
