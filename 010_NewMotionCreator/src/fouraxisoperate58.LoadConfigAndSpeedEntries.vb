@@ -249,6 +249,7 @@ ErrHandler:
         ' The wait cursor stays until the last card is set up. The saved cursor is put back at the
         ' end.
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
 
 
         DesFile = WinDir + "\8158.ini"
@@ -476,6 +477,7 @@ ErrHandler:
                     KeyDefault = "0"
                     lResult = GetPrivateProfileString(Section, KeyName, KeyDefault, Rtnstr, 256, DesFile)
                     Speed_range(j) = CDbl(Rtnstr)
+                    If Speed_range(j) = 0 Then Speed_range(j) = 100000
                     Rtnstr = New String(Chr(0), 255)
                     KeyName = "Fix_speed_flag"
                     KeyDefault = "0"
@@ -597,7 +599,9 @@ ErrHandler:
 
             End If
         Next i
+        Finally
         Me.Cursor = SavedCursor
+        End Try
     End Sub
 
 End Class
