@@ -428,7 +428,7 @@ Partial Friend Class Config74
 				txtfrmhelp = ""
 				txtfrmhelp = txtfrmhelp & "FA_Speed(intChoiceAxisNo) = CDbl(Set_FA_Speed.Text)               " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
-				txtfrmhelp = txtfrmhelp & "B_8174_set_fa_speed(intChoiceAxisNo, strFA_Speed(intChoiceAxisNo))" & vbCrLf
+				txtfrmhelp = txtfrmhelp & "B_8174_set_fa_speed(intChoiceAxisNo, FA_Speed(intChoiceAxisNo))" & vbCrLf
 				
 			Case "pin23_input"
 				txtfrmhelp = ""
@@ -482,37 +482,37 @@ Partial Friend Class Config74
 				txtfrmhelp = ""
 				' The six Set_gpio_input keys, 0 to 5, and the two grp_gpio_logic keys all show
 				' the same gpio call text. Only the assignment line differs between them.
-				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceCardNo) = 0                           " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceAxisNo) = 0                           " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic)" & vbCrLf
 				
 			Case "Set_gpio_input_1"
 				txtfrmhelp = ""
-				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceCardNo) = 1                           " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceAxisNo) = 1                           " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic)" & vbCrLf
 				
 			Case "Set_gpio_input_2"
 				txtfrmhelp = ""
-				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceCardNo) = 2                           " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceAxisNo) = 2                           " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic)" & vbCrLf
 				
 			Case "Set_gpio_input_3"
 				txtfrmhelp = ""
-				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceCardNo) = 3                           " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceAxisNo) = 3                           " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic)" & vbCrLf
 				
 			Case "Set_gpio_input_4"
 				txtfrmhelp = ""
-				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceCardNo) = 4                           " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceAxisNo) = 4                           " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic)" & vbCrLf
 				
 			Case "Set_gpio_input_5"
 				txtfrmhelp = ""
-				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceCardNo) = 5                           " & vbCrLf
+				txtfrmhelp = txtfrmhelp & "PIN23(intChoiceAxisNo) = 5                           " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "                                                                  " & vbCrLf
 				txtfrmhelp = txtfrmhelp & "B_8174_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo, PIN23(intChoiceAxisNo), gpio_logic)" & vbCrLf
 				
