@@ -275,9 +275,9 @@ Partial Friend Class Config54
         On Error GoTo ErrSec
         If IsNumeric(set_soft_PLUS_Limit.Text) Then
             PLUS_Limit(intChoiceAxisNo) = CDbl(set_soft_PLUS_Limit.Text)
-        Else
-            ' Empty or non-numeric text, including a box the user has just cleared, is replaced at
-            ' once by the last stored value. Setting Text raises TextChanged again. That nested
+        ElseIf set_soft_PLUS_Limit.Text <> "" Then
+            ' Non-numeric text is replaced at once by the last stored value; an empty box is left
+            ' for the user to type into. Setting Text raises TextChanged again. That nested
             ' call sees numeric text and sends the limits, and then this call sends the same pair
             ' again.
             set_soft_PLUS_Limit.Text = Format(PLUS_Limit(intChoiceAxisNo))
@@ -301,9 +301,9 @@ ErrSec:
         On Error GoTo ErrSec
         If IsNumeric(set_soft_NEG_Limit.Text) Then
             NEG_Limit(intChoiceAxisNo) = CDbl(set_soft_NEG_Limit.Text)
-        Else
-            ' Same reset as the plus limit: the nested TextChanged sends the pair, then this call
-            ' sends it again.
+        ElseIf set_soft_NEG_Limit.Text <> "" And set_soft_NEG_Limit.Text <> "-" Then
+            ' Same reset as the plus limit, and a lone minus sign is also left to type on: the
+            ' nested TextChanged sends the pair, then this call sends it again.
             set_soft_NEG_Limit.Text = Format(NEG_Limit(intChoiceAxisNo))
         End If
         ' Sends the stored plus limit together with the new minus limit. Out-of-range values fail
