@@ -214,11 +214,11 @@ Partial Friend Class Config74
                 ' conversion raises an error, control jumps to err_num and the stored limit keeps
                 ' its old value.
                 PLUS_Limit(intChoiceAxisNo) = set_soft_PLUS_Limit.Text
-            Else
+            ElseIf set_soft_PLUS_Limit.Text <> "" Then
                 ' Setting Text here raises TextChanged again before this call returns. The
                 ' restored text is numeric, so the nested pass stores it and sends the limits, and
-                ' then this pass sends them a second time. An empty box also fails IsNumeric, so
-                ' clearing the box puts the stored value straight back.
+                ' then this pass sends them a second time. An empty box is left for the user to
+                ' type into.
                 set_soft_PLUS_Limit.Text = Format(PLUS_Limit(intChoiceAxisNo), "")
             End If
             ' Both limits go to the card in one call, so editing one limit resends the other as it
@@ -238,9 +238,10 @@ err_num:
             On Error GoTo err_num
             If IsNumeric(set_soft_NEG_Limit.Text) = True Then
                 NEG_Limit(intChoiceAxisNo) = set_soft_NEG_Limit.Text
-            Else
+            ElseIf set_soft_NEG_Limit.Text <> "" And set_soft_NEG_Limit.Text <> "-" Then
                 ' As with the positive limit, this assignment re-enters the handler, and the card
-                ' then receives the limits twice.
+                ' then receives the limits twice. An empty box or a lone minus sign is left to type
+                ' on.
                 set_soft_NEG_Limit.Text = Format(NEG_Limit(intChoiceAxisNo), "")
             End If
             ' The positive limit is sent from its array alongside the new negative limit.
