@@ -255,9 +255,11 @@ Partial Friend Class Config02
                     B_8102_set_sd(k, sd_logic(k), sd_latch(k), sd_mode(k))
                     B_8102_set_limit_mode(k, Limit_mode(k))
                     ' The soft limit is enabled only when the flag is exactly 1. Any other value
-                    ' makes no soft-limit enable call for this axis.
+                    ' disables it.
                     If Soft_Limit_enable(k) = 1 Then
                         B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
+                    Else
+                        B_8102_disable_soft_limit(k)
                     End If
                     B_8102_enable_sd(k, sd_enable(k))
                     B_8102_set_motion_int_factor(k, int_factor(k))
