@@ -322,6 +322,7 @@ Partial Friend Class Config58
                     ini_result = GetPrivateProfileString(ini_entry, ini_item, ini_default, _
                         lpAllData, 256, DesFile)
                     PIN23(j) = CInt(lpAllData)  '** scale 
+                    lpAllData = New String(Chr(0), 255)
                     ini_item = "Limit_mode"
                     ini_default = "0"
                     ini_result = GetPrivateProfileString(ini_entry, ini_item, ini_default, _
@@ -418,8 +419,8 @@ Partial Friend Class Config58
                     B_8158_set_limit_mode(j, Limit_mode(j))
 
                     ' Only a value of exactly 1 calls B_8158_enable_soft_limit. Any other value
-                    ' makes no soft-limit enable call for this axis.
-                    If Soft_Limit_enable(j) = 1 Then B_8158_enable_soft_limit(j, Soft_Limit_mode(j))
+                    ' disables the soft limit for this axis.
+                    If Soft_Limit_enable(j) = 1 Then B_8158_enable_soft_limit(j, Soft_Limit_mode(j)) Else B_8158_disable_soft_limit(j)
                     B_8158_enable_sd(j, sd_enable(j))
                     B_8158_set_motion_int_factor(j, int_factor(j))
                     '====================================================================
