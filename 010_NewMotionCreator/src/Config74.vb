@@ -295,6 +295,7 @@ Partial Friend Class Config74
                     Result = GetPrivateProfileString(Application_Title, Application_Name, Default_value, buffer, 256, DesFile)
                     PIN23(k) = CInt(buffer)
 
+                    buffer = New String(Chr(0), 255)
                     Application_Name = "Limit_mode"
                     Default_value = "0"
                     Result = GetPrivateProfileString(Application_Title, Application_Name, Default_value, buffer, 256, DesFile)
@@ -306,11 +307,6 @@ Partial Friend Class Config74
                         move_ratio(k) = 1
                     End If
 
-                    ' Speed_range is read from 8174MC.ini further down for the same axis, and that
-                    ' read replaces whatever value this check sets.
-                    If Speed_range(k) = 0 Then
-                        Speed_range(k) = 100000
-                    End If
                 Next k
             End If
         Next crad_sn
@@ -355,6 +351,9 @@ Partial Friend Class Config74
                     Default_value = "0"
                     Result = GetPrivateProfileString(Application_Title, Application_Name, Default_value, buffer, 256, DesFile)
                     Speed_range(k) = CDbl(buffer)
+                    If Speed_range(k) = 0 Then
+                        Speed_range(k) = 100000
+                    End If
 
                     buffer = New String(Chr(0), 255)
                     Application_Name = "Home_mode"
@@ -388,9 +387,8 @@ Partial Friend Class Config74
                     Call B_8174_set_gpio_input_function(crad_sn, k, PIN23(k), gpio_logic(k)) 'pin 23
                     Call B_8174_set_limit_mode(k, Limit_mode(k))
                     ' Soft limits are enabled only when the flag is exactly 1, and only after
-                    ' B_8174_set_soft_limit has set the bounds. Any other value skips the call and
-                    ' leaves the card's soft-limit state as it was.
-                    If Soft_Limit_enable(k) = 1 Then Call B_8174_enable_soft_limit(k, Soft_Limit_mode(k))
+                    ' B_8174_set_soft_limit has set the bounds. Any other value disables them.
+                    If Soft_Limit_enable(k) = 1 Then Call B_8174_enable_soft_limit(k, Soft_Limit_mode(k)) Else Call B_8174_disable_soft_limit(k)
 
                     ' This runs after B_8174_set_sd, so the slow-down settings are in place before
                     ' the enable call. It is made for every axis whatever sd_enable holds.
