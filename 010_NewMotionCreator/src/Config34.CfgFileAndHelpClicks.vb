@@ -21,6 +21,7 @@ Partial Friend Class Config34
 			' File number 1 is fixed, so opening fails if channel 1 is already in use elsewhere in
 			' the program.
 			FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+			Try
 			For i = 0 To 47
 				' Input converts each value to the element type. Text that is not a number raises
 				' an error here or in a later block, as does a value outside 0 to 255 for a Byte
@@ -75,9 +76,11 @@ Partial Friend Class Config34
 			For i = 0 To 47
 				Input(1, SCALING_factor_ratio_340(i))
 			Next i
-			' The channel closes only after all 816 values are read. Any values beyond those at
-			' the end of the file are ignored.
+			Finally
+			' The channel closes after the 816 values are read, or when a read fails. Any values
+			' beyond those at the end of the file are ignored.
 			FileClose(1)
+			End Try
 		Else
 			' Defaults are laid out as 12 groups of 4 axes. The index i * 4 + j runs from 0 to 47,
 			' e.g. i = 11 and j = 3 give 47, so each of the 48 axes is set exactly once.
