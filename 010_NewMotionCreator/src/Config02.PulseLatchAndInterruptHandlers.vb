@@ -156,8 +156,9 @@ Partial Friend Class Config02
         End If
 
         If IsNumeric(txt_move_ratio.Text) Then
-            ' Under Option Strict Off the text is converted implicitly to the element type of
-            ' move_ratio.
+            ' A zero or negative ratio is neither stored nor sent. Under Option Strict Off the
+            ' text is converted implicitly to the element type of move_ratio.
+            If CDbl(txt_move_ratio.Text) <= 0 Then Exit Sub
             move_ratio(intChoiceAxisNo) = txt_move_ratio.Text
         Else
             ' Text that is not numeric, including an empty box, is replaced by the stored ratio.
