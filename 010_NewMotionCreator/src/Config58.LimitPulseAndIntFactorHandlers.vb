@@ -213,8 +213,9 @@ Partial Friend Class Config58
             MsgBox("Move Ratio must be grater than '0' ")
             Exit Sub
         End If
-        ' Any text that IsNumeric accepts is stored and sent, whatever its sign, including "0".
+        ' Numeric text is stored and sent only when it is above 0.
         If IsNumeric(txt_move_ratio.Text) Then
+            If CDbl(txt_move_ratio.Text) <= 0 Then Exit Sub
             move_ratio(intChoiceAxisNo) = CDbl(txt_move_ratio.Text)
         Else
             ' Non-numeric text is replaced by the last stored ratio. Assigning a different Text
