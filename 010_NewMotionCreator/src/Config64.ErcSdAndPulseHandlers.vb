@@ -434,7 +434,8 @@ Inherits System.Windows.Forms.Form
 		
 		' TextChanged fires on every keystroke, so each partial entry that parses is stored and
 		' sent. Typing "12" sends 1 and then 12. CDbl follows the current culture's decimal
-		' separator.
+		' separator. A zero or negative ratio is neither stored nor sent.
+		If CDbl(txt_move_ratio.Text) <= 0 Then Exit Sub
 		move_ratio(intChoiceAxisNo) = CDbl(txt_move_ratio.Text)
 		B_8164_set_move_ratio(intChoiceAxisNo, move_ratio(intChoiceAxisNo))
 		' Without this exit, a successful update would fall through into the error message.
