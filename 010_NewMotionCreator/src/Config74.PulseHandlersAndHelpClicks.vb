@@ -175,7 +175,8 @@ Partial Friend Class Config74
 			MsgBox("Move Ratio must be grater than '0' ")
 			Exit Sub
 		ElseIf IsNumeric(txt_move_ratio.Text) Then
-			' move_ratio changes only when IsNumeric accepts the text.
+			' move_ratio changes only when IsNumeric accepts the text and it is above 0.
+			If CDbl(txt_move_ratio.Text) <= 0 Then Exit Sub
 			move_ratio(intChoiceAxisNo) = CDbl(txt_move_ratio.Text)
 		Else
 			' Text that IsNumeric rejects, including an empty box, is replaced with the stored
