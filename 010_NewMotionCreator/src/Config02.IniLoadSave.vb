@@ -66,6 +66,7 @@ Partial Friend Class Config02
         Dim k As Integer
         Dim savedCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         DesFile = WinDir & "\8102.ini"
         'initialize All string read from ini file to null
         tempStr = New String(Chr(0), 255)
@@ -272,7 +273,9 @@ Partial Friend Class Config02
                 B_8102_int_control(i, INT_enable(2 * i))
             End If
         Next i
-        Me.Cursor = savedCursor
+        Finally
+            Me.Cursor = savedCursor
+        End Try
     End Sub
     ''' <summary>
     ''' Writes the software, driver and DLL versions, then each installed card's pin settings and
