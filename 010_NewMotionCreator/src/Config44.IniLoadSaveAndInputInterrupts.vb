@@ -59,6 +59,7 @@ Partial Friend Class Config44
         Dim savedCursor As System.Windows.Forms.Cursor
         savedCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
 
         ' DesFile is shared and is switched between the two INI files, so it always holds the file
         ' that was read or written last.
@@ -170,7 +171,9 @@ Partial Friend Class Config44
             End If
         Next uiCard
 
-        Me.Cursor = savedCursor
+        Finally
+            Me.Cursor = savedCursor
+        End Try
     End Sub
 
     ''' <summary>
