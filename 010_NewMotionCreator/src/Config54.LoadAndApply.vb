@@ -91,6 +91,7 @@ Partial Friend Class Config54
         ' The caller's cursor is kept so it can be restored once all cards are configured.
         mycursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
 
         DesFile = WinDir & "\8154.ini"
         ' The buffer is refilled with nulls before each read, so no text from the previous entry
@@ -332,8 +333,10 @@ Partial Friend Class Config54
                 Call PCI_8154.B_8154_int_control(i, INT_enable(4 * i))
             End If
         Next i
-        ' Restores the cursor saved at entry. An exception above skips this line.
-        Me.Cursor = mycursor
+        Finally
+            ' Restores the cursor saved at entry, also when an exception ends the load.
+            Me.Cursor = mycursor
+        End Try
     End Sub
     ''' <summary>
     ''' Re-applies the stored values for the single axis in intChoiceAxisNo without rereading either
