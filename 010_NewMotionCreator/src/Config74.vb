@@ -78,6 +78,7 @@ Partial Friend Class Config74
         Dim OldCursor As System.Windows.Forms.Cursor
         OldCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         ' DesFile is shared and switched between the two INI files. Each loop has to run while it
         ' names the file that its keys belong to.
         DesFile = WinDir & "\8174.ini"
@@ -398,7 +399,9 @@ Partial Friend Class Config74
             End If
         Next crad_sn
 
-        Me.Cursor = OldCursor
+        Finally
+            Me.Cursor = OldCursor
+        End Try
 	End Sub
 
     ''' <summary>
