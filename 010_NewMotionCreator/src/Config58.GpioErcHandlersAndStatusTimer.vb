@@ -26,6 +26,7 @@ Partial Friend Class Config58
 
         ' The number stored and sent is the function index of this radio button, 0 to 5 across the
         ' six Set_gpio_input handlers. The logic level already stored for the axis goes with it.
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 0
         ' The GPIO call takes intChoiceCardNo plus the axis index within that card, found as
         ' intChoiceAxisNo Mod 8. For example, axis 11 gives 3. The limit and ERC calls take the
@@ -44,6 +45,7 @@ Set_gpio_input_0_CheckedChanged_Error:
         End If
         On Error GoTo Set_gpio_input_1_CheckedChanged_Error
 
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 1
         B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 
@@ -59,6 +61,7 @@ Set_gpio_input_1_CheckedChanged_Error:
         End If
         On Error GoTo Set_gpio_input_2_CheckedChanged_Error
 
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 2
         B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 
@@ -74,6 +77,7 @@ Set_gpio_input_2_CheckedChanged_Error:
         End If
         On Error GoTo Set_gpio_input_3_CheckedChanged_Error
 
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 3
         B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 
@@ -90,6 +94,7 @@ Set_gpio_input_3_CheckedChanged_Error:
         End If
         On Error GoTo Set_gpio_input_4_CheckedChanged_Error
 
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 4
         B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 
@@ -105,6 +110,7 @@ Set_gpio_input_4_CheckedChanged_Error:
         End If
         On Error GoTo Set_gpio_input_5_CheckedChanged_Error
 
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 5
         B_8158_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 8, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 
