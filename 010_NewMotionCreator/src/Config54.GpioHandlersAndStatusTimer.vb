@@ -11,6 +11,7 @@ Partial Friend Class Config54
         ' Any runtime error, such as an axis index outside PIN23 or gpio_logic, jumps to
         ' err_handle and the change is dropped without a message.
         On Error GoTo err_handle
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 0
         ' The card call takes the axis within the card, e.g. axis 6 gives 6 Mod 4 = 2. The stored
         ' logic is sent with the function because both are set in one call.
@@ -20,6 +21,7 @@ err_handle:
     Private Sub Set_gpio_input_1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Set_gpio_input_1.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         On Error GoTo err_handle
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 1
         B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 4, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 err_handle:
@@ -27,6 +29,7 @@ err_handle:
     Private Sub Set_gpio_input_2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Set_gpio_input_2.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         On Error GoTo err_handle
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 2
         B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 4, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 err_handle:
@@ -34,6 +37,7 @@ err_handle:
     Private Sub Set_gpio_input_3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Set_gpio_input_3.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         On Error GoTo err_handle
+        If Not sender.Checked Then Exit Sub
         PIN23(intChoiceAxisNo) = 3
         B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 4, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 err_handle:
@@ -42,6 +46,7 @@ err_handle:
 
         If DefInstance.IsInitializing = False Then Exit Sub
         On Error GoTo err_handle
+            If Not sender.Checked Then Exit Sub
             PIN23(intChoiceAxisNo) = 4
             B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 4, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 err_handle:
@@ -49,6 +54,7 @@ err_handle:
     Private Sub Set_gpio_input_5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Set_gpio_input_5.CheckedChanged
         If DefInstance.IsInitializing = False Then Exit Sub
         On Error GoTo err_handle
+            If Not sender.Checked Then Exit Sub
             PIN23(intChoiceAxisNo) = 5
             B_8154_set_gpio_input_function(intChoiceCardNo, intChoiceAxisNo Mod 4, PIN23(intChoiceAxisNo), gpio_logic(intChoiceAxisNo))
 err_handle:
