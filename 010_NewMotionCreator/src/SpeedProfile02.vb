@@ -60,15 +60,15 @@ Partial Friend Class SpeedProfile02
     Dim intCardNo As Integer = intChoiceCardNo
     Dim intAxisNo As Integer = intChoiceAxisNo
     ''' <summary>
-    ''' CDbl runs during construction, so non-numeric text in Operate02a fails while the form is
-    ''' being created. Load reads the same boxes again.
+    ''' Val runs during construction and gives 0 for non-numeric text in Operate02a. Load reads
+    ''' the same boxes again.
     ''' </summary>
-    Dim SdblVmax As Double = CDbl(Operate02a.Maximum_Velocity.Text)
-    Dim SdblVmin As Double = CDbl(Operate02a.Start_Velocity.Text)
-    Dim SdblVSvacc As Double = CDbl(Operate02a.S_Acceleration.Text)
-    Dim SdblVSvdec As Double = CDbl(Operate02a.S_Deceleration.Text)
-    Dim SdblTacc As Double = CDbl(Operate02a.T_Acceleration.Text)
-    Dim SdblTdec As Double = CDbl(Operate02a.T_Deceleration.Text)
+    Dim SdblVmax As Double = Val(Operate02a.Maximum_Velocity.Text)
+    Dim SdblVmin As Double = Val(Operate02a.Start_Velocity.Text)
+    Dim SdblVSvacc As Double = Val(Operate02a.S_Acceleration.Text)
+    Dim SdblVSvdec As Double = Val(Operate02a.S_Deceleration.Text)
+    Dim SdblTacc As Double = Val(Operate02a.T_Acceleration.Text)
+    Dim SdblTdec As Double = Val(Operate02a.T_Deceleration.Text)
     Dim SdblDistance As Double
     Dim dblVmax, dblVmin, dblVSvacc, dblVSvdec, dblTacc, dblTdec, dblTa, dblTd, dblTx As Double
     Dim strMode As String
