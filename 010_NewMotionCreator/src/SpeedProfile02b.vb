@@ -6,18 +6,17 @@ Partial Friend Class SpeedProfile02b
     Dim Pend(1) As Double
     Dim intret As Int32
     ''' <summary>
-    ''' These values are read once when the form is built, before InitializeComponent runs. The
-    ''' implicit text-to-Double conversions throw InvalidCastException if a main-screen box is not
-    ''' numeric, which makes construction fail. Load reads the boxes again.
+    ''' These values are read once when the form is built, before InitializeComponent runs. Val
+    ''' gives 0 for a main-screen box that is not numeric. Load reads the boxes again.
     ''' </summary>
     Dim intCardNo As Int32 = intChoiceCardNo
     Dim intAxisNo As Int32 = intChoiceAxisNo
-    Dim SdblVmax As Double = Operate02a.Maximum_Velocity.Text
-    Dim SdblVmin As Double = Operate02a.Start_Velocity.Text
-    Dim SdblVSvacc As Double = Operate02a.S_Acceleration.Text
-    Dim SdblVSvdec As Double = Operate02a.S_Deceleration.Text
-    Dim SdblTacc As Double = Operate02a.T_Acceleration.Text
-    Dim SdblTdec As Double = Operate02a.T_Deceleration.Text
+    Dim SdblVmax As Double = Val(Operate02a.Maximum_Velocity.Text)
+    Dim SdblVmin As Double = Val(Operate02a.Start_Velocity.Text)
+    Dim SdblVSvacc As Double = Val(Operate02a.S_Acceleration.Text)
+    Dim SdblVSvdec As Double = Val(Operate02a.S_Deceleration.Text)
+    Dim SdblTacc As Double = Val(Operate02a.T_Acceleration.Text)
+    Dim SdblTdec As Double = Val(Operate02a.T_Deceleration.Text)
     Dim SdblDistance As Double
     Dim dblVmax As Double
     Dim dblVmin As Double
@@ -324,13 +323,17 @@ Partial Friend Class SpeedProfile02b
                 MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+                MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
-                ' Above 40 s the maximum is the total rounded by CInt to the nearest whole second.
-                ' Example: 57.6 gives 58.
+                ' Above 40 s the maximum is the total rounded up to a whole second. Example: 57.2
+                ' gives 58.
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                MaxX.Text = CInt(dblTacc + dblTx + dblTdec)
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                MaxX.Text = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
 
             ' The Y axis spans 0 to the requested SdblVmax, not the dblVmax returned by the
@@ -949,9 +952,8 @@ Partial Friend Class SpeedProfile02b
         SpeedProfile02b.DefInstance.IsInitializing = True
         Exit Sub
 SpeedProfile02b_Load_Error:
-        ' This shows intret, the last driver return value, not the error that occurred. An error
-        ' raised before the driver call shows whatever intret already held.
-        MsgBox(intret)
+        ' This shows the description of the error that occurred.
+        MsgBox(Err.Description)
 
 
     End Sub
@@ -1048,7 +1050,7 @@ SpeedProfile02b_Load_Error:
         Exit Sub
 
 Button1_Click_Error:
-        MsgBox(intret)
+        MsgBox(Err.Description)
 
     End Sub
 
@@ -1065,8 +1067,9 @@ Button1_Click_Error:
         ' where the maximum stands now. The minimum is applied only while it stays below that
         ' limit, which keeps the axis from inverting.
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * DisplayZoomFactor
-        If XAxis_Mintemp < XAxis_Maxtemp Then
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * DisplayZoomFactor
+        If dblMintemp < XAxis_Maxtemp Then
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             ' The redraw keeps the new limit because Autocount is already 1 after the first plot.
             show_Speed_Profile()
@@ -1080,7 +1083,7 @@ Button1_Click_Error:
         Dim DisplayZoomFactor As Double
         DisplayZoomFactor = 1 - ScrollXMax.Value / ScrollXMax.Maximum
         ' Example: Value 30 of 100 on a 0.5 s span gives 0.35 s. The check uses XAxis_Mintemp,
-        ' which starts at 0 and changes only when the minimum bar moves.
+        ' which starts at 0 and changes only when a minimum bar move is applied.
         XAxis_Maxtemp = XAxis_Maximum * DisplayZoomFactor
         If XAxis_Maxtemp > XAxis_Mintemp Then
             AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
@@ -1097,8 +1100,9 @@ Button1_Click_Error:
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
         ' YAxis_Minimum is only ever assigned 0, so the Y limits work out the same way as the X
         ' limits.
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * DisplayZoomFactor
-        If YAxis_Mintemp < YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * DisplayZoomFactor
+        If dblMintemp < YAxis_Maxtemp Then
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
