@@ -16,16 +16,16 @@ Partial Friend Class SpeedProfile32b
     Dim intCardNo As Integer = intChoiceCardNo
     Dim intAxisNo As Integer = intChoiceAxisNo
     ''' <summary>
-    ''' These requested values are read from Operate32a's text when the form object is created and
-    ''' converted to Double implicitly. Load reads them again, so these start values matter only
-    ''' until the first Load.
+    ''' These requested values are read from Operate32a's text when the form object is created;
+    ''' Val gives 0 for text that is not a number. Load reads them again, so these start values
+    ''' matter only until the first Load.
     ''' </summary>
-    Dim SdblVmax As Double = Operate32a.Maximum_Velocity.Text
-    Dim SdblVmin As Double = Operate32a.Start_Velocity.Text
-    Dim SdblVSvacc As Double = Operate32a.S_Acceleration.Text
-    Dim SdblVSvdec As Double = Operate32a.S_Deceleration.Text
-    Dim SdblTacc As Double = Operate32a.Acceleration.Text
-    Dim SdblTdec As Double = Operate32a.Deceleration.Text
+    Dim SdblVmax As Double = Val(Operate32a.Maximum_Velocity.Text)
+    Dim SdblVmin As Double = Val(Operate32a.Start_Velocity.Text)
+    Dim SdblVSvacc As Double = Val(Operate32a.S_Acceleration.Text)
+    Dim SdblVSvdec As Double = Val(Operate32a.S_Deceleration.Text)
+    Dim SdblTacc As Double = Val(Operate32a.Acceleration.Text)
+    Dim SdblTdec As Double = Val(Operate32a.Deceleration.Text)
     Dim SdblDistance As Double
     ''' <summary>
     ''' The dbl* values are the ones passed last to the profile call, and they are what gets plotted
@@ -1120,10 +1120,11 @@ ErrHandler:
         ' check uses the current upper limit.
         pvalue = ScrollXMin.Value / ScrollXMin.Maximum
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * pvalue
-        If XAxis_Mintemp >= XAxis_Maxtemp Then
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * pvalue
+        If dblMintemp >= XAxis_Maxtemp Then
             Exit Sub
         Else
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
         End If
         show_Speed_Profile()
@@ -1141,10 +1142,11 @@ ErrHandler:
         pvalue = ScrollYMin.Value / ScrollYMin.Maximum
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
         ' YAxis_Minimum is 0 here, since only the setup block in show_Speed_Profile assigns it.
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * pvalue
-        If YAxis_Mintemp >= YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * pvalue
+        If dblMintemp >= YAxis_Maxtemp Then
             Exit Sub
         Else
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
         End If
         show_Speed_Profile()
