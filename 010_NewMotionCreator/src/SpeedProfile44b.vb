@@ -897,10 +897,11 @@ Err_Renamed:
         ' 25 gives 0.01 and X-Max at 50 gives 0.02.
         ratemin = ScrollXMin.Value / ScrollXMin.Maximum
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * ratemin
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * ratemin
         ' The change is applied only while the lower limit stays below the upper one, so the axis
         ' never inverts or collapses. A rejected position leaves the graph as it was.
-        If XAxis_Mintemp < XAxis_Maxtemp Then
+        If dblMintemp < XAxis_Maxtemp Then
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             ' Autocount is already nonzero here, so the redraw keeps the limit just set.
             show_Speed_Profile()
@@ -931,8 +932,9 @@ Err_Renamed:
         ratemin = ScrollYMin.Value / ScrollYMin.Maximum
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
         ' YAxis_Minimum is always 0, so this is the same fraction of SdblVmax as on the X axis.
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * ratemin
-        If YAxis_Mintemp < YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * ratemin
+        If dblMintemp < YAxis_Maxtemp Then
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
