@@ -1084,10 +1084,11 @@ Button1_Click_Error:
         ' The current maximum is recomputed from ScrollXMax, so the check below uses its present
         ' position even if it has never been moved.
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * NewScrollpro
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * NewScrollpro
         ' Only a minimum below the maximum is applied, so the axis never collapses or inverts.
         ' Otherwise the bar moves with no redraw.
-        If XAxis_Mintemp < XAxis_Maxtemp Then
+        If dblMintemp < XAxis_Maxtemp Then
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
 
             show_Speed_Profile()
@@ -1114,8 +1115,9 @@ Button1_Click_Error:
         ' The current maximum is recomputed from ScrollYMax for the same reason as on the X axis.
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
         ' YAxis_Minimum is always 0, so the minimum is a fraction of the full Y range.
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * NewScrollpro
-        If YAxis_Mintemp < YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * NewScrollpro
+        If dblMintemp < YAxis_Maxtemp Then
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
