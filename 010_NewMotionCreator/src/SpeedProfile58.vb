@@ -498,9 +498,8 @@ Partial Friend Class SpeedProfile58
         DefInstance.IsInitializing = True
         Exit Sub
 Disp_Error:
-        ' Shows the last library return value; a conversion error before any call shows whatever
-        ' intret already held.
-        MsgBox(intret)
+        ' Shows the description of the error that stopped Load.
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -512,13 +511,15 @@ Disp_Error:
         If ChoiceCardType = "PCI-8158" Then
             If DefInstance.IsInitializing Then
                 ' Draws once after Load has stored a profile, then stops. If drawing raises, the
-                ' handler swallows the error and the timer stays enabled, so it tries again on the
-                ' next tick.
+                ' timer stops and the error is shown.
                 Call show_Speed_Profile()
                 Timer1.Enabled = False
             End If
         End If
+        Exit Sub
 Disp_Error:
+        Timer1.Enabled = False
+        MsgBox(Err.Description)
     End Sub
 
 End Class
