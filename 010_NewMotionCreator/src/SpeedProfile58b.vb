@@ -1053,12 +1053,13 @@ ErrHandler:
 		' XAxis_Maximum 0.2, X-Min at 25% and X-Max at 40% show 0.05 to 0.12.
 		Sval = CDbl(ScrollXMin.Value) / CDbl(ScrollXMin.Maximum)
 		XAxis_Maxtemp = XAxis_Maximum * (1 - (CDbl(ScrollXMax.Value) / CDbl(ScrollXMax.Maximum)))
-		XAxis_Mintemp = 0 + (XAxis_Maximum * Sval)
+		Dim dblMintemp As Double = 0 + (XAxis_Maximum * Sval)
 		
 
 		' A minimum at or above the maximum is ignored: the bar moves but the axis keeps its old
 		' range.
-		If XAxis_Mintemp < XAxis_Maxtemp Then
+		If dblMintemp < XAxis_Maxtemp Then
+			XAxis_Mintemp = dblMintemp
 			AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
 			' Redraws the same data. Since Autocount is no longer 0, the new axis limit stays in
 			' place.
@@ -1073,7 +1074,7 @@ ErrHandler:
 		If DefInstance.IsInitializing = False Then Exit Sub
 		
 		Sval = 1 - (CDbl(ScrollXMax.Value) / CDbl(ScrollXMax.Maximum))
-		' XAxis_Mintemp comes from the last X-Min move and is 0 until then. With this bar at the
+		' XAxis_Mintemp is the last minimum X-Min applied and is 0 until then. With this bar at the
 		' far right, a maximum of 0 is rejected.
 		XAxis_Maxtemp = XAxis_Maximum * Sval
 		
@@ -1093,9 +1094,10 @@ ErrHandler:
 		YAxis_Maxtemp = YAxis_Maximum * (1 - (CDbl(ScrollYMax.Value) / CDbl(ScrollYMax.Maximum)))
 		' YAxis_Minimum is always 0 after a plot, so the Y bars work like the X bars over
 		' 0..YAxis_Maximum.
-		YAxis_Mintemp = YAxis_Minimum + (YAxis_Maximum * Sval)
+		Dim dblMintemp As Double = YAxis_Minimum + (YAxis_Maximum * Sval)
 		
-		If YAxis_Mintemp < YAxis_Maxtemp Then
+		If dblMintemp < YAxis_Maxtemp Then
+			YAxis_Mintemp = dblMintemp
 			AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
 			show_Speed_Profile()
 		End If
