@@ -389,11 +389,15 @@ Partial Friend Class SpeedProfile64b
                 MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+                MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                MaxX.Text = CInt(dblTacc + dblTx + dblTdec)
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                MaxX.Text = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
             ' The Y range is based on the requested Vmax, not the Vmax the card returned.
             AxDXYGraph1.YAxis.Maximum = SdblVmax
@@ -1224,7 +1228,7 @@ Err_Renamed:
 
 Err_Renamed:
 
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
