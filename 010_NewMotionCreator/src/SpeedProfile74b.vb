@@ -918,10 +918,9 @@ showprofile6:
         ' the Closed handler act.
         DefInstance.IsInitializing = True
         Exit Sub
-' intret holds the result of the last driver call made, so a failure before any call shows 0 or
-' the previous run's value.
+' The message shows the description of the error that occurred.
 L0:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -1007,7 +1006,7 @@ L0:
         show_Speed_Profile()
         Exit Sub
 L0:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub ScrollXMin_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollXMin.Scroll
@@ -1019,8 +1018,9 @@ L0:
         ' Autocount is nonzero.
         Dim a As Double = ScrollXMin.Value / ScrollXMin.Maximum
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * a
-        If XAxis_Mintemp < XAxis_Maxtemp Then
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * a
+        If dblMintemp < XAxis_Maxtemp Then
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             show_Speed_Profile()
         End If
@@ -1033,7 +1033,7 @@ L0:
         ' at 10 of 100 gives 0.18 s.
         Dim a As Double = 1 - ScrollXMax.Value / ScrollXMax.Maximum
         XAxis_Maxtemp = XAxis_Maximum * a
-        ' XAxis_Mintemp is the last minimum computed by ScrollXMin, and it is 0 until that bar
+        ' XAxis_Mintemp is the last minimum applied by ScrollXMin, and it is 0 until that bar
         ' moves.
         If XAxis_Maxtemp > XAxis_Mintemp Then
             AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
@@ -1047,8 +1047,9 @@ L0:
         ' fraction of the fitted top speed.
         Dim a As Double = ScrollYMin.Value / ScrollYMin.Maximum
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * a
-        If YAxis_Mintemp < YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * a
+        If dblMintemp < YAxis_Maxtemp Then
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
@@ -1057,7 +1058,7 @@ L0:
     Private Sub ScrollYMax_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollYMax.Scroll
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Works like ScrollXMax, but for velocity, and is checked against the last minimum
-        ' computed by ScrollYMin.
+        ' applied by ScrollYMin.
         Dim a As Double = 1 - ScrollYMax.Value / ScrollYMax.Maximum
         YAxis_Maxtemp = YAxis_Maximum * a
         If YAxis_Maxtemp > YAxis_Mintemp Then
