@@ -969,6 +969,10 @@ startEndAll:
 
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         ' CInt rounds speeds to whole numbers, and Mid keeps at most 10 characters. Times are cut
         ' to their first 6 characters, not rounded, so 0.0285714 shows as 0.0285.
@@ -1066,6 +1070,10 @@ ErrHandler:
                 End If
             End If
         Else
+            Exit Sub
+        End If
+        If intret <> 0 Then
+            MsgBox(intret)
             Exit Sub
         End If
         txtMode.Text = strMode
