@@ -913,6 +913,10 @@ Partial Friend Class SpeedProfile58b
 			Exit Sub
 		End If
 		
+		If intret <> 0 Then
+			MsgBox(intret)
+			Exit Sub
+		End If
 		txtMode.Text = strMode
 		' Speeds and distance are shown rounded to whole numbers and cut to 10 characters. CInt
 		' raises an error outside the Integer range, which ErrHandler catches.
@@ -1019,6 +1023,10 @@ ErrHandler:
 			Exit Sub
 		End If
 		
+		If intret <> 0 Then
+			MsgBox(intret)
+			Exit Sub
+		End If
 		txtMode.Text = strMode
 		txtVmax.Text = Mid(CStr(CInt(dblVmax)), 1, 10)
 		txtVmin.Text = Mid(CStr(CInt(dblVmin)), 1, 10)
