@@ -967,7 +967,7 @@ Partial Friend Class SpeedProfile64b
                 dblVSvdec = 0
 
                 ' Later steps use dblVmin, dblVmax, dblTacc, dblTdec and dblTx exactly as this
-                ' call leaves them. intret only appears in the error message.
+                ' call leaves them. A nonzero intret is shown and stops the plot.
                 intret = B_8164_get_ta_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
 
 
@@ -1072,6 +1072,10 @@ Partial Friend Class SpeedProfile64b
         End If
 
 
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
 
         ' CInt rounds to a whole number, and Mid turns it into text of at most 10 characters.
@@ -1208,6 +1212,10 @@ Err_Renamed:
         End If
 
 
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
 
         txtVmax.Text = Mid(CInt(dblVmax), 1, 10)
