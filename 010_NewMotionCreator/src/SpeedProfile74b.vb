@@ -901,6 +901,10 @@ showprofile6:
         Else
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         ' CInt rounds half to even and raises on values beyond the Integer range, which also lands
         ' in L0. Velocities are shown as whole PPS, cut to 10 characters.
@@ -992,6 +996,10 @@ L0:
                 End If
             End If
         Else
+            Exit Sub
+        End If
+        If intret <> 0 Then
+            MsgBox(intret)
             Exit Sub
         End If
         txtMode.Text = strMode
