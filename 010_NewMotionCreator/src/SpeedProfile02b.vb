@@ -841,7 +841,7 @@ Partial Friend Class SpeedProfile02b
                 dblVSvdec = 0
                 ' The plot and the read-only boxes use the dbl* variables passed after the S*
                 ' requests. What is shown is therefore whatever those variables hold after this
-                ' call. intret is used only by the error box.
+                ' call. A nonzero intret is shown and stops the plot.
                 intret = B_8102_get_ta_move_profile(intAxisNo, SdblDistance, SdblVmin, SdblVmax, SdblTacc, SdblTdec, dblVmin, dblVmax, dblTacc, dblTdec, dblTx)
                 dblTa = 0
                 dblTd = 0
@@ -929,6 +929,10 @@ Partial Friend Class SpeedProfile02b
             Exit Sub
         End If
 
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
 
         ' CInt rounds to the nearest integer, with halves going to even. It throws
@@ -1032,6 +1036,10 @@ SpeedProfile02b_Load_Error:
             Exit Sub
         End If
 
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
 
         txtVmax.Text = Mid(CInt(dblVmax), 1, 10)
