@@ -484,6 +484,10 @@ Partial Friend Class SpeedProfile58
         Else
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         txtVmax.Text = CStr(dblVmax)
         txtVmin.Text = CStr(dblVmin)
