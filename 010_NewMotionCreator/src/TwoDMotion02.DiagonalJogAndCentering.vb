@@ -243,6 +243,12 @@ Partial Friend Class TwoDMotion02
         End If
 
 
+        ' Lock1 averages the scales before the offsets below use them. The average is rounded to
+        ' the Integer scroll value. Example: SX 41 and SY 20 give 30.5, stored as 30.
+        If Lock1.Checked = True Then
+            SX.Value = (SX.Value + SY.Value) / 2
+            SY.Value = SX.Value
+        End If
         ' The offset puts the current X position within the range. 50 puts zero in the middle and
         ' each scale unit moves it by 50. Example: T_CurX 10000 with SX 41 gives 10/41*50+50,
         ' about 62.2. The result is held to 0..100.
@@ -262,13 +268,6 @@ Partial Friend Class TwoDMotion02
             SYO.Value = CDbl(T_CurY.Text) / 1000 / CDbl(SY.Value) * 50.0 + 50.0
         End If
 
-        ' The offsets above use the scales from before this lock averages them, so the lock does
-        ' not change them. The average is rounded to the Integer scroll value. Example: SX 41 and
-        ' SY 20 give 30.5, stored as 30.
-        If Lock1.Checked = True Then
-            SX.Value = (SX.Value + SY.Value) / 2
-            SY.Value = SX.Value
-        End If
         ' Locking the offsets gives both axes the same zero point on the plot.
         If Lock2.Checked = True Then
             SXO.Value = (SXO.Value + SYO.Value) / 2
