@@ -133,9 +133,9 @@ Partial Friend Class TwoDMotion54
                 ' 100, the X maximum becomes 25 + 50 = 75. CInt rounds halves to even, so 12500
                 ' gives 12, not 13.
                 txtfrmhelp = txtfrmhelp & "DXYGraph1.XAxis.Maximum = CInt(CDbl(Command_Position_1.Text) / 1000) + (rangeX / 2)" & vbCrLf
-                txtfrmhelp = txtfrmhelp & "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2) & Chr(10)"
-                txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2) & Chr(10)"
-                txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2) & Chr(10)"
+                txtfrmhelp = txtfrmhelp & "DXYGraph1.XAxis.Minimum = CInt(CDbl(Command_Position_1.Text) / 1000) - (rangeX / 2)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Maximum = CInt(CDbl(Command_Position_2.Text) / 1000) + (rangeY / 2)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "DXYGraph1.YAxis.Minimum = CInt(CDbl(Command_Position_2.Text) / 1000) - (rangeY / 2)" & vbCrLf
 
             Case "Y_Move_UP"
                 txtfrmhelp = ""
@@ -328,7 +328,7 @@ Partial Friend Class TwoDMotion54
                 txtfrmhelp = txtfrmhelp & "    If (CJog = False) Then B_8154_sv_move(intChoiceAxisNo1, -JogSVel, -JogMVel, JogTacc, JogTacc) " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "    CJog = True                                                                                   " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "    If JogMVel * i ^ 2 < MaxSpeedLimit Then                                                       " & vbCrLf
-                txtfrmhelp = txtfrmhelp & "                                                                                                  " & vbCrLf
+                txtfrmhelp = txtfrmhelp & "        i = i + 1                                                                                 " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "    End If                                                                                        " & vbCrLf
                 txtfrmhelp = txtfrmhelp & "End If                                                                                            " & vbCrLf
             Case "C_XF"
