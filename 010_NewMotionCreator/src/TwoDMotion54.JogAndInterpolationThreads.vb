@@ -16,11 +16,13 @@ Loop0:
         JogStart = True
         JogChangeMode = False
 
-        ' CDbl throws on empty or non-numeric text, which ends this loop.
-        jogSVel = CDbl(T_JogSVel.Text)
-        jogMVel = CDbl(T_JogMVel.Text)
-        jogTacc = CDbl(T_JogTacc.Text)
-        StepSize = CDbl(T_Step.Text)
+        ' An empty or non-numeric entry in any of these boxes keeps the previous values.
+        If IsNumeric(T_JogSVel.Text) And IsNumeric(T_JogMVel.Text) And IsNumeric(T_JogTacc.Text) And IsNumeric(T_Step.Text) Then
+            jogSVel = CDbl(T_JogSVel.Text)
+            jogMVel = CDbl(T_JogMVel.Text)
+            jogTacc = CDbl(T_JogTacc.Text)
+            StepSize = CDbl(T_Step.Text)
+        End If
 
 Loop1:
         ' Jog = 0 clears JogStart and goes back to the outer loop, which resets JogChangeMode and
@@ -135,7 +137,8 @@ Loop0:
 
         If bolInRWData = True Then GoTo Inter_Exit
 
-        ' RunButton is cleared only by the checks below, not after a move is issued.
+        ' RunButton is cleared by the checks below and after a move is issued, so each request
+        ' starts one move.
         If RunButton = True Then
             InterStart = True
             Frm_Mode.Enabled = False
@@ -189,6 +192,7 @@ Loop0:
                     If Two_axis_circular_move_end_pos1(intChoiceCardNo1) > 0 Then move_direction(intChoiceAxisNo1) = 1 Else move_direction(intChoiceAxisNo1) = -1
                     If Two_axis_circular_move_end_pos2(intChoiceCardNo2) > 0 Then move_direction(intChoiceAxisNo2) = 1 Else move_direction(intChoiceAxisNo2) = -1
                 End If
+                RunButton = False
 INTER0:
             ElseIf OpMode = 1 Then
                 io_sts = PCI_8154.B_8154_motion_done(CShort(intChoiceAxisNo1))
@@ -245,6 +249,7 @@ INTER0:
                     If Two_axis_circular_move_end_pos1(intChoiceCardNo1) > 0 Then move_direction(intChoiceAxisNo1) = 1 Else move_direction(intChoiceAxisNo1) = -1
                     If Two_axis_circular_move_end_pos2(intChoiceCardNo2) > 0 Then move_direction(intChoiceAxisNo2) = 1 Else move_direction(intChoiceAxisNo2) = -1
                 End If
+                RunButton = False
 INTER1:
             End If
 
