@@ -233,13 +233,14 @@ Partial Friend Class TwoDMotion54
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' bolInRWData stays True for the whole rescale and is cleared only at the very end.
+        ' bolInRWData stays True for the whole rescale and is cleared at the end, also when a
+        ' conversion below throws.
         bolInRWData = True
+        Try
         If cbo_Operation_Mode.SelectedIndex = 0 Then
             ' Mode 0 sizes each axis span as 4 per thousand units of (distance + current
             ' position), other modes as 2, plus 1, clamped to 1..100. Example: Distance1 2000 and
-            ' T_CurX 3000 give 4*5+1 = 21 in mode 0 and 11 otherwise. CDbl throws on a non-numeric
-            ' box, leaving bolInRWData True.
+            ' T_CurX 3000 give 4*5+1 = 21 in mode 0 and 11 otherwise.
             If CInt(4 * (Math.Abs((CDbl(Distance1.Text) + CDbl(T_CurX.Text)) / 1000)) + 1) >= 100 Then
                 SX.Value = 100
             ElseIf CInt(4 * (Math.Abs((CDbl(Distance1.Text) + CDbl(T_CurX.Text)) / 1000)) + 1) <= 1 Then
@@ -323,7 +324,9 @@ Partial Friend Class TwoDMotion54
         ' rescaled and emptied.
         RunPPdataCount = 0
         bolcenter = True
+        Finally
         bolInRWData = False
+        End Try
     End Sub
 
 End Class
