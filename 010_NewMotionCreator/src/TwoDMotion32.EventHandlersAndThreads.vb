@@ -586,6 +586,8 @@ Partial Friend Class TwoDMotion32
 	''' one axis at rising speed. All settings are read from the text boxes once, at start.
 	''' </summary>
 	Public Function JogThread32(ByVal temp As Integer) As Integer
+		' An empty or non-numeric jog box starts no jog.
+		If Not (IsNumeric(DefInstance.T_JogSVel.Text) And IsNumeric(DefInstance.T_JogMVel.Text) And IsNumeric(DefInstance.T_JogTacc.Text) And IsNumeric(DefInstance.T_JogMax.Text)) Then Exit Function
 		JogStart = True
 		Dim AxisFlag As Boolean = False
 		Dim JogCardNo As Integer = CInt(DefInstance.T_CardNo.Text)
