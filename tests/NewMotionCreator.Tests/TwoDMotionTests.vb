@@ -65,4 +65,29 @@ Public Class TwoDMotionTests
 		P.Run(Sub() XYInterpolation64a.cmd_STOP.PerformClick())
 		Assert.Equal({1200.0, -800.0}, {x, y})
 	End Sub
+
+	''' <summary>On the 8102 2D screen Run, held for a second, starts the typed relative line move once, however soon it ends.</summary>
+	<Fact>
+	Public Sub TwoDMotion02RunHeldStartsOneRelativeMove()
+		P.OpenNode("PCI-8102\Functions\2D-Motion")
+		Dim startX, startY, x, y As Double
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, startX)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(1, startY)
+		P.Run(Sub()
+			      TwoDMotion02a.O_Mode0.Checked = True
+			      TwoDMotion02a.cbo_Operation_Mode.SelectedIndex = 1
+			      TwoDMotion02a.T_MVel.Text = "100000"
+			      TwoDMotion02a.Distance1.Text = "100"
+			      TwoDMotion02a.Distance2.Text = "50"
+			      ProgramFixture.Mouse(TwoDMotion02a.DBoolean1.Controls(0), MouseButtons.Left, 24, 19, "OnMouseDown")
+		      End Sub)
+		Threading.Thread.Sleep(1200)
+		P.Run(Sub() ProgramFixture.Mouse(TwoDMotion02a.DBoolean1.Controls(0), MouseButtons.Left, 24, 19, "OnMouseUp"))
+		Threading.Thread.Sleep(500)
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, x)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(1, y)
+		Assert.Equal({startX + 100, startY + 50}, {x, y})
+	End Sub
 End Class
