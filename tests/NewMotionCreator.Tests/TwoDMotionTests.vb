@@ -90,4 +90,28 @@ Public Class TwoDMotionTests
 		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(1, y)
 		Assert.Equal({startX + 100, startY + 50}, {x, y})
 	End Sub
+
+	''' <summary>Emptying the jog max-velocity box of the 8102 2D screen, to type a new value, leaves the screen jogging X.</summary>
+	<Fact>
+	Public Sub TwoDMotion02JogsAfterTheJogVelocityBoxWasEmptied()
+		P.OpenNode("PCI-8102\Functions\2D-Motion")
+		Dim startX, x As Double
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, startX)
+		P.Run(Sub()
+			      TwoDMotion02a.O_Mode2.Checked = True
+			      TwoDMotion02a.B_IJog.Checked = True
+			      TwoDMotion02a.T_Step.Text = "300"
+			      TwoDMotion02a.T_JogMVel.Text = ""
+		      End Sub)
+		Threading.Thread.Sleep(400)
+		P.Run(Sub()
+			      TwoDMotion02a.T_JogMVel.Text = "1000"
+			      ProgramFixture.Mouse(TwoDMotion02a.C_XF, MouseButtons.Left, 5, 5, "OnMouseDown")
+		      End Sub)
+		Threading.Thread.Sleep(300)
+		P.Run(Sub() ProgramFixture.Mouse(TwoDMotion02a.C_XF, MouseButtons.Left, 5, 5, "OnMouseUp"))
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, x) = 0 AndAlso x > startX)
+		Assert.True(x > startX)
+	End Sub
 End Class
