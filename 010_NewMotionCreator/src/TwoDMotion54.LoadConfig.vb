@@ -24,9 +24,10 @@ Partial Friend Class TwoDMotion54
         Dim nfun As Integer
 		Dim cur As System.Windows.Forms.Cursor
 		Dim keyName As String
-		' Saved so the caller's cursor comes back once loading ends.
+		' Saved so the caller's cursor comes back however loading ends.
 		cur = Me.Cursor
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+		Try
 		
 		DesFile = WinDir & "\8154.ini"
 		
@@ -395,7 +396,8 @@ Partial Friend Class TwoDMotion54
 
         Next nfun
 		
-		
+		Finally
 		Me.Cursor = cur
+		End Try
 	End Sub
 End Class
