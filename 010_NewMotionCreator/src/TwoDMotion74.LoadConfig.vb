@@ -166,19 +166,17 @@ Partial Friend Class TwoDMotion74
                     retVal = GetPrivateProfileString(section, "SD_Latch", "0", IniStr, 256, DesFile)
                     sd_latch(j) = CInt(IniStr)
 
-
+                    IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "SVON_logic", "0", IniStr, 256, DesFile)
                     SVON_logic(j) = CInt(IniStr)
 
+                    IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "Limit_mode", "0", IniStr, 256, DesFile)
                     Limit_mode(j) = CInt(IniStr)
 
                     ' A missing Move_Ratio key yields the default "0", so an unset ratio is sent
                     ' to the board as 1 rather than 0.
                     If move_ratio(j) = 0 Then move_ratio(j) = 1
-                    ' At this point Speed_range still holds whatever the array held before this
-                    ' call, because it is read from 8174MC.ini only later. That later read
-                    ' replaces it without this zero check.
                     If Speed_range(j) = 0 Then Speed_range(j) = 100000
                 Next
 
@@ -258,6 +256,7 @@ Partial Friend Class TwoDMotion74
                     IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "Speed_range", "0", IniStr, 256, DesFile)
                     Speed_range(j) = CDbl(IniStr)
+                    If Speed_range(j) = 0 Then Speed_range(j) = 100000
 
                     IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "Single_axis_move_profile", "0", IniStr, 256, DesFile)
