@@ -18,8 +18,8 @@ Partial Friend Class TwoDMotion58
 
         DesFile = WinDir & "\8158.ini"
 
-        ' The versions come from a single query on intChoiceCardNo. The same FirmwareV is then
-        ' written under every installed card below.
+        ' The driver and DLL versions come from a query on intChoiceCardNo. Each installed card
+        ' below is queried for its own FirmwareV.
         Call PCI_8158.B_8158_get_version(intChoiceCardNo, FirmwareV, DriverV, DllVer)
 
         SectionA = "System"
@@ -44,6 +44,7 @@ Partial Friend Class TwoDMotion58
         For intSaveCardNo = 0 To MAX_CARDS_PCI_8158 - 1 Step 1
             If (CARDS_PCI_8158_Status(intSaveCardNo) = True) Then
                 SectionA = "Card" & CStr(intSaveCardNo)
+                Call PCI_8158.B_8158_get_version(intSaveCardNo, FirmwareV, DriverV, DllVer)
                 ' CStr formats with the current culture, so a Double such as 1.5 is written as
                 ' "1,5" where the comma is the decimal separator.
                 Ret_Str = CStr(FirmwareV)
