@@ -392,9 +392,9 @@ Partial Friend Class TwoDMotion58
 	
 	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
-		' No stop is sent when no jog was active, for example when a key is released outside mode
-		' 2.
-		If Jog = 0 Then Exit Sub
+		' No stop is sent outside mode 2 when no jog was active. In mode 2 a released jog key
+		' stops its axes even when another key press has already cleared Jog.
+		If Jog = 0 And OpMode <> 2 Then Exit Sub
 		Jog = 0
 		' Only continuous jog (JogType 2) is stopped on release. A step jog is left to finish.
 		If JogType <> 2 Then Exit Sub
