@@ -389,7 +389,7 @@ Partial Friend Class XYInterpolation02
                     End If
                 ElseIf moveMode = 1 Then
                     If Single_axis_move_profile(intChoiceAxisNo) = 0 Then
-                        Call B_8102_start_tr_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
+                        Call B_8102_start_tr_arc_xy(intChoiceCardNo, -1 * dblCenterX, -1 * dblCenterY, -1 * Single_axis_move_position_rel(intChoiceAxisNo1), -1 * Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo))
                         If Single_axis_move_position_rel(intChoiceAxisNo1) > 0 Then
                             move_direction(intChoiceAxisNo1) = -1
                         Else
@@ -401,7 +401,7 @@ Partial Friend Class XYInterpolation02
                             move_direction(intChoiceAxisNo2) = 1
                         End If
                     Else
-                        Call B_8102_start_sr_arc_xy(intChoiceCardNo, dblCenterX, dblCenterY, Single_axis_move_position_rel(intChoiceAxisNo1), Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
+                        Call B_8102_start_sr_arc_xy(intChoiceCardNo, -1 * dblCenterX, -1 * dblCenterY, -1 * Single_axis_move_position_rel(intChoiceAxisNo1), -1 * Single_axis_move_position_rel(intChoiceAxisNo2), srtDIR, Single_axis_move_speed_min(intChoiceAxisNo), Single_axis_move_speed_max(intChoiceAxisNo), Single_axis_move_time_acc(intChoiceAxisNo), Single_axis_move_time_dec(intChoiceAxisNo), Single_axis_move_s_vsacc(intChoiceAxisNo), Single_axis_move_s_vsdec(intChoiceAxisNo))
                         If Single_axis_move_position_rel(intChoiceAxisNo1) > 0 Then
                             move_direction(intChoiceAxisNo1) = -1
                         Else
