@@ -654,7 +654,7 @@ Partial Friend Class fouraxisoperate64
 		' example, card 2 with j = 1 uses index 9. The index stays within 0 to 47 only while
 		' MAX_CARDS_PCI_8164 is at most 12.
 		For axis = 0 To [Global].MAX_CARDS_PCI_8164 - 1
-			For j = 0 To 1
+			For j = 0 To 3
 				'Motion interface Setting
                 PCI_8164.B_8164_set_el(j + 4 * axis, el_mode(j + 4 * axis))
                 ' ERC_output is passed here as part of the home configuration. erc_logic and
