@@ -500,11 +500,11 @@ Partial Friend Class twoaxisoperate64
             FileGet(1, Two_axis_circular_move_s_vsdec(i0))
         Next i0
         FileClose(1)
-        ' Card k owns axes 4k to 4k+3, and only the first two of each card are configured here.
-        ' Card 2, for example, sets axes 8 and 9. With 48-entry arrays, index 4k+1 stays in range
+        ' Card k owns axes 4k to 4k+3, and all four of each card are configured here.
+        ' Card 2, for example, sets axes 8 to 11. With 48-entry arrays, index 4k+3 stays in range
         ' only while k is at most 11.
         For k As Integer = 0 To MAX_CARDS_PCI_8164 - 1
-            For i As Integer = 0 To 1
+            For i As Integer = 0 To 3
                 B_8164_set_el(i + 4 * k, el_mode(i + 4 * k))
                 B_8164_set_home_config(i + 4 * k, home_move_mode(i + 4 * k), _
                                         org_logic(i + 4 * k), ez_logic(i + 4 * k), _
