@@ -361,6 +361,9 @@ ErrHandler:
                     ch_temp = New String(Chr(0), 255)
                     nSize = GetPrivateProfileString(mystr, "Speed_range", "0", ch_temp, 256, DesFile)
                     Speed_range(k) = CDbl(ch_temp)
+                    If Speed_range(k) = 0.0# Then
+                        Speed_range(k) = 100000.0#
+                    End If
 
                     ch_temp = New String(Chr(0), 255)
                     nSize = GetPrivateProfileString(mystr, "Fix_speed_flag", "0", ch_temp, 256, DesFile)
