@@ -511,6 +511,9 @@ wrong:
                     result = GetPrivateProfileString(al_Section, al_Key, "0", temp, 256, DesFile)
 
                     Speed_range(jj) = temp
+                    If Speed_range(jj) = 0 Then
+                        Speed_range(jj) = 100000
+                    End If
 
                     temp = New String(Chr(0), 255)
                     al_Key = "Fix_speed_flag"
