@@ -364,6 +364,7 @@ Err_Handler:
                     strData = New String(Chr(0), 255)
                     RetVal = GetPrivateProfileString(AxisStr, "Speed_range", "0", strData, 256, DesFile)
                     Speed_range(axis) = CDbl(strData)
+                    If Speed_range(axis) = 0.0# Then Speed_range(axis) = 100000.0#
                     strData = New String(Chr(0), 255)
                     RetVal = GetPrivateProfileString(AxisStr, "Fix_speed_flag", "0", strData, 256, DesFile)
                     Fix_speed_flag(axis) = CInt(strData)
