@@ -53,9 +53,14 @@ Partial Friend Class fouraxisoperate34
 		' bolInRWData is True only while the file is being written. The message box appears only
 		' after FileClose has run.
 		bolInRWData = True
-		Save_Config34()
-		MsgBox("Save to " & WinDir & "\8134.par")
-		bolInRWData = False
+		Try
+			Save_Config34()
+			MsgBox("Save to " & WinDir & "\8134.par")
+		Catch ex As Exception
+			MsgBox(ex.Message)
+		Finally
+			bolInRWData = False
+		End Try
 	End Sub
 	
 	Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
