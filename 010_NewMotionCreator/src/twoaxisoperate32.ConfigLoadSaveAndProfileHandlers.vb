@@ -167,8 +167,13 @@ err_T_Deceleration_2_TextChanged:
     Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
         ' bolInRWData is True only for the duration of the save call.
         bolInRWData = True
-        Save_Config32()
-        bolInRWData = False
+        Try
+            Save_Config32()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            bolInRWData = False
+        End Try
     End Sub
 
     Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
