@@ -189,9 +189,14 @@ Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArg
     ' bolInRWData stays True for the whole write and the message box. It goes back to False only
     ' after the message is closed.
     bolInRWData = True
-    Save_Config34()
-    MsgBox("Save to " & WinDir & "\8134.par")
-    bolInRWData = False
+    Try
+        Save_Config34()
+        MsgBox("Save to " & WinDir & "\8134.par")
+    Catch ex As Exception
+        MsgBox(ex.Message)
+    Finally
+        bolInRWData = False
+    End Try
 End Sub
 	
 Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
