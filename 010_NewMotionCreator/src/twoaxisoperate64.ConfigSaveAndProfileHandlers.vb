@@ -311,9 +311,14 @@ Partial Friend Class twoaxisoperate64
         ' bolInRWData stays True for the whole save and while the message box is open, because it
         ' is reset only after MsgBox returns.
         bolInRWData = True
-        Save_Config64()
-        MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
-        bolInRWData = False
+        Try
+            Save_Config64()
+            MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            bolInRWData = False
+        End Try
     End Sub
 
     Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
