@@ -48,6 +48,7 @@ err_T_Deceleration_2_TextChanged:
         Dim iCardNo, iAxisNo As Byte
         If Dir(DesFile) <> "" Then
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             ' The file is laid out field by field: all 24 entries of one field, then all 24 of the
             ' next, 17 fields in this fixed order. The file must hold at least 408 values, and the
             ' read order must match the order the file was written in.
@@ -102,7 +103,9 @@ err_T_Deceleration_2_TextChanged:
             For iCardNo = 0 To 23
                 Input(1, SCALING_factor_ratio_320(iCardNo))
             Next
+            Finally
             FileClose(1)
+            End Try
         Else
             ' Without the file, defaults are filled for 12 cards of 2 axes, indexed card * 2 +
             ' axis. For example, card 3, axis 1 is entry 7. PLS_iptmode defaults to 2 and
