@@ -60,6 +60,7 @@ End Sub
         If Dir(DesFile) <> "" Then
             ' File number 1 is fixed, so it must not be open elsewhere when this runs.
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             Dim z As Byte
             ' A Byte counter is enough, since indices run only from 0 to 47.
             For z = 0 To 47
@@ -119,7 +120,9 @@ End Sub
             For z = 0 To 47
                 Input(1, SCALING_factor_ratio_340(z))
             Next z
+            Finally
             FileClose(1)
+            End Try
         Else
             'Setup base value
             Dim i, j As Byte
