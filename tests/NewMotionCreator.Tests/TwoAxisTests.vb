@@ -55,4 +55,33 @@ Public Class TwoAxisTests
 		P.Run(Sub() fouraxisoperate54a.Repeat_Mode_OFF_1.Checked = True)
 		Assert.Equal(start + 400, pos)
 	End Sub
+
+	''' <summary>XYInterpolation64 in relative arc mode: GO - runs the typed arc mirrored, so it ends at minus the typed distances.</summary>
+	<Fact>
+	Public Sub XYInterpolation64RelativeArcGoDownEndsAtTheNegatedDistance()
+		P.OpenNode("PCI-8164\Functions\XY-Interpolation")
+		Dim x0, y0, x, y As Double
+		PCI_8164.B_8164_get_position(0, x0)
+		PCI_8164.B_8164_get_position(1, y0)
+		P.Run(Sub()
+			      XYInterpolation64a.cbo_Operation_Mode.SelectedIndex = 1
+			      XYInterpolation64a.cbo_Operation_Mode_1.SelectedIndex = 1
+			      XYInterpolation64a.Start_Velocity.Text = "100"
+			      XYInterpolation64a.Maximum_Velocity.Text = "5000"
+			      XYInterpolation64a.T_Acceleration.Text = "0.1"
+			      XYInterpolation64a.T_Deceleration.Text = "0.1"
+			      XYInterpolation64a.Pos_Center_X.Text = "500"
+			      XYInterpolation64a.Pos_Center_Y.Text = "0"
+			      XYInterpolation64a.Distance1.Text = "1000"
+			      XYInterpolation64a.Distance2.Text = "0"
+			      XYInterpolation64a.cmd_GO_DOWN.PerformClick()
+		      End Sub)
+		P.WaitFor(10000, Function() PCI_8164.B_8164_motion_done(0) = 0 AndAlso PCI_8164.B_8164_get_position(0, x) = 0 AndAlso PCI_8164.B_8164_get_position(1, y) = 0 AndAlso x = x0 - 1000)
+		P.Run(Sub()
+			      XYInterpolation64a.cmd_STOP.PerformClick()
+			      XYInterpolation64a.cbo_Operation_Mode.SelectedIndex = 0
+			      XYInterpolation64a.cbo_Operation_Mode_1.SelectedIndex = 0
+		      End Sub)
+		Assert.Equal({x0 - 1000, y0}, {x, y})
+	End Sub
 End Class
