@@ -192,6 +192,7 @@ Partial Friend Class XYInterpolation02
         Dim Cursor_Old As System.Windows.Forms.Cursor
         Cursor_Old = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
 
         ' DesFile is not declared in this method, so the path set here and again before the second
         ' loop stays in it after the method returns. At that point it points at 8102MC.ini.
@@ -1067,8 +1068,9 @@ Partial Friend Class XYInterpolation02
         Next
 
 
-        ' The cursor is restored only on normal completion. If a conversion above throws, the wait
-        ' cursor stays on the form.
+        ' The cursor is restored also when a conversion above throws.
+        Finally
         Me.Cursor = Cursor_Old
+        End Try
     End Sub
 End Class
