@@ -21,9 +21,10 @@ Partial Friend Class fouraxisoperate44
 
         Dim stOrgSave As System.Windows.Forms.Cursor
         stOrgSave = Me.Cursor
-        ' The wait cursor is set back at the end of the method. There is no error handler here, so
-        ' a failed conversion ends the method before that happens.
+        ' The wait cursor is set back at the end of the method, also when a failed conversion ends
+        ' it early.
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor '指标滑鼠
+        Try
         DesFile = WinDir & "\8144.ini"
 
         '---------------------------------------------------------------------
@@ -193,7 +194,9 @@ Partial Friend Class fouraxisoperate44
 
             End If
         Next cardNo
+        Finally
         Me.Cursor = stOrgSave  '指标滑鼠
+        End Try
     End Sub
     ''' <summary>
     ''' Writes the same keys that Load_Config44 reads, into the same two files. Only the sections of
