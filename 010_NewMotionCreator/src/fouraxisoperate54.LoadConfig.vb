@@ -137,6 +137,7 @@ T_Deceleration_2_Error:
         ' The wait cursor stays until both files are read and every card is configured. The
         ' previous cursor is restored at the end.
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         DesFile = WinDir & "\8154.ini"
         ' The buffer is refilled with null characters before each read, so text from a longer
@@ -428,7 +429,9 @@ T_Deceleration_2_Error:
 
         Next nCardNo
 
+        Finally
         Me.Cursor = oldCursor
+        End Try
 
     End Sub
 
