@@ -174,6 +174,7 @@ ErrHandler:
         Dim Curcor_bak As System.Windows.Forms.Cursor
         Curcor_bak = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
+        Try
         ' DesFile is shared state; after this method returns it points at 8102MC.ini.
         DesFile = WinDir & "\8102.ini"
         ch_temp = New String(Chr(0), 255)
@@ -431,7 +432,7 @@ ErrHandler:
                     Home_mode(k) = CInt(ch_temp)
 
                     ' Every conversion to Short raises OverflowException outside -32768 to 32767.
-                    ' The method then stops partway, and the cursor is not restored.
+                    ' The method then stops partway, and the cursor is still restored.
                     Call B_8102_set_limit_logic(k, LIMIT_Logic(k))
                     Call B_8102_set_pcs_logic(k, pcs_logic(k))
                     Call B_8102_set_ltc_logic(k, ltc_logic(k))
@@ -476,7 +477,9 @@ ErrHandler:
         Next
         ' Puts back the cursor saved at entry, which was replaced by the wait cursor while the
         ' files were read.
+        Finally
         Me.Cursor = Curcor_bak
+        End Try
 
     End Sub
 End Class
