@@ -243,6 +243,7 @@ wrong:
         ' The caller's cursor is kept here and put back at the end of the load.
         NowCursor = Cursor
         Cursor = Cursors.WaitCursor
+        Try
 
         DesFile = WinDir & "\8154.ini"
 
@@ -669,8 +670,10 @@ wrong:
         Next i
 
 
-        ' The cursor is restored only when the load reaches this line.
+        ' The cursor is restored however the load ends.
+        Finally
         Cursor = NowCursor 'NewlyCursor reset
+        End Try
     End Sub
 
 End Class
