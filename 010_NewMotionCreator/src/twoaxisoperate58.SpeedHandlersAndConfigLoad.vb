@@ -224,6 +224,7 @@ Err_Handler:
         ' configured.
         SaveCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         DesFile = WinDir & "\8158.ini"
 
         strData = New String(Chr(0), 255)
@@ -466,7 +467,9 @@ Err_Handler:
             End If
         Next
 
+        Finally
         Me.Cursor = SaveCursor
+        End Try
     End Sub
 #End Region
 End Class
