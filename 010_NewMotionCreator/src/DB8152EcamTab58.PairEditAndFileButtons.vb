@@ -16,7 +16,12 @@ Partial Friend Class DB8152EcamTab58
         Dim temp_slave As Integer
 
 
-        ' CInt throws on text that is not a number. Valid masters are 1 to 16383.
+        ' Text that is not a number gets a message. Valid masters are 1 to 16383.
+        If Not IsNumeric(Set_Master_axis.Text) OrElse Not IsNumeric(Set_Slave_axis.Text) Then
+            MsgBox("Set_Master_axis / Set_Slave_axis Error !!!")
+            Exit Sub
+        End If
+
         If CInt(Set_Master_axis.Text) <= 0 Then
             MsgBox("Set_Master_axis <= 0 !!!")
             Exit Sub
@@ -170,6 +175,9 @@ Partial Friend Class DB8152EcamTab58
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
             Try
             Input(1, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
+            If DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) > 128 Then
+                DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) = 128
+            End If
 
             ' A count of zero or less resets the table to a single row of 360 and 20000.
             If DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) > 0 Then
