@@ -414,9 +414,8 @@ erro1:
 
     Private Sub DBoolean3_MouseDownEvent(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        ' The ActiveX event gives e.button as a plain number. It is compared with the value of
-        ' MouseButtons.Right, so only a right-click with no other button held down matches.
-        If e.button = System.Windows.Forms.MouseButtons.Right Then
+        ' The ActiveX event gives e.button as a plain number, 2 for the right button.
+        If e.button = 2 Then
             frmhelp_txt("DBoolean3")
         End If
 
