@@ -251,6 +251,14 @@ Partial Friend Class TwoDMotion58
             End If
         End If
 
+        '//////X Lock
+        If Lock1.Checked Then
+            ' The average is rounded when it is stored back into the integer Value. Scales 11 and
+            ' 5 become 8 on both bars.
+            SX.Value = (SX.Value + SY.Value) / 2
+            SY.Value = SX.Value
+        End If
+
         '//////X/Y Offset
         If (CDbl(T_CurX.Text) / 1000 / SX.Value * 50 + 50) >= 100 Then
             SXO.Value = 100
@@ -265,14 +273,6 @@ Partial Friend Class TwoDMotion58
             SYO.Value = 0
         Else
             SYO.Value = (CDbl(T_CurY.Text) / 1000 / SY.Value * 50 + 50)
-        End If
-
-        '//////X Lock
-        If Lock1.Checked Then
-            ' The average is rounded when it is stored back into the integer Value. Scales 11 and
-            ' 5 become 8 on both bars.
-            SX.Value = (SX.Value + SY.Value) / 2
-            SY.Value = SX.Value
         End If
 
         '//////X Offset Lock
