@@ -271,6 +271,13 @@ Partial Friend Class TwoDMotion74
 
         End If
 
+        ' The scales are averaged before the offsets below use them. Assigning the average to
+        ' Value rounds it to a whole number.
+        If (Lock1.Checked = True) Then
+            SX.Value = (SX.Value + SY.Value) / 2
+            SY.Value = SX.Value
+        End If
+
         '白橫軸定位
         If ((CDbl(T_CurX.Text) / 1000) / SX.Value * 50 + 50) >= 100 Then
             ' The offset places the current position on a 0..100 bar, with 50 standing for zero.
@@ -289,13 +296,6 @@ Partial Friend Class TwoDMotion74
             SYO.Value = 0
         Else
             SYO.Value = (CDbl(T_CurY.Text) / 1000) / SY.Value * 50 + 50
-        End If
-
-        ' The offsets above were computed from the scales before locking, so averaging the scales
-        ' here does not move them. Assigning the average to Value rounds it to a whole number.
-        If (Lock1.Checked = True) Then
-            SX.Value = (SX.Value + SY.Value) / 2
-            SY.Value = SX.Value
         End If
 
         ' With both locks on, the two axes end with the same scale and the same centre.
