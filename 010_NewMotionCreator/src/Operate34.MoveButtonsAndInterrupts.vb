@@ -100,7 +100,7 @@ Partial Friend Class Operate34
                                     move_direction(intChoiceAxisNo) = -1
                                 End If
                             Else
-                                Call Pci_8134.start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                Call Pci_8134.start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 If OM_Distance(intChoiceAxisNo) > 0.0# Then
                                     move_direction(intChoiceAxisNo) = 1
                                 Else
@@ -209,7 +209,7 @@ Partial Friend Class Operate34
                                     move_direction(intChoiceAxisNo) = 1
                                 End If
                             Else
-                                Call Pci_8134.start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * (-1), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                Call Pci_8134.start_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * (-1), MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 If OM_Distance(intChoiceAxisNo) > 0.0# Then
                                     move_direction(intChoiceAxisNo) = -1
                                 Else
