@@ -396,9 +396,9 @@ Partial Friend Class Operate32
     Private Sub FixSpeed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FixSpeed.Click
         Dim MaxSpeed As Double
 
-        ' CDbl parses with the current culture, so "1,5" reads differently by locale. Empty or
-        ' non-numeric text throws InvalidCastException, which is not caught here.
-        MaxSpeed = CDbl(WMaxSpeed.Text)
+        ' The text parses with the current culture, so "1,5" reads differently by locale. Empty or
+        ' non-numeric text sets no limit.
+        If Not Double.TryParse(WMaxSpeed.Text, MaxSpeed) Then Exit Sub
         ' Applies only to the selected axis. Close_Fix_Speed_Range releases every axis.
         Call Pci_8132.B_8132_fix_max_speed(intChoiceAxisNo, MaxSpeed)
     End Sub
