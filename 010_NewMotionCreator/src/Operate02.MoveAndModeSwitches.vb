@@ -331,7 +331,7 @@ Partial Friend Class Operate02
                             '開始搜尋原點復歸運動
                             B_8102_home_search(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), -System.Math.Abs(Single_axis_move_speed_max(intChoiceAxisNo)), Single_axis_move_time_acc(intChoiceAxisNo), HomeMove02.DefInstance.Text3.Text)
                         End If
-                        If Single_axis_move_speed_max(intChoiceAxisNo) > 0 Then
+                        If Single_axis_move_speed_max(intChoiceAxisNo) > 0 And Check1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
                             '設定運動方向為正
                             move_direction(intChoiceAxisNo) = 1
                         Else
