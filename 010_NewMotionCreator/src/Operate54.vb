@@ -389,7 +389,7 @@ Partial Friend Class Operate54
 				Else
 					PCI_8154.B_8154_home_search(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), (-1) * Math.Abs(Single_axis_move_speed_max(intChoiceAxisNo)), Single_axis_move_time_acc(intChoiceAxisNo), HomeMove54.DefInstance.Text3.Text)
 				End If
-				If Single_axis_move_speed_max(intChoiceAxisNo) > 0 Then
+				If Single_axis_move_speed_max(intChoiceAxisNo) > 0 And Check1.CheckState = 0 Then
 					move_direction(intChoiceAxisNo) = 1
 				Else
 					move_direction(intChoiceAxisNo) = -1
