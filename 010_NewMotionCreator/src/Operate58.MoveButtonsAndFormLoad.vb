@@ -435,7 +435,7 @@ Partial Friend Class Operate58
                 Else
                     Call B_8158_home_search(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), -Math.Abs(Single_axis_move_speed_max(intChoiceAxisNo)), Single_axis_move_time_acc(intChoiceAxisNo), CDbl(HomeMove58.DefInstance.Text3.Text))
                 End If
-                If Single_axis_move_speed_max(intChoiceAxisNo) > 0 Then
+                If Single_axis_move_speed_max(intChoiceAxisNo) > 0 And Check1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
                     move_direction(intChoiceAxisNo) = 1
                 Else
                     move_direction(intChoiceAxisNo) = -1
