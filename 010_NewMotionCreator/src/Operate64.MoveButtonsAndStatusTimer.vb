@@ -380,7 +380,7 @@ Private Sub DBoolean2_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
                     Else
                         Call B_8164_home_search(intChoiceAxisNo, Single_axis_move_speed_min(intChoiceAxisNo), -Math.Abs(Single_axis_move_speed_max(intChoiceAxisNo)), Single_axis_move_time_acc(intChoiceAxisNo), CDbl(HomeMove64.DefInstance.Text3.Text))
                     End If
-                    If Single_axis_move_speed_max(intChoiceAxisNo) > 0 Then
+                    If Single_axis_move_speed_max(intChoiceAxisNo) > 0 And Check1.CheckState = System.Windows.Forms.CheckState.Unchecked Then
                         move_direction(intChoiceAxisNo) = 1
                     Else
                         move_direction(intChoiceAxisNo) = -1
