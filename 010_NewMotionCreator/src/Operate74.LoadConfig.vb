@@ -177,8 +177,8 @@ Partial Friend Class Operate74
 						move_ratio(j) = 1
 					End If
 
-					' Speed_range is read from 8174MC.ini in the second pass, and that value
-					' replaces this one.
+					' Speed_range is read again from 8174MC.ini in the second pass, which gives
+					' a missing or zero value the same default.
 					If Speed_range(j) = 0 Then
 						Speed_range(j) = 100000
 					End If
@@ -213,6 +213,9 @@ Partial Friend Class Operate74
 					temp = New String(Chr(0), 255)
 					temp1 = GetPrivateProfileString(axis, "Speed_range", "0", temp, 256, DesFile)
 					Speed_range(j) = CDbl(temp)
+					If Speed_range(j) = 0 Then
+						Speed_range(j) = 100000
+					End If
 
 					temp = New String(Chr(0), 255)
 					temp1 = GetPrivateProfileString(axis, "Fix_speed_flag", "0", temp, 256, DesFile)
