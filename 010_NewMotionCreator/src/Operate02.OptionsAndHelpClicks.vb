@@ -235,12 +235,12 @@ Partial Friend Class Operate02
     End Sub
 
     ''' <summary>
-    ''' The ActiveX control raises its own event type. Its lowercase button field is compared with
-    ''' the Windows Forms right-button value.
+    ''' The ActiveX control raises its own event type. Its lowercase button field holds the
+    ''' ActiveX button code, where 2 is the right button.
     ''' </summary>
     Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
+        If eventArgs.button = 2 Then
             frmhelp_txt("DBoolean3")
         End If
     End Sub
