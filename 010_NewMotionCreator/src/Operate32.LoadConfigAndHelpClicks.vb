@@ -425,7 +425,7 @@ Partial Friend Class Operate32
 	
 	Private Sub DBoolean3_MouseDownEvent(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
 		If Not DefInstance.IsInitializing Then Exit Sub
-		If e.button = System.Windows.Forms.MouseButtons.Right Then
+		If e.button = 2 Then
 			frmhelp_txt("DBoolean3")
 		End If
 	End Sub
