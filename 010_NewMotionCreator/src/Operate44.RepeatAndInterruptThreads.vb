@@ -338,7 +338,7 @@ EXIT_PROC:
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Help opens only for this button value and only while DefInstance.IsInitializing is True.
         ' Every other press does nothing.
-        If e.button = System.Windows.Forms.MouseButtons.Right Then
+        If e.button = 2 Then
             frmhelp_txt("DBoolean3")
             Exit Sub
         End If
@@ -356,7 +356,7 @@ EXIT_PROC:
 
     Private Sub DBoolean4_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean4.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = System.Windows.Forms.MouseButtons.Right Then
+        If e.button = 2 Then
             frmhelp_txt("DBoolean4")
             Exit Sub
         End If
@@ -365,7 +365,7 @@ EXIT_PROC:
 
     Private Sub DBoolean5_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean5.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = System.Windows.Forms.MouseButtons.Right Then
+        If e.button = 2 Then
             frmhelp_txt("DBoolean5")
             Exit Sub
         End If
@@ -374,7 +374,7 @@ EXIT_PROC:
 
     Private Sub DI_B_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DI_B.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = System.Windows.Forms.MouseButtons.Right Then
+        If e.button = 2 Then
             frmhelp_txt("DI_B")
             Exit Sub
         End If
@@ -383,7 +383,7 @@ EXIT_PROC:
 
     Private Sub DO_B_Set_MouseDownEvent(sender As Object, e As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DO_B_Set.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If e.button = System.Windows.Forms.MouseButtons.Right Then
+        If e.button = 2 Then
             frmhelp_txt("DO_B_Set")
             Exit Sub
         End If
