@@ -245,7 +245,7 @@ Partial Friend Class Operate54
 	''' </summary>
 	Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
 		If Not DefInstance.IsInitializing Then Exit Sub
-		If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
+		If eventArgs.button = 2 Then
 			Call frmhelp_txt("DBoolean3")
 		End If
 	End Sub
