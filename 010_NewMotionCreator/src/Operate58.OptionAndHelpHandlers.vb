@@ -236,12 +236,11 @@ Partial Friend Class Operate58
 	
 	''' <summary>
 	''' The ActiveX control's event passes the button as a number instead of a MouseButtons value.
-	''' It is compared with MouseButtons.Right, the same right-click check used by the other
-	''' handlers.
+	''' There 2 is the right button.
 	''' </summary>
 	Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
 		If Not DefInstance.IsInitializing Then Exit Sub
-		If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
+		If eventArgs.button = 2 Then
 			frmhelp_txt("DBoolean3")
 		End If
 	End Sub
