@@ -198,7 +198,7 @@ Partial Friend Class Operate64
 
     Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
-        If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
+        If eventArgs.button = 2 Then
             frmhelp_txt("DBoolean3")
         End If
     End Sub
