@@ -294,9 +294,9 @@ changeERR:
     Private Sub DBoolean3_MouseDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_MouseDownEvent) Handles DBoolean3.MouseDownEvent
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        ' This ActiveX event gives the button as a plain number, which is compared with
-        ' MouseButtons.Right.
-        If eventArgs.button = System.Windows.Forms.MouseButtons.Right Then
+        ' This ActiveX event gives the button as a plain number, where 2 is the right
+        ' button.
+        If eventArgs.button = 2 Then
             Call frmhelp_txt("DBoolean3")
         End If
     End Sub
