@@ -202,7 +202,8 @@ Partial Friend Class fouraxisoperate44
                                             ' If in_move was set to 0 during the delay, it is left
                                             ' at 0 so the loop ends instead of starting another
                                             ' leg.
-                                            If in_move(repeat_i) <> 0 Then in_move(repeat_i) = 3
+                                            Dim curMove As Integer = in_move(repeat_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         ' With a zero delay, the next leg starts on the same poll
@@ -242,7 +243,8 @@ Partial Friend Class fouraxisoperate44
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(repeat_i))))
-                                            If in_move(repeat_i) <> 0 Then in_move(repeat_i) = 3
+                                            Dim curMove As Integer = in_move(repeat_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         in_move(repeat_i) = 3
@@ -291,7 +293,8 @@ Partial Friend Class fouraxisoperate44
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If (Single_axis_move_delay(intChoiceAxisNoa(repeat_i))) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(repeat_i))))
-                                            If in_move(repeat_i) <> 0 Then in_move(repeat_i) = 3
+                                            Dim curMove As Integer = in_move(repeat_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         in_move(repeat_i) = 3
@@ -319,7 +322,8 @@ Partial Friend Class fouraxisoperate44
                                     If (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(repeat_i))))
-                                            If in_move(repeat_i) <> 0 Then in_move(repeat_i) = 3
+                                            Dim curMove As Integer = in_move(repeat_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         in_move(repeat_i) = 3
