@@ -86,7 +86,8 @@ Partial Friend Class fouraxisoperate44
                                             ' when in_move is still nonzero lets that stop take
                                             ' effect, so the loop exits without starting another
                                             ' move.
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         ' With a zero delay, in_move goes straight to 3, so the
@@ -145,7 +146,8 @@ Partial Friend Class fouraxisoperate44
                                         ' kept.
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -209,7 +211,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -247,7 +250,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -335,7 +339,8 @@ Partial Friend Class fouraxisoperate44
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
                                             ' As in slot 1, a stop written during the pause is
                                             ' kept, so the loop exits instead of moving.
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -373,7 +378,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -426,7 +432,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -464,7 +471,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -549,7 +557,8 @@ Partial Friend Class fouraxisoperate44
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
                                             ' As in slot 1, a stop written during the pause is
                                             ' kept, so the loop exits instead of moving.
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -587,7 +596,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -640,7 +650,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
@@ -678,7 +689,8 @@ Partial Friend Class fouraxisoperate44
                                     If in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axI)) <> 0 Then
                                             Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axI)))
-                                            If in_move(axI) <> 0 Then in_move(axI) = 3
+                                            Dim curMove As Integer = in_move(axI)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         in_move(axI) = 3
