@@ -67,7 +67,8 @@ Partial Class fouraxisoperate54
                                     ' DoEvents is not called during the sleep, so window messages
                                     ' wait until the dwell ends.
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 ' With no dwell, the next leg starts in this same pass.
@@ -114,7 +115,8 @@ Partial Class fouraxisoperate54
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -162,7 +164,8 @@ Partial Class fouraxisoperate54
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -196,7 +199,8 @@ Partial Class fouraxisoperate54
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -243,7 +247,8 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -280,7 +285,8 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -327,7 +333,8 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -360,7 +367,8 @@ Partial Class fouraxisoperate54
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -440,7 +448,8 @@ loop_end:
 
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -477,7 +486,8 @@ loop_end:
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -524,7 +534,8 @@ loop_end:
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -557,7 +568,8 @@ loop_end:
                             If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                                 If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                     System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                    If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                    Dim curMove As Integer = in_move(intAxisNo)
+                                    If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 in_move(intAxisNo) = 3
@@ -600,7 +612,8 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -637,7 +650,8 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -683,7 +697,8 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
@@ -716,7 +731,8 @@ loop_end:
                         If in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) > 0 Then
                             If Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) <> 0 Then
                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)))
-                                If in_move(intAxisNo) <> 0 Then in_move(intAxisNo) = 3
+                                Dim curMove As Integer = in_move(intAxisNo)
+                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             in_move(intAxisNo) = 3
