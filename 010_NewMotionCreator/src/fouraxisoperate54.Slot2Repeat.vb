@@ -104,7 +104,8 @@ Partial Friend Class fouraxisoperate54
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 										If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-											If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+											Dim curMove As Integer = in_move(Axisxx)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 										in_move(Axisxx) = 3
@@ -145,7 +146,8 @@ Partial Friend Class fouraxisoperate54
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 										If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-											If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+											Dim curMove As Integer = in_move(Axisxx)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 										in_move(Axisxx) = 3
@@ -175,7 +177,8 @@ Partial Friend Class fouraxisoperate54
 									If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 										If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 											System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-											If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+											Dim curMove As Integer = in_move(Axisxx)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 										in_move(Axisxx) = 3
@@ -218,7 +221,8 @@ Partial Friend Class fouraxisoperate54
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-										If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+										Dim curMove As Integer = in_move(Axisxx)
+										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 									in_move(Axisxx) = 3
@@ -250,7 +254,8 @@ Partial Friend Class fouraxisoperate54
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-										If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+										Dim curMove As Integer = in_move(Axisxx)
+										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 									in_move(Axisxx) = 3
@@ -290,7 +295,8 @@ Partial Friend Class fouraxisoperate54
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-										If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+										Dim curMove As Integer = in_move(Axisxx)
+										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 									in_move(Axisxx) = 3
@@ -318,7 +324,8 @@ Partial Friend Class fouraxisoperate54
 								If in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) > 0 Then 	  	'  this is a delay time
 									If Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) <> 0 Then
 										System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(Axisxx))))
-										If in_move(Axisxx) <> 0 Then in_move(Axisxx) = 3
+										Dim curMove As Integer = in_move(Axisxx)
+										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
 									in_move(Axisxx) = 3
