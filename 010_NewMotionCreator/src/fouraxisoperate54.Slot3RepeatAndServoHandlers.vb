@@ -65,7 +65,8 @@ Partial Friend Class fouraxisoperate54
                                             ' in_move is checked after the pause, so a stop
                                             ' written as 0 during the sleep is kept and no further
                                             ' leg starts.
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         ' With no delay the next leg starts in the same pass. If
@@ -117,7 +118,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
@@ -170,7 +172,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
@@ -203,7 +206,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
@@ -247,7 +251,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
@@ -286,7 +291,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
@@ -333,7 +339,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
@@ -363,7 +370,8 @@ Partial Friend Class fouraxisoperate54
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(j)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(j)))
-                                            If in_move(j) <> 0 Then in_move(j) = 3
+                                            Dim curMove As Integer = in_move(j)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
                                         in_move(j) = 3
