@@ -75,7 +75,8 @@ Partial Class fouraxisoperate58
                                             ' Promote to 3 only while in_move is still nonzero, so
                                             ' a stop (in_move set to 0) that arrives during the
                                             ' sleep is not undone and the Do loop can exit.
-                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                            Dim curMove As Integer = in_move(i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                         in_move(i) = 3
@@ -118,7 +119,8 @@ Partial Class fouraxisoperate58
                                     If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                            Dim curMove As Integer = in_move(i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                         in_move(i) = 3
@@ -160,7 +162,8 @@ Partial Class fouraxisoperate58
                                     If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                            Dim curMove As Integer = in_move(i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                         in_move(i) = 3
@@ -190,7 +193,8 @@ Partial Class fouraxisoperate58
                                     If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                            If in_move(i) <> 0 Then in_move(i) = 3
+                                            Dim curMove As Integer = in_move(i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                         in_move(i) = 3
@@ -231,7 +235,8 @@ Partial Class fouraxisoperate58
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                        Dim curMove As Integer = in_move(i)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                     in_move(i) = 3
@@ -263,7 +268,8 @@ Partial Class fouraxisoperate58
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                        Dim curMove As Integer = in_move(i)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                     in_move(i) = 3
@@ -304,7 +310,8 @@ Partial Class fouraxisoperate58
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                        Dim curMove As Integer = in_move(i)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                     in_move(i) = 3
@@ -332,7 +339,8 @@ Partial Class fouraxisoperate58
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
-                                        If in_move(i) <> 0 Then in_move(i) = 3
+                                        Dim curMove As Integer = in_move(i)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
                                     in_move(i) = 3
