@@ -123,7 +123,8 @@ Partial Friend Class fouraxisoperate64
                                             ' If in_move became 0 during the dwell, it stays 0.
                                             ' The check below then fails and the Do While exits,
                                             ' ending the cycle.
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -190,7 +191,8 @@ Partial Friend Class fouraxisoperate64
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                        Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -258,7 +260,8 @@ Partial Friend Class fouraxisoperate64
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                             Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -309,7 +312,8 @@ Partial Friend Class fouraxisoperate64
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -379,7 +383,8 @@ Partial Friend Class fouraxisoperate64
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -433,7 +438,8 @@ Partial Friend Class fouraxisoperate64
                                     (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                          Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -493,7 +499,8 @@ Partial Friend Class fouraxisoperate64
                                         (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
@@ -541,7 +548,8 @@ Partial Friend Class fouraxisoperate64
                                     (Single_axis_move_delay(intChoiceAxisNoa(axis_i)) > 0) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axis_i)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axis_i)))
-                                            If in_move(axis_i) <> 0 Then in_move(axis_i) = 3
+                                            Dim curMove As Integer = in_move(axis_i)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, curMove)
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                           Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
