@@ -70,7 +70,8 @@ Partial Friend Class twoaxisoperate02
                                             ' Rechecked after the sleep so that a 0 written during
                                             ' the dwell stops the cycle rather than being
                                             ' overwritten with 3.
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -110,7 +111,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -152,7 +154,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -186,7 +189,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -229,7 +233,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -263,7 +268,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -306,7 +312,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
@@ -336,7 +343,8 @@ Partial Friend Class twoaxisoperate02
                                     If in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)))
-                                            If in_move(thread_axis_no) <> 0 Then in_move(thread_axis_no) = 3
+                                            Dim curMove As Integer = in_move(thread_axis_no)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
                                         in_move(thread_axis_no) = 3
