@@ -58,7 +58,8 @@ Partial Friend Class twoaxisoperate02
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
                                         ' The pause is over, so the next move may be started below
                                         ' in the same pass.
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     ' With no delay, the next move is started in the same pass
@@ -102,7 +103,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -147,7 +149,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -178,7 +181,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -231,7 +235,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -266,7 +271,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -311,7 +317,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
@@ -340,7 +347,8 @@ Partial Friend Class twoaxisoperate02
                                 If in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(Index)) <> 0 Then
                                         System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Index)))
-                                        If in_move(Index) <> 0 Then in_move(Index) = 3
+                                        Dim curMove As Integer = in_move(Index)
+                                        If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     in_move(Index) = 3
