@@ -57,7 +57,8 @@ Partial Friend Class twoaxisoperate54
                                             ' delay is in milliseconds and is taken after every
                                             ' completed leg, in both directions.
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -98,7 +99,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -137,7 +139,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
@@ -168,7 +171,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
@@ -212,7 +216,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -244,7 +249,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3
@@ -283,7 +289,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
@@ -311,7 +318,8 @@ Partial Friend Class twoaxisoperate54
                                     If (in_move(axisIndex) = 1 And (Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) > 0)) Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) <> 0 Then
                                             System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(axisIndex)))
-                                            If in_move(axisIndex) <> 0 Then in_move(axisIndex) = 3
+                                            Dim curMove As Integer = in_move(axisIndex)
+                                            If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
