@@ -58,7 +58,8 @@ Partial Friend Class twoaxisoperate58
                                                 ' in milliseconds. No polling or message pumping
                                                 ' happens until it ends.
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -104,7 +105,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -149,7 +151,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -185,7 +188,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -234,7 +238,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -270,7 +275,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -312,7 +318,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
@@ -342,7 +349,8 @@ Partial Friend Class twoaxisoperate58
                                         If in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) > 0 Then ' delay previous movement
                                             If Single_axis_move_delay(intChoiceAxisNoa(Ch)) <> 0 Then
                                                 Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(Ch)))
-                                                If in_move(Ch) <> 0 Then in_move(Ch) = 3
+                                                Dim curMove As Integer = in_move(Ch)
+                                                If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
                                             in_move(Ch) = 3
