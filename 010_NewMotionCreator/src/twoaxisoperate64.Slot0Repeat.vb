@@ -56,7 +56,8 @@ Partial Friend Class twoaxisoperate64
 											' Rechecked after the dwell so that an in_move already
 											' cleared to 0 stays 0 and the loop ends, instead of
 											' being set to 3 and issuing another leg.
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -102,7 +103,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -144,7 +146,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -175,7 +178,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -219,7 +223,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -252,7 +257,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -293,7 +299,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
@@ -321,7 +328,8 @@ Partial Friend Class twoaxisoperate64
 									If in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) > 0 Then
 										If Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) <> 0 Then
 											Call System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)))
-											If in_move(IntLoop2) <> 0 Then in_move(IntLoop2) = 3
+											Dim curMove As Integer = in_move(IntLoop2)
+											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										in_move(IntLoop2) = 3
