@@ -291,8 +291,8 @@ Partial Friend Class Config02
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 		DesFile = WinDir & "\8102.ini"
 
-		' Versions are read only from the card at intChoiceCardNo. The same firmware value is then
-		' written as FIRMWARE_Ver for every installed card below.
+		' The driver and DLL versions are read from the card at intChoiceCardNo. Each installed card
+		' below is queried for its own firmware value, written as FIRMWARE_Ver.
 		Call B_8102_get_version(intChoiceCardNo, firmware, drivercode, dllversion)
         myReturn = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
         str2write = CStr(drivercode)
@@ -305,6 +305,7 @@ Partial Friend Class Config02
 			' left as they were.
 			If CARDS_PCI_8102_Status(i) Then
 				Dim iCardNo As String = "Card" & CStr(i)
+				Call B_8102_get_version(i, firmware, drivercode, dllversion)
 				str2write = CStr(firmware)
 				myReturn = WritePrivateProfileString(iCardNo, "FIRMWARE_Ver", str2write, DesFile)
                 str2write = CStr(PIN23(i))
