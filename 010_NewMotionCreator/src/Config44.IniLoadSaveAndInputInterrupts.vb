@@ -193,7 +193,7 @@ Partial Friend Class Config44
         DesFile = WinDir & "\8144.ini"
 
         ' These fills the four version variables that are both shown on frmTreeView0 and written
-        ' to the System and Card sections below.
+        ' to the System section below. Each card section gets its own card's firmware version.
         Call B_8144_get_version(intChoiceCardNo, udDllVersion, udDllVersion2, udVersion, udSubVersion)
         ' Str puts a leading space before non-negative numbers, so 5 shows as " 5".
         frmTreeView0.HV_Label.Text = Str(udVersion)
@@ -227,8 +227,7 @@ Partial Friend Class Config44
         For uiCard = 0I To MAX_CARDS_PCI_8144 - 1I
             If CARDS_PCI_8144_Status(uiCard) Then
                 SectionName = "Card" & uiCard
-                ' Every enabled card gets the firmware version read from intChoiceCardNo, not a
-                ' version read per card.
+                Call B_8144_get_version(uiCard, udDllVersion, udDllVersion2, udVersion, udSubVersion)
                 tempstr = udVersion
                 KeyName = "FIRMWARE_Ver"
                 Status1 = WritePrivateProfileString(SectionName, KeyName, tempstr, DesFile)
