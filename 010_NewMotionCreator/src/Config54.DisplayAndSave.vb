@@ -369,8 +369,8 @@ Partial Friend Class Config54
 		' section or key if it is missing and replaces any value already there.
 		DesFile = WinDir & "\8154.ini"
 
-        ' Versions are read from the selected card only. The FirmwareVersion read here is written
-        ' into the section of every present card.
+        ' The driver and DLL versions are read from the selected card. Each present card below is
+        ' queried for its own FirmwareVersion.
         Call B_8154_get_version(intChoiceCardNo, FirmwareVersion, DriverVersion, DLLVersion)
 
 		section = "System"
@@ -394,6 +394,7 @@ Partial Friend Class Config54
 
 				section = "Card" & CStr(CardNo)
 
+                Call B_8154_get_version(CardNo, FirmwareVersion, DriverVersion, DLLVersion)
                 strTemp = FirmwareVersion
 				ResultValue = WritePrivateProfileString(section, "FIRMWARE_Ver", strTemp, DesFile)
 
