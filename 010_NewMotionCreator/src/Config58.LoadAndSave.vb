@@ -457,8 +457,8 @@ Partial Friend Class Config58
         Dim oldCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         DesFile = WinDir & "\8158.ini"
-        ' The version numbers come from a single query of card intChoiceCardNo. Every present
-        ' card's section below is written with that same firmware number.
+        ' The driver and DLL versions come from a query of card intChoiceCardNo. Each present
+        ' card's section below is written with its own card's firmware number.
         B_8158_get_version(intChoiceCardNo, Firmware_Ver, DRVIER_Ver, DLL_Ver)
 		
         ini_entry = "System"
@@ -481,8 +481,7 @@ Partial Friend Class Config58
         For i = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(i) = True Then
                 ini_entry = "Card" & i
-                ' The same Firmware_Ver is written for every present card, whichever card it was
-                ' queried from.
+                B_8158_get_version(i, Firmware_Ver, DRVIER_Ver, DLL_Ver)
                 ReturnedString = CStr(Firmware_Ver)
                 ini_item = "FIRMWARE_Ver"
                 ini_result = WritePrivateProfileString(ini_entry, ini_item, ReturnedString, DesFile)
