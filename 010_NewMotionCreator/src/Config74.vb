@@ -423,8 +423,8 @@ Partial Friend Class Config74
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         '---------------------------
         DesFile = WinDir & "\8174.ini"
-        ' Versions come from the single card intChoiceCardNo. Firmware_Rev is then written as
-        ' FIRMWARE_Ver under every installed card's section rather than being queried per card.
+        ' The driver and DLL versions come from the card intChoiceCardNo. Firmware_Rev is queried
+        ' per installed card below and written as FIRMWARE_Ver under that card's section.
         Call B_8174_get_version(intChoiceCardNo, Firmware_Rev, Driver_Rev, DLL_Rev)
         '--------------write 8174.ini---------------------
 
@@ -445,6 +445,7 @@ Partial Friend Class Config74
         For crad_sn = 0 To MAX_CARDS_PCI_8174 - 1
             If CARDS_PCI_8174_Status(crad_sn) = True Then
                 Application_Title = "Card" & crad_sn
+                Call B_8174_get_version(crad_sn, Firmware_Rev, Driver_Rev, DLL_Rev)
                 buffer = CStr(Firmware_Rev)
                 Application_Name = "FIRMWARE_Ver"
                 Result = WritePrivateProfileString(Application_Title, Application_Name, buffer, DesFile)
