@@ -31,8 +31,8 @@ Partial Friend Class TwoDMotion02
         '////// ///////////////////////////////// 
         DesFile = WinDir & "\8102.ini"
 
-        ' The versions are read once, from the card in intChoiceCardNo. That one FIRMWARE_Ver
-        ' value is then written under every present card's section.
+        ' The driver and DLL versions are read from the card in intChoiceCardNo. Each present
+        ' card's section below gets the FIRMWARE_Ver read from that card.
         B_8102_get_version(intChoiceCardNo, FIRMWARE_Ver, DRVIER_Ver, DLL_Ver)
         ' DLL Version Control
         Result = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
@@ -46,6 +46,7 @@ Partial Friend Class TwoDMotion02
             ' slot 0 is present.
             If (CARDS_PCI_8102_Status(I) = True) Then
                 CardN = "Card" & I
+                B_8102_get_version(I, FIRMWARE_Ver, DRVIER_Ver, DLL_Ver)
                 Value = CStr(FIRMWARE_Ver)
                 Result = WritePrivateProfileString(CardN, "FIRMWARE_Ver", Value, DesFile)
                 Value = CStr(PIN23(I))
