@@ -18,8 +18,8 @@ Public Sub Save_Config54()
 
     ' Axis signal settings go to 8154.ini and the move settings to 8154MC.ini, both in WinDir.
     DesFile = WinDir + "\8154.ini"
-    ' Versions are read once, from card intChoiceCardNo, so every card section below gets that
-    ' same FIRMWARE_Ver value.
+    ' The driver and DLL versions are read from card intChoiceCardNo. Each card section below
+    ' gets the FIRMWARE_Ver read from its own card.
     Call B_8154_get_version(CShort(intChoiceCardNo), Firmware_Ver, Driver_Ver, DLL_Ver)
 
     r = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
@@ -34,6 +34,7 @@ Public Sub Save_Config54()
         If CARDS_PCI_8154_Status(i) = True Then
 
             SelCardStr = "Card" + CStr(i)
+            Call B_8154_get_version(CShort(i), Firmware_Ver, Driver_Ver, DLL_Ver)
             Content = CStr(Firmware_Ver)
             r = WritePrivateProfileString(SelCardStr, "FIRMWARE_Ver", Content, DesFile)
 
