@@ -27,8 +27,8 @@ Partial Friend Class XYInterpolation02
 		
 		Dim lpRet As Long
         Dim DllVersion As Integer
-        ' This one call, for the chosen card only, fills FirmwareVersion, DriverVersion and DllVersion.
-        ' The value stored as FIRMWARE_Ver below is therefore the same for every present card.
+        ' This call, for the chosen card, fills DriverVersion and DllVersion. Each present card
+        ' below is queried for the FirmwareVersion stored under its section.
         B_8102_get_version(intChoiceCardNo, FirmwareVersion, DriverVersion, DllVersion)
         lpRet = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
         lpRet = WritePrivateProfileString("System", "DRVIER_Ver", CStr(DriverVersion), DesFile)
@@ -38,6 +38,7 @@ Partial Friend Class XYInterpolation02
 		' to MAX_CARDS_PCI_8102 - 1.
 		For i = 0 To MAX_CARDS_PCI_8102 - 1
 			If CARDS_PCI_8102_Status(i) Then
+				B_8102_get_version(i, FirmwareVersion, DriverVersion, DllVersion)
 				lpRet = WritePrivateProfileString("Card" & CStr(i), "FIRMWARE_Ver", CStr(FirmwareVersion), DesFile)
 				lpRet = WritePrivateProfileString("Card" & CStr(i), "PIN23", CStr(PIN23(i)), DesFile)
 				lpRet = WritePrivateProfileString("Card" & CStr(i), "PIN57", CStr(PIN57(i)), DesFile)
