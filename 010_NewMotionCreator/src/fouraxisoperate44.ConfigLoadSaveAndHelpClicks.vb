@@ -222,7 +222,7 @@ Partial Friend Class fouraxisoperate44
         Dim cardNo As Integer
 
 
-        ' Version values are read from the currently chosen card only.
+        ' The System version values are read from the currently chosen card.
         Call B_8144_get_version(intChoiceCardNo, VEL_CURVE_Ver, DLL_Ver, firmware_ver, Outmode)
 
         SubKey1 = "System"
@@ -246,8 +246,7 @@ Partial Friend Class fouraxisoperate44
         For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
             If CARDS_PCI_8144_Status(cardNo) = True Then
                 SubKey1 = "Card" & CStr(cardNo)
-                ' Every present card gets the firmware_ver of the card in intChoiceCardNo, not its
-                ' own value.
+                Call B_8144_get_version(cardNo, VEL_CURVE_Ver, DLL_Ver, firmware_ver, Outmode)
                 Tmp = CStr(firmware_ver)
                 SubKey2 = "FIRMWARE_Ver"
                 RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
