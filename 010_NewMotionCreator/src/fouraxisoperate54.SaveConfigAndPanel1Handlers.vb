@@ -28,8 +28,8 @@ Partial Friend Class fouraxisoperate54
         ' one Card and four Axis sections per active card.
         DesFile = WinDir + "\8154.ini"
 
-        ' VerData, VerDriver and VerLib are filled from the card chosen in intChoiceCardNo. The
-        ' same firmware value is later written into every active Card section.
+        ' VerDriver and VerLib are filled from the card chosen in intChoiceCardNo. Each active Card
+        ' section later gets VerData read from its own card.
         B_8154_get_version(intChoiceCardNo, VerData, VerDriver, VerLib)
 
         Dim Section As String, data As String, NumData As String
@@ -55,6 +55,7 @@ Partial Friend Class fouraxisoperate54
             If CARDS_PCI_8154_Status(I) Then
                 Section = "Card" & I
                 data = "FIRMWARE_Ver"
+                B_8154_get_version(I, VerData, VerDriver, VerLib)
                 ' Option Strict Off lets this Integer be converted to text implicitly.
                 NumData = VerData
                 Tmp1 = WritePrivateProfileString(Section, data, NumData, DesFile)
