@@ -17,8 +17,8 @@ Partial Friend Class fouraxisoperate58
 		Me.Cursor = Cursors.WaitCursor
 		
 		DesFile = WinDir & "\8158.ini"
-		' The version call fills i, dwStatus and j. They are written below as the firmware, driver
-		' and DLL versions, so they must be read before the loops reuse n and m.
+		' The version call fills i, dwStatus and j. dwStatus and j are written below as the driver
+		' and DLL versions; i, the firmware version, is read again for each card in the loop.
 		Call PCI_8158.B_8158_get_version(intChoiceCardNo, i, dwStatus, j)
 		strTemp2 = "System"
 		strTemp3 = "MOTIONCREATOR_Ver"
@@ -45,6 +45,7 @@ Partial Friend Class fouraxisoperate58
 			If CARDS_PCI_8158_Status(n) = True Then
 				strTemp2 = "Card" & CStr(n)
 				strTemp3 = "FIRMWARE_Ver"
+				Call PCI_8158.B_8158_get_version(n, i, dwStatus, j)
 				strTemp = CStr(i)
 				wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
 				' Card n owns the eight axis sections 8n through 8n+7, so card 2 writes Axis16 to
