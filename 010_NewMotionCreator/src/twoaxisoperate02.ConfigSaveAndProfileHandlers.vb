@@ -33,10 +33,10 @@ Partial Friend Class twoaxisoperate02
         B_8102_get_version(intChoiceCardNo, TmpFirmware, IntFirmware, ret)
         '-------------------------------------------------
         pstrSection = "System"
-        ' The three System values and every card's FIRMWARE_Ver come from the single version call
-        ' made above for the selected card (intChoiceCardNo). IntFirmware is written as DRVIER_Ver
-        ' and ret as DLL_Ver. Changing a key spelling here adds a new key and leaves the old one
-        ' in the file.
+        ' The three System values come from the version call made above for the selected card
+        ' (intChoiceCardNo); each card's FIRMWARE_Ver is read from that card below. IntFirmware
+        ' is written as DRVIER_Ver and ret as DLL_Ver. Changing a key spelling here adds a new key
+        ' and leaves the old one in the file.
         pstrValue = "MOTIONCREATOR_Ver"
         Length1 = WritePrivateProfileString(pstrSection, pstrValue, MOTIONCREATOR_Ver, DesFile)
 
@@ -58,8 +58,7 @@ Partial Friend Class twoaxisoperate02
 
                 'new add Firmware Version 8135 2005/01/28
                 CardName = "Card" & CStr(Dev)
-                ' Every present card gets the same FIRMWARE_Ver, the value read for the selected
-                ' card.
+                B_8102_get_version(Dev, TmpFirmware, IntFirmware, ret)
                 pstrSection = "FIRMWARE_Ver"
                 pstrValue = CStr(TmpFirmware)
                 Length1 = WritePrivateProfileString(CardName, pstrSection, pstrValue, DesFile)
