@@ -50,8 +50,9 @@ Partial Friend Class twoaxisoperate54
             If (CARDS_PCI_8154_Status(a1_0) = True) Then
                 Section = "Card" & CStr(a1_0)
                 szValueName = "FIRMWARE_Ver"
-                ' Every present card's FIRMWARE_Ver gets the same value: the first output of
-                ' B_8154_get_version, read once for intChoiceCardNo only.
+                ' Each present card's FIRMWARE_Ver is the first output of B_8154_get_version for
+                ' that card.
+                PCI_8154.B_8154_get_version(a1_0, sVal, firmver, drvver)
                 szSectionName = CStr(sVal)
                 ret = WritePrivateProfileString(Section, szValueName, szSectionName, DesFile)
                 ' Card n owns axes 4n to 4n+3, so Card1 writes sections Axis4 to Axis7. Here
