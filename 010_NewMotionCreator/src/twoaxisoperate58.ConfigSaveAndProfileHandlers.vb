@@ -23,8 +23,8 @@ Partial Friend Class twoaxisoperate58
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         DesFile = WinDir & "\8158.ini"
-        ' The version query uses only the currently chosen card. The firmware value returned in
-        ' firmwareVer is then written under every present card's section, not read per card.
+        ' The driver and DLL versions come from the currently chosen card. The firmware version
+        ' is read per present card below and written under that card's section.
         Call B_8158_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
 
         Temp_Svar = "System"
@@ -48,6 +48,7 @@ Partial Friend Class twoaxisoperate58
                 'Save System
                 Temp_Svar = "Card" & s
                 Temp_name = "FIRMWARE_Ver"
+                Call B_8158_get_version(s, firmwareVer, driverVer, dllVer)
                 Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, CStr(firmwareVer), DesFile)
 
                 ' Card s owns axes 8*s through 8*s+7. For example, card 1 writes sections Axis8 to
