@@ -410,7 +410,7 @@ Partial Friend Class TwoDMotion54
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		
         'UPGRADE_WARNING: Couldn't resolve default property of object Jog. 按一下以取得詳細資訊: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        If Jog = 0 Then
+        If Jog = 0 And OpMode <> 2 Then
 			Exit Sub
 		End If
 		Jog = 0
