@@ -436,8 +436,8 @@ Partial Friend Class TwoDMotion02
 	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		
-		' A nonzero Jog counts as True.
-		If Jog Then
+		' In mode 2 a released jog key stops its axes even when another key press has cleared Jog.
+		If Jog <> 0 Or OpMode = 2 Then
 			Jog = 0
 			If JogType = 2 Then
 				Select Case KeyCode
