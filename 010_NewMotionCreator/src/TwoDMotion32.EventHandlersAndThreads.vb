@@ -104,7 +104,7 @@ Partial Friend Class TwoDMotion32
 
 	Private Sub JogWindow_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
-		If Jog = 0 Then Exit Sub
+		If Jog = 0 And OpMode <> 2 Then Exit Sub
 		' Clearing Jog ends the thread loop. Step jogs just finish their last move; the four
 		' single-axis keys also need v_stop, since a velocity move runs on by itself.
 		Jog = 0
