@@ -202,6 +202,7 @@ Partial Friend Class fouraxisoperate34
             ' The file layout is 12 blocks, one per card. Each block has 4 values per field, in
             ' the order below. Reading must follow exactly this order, or every later value lands
             ' in the wrong field.
+            Try
             For loop_count = 0 To MAX_PCI_CARDS - 1
                 Input(2, Pos_Err_Range(loop_count * 4 + 0))
                 Input(2, Pos_Err_Range(loop_count * 4 + 1))
@@ -270,9 +271,11 @@ Partial Friend Class fouraxisoperate34
                 Input(2, MP_Delay(loop_count * 4 + 2))
                 Input(2, MP_Delay(loop_count * 4 + 3))
             Next
+            Finally
             ' File number 2 must be closed here so it can be reopened the next time the form
             ' loads.
             FileClose(2)
+            End Try
         Else
             For loop_count = 0 To MAX_PCI_CARDS - 1
                 For loop_sss = 0 To 3
