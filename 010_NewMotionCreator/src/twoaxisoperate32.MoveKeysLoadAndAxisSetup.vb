@@ -200,6 +200,7 @@ Partial Friend Class twoaxisoperate32
 			' The layout is 12 cards times 2 axes, 24 slots, read field by field in pairs. The
 			' order must match the writer exactly or every later value shifts.
 			FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read, OpenShare.Default)
+			Try
 			For i = 0 To MAX_PCI_CARDS - 1
 				Input(2, Pos_Err_Range(i * 2 + 0))
 				Input(2, Pos_Err_Range(i * 2 + 1))
@@ -236,7 +237,9 @@ Partial Friend Class twoaxisoperate32
 				Input(2, MP_Delay(i * 2 + 0))
 				Input(2, MP_Delay(i * 2 + 1))
 			Next i
+			Finally
 			FileClose(2)
+			End Try
 		Else
 			' When no parameter file exists, every axis gets zero motion values and SVON_State 1,
 			' so ConfigurateData turns the servo on.
