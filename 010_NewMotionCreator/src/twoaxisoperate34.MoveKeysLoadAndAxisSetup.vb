@@ -234,7 +234,7 @@ Partial Friend Class twoaxisoperate34
 		DesFile = WinDir & "\8134.par"
 		If Dir(DesFile, vbNormal) <> "" Then
 			FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
-			
+			Try
 			For varCardId = 0 To MAX_PCI_CARDS - 1
 				Input(2, Pos_Err_Range(varCardId * 4 + 0))
 				Input(2, Pos_Err_Range(varCardId * 4 + 1))
@@ -318,9 +318,9 @@ Partial Friend Class twoaxisoperate34
 				Input(2, MP_Delay(varCardId * 4 + 3))
 				
 			Next varCardId
-			
+			Finally
 			FileClose(2)
-			
+			End Try
 		Else
 			' No file means defaults: servo on and everything else 0. Motion and interrupt status
 			' are only reset on this path.
