@@ -505,7 +505,11 @@ Partial Class XYInterpolation64
     End Sub
 
     Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
-        Save_Config64()
-        MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
+        Try
+            Save_Config64()
+            MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 End Class
