@@ -39,10 +39,14 @@ Partial Friend Class Config64
     End Sub
 
     Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
-        Save_Config64()
-        ' Reached only when Save_Config64 returns without throwing, so the message follows a
-        ' completed save call.
-        MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
+        Try
+            Save_Config64()
+            ' Reached only when Save_Config64 returns without throwing, so the message follows a
+            ' completed save call.
+            MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
 End Class
