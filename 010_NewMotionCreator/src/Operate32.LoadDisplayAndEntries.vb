@@ -65,6 +65,7 @@ Partial Friend Class Operate32
 
         If Dir(DesFile) <> "" Then
             FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             For temp1 = 0 To MAX_PCI_CARDS - 1
                 Input(2, Pos_Err_Range(temp1 * 2 + 0))
                 Input(2, Pos_Err_Range(temp1 * 2 + 1))
@@ -100,7 +101,9 @@ Partial Friend Class Operate32
                 Input(2, MP_Delay(temp1 * 2 + 0))
                 Input(2, MP_Delay(temp1 * 2 + 1))
             Next temp1
+            Finally
             FileClose(2)
+            End Try
         Else
 
             For temp1 = 0 To MAX_PCI_CARDS - 1
