@@ -66,6 +66,7 @@ Partial Friend Class Operate34
             ' indices 8 to 11 of every array. Input reads value by value, so one missing or extra
             ' value shifts every later field onto the wrong array.
             FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             For X = 0 To MAX_PCI_CARDS - 1
                 Input(2, Pos_Err_Range(X * 4 + 0))
                 Input(2, Pos_Err_Range(X * 4 + 1))
@@ -134,7 +135,9 @@ Partial Friend Class Operate34
                 Input(2, MP_Delay(X * 4 + 2))
                 Input(2, MP_Delay(X * 4 + 3))
             Next
+            Finally
             FileClose(2)
+            End Try
         Else
             ' When there is no parameter file, every axis defaults to zero, except SVON_State,
             ' which defaults to 1.
