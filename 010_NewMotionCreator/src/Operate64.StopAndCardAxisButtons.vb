@@ -91,9 +91,14 @@ Partial Friend Class Operate64
 
     Private Sub Save_Config_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Save_Config.Click
 		bolInRWData = True
-        Save_Config64()
-        MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
-		bolInRWData = False
+        Try
+            Save_Config64()
+            MsgBox("Save to " & WinDir & "\8164.ini & 8164MC.ini")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            bolInRWData = False
+        End Try
     End Sub
 
     Private Sub Close_Renamed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Close_Renamed.Click
