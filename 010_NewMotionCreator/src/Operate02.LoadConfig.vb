@@ -262,10 +262,12 @@ Partial Friend Class Operate02
                     HSL_Motion.B_8102_set_sd(k, sd_logic(k), sd_latch(k), sd_mode(k))
 
                     HSL_Motion.B_8102_set_limit_mode(k, Limit_mode(k))
-                    ' Only the exact value 1 triggers enable_soft_limit. Any other value skips the
-                    ' call.
+                    ' Only the exact value 1 triggers enable_soft_limit. Any other value disables
+                    ' the soft limit.
                     If Soft_Limit_enable(k) = 1 Then
                         HSL_Motion.B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
+                    Else
+                        HSL_Motion.B_8102_disable_soft_limit(k)
                     End If
                     ' sd_enable goes to the card as read, so 0 from a missing key is passed
                     ' through unchanged.
