@@ -544,10 +544,12 @@ Timer1Err:
                     B_8154_set_sd(j, sd_logic(j), sd_latch(j), sd_mode(j))
                     B_8154_set_limit_mode(j, Limit_mode(j))
 
-                    ' Soft limits are enabled only when the flag is 1; this routine never disables
+                    ' Soft limits are enabled only when the flag is 1; any other value disables
                     ' them.
                     If Soft_Limit_enable(j) = 1 Then
                         B_8154_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        B_8154_disable_soft_limit(j)
                     End If
 
                     B_8154_enable_sd(j, sd_enable(j))
