@@ -493,10 +493,12 @@ Err_Handler:
                     PCI_8158.B_8158_set_limit_mode(axisIndex, Limit_mode(axisIndex))
 
 
-                    ' The enable call is made only when the flag is exactly 1. No disable call is
-                    ' made here for any other value.
+                    ' The enable call is made only when the flag is exactly 1. Any other value
+                    ' disables the soft limit.
                     If Soft_Limit_enable(axisIndex) = 1 Then
                         PCI_8158.B_8158_enable_soft_limit(axisIndex, Soft_Limit_mode(axisIndex))
+                    Else
+                        PCI_8158.B_8158_disable_soft_limit(axisIndex)
                     End If
 
                     PCI_8158.B_8158_enable_sd(axisIndex, sd_enable(axisIndex))
