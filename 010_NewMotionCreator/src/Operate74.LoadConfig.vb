@@ -306,9 +306,9 @@ Partial Friend Class Operate74
 					B_8174_set_fa_speed(j, FA_Speed(j))
 					B_8174_set_sd(j, sd_logic(j), sd_latch(j), sd_mode(j))
 					B_8174_set_limit_mode(j, Limit_mode(j))
-					' The enable call is made only when the value is exactly 1. For any other
-					' value, no soft-limit enable or disable call is made here.
-					If Soft_Limit_enable(j) = 1 Then B_8174_enable_soft_limit(j, Soft_Limit_mode(j))
+					' The enable call is made only when the value is exactly 1. Any other value
+					' disables the soft limit.
+					If Soft_Limit_enable(j) = 1 Then B_8174_enable_soft_limit(j, Soft_Limit_mode(j)) Else B_8174_disable_soft_limit(j)
 					B_8174_enable_sd(j, sd_enable(j))
 					B_8174_set_servo(j, SVON_logic(j))
 					'-------------------------------------------------------------------------------------------------------
