@@ -454,10 +454,12 @@ Partial Friend Class TwoDMotion02
                     ' are enabled below.
                     HSL_Motion.B_8102_set_limit_mode(CShort(ii), Limit_mode(ii))
 
-                    ' Soft limits are switched on only when the stored value is exactly 1. No
-                    ' other value changes their enabled state in this method.
+                    ' Soft limits are switched on only when the stored value is exactly 1. Any
+                    ' other value switches them off.
                     If (Soft_Limit_enable(ii) = 1) Then
                         HSL_Motion.B_8102_enable_soft_limit(CShort(ii), Soft_Limit_mode(ii))
+                    Else
+                        HSL_Motion.B_8102_disable_soft_limit(CShort(ii))
                     End If
 
                     ' sd_enable is passed through as read, so a missing key sends 0.
