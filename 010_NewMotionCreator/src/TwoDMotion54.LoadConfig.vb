@@ -366,12 +366,14 @@ Partial Friend Class TwoDMotion54
                     B_8154_set_limit_mode(ax, Limit_mode(ax))
 
                     ' The enable call runs only for a stored value of exactly 1. Any other value
-                    ' skips it, and the limit values set just above stay in place.
+                    ' disables the soft limit; the limit values set just above stay in place.
                     If Soft_Limit_enable(ax) = 1 Then
 
 
                         B_8154_enable_soft_limit(ax, Soft_Limit_mode(ax))
 
+                    Else
+                        B_8154_disable_soft_limit(ax)
                     End If
 
                     ' The enable flag comes from 8154MC.ini, while the logic, latch and mode
