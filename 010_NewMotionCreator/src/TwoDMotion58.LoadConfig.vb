@@ -271,13 +271,15 @@ Partial Friend Class TwoDMotion58
                     B_8158_set_limit_mode(ax, Limit_mode(ax))
 
                     ' Soft limits are switched on only when the flag is exactly 1. Any other value
-                    ' makes no enable call at all.
+                    ' switches them off.
                     If Soft_Limit_enable(ax) = 1 Then
                         B_8158_enable_soft_limit(ax, Soft_Limit_mode(ax))
+                    Else
+                        B_8158_disable_soft_limit(ax)
                     End If
 
-                    ' Unlike the soft limit, the SD enable value is passed through as read, so 0
-                    ' is also sent to the card.
+                    ' The SD enable value is passed through as read, so 0 is also sent to the
+                    ' card.
                     B_8158_enable_sd(ax, sd_enable(ax))
                     B_8158_set_servo(ax, SVON_logic(ax))
 
