@@ -301,14 +301,14 @@ Partial Friend Class TwoDMotion74
                     B_8174_set_limit_mode(j, Limit_mode(j))
 
                     ' The soft limit is enabled only when the value is exactly 1. Any other value
-                    ' makes no call, so this method never turns off a soft limit that was already
-                    ' on.
+                    ' disables it.
                     If Soft_Limit_enable(j) = 1 Then
                         B_8174_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        B_8174_disable_soft_limit(j)
                     End If
 
-                    ' Unlike the soft limit, the SD enable value is always passed through, so 0 is
-                    ' sent as well.
+                    ' The SD enable value is always passed through, so 0 is sent as well.
                     B_8174_enable_sd(j, sd_enable(j))
                     ' The servo output is set last, after every signal, pulse, homing and limit
                     ' setting for the axis.
