@@ -1043,13 +1043,15 @@ Partial Friend Class XYInterpolation02
                     HSL_Motion.B_8102_set_fa_speed(axis, FA_Speed(axis))
                     HSL_Motion.B_8102_set_sd(axis, sd_logic(axis), sd_latch(axis), sd_mode(axis))
                     ' The soft limit is enabled only when Soft_Limit_enable is exactly 1. For any
-                    ' other value no enable call is made. The limit positions themselves are
+                    ' other value it is disabled. The limit positions themselves are
                     ' always written by B_8102_set_soft_limit just above, whether or not the limit
                     ' is enabled.
                     If Soft_Limit_enable(axis) = 1 Then
                         HSL_Motion.B_8102_enable_soft_limit(axis, Soft_Limit_mode(axis))
+                    Else
+                        HSL_Motion.B_8102_disable_soft_limit(axis)
                     End If
-                    ' Unlike the soft limit, the slow-down enable call is always made, with
+                    ' The slow-down enable call is always made, with
                     ' sd_enable passed as read. A missing key sends 0.
                     HSL_Motion.B_8102_enable_sd(axis, sd_enable(axis))
 
