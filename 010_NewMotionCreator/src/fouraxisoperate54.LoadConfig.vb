@@ -407,9 +407,11 @@ T_Deceleration_2_Error:
                     Call B_8154_set_sd(i, sd_logic(i), sd_latch(i), sd_mode(i))
                     Call B_8154_set_limit_mode(i, Limit_mode(i))
                     ' The soft limit is enabled only when the flag is exactly 1. For any other
-                    ' value no soft-limit enable call is made.
+                    ' value it is disabled.
                     If Soft_Limit_enable(i) = 1 Then
                         Call B_8154_enable_soft_limit(i, Soft_Limit_mode(i))
+                    Else
+                        Call B_8154_disable_soft_limit(i)
                     End If
                     Call B_8154_enable_sd(i, sd_enable(i))
 
