@@ -584,6 +584,8 @@ ErrHandler:
                     ' Soft_Limit_enable is 1.
                     If Soft_Limit_enable(j) = 1 Then
                         Call B_8158_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        Call B_8158_disable_soft_limit(j)
                     End If
                     Call B_8158_enable_sd(j, sd_enable(j))
                     ' Servo logic is set after the alarm, limit and homing settings for the same
