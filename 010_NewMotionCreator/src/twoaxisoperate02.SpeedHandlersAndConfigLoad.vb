@@ -457,11 +457,13 @@ ErrHandler:
                     Call B_8102_set_limit_mode(k, Limit_mode(k))
 
                     ' The soft limit is enabled only when the flag is exactly 1. Any other value
-                    ' makes no call at all, so the card's soft limit state is left as it was.
+                    ' disables it.
                     If Soft_Limit_enable(k) = 1 Then
                         Call B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
+                    Else
+                        Call B_8102_disable_soft_limit(k)
                     End If
-                    ' Unlike the soft limit, the SD enable value is always sent, so 0 disables it.
+                    ' The SD enable value is always sent, so 0 disables it.
                     Call B_8102_enable_sd(k, sd_enable(k))
                     Call B_8102_set_servo(k, SVON_logic(k))
                     Call B_8102_set_motion_int_factor(k, int_factor(k))
