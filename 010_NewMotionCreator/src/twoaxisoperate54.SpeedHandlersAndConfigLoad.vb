@@ -650,6 +650,8 @@ wrong:
 
                     If Soft_Limit_enable(jj) = 1 Then
                         Call B_8154_enable_soft_limit(jj, Soft_Limit_mode(jj))
+                    Else
+                        Call B_8154_disable_soft_limit(jj)
                     End If
 
 
