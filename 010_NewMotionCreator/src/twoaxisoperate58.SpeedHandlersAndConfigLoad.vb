@@ -444,15 +444,15 @@ Err_Handler:
 
                     PCI_8158.B_8158_set_limit_mode(axis, Limit_mode(axis))
 
-                    ' Only a flag of exactly 1 enables soft limits. Any other value makes no
-                    ' soft-limit call at all, so the card keeps whatever soft-limit state it
-                    ' already had.
+                    ' Only a flag of exactly 1 enables soft limits. Any other value disables
+                    ' them.
                     If Soft_Limit_enable(axis) = 1 Then
                         PCI_8158.B_8158_enable_soft_limit(axis, Soft_Limit_mode(axis))
+                    Else
+                        PCI_8158.B_8158_disable_soft_limit(axis)
                     End If
 
-                    ' Unlike the soft limit, this call is made for every axis whatever the stored
-                    ' value is.
+                    ' This call is made for every axis whatever the stored value is.
                     PCI_8158.B_8158_enable_sd(axis, sd_enable(axis))
 
                     PCI_8158.B_8158_set_servo(axis, SVON_logic(axis))
