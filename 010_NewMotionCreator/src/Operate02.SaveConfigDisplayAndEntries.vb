@@ -24,8 +24,8 @@ Partial Friend Class Operate02
         Cursor = Cursors.WaitCursor
         DesFile = WinDir & "\8102.ini"
 
-        ' Only the selected card is queried, so the firmware value written below for every active
-        ' card is the one read from intChoiceCardNo.
+        ' The driver and DLL versions come from the selected card; each active card below is
+        ' queried for its own firmware value.
         B_8102_get_version(intChoiceCardNo, firmwareVersion, driverVersion, dll_Version_No)
 
         DummyStr = "System"
@@ -52,6 +52,7 @@ Partial Friend Class Operate02
             If CARDS_PCI_8102_Status(i) = True Then
                 DummyStr = "Card" & i
                 S = "FIRMWARE_Ver"
+                B_8102_get_version(i, firmwareVersion, driverVersion, dll_Version_No)
                 temp_short_str = firmwareVersion
                 cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
                 ' Card i owns axes 2*i and 2*i+1, so card 1 writes sections Axis2 and Axis3.
