@@ -21,8 +21,8 @@ Partial Friend Class Operate54
 
         DesFile = WinDir + "\8154.ini"
 
-        ' The versions come from the chosen card only, and that one firmware number is written
-        ' under every present card's section below.
+        ' The driver and DLL versions come from the chosen card; each present card's section
+        ' below gets that card's own firmware number.
         PCI_8154.B_8154_get_version(intChoiceCardNo, Firmware_Version, Driver_Version, DLL_Version)
 
         ret = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
@@ -41,6 +41,7 @@ Partial Friend Class Operate54
 
                 Title = "Card" + CStr(i)
 
+                PCI_8154.B_8154_get_version(i, Firmware_Version, Driver_Version, DLL_Version)
                 Str1 = CStr(Firmware_Version)
                 ret = WritePrivateProfileString(Title, "FIRMWARE_Ver", Str1, DesFile)
 
