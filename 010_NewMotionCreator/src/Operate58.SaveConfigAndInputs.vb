@@ -56,10 +56,10 @@ Partial Friend Class Operate58
                 ' The CardN section only receives FIRMWARE_Ver. Every per-axis value goes into the
                 ' AxisN sections.
                 SectionName = "Card" & CStr(ic)
+                B_8158_get_version(ic, DrvNo, VerNo, Dll_Version)
                 Data = CStr(DrvNo)
                 ItemName = "FIRMWARE_Ver"
-                ' The value stored under FIRMWARE_Ver is DrvNo from the version call, the same
-                ' number for every present card.
+                ' The value stored under FIRMWARE_Ver is DrvNo from this card's own version call.
                 lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                 ' Card ic owns the global axis numbers 8*ic to 8*ic+7, so card 2 writes sections
                 ' Axis16 to Axis23. Only cards whose status is True are written. Entries already
