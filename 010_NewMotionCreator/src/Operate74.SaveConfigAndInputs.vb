@@ -16,8 +16,8 @@ Partial Friend Class Operate74
         ' and 8174MC.ini takes the move, soft-limit and pulser settings. WritePrivateProfileString
         ' creates a missing file, section or key and replaces an existing value.
         DesFile = WinDir & "\8174.ini"
-        ' Versions are read from the chosen card only. The firmware_ver from this call is then
-        ' written under every present card's section.
+        ' The driver and DLL versions are read from the chosen card. Each present card's
+        ' section below gets its own firmware_ver.
         Call B_8174_get_version(intChoiceCardNo, firmware_ver, version, dll_ver)
         Section = "System"
         KeyName = "MOTIONCREATOR_Ver"
@@ -37,6 +37,7 @@ Partial Friend Class Operate74
         For i = 0 To MAX_CARDS_PCI_8174 - 1
             If CARDS_PCI_8174_Status(i) Then
                 Section = "Card" & i
+                Call B_8174_get_version(i, firmware_ver, version, dll_ver)
                 KeyValue = firmware_ver
                 KeyName = "FIRMWARE_Ver"
                 ret = WritePrivateProfileString(Section, KeyName, KeyValue, DesFile)
