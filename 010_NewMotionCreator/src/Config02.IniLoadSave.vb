@@ -66,6 +66,7 @@ Partial Friend Class Config02
         Dim k As Integer
         Dim savedCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         DesFile = WinDir & "\8102.ini"
         'initialize All string read from ini file to null
         tempStr = New String(Chr(0), 255)
@@ -178,8 +179,10 @@ Partial Friend Class Config02
 					ret = GetPrivateProfileString(iAxisNo, "SD_Latch", "0", tempStr, 256, DesFile)
 					sd_latch(k) = CInt(tempStr)
 
+					tempStr = New String(Chr(0), 255)
 					ret = GetPrivateProfileString(iAxisNo, "SVON_logic", "0", tempStr, 256, DesFile)
 					SVON_logic(k) = CInt(tempStr)
+					tempStr = New String(Chr(0), 255)
 					ret = GetPrivateProfileString(iAxisNo, "Limit_mode", "0", tempStr, 256, DesFile)
 					Limit_mode(k) = CInt(tempStr)
 
@@ -187,12 +190,6 @@ Partial Friend Class Config02
 					' that B_8102_set_move_ratio never receives a zero ratio.
 					If move_ratio(k) = 0 Then
 						move_ratio(k) = 1
-					End If
-
-					' A zero Speed_range is replaced with 100000. Speed_range is read only from
-					' 8102MC.ini in the second loop, which assigns it again.
-					If Speed_range(k) = 0 Then
-						Speed_range(k) = 100000
 					End If
 
                 Next k
@@ -224,6 +221,9 @@ Partial Friend Class Config02
                     tempStr = New String(Chr(0), 255)
                     ret = GetPrivateProfileString(iAxisNo, "Speed_range", "0", tempStr, 256, DesFile)
                     Speed_range(k) = CDbl(tempStr)
+                    If Speed_range(k) = 0 Then
+                        Speed_range(k) = 100000
+                    End If
 
                     tempStr = New String(Chr(0), 255)
                     ' This overwrites the Home_mode just read from 8102.ini, so the 8102MC.ini
@@ -256,9 +256,11 @@ Partial Friend Class Config02
                     B_8102_set_sd(k, sd_logic(k), sd_latch(k), sd_mode(k))
                     B_8102_set_limit_mode(k, Limit_mode(k))
                     ' The soft limit is enabled only when the flag is exactly 1. Any other value
-                    ' makes no soft-limit enable call for this axis.
+                    ' disables it.
                     If Soft_Limit_enable(k) = 1 Then
                         B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
+                    Else
+                        B_8102_disable_soft_limit(k)
                     End If
                     B_8102_enable_sd(k, sd_enable(k))
                     B_8102_set_motion_int_factor(k, int_factor(k))
@@ -271,7 +273,9 @@ Partial Friend Class Config02
                 B_8102_int_control(i, INT_enable(2 * i))
             End If
         Next i
-        Me.Cursor = savedCursor
+        Finally
+            Me.Cursor = savedCursor
+        End Try
     End Sub
     ''' <summary>
     ''' Writes the software, driver and DLL versions, then each installed card's pin settings and
@@ -287,8 +291,8 @@ Partial Friend Class Config02
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 		DesFile = WinDir & "\8102.ini"
 
-		' Versions are read only from the card at intChoiceCardNo. The same firmware value is then
-		' written as FIRMWARE_Ver for every installed card below.
+		' The driver and DLL versions are read from the card at intChoiceCardNo. Each installed card
+		' below is queried for its own firmware value, written as FIRMWARE_Ver.
 		Call B_8102_get_version(intChoiceCardNo, firmware, drivercode, dllversion)
         myReturn = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
         str2write = CStr(drivercode)
@@ -301,6 +305,7 @@ Partial Friend Class Config02
 			' left as they were.
 			If CARDS_PCI_8102_Status(i) Then
 				Dim iCardNo As String = "Card" & CStr(i)
+				Call B_8102_get_version(i, firmware, drivercode, dllversion)
 				str2write = CStr(firmware)
 				myReturn = WritePrivateProfileString(iCardNo, "FIRMWARE_Ver", str2write, DesFile)
                 str2write = CStr(PIN23(i))

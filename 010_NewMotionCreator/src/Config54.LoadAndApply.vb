@@ -91,6 +91,7 @@ Partial Friend Class Config54
         ' The caller's cursor is kept so it can be restored once all cards are configured.
         mycursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
 
         DesFile = WinDir & "\8154.ini"
         ' The buffer is refilled with nulls before each read, so no text from the previous entry
@@ -226,6 +227,7 @@ Partial Friend Class Config54
 
 
                     Entry = "Limit_mode"
+                    rtnStr = New String(Chr(0), 255)
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, Entry, "0", rtnStr, 256, DesFile)
                     Limit_mode(j) = CInt(rtnStr)
@@ -233,9 +235,6 @@ Partial Friend Class Config54
                     ' ratio of 0.
                     If move_ratio(j) = 0 Then
                         move_ratio(j) = 1
-                    End If
-                    If Speed_range(j) = 0 Then
-                        Speed_range(j) = 100000
                     End If
 
                 Next j
@@ -275,6 +274,9 @@ Partial Friend Class Config54
                     'Make the API call
                     RESULT = GetPrivateProfileString(Section, Entry, "0", rtnStr, 256, DesFile)
                     Speed_range(j) = CDbl(rtnStr)
+                    If Speed_range(j) = 0 Then
+                        Speed_range(j) = 100000
+                    End If
                     ' Home_mode is also read from 8154.ini above; this value from 8154MC.ini
                     ' overwrites it, so the 8154MC.ini setting is the one sent to the card.
                     Entry = "Home_mode"
@@ -314,9 +316,11 @@ Partial Friend Class Config54
                     Call PCI_8154.B_8154_set_gpio_input_function(i, j, PIN23(j), gpio_logic(j))
                     Call PCI_8154.B_8154_set_limit_mode(j, Limit_mode(j))    'SW+- Stop Mode 0: ALL 1:DEC
                     ' Only a value of exactly 1 enables the soft limit here. Any other value
-                    ' leaves the card's soft-limit state as it was.
+                    ' disables it.
                     If Soft_Limit_enable(j) = 1 Then    'Enable Soft Limit PLIMIT NLIMIT
                         Call PCI_8154.B_8154_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        Call PCI_8154.B_8154_disable_soft_limit(j)
                     End If
                     Call PCI_8154.B_8154_enable_sd(j, sd_enable(j))
                     Call PCI_8154.B_8154_set_motion_int_factor(j, int_factor(j))
@@ -329,8 +333,10 @@ Partial Friend Class Config54
                 Call PCI_8154.B_8154_int_control(i, INT_enable(4 * i))
             End If
         Next i
-        ' Restores the cursor saved at entry. An exception above skips this line.
-        Me.Cursor = mycursor
+        Finally
+            ' Restores the cursor saved at entry, also when an exception ends the load.
+            Me.Cursor = mycursor
+        End Try
     End Sub
     ''' <summary>
     ''' Re-applies the stored values for the single axis in intChoiceAxisNo without rereading either

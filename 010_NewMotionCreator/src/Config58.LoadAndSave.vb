@@ -71,6 +71,7 @@ Partial Friend Class Config58
         ' The previous cursor is restored at the end of the load.
         Dim oldCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         DesFile = WinDir & "\8158.ini"
         lpAllData = New String(Chr(0), 255)
         ini_entry = "System"
@@ -321,6 +322,7 @@ Partial Friend Class Config58
                     ini_result = GetPrivateProfileString(ini_entry, ini_item, ini_default, _
                         lpAllData, 256, DesFile)
                     PIN23(j) = CInt(lpAllData)  '** scale 
+                    lpAllData = New String(Chr(0), 255)
                     ini_item = "Limit_mode"
                     ini_default = "0"
                     ini_result = GetPrivateProfileString(ini_entry, ini_item, ini_default, _
@@ -330,7 +332,6 @@ Partial Friend Class Config58
 					' A missing key comes back as the default "0". A move ratio of 0 is therefore
 					' replaced by 1 before B_8158_set_move_ratio receives it.
 					If move_ratio(j) = 0 Then move_ratio(j) = 1
-					If Speed_range(j) = 0 Then Speed_range(j) = 100000
 				Next
 			End If
 		Next
@@ -380,6 +381,7 @@ Partial Friend Class Config58
 					ini_result = GetPrivateProfileString(ini_entry, ini_item, ini_default, _
 						lpAllData, 256, DesFile)
 					Speed_range(j) = CDbl(lpAllData) '** scale 
+					If Speed_range(j) = 0 Then Speed_range(j) = 100000
 					
 					lpAllData = New String(Chr(0), 255)
 					' Home_mode is read a second time here, so the 8158MC.ini value replaces the
@@ -417,8 +419,8 @@ Partial Friend Class Config58
                     B_8158_set_limit_mode(j, Limit_mode(j))
 
                     ' Only a value of exactly 1 calls B_8158_enable_soft_limit. Any other value
-                    ' makes no soft-limit enable call for this axis.
-                    If Soft_Limit_enable(j) = 1 Then B_8158_enable_soft_limit(j, Soft_Limit_mode(j))
+                    ' disables the soft limit for this axis.
+                    If Soft_Limit_enable(j) = 1 Then B_8158_enable_soft_limit(j, Soft_Limit_mode(j)) Else B_8158_disable_soft_limit(j)
                     B_8158_enable_sd(j, sd_enable(j))
                     B_8158_set_motion_int_factor(j, int_factor(j))
                     '====================================================================
@@ -430,7 +432,9 @@ Partial Friend Class Config58
                 B_8158_int_control(i, INT_enable(8 * i))
             End If
         Next
-        Me.Cursor = oldCursor
+        Finally
+            Me.Cursor = oldCursor
+        End Try
     End Sub
 	
 	''' <summary>
@@ -453,8 +457,8 @@ Partial Friend Class Config58
         Dim oldCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         DesFile = WinDir & "\8158.ini"
-        ' The version numbers come from a single query of card intChoiceCardNo. Every present
-        ' card's section below is written with that same firmware number.
+        ' The driver and DLL versions come from a query of card intChoiceCardNo. Each present
+        ' card's section below is written with its own card's firmware number.
         B_8158_get_version(intChoiceCardNo, Firmware_Ver, DRVIER_Ver, DLL_Ver)
 		
         ini_entry = "System"
@@ -477,8 +481,7 @@ Partial Friend Class Config58
         For i = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(i) = True Then
                 ini_entry = "Card" & i
-                ' The same Firmware_Ver is written for every present card, whichever card it was
-                ' queried from.
+                B_8158_get_version(i, Firmware_Ver, DRVIER_Ver, DLL_Ver)
                 ReturnedString = CStr(Firmware_Ver)
                 ini_item = "FIRMWARE_Ver"
                 ini_result = WritePrivateProfileString(ini_entry, ini_item, ReturnedString, DesFile)

@@ -461,6 +461,9 @@ Timer1Err:
                     Buffer = New String(CChar(vbNullChar), 255)
                     len_str = GetPrivateProfileString(tmpStr, "Speed_range", "0", Buffer, 256, DesFile)
                     Speed_range(j) = Buffer
+                    If Speed_range(j) = 0.0# Then
+                        Speed_range(j) = 100000
+                    End If
 
                     Buffer = New String(CChar(vbNullChar), 255)
                     len_str = GetPrivateProfileString(tmpStr, "Fix_speed_flag", "0", Buffer, 256, DesFile)
@@ -541,10 +544,12 @@ Timer1Err:
                     B_8154_set_sd(j, sd_logic(j), sd_latch(j), sd_mode(j))
                     B_8154_set_limit_mode(j, Limit_mode(j))
 
-                    ' Soft limits are enabled only when the flag is 1; this routine never disables
+                    ' Soft limits are enabled only when the flag is 1; any other value disables
                     ' them.
                     If Soft_Limit_enable(j) = 1 Then
                         B_8154_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        B_8154_disable_soft_limit(j)
                     End If
 
                     B_8154_enable_sd(j, sd_enable(j))

@@ -177,8 +177,8 @@ Partial Friend Class Operate74
 						move_ratio(j) = 1
 					End If
 
-					' Speed_range is read from 8174MC.ini in the second pass, and that value
-					' replaces this one.
+					' Speed_range is read again from 8174MC.ini in the second pass, which gives
+					' a missing or zero value the same default.
 					If Speed_range(j) = 0 Then
 						Speed_range(j) = 100000
 					End If
@@ -213,6 +213,9 @@ Partial Friend Class Operate74
 					temp = New String(Chr(0), 255)
 					temp1 = GetPrivateProfileString(axis, "Speed_range", "0", temp, 256, DesFile)
 					Speed_range(j) = CDbl(temp)
+					If Speed_range(j) = 0 Then
+						Speed_range(j) = 100000
+					End If
 
 					temp = New String(Chr(0), 255)
 					temp1 = GetPrivateProfileString(axis, "Fix_speed_flag", "0", temp, 256, DesFile)
@@ -303,9 +306,9 @@ Partial Friend Class Operate74
 					B_8174_set_fa_speed(j, FA_Speed(j))
 					B_8174_set_sd(j, sd_logic(j), sd_latch(j), sd_mode(j))
 					B_8174_set_limit_mode(j, Limit_mode(j))
-					' The enable call is made only when the value is exactly 1. For any other
-					' value, no soft-limit enable or disable call is made here.
-					If Soft_Limit_enable(j) = 1 Then B_8174_enable_soft_limit(j, Soft_Limit_mode(j))
+					' The enable call is made only when the value is exactly 1. Any other value
+					' disables the soft limit.
+					If Soft_Limit_enable(j) = 1 Then B_8174_enable_soft_limit(j, Soft_Limit_mode(j)) Else B_8174_disable_soft_limit(j)
 					B_8174_enable_sd(j, sd_enable(j))
 					B_8174_set_servo(j, SVON_logic(j))
 					'-------------------------------------------------------------------------------------------------------

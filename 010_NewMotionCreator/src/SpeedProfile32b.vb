@@ -16,16 +16,16 @@ Partial Friend Class SpeedProfile32b
     Dim intCardNo As Integer = intChoiceCardNo
     Dim intAxisNo As Integer = intChoiceAxisNo
     ''' <summary>
-    ''' These requested values are read from Operate32a's text when the form object is created and
-    ''' converted to Double implicitly. Load reads them again, so these start values matter only
-    ''' until the first Load.
+    ''' These requested values are read from Operate32a's text when the form object is created;
+    ''' Val gives 0 for text that is not a number. Load reads them again, so these start values
+    ''' matter only until the first Load.
     ''' </summary>
-    Dim SdblVmax As Double = Operate32a.Maximum_Velocity.Text
-    Dim SdblVmin As Double = Operate32a.Start_Velocity.Text
-    Dim SdblVSvacc As Double = Operate32a.S_Acceleration.Text
-    Dim SdblVSvdec As Double = Operate32a.S_Deceleration.Text
-    Dim SdblTacc As Double = Operate32a.Acceleration.Text
-    Dim SdblTdec As Double = Operate32a.Deceleration.Text
+    Dim SdblVmax As Double = Val(Operate32a.Maximum_Velocity.Text)
+    Dim SdblVmin As Double = Val(Operate32a.Start_Velocity.Text)
+    Dim SdblVSvacc As Double = Val(Operate32a.S_Acceleration.Text)
+    Dim SdblVSvdec As Double = Val(Operate32a.S_Deceleration.Text)
+    Dim SdblTacc As Double = Val(Operate32a.Acceleration.Text)
+    Dim SdblTdec As Double = Val(Operate32a.Deceleration.Text)
     Dim SdblDistance As Double
     ''' <summary>
     ''' The dbl* values are the ones passed last to the profile call, and they are what gets plotted
@@ -364,11 +364,15 @@ Partial Friend Class SpeedProfile32b
                 Me.MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf (dblTacc + dblTx + dblTdec) <= 0.001 Then
+                Me.MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                Me.MaxX.Text = CInt(dblTacc + dblTx + dblTdec)
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                Me.MaxX.Text = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
 
             ' The Y axis spans 0 to the requested SdblVmax, not the computed dblVmax.
@@ -845,8 +849,7 @@ startEndAll:
 
     Private Sub SpeedProfile32b_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Any runtime error here ends at ErrHandler. Examples are text that does not convert to
-        ' Double and a CInt overflow. The message shows whatever intret holds at that moment, not
-        ' the error itself.
+        ' Double and a CInt overflow. The message shows the error's description.
         On Error GoTo ErrHandler
         intAxisNo = intChoiceAxisNo
         SdblVmax = Operate32a.Maximum_Velocity.Text
@@ -966,6 +969,10 @@ startEndAll:
 
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         ' CInt rounds speeds to whole numbers, and Mid keeps at most 10 characters. Times are cut
         ' to their first 6 characters, not rounded, so 0.0285714 shows as 0.0285.
@@ -983,7 +990,7 @@ startEndAll:
         DefInstance.IsInitializing = True
         Exit Sub
 ErrHandler:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -1065,6 +1072,10 @@ ErrHandler:
         Else
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         txtVmax.Text = Mid(CInt(dblVmax), 1, 10)
         txtVmin.Text = Mid(CInt(dblVmin), 1, 10)
@@ -1077,7 +1088,7 @@ ErrHandler:
         show_Speed_Profile()
         Exit Sub
 ErrHandler:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub ScrollXMax_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollXMax.Scroll
@@ -1117,10 +1128,11 @@ ErrHandler:
         ' check uses the current upper limit.
         pvalue = ScrollXMin.Value / ScrollXMin.Maximum
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * pvalue
-        If XAxis_Mintemp >= XAxis_Maxtemp Then
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * pvalue
+        If dblMintemp >= XAxis_Maxtemp Then
             Exit Sub
         Else
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
         End If
         show_Speed_Profile()
@@ -1138,10 +1150,11 @@ ErrHandler:
         pvalue = ScrollYMin.Value / ScrollYMin.Maximum
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
         ' YAxis_Minimum is 0 here, since only the setup block in show_Speed_Profile assigns it.
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * pvalue
-        If YAxis_Mintemp >= YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * pvalue
+        If dblMintemp >= YAxis_Maxtemp Then
             Exit Sub
         Else
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
         End If
         show_Speed_Profile()

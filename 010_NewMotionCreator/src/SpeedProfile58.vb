@@ -6,15 +6,15 @@ Partial Friend Class SpeedProfile58
     Dim intret As Integer, intCardNo As Integer = intChoiceCardNo, intAxisNo As Integer = intChoiceAxisNo
 
     ''' <summary>
-    ''' These initializers read Operate58a when the form is constructed, so construction needs
-    ''' numbers in those text boxes; Load reads them again.
+    ''' These initializers read Operate58a when the form is constructed; Val gives 0 for text that
+    ''' is not a number. Load reads them again.
     ''' </summary>
-    Dim SdblVmax As Double = CDbl(Operate58a.Maximum_Velocity.Text), _
-        SdblVmin As Double = CDbl(Operate58a.Start_Velocity.Text), _
-        SdblVSvacc As Double = CDbl(Operate58a.S_Acceleration.Text), _
-        SdblVSvdec As Double = CDbl(Operate58a.S_Deceleration.Text), _
-        SdblTacc As Double = CDbl(Operate58a.T_Acceleration.Text), _
-        SdblTdec As Double = CDbl(Operate58a.T_Deceleration.Text), _
+    Dim SdblVmax As Double = Val(Operate58a.Maximum_Velocity.Text), _
+        SdblVmin As Double = Val(Operate58a.Start_Velocity.Text), _
+        SdblVSvacc As Double = Val(Operate58a.S_Acceleration.Text), _
+        SdblVSvdec As Double = Val(Operate58a.S_Deceleration.Text), _
+        SdblTacc As Double = Val(Operate58a.T_Acceleration.Text), _
+        SdblTdec As Double = Val(Operate58a.T_Deceleration.Text), _
         SdblDistance As Double
     Dim dblVmax, dblVmin, dblVSvacc, dblVSvdec, dblTacc, dblTdec As Double
     Dim dblTa, dblTd As Double
@@ -115,6 +115,7 @@ Partial Friend Class SpeedProfile58
 
         ' The window does not keep drawing made through CreateGraphics; any repaint erases the
         ' plot, which is why Activated draws again.
+        If g IsNot Nothing Then g.Dispose()
         g = Me.CreateGraphics()
         g.DrawLine(pp2, 40, 520, 760, 520)
         g.DrawLine(pp2, 50, 530, 50, 20)
@@ -483,6 +484,10 @@ Partial Friend Class SpeedProfile58
         Else
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         txtVmax.Text = CStr(dblVmax)
         txtVmin.Text = CStr(dblVmin)
@@ -497,9 +502,8 @@ Partial Friend Class SpeedProfile58
         DefInstance.IsInitializing = True
         Exit Sub
 Disp_Error:
-        ' Shows the last library return value; a conversion error before any call shows whatever
-        ' intret already held.
-        MsgBox(intret)
+        ' Shows the description of the error that stopped Load.
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -511,13 +515,15 @@ Disp_Error:
         If ChoiceCardType = "PCI-8158" Then
             If DefInstance.IsInitializing Then
                 ' Draws once after Load has stored a profile, then stops. If drawing raises, the
-                ' handler swallows the error and the timer stays enabled, so it tries again on the
-                ' next tick.
+                ' timer stops and the error is shown.
                 Call show_Speed_Profile()
                 Timer1.Enabled = False
             End If
         End If
+        Exit Sub
 Disp_Error:
+        Timer1.Enabled = False
+        MsgBox(Err.Description)
     End Sub
 
 End Class

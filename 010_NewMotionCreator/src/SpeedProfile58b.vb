@@ -13,15 +13,15 @@ Partial Friend Class SpeedProfile58b
 	Dim intCardNo As Integer = intChoiceCardNo
 	Dim intAxisNo As Integer = intChoiceAxisNo
 	''' <summary>
-	''' These run at construction, outside Load's error handler, so non-numeric main-screen text
-	''' fails while the form is being created.
+	''' These run at construction, outside Load's error handler; Val gives 0 for non-numeric
+	''' main-screen text, and Load reads the boxes again.
 	''' </summary>
-	Dim SdblVmax As Double = CDbl(Operate58a.Maximum_Velocity.Text)
-	Dim SdblVmin As Double = CDbl(Operate58a.Start_Velocity.Text)
-	Dim SdblVSvacc As Double = CDbl(Operate58a.S_Acceleration.Text)
-	Dim SdblVSvdec As Double = CDbl(Operate58a.S_Deceleration.Text)
-	Dim SdblTacc As Double = CDbl(Operate58a.T_Acceleration.Text)
-	Dim SdblTdec As Double = CDbl(Operate58a.T_Deceleration.Text)
+	Dim SdblVmax As Double = Val(Operate58a.Maximum_Velocity.Text)
+	Dim SdblVmin As Double = Val(Operate58a.Start_Velocity.Text)
+	Dim SdblVSvacc As Double = Val(Operate58a.S_Acceleration.Text)
+	Dim SdblVSvdec As Double = Val(Operate58a.S_Deceleration.Text)
+	Dim SdblTacc As Double = Val(Operate58a.T_Acceleration.Text)
+	Dim SdblTdec As Double = Val(Operate58a.T_Deceleration.Text)
 	Dim SdblDistance As Double
 	''' <summary>
 	''' Values returned by the driver, plus dblTa and dblTd, the lengths of each curved part of
@@ -310,11 +310,15 @@ Partial Friend Class SpeedProfile58b
 				MaxX.Text = "40"
 				AxDXYGraph1.XAxis.Maximum = 40
 				XAxis_Maximum = 40
+			ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+				MaxX.Text = "0.001"
+				AxDXYGraph1.XAxis.Maximum = 0.001
+				XAxis_Maximum = 0.001
 			Else
 				Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-				MaxX.Text = CStr(CInt(dblTacc + dblTx + dblTdec))
-				AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-				XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+				MaxX.Text = CStr(Math.Ceiling(dblTacc + dblTx + dblTdec))
+				AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+				XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
 			End If
 			
 			' The Y range runs from 0 to the requested SdblVmax, not the returned dblVmax.
@@ -909,6 +913,10 @@ Partial Friend Class SpeedProfile58b
 			Exit Sub
 		End If
 		
+		If intret <> 0 Then
+			MsgBox(intret)
+			Exit Sub
+		End If
 		txtMode.Text = strMode
 		' Speeds and distance are shown rounded to whole numbers and cut to 10 characters. CInt
 		' raises an error outside the Integer range, which ErrHandler catches.
@@ -932,9 +940,8 @@ Partial Friend Class SpeedProfile58b
 		Exit Sub
 
 ErrHandler: 
-		' Shows intret, the value left by the most recent driver call, not the runtime error
-		' itself.
-		MsgBox(intret)
+		' Shows the description of the runtime error.
+		MsgBox(Err.Description)
 	End Sub
 
 	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
@@ -1016,6 +1023,10 @@ ErrHandler:
 			Exit Sub
 		End If
 		
+		If intret <> 0 Then
+			MsgBox(intret)
+			Exit Sub
+		End If
 		txtMode.Text = strMode
 		txtVmax.Text = Mid(CStr(CInt(dblVmax)), 1, 10)
 		txtVmin.Text = Mid(CStr(CInt(dblVmin)), 1, 10)
@@ -1034,7 +1045,7 @@ ErrHandler:
 		Exit Sub
 		
 ErrHandler: 
-		MsgBox(intret)
+		MsgBox(Err.Description)
 	End Sub
 	
 	
@@ -1050,12 +1061,13 @@ ErrHandler:
 		' XAxis_Maximum 0.2, X-Min at 25% and X-Max at 40% show 0.05 to 0.12.
 		Sval = CDbl(ScrollXMin.Value) / CDbl(ScrollXMin.Maximum)
 		XAxis_Maxtemp = XAxis_Maximum * (1 - (CDbl(ScrollXMax.Value) / CDbl(ScrollXMax.Maximum)))
-		XAxis_Mintemp = 0 + (XAxis_Maximum * Sval)
+		Dim dblMintemp As Double = 0 + (XAxis_Maximum * Sval)
 		
 
 		' A minimum at or above the maximum is ignored: the bar moves but the axis keeps its old
 		' range.
-		If XAxis_Mintemp < XAxis_Maxtemp Then
+		If dblMintemp < XAxis_Maxtemp Then
+			XAxis_Mintemp = dblMintemp
 			AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
 			' Redraws the same data. Since Autocount is no longer 0, the new axis limit stays in
 			' place.
@@ -1070,7 +1082,7 @@ ErrHandler:
 		If DefInstance.IsInitializing = False Then Exit Sub
 		
 		Sval = 1 - (CDbl(ScrollXMax.Value) / CDbl(ScrollXMax.Maximum))
-		' XAxis_Mintemp comes from the last X-Min move and is 0 until then. With this bar at the
+		' XAxis_Mintemp is the last minimum X-Min applied and is 0 until then. With this bar at the
 		' far right, a maximum of 0 is rejected.
 		XAxis_Maxtemp = XAxis_Maximum * Sval
 		
@@ -1090,9 +1102,10 @@ ErrHandler:
 		YAxis_Maxtemp = YAxis_Maximum * (1 - (CDbl(ScrollYMax.Value) / CDbl(ScrollYMax.Maximum)))
 		' YAxis_Minimum is always 0 after a plot, so the Y bars work like the X bars over
 		' 0..YAxis_Maximum.
-		YAxis_Mintemp = YAxis_Minimum + (YAxis_Maximum * Sval)
+		Dim dblMintemp As Double = YAxis_Minimum + (YAxis_Maximum * Sval)
 		
-		If YAxis_Mintemp < YAxis_Maxtemp Then
+		If dblMintemp < YAxis_Maxtemp Then
+			YAxis_Mintemp = dblMintemp
 			AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
 			show_Speed_Profile()
 		End If

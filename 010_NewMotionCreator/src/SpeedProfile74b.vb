@@ -260,11 +260,15 @@ Partial Friend Class SpeedProfile74b
                 MaxX.Text = "40"
                 AxDXYGraph1.XAxis.Maximum = 40
                 XAxis_Maximum = 40
+            ElseIf dblTacc + dblTx + dblTdec <= 0.001 Then
+                MaxX.Text = "0.001"
+                AxDXYGraph1.XAxis.Maximum = 0.001
+                XAxis_Maximum = 0.001
             Else
                 Pdiff(0) = 710 / (dblTacc + dblTx + dblTdec)
-                MaxX.Text = CStr(CInt(dblTacc + dblTx + dblTdec))
-                AxDXYGraph1.XAxis.Maximum = CInt(dblTacc + dblTx + dblTdec)
-                XAxis_Maximum = CInt(dblTacc + dblTx + dblTdec)
+                MaxX.Text = CStr(Math.Ceiling(dblTacc + dblTx + dblTdec))
+                AxDXYGraph1.XAxis.Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
+                XAxis_Maximum = Math.Ceiling(dblTacc + dblTx + dblTdec)
             End If
             ' The Y range uses the requested SdblVmax, not the driver's dblVmax, and starts at 0
             ' whatever Vmin is.
@@ -897,6 +901,10 @@ showprofile6:
         Else
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         ' CInt rounds half to even and raises on values beyond the Integer range, which also lands
         ' in L0. Velocities are shown as whole PPS, cut to 10 characters.
@@ -914,10 +922,9 @@ showprofile6:
         ' the Closed handler act.
         DefInstance.IsInitializing = True
         Exit Sub
-' intret holds the result of the last driver call made, so a failure before any call shows 0 or
-' the previous run's value.
+' The message shows the description of the error that occurred.
 L0:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -991,6 +998,10 @@ L0:
         Else
             Exit Sub
         End If
+        If intret <> 0 Then
+            MsgBox(intret)
+            Exit Sub
+        End If
         txtMode.Text = strMode
         txtVmax.Text = Mid(CStr(CInt(dblVmax)), 1, 10)
         txtVmin.Text = Mid(CStr(CInt(dblVmin)), 1, 10)
@@ -1003,7 +1014,7 @@ L0:
         show_Speed_Profile()
         Exit Sub
 L0:
-        MsgBox(intret)
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub ScrollXMin_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollXMin.Scroll
@@ -1015,8 +1026,9 @@ L0:
         ' Autocount is nonzero.
         Dim a As Double = ScrollXMin.Value / ScrollXMin.Maximum
         XAxis_Maxtemp = XAxis_Maximum * (1 - ScrollXMax.Value / ScrollXMax.Maximum)
-        XAxis_Mintemp = 0 + XAxis_Maximum * a
-        If XAxis_Mintemp < XAxis_Maxtemp Then
+        Dim dblMintemp As Double = 0 + XAxis_Maximum * a
+        If dblMintemp < XAxis_Maxtemp Then
+            XAxis_Mintemp = dblMintemp
             AxDXYGraph1.XAxis.Minimum = XAxis_Mintemp
             show_Speed_Profile()
         End If
@@ -1029,7 +1041,7 @@ L0:
         ' at 10 of 100 gives 0.18 s.
         Dim a As Double = 1 - ScrollXMax.Value / ScrollXMax.Maximum
         XAxis_Maxtemp = XAxis_Maximum * a
-        ' XAxis_Mintemp is the last minimum computed by ScrollXMin, and it is 0 until that bar
+        ' XAxis_Mintemp is the last minimum applied by ScrollXMin, and it is 0 until that bar
         ' moves.
         If XAxis_Maxtemp > XAxis_Mintemp Then
             AxDXYGraph1.XAxis.Maximum = XAxis_Maxtemp
@@ -1043,8 +1055,9 @@ L0:
         ' fraction of the fitted top speed.
         Dim a As Double = ScrollYMin.Value / ScrollYMin.Maximum
         YAxis_Maxtemp = YAxis_Maximum * (1 - ScrollYMax.Value / ScrollYMax.Maximum)
-        YAxis_Mintemp = YAxis_Minimum + YAxis_Maximum * a
-        If YAxis_Mintemp < YAxis_Maxtemp Then
+        Dim dblMintemp As Double = YAxis_Minimum + YAxis_Maximum * a
+        If dblMintemp < YAxis_Maxtemp Then
+            YAxis_Mintemp = dblMintemp
             AxDXYGraph1.YAxis.Minimum = YAxis_Mintemp
             show_Speed_Profile()
         End If
@@ -1053,7 +1066,7 @@ L0:
     Private Sub ScrollYMax_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles ScrollYMax.Scroll
         If Not DefInstance.IsInitializing Then Exit Sub
         ' Works like ScrollXMax, but for velocity, and is checked against the last minimum
-        ' computed by ScrollYMin.
+        ' applied by ScrollYMin.
         Dim a As Double = 1 - ScrollYMax.Value / ScrollYMax.Maximum
         YAxis_Maxtemp = YAxis_Maximum * a
         If YAxis_Maxtemp > YAxis_Mintemp Then

@@ -194,8 +194,9 @@ Partial Friend Class TwoDMotion02
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         '暫解決20070312,this one is not work on some pc
         bolInRWData = True
-        ' Any non-numeric Distance or position text makes CDbl throw here, and the handler then
-        ' ends with bolInRWData still True.
+        Try
+        ' A distance too large for CInt (1E+20, say) throws here; the Finally block still sets
+        ' bolInRWData back to False.
         If cbo_Operation_Mode.SelectedIndex = 0 Then
             ' Scale is |target distance + current position| / 1000, times 4 when the first
             ' operation mode is selected (times 2 otherwise), plus 1, held to 1..100. Example:
@@ -242,6 +243,12 @@ Partial Friend Class TwoDMotion02
         End If
 
 
+        ' Lock1 averages the scales before the offsets below use them. The average is rounded to
+        ' the Integer scroll value. Example: SX 41 and SY 20 give 30.5, stored as 30.
+        If Lock1.Checked = True Then
+            SX.Value = (SX.Value + SY.Value) / 2
+            SY.Value = SX.Value
+        End If
         ' The offset puts the current X position within the range. 50 puts zero in the middle and
         ' each scale unit moves it by 50. Example: T_CurX 10000 with SX 41 gives 10/41*50+50,
         ' about 62.2. The result is held to 0..100.
@@ -261,13 +268,6 @@ Partial Friend Class TwoDMotion02
             SYO.Value = CDbl(T_CurY.Text) / 1000 / CDbl(SY.Value) * 50.0 + 50.0
         End If
 
-        ' The offsets above use the scales from before this lock averages them, so the lock does
-        ' not change them. The average is rounded to the Integer scroll value. Example: SX 41 and
-        ' SY 20 give 30.5, stored as 30.
-        If Lock1.Checked = True Then
-            SX.Value = (SX.Value + SY.Value) / 2
-            SY.Value = SX.Value
-        End If
         ' Locking the offsets gives both axes the same zero point on the plot.
         If Lock2.Checked = True Then
             SXO.Value = (SXO.Value + SYO.Value) / 2
@@ -295,7 +295,9 @@ Partial Friend Class TwoDMotion02
         ' the new axes.
         RunPPdataCount = 0  '24jan2007
         bolcenter = True
+        Finally
         bolInRWData = False
+        End Try
 
     End Sub
 End Class

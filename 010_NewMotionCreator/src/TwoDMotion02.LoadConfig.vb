@@ -19,6 +19,7 @@ Partial Friend Class TwoDMotion02
         ' The caller's cursor is kept so it can be put back once loading ends.
         Dim myCursor As System.Windows.Forms.Cursor = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         'Load setting from 8102.ini
 
@@ -396,6 +397,9 @@ Partial Friend Class TwoDMotion02
                     ret_Val = GetPrivateProfileString(Section, key, DefaultStr, MotionInitStr, 256, DesFile)
                     ' This overwrites any Speed_range value set during the first pass.
                     Speed_range(ii) = CDbl(MotionInitStr)
+                    If (Speed_range(ii) = 0) Then
+                        Speed_range(ii) = 100000
+                    End If
 
                     MotionInitStr = New String(Chr(0), 255)
                     DefaultStr = "0"
@@ -450,10 +454,12 @@ Partial Friend Class TwoDMotion02
                     ' are enabled below.
                     HSL_Motion.B_8102_set_limit_mode(CShort(ii), Limit_mode(ii))
 
-                    ' Soft limits are switched on only when the stored value is exactly 1. No
-                    ' other value changes their enabled state in this method.
+                    ' Soft limits are switched on only when the stored value is exactly 1. Any
+                    ' other value switches them off.
                     If (Soft_Limit_enable(ii) = 1) Then
                         HSL_Motion.B_8102_enable_soft_limit(CShort(ii), Soft_Limit_mode(ii))
+                    Else
+                        HSL_Motion.B_8102_disable_soft_limit(CShort(ii))
                     End If
 
                     ' sd_enable is passed through as read, so a missing key sends 0.
@@ -478,8 +484,10 @@ Partial Friend Class TwoDMotion02
             End If
         Next i
 
-        ' Restored only when the method reaches its end.
+        Finally
+        ' Restored however the method ends.
         Me.Cursor = myCursor
+        End Try
     End Sub
 
 End Class

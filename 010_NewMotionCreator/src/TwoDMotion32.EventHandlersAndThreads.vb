@@ -104,7 +104,7 @@ Partial Friend Class TwoDMotion32
 
 	Private Sub JogWindow_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
-		If Jog = 0 Then Exit Sub
+		If Jog = 0 And OpMode <> 2 Then Exit Sub
 		' Clearing Jog ends the thread loop. Step jogs just finish their last move; the four
 		' single-axis keys also need v_stop, since a velocity move runs on by itself.
 		Jog = 0
@@ -586,6 +586,8 @@ Partial Friend Class TwoDMotion32
 	''' one axis at rising speed. All settings are read from the text boxes once, at start.
 	''' </summary>
 	Public Function JogThread32(ByVal temp As Integer) As Integer
+		' An empty or non-numeric jog box starts no jog.
+		If Not (IsNumeric(DefInstance.T_JogSVel.Text) And IsNumeric(DefInstance.T_JogMVel.Text) And IsNumeric(DefInstance.T_JogTacc.Text) And IsNumeric(DefInstance.T_JogMax.Text)) Then Exit Function
 		JogStart = True
 		Dim AxisFlag As Boolean = False
 		Dim JogCardNo As Integer = CInt(DefInstance.T_CardNo.Text)

@@ -24,9 +24,10 @@ Partial Friend Class TwoDMotion54
         Dim nfun As Integer
 		Dim cur As System.Windows.Forms.Cursor
 		Dim keyName As String
-		' Saved so the caller's cursor comes back once loading ends.
+		' Saved so the caller's cursor comes back however loading ends.
 		cur = Me.Cursor
 		Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+		Try
 		
 		DesFile = WinDir & "\8154.ini"
 		
@@ -308,9 +309,10 @@ Partial Friend Class TwoDMotion54
                     lpReturnedString = New String(Chr(0), 255)
                     keyName = "Speed_range"
                     nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                    ' Speed_range is read only from this file, after the fallback check in the
-                    ' first pass has already run for this axis.
+                    ' Speed_range is read only from this file. A missing key reads as 0 and falls
+                    ' back to 100000 here.
                     Speed_range(ax) = CDbl(lpReturnedString)
+                    If Speed_range(ax) = 0 Then Speed_range(ax) = 100000
 
                     lpReturnedString = New String(Chr(0), 255)
                     keyName = "Single_axis_move_profile"
@@ -364,12 +366,14 @@ Partial Friend Class TwoDMotion54
                     B_8154_set_limit_mode(ax, Limit_mode(ax))
 
                     ' The enable call runs only for a stored value of exactly 1. Any other value
-                    ' skips it, and the limit values set just above stay in place.
+                    ' disables the soft limit; the limit values set just above stay in place.
                     If Soft_Limit_enable(ax) = 1 Then
 
 
                         B_8154_enable_soft_limit(ax, Soft_Limit_mode(ax))
 
+                    Else
+                        B_8154_disable_soft_limit(ax)
                     End If
 
                     ' The enable flag comes from 8154MC.ini, while the logic, latch and mode
@@ -394,7 +398,8 @@ Partial Friend Class TwoDMotion54
 
         Next nfun
 		
-		
+		Finally
 		Me.Cursor = cur
+		End Try
 	End Sub
 End Class

@@ -206,9 +206,10 @@ Partial Friend Class TwoDMotion58
 #End Region
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' This flag stays True while the plot is rescaled. An exception from CDbl leaves it True,
-        ' since there is no Finally to reset it.
+        ' This flag stays True while the plot is rescaled. The Finally block resets it, even when
+        ' a distance too large for CInt (1E+20, say) throws.
         bolInRWData = True
+        Try
 
         ' Index 0 of cbo_Operation_Mode selects absolute mode, which uses the larger scale
         ' factor.
@@ -250,6 +251,14 @@ Partial Friend Class TwoDMotion58
             End If
         End If
 
+        '//////X Lock
+        If Lock1.Checked Then
+            ' The average is rounded when it is stored back into the integer Value. Scales 11 and
+            ' 5 become 8 on both bars.
+            SX.Value = (SX.Value + SY.Value) / 2
+            SY.Value = SX.Value
+        End If
+
         '//////X/Y Offset
         If (CDbl(T_CurX.Text) / 1000 / SX.Value * 50 + 50) >= 100 Then
             SXO.Value = 100
@@ -264,14 +273,6 @@ Partial Friend Class TwoDMotion58
             SYO.Value = 0
         Else
             SYO.Value = (CDbl(T_CurY.Text) / 1000 / SY.Value * 50 + 50)
-        End If
-
-        '//////X Lock
-        If Lock1.Checked Then
-            ' The average is rounded when it is stored back into the integer Value. Scales 11 and
-            ' 5 become 8 on both bars.
-            SX.Value = (SX.Value + SY.Value) / 2
-            SY.Value = SX.Value
         End If
 
         '//////X Offset Lock
@@ -298,6 +299,8 @@ Partial Friend Class TwoDMotion58
         ' plot is cleared.
         RunPPdataCount = 0 'Initialize the run_PP data counter
         bolcenter = True
+        Finally
         bolInRWData = False
+        End Try
     End Sub
 End Class

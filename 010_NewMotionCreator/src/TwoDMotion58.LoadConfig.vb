@@ -149,9 +149,11 @@ Partial Friend Class TwoDMotion58
                     retVal = GetPrivateProfileString(Axis_Str, "SD_Latch", "0", Config, 256, DesFile)
                     sd_latch(ax) = CInt(Config)
 
+                    Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "SVON_logic", "0", Config, 256, DesFile)
                     SVON_logic(ax) = CInt(Config)
 
+                    Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "Limit_mode", "0", Config, 256, DesFile)
                     Limit_mode(ax) = CInt(Config)
 
@@ -232,6 +234,9 @@ Partial Friend Class TwoDMotion58
                     Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "Speed_range", "0", Config, 256, DesFile)
                     Speed_range(ax) = CDbl(Config)
+                    If Speed_range(ax) = 0 Then
+                        Speed_range(ax) = 100000
+                    End If
                     Config = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(Axis_Str, "Single_axis_move_profile", "0", Config, 256, DesFile)
                     Single_axis_move_profile(ax) = CInt(Config)
@@ -266,13 +271,15 @@ Partial Friend Class TwoDMotion58
                     B_8158_set_limit_mode(ax, Limit_mode(ax))
 
                     ' Soft limits are switched on only when the flag is exactly 1. Any other value
-                    ' makes no enable call at all.
+                    ' switches them off.
                     If Soft_Limit_enable(ax) = 1 Then
                         B_8158_enable_soft_limit(ax, Soft_Limit_mode(ax))
+                    Else
+                        B_8158_disable_soft_limit(ax)
                     End If
 
-                    ' Unlike the soft limit, the SD enable value is passed through as read, so 0
-                    ' is also sent to the card.
+                    ' The SD enable value is passed through as read, so 0 is also sent to the
+                    ' card.
                     B_8158_enable_sd(ax, sd_enable(ax))
                     B_8158_set_servo(ax, SVON_logic(ax))
 

@@ -166,19 +166,17 @@ Partial Friend Class TwoDMotion74
                     retVal = GetPrivateProfileString(section, "SD_Latch", "0", IniStr, 256, DesFile)
                     sd_latch(j) = CInt(IniStr)
 
-
+                    IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "SVON_logic", "0", IniStr, 256, DesFile)
                     SVON_logic(j) = CInt(IniStr)
 
+                    IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "Limit_mode", "0", IniStr, 256, DesFile)
                     Limit_mode(j) = CInt(IniStr)
 
                     ' A missing Move_Ratio key yields the default "0", so an unset ratio is sent
                     ' to the board as 1 rather than 0.
                     If move_ratio(j) = 0 Then move_ratio(j) = 1
-                    ' At this point Speed_range still holds whatever the array held before this
-                    ' call, because it is read from 8174MC.ini only later. That later read
-                    ' replaces it without this zero check.
                     If Speed_range(j) = 0 Then Speed_range(j) = 100000
                 Next
 
@@ -258,6 +256,7 @@ Partial Friend Class TwoDMotion74
                     IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "Speed_range", "0", IniStr, 256, DesFile)
                     Speed_range(j) = CDbl(IniStr)
+                    If Speed_range(j) = 0 Then Speed_range(j) = 100000
 
                     IniStr = New String(Chr(0), 255)
                     retVal = GetPrivateProfileString(section, "Single_axis_move_profile", "0", IniStr, 256, DesFile)
@@ -302,14 +301,14 @@ Partial Friend Class TwoDMotion74
                     B_8174_set_limit_mode(j, Limit_mode(j))
 
                     ' The soft limit is enabled only when the value is exactly 1. Any other value
-                    ' makes no call, so this method never turns off a soft limit that was already
-                    ' on.
+                    ' disables it.
                     If Soft_Limit_enable(j) = 1 Then
                         B_8174_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        B_8174_disable_soft_limit(j)
                     End If
 
-                    ' Unlike the soft limit, the SD enable value is always passed through, so 0 is
-                    ' sent as well.
+                    ' The SD enable value is always passed through, so 0 is sent as well.
                     B_8174_enable_sd(j, sd_enable(j))
                     ' The servo output is set last, after every signal, pulse, homing and limit
                     ' setting for the axis.

@@ -21,9 +21,10 @@ Partial Friend Class fouraxisoperate44
 
         Dim stOrgSave As System.Windows.Forms.Cursor
         stOrgSave = Me.Cursor
-        ' The wait cursor is set back at the end of the method. There is no error handler here, so
-        ' a failed conversion ends the method before that happens.
+        ' The wait cursor is set back at the end of the method, also when a failed conversion ends
+        ' it early.
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor '指标滑鼠
+        Try
         DesFile = WinDir & "\8144.ini"
 
         '---------------------------------------------------------------------
@@ -193,7 +194,9 @@ Partial Friend Class fouraxisoperate44
 
             End If
         Next cardNo
+        Finally
         Me.Cursor = stOrgSave  '指标滑鼠
+        End Try
     End Sub
     ''' <summary>
     ''' Writes the same keys that Load_Config44 reads, into the same two files. Only the sections of
@@ -219,7 +222,7 @@ Partial Friend Class fouraxisoperate44
         Dim cardNo As Integer
 
 
-        ' Version values are read from the currently chosen card only.
+        ' The System version values are read from the currently chosen card.
         Call B_8144_get_version(intChoiceCardNo, VEL_CURVE_Ver, DLL_Ver, firmware_ver, Outmode)
 
         SubKey1 = "System"
@@ -243,8 +246,7 @@ Partial Friend Class fouraxisoperate44
         For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
             If CARDS_PCI_8144_Status(cardNo) = True Then
                 SubKey1 = "Card" & CStr(cardNo)
-                ' Every present card gets the firmware_ver of the card in intChoiceCardNo, not its
-                ' own value.
+                Call B_8144_get_version(cardNo, VEL_CURVE_Ver, DLL_Ver, firmware_ver, Outmode)
                 Tmp = CStr(firmware_ver)
                 SubKey2 = "FIRMWARE_Ver"
                 RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)

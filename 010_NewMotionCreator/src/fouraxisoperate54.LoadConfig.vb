@@ -137,6 +137,7 @@ T_Deceleration_2_Error:
         ' The wait cursor stays until both files are read and every card is configured. The
         ' previous cursor is restored at the end.
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         DesFile = WinDir & "\8154.ini"
         ' The buffer is refilled with null characters before each read, so text from a longer
@@ -314,6 +315,9 @@ T_Deceleration_2_Error:
                     ProfileStr = New String(Chr(0), 255)
                     temp = GetPrivateProfileString(mesg, "Speed_range", "0", ProfileStr, 256, DesFile)
                     Speed_range(i) = CDbl(ProfileStr)
+                    If Speed_range(i) = 0 Then
+                        Speed_range(i) = 100000
+                    End If
 
                     ProfileStr = New String(Chr(0), 255)
                     temp = GetPrivateProfileString(mesg, "Fix_speed_flag", "0", ProfileStr, 256, DesFile)
@@ -403,9 +407,11 @@ T_Deceleration_2_Error:
                     Call B_8154_set_sd(i, sd_logic(i), sd_latch(i), sd_mode(i))
                     Call B_8154_set_limit_mode(i, Limit_mode(i))
                     ' The soft limit is enabled only when the flag is exactly 1. For any other
-                    ' value no soft-limit enable call is made.
+                    ' value it is disabled.
                     If Soft_Limit_enable(i) = 1 Then
                         Call B_8154_enable_soft_limit(i, Soft_Limit_mode(i))
+                    Else
+                        Call B_8154_disable_soft_limit(i)
                     End If
                     Call B_8154_enable_sd(i, sd_enable(i))
 
@@ -425,7 +431,9 @@ T_Deceleration_2_Error:
 
         Next nCardNo
 
+        Finally
         Me.Cursor = oldCursor
+        End Try
 
     End Sub
 

@@ -249,6 +249,7 @@ ErrHandler:
         ' The wait cursor stays until the last card is set up. The saved cursor is put back at the
         ' end.
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
 
 
         DesFile = WinDir + "\8158.ini"
@@ -476,6 +477,7 @@ ErrHandler:
                     KeyDefault = "0"
                     lResult = GetPrivateProfileString(Section, KeyName, KeyDefault, Rtnstr, 256, DesFile)
                     Speed_range(j) = CDbl(Rtnstr)
+                    If Speed_range(j) = 0 Then Speed_range(j) = 100000
                     Rtnstr = New String(Chr(0), 255)
                     KeyName = "Fix_speed_flag"
                     KeyDefault = "0"
@@ -582,6 +584,8 @@ ErrHandler:
                     ' Soft_Limit_enable is 1.
                     If Soft_Limit_enable(j) = 1 Then
                         Call B_8158_enable_soft_limit(j, Soft_Limit_mode(j))
+                    Else
+                        Call B_8158_disable_soft_limit(j)
                     End If
                     Call B_8158_enable_sd(j, sd_enable(j))
                     ' Servo logic is set after the alarm, limit and homing settings for the same
@@ -597,7 +601,9 @@ ErrHandler:
 
             End If
         Next i
+        Finally
         Me.Cursor = SavedCursor
+        End Try
     End Sub
 
 End Class

@@ -174,6 +174,7 @@ ErrHandler:
         Dim Curcor_bak As System.Windows.Forms.Cursor
         Curcor_bak = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
+        Try
         ' DesFile is shared state; after this method returns it points at 8102MC.ini.
         DesFile = WinDir & "\8102.ini"
         ch_temp = New String(Chr(0), 255)
@@ -361,6 +362,9 @@ ErrHandler:
                     ch_temp = New String(Chr(0), 255)
                     nSize = GetPrivateProfileString(mystr, "Speed_range", "0", ch_temp, 256, DesFile)
                     Speed_range(k) = CDbl(ch_temp)
+                    If Speed_range(k) = 0.0# Then
+                        Speed_range(k) = 100000.0#
+                    End If
 
                     ch_temp = New String(Chr(0), 255)
                     nSize = GetPrivateProfileString(mystr, "Fix_speed_flag", "0", ch_temp, 256, DesFile)
@@ -428,7 +432,7 @@ ErrHandler:
                     Home_mode(k) = CInt(ch_temp)
 
                     ' Every conversion to Short raises OverflowException outside -32768 to 32767.
-                    ' The method then stops partway, and the cursor is not restored.
+                    ' The method then stops partway, and the cursor is still restored.
                     Call B_8102_set_limit_logic(k, LIMIT_Logic(k))
                     Call B_8102_set_pcs_logic(k, pcs_logic(k))
                     Call B_8102_set_ltc_logic(k, ltc_logic(k))
@@ -453,11 +457,13 @@ ErrHandler:
                     Call B_8102_set_limit_mode(k, Limit_mode(k))
 
                     ' The soft limit is enabled only when the flag is exactly 1. Any other value
-                    ' makes no call at all, so the card's soft limit state is left as it was.
+                    ' disables it.
                     If Soft_Limit_enable(k) = 1 Then
                         Call B_8102_enable_soft_limit(k, Soft_Limit_mode(k))
+                    Else
+                        Call B_8102_disable_soft_limit(k)
                     End If
-                    ' Unlike the soft limit, the SD enable value is always sent, so 0 disables it.
+                    ' The SD enable value is always sent, so 0 disables it.
                     Call B_8102_enable_sd(k, sd_enable(k))
                     Call B_8102_set_servo(k, SVON_logic(k))
                     Call B_8102_set_motion_int_factor(k, int_factor(k))
@@ -473,7 +479,9 @@ ErrHandler:
         Next
         ' Puts back the cursor saved at entry, which was replaced by the wait cursor while the
         ' files were read.
+        Finally
         Me.Cursor = Curcor_bak
+        End Try
 
     End Sub
 End Class

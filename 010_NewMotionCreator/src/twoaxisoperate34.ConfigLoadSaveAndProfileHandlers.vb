@@ -60,6 +60,7 @@ End Sub
         If Dir(DesFile) <> "" Then
             ' File number 1 is fixed, so it must not be open elsewhere when this runs.
             FileOpen(1, DesFile, OpenMode.Input, OpenAccess.Read)
+            Try
             Dim z As Byte
             ' A Byte counter is enough, since indices run only from 0 to 47.
             For z = 0 To 47
@@ -119,7 +120,9 @@ End Sub
             For z = 0 To 47
                 Input(1, SCALING_factor_ratio_340(z))
             Next z
+            Finally
             FileClose(1)
+            End Try
         Else
             'Setup base value
             Dim i, j As Byte
@@ -189,9 +192,14 @@ Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArg
     ' bolInRWData stays True for the whole write and the message box. It goes back to False only
     ' after the message is closed.
     bolInRWData = True
-    Save_Config34()
-    MsgBox("Save to " & WinDir & "\8134.par")
-    bolInRWData = False
+    Try
+        Save_Config34()
+        MsgBox("Save to " & WinDir & "\8134.par")
+    Catch ex As Exception
+        MsgBox(ex.Message)
+    Finally
+        bolInRWData = False
+    End Try
 End Sub
 	
 Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click

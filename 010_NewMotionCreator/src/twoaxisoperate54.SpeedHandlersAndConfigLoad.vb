@@ -243,6 +243,7 @@ wrong:
         ' The caller's cursor is kept here and put back at the end of the load.
         NowCursor = Cursor
         Cursor = Cursors.WaitCursor
+        Try
 
         DesFile = WinDir & "\8154.ini"
 
@@ -511,6 +512,9 @@ wrong:
                     result = GetPrivateProfileString(al_Section, al_Key, "0", temp, 256, DesFile)
 
                     Speed_range(jj) = temp
+                    If Speed_range(jj) = 0 Then
+                        Speed_range(jj) = 100000
+                    End If
 
                     temp = New String(Chr(0), 255)
                     al_Key = "Fix_speed_flag"
@@ -646,6 +650,8 @@ wrong:
 
                     If Soft_Limit_enable(jj) = 1 Then
                         Call B_8154_enable_soft_limit(jj, Soft_Limit_mode(jj))
+                    Else
+                        Call B_8154_disable_soft_limit(jj)
                     End If
 
 
@@ -666,8 +672,10 @@ wrong:
         Next i
 
 
-        ' The cursor is restored only when the load reaches this line.
+        ' The cursor is restored however the load ends.
+        Finally
         Cursor = NowCursor 'NewlyCursor reset
+        End Try
     End Sub
 
 End Class

@@ -224,6 +224,7 @@ Err_Handler:
         ' configured.
         SaveCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Try
         DesFile = WinDir & "\8158.ini"
 
         strData = New String(Chr(0), 255)
@@ -364,6 +365,7 @@ Err_Handler:
                     strData = New String(Chr(0), 255)
                     RetVal = GetPrivateProfileString(AxisStr, "Speed_range", "0", strData, 256, DesFile)
                     Speed_range(axis) = CDbl(strData)
+                    If Speed_range(axis) = 0.0# Then Speed_range(axis) = 100000.0#
                     strData = New String(Chr(0), 255)
                     RetVal = GetPrivateProfileString(AxisStr, "Fix_speed_flag", "0", strData, 256, DesFile)
                     Fix_speed_flag(axis) = CInt(strData)
@@ -442,15 +444,15 @@ Err_Handler:
 
                     PCI_8158.B_8158_set_limit_mode(axis, Limit_mode(axis))
 
-                    ' Only a flag of exactly 1 enables soft limits. Any other value makes no
-                    ' soft-limit call at all, so the card keeps whatever soft-limit state it
-                    ' already had.
+                    ' Only a flag of exactly 1 enables soft limits. Any other value disables
+                    ' them.
                     If Soft_Limit_enable(axis) = 1 Then
                         PCI_8158.B_8158_enable_soft_limit(axis, Soft_Limit_mode(axis))
+                    Else
+                        PCI_8158.B_8158_disable_soft_limit(axis)
                     End If
 
-                    ' Unlike the soft limit, this call is made for every axis whatever the stored
-                    ' value is.
+                    ' This call is made for every axis whatever the stored value is.
                     PCI_8158.B_8158_enable_sd(axis, sd_enable(axis))
 
                     PCI_8158.B_8158_set_servo(axis, SVON_logic(axis))
@@ -465,7 +467,9 @@ Err_Handler:
             End If
         Next
 
+        Finally
         Me.Cursor = SaveCursor
+        End Try
     End Sub
 #End Region
 End Class

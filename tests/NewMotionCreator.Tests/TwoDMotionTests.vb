@@ -65,4 +65,53 @@ Public Class TwoDMotionTests
 		P.Run(Sub() XYInterpolation64a.cmd_STOP.PerformClick())
 		Assert.Equal({1200.0, -800.0}, {x, y})
 	End Sub
+
+	''' <summary>On the 8102 2D screen Run, held for a second, starts the typed relative line move once, however soon it ends.</summary>
+	<Fact>
+	Public Sub TwoDMotion02RunHeldStartsOneRelativeMove()
+		P.OpenNode("PCI-8102\Functions\2D-Motion")
+		Dim startX, startY, x, y As Double
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, startX)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(1, startY)
+		P.Run(Sub()
+			      TwoDMotion02a.O_Mode0.Checked = True
+			      TwoDMotion02a.cbo_Operation_Mode.SelectedIndex = 1
+			      TwoDMotion02a.T_MVel.Text = "100000"
+			      TwoDMotion02a.Distance1.Text = "100"
+			      TwoDMotion02a.Distance2.Text = "50"
+			      ProgramFixture.Mouse(TwoDMotion02a.DBoolean1.Controls(0), MouseButtons.Left, 24, 19, "OnMouseDown")
+		      End Sub)
+		Threading.Thread.Sleep(1200)
+		P.Run(Sub() ProgramFixture.Mouse(TwoDMotion02a.DBoolean1.Controls(0), MouseButtons.Left, 24, 19, "OnMouseUp"))
+		Threading.Thread.Sleep(500)
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, x)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(1, y)
+		Assert.Equal({startX + 100, startY + 50}, {x, y})
+	End Sub
+
+	''' <summary>Emptying the jog max-velocity box of the 8102 2D screen, to type a new value, leaves the screen jogging X.</summary>
+	<Fact>
+	Public Sub TwoDMotion02JogsAfterTheJogVelocityBoxWasEmptied()
+		P.OpenNode("PCI-8102\Functions\2D-Motion")
+		Dim startX, x As Double
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, startX)
+		P.Run(Sub()
+			      TwoDMotion02a.O_Mode2.Checked = True
+			      TwoDMotion02a.B_IJog.Checked = True
+			      TwoDMotion02a.T_Step.Text = "300"
+			      TwoDMotion02a.T_JogMVel.Text = ""
+		      End Sub)
+		Threading.Thread.Sleep(400)
+		P.Run(Sub()
+			      TwoDMotion02a.T_JogMVel.Text = "1000"
+			      ProgramFixture.Mouse(TwoDMotion02a.C_XF, MouseButtons.Left, 5, 5, "OnMouseDown")
+		      End Sub)
+		Threading.Thread.Sleep(300)
+		P.Run(Sub() ProgramFixture.Mouse(TwoDMotion02a.C_XF, MouseButtons.Left, 5, 5, "OnMouseUp"))
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, x) = 0 AndAlso x > startX)
+		Assert.True(x > startX)
+	End Sub
 End Class
