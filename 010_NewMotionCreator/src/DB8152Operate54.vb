@@ -105,14 +105,7 @@ Partial Friend Class DB8152Operate54
             ' Any other state disables them for the whole move.
             If e.state = 0 Then
                 in_move = 0
-                Next_Card.Enabled = True
-                Setup_Config.Enabled = True
-                Save_Config.Enabled = True
-                Set_ECAM_Tab_Bn.Enabled = True
-                Set_Comp_data_Bn.Enabled = True
-                Set_Master_Position_Bn.Enabled = True
-                Set_Slave_Position_Bn.Enabled = True
-                Set_Slave_Comm_Bn.Enabled = True
+                EnableSetupButtons()
                 DBoolean2go = False
                 Exit Sub
             Else
@@ -236,14 +229,7 @@ moveReleased:
         ' Both move buttons are released when nothing was started, so the setup buttons are
         ' enabled again.
         If DBoolean2.GetState(0) = 0 And DBoolean2.GetState(1) = 0 Then
-            Next_Card.Enabled = True
-            Setup_Config.Enabled = True
-            Save_Config.Enabled = True
-            Set_ECAM_Tab_Bn.Enabled = True
-            Set_Comp_data_Bn.Enabled = True
-            Set_Master_Position_Bn.Enabled = True
-            Set_Slave_Position_Bn.Enabled = True
-            Set_Slave_Comm_Bn.Enabled = True
+            EnableSetupButtons()
         End If
         Exit Sub
 moveErr:
@@ -251,6 +237,18 @@ moveErr:
         DBoolean2.SetState(1, 0)
         DBoolean2go = False
         Resume moveReleased
+    End Sub
+
+    ''' <summary>Enables the setup buttons that a move press disables.</summary>
+    Private Sub EnableSetupButtons()
+        Next_Card.Enabled = True
+        Setup_Config.Enabled = True
+        Save_Config.Enabled = True
+        Set_ECAM_Tab_Bn.Enabled = True
+        Set_Comp_data_Bn.Enabled = True
+        Set_Master_Position_Bn.Enabled = True
+        Set_Slave_Position_Bn.Enabled = True
+        Set_Slave_Comm_Bn.Enabled = True
     End Sub
 
     Private Sub DB8152Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -543,14 +541,7 @@ errhandle:
             System.Threading.Thread.Sleep(300)
             DBoolean3.SetState(0, 0)
 
-            Next_Card.Enabled = True
-            Setup_Config.Enabled = True
-            Save_Config.Enabled = True
-            Set_ECAM_Tab_Bn.Enabled = True
-            Set_Comp_data_Bn.Enabled = True
-            Set_Master_Position_Bn.Enabled = True
-            Set_Slave_Position_Bn.Enabled = True
-            Set_Slave_Comm_Bn.Enabled = True
+            EnableSetupButtons()
         End If
 
     End Sub

@@ -108,14 +108,7 @@ Partial Friend Class DB8152Operate58
                 ' configuration buttons that are disabled below for the length of a move.
                 If e.state = 0 Then
                     in_move = 0
-                    Me.Next_Card.Enabled = True
-                    Me.Setup_Config.Enabled = True
-                    Me.Save_Config.Enabled = True
-                    Me.Set_ECAM_Tab_Bn.Enabled = True
-                    Me.Set_Comp_data_Bn.Enabled = True
-                    Me.Set_Master_Position_Bn.Enabled = True
-                    Me.Set_Slave_Position_Bn.Enabled = True
-                    Me.Set_Slave_Comm_Bn.Enabled = True
+                    EnableSetupButtons()
                     DBoolean2go = False
                 Else
                     Me.Next_Card.Enabled = False
@@ -250,14 +243,7 @@ Partial Friend Class DB8152Operate58
                     ' Both direction buttons are released when nothing was started, so the
                     ' configuration buttons are enabled again.
                     If Me.DBoolean2.GetState(0) = 0 And Me.DBoolean2.GetState(1) = 0 Then
-                        Me.Next_Card.Enabled = True
-                        Me.Setup_Config.Enabled = True
-                        Me.Save_Config.Enabled = True
-                        Me.Set_ECAM_Tab_Bn.Enabled = True
-                        Me.Set_Comp_data_Bn.Enabled = True
-                        Me.Set_Master_Position_Bn.Enabled = True
-                        Me.Set_Slave_Position_Bn.Enabled = True
-                        Me.Set_Slave_Comm_Bn.Enabled = True
+                        EnableSetupButtons()
                     End If
                     DBoolean2go = False
                 End If
@@ -522,15 +508,20 @@ ErrHandler:
             System.Threading.Thread.Sleep(300)
             Call Me.DBoolean3.SetState(0, 0)
             ' These re-enable the same buttons that a motion press disabled.
-            Me.Next_Card.Enabled = True
-            Me.Setup_Config.Enabled = True
-            Me.Save_Config.Enabled = True
-            Me.Set_ECAM_Tab_Bn.Enabled = True
-            Me.Set_Comp_data_Bn.Enabled = True
-            Me.Set_Master_Position_Bn.Enabled = True
-            Me.Set_Slave_Position_Bn.Enabled = True
-            Me.Set_Slave_Comm_Bn.Enabled = True
+            EnableSetupButtons()
         End If
+    End Sub
+
+    ''' <summary>Enables the setup buttons that a move press disables.</summary>
+    Private Sub EnableSetupButtons()
+        Me.Next_Card.Enabled = True
+        Me.Setup_Config.Enabled = True
+        Me.Save_Config.Enabled = True
+        Me.Set_ECAM_Tab_Bn.Enabled = True
+        Me.Set_Comp_data_Bn.Enabled = True
+        Me.Set_Master_Position_Bn.Enabled = True
+        Me.Set_Slave_Position_Bn.Enabled = True
+        Me.Set_Slave_Comm_Bn.Enabled = True
     End Sub
 
     Private Sub Next_Card_Click(sender As Object, e As EventArgs) Handles Next_Card.Click
