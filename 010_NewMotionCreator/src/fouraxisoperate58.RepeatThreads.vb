@@ -79,7 +79,7 @@ Partial Class fouraxisoperate58
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                        in_move(i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                     End If
                                     ' Profile 0 takes the trapezoidal start and 1 the S-curve
                                     ' start, which adds the vsacc and vsdec values. Any other
@@ -90,7 +90,7 @@ Partial Class fouraxisoperate58
                                         ' poll that finds the axis idle plans the opposite leg and
                                         ' applies the delay again.
                                         move_index = 1
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                         ' Direction comes from the card's target compared with the
                                         ' position read just after the start. If they are equal,
@@ -105,7 +105,7 @@ Partial Class fouraxisoperate58
                                         End If
                                     ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                         move_index = 1
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                         B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                         Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -123,11 +123,11 @@ Partial Class fouraxisoperate58
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                        in_move(i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                     End If
                                     If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                         move_index = 2
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                         Call B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                         Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -138,7 +138,7 @@ Partial Class fouraxisoperate58
                                         End If
                                     ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                         move_index = 2
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                         B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                         Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -166,11 +166,11 @@ Partial Class fouraxisoperate58
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                        in_move(i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                     End If
                                     If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                         move_index = 1
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                         ' Direction follows the sign of rel; rel = 0 records -1 on
                                         ' this leg.
@@ -181,7 +181,7 @@ Partial Class fouraxisoperate58
                                         End If
                                     ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                         move_index = 1
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
                                             move_direction(intChoiceAxisNoa(i)) = 1
@@ -197,11 +197,11 @@ Partial Class fouraxisoperate58
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                         End If
                                     ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                        in_move(i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                     End If
                                     If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                         move_index = 2
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         ' The return leg negates rel to undo the previous leg, and
                                         ' its direction is the inverse sign, so rel = 0 records 1
                                         ' here.
@@ -213,7 +213,7 @@ Partial Class fouraxisoperate58
                                         End If
                                     ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                         move_index = 2
-                                        in_move(i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                         B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
                                             move_direction(intChoiceAxisNoa(i)) = -1
@@ -239,11 +239,11 @@ Partial Class fouraxisoperate58
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                    in_move(i) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                 End If
                                 If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                     move_index = 1
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                     B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                     Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -254,7 +254,7 @@ Partial Class fouraxisoperate58
                                     End If
                                 ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                     move_index = 1
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs1(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                     B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                     Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -272,11 +272,11 @@ Partial Class fouraxisoperate58
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                    in_move(i) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                 End If
                                 If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                     move_index = 2
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_ta_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                     B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                     Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -287,7 +287,7 @@ Partial Class fouraxisoperate58
                                     End If
                                 ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                     move_index = 2
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_sa_move(intChoiceAxisNoa(i), Single_axis_move_position_abs2(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                     B_8158_get_target_pos(intChoiceAxisNoa(i), target_position)
                                     Call B_8158_get_position(intChoiceAxisNoa(i), current_position)
@@ -314,11 +314,11 @@ Partial Class fouraxisoperate58
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                    in_move(i) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                 End If
                                 If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                     move_index = 1
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_tr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
@@ -327,7 +327,7 @@ Partial Class fouraxisoperate58
                                     End If
                                 ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                     move_index = 1
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_sr_move(intChoiceAxisNoa(i), Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
                                         move_direction(intChoiceAxisNoa(i)) = 1
@@ -343,11 +343,11 @@ Partial Class fouraxisoperate58
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(i), 3, curMove)
                                     End If
                                 ElseIf in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) = 0 Then
-                                    in_move(i) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(i), 3, 1)
                                 End If
                                 If in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 0 Then
                                     move_index = 2
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_tr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
                                         move_direction(intChoiceAxisNoa(i)) = -1
@@ -356,7 +356,7 @@ Partial Class fouraxisoperate58
                                     End If
                                 ElseIf in_move(i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(i)) = 1 Then
                                     move_index = 2
-                                    in_move(i) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(i), 1, 3) <> 3 Then Exit Do
                                     B_8158_start_sr_move(intChoiceAxisNoa(i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(i)), Single_axis_move_speed_min(intChoiceAxisNoa(i)), Single_axis_move_speed_max(intChoiceAxisNoa(i)), Single_axis_move_time_acc(intChoiceAxisNoa(i)), Single_axis_move_time_dec(intChoiceAxisNoa(i)), Single_axis_move_s_vsacc(intChoiceAxisNoa(i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(i)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(i)) > 0 Then
                                         move_direction(intChoiceAxisNoa(i)) = -1
