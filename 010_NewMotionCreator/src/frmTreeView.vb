@@ -730,15 +730,16 @@ Partial Public Class frmTreeView
 
                         Operate34a.Location = New System.Drawing.Point(260, 0)
                         Operate34a.Size = New System.Drawing.Size(760, 650)
-                        ' Only Show is retried, on the same instance. Every exception is caught
-                        ' and the attempt repeated with no limit, so the loop ends only once Show
-                        ' returns normally.
+                        ' Only Show is called, on the same instance. An exception from Show disposes
+                        ' the instance, is reported and leaves, so the loop body runs once.
                         Do
                             Try
                                 [Global].Operate34a.Show()
                                 j = True
                             Catch ex As Exception
-                                j = False
+                                [Global].Operate34a.Dispose()
+                                MsgBox(ex.Message)
+                                Exit Sub
                             End Try
                         Loop Until j = True
                     End If
@@ -1228,7 +1229,7 @@ Partial Public Class frmTreeView
                         [Global].Operate64a.Show()
                     Else
                         ' Unlike the PCI-8134 loop, each attempt builds a new instance before
-                        ' Show. Exceptions are swallowed and retried with no limit.
+                        ' Show. An exception disposes the instance, is reported and leaves.
                         Do
                             Try
                                 [Global].Operate64a = New Operate64
@@ -1238,12 +1239,14 @@ Partial Public Class frmTreeView
                                 Operate64a.Size = New System.Drawing.Size(760, 650)
 
                                 [Global].Operate64a.Show()
-                                ' j is shared by all retry loops in this method. Each loop assigns
+                                ' j is shared by all these loops in this method. Each loop assigns
                                 ' it before testing, so a value left from an earlier branch has no
                                 ' effect.
                                 j = True
                             Catch ex As Exception
-                                j = False
+                                If [Global].Operate64a IsNot Nothing Then [Global].Operate64a.Dispose()
+                                MsgBox(ex.Message)
+                                Exit Sub
                             End Try
                         Loop Until j = True
 
@@ -1264,7 +1267,9 @@ Partial Public Class frmTreeView
                                 [Global].twoaxisoperate64a.Show()
                                 j = True
                             Catch ex As Exception
-                                j = False
+                                If [Global].twoaxisoperate64a IsNot Nothing Then [Global].twoaxisoperate64a.Dispose()
+                                MsgBox(ex.Message)
+                                Exit Sub
                             End Try
                         Loop Until j = True
 
@@ -1285,7 +1290,9 @@ Partial Public Class frmTreeView
                                 [Global].fouraxisoperate64a.Show()
                                 j = True
                             Catch ex As Exception
-                                j = False
+                                If [Global].fouraxisoperate64a IsNot Nothing Then [Global].fouraxisoperate64a.Dispose()
+                                MsgBox(ex.Message)
+                                Exit Sub
                             End Try
                         Loop Until j = True
 
