@@ -216,11 +216,11 @@ Partial Friend Class twoaxisoperate02
 
             Case "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" & vbCrLf
 
             Case "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" & vbCrLf
 
             Case "Start_Velocity_2"
                 txtfrmhelp = "Single_axis_move_speed_min(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)"
@@ -267,11 +267,11 @@ Partial Friend Class twoaxisoperate02
 
             Case "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" & vbCrLf
 
             Case "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" & vbCrLf
 
             ' The servo-on snippets first store the logic level per axis and then pass the stored
             ' value to B_8102_set_servo.
