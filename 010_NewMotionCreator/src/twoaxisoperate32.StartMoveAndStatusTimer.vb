@@ -134,7 +134,7 @@ Partial Friend Class twoaxisoperate32
 
                         Else
 
-                            B_8132_start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1.0#, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index)))
+                            B_8132_start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1.0#, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), System.Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), System.Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
                             If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
                                 move_direction(intChoiceAxisNoa(Index)) = 1
                             Else
@@ -252,7 +252,7 @@ Partial Friend Class twoaxisoperate32
 
                         Else
 
-                            B_8132_start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1.0#, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index)))
+                            B_8132_start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1.0#, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), System.Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), System.Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
                             If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
                                 move_direction(intChoiceAxisNoa(Index)) = -1
                             Else
