@@ -268,7 +268,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(stepx)) = -1
                                         End If
-                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * 1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), MP_Acceleration(intChoiceAxisNoa(stepx)), MP_Deceleration(intChoiceAxisNoa(stepx)))
+                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * 1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(stepx))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(stepx))))
                                     End If
                                 Else
                                     ' S-curve relative strokes always use rs_move with no
@@ -302,7 +302,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(stepx)) = 1
                                         End If
-                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * -1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), MP_Acceleration(intChoiceAxisNoa(stepx)), MP_Deceleration(intChoiceAxisNoa(stepx)))
+                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * -1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(stepx))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(stepx))))
                                     End If
                                 Else
                                     If OM_Distance(intChoiceAxisNoa(stepx)) > 0 Then
@@ -335,7 +335,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(stepx)) = 1
                                         End If
-                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * -1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), MP_Acceleration(intChoiceAxisNoa(stepx)), MP_Deceleration(intChoiceAxisNoa(stepx)))
+                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * -1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(stepx))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(stepx))))
                                     End If
                                 Else
                                     If OM_Distance(intChoiceAxisNoa(stepx)) > 0 Then
@@ -364,7 +364,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(stepx)) = -1
                                         End If
-                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * 1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), MP_Acceleration(intChoiceAxisNoa(stepx)), MP_Deceleration(intChoiceAxisNoa(stepx)))
+                                        Call Pci_8132.B_8132_t_move(intChoiceAxisNoa(stepx), OM_Distance(intChoiceAxisNoa(stepx)) * 1, MP_Start_vel(intChoiceAxisNoa(stepx)), MP_Max_vel(intChoiceAxisNoa(stepx)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(stepx))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(stepx))))
                                     End If
                                 Else
                                     If OM_Distance(intChoiceAxisNoa(stepx)) > 0 Then

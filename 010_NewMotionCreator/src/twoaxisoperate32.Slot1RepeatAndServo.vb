@@ -252,7 +252,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
                                         End If
-                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * 1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an)), MP_Deceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
+                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * 1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(an)))) '單軸T曲線運動指令
                                     End If
                                 Else 'S Curve Mode
                                     '確定運動方向
@@ -289,7 +289,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         End If
-                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * -1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an)), MP_Deceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
+                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * -1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(an)))) '單軸T曲線運動指令
                                     End If
                                 Else 'S Curve Mode
                                     '確定運動方向
@@ -325,7 +325,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = 1
                                         End If
-                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * -1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an)), MP_Deceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
+                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * -1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(an)))) '單軸T曲線運動指令
                                     End If
                                 Else 'S Curve Mode
                                     '確定運動方向
@@ -357,7 +357,7 @@ Partial Friend Class twoaxisoperate32
                                         Else
                                             move_direction(intChoiceAxisNoa(an)) = -1
                                         End If
-                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * 1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), MP_Acceleration(intChoiceAxisNoa(an)), MP_Deceleration(intChoiceAxisNoa(an))) '單軸T曲線運動指令
+                                        Pci_8132.B_8132_t_move(intChoiceAxisNoa(an), OM_Distance(intChoiceAxisNoa(an)) * 1, MP_Start_vel(intChoiceAxisNoa(an)), MP_Max_vel(intChoiceAxisNoa(an)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(an))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(an)))) '單軸T曲線運動指令
                                     End If
                                 Else 'S Curve Mode
                                     '確定運動方向
