@@ -252,10 +252,10 @@ Partial Friend Class twoaxisoperate54
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo1) = 1"
             Case "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" & vbCrLf
             Case "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" & vbCrLf
             Case "Start_Velocity_2"
                 txtfrmhelp = "Single_axis_move_speed_min(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)"
             Case "Maximum_Velocity_2"
@@ -287,10 +287,10 @@ Partial Friend Class twoaxisoperate54
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo2) = 1"
             Case "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" & vbCrLf
             Case "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" & vbCrLf
             ' The servo-on snippets show two lines: the logic value is stored for the axis, then
             ' it is passed to the card for that same axis.
             Case "grp_SVON_logic_A_0"
