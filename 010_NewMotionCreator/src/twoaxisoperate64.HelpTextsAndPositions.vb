@@ -178,10 +178,10 @@ Partial Friend Class twoaxisoperate64
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo1) = 1"
             Case "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" & vbCrLf
             Case "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" & vbCrLf
 
                 '--------------------------------
             Case "Start_Velocity_2"
@@ -215,10 +215,10 @@ Partial Friend Class twoaxisoperate64
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo2) = 1"
             Case "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" & vbCrLf
             Case "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" & vbCrLf
 
                 '-----------------------------------]
             Case "grp_SVON_logic_A_0"
