@@ -208,7 +208,7 @@ Partial Friend Class fouraxisoperate44
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         ' With a zero delay, the next leg starts on the same poll
                                         ' that saw the axis done.
-                                        in_move(repeat_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, 1)
                                     End If
                                     ' Profile 0 uses the T-curve move and profile 1 uses the
                                     ' S-curve move, matching the Vel_T_Curve and Vel_S_Curve help
@@ -216,7 +216,7 @@ Partial Friend Class fouraxisoperate44
                                     ' in_move at 3.
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         nextLeg0 = 1
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         ' nextLeg0 is flipped and in_move is set back to 1 before the
                                         ' call, so the next done poll starts the opposite leg.
                                         ' Arguments are distance, start speed, top speed and
@@ -231,7 +231,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
                                         nextLeg0 = 1
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
                                             move_direction(intChoiceAxisNoa(repeat_i)) = 1
@@ -247,14 +247,14 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        in_move(repeat_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, 1)
                                     End If
                                     ' Return leg. With distance 1000, the legs alternate +1000,
                                     ' -1000, +1000, so the axis swings between its start point and
                                     ' start + 1000.
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         nextLeg0 = 2
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         ' Negating the stored distance reverses the leg without
                                         ' changing the array. The recorded direction is therefore
                                         ' the opposite of the forward leg's.
@@ -266,7 +266,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
                                         nextLeg0 = 2
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
@@ -297,11 +297,11 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        in_move(repeat_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, 1)
                                     End If
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         nextLeg0 = 1
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         B_8144_start_tr_move(intChoiceAxisNoa(repeat_i), Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
                                             move_direction(intChoiceAxisNoa(repeat_i)) = 1
@@ -310,7 +310,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
                                         nextLeg0 = 1
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
                                             move_direction(intChoiceAxisNoa(repeat_i)) = 1
@@ -326,11 +326,11 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, curMove)
                                         End If
                                     ElseIf (in_move(repeat_i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(repeat_i)) = 0) Then
-                                        in_move(repeat_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 3, 1)
                                     End If
                                     If (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 0) Then
                                         nextLeg0 = 2
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         B_8144_start_tr_move(intChoiceAxisNoa(repeat_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
@@ -339,7 +339,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf (in_move(repeat_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(repeat_i)) = 1) Then
                                         nextLeg0 = 2
-                                        in_move(repeat_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(repeat_i), 1, 3) <> 3 Then Exit Do
                                         B_8144_start_sr_move(intChoiceAxisNoa(repeat_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_min(intChoiceAxisNoa(repeat_i)), Single_axis_move_speed_max(intChoiceAxisNoa(repeat_i)), Single_axis_move_time_acc(intChoiceAxisNoa(repeat_i)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(repeat_i)) > 0) Then
                                             move_direction(intChoiceAxisNoa(repeat_i)) = -1
