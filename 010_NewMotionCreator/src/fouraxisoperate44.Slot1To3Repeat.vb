@@ -92,7 +92,7 @@ Partial Friend Class fouraxisoperate44
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
                                         ' With a zero delay, in_move goes straight to 3, so the
                                         ' next move starts within this same poll.
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
@@ -106,7 +106,7 @@ Partial Friend Class fouraxisoperate44
                                         ' pause runs again once it ends. If 3 were left here, the
                                         ' next finished poll would start the following move with
                                         ' no pause.
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         ' Arguments are the card axis, the relative distance, then
                                         ' this axis's minimum speed, maximum speed and
                                         ' acceleration time. All are looked up by card axis
@@ -125,7 +125,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg1 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -150,7 +150,7 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
@@ -158,7 +158,7 @@ Partial Friend Class fouraxisoperate44
                                         ' Flip back so the next finished poll starts the forward
                                         ' move again.
                                         nextLeg1 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         ' The return move uses the negated distance, so each pair
                                         ' of moves ends where it began. With a distance of 5000
                                         ' the axis moves +5000, then -5000, and repeats.
@@ -175,7 +175,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg1 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -215,13 +215,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg1 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -232,7 +232,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg1 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -254,13 +254,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg1 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -271,7 +271,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg1 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                   -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -343,13 +343,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg2 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -360,7 +360,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg2 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -382,13 +382,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg2 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -399,7 +399,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg2 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -436,13 +436,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg2 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -453,7 +453,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg2 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -475,13 +475,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg2 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -492,7 +492,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg2 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                   -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -561,13 +561,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg3 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -578,7 +578,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg3 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -600,13 +600,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg3 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -617,7 +617,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg3 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -654,13 +654,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg3 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -671,7 +671,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg3 = 1
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
 
@@ -693,13 +693,13 @@ Partial Friend Class fouraxisoperate44
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axI), 3, curMove)
                                         End If
                                     ElseIf in_move(axI) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axI)) = 0 Then
-                                        in_move(axI) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axI), 3, 1)
                                     End If
                                     ' ********************************************************
 
                                     If in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 0 Then
                                         nextLeg3 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
@@ -710,7 +710,7 @@ Partial Friend Class fouraxisoperate44
                                         End If
                                     ElseIf in_move(axI) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axI)) = 1 Then
                                         nextLeg3 = 2
-                                        in_move(axI) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axI), 1, 3) <> 3 Then Exit Do
                                         Call PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa(axI), _
                                     -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axI)), Single_axis_move_speed_min(intChoiceAxisNoa(axI)), Single_axis_move_speed_max(intChoiceAxisNoa(axI)), Single_axis_move_time_acc(intChoiceAxisNoa(axI)))
                                         ' do move
