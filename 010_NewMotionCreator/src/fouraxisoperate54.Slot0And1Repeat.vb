@@ -72,7 +72,7 @@ Partial Class fouraxisoperate54
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 ' With no dwell, the next leg starts in this same pass.
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             ' nextLeg1 and in_move are updated before the start call. The next time
@@ -80,7 +80,7 @@ Partial Class fouraxisoperate54
                             ' leg.
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg1 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 ' Trapezoidal absolute move to abs1.
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
@@ -99,7 +99,7 @@ Partial Class fouraxisoperate54
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg1 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -119,12 +119,12 @@ Partial Class fouraxisoperate54
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg1 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -137,7 +137,7 @@ Partial Class fouraxisoperate54
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg1 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -168,12 +168,12 @@ Partial Class fouraxisoperate54
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg1 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -185,7 +185,7 @@ Partial Class fouraxisoperate54
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg1 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -203,12 +203,12 @@ Partial Class fouraxisoperate54
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg1 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 ' The negated distance brings the axis back to the start of the
                                 ' forward leg.
@@ -222,7 +222,7 @@ Partial Class fouraxisoperate54
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg1 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -251,12 +251,12 @@ Partial Class fouraxisoperate54
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg1 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -269,7 +269,7 @@ Partial Class fouraxisoperate54
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg1 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -289,12 +289,12 @@ Partial Class fouraxisoperate54
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg1 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -307,7 +307,7 @@ Partial Class fouraxisoperate54
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg1 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -337,12 +337,12 @@ Partial Class fouraxisoperate54
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg1 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -353,7 +353,7 @@ Partial Class fouraxisoperate54
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg1 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -371,12 +371,12 @@ Partial Class fouraxisoperate54
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg1 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -387,7 +387,7 @@ Partial Class fouraxisoperate54
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg1 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -452,12 +452,12 @@ loop_end:
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg0 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -470,7 +470,7 @@ loop_end:
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg0 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -490,12 +490,12 @@ loop_end:
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg0 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -508,7 +508,7 @@ loop_end:
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg0 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -538,12 +538,12 @@ loop_end:
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg0 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -554,7 +554,7 @@ loop_end:
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg0 = 1
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -572,12 +572,12 @@ loop_end:
                                     If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                                 End If
                             ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                                in_move(intAxisNo) = 3
+                                System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                             End If
 
                             If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                                 nextLeg0 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -588,7 +588,7 @@ loop_end:
                                 End If
                             ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                                 nextLeg0 = 2
-                                in_move(intAxisNo) = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -616,12 +616,12 @@ loop_end:
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg0 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -634,7 +634,7 @@ loop_end:
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg0 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs1(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -654,12 +654,12 @@ loop_end:
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg0 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -672,7 +672,7 @@ loop_end:
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg0 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_abs2(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -701,12 +701,12 @@ loop_end:
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg0 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -717,7 +717,7 @@ loop_end:
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg0 = 1
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
@@ -735,12 +735,12 @@ loop_end:
                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, curMove)
                             End If
                         ElseIf in_move(intAxisNo) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intAxisNo)) = 0 Then
-                            in_move(intAxisNo) = 3
+                            System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 3, 1)
                         End If
 
                         If in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 0 Then
                             nextLeg0 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)))
 
@@ -751,7 +751,7 @@ loop_end:
                             End If
                         ElseIf in_move(intAxisNo) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intAxisNo)) = 1 Then
                             nextLeg0 = 2
-                            in_move(intAxisNo) = 1
+                            If System.Threading.Interlocked.CompareExchange(in_move(intAxisNo), 1, 3) <> 3 Then Exit Do
 
                             PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intAxisNo), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_min(intChoiceAxisNoa(intAxisNo)), Single_axis_move_speed_max(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_acc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_time_dec(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intAxisNo)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intAxisNo)))
 
