@@ -66,7 +66,7 @@ Partial Friend Class fouraxisoperate54
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-										in_move(Axisxx) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 									End If
 									' Profile 0 starts a T-curve move and 1 starts an S-curve
 									' move. Any other value leaves in_move at 3, so the loop spins
@@ -75,7 +75,7 @@ Partial Friend Class fouraxisoperate54
 										' nextLeg2 and in_move are updated before the start call,
 										' so the next completed move reverses the leg.
 										nextLeg2 = 1
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 										' The target and current position are read just after the
 										' start, while the axis is still near its start point. For
@@ -90,7 +90,7 @@ Partial Friend Class fouraxisoperate54
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 										nextLeg2 = 1
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -108,11 +108,11 @@ Partial Friend Class fouraxisoperate54
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-										in_move(Axisxx) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 									End If
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 										nextLeg2 = 2
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -123,7 +123,7 @@ Partial Friend Class fouraxisoperate54
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 										nextLeg2 = 2
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 										PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 										PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -150,11 +150,11 @@ Partial Friend Class fouraxisoperate54
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-										in_move(Axisxx) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 									End If
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 										nextLeg2 = 1
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 										' Direction comes from the sign of the distance. For
 										' example, rel 500 gives 1, and rel 0 gives -1.
@@ -165,7 +165,7 @@ Partial Friend Class fouraxisoperate54
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 										nextLeg2 = 1
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
 											move_direction(intChoiceAxisNoa(Axisxx)) = 1
@@ -181,11 +181,11 @@ Partial Friend Class fouraxisoperate54
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 										End If
 									ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-										in_move(Axisxx) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 									End If
 									If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 										nextLeg2 = 2
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										' This is the return leg with the distance negated. For
 										' rel 500 it moves -500, and the direction is recorded as
 										' -1.
@@ -199,7 +199,7 @@ Partial Friend Class fouraxisoperate54
 										End If
 									ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 										nextLeg2 = 2
-										in_move(Axisxx) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 										PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
 											move_direction(intChoiceAxisNoa(Axisxx)) = -1
@@ -225,11 +225,11 @@ Partial Friend Class fouraxisoperate54
 										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-									in_move(Axisxx) = 3
+									System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 									nextLeg2 = 1
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -240,7 +240,7 @@ Partial Friend Class fouraxisoperate54
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 									nextLeg2 = 1
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs1(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -258,11 +258,11 @@ Partial Friend Class fouraxisoperate54
 										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-									in_move(Axisxx) = 3
+									System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 									nextLeg2 = 2
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -273,7 +273,7 @@ Partial Friend Class fouraxisoperate54
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 									nextLeg2 = 2
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_abs2(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 									PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(Axisxx), targetPos)
 									PCI_8154.B_8154_get_position(intChoiceAxisNoa(Axisxx), currentPos)
@@ -299,11 +299,11 @@ Partial Friend Class fouraxisoperate54
 										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-									in_move(Axisxx) = 3
+									System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 									nextLeg2 = 1
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
@@ -312,7 +312,7 @@ Partial Friend Class fouraxisoperate54
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 									nextLeg2 = 1
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = 1
@@ -328,11 +328,11 @@ Partial Friend Class fouraxisoperate54
 										If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, curMove)
 									End If
 								ElseIf in_move(Axisxx) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Axisxx)) = 0 Then 	  	' no delay time
-									in_move(Axisxx) = 3
+									System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 3, 1)
 								End If
 								If in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 0 Then
 									nextLeg2 = 2
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(Axisxx), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
@@ -341,7 +341,7 @@ Partial Friend Class fouraxisoperate54
 									End If
 								ElseIf in_move(Axisxx) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Axisxx)) = 1 Then 'S.A.
 									nextLeg2 = 2
-									in_move(Axisxx) = 1
+									If System.Threading.Interlocked.CompareExchange(in_move(Axisxx), 1, 3) <> 3 Then Exit Do
 									PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(Axisxx), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_min(intChoiceAxisNoa(Axisxx)), Single_axis_move_speed_max(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_acc(intChoiceAxisNoa(Axisxx)), Single_axis_move_time_dec(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Axisxx)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Axisxx)))
 									If Single_axis_move_position_rel(intChoiceAxisNoa(Axisxx)) > 0 Then
 										move_direction(intChoiceAxisNoa(Axisxx)) = -1
