@@ -72,7 +72,7 @@ Partial Friend Class fouraxisoperate54
                                         ' With no delay the next leg starts in the same pass. If
                                         ' in_move is already 1 on entry, even the first leg waits
                                         ' for the pause. If it is 3, the first leg starts at once.
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     ' Profile 0 uses the trapezoidal call and profile 1 uses the
@@ -82,7 +82,7 @@ Partial Friend Class fouraxisoperate54
                                         k = 1
                                         ' in_move goes back to 1 before the move call, so the next
                                         ' pass waits for this leg and for the pause.
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
 
                                         ' Direction comes from the card's own target and the
@@ -98,7 +98,7 @@ Partial Friend Class fouraxisoperate54
                                         End If
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
 
                                         B_8154_get_target_pos(intChoiceAxisNoa(j), target_position)
@@ -122,12 +122,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         ' Second absolute leg. k goes back to 2 so the next leg
                                         ' returns to abs1.
                                         B_8154_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
@@ -144,7 +144,7 @@ Partial Friend Class fouraxisoperate54
 
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(j), target_position)
                                         B_8154_get_position(intChoiceAxisNoa(j), current_position)
@@ -176,12 +176,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_tr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         ' Direction here follows the sign of rel, not a position
                                         ' read. A rel of 0 gives -1 on this leg.
@@ -193,7 +193,7 @@ Partial Friend Class fouraxisoperate54
 
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = 1
@@ -210,12 +210,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         ' The return leg moves by -rel, so the direction is the
                                         ' opposite of the outbound leg. For example, rel 2000
                                         ' moves -2000 with direction -1, and rel 0 gives 1.
@@ -227,7 +227,7 @@ Partial Friend Class fouraxisoperate54
                                         End If
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = -1
@@ -255,12 +255,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
 
                                         B_8154_get_target_pos(intChoiceAxisNoa(j), target_position)
@@ -274,7 +274,7 @@ Partial Friend Class fouraxisoperate54
                                         End If
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(j), target_position)
                                         B_8154_get_position(intChoiceAxisNoa(j), current_position)
@@ -295,12 +295,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(j), target_position)
                                         B_8154_get_position(intChoiceAxisNoa(j), current_position)
@@ -313,7 +313,7 @@ Partial Friend Class fouraxisoperate54
 
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(j), target_position)
                                         B_8154_get_position(intChoiceAxisNoa(j), current_position)
@@ -343,12 +343,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_tr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = 1
@@ -358,7 +358,7 @@ Partial Friend Class fouraxisoperate54
 
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = 1
@@ -374,12 +374,12 @@ Partial Friend Class fouraxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(j), 3, curMove)
                                         End If
                                     ElseIf in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_tr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = -1
@@ -388,7 +388,7 @@ Partial Friend Class fouraxisoperate54
                                         End If
                                     ElseIf in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         k = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = -1
