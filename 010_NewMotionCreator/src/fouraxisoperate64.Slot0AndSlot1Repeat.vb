@@ -42,11 +42,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -57,7 +57,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1 'zsa
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -74,11 +74,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -89,7 +89,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2 'zsa
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -117,11 +117,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -130,7 +130,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -145,11 +145,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -158,7 +158,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -188,11 +188,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -203,7 +203,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1 'zsa
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -220,11 +220,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -235,7 +235,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
                                             B_8164_get_position(intChoiceAxisNoa(ScanDevice), currentPos)
@@ -263,11 +263,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -276,7 +276,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -291,11 +291,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -304,7 +304,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -404,7 +404,7 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         ' Profile 0 uses the trapezoid call and 1 uses the S-curve
                                         ' call. With any other profile, in_move stays at 3 and
@@ -416,7 +416,7 @@ Head1:
                                             nextLeg = 1 'zta
                                             ' Setting 1 again makes the next finish wait for the
                                             ' delay before the following leg.
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -434,7 +434,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1 'zsa
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -452,11 +452,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -468,7 +468,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2 'zsa
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -498,11 +498,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             ' The direction comes from the sign of rel alone. A
                                             ' rel of 0 records -1 here and 1 on the return leg.
@@ -513,7 +513,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -528,11 +528,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             ' The return leg is the same distance negated, so the
                                             ' axis ends each pair where it started. Example: rel =
                                             ' 500 moves +500 and then -500, recording 1 and then
@@ -545,7 +545,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -578,11 +578,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -594,7 +594,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1 'zsa
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs1(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -612,11 +612,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2 'zta
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -628,7 +628,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_abs2(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             'add it to judge move direction
                                             B_8164_get_target_pos(intChoiceAxisNoa(ScanDevice), targetPos)
@@ -658,11 +658,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -671,7 +671,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 1
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = 1
@@ -686,11 +686,11 @@ Head1:
                                                 If Not in_move(ScanDevice) = 0 Then in_move(ScanDevice) = 3
                                             End If
                                         ElseIf in_move(ScanDevice) = 1 And Single_axis_move_delay(intChoiceAxisNoa(ScanDevice)) = 0 Then
-                                            in_move(ScanDevice) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 3, 1)
                                         End If
                                         If in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 0 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
@@ -699,7 +699,7 @@ Head1:
                                             End If
                                         ElseIf in_move(ScanDevice) = 3 And Single_axis_move_profile(intChoiceAxisNoa(ScanDevice)) = 1 Then
                                             nextLeg = 2
-                                            in_move(ScanDevice) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(ScanDevice), 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa(ScanDevice), (-1) * Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_min(intChoiceAxisNoa(ScanDevice)), Single_axis_move_speed_max(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_acc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_time_dec(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsacc(intChoiceAxisNoa(ScanDevice)), Single_axis_move_s_vsdec(intChoiceAxisNoa(ScanDevice)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(ScanDevice)) > 0 Then 'positive direction
                                                 move_direction(intChoiceAxisNoa(ScanDevice)) = -1
