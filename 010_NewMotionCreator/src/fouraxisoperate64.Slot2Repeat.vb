@@ -128,7 +128,7 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     ' The dwell and the next leg happen in the same pass: in_move
                                     ' is 3 by the time this check runs.
@@ -136,7 +136,7 @@ Partial Friend Class fouraxisoperate64
                                         nextLeg = 1
                                         ' Back to 1, so the following leg waits for motion_done
                                         ' and the dwell again.
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs1(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
                                         Dim target_pos_c As Double
@@ -160,7 +160,7 @@ Partial Friend Class fouraxisoperate64
 
 
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         ' Uses the same order as the trapezoidal branch: flip the
                                         ' leg, reset in_move, start the move, then read back the
@@ -196,14 +196,14 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                        Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     ' Return leg to abs2. For example, with abs1 = 0 and abs2 =
                                     ' 100, the axis alternates 0, 100, 0, 100.
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         ' Flipping back to 2 makes the next leg target abs1 again.
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
 
@@ -225,7 +225,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         B_8164_start_sa_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                                , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
@@ -265,11 +265,11 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                             Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         ' The relative move is measured from wherever the axis
                                         ' stops, so any shortfall in a leg carries into the next
                                         ' one.
@@ -289,7 +289,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         B_8164_start_sr_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                                 , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
@@ -317,11 +317,11 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         ' The return leg is the negated distance. With rel = -200,
                                         ' this moves +200.
@@ -344,7 +344,7 @@ Partial Friend Class fouraxisoperate64
 
 
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         ' Same negation as the trapezoidal return leg, with the
                                         ' S-curve shape parameters added.
@@ -388,11 +388,11 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs1(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
                                         Dim target_pos_g As Double
@@ -412,7 +412,7 @@ Partial Friend Class fouraxisoperate64
 
 
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         B_8164_start_sa_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs1(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                                , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
                                                , Single_axis_move_s_vsacc(intChoiceAxisNoa(axis_i)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axis_i)))
@@ -443,12 +443,12 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                          Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         ' Flipping to 2 makes the leg after this one target abs1.
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         B_8164_start_ta_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
 
@@ -466,7 +466,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         B_8164_start_sa_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_abs2(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                                , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
@@ -504,11 +504,11 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                         Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         B_8164_start_tr_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                         , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)))
 
@@ -524,7 +524,7 @@ Partial Friend Class fouraxisoperate64
 
 
                                         nextLeg = 1
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         B_8164_start_sr_move(intChoiceAxisNoa(axis_i), Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                               , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
@@ -553,11 +553,11 @@ Partial Friend Class fouraxisoperate64
                                         End If
                                     ElseIf in_move(axis_i) = 1 And _
                                           Single_axis_move_delay(intChoiceAxisNoa(axis_i)) = 0 Then
-                                        in_move(axis_i) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axis_i), 3, 1)
                                     End If
                                     If in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 0 Then
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
                                         ' The return leg is the negated distance. For example, 500
                                         ' moves -500 here and +500 on the next leg.
                                         B_8164_start_tr_move(intChoiceAxisNoa(axis_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
@@ -576,7 +576,7 @@ Partial Friend Class fouraxisoperate64
                                     ElseIf in_move(axis_i) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axis_i)) = 1 Then
 
                                         nextLeg = 2
-                                        in_move(axis_i) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axis_i), 1, 3) <> 3 Then Exit Do
 
                                         B_8164_start_sr_move(intChoiceAxisNoa(axis_i), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axis_i)), Single_axis_move_speed_min(intChoiceAxisNoa(axis_i)) _
                                                , Single_axis_move_speed_max(intChoiceAxisNoa(axis_i)), Single_axis_move_time_acc(intChoiceAxisNoa(axis_i)), Single_axis_move_time_dec(intChoiceAxisNoa(axis_i)) _
