@@ -68,13 +68,13 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     ' nextLeg is set to 1 so the next finished leg goes to abs2.
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     ' Direction is read back from the card: +1 when the target is
                                     ' above the actual position, otherwise -1, so a leg whose
@@ -84,7 +84,7 @@ Partial Friend Class fouraxisoperate64
                                     If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
@@ -97,19 +97,19 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
                                     If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
@@ -132,19 +132,19 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     ' Direction follows the sign of rel instead of a card
                                     ' read-back. A rel of 0 records -1.
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
@@ -155,12 +155,12 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     ' The return leg negates rel and records the opposite
                                     ' direction, so with rel 500 the outward leg records +1 and
                                     ' this leg -1.
@@ -169,7 +169,7 @@ Partial Friend Class fouraxisoperate64
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0 Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     '----------------------------------------------------------------------
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0 Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1
@@ -192,19 +192,19 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
                                     If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs1(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
@@ -217,19 +217,19 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
                                     If (targetPos > Actual_position) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(n), Single_axis_move_position_abs2(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(n), targetPos)
                                     Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(n), Actual_position)
@@ -251,17 +251,17 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 1
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = 1 Else move_direction(intChoiceAxisNoa(n)) = -1
                                 End If
@@ -272,17 +272,17 @@ Partial Friend Class fouraxisoperate64
                                         If (in_move(n) <> 0) Then in_move(n) = 3
                                     End If
                                 ElseIf (in_move(n) = 1 And Single_axis_move_delay(intChoiceAxisNoa(n)) = 0) Then
-                                    in_move(n) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(n), 3, 1)
                                 End If
                                 '----------------------------------------------------------------------
                                 If (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 0) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(n), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1
                                 ElseIf (in_move(n) = 3 And Single_axis_move_profile(intChoiceAxisNoa(n)) = 1) Then
                                     nextLeg = 2
-                                    in_move(n) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(n), 1, 3) <> 3 Then Exit Do
                                     Call PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(n), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(n)), Single_axis_move_speed_min(intChoiceAxisNoa(n)), Single_axis_move_speed_max(intChoiceAxisNoa(n)), Single_axis_move_time_acc(intChoiceAxisNoa(n)), Single_axis_move_time_dec(intChoiceAxisNoa(n)), Single_axis_move_s_vsacc(intChoiceAxisNoa(n)), Single_axis_move_s_vsdec(intChoiceAxisNoa(n)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(n)) > 0) Then move_direction(intChoiceAxisNoa(n)) = -1 Else move_direction(intChoiceAxisNoa(n)) = 1
                                 End If
