@@ -30,4 +30,15 @@ Public Class OperateTests
 		P.Run(Sub() Assert.Equal(-1, f.move_direction(intChoiceAxisNo)))
 		P.Run(Sub() under(f.DBoolean2, f.Play_Key2))
 	End Sub
+
+	<Fact>
+	Public Sub FourAxisOperate64OpenConfiguresTheThirdAndFourthAxisOfTheCardToo()
+		PCI_8164.B_8164_set_servo(2, 1)
+		PCI_8164.B_8164_set_servo(3, 1)
+		P.OpenNode("PCI-8164\Functions\4-Axes Operate")
+		Dim io2, io3 As Integer
+		PCI_8164.B_8164_get_io_status(2, io2)
+		PCI_8164.B_8164_get_io_status(3, io3)
+		Assert.Equal({0, 0}, {io2 And &H2000, io3 And &H2000})
+	End Sub
 End Class
