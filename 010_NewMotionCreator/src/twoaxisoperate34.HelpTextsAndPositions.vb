@@ -118,10 +118,10 @@ Partial Friend Class twoaxisoperate34
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo1) = 1"
             Case Is = "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp += "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbNewLine
+                txtfrmhelp += "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" & vbNewLine
             Case Is = "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp += "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbNewLine
+                txtfrmhelp += "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" & vbNewLine
             Case Is = "Start_Velocity_2"
                 txtfrmhelp = "Single_axis_move_speed_min(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)"
             Case Is = "Maximum_Velocity_2"
@@ -153,10 +153,10 @@ Partial Friend Class twoaxisoperate34
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo2) = 1"
             Case Is = "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp += "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbNewLine
+                txtfrmhelp += "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" & vbNewLine
             Case Is = "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp += "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbNewLine
+                txtfrmhelp += "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" & vbNewLine
             Case Is = "Repeat_Mode_OFF_11"
                 txtfrmhelp = ""
                 ' Repeat_Mode here is this form's own Repeat_Mode array, indexed by the panel 1
