@@ -42,10 +42,10 @@ Partial Friend Class fouraxisoperate34
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo1) = 1"
             Case "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp &= "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp &= "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" & vbCrLf
             Case "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp &= "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" & vbCrLf
+                txtfrmhelp &= "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" & vbCrLf
             Case "Start_Velocity_2"
                 txtfrmhelp = "Single_axis_move_speed_min(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)"
             Case "Maximum_Velocity_2"
@@ -77,10 +77,10 @@ Partial Friend Class fouraxisoperate34
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo2) = 1"
             Case "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp &= "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp &= "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" & vbCrLf
             Case "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp &= "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" & vbCrLf
+                txtfrmhelp &= "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" & vbCrLf
             Case "Repeat_Mode_OFF_11"
                 txtfrmhelp = ""
                 txtfrmhelp &= "Repeat_Mode(intChoiceAxisNo1) = 0                                    " & vbCrLf
