@@ -124,10 +124,10 @@ Partial Friend Class fouraxisoperate58
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo1) = 1"
             Case "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" & Chr(13) & Chr(10)
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" & Chr(13) & Chr(10)
             Case "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" & Chr(13) & Chr(10)
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" & Chr(13) & Chr(10)
 
             Case "Start_Velocity_2"
                 txtfrmhelp = "Single_axis_move_speed_min(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)"
@@ -161,10 +161,10 @@ Partial Friend Class fouraxisoperate58
                 txtfrmhelp = "Single_axis_move_profile(intChoiceAxisNo2) = 1"
             Case "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" & Chr(13) & Chr(10)
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" & Chr(13) & Chr(10)
             Case "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" & Chr(13) & Chr(10)
+                txtfrmhelp = txtfrmhelp & "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" & Chr(13) & Chr(10)
 
         End Select
         ' The shared help box is overwritten on every call. The text stays until the next
