@@ -69,10 +69,10 @@ Partial Friend Class fouraxisoperate64
 
             Case "Position1_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Distance1.Text)" + vbNewLine
+                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs1(intChoiceAxisNo1) = CDbl(Position1_1.Text)" + vbNewLine
             Case "Position1_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Distance1.Text)" + vbNewLine
+                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs2(intChoiceAxisNo1) = CDbl(Position1_2.Text)" + vbNewLine
 
             Case "Start_Velocity_2"
                 txtfrmhelp = "Single_axis_move_speed_min(intChoiceAxisNo2) = CDbl(Start_Velocity_2.Text)"
@@ -111,11 +111,11 @@ Partial Friend Class fouraxisoperate64
 
             Case "Position2_1"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Distance2.Text)" + vbNewLine
+                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs1(intChoiceAxisNo2) = CDbl(Position2_1.Text)" + vbNewLine
 
             Case "Position2_2"
                 txtfrmhelp = ""
-                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Distance2.Text)" + vbNewLine
+                txtfrmhelp = txtfrmhelp + "Single_axis_move_position_abs2(intChoiceAxisNo2) = CDbl(Position2_2.Text)" + vbNewLine
 
         End Select
         ' This runs on every call, including names that match no Case.
