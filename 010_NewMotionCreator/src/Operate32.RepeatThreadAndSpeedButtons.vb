@@ -246,7 +246,7 @@ Partial Friend Class Operate32
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
-                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 End If
                             Else
                                 ' Relative S-curve always uses the symmetric call, so
@@ -280,7 +280,7 @@ Partial Friend Class Operate32
                                     Else
                                         move_direction(intChoiceAxisNo) = 1
                                     End If
-                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * -1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * -1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 End If
                             Else
                                 If OM_Distance(intChoiceAxisNo) > 0 Then
@@ -315,7 +315,7 @@ Partial Friend Class Operate32
                                     Else
                                         move_direction(intChoiceAxisNo) = 1
                                     End If
-                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * -1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * -1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 End If
                             Else
                                 If OM_Distance(intChoiceAxisNo) > 0 Then
@@ -346,7 +346,7 @@ Partial Friend Class Operate32
                                     Else
                                         move_direction(intChoiceAxisNo) = -1
                                     End If
-                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), MP_Acceleration(intChoiceAxisNo), MP_Deceleration(intChoiceAxisNo))
+                                    Call Pci_8132.B_8132_t_move(intChoiceAxisNo, OM_Distance(intChoiceAxisNo) * 1, MP_Start_vel(intChoiceAxisNo), MP_Max_vel(intChoiceAxisNo), Math.Abs(MP_Acceleration(intChoiceAxisNo)), Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                                 End If
                             Else
                                 If OM_Distance(intChoiceAxisNo) > 0 Then
