@@ -74,7 +74,7 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     ' in_move and nextLeg are set before the start call, so
                                     ' the next poll waits on this new leg and then heads for the
@@ -82,7 +82,7 @@ Partial Friend Class twoaxisoperate02
                                     ' 3 and nothing moves.
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         ' Target and current position are read right after the
                                         ' start command. Target 5000 with position 1000 records 1.
@@ -97,7 +97,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -115,13 +115,13 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     ' The leg to abs2 with the six-argument call. Its direction is
                                     ' worked out from positions, as on the leg to abs1.
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -132,7 +132,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -158,11 +158,11 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         ' Relative moves are measured from wherever the axis
                                         ' stopped. The two legs cancel only when both complete as
                                         ' commanded.
@@ -177,7 +177,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
@@ -193,11 +193,11 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         ' rel = 2000 commands -2000 and records -1. rel = 0
                                         ' records 1 here, the opposite of the forward leg.
                                         B_8102_start_tr_move(intChoiceAxisNoa(thread_axis_no), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
@@ -208,7 +208,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         ' S-curve version of the negated leg. Its direction rule
                                         ' matches the trapezoid case above.
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
@@ -237,13 +237,13 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         ' After the first leg to abs2 completes and its dwell
                                         ' ends, this sends the axis to abs1.
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -254,7 +254,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -272,13 +272,13 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         ' The first leg of this block, since nextLeg starts at
                                         ' 1.
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -289,7 +289,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
                                         B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
@@ -316,11 +316,11 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         ' Reached after the first -rel leg and its dwell, so this
                                         ' leg returns the axis by +rel.
                                         B_8102_start_tr_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
@@ -331,7 +331,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 1
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
@@ -347,11 +347,11 @@ Partial Friend Class twoaxisoperate02
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, curMove)
                                         End If
                                     ElseIf in_move(thread_axis_no) = 1 And Single_axis_move_delay(intChoiceAxisNoa(thread_axis_no)) = 0 Then
-                                        in_move(thread_axis_no) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 3, 1)
                                     End If
                                     If (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 0) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         ' The first relative leg when Thread0_plus is not 1. rel =
                                         ' 2000 moves -2000 and records -1.
                                         B_8102_start_tr_move(intChoiceAxisNoa(thread_axis_no), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
@@ -362,7 +362,7 @@ Partial Friend Class twoaxisoperate02
                                         End If
                                     ElseIf (in_move(thread_axis_no) = 3 And Single_axis_move_profile(intChoiceAxisNoa(thread_axis_no)) = 1) Then
                                         nextLeg = 2
-                                        in_move(thread_axis_no) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sr_move(intChoiceAxisNoa(thread_axis_no), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(thread_axis_no)) > 0 Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
