@@ -64,7 +64,7 @@ Partial Friend Class twoaxisoperate02
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
                                     ' With no delay, the next move is started in the same pass
                                     ' that saw motion done.
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
 
 
@@ -72,7 +72,7 @@ Partial Friend Class twoaxisoperate02
                                 ' move is awaited before another is issued.
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     ' Direction comes from the target and the position read just
                                     ' after starting. Example: abs1 = 100 with the axis at 250
@@ -88,7 +88,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -107,13 +107,13 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
                                 ' nextLeg = 1 means abs1 was last commanded, so this leg goes to abs2
                                 ' and sets nextLeg back to 2.
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -124,7 +124,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -153,11 +153,11 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     ' Relative legs take their direction from the sign of rel, not
                                     ' from reading positions. A rel of 0 gives -1.
                                     Call B_8102_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
@@ -168,7 +168,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                         move_direction(intChoiceAxisNoa(Index)) = 1
@@ -185,7 +185,7 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
 
 
@@ -193,7 +193,7 @@ Partial Friend Class twoaxisoperate02
                                 ' distance and flips the direction.
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     ' Example: rel = 500 moves +500 with direction 1, then -500
                                     ' here with direction -1. With rel = -500 the signs swap.
                                     Call B_8102_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
@@ -205,7 +205,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                         move_direction(intChoiceAxisNoa(Index)) = -1
@@ -239,13 +239,13 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
 
 
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -256,7 +256,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs1(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -275,11 +275,11 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_ta_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -290,7 +290,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sa_move(intChoiceAxisNoa(Index), Single_axis_move_position_abs2(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     B_8102_get_target_pos(intChoiceAxisNoa(Index), target_pos)
                                     B_8102_get_position(intChoiceAxisNoa(Index), current_pos)
@@ -321,11 +321,11 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                         move_direction(intChoiceAxisNoa(Index)) = 1
@@ -334,7 +334,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 1
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)), Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                         move_direction(intChoiceAxisNoa(Index)) = 1
@@ -351,11 +351,11 @@ Partial Friend Class twoaxisoperate02
                                         If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Index), 3, curMove)
                                     End If
                                 ElseIf in_move(Index) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Index)) = 0 Then
-                                    in_move(Index) = 3
+                                    System.Threading.Interlocked.CompareExchange(in_move(Index), 3, 1)
                                 End If
                                 If in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 0 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_tr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                         move_direction(intChoiceAxisNoa(Index)) = -1
@@ -364,7 +364,7 @@ Partial Friend Class twoaxisoperate02
                                     End If
                                 ElseIf in_move(Index) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Index)) = 1 Then
                                     nextLeg = 2
-                                    in_move(Index) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(Index), 1, 3) <> 3 Then Exit While
                                     Call B_8102_start_sr_move(intChoiceAxisNoa(Index), Single_axis_move_position_rel(intChoiceAxisNoa(Index)) * -1.0#, Single_axis_move_speed_min(intChoiceAxisNoa(Index)), Single_axis_move_speed_max(intChoiceAxisNoa(Index)), Single_axis_move_time_acc(intChoiceAxisNoa(Index)), Single_axis_move_time_dec(intChoiceAxisNoa(Index)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Index)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Index)))
                                     If Single_axis_move_position_rel(intChoiceAxisNoa(Index)) > 0 Then
                                         move_direction(intChoiceAxisNoa(Index)) = -1
