@@ -67,7 +67,7 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
@@ -75,7 +75,7 @@ Partial Class twoaxisoperate54
                                         ' completed stroke go to the other endpoint. in_move goes
                                         ' back to 1 so that completion triggers the delay again.
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -92,7 +92,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -118,12 +118,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
 
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -136,7 +136,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
                                         PCI_8154.B_8154_get_position(intChoiceAxisNoa(intLoop), db_current_pos)
@@ -169,12 +169,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
@@ -188,7 +188,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
@@ -210,12 +210,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         ' The return stroke negates the distance. For example, rel
                                         ' = -20 gives a first stroke of -20 with direction -1,
                                         ' then +20 with direction 1.
@@ -229,7 +229,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
@@ -267,12 +267,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -285,7 +285,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs1(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -309,12 +309,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -327,7 +327,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_abs2(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
                                         PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa(intLoop), db_target_pos)
@@ -362,12 +362,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
@@ -378,7 +378,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 1
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
@@ -400,12 +400,12 @@ Partial Class twoaxisoperate54
                                             End If
                                         End If
                                     ElseIf in_move(intLoop) = 1 And Single_axis_move_delay(intChoiceAxisNoa(intLoop)) = 0 Then
-                                        in_move(intLoop) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(intLoop), 3, 1)
                                     End If
 
                                     If in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 0 Then  '梯形
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa(intLoop), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
@@ -416,7 +416,7 @@ Partial Class twoaxisoperate54
                                         End If
                                     ElseIf in_move(intLoop) = 3 And Single_axis_move_profile(intChoiceAxisNoa(intLoop)) = 1 Then  'S行程
                                         nextLeg = 2
-                                        in_move(intLoop) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(intLoop), 1, 3) <> 3 Then Exit Do
                                         PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa(intLoop), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_min(intChoiceAxisNoa(intLoop)), Single_axis_move_speed_max(intChoiceAxisNoa(intLoop)), Single_axis_move_time_acc(intChoiceAxisNoa(intLoop)), Single_axis_move_time_dec(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsacc(intChoiceAxisNoa(intLoop)), Single_axis_move_s_vsdec(intChoiceAxisNoa(intLoop)))
                                         'choice 方向判斷
 
