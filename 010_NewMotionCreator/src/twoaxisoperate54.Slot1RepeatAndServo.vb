@@ -61,7 +61,7 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     ' Setting in_move back to 1 before starting the move means the
                                     ' next completed motion runs the dwell again. A profile other
@@ -69,7 +69,7 @@ Partial Friend Class twoaxisoperate54
                                     ' loop polls without moving.
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then 'move_profile: 0 for T curve start_ta move: 1 for S curve start_sa move
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         ' The direction comes from reading back the target right
                                         ' after the move is issued and comparing it with the
@@ -85,7 +85,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -103,11 +103,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -118,7 +118,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -143,11 +143,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         ' Relative legs take their direction from the sign of rel,
                                         ' not from reading positions. rel > 0 gives 1; zero or a
                                         ' negative value gives -1.
@@ -159,7 +159,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
@@ -175,11 +175,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         ' The return leg commands the same distance back. With rel
                                         ' = 500 the axis is sent +500 and then -500, so the
                                         ' commanded net travel per cycle is 0. Its recorded
@@ -193,7 +193,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
@@ -220,11 +220,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then 'move_profile: 0 for T curve start_ta move: 1 for S curve start_sa move
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -235,7 +235,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs1(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -253,11 +253,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_ta_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -268,7 +268,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sa_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_abs2(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         B_8154_get_target_pos(intChoiceAxisNoa(axisIndex), targetPos)
                                         B_8154_get_position(intChoiceAxisNoa(axisIndex), currentPos)
@@ -293,11 +293,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_tr_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
@@ -306,7 +306,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 1
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = 1
@@ -322,11 +322,11 @@ Partial Friend Class twoaxisoperate54
                                             If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, curMove)
                                         End If
                                     ElseIf (in_move(axisIndex) = 1 And Single_axis_move_delay(intChoiceAxisNoa(axisIndex)) = 0) Then
-                                        in_move(axisIndex) = 3 'Adding the waiting time to all operate with delay time
+                                        System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 3, 1)
                                     End If
                                     If (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 0) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_tr_move(intChoiceAxisNoa(axisIndex), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
@@ -335,7 +335,7 @@ Partial Friend Class twoaxisoperate54
                                         End If
                                     ElseIf (in_move(axisIndex) = 3 And Single_axis_move_profile(intChoiceAxisNoa(axisIndex)) = 1) Then
                                         nextLeg1 = 2
-                                        in_move(axisIndex) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(axisIndex), 1, 3) <> 3 Then Exit While
                                         B_8154_start_sr_move(intChoiceAxisNoa(axisIndex), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_min(intChoiceAxisNoa(axisIndex)), Single_axis_move_speed_max(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_acc(intChoiceAxisNoa(axisIndex)), Single_axis_move_time_dec(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsacc(intChoiceAxisNoa(axisIndex)), Single_axis_move_s_vsdec(intChoiceAxisNoa(axisIndex)))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa(axisIndex)) > 0 Then
                                             move_direction(intChoiceAxisNoa(axisIndex)) = -1
