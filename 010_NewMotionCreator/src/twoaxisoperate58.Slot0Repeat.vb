@@ -52,13 +52,13 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										' nextLeg0 flips before the move starts, so the next idle poll
 										' targets the other end.
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											' Direction compares the reported target with the
 											' position read right after the start. A target equal
@@ -73,7 +73,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -93,11 +93,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -108,7 +108,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -138,11 +138,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_tr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											' Direction follows the sign of rel. A rel of 0
 											' records -1 here and 1 on the return stroke.
@@ -153,7 +153,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = 1
@@ -170,11 +170,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											' Return stroke: the same distance negated, with the
 											' recorded direction flipped to match.
 											B_8158_start_tr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
@@ -185,7 +185,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -213,11 +213,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -228,7 +228,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -247,11 +247,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -262,7 +262,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
 											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
@@ -288,11 +288,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_tr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = 1
@@ -301,7 +301,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 1
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sr_move(intChoiceAxisNoa(t), Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = 1
@@ -318,11 +318,11 @@ Partial Friend Class twoaxisoperate58
 												End If
 											End If
 										ElseIf in_move(t) = 1 And Single_axis_move_delay(intChoiceAxisNoa(t)) = 0 Then 
-											in_move(t) = 3
+											System.Threading.Interlocked.CompareExchange(in_move(t), 3, 1)
 										End If
 										If in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 0 Then
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_tr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -331,7 +331,7 @@ Partial Friend Class twoaxisoperate58
 											End If
 										ElseIf in_move(t) = 3 And Single_axis_move_profile(intChoiceAxisNoa(t)) = 1 Then 
 											nextLeg0 = 2
-											in_move(t) = 1
+											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sr_move(intChoiceAxisNoa(t), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
 											If Single_axis_move_position_rel(intChoiceAxisNoa(t)) > 0 Then
 												move_direction(intChoiceAxisNoa(t)) = -1
