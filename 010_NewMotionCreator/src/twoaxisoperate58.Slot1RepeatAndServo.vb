@@ -62,7 +62,7 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
 
                                         ' Only profile 0 (ta) and 1 (s curve) start a move. With
@@ -74,7 +74,7 @@ Partial Friend Class twoaxisoperate58
                                             ' poll that sees the motion finished then takes the
                                             ' opposite branch and starts the other end, instead of
                                             ' repeating this move.
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
                                             ' The target is read back right after the start, and
                                             ' the direction comes from target against current
@@ -90,7 +90,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -109,14 +109,14 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
                                         ' This second leg goes to abs2 and returns nextLeg1 to
                                         ' 2, so the cycle alternates abs1, abs2, abs1 for as long
                                         ' as in_move(Ch) stays above 0.
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -127,7 +127,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -155,12 +155,12 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
 
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             ' Relative legs move by a distance, not to a point.
                                             ' Example: rel = 500 starting at 0 goes to 500, and
                                             ' the mirrored leg then goes back to 0, so the cycle
@@ -176,7 +176,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
@@ -192,11 +192,11 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             ' The same distance is negated, so each pair of legs
                                             ' returns to the leg's starting point.
                                             PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
@@ -209,7 +209,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
@@ -242,12 +242,12 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
 
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -260,7 +260,7 @@ Partial Friend Class twoaxisoperate58
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
 
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs1(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -279,11 +279,11 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -294,7 +294,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa(Ch), Single_axis_move_position_abs2(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa(Ch), targetPos)
                                             PCI_8158.B_8158_get_position(intChoiceAxisNoa(Ch), currentPos)
@@ -322,12 +322,12 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
 
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Ch), Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
 
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
@@ -337,7 +337,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 1
-                                            in_move(Ch) = 1 'prevent this movement repeat
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do 'prevent this movement repeat
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = 1 'Forward
@@ -353,11 +353,11 @@ Partial Friend Class twoaxisoperate58
                                                 If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, curMove)
                                             End If
                                         ElseIf in_move(Ch) = 1 And Single_axis_move_delay(intChoiceAxisNoa(Ch)) = 0 Then
-                                            in_move(Ch) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(Ch), 3, 1)
                                         End If
                                         If in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 0 Then 'ta
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
@@ -366,7 +366,7 @@ Partial Friend Class twoaxisoperate58
                                             End If
                                         ElseIf in_move(Ch) = 3 And Single_axis_move_profile(intChoiceAxisNoa(Ch)) = 1 Then 's curve 
                                             nextLeg1 = 2
-                                            in_move(Ch) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(Ch), 1, 3) <> 3 Then Exit Do
                                             PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa(Ch), -1.0 * Single_axis_move_position_rel(intChoiceAxisNoa(Ch)), Single_axis_move_speed_min(intChoiceAxisNoa(Ch)), Single_axis_move_speed_max(intChoiceAxisNoa(Ch)), Single_axis_move_time_acc(intChoiceAxisNoa(Ch)), Single_axis_move_time_dec(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsacc(intChoiceAxisNoa(Ch)), Single_axis_move_s_vsdec(intChoiceAxisNoa(Ch)))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa(Ch)) > 0 Then
                                                 move_direction(intChoiceAxisNoa(Ch)) = -1 'Reverse
