@@ -60,7 +60,7 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									' Profile 0 uses the ta/tr calls and 1 uses the sa/sr calls
 									' with the extra vsacc/vsdec arguments. Any other profile
@@ -73,7 +73,7 @@ Partial Friend Class twoaxisoperate64
 										' Set back to 1 before the move is started, so the next
 										' poll waits for this leg to finish instead of issuing
 										' another.
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										' Direction comes from the target compared with the
 										' current position, read right after the start. For
@@ -89,7 +89,7 @@ Partial Friend Class twoaxisoperate64
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -107,11 +107,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -123,7 +123,7 @@ Partial Friend Class twoaxisoperate64
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -150,11 +150,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										' Relative legs take their direction from the sign of the
 										' distance alone. A distance of 0 gives -1 on this leg.
@@ -166,7 +166,7 @@ Partial Friend Class twoaxisoperate64
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
@@ -182,11 +182,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										' The return leg moves by the negated distance, so each
 										' pair of legs nets zero commanded travel, for example
 										' +500 then -500. A distance of 0 gives direction 1 on
@@ -200,7 +200,7 @@ Partial Friend Class twoaxisoperate64
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), -Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
@@ -227,11 +227,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -243,7 +243,7 @@ Partial Friend Class twoaxisoperate64
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs1(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -261,11 +261,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_ta_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -277,7 +277,7 @@ Partial Friend Class twoaxisoperate64
 
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sa_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_abs2(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										Call PCI_8164.B_8164_get_target_pos(intChoiceAxisNoa(IntLoop2), targetPos)
 										Call PCI_8164.B_8164_get_position(intChoiceAxisNoa(IntLoop2), currentPos)
@@ -303,11 +303,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
@@ -316,7 +316,7 @@ Partial Friend Class twoaxisoperate64
 										End If
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 1
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = 1
@@ -332,11 +332,11 @@ Partial Friend Class twoaxisoperate64
 											If curMove <> 0 Then System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, curMove)
 										End If
 									ElseIf in_move(IntLoop2) = 1 And Single_axis_move_delay(intChoiceAxisNoa(IntLoop2)) = 0 Then
-										in_move(IntLoop2) = 3
+										System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 3, 1)
 									End If
 									If in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 0 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_tr_move(intChoiceAxisNoa(IntLoop2), -Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
@@ -345,7 +345,7 @@ Partial Friend Class twoaxisoperate64
 										End If
 									ElseIf in_move(IntLoop2) = 3 And Single_axis_move_profile(intChoiceAxisNoa(IntLoop2)) = 1 Then
 										nextLeg = 2
-										in_move(IntLoop2) = 1
+										If System.Threading.Interlocked.CompareExchange(in_move(IntLoop2), 1, 3) <> 3 Then Exit While
 										PCI_8164.B_8164_start_sr_move(intChoiceAxisNoa(IntLoop2), -Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_min(intChoiceAxisNoa(IntLoop2)), Single_axis_move_speed_max(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_acc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_time_dec(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsacc(intChoiceAxisNoa(IntLoop2)), Single_axis_move_s_vsdec(intChoiceAxisNoa(IntLoop2)))
 										If Single_axis_move_position_rel(intChoiceAxisNoa(IntLoop2)) > 0 Then
 											move_direction(intChoiceAxisNoa(IntLoop2)) = -1
