@@ -101,7 +101,7 @@ Partial Friend Class twoaxisoperate64
                                     ' A negative delay matches neither branch, so in_move stays 1.
                                     ' No further leg is started and the loop keeps polling.
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
                                 End If
 
@@ -111,7 +111,7 @@ Partial Friend Class twoaxisoperate64
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
                                     nextLeg1 = 1
-                                    in_move(j) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                     Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     ' Target and position are read right after the start call, and
                                     ' move_direction comes from their comparison rather than from
@@ -129,7 +129,7 @@ Partial Friend Class twoaxisoperate64
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
                                         nextLeg1 = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                         B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -151,14 +151,14 @@ Partial Friend Class twoaxisoperate64
                                         End If
                                     Else
                                         If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                            in_move(j) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                         End If
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
                                         nextLeg1 = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                         B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -171,7 +171,7 @@ Partial Friend Class twoaxisoperate64
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
                                             nextLeg1 = 2
-                                            in_move(j) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                             Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                             B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -209,14 +209,14 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 Else
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
                                 End If
 
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
                                     nextLeg1 = 1
-                                    in_move(j) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                     Call B_8164_start_tr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     ' Direction follows only the sign of rel. rel = 0 gives -1 on
                                     ' this leg and 1 on the return leg. Example: rel 500 moves
@@ -231,7 +231,7 @@ Partial Friend Class twoaxisoperate64
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
                                         nextLeg1 = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_sr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = 1
@@ -251,14 +251,14 @@ Partial Friend Class twoaxisoperate64
                                         End If
                                     Else
                                         If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                            in_move(j) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                         End If
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
                                         nextLeg1 = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         ' The return leg uses the negated distance, so each pair
                                         ' of legs nets to zero. Its direction is therefore the
                                         ' opposite of the outgoing leg.
@@ -272,7 +272,7 @@ Partial Friend Class twoaxisoperate64
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
                                             nextLeg1 = 2
-                                            in_move(j) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                             Call B_8164_start_sr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                                 move_direction(intChoiceAxisNoa(j)) = -1
@@ -311,14 +311,14 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 Else
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
                                 End If
 
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
                                     nextLeg1 = 1
-                                    in_move(j) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                     Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                     B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -331,7 +331,7 @@ Partial Friend Class twoaxisoperate64
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
                                         nextLeg1 = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs1(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                         B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -353,14 +353,14 @@ Partial Friend Class twoaxisoperate64
                                         End If
                                     Else
                                         If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                            in_move(j) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                         End If
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
                                         nextLeg1 = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_ta_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                         B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -373,7 +373,7 @@ Partial Friend Class twoaxisoperate64
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
                                             nextLeg1 = 2
-                                            in_move(j) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                             Call B_8164_start_sa_move(intChoiceAxisNoa(j), Single_axis_move_position_abs2(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             B_8164_get_target_pos(intChoiceAxisNoa(j), desired_position)
                                             B_8164_get_position(intChoiceAxisNoa(j), current_position)
@@ -412,14 +412,14 @@ Partial Friend Class twoaxisoperate64
                                     End If
                                 Else
                                     If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                        in_move(j) = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                     End If
                                 End If
 
                                 If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                     '' T_curve_mode_PTP
                                     nextLeg1 = 1
-                                    in_move(j) = 1
+                                    If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                     Call B_8164_start_tr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                     If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                         move_direction(intChoiceAxisNoa(j)) = 1
@@ -430,7 +430,7 @@ Partial Friend Class twoaxisoperate64
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                         '' S_curve_mode_PTP
                                         nextLeg1 = 1
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_sr_move(intChoiceAxisNoa(j), Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = 1
@@ -450,14 +450,14 @@ Partial Friend Class twoaxisoperate64
                                         End If
                                     Else
                                         If in_move(j) = 1 And Single_axis_move_delay(intChoiceAxisNoa(j)) = 0 Then
-                                            in_move(j) = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move(j), 3, 1)
                                         End If
                                     End If
 
                                     If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 0 Then
                                         '' T_curve_mode_PTP
                                         nextLeg1 = 2
-                                        in_move(j) = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                         Call B_8164_start_tr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)))
                                         If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                             move_direction(intChoiceAxisNoa(j)) = -1
@@ -468,7 +468,7 @@ Partial Friend Class twoaxisoperate64
                                         If in_move(j) = 3 And Single_axis_move_profile(intChoiceAxisNoa(j)) = 1 Then
                                             '' S_curve_mode_PTP
                                             nextLeg1 = 2
-                                            in_move(j) = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move(j), 1, 3) <> 3 Then Exit Do
                                             Call B_8164_start_sr_move(intChoiceAxisNoa(j), -1 * Single_axis_move_position_rel(intChoiceAxisNoa(j)), Single_axis_move_speed_min(intChoiceAxisNoa(j)), Single_axis_move_speed_max(intChoiceAxisNoa(j)), Single_axis_move_time_acc(intChoiceAxisNoa(j)), Single_axis_move_time_dec(intChoiceAxisNoa(j)), Single_axis_move_s_vsacc(intChoiceAxisNoa(j)), Single_axis_move_s_vsdec(intChoiceAxisNoa(j)))
                                             If (Single_axis_move_position_rel(intChoiceAxisNoa(j)) > 0) Then
                                                 move_direction(intChoiceAxisNoa(j)) = -1
