@@ -62,14 +62,14 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then 
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							' Profile 0 uses the trapezoid call and 1 the S-curve call, which also
 							' takes the two s-curve values. Any other profile leaves in_move at 3
 							' and starts nothing.
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then 
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 ' in_move returns to 1 so that the next time motion_done returns 0
                                 ' this move counts as finished and the pause runs before the
                                 ' following move.
@@ -87,7 +87,7 @@ Partial Friend Class Operate02
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -104,11 +104,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -120,7 +120,7 @@ Partial Friend Class Operate02
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -144,11 +144,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then 
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -157,7 +157,7 @@ Partial Friend Class Operate02
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -172,11 +172,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then 
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 ' The return leg moves by the same distance with the sign flipped,
                                 ' so the axis swings between its start point and start plus
                                 ' distance. For example, a distance of 500 from position 0 goes 0,
@@ -191,7 +191,7 @@ Partial Friend Class Operate02
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -218,11 +218,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then 
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then 
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -234,7 +234,7 @@ Partial Friend Class Operate02
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -251,11 +251,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -266,7 +266,7 @@ Partial Friend Class Operate02
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 HSL_Motion.B_8102_get_target_pos(intChoiceAxisNoa, target_pos)
                                 HSL_Motion.B_8102_get_position(intChoiceAxisNoa, currentPos)
@@ -292,11 +292,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -305,7 +305,7 @@ Partial Friend Class Operate02
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -320,11 +320,11 @@ Partial Friend Class Operate02
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -333,7 +333,7 @@ Partial Friend Class Operate02
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 HSL_Motion.B_8102_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
