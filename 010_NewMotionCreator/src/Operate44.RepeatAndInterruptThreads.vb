@@ -58,7 +58,7 @@ Partial Friend Class Operate44
                                             End If
                                         End If
                                     ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                        in_move = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                     End If
                                     ' in_move 3 means the pause is over and the next leg is due.
                                     ' Profile 0 starts the tr move and profile 1 the sr move. Any
@@ -66,7 +66,7 @@ Partial Friend Class Operate44
                                     ' loop keeps polling until in_move drops to 0.
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then ' equal 3 means that the delay is finished,so can start another backward movement'
                                         nextLeg = 1
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             ' move_direction holds the sign of the leg just
@@ -80,7 +80,7 @@ Partial Friend Class Operate44
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                         nextLeg = 1
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
 
 
@@ -99,11 +99,11 @@ Partial Friend Class Operate44
                                             End If
                                         End If
                                     ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                        in_move = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                     End If
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                         nextLeg = 2
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         ' The return leg sends the negated distance, so rel 500
                                         ' becomes -500 and the axis swings between two points rel
                                         ' apart.
@@ -115,7 +115,7 @@ Partial Friend Class Operate44
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                         nextLeg = 2
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
@@ -145,11 +145,11 @@ Partial Friend Class Operate44
                                             End If
                                         End If
                                     ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                        in_move = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                     End If
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then ' equal 3 means that the delay is finished,so can start another backward movement'
                                         nextLeg = 1
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = 1
@@ -158,7 +158,7 @@ Partial Friend Class Operate44
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                         nextLeg = 1
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
 
 
@@ -177,11 +177,11 @@ Partial Friend Class Operate44
                                             End If
                                         End If
                                     ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                        in_move = 3
+                                        System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                     End If
                                     If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                         nextLeg = 2
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_tr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
@@ -190,7 +190,7 @@ Partial Friend Class Operate44
                                         End If
                                     ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                         nextLeg = 2
-                                        in_move = 1
+                                        If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                         PCI_8144.B_8144_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa))
                                         If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                             move_direction(intChoiceAxisNoa) = -1
