@@ -272,11 +272,11 @@ hell:
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -288,7 +288,7 @@ hell:
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -305,11 +305,11 @@ hell:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -321,7 +321,7 @@ hell:
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -345,11 +345,11 @@ hell:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -358,7 +358,7 @@ hell:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -373,11 +373,11 @@ hell:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -386,7 +386,7 @@ hell:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -412,11 +412,11 @@ hell:
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -428,7 +428,7 @@ hell:
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -445,11 +445,11 @@ hell:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -460,7 +460,7 @@ hell:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8154.B_8154_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8154.B_8154_get_position(intChoiceAxisNoa, currentPos)
@@ -486,11 +486,11 @@ hell:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -499,7 +499,7 @@ hell:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -514,11 +514,11 @@ hell:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -527,7 +527,7 @@ hell:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8154.B_8154_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
