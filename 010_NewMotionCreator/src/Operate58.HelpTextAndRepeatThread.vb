@@ -329,11 +329,11 @@ L0:
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -345,7 +345,7 @@ L0:
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -362,11 +362,11 @@ L0:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -378,7 +378,7 @@ L0:
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -402,11 +402,11 @@ L0:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -415,7 +415,7 @@ L0:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -430,11 +430,11 @@ L0:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -443,7 +443,7 @@ L0:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -469,11 +469,11 @@ L0:
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -485,7 +485,7 @@ L0:
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -502,11 +502,11 @@ L0:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -517,7 +517,7 @@ L0:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8158.B_8158_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8158.B_8158_get_position(intChoiceAxisNoa, currentPos)
@@ -543,11 +543,11 @@ L0:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -556,7 +556,7 @@ L0:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -571,11 +571,11 @@ L0:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -584,7 +584,7 @@ L0:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8158.B_8158_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
