@@ -54,7 +54,7 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         ' Only profile 0 (trapezoid) and 1 (S curve) start a move.
                                         ' Any other value leaves in_move at 3, and the loop polls
@@ -65,7 +65,7 @@ Partial Friend Class Operate64
                                             ' the next pass wait for this move to finish and then
                                             ' pause again.
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             ' The direction comes from the target read after the
                                             ' start call compared with the current position. If
@@ -80,7 +80,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -97,11 +97,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -112,7 +112,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -143,11 +143,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             ' The direction follows the sign of the relative
                                             ' distance, so a distance of 0 gives -1.
@@ -158,7 +158,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                                 move_direction(intChoiceAxisNoa) = 1
@@ -174,11 +174,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             ' The return leg uses the negated distance, so the
                                             ' direction is the inverse of the outbound leg. With
                                             ' rel = -500, this leg moves +500 and the direction is
@@ -191,7 +191,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -223,11 +223,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -238,7 +238,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -255,11 +255,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -270,7 +270,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then 'S curve
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
                                             B_8164_get_position(intChoiceAxisNoa, getPosition)
@@ -301,11 +301,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                                 move_direction(intChoiceAxisNoa) = 1
@@ -314,7 +314,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                             nextLeg = 1
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                                 move_direction(intChoiceAxisNoa) = 1
@@ -330,11 +330,11 @@ Partial Friend Class Operate64
                                                 If in_move <> 0 Then in_move = 3
                                             End If
                                         ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                            in_move = 3
+                                            System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                                         End If
                                         If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_tr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -343,7 +343,7 @@ Partial Friend Class Operate64
                                             End If
                                         ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                             nextLeg = 2
-                                            in_move = 1
+                                            If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sr_move(intChoiceAxisNoa, -1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                             If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                                 move_direction(intChoiceAxisNoa) = -1
