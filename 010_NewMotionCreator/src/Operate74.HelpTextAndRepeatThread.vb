@@ -256,11 +256,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -272,7 +272,7 @@ Set_FA_Speed_Change_Err:
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -289,11 +289,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -305,7 +305,7 @@ Set_FA_Speed_Change_Err:
 
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -329,11 +329,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -342,7 +342,7 @@ Set_FA_Speed_Change_Err:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -357,11 +357,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -370,7 +370,7 @@ Set_FA_Speed_Change_Err:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -396,11 +396,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
 								End If
 							ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
 							End If
 							If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
 								nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -412,7 +412,7 @@ Set_FA_Speed_Change_Err:
 								End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -429,11 +429,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -444,7 +444,7 @@ Set_FA_Speed_Change_Err:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 PCI_8174.B_8174_get_target_pos(intChoiceAxisNoa, target_pos)
                                 PCI_8174.B_8174_get_position(intChoiceAxisNoa, currentPos)
@@ -470,11 +470,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -483,7 +483,7 @@ Set_FA_Speed_Change_Err:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 1
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = 1
@@ -498,11 +498,11 @@ Set_FA_Speed_Change_Err:
                                     If in_move Then in_move = 3
                                 End If
                             ElseIf in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) = 0 Then
-                                in_move = 3
+                                System.Threading.Interlocked.CompareExchange(in_move, 3, 1)
                             End If
                             If in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 0 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_tr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
@@ -511,7 +511,7 @@ Set_FA_Speed_Change_Err:
                                 End If
                             ElseIf in_move = 3 And Single_axis_move_profile(intChoiceAxisNoa) = 1 Then
                                 nextLeg = 2
-                                in_move = 1
+                                If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit While
                                 PCI_8174.B_8174_start_sr_move(intChoiceAxisNoa, - 1 * Single_axis_move_position_rel(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
                                 If Single_axis_move_position_rel(intChoiceAxisNoa) > 0 Then
                                     move_direction(intChoiceAxisNoa) = - 1
