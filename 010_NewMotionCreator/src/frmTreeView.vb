@@ -730,18 +730,15 @@ Partial Public Class frmTreeView
 
                         Operate34a.Location = New System.Drawing.Point(260, 0)
                         Operate34a.Size = New System.Drawing.Size(760, 650)
-                        ' Only Show is called, on the same instance. An exception from Show disposes
-                        ' the instance, is reported and leaves, so the loop body runs once.
-                        Do
-                            Try
-                                [Global].Operate34a.Show()
-                                j = True
-                            Catch ex As Exception
-                                [Global].Operate34a.Dispose()
-                                MsgBox(ex.Message)
-                                Exit Sub
-                            End Try
-                        Loop Until j = True
+                        ' Only Show is in the Try. An exception from Show disposes the instance, is
+                        ' reported and leaves.
+                        Try
+                            [Global].Operate34a.Show()
+                        Catch ex As Exception
+                            [Global].Operate34a.Dispose()
+                            MsgBox(ex.Message)
+                            Exit Sub
+                        End Try
                     End If
                     [Global].bolOperate34a = True
                 ElseIf [Global].TreeViewCardNo = "2-Axes Operate" Then
@@ -1228,27 +1225,21 @@ Partial Public Class frmTreeView
                     If [Global].bolOperate64a = True Then
                         [Global].Operate64a.Show()
                     Else
-                        ' Unlike the PCI-8134 loop, each attempt builds a new instance before
-                        ' Show. An exception disposes the instance, is reported and leaves.
-                        Do
-                            Try
-                                [Global].Operate64a = New Operate64
-                                [Global].Operate64a.MdiParent = frmTreeView0.MdiParent
+                        ' Unlike the PCI-8134 branch, the instance is built inside the Try too. An
+                        ' exception disposes the instance, is reported and leaves.
+                        Try
+                            [Global].Operate64a = New Operate64
+                            [Global].Operate64a.MdiParent = frmTreeView0.MdiParent
 
-                                Operate64a.Location = New System.Drawing.Point(260, 0)
-                                Operate64a.Size = New System.Drawing.Size(760, 650)
+                            Operate64a.Location = New System.Drawing.Point(260, 0)
+                            Operate64a.Size = New System.Drawing.Size(760, 650)
 
-                                [Global].Operate64a.Show()
-                                ' j is shared by all these loops in this method. Each loop assigns
-                                ' it before testing, so a value left from an earlier branch has no
-                                ' effect.
-                                j = True
-                            Catch ex As Exception
-                                If [Global].Operate64a IsNot Nothing Then [Global].Operate64a.Dispose()
-                                MsgBox(ex.Message)
-                                Exit Sub
-                            End Try
-                        Loop Until j = True
+                            [Global].Operate64a.Show()
+                        Catch ex As Exception
+                            If [Global].Operate64a IsNot Nothing Then [Global].Operate64a.Dispose()
+                            MsgBox(ex.Message)
+                            Exit Sub
+                        End Try
 
                     End If
                     [Global].bolOperate64a = True
@@ -1256,22 +1247,19 @@ Partial Public Class frmTreeView
                     If [Global].boltwoaxisoperate64a = True Then
                         [Global].twoaxisoperate64a.Show()
                     Else
-                        Do
-                            Try
-                                [Global].twoaxisoperate64a = New twoaxisoperate64
-                                [Global].twoaxisoperate64a.MdiParent = frmTreeView0.MdiParent
+                        Try
+                            [Global].twoaxisoperate64a = New twoaxisoperate64
+                            [Global].twoaxisoperate64a.MdiParent = frmTreeView0.MdiParent
 
-                                twoaxisoperate64a.Location = New System.Drawing.Point(260, 0)
-                                twoaxisoperate64a.Size = New System.Drawing.Size(760, 650)
+                            twoaxisoperate64a.Location = New System.Drawing.Point(260, 0)
+                            twoaxisoperate64a.Size = New System.Drawing.Size(760, 650)
 
-                                [Global].twoaxisoperate64a.Show()
-                                j = True
-                            Catch ex As Exception
-                                If [Global].twoaxisoperate64a IsNot Nothing Then [Global].twoaxisoperate64a.Dispose()
-                                MsgBox(ex.Message)
-                                Exit Sub
-                            End Try
-                        Loop Until j = True
+                            [Global].twoaxisoperate64a.Show()
+                        Catch ex As Exception
+                            If [Global].twoaxisoperate64a IsNot Nothing Then [Global].twoaxisoperate64a.Dispose()
+                            MsgBox(ex.Message)
+                            Exit Sub
+                        End Try
 
                     End If
                     [Global].boltwoaxisoperate64a = True
@@ -1279,22 +1267,19 @@ Partial Public Class frmTreeView
                     If [Global].bolfouraxisoperate64a = True Then
                         [Global].fouraxisoperate64a.Show()
                     Else
-                        Do
-                            Try
-                                [Global].fouraxisoperate64a = New fouraxisoperate64
-                                [Global].fouraxisoperate64a.MdiParent = frmTreeView0.MdiParent
+                        Try
+                            [Global].fouraxisoperate64a = New fouraxisoperate64
+                            [Global].fouraxisoperate64a.MdiParent = frmTreeView0.MdiParent
 
-                                fouraxisoperate64a.Location = New System.Drawing.Point(260, 0)
-                                fouraxisoperate64a.Size = New System.Drawing.Size(760, 650)
+                            fouraxisoperate64a.Location = New System.Drawing.Point(260, 0)
+                            fouraxisoperate64a.Size = New System.Drawing.Size(760, 650)
 
-                                [Global].fouraxisoperate64a.Show()
-                                j = True
-                            Catch ex As Exception
-                                If [Global].fouraxisoperate64a IsNot Nothing Then [Global].fouraxisoperate64a.Dispose()
-                                MsgBox(ex.Message)
-                                Exit Sub
-                            End Try
-                        Loop Until j = True
+                            [Global].fouraxisoperate64a.Show()
+                        Catch ex As Exception
+                            If [Global].fouraxisoperate64a IsNot Nothing Then [Global].fouraxisoperate64a.Dispose()
+                            MsgBox(ex.Message)
+                            Exit Sub
+                        End Try
 
                     End If
                     [Global].bolfouraxisoperate64a = True
