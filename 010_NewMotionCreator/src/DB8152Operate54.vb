@@ -105,18 +105,11 @@ Partial Friend Class DB8152Operate54
             ' Any other state disables them for the whole move.
             If e.state = 0 Then
                 in_move = 0
-                EnableSetupButtons()
+                SetSetupButtonsEnabled(True)
                 DBoolean2go = False
                 Exit Sub
             Else
-                Next_Card.Enabled = False
-                Setup_Config.Enabled = False
-                Save_Config.Enabled = False
-                Set_ECAM_Tab_Bn.Enabled = False
-                Set_Comp_data_Bn.Enabled = False
-                Set_Master_Position_Bn.Enabled = False
-                Set_Slave_Position_Bn.Enabled = False
-                Set_Slave_Comm_Bn.Enabled = False
+                SetSetupButtonsEnabled(False)
                 intChoiceAxisNoa = intChoiceAxisNo
                 ' Button 1 moves in the positive direction. The other button negates the velocity,
                 ' so Velocity "500" is sent as -500. That only affects slave moves; the ECAM calls
@@ -229,7 +222,7 @@ moveReleased:
         ' Both move buttons are released when nothing was started, so the setup buttons are
         ' enabled again.
         If DBoolean2.GetState(0) = 0 And DBoolean2.GetState(1) = 0 Then
-            EnableSetupButtons()
+            SetSetupButtonsEnabled(True)
         End If
         Exit Sub
 moveErr:
@@ -239,16 +232,16 @@ moveErr:
         Resume moveReleased
     End Sub
 
-    ''' <summary>Enables the setup buttons that a move press disables.</summary>
-    Private Sub EnableSetupButtons()
-        Next_Card.Enabled = True
-        Setup_Config.Enabled = True
-        Save_Config.Enabled = True
-        Set_ECAM_Tab_Bn.Enabled = True
-        Set_Comp_data_Bn.Enabled = True
-        Set_Master_Position_Bn.Enabled = True
-        Set_Slave_Position_Bn.Enabled = True
-        Set_Slave_Comm_Bn.Enabled = True
+    ''' <summary>Enables or disables the setup buttons that a move press disables.</summary>
+    Private Sub SetSetupButtonsEnabled(ByVal enabled As Boolean)
+        Next_Card.Enabled = enabled
+        Setup_Config.Enabled = enabled
+        Save_Config.Enabled = enabled
+        Set_ECAM_Tab_Bn.Enabled = enabled
+        Set_Comp_data_Bn.Enabled = enabled
+        Set_Master_Position_Bn.Enabled = enabled
+        Set_Slave_Position_Bn.Enabled = enabled
+        Set_Slave_Comm_Bn.Enabled = enabled
     End Sub
 
     Private Sub DB8152Operate54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -541,7 +534,7 @@ errhandle:
             System.Threading.Thread.Sleep(300)
             DBoolean3.SetState(0, 0)
 
-            EnableSetupButtons()
+            SetSetupButtonsEnabled(True)
         End If
 
     End Sub

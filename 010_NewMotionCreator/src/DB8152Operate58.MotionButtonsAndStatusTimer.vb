@@ -108,17 +108,10 @@ Partial Friend Class DB8152Operate58
                 ' configuration buttons that are disabled below for the length of a move.
                 If e.state = 0 Then
                     in_move = 0
-                    EnableSetupButtons()
+                    SetSetupButtonsEnabled(True)
                     DBoolean2go = False
                 Else
-                    Me.Next_Card.Enabled = False
-                    Me.Setup_Config.Enabled = False
-                    Me.Save_Config.Enabled = False
-                    Me.Set_ECAM_Tab_Bn.Enabled = False
-                    Me.Set_Comp_data_Bn.Enabled = False
-                    Me.Set_Master_Position_Bn.Enabled = False
-                    Me.Set_Slave_Position_Bn.Enabled = False
-                    Me.Set_Slave_Comm_Bn.Enabled = False
+                    SetSetupButtonsEnabled(False)
                     ' The axis number is captured at the start of each move.
                     intChoiceAxisNoa = intChoiceAxisNo
                     ' Button 1 moves forward and button 0 moves backward. The backward branch
@@ -243,7 +236,7 @@ Partial Friend Class DB8152Operate58
                     ' Both direction buttons are released when nothing was started, so the
                     ' configuration buttons are enabled again.
                     If Me.DBoolean2.GetState(0) = 0 And Me.DBoolean2.GetState(1) = 0 Then
-                        EnableSetupButtons()
+                        SetSetupButtonsEnabled(True)
                     End If
                     DBoolean2go = False
                 End If
@@ -508,20 +501,20 @@ ErrHandler:
             System.Threading.Thread.Sleep(300)
             Call Me.DBoolean3.SetState(0, 0)
             ' These re-enable the same buttons that a motion press disabled.
-            EnableSetupButtons()
+            SetSetupButtonsEnabled(True)
         End If
     End Sub
 
-    ''' <summary>Enables the setup buttons that a move press disables.</summary>
-    Private Sub EnableSetupButtons()
-        Me.Next_Card.Enabled = True
-        Me.Setup_Config.Enabled = True
-        Me.Save_Config.Enabled = True
-        Me.Set_ECAM_Tab_Bn.Enabled = True
-        Me.Set_Comp_data_Bn.Enabled = True
-        Me.Set_Master_Position_Bn.Enabled = True
-        Me.Set_Slave_Position_Bn.Enabled = True
-        Me.Set_Slave_Comm_Bn.Enabled = True
+    ''' <summary>Enables or disables the setup buttons that a move press disables.</summary>
+    Private Sub SetSetupButtonsEnabled(ByVal enabled As Boolean)
+        Me.Next_Card.Enabled = enabled
+        Me.Setup_Config.Enabled = enabled
+        Me.Save_Config.Enabled = enabled
+        Me.Set_ECAM_Tab_Bn.Enabled = enabled
+        Me.Set_Comp_data_Bn.Enabled = enabled
+        Me.Set_Master_Position_Bn.Enabled = enabled
+        Me.Set_Slave_Position_Bn.Enabled = enabled
+        Me.Set_Slave_Comm_Bn.Enabled = enabled
     End Sub
 
     Private Sub Next_Card_Click(sender As Object, e As EventArgs) Handles Next_Card.Click
