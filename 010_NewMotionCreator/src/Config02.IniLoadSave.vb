@@ -200,7 +200,6 @@ Partial Friend Class Config02
         DesFile = WinDir & "\8102MC.ini"
         For i = 0 To MAX_CARDS_PCI_8102 - 1
             If CARDS_PCI_8102_Status(i) Then
-                Dim iCardNo As String = "Card" & CStr(i)
                 For k = (2 * i) To ((2 * i) + 1)
                     Dim iAxisNo As String = "Axis" & CStr(k)
 
@@ -387,7 +386,6 @@ Partial Friend Class Config02
         DesFile = WinDir & "\8102MC.ini"
 		For i = 0 To MAX_CARDS_PCI_8102 - 1
 			If CARDS_PCI_8102_Status(i) Then
-				Dim iCardNo As String = "Card" & CStr(i)
 				' Axis numbering follows the same 2*i, 2*i+1 rule as the first file.
 				For k = (2 * i) To ((2 * i) + 1)
 					Dim iAxisNo As String = "Axis" & CStr(k)

@@ -289,18 +289,18 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 1
+		Dim bitMask As Integer
+		bitMask = 1
 		
 		Select Case grp_chk_int_factor_0.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
 				' x - (x And bit) clears only this bit and does nothing if it is already clear.
 				' For example, 7 - (7 And 1) = 6, and 6 - (6 And 1) = 6.
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
 				' Or sets the bit and leaves all the others as they are. Checking twice gives the
 				' same mask.
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			' Indeterminate leaves the mask unchanged, but the call below still resends it.
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
@@ -319,15 +319,15 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 2
+		Dim bitMask As Integer
+		bitMask = 2
 		
 		Select Case grp_chk_int_factor_1.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
 				' Same clearing rule with bit 2. For example, 3 - (3 And 2) = 1.
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -343,14 +343,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 4
+		Dim bitMask As Integer
+		bitMask = 4
 		
 		Select Case grp_chk_int_factor_2.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -366,15 +366,15 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
+		Dim bitMask As Integer
 		' The value 8 is skipped, so this box owns 16.
-		check = 16
+		bitMask = 16
 		
 		Select Case grp_chk_int_factor_3.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -390,14 +390,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 32
+		Dim bitMask As Integer
+		bitMask = 32
 		
 		Select Case grp_chk_int_factor_4.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -413,14 +413,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 64
+		Dim bitMask As Integer
+		bitMask = 64
 		
 		Select Case grp_chk_int_factor_5.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -436,14 +436,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 128
+		Dim bitMask As Integer
+		bitMask = 128
 		
 		Select Case grp_chk_int_factor_6.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -459,16 +459,16 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
+		Dim bitMask As Integer
 		
 		' Values 256 and 512 are skipped between this box and the previous one.
-		check = 1024
+		bitMask = 1024
 		
 		Select Case grp_chk_int_factor_7.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -484,14 +484,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 2048
+		Dim bitMask As Integer
+		bitMask = 2048
 		
 		Select Case grp_chk_int_factor_8.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -507,14 +507,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 4096
+		Dim bitMask As Integer
+		bitMask = 4096
 		
 		Select Case grp_chk_int_factor_9.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -530,15 +530,15 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
+		Dim bitMask As Integer
 		' The value 8192 is skipped, so this box owns 16384.
-		check = 16384
+		bitMask = 16384
 		
 		Select Case grp_chk_int_factor_10.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -554,14 +554,14 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
-		check = 32768
+		Dim bitMask As Integer
+		bitMask = 32768
 		
 		Select Case grp_chk_int_factor_11.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
@@ -577,15 +577,15 @@ MotionHandler:
 			Exit Sub
 		End If
 		
-		Dim check As Integer
+		Dim bitMask As Integer
 		' This bit needs more than 16 bits, so int_factor elements must be at least 32-bit.
-		check = 65536
+		bitMask = 65536
 		
 		Select Case grp_chk_int_factor_12.CheckState
 			Case System.Windows.Forms.CheckState.Unchecked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And check)
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
 			Case System.Windows.Forms.CheckState.Checked
-				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or check
+				int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
 			Case System.Windows.Forms.CheckState.Indeterminate
 		End Select
 		
