@@ -184,7 +184,7 @@ Partial Friend Class Config44
         Dim SectionName, KeyName As String
         Dim uiCard, uiAxis As Integer
         Dim Status1 As Long
-        Dim udVersion, udDllVersion, udDllVersion2, udSubVersion As Integer
+        Dim FirmwareVersion, udDllVersion, udDllVersion2, DriverVersion As Integer
         Dim tempstr As String
         Dim savedCursor As System.Windows.Forms.Cursor
         savedCursor = Me.Cursor
@@ -194,12 +194,12 @@ Partial Friend Class Config44
 
         ' These fills the four version variables that are both shown on frmTreeView0 and written
         ' to the System section below. Each card section gets its own card's firmware version.
-        Call B_8144_get_version(intChoiceCardNo, udDllVersion, udDllVersion2, udVersion, udSubVersion)
+        Call B_8144_get_version(intChoiceCardNo, udDllVersion, udDllVersion2, FirmwareVersion, DriverVersion)
         ' Str puts a leading space before non-negative numbers, so 5 shows as " 5".
-        frmTreeView0.HV_Label.Text = Str(udVersion)
+        frmTreeView0.HV_Label.Text = Str(FirmwareVersion)
         frmTreeView0.SV_Label.Text = Str(udDllVersion)
         frmTreeView0.SV_Label3.Text = Str(udDllVersion2)
-        frmTreeView0.DV_Label.Text = Str(udSubVersion)
+        frmTreeView0.DV_Label.Text = Str(DriverVersion)
 
         SectionName = "System"
         KeyName = "MOTIONCREATOR_Ver"
@@ -207,7 +207,7 @@ Partial Friend Class Config44
 
         ' Option Strict is off, so the integer converts implicitly to its decimal text for the INI
         ' write.
-        tempstr = udSubVersion
+        tempstr = DriverVersion
         SectionName = "System"
         KeyName = "DRVIER_Ver"
         Status1 = WritePrivateProfileString(SectionName, KeyName, tempstr, DesFile)
@@ -227,8 +227,8 @@ Partial Friend Class Config44
         For uiCard = 0I To MAX_CARDS_PCI_8144 - 1I
             If CARDS_PCI_8144_Status(uiCard) Then
                 SectionName = "Card" & uiCard
-                Call B_8144_get_version(uiCard, udDllVersion, udDllVersion2, udVersion, udSubVersion)
-                tempstr = udVersion
+                Call B_8144_get_version(uiCard, udDllVersion, udDllVersion2, FirmwareVersion, DriverVersion)
+                tempstr = FirmwareVersion
                 KeyName = "FIRMWARE_Ver"
                 Status1 = WritePrivateProfileString(SectionName, KeyName, tempstr, DesFile)
                 For uiAxis = 4I * uiCard To 4I * uiCard + 3I
