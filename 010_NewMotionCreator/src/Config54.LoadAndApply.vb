@@ -86,10 +86,10 @@ Partial Friend Class Config54
         Dim Entry As String
         Dim rtnStr As String
         Dim i, j As Integer
-        Dim mycursor As System.Windows.Forms.Cursor
+        Dim savedCursor As System.Windows.Forms.Cursor
 
         ' The caller's cursor is kept so it can be restored once all cards are configured.
-        mycursor = Me.Cursor
+        savedCursor = Me.Cursor
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Try
 
@@ -335,7 +335,7 @@ Partial Friend Class Config54
         Next i
         Finally
             ' Restores the cursor saved at entry, also when an exception ends the load.
-            Me.Cursor = mycursor
+            Me.Cursor = savedCursor
         End Try
     End Sub
     ''' <summary>
