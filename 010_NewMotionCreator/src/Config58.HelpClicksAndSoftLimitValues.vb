@@ -18,21 +18,21 @@ Partial Friend Class Config58
 		' While check1_flag is 1, a tick change neither updates int_factor nor reaches the card.
 		' The box and the stored word can then disagree until one of them is set again.
 		If check1_flag = 1 Then Exit Sub
-        Dim chk As Integer
+        Dim bitMask As Integer
 
         ' Bit 10. The six CheckedChanged handlers here map to bits 10, 11, 12, 14, 15 and 16 in
         ' turn, and none of them touches bit 13.
-        chk = &H400
+        bitMask = &H400
 
         If grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             ' Subtracting the masked value clears the bit whether or not it was set. With &H1C00,
             ' unchecking gives &H1C00 - &H400 = &H1800. With &H1800 it subtracts 0 and the word
             ' stays &H1800.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And chk)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Checked Then
             ' Or leaves every other source bit as it was, and setting a bit that is already set
             ' changes nothing.
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or chk
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         ' This call also runs for the Indeterminate state, which matches neither branch, and the
@@ -47,15 +47,15 @@ Partial Friend Class Config58
 		If Not DefInstance.IsInitializing Then Exit Sub
 		
 		If check1_flag = 1 Then Exit Sub
-        Dim chk As Integer
+        Dim bitMask As Integer
 
         ' Bit 11.
-        chk = &H800
+        bitMask = &H800
 
         If grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And chk)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or chk
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         ' Sends the full word for this axis, not just the changed bit.
@@ -69,15 +69,15 @@ Partial Friend Class Config58
 		If Not DefInstance.IsInitializing Then Exit Sub
 		
 		If check1_flag = 1 Then Exit Sub
-        Dim chk As Integer
+        Dim bitMask As Integer
 
         ' Bit 12.
-        chk = &H1000
+        bitMask = &H1000
 
         If grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And chk)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or chk
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8158_set_motion_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -90,15 +90,15 @@ Partial Friend Class Config58
 		If Not DefInstance.IsInitializing Then Exit Sub
 		
 		If check1_flag = 1 Then Exit Sub
-        Dim chk As Integer
+        Dim bitMask As Integer
 
         ' Bit 14; &H2000 (bit 13) is never set or cleared by this form.
-        chk = &H4000
+        bitMask = &H4000
 
         If grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And chk)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or chk
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8158_set_motion_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -111,16 +111,16 @@ Partial Friend Class Config58
 		If Not DefInstance.IsInitializing Then Exit Sub
 		
 		If check1_flag = 1 Then Exit Sub
-        Dim chk As Integer
+        Dim bitMask As Integer
 
         ' As a VB hex literal, &H8000 is Integer 32768, not a negative Short, so the clear and set
         ' below touch only bit 15.
-        chk = &H8000
+        bitMask = &H8000
 
         If grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And chk)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or chk
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8158_set_motion_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))
@@ -133,16 +133,16 @@ Partial Friend Class Config58
 		If Not DefInstance.IsInitializing Then Exit Sub
 		
 		If check1_flag = 1 Then Exit Sub
-        Dim chk As Integer
+        Dim bitMask As Integer
 
         ' This bit does not fit in 16 bits. An int_factor element narrower than 32 bits would
         ' overflow on the Or below.
-        chk = &H10000
+        bitMask = &H10000
 
         If grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And chk)
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) - (int_factor(intChoiceAxisNo) And bitMask)
         ElseIf grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Checked Then
-            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or chk
+            int_factor(intChoiceAxisNo) = int_factor(intChoiceAxisNo) Or bitMask
         End If
 
         B_8158_set_motion_int_factor(CShort(intChoiceAxisNo), int_factor(intChoiceAxisNo))

@@ -61,7 +61,6 @@ Partial Friend Class Config58
 	''' </summary>
 	Public Sub Load_Config58()
         Dim lpAllData As String
-        Dim pcReturnedString As String
         Dim ini_entry As String
         Dim ini_item As String
         Dim ini_default As String
@@ -442,11 +441,7 @@ Partial Friend Class Config58
 	''' 8158MC.ini. The keys and sections match those Load_Config58 reads.
 	''' </summary>
 	Public Sub Save_Config58()
-        Dim pcTempString As String
         Dim ReturnedString As String
-        Dim pcTempString2 As String
-        Dim pcReturnedString As String
-        Dim ReturnedValue As Integer
         Dim DRVIER_Ver, DLL_Ver, Firmware_Ver As Integer
         Dim i, j As Integer
         Dim ini_entry As String
