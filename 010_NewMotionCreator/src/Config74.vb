@@ -69,7 +69,7 @@ Partial Friend Class Config74
     Public Sub Load_Config74()
         Dim buffer As String
         Dim Result As Long
-        Dim i As Integer, k As Integer
+        Dim k As Integer
         Dim crad_sn As Integer
         Dim Application_Name As String
         Dim Application_Title As String
@@ -412,7 +412,7 @@ Partial Friend Class Config74
     Public Sub Save_Config74()
         Dim buffer As String
         Dim Result As Long
-        Dim i As Integer, k As Integer
+        Dim k As Integer
         Dim crad_sn As Integer
         Dim Application_Name As String
         Dim Application_Title As String
