@@ -146,7 +146,7 @@ Partial Friend Class Config02
 
 		' Any run-time error from here on, whether from the conversion or the card call, ends at
 		' the message below, and the handler returns.
-		On Error GoTo MotionHandler
+		On Error GoTo ErrHandler
 
         ' A lone "-" returns before the numeric test. The text is therefore not reset, and the
         ' card is not called for that keystroke.
@@ -172,7 +172,7 @@ Partial Friend Class Config02
         Call B_8102_set_move_ratio(intChoiceAxisNo, move_ratio(intChoiceAxisNo))
 
         Exit Sub
-MotionHandler:
+ErrHandler:
         Call MsgBox("Float Number required ", MsgBoxStyle.OkOnly)
     End Sub
     Private Sub grp_PLS_Iptmode_0_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grp_PLS_Iptmode_0.CheckedChanged
