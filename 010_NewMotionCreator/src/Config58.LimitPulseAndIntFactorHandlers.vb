@@ -202,7 +202,7 @@ Partial Friend Class Config58
     ''' Stores the move ratio typed for the selected axis and sends it to the driver on every text
     ''' change, so each keystroke that leaves valid text is sent.
     ''' </summary>
-    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
+    Private Sub txt_move_ratio_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_move_ratio.TextChanged
         If Config58.DefInstance.IsInitializing = False Then Exit Sub
         ' Any runtime error in this handler, including one from the array access or the driver
         ' call, ends in the same message and skips the rest.
