@@ -168,81 +168,81 @@ Partial Friend Class Config02
 		
 		' int_factor
 		If (int_factor(intChoiceAxisNo) And 1) > &H0S Then
-			grp_chk_int_factor_0.CheckState = 1
+			grp_chk_int_factor_0.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_0.CheckState = 0
+			grp_chk_int_factor_0.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 2) > &H0S Then
-			grp_chk_int_factor_1.CheckState = 1
+			grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_1.CheckState = 0
+			grp_chk_int_factor_1.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 4) > &H0S Then
-			grp_chk_int_factor_2.CheckState = 1
+			grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_2.CheckState = 0
+			grp_chk_int_factor_2.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 16) > &H0S Then
-			grp_chk_int_factor_3.CheckState = 1
+			grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_3.CheckState = 0
+			grp_chk_int_factor_3.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 32) > &H0S Then
-			grp_chk_int_factor_4.CheckState = 1
+			grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_4.CheckState = 0
+			grp_chk_int_factor_4.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 64) > &H0S Then
-			grp_chk_int_factor_5.CheckState = 1
+			grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_5.CheckState = 0
+			grp_chk_int_factor_5.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 128) > &H0S Then
-			grp_chk_int_factor_6.CheckState = 1
+			grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_6.CheckState = 0
+			grp_chk_int_factor_6.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 1024) > &H0S Then
-			grp_chk_int_factor_7.CheckState = 1
+			grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_7.CheckState = 0
+			grp_chk_int_factor_7.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 2048) > &H0S Then
-			grp_chk_int_factor_8.CheckState = 1
+			grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_8.CheckState = 0
+			grp_chk_int_factor_8.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 4096) > &H0S Then
-			grp_chk_int_factor_9.CheckState = 1
+			grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_9.CheckState = 0
+			grp_chk_int_factor_9.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 16384) > &H0S Then
-			grp_chk_int_factor_10.CheckState = 1
+			grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_10.CheckState = 0
+			grp_chk_int_factor_10.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 32768) > &H0S Then
-			grp_chk_int_factor_11.CheckState = 1
+			grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_11.CheckState = 0
+			grp_chk_int_factor_11.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		
 		If (int_factor(intChoiceAxisNo) And 65536) > &H0S Then
-			grp_chk_int_factor_12.CheckState = 1
+			grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Checked
 		Else
-			grp_chk_int_factor_12.CheckState = 0
+			grp_chk_int_factor_12.CheckState = System.Windows.Forms.CheckState.Unchecked
 		End If
 		check1_flag = 0
 		

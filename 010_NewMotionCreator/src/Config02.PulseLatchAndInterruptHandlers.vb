@@ -151,7 +151,7 @@ Partial Friend Class Config02
         ' A lone "-" returns before the numeric test. The text is therefore not reset, and the
         ' card is not called for that keystroke.
         If txt_move_ratio.Text = "-" Then
-            Call MsgBox("Move Ratio must be grater than '0' ", 0)
+            Call MsgBox("Move Ratio must be grater than '0' ", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
 
