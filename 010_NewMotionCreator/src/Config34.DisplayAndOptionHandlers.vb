@@ -57,7 +57,7 @@ Partial Friend Class Config34
 	End Sub
 	Private Sub DisplayData()
 		
-		Dim i As Integer
+		Dim intFactorX As Integer
 		
 		
 		Configurate_Card_Label.Text = "Card N0 : Card " & Str(intChoiceCardNo)
@@ -241,8 +241,8 @@ Partial Friend Class Config34
 		
 		
 		
-		'UPGRADE_WARNING: Couldn't resolve default property of object i. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-		i = INT_factor_340(intChoiceAxisNo)
+		'UPGRADE_WARNING: Couldn't resolve default property of object intFactorX. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
+		intFactorX = INT_factor_340(intChoiceAxisNo)
 		
 		INT_Factor_OMF.CheckState = System.Windows.Forms.CheckState.Unchecked
 		INT_Factor_HMF.CheckState = System.Windows.Forms.CheckState.Unchecked
@@ -250,26 +250,26 @@ Partial Friend Class Config34
 		INT_Factor_IEL.CheckState = System.Windows.Forms.CheckState.Unchecked
 		INT_Factor_RDY.CheckState = System.Windows.Forms.CheckState.Unchecked
 		
-		If i >= 8388608 Then
+		If intFactorX >= 8388608 Then
 			INT_Factor_RDY.CheckState = System.Windows.Forms.CheckState.Checked
-			i = i - 8388608
+			intFactorX = intFactorX - 8388608
 		End If
 		
-		If i >= 64 Then
+		If intFactorX >= 64 Then
 			INT_Factor_OMF.CheckState = System.Windows.Forms.CheckState.Checked
-			i = i - 64
+			intFactorX = intFactorX - 64
 		End If
-		If i >= 32 Then
+		If intFactorX >= 32 Then
 			INT_Factor_HMF.CheckState = System.Windows.Forms.CheckState.Checked
-			i = i - 32
+			intFactorX = intFactorX - 32
 		End If
-		If i >= 4 Then
+		If intFactorX >= 4 Then
 			INT_Factor_ALM.CheckState = System.Windows.Forms.CheckState.Checked
-			i = i - 4
+			intFactorX = intFactorX - 4
 		End If
-		If i >= 1 Then
+		If intFactorX >= 1 Then
 			INT_Factor_IEL.CheckState = System.Windows.Forms.CheckState.Checked
-			i = i - 1
+			intFactorX = intFactorX - 1
 		End If
 		
 		Scaling_Factor.Text = Str(SCALING_factor_ratio_340(intChoiceAxisNo))
