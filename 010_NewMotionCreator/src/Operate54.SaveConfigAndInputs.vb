@@ -14,7 +14,7 @@ Partial Friend Class Operate54
         Dim Driver_Version As Integer
         Dim DLL_Version As Integer
         Dim ret As Long
-        Dim Title, Str1, Str2 As String
+        Dim CardSection, KeyValue, AxisSection As String
         Dim i As Integer
 
         Cursor = System.Windows.Forms.Cursors.WaitCursor
@@ -27,11 +27,11 @@ Partial Friend Class Operate54
 
         ret = WritePrivateProfileString("System", "MOTIONCREATOR_Ver", MOTIONCREATOR_Ver, DesFile)
 
-        Str1 = CStr(Driver_Version)
-        ret = WritePrivateProfileString("System", "DRVIER_Ver", Str1, DesFile)
+        KeyValue = CStr(Driver_Version)
+        ret = WritePrivateProfileString("System", "DRVIER_Ver", KeyValue, DesFile)
 
-        Str1 = CStr(DLL_Version)
-        ret = WritePrivateProfileString("System", "DLL_Ver", Str1, DesFile)
+        KeyValue = CStr(DLL_Version)
+        ret = WritePrivateProfileString("System", "DLL_Ver", KeyValue, DesFile)
 
         For i = 0 To MAX_CARDS_PCI_8154 - 1
             ' Only cards flagged present are written. WritePrivateProfileString adds or replaces
@@ -39,104 +39,104 @@ Partial Friend Class Operate54
             ' held.
             If CARDS_PCI_8154_Status(i) Then
 
-                Title = "Card" + CStr(i)
+                CardSection = "Card" + CStr(i)
 
                 PCI_8154.B_8154_get_version(i, Firmware_Version, Driver_Version, DLL_Version)
-                Str1 = CStr(Firmware_Version)
-                ret = WritePrivateProfileString(Title, "FIRMWARE_Ver", Str1, DesFile)
+                KeyValue = CStr(Firmware_Version)
+                ret = WritePrivateProfileString(CardSection, "FIRMWARE_Ver", KeyValue, DesFile)
 
                 ' Axis numbers are global across cards: card i owns axes 4*i to 4*i+3, e.g. card 2
                 ' writes sections Axis8 to Axis11.
                 For k = 4 * i To 4 * i + 3
 
-                    Str2 = "Axis" + CStr(k)
+                    AxisSection = "Axis" + CStr(k)
 
-                    Str1 = CStr(alm_logic(k))
-                    ret = WritePrivateProfileString(Str2, "ALM_logic", Str1, DesFile)
+                    KeyValue = CStr(alm_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "ALM_logic", KeyValue, DesFile)
 
-                    Str1 = CStr(alm_mode(k))
-                    ret = WritePrivateProfileString(Str2, "ALM_Mode", Str1, DesFile)
+                    KeyValue = CStr(alm_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "ALM_Mode", KeyValue, DesFile)
 
-                    Str1 = CStr(inp_enable(k))
-                    ret = WritePrivateProfileString(Str2, "INP_Enable", Str1, DesFile)
+                    KeyValue = CStr(inp_enable(k))
+                    ret = WritePrivateProfileString(AxisSection, "INP_Enable", KeyValue, DesFile)
 
-                    Str1 = CStr(inp_logic(k))
-                    ret = WritePrivateProfileString(Str2, "INP_Logic", Str1, DesFile)
+                    KeyValue = CStr(inp_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "INP_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(LIMIT_Logic(k))
-                    ret = WritePrivateProfileString(Str2, "LIMIT_Logic", Str1, DesFile)
+                    KeyValue = CStr(LIMIT_Logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "LIMIT_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(pcs_logic(k))
-                    ret = WritePrivateProfileString(Str2, "PCS_Logic", Str1, DesFile)
+                    KeyValue = CStr(pcs_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "PCS_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(ltc_logic(k))
-                    ret = WritePrivateProfileString(Str2, "LTC_Logic", Str1, DesFile)
+                    KeyValue = CStr(ltc_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "LTC_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(erc_logic(k))
-                    ret = WritePrivateProfileString(Str2, "ERC_Logic", Str1, DesFile)
+                    KeyValue = CStr(erc_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "ERC_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(ERC_Pulse_Width(k))
-                    ret = WritePrivateProfileString(Str2, "ERC_Pulse_Width", Str1, DesFile)
+                    KeyValue = CStr(ERC_Pulse_Width(k))
+                    ret = WritePrivateProfileString(AxisSection, "ERC_Pulse_Width", KeyValue, DesFile)
 
-                    Str1 = CStr(erc_mode(k))
-                    ret = WritePrivateProfileString(Str2, "ERC_Mode", Str1, DesFile)
+                    KeyValue = CStr(erc_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "ERC_Mode", KeyValue, DesFile)
 
-                    Str1 = CStr(PLS_Iptmode(k))
-                    ret = WritePrivateProfileString(Str2, "PLS_Iptmode", Str1, DesFile)
+                    KeyValue = CStr(PLS_Iptmode(k))
+                    ret = WritePrivateProfileString(AxisSection, "PLS_Iptmode", KeyValue, DesFile)
 
-                    Str1 = CStr(PLS_logic(k))
-                    ret = WritePrivateProfileString(Str2, "PLS_logic", Str1, DesFile)
+                    KeyValue = CStr(PLS_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "PLS_logic", KeyValue, DesFile)
 
-                    Str1 = CStr(PLS_outmode(k))
-                    ret = WritePrivateProfileString(Str2, "PLS_outmode", Str1, DesFile)
+                    KeyValue = CStr(PLS_outmode(k))
+                    ret = WritePrivateProfileString(AxisSection, "PLS_outmode", KeyValue, DesFile)
 
-                    Str1 = CStr(move_ratio(k))
-                    ret = WritePrivateProfileString(Str2, "Move_Ratio", Str1, DesFile)
+                    KeyValue = CStr(move_ratio(k))
+                    ret = WritePrivateProfileString(AxisSection, "Move_Ratio", KeyValue, DesFile)
 
-                    Str1 = CStr(ltc_src(k))
-                    ret = WritePrivateProfileString(Str2, "LTC_Src", Str1, DesFile)
+                    KeyValue = CStr(ltc_src(k))
+                    ret = WritePrivateProfileString(AxisSection, "LTC_Src", KeyValue, DesFile)
 
-                    Str1 = CStr(Feedback_Src(k))
-                    ret = WritePrivateProfileString(Str2, "Feedback_Src", Str1, DesFile)
+                    KeyValue = CStr(Feedback_Src(k))
+                    ret = WritePrivateProfileString(AxisSection, "Feedback_Src", KeyValue, DesFile)
 
-                    Str1 = CStr(Home_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Home_mode", Str1, DesFile)
+                    KeyValue = CStr(Home_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Home_mode", KeyValue, DesFile)
 
-                    Str1 = CStr(org_logic(k))
-                    ret = WritePrivateProfileString(Str2, "ORG_Logic", Str1, DesFile)
+                    KeyValue = CStr(org_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "ORG_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(ez_logic(k))
-                    ret = WritePrivateProfileString(Str2, "EZ_Logic", Str1, DesFile)
+                    KeyValue = CStr(ez_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "EZ_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(ez_count(k))
-                    ret = WritePrivateProfileString(Str2, "EZ_Count", Str1, DesFile)
+                    KeyValue = CStr(ez_count(k))
+                    ret = WritePrivateProfileString(AxisSection, "EZ_Count", KeyValue, DesFile)
 
-                    Str1 = CStr(ERC_Out(k))
-                    ret = WritePrivateProfileString(Str2, "ERC_Out", Str1, DesFile)
+                    KeyValue = CStr(ERC_Out(k))
+                    ret = WritePrivateProfileString(AxisSection, "ERC_Out", KeyValue, DesFile)
 
-                    Str1 = CStr(PLUS_Limit(k))
-                    ret = WritePrivateProfileString(Str2, "PLUS_Limit", Str1, DesFile)
+                    KeyValue = CStr(PLUS_Limit(k))
+                    ret = WritePrivateProfileString(AxisSection, "PLUS_Limit", KeyValue, DesFile)
 
-                    Str1 = CStr(NEG_Limit(k))
-                    ret = WritePrivateProfileString(Str2, "NEG_Limit", Str1, DesFile)
+                    KeyValue = CStr(NEG_Limit(k))
+                    ret = WritePrivateProfileString(AxisSection, "NEG_Limit", KeyValue, DesFile)
 
-                    Str1 = CStr(FA_Speed(k))
-                    ret = WritePrivateProfileString(Str2, "FA_Speed", Str1, DesFile)
+                    KeyValue = CStr(FA_Speed(k))
+                    ret = WritePrivateProfileString(AxisSection, "FA_Speed", KeyValue, DesFile)
 
-                    Str1 = CStr(sd_mode(k))
-                    ret = WritePrivateProfileString(Str2, "SD_Mode", Str1, DesFile)
+                    KeyValue = CStr(sd_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "SD_Mode", KeyValue, DesFile)
 
-                    Str1 = CStr(sd_logic(k))
-                    ret = WritePrivateProfileString(Str2, "SD_Logic", Str1, DesFile)
+                    KeyValue = CStr(sd_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "SD_Logic", KeyValue, DesFile)
 
-                    Str1 = CStr(sd_latch(k))
-                    ret = WritePrivateProfileString(Str2, "SD_Latch", Str1, DesFile)
+                    KeyValue = CStr(sd_latch(k))
+                    ret = WritePrivateProfileString(AxisSection, "SD_Latch", KeyValue, DesFile)
 
-                    Str1 = CStr(SVON_logic(k))
-                    ret = WritePrivateProfileString(Str2, "SVON_logic", Str1, DesFile)
+                    KeyValue = CStr(SVON_logic(k))
+                    ret = WritePrivateProfileString(AxisSection, "SVON_logic", KeyValue, DesFile)
 
-                    Str1 = CStr(Limit_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Limit_mode", Str1, DesFile)
+                    KeyValue = CStr(Limit_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Limit_mode", KeyValue, DesFile)
 
                 Next k
 
@@ -150,80 +150,80 @@ Partial Friend Class Operate54
 
         For i = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(i) Then
-                Title = "Card" + CStr(i)
+                CardSection = "Card" + CStr(i)
 
 
                 For k = 4 * i To 4 * i + 3
 
-                    Str2 = "Axis" + CStr(k)
+                    AxisSection = "Axis" + CStr(k)
 
-                    Str1 = CStr(int_factor(k))
-                    ret = WritePrivateProfileString(Str2, "int_factor", Str1, DesFile)
+                    KeyValue = CStr(int_factor(k))
+                    ret = WritePrivateProfileString(AxisSection, "int_factor", KeyValue, DesFile)
 
-                    Str1 = CStr(Soft_Limit_enable(k))
-                    ret = WritePrivateProfileString(Str2, "Soft_Limit_enable", Str1, DesFile)
+                    KeyValue = CStr(Soft_Limit_enable(k))
+                    ret = WritePrivateProfileString(AxisSection, "Soft_Limit_enable", KeyValue, DesFile)
 
-                    Str1 = CStr(Soft_Limit_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Soft_Limit_mode", Str1, DesFile)
+                    KeyValue = CStr(Soft_Limit_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Soft_Limit_mode", KeyValue, DesFile)
 
-                    Str1 = CStr(sd_enable(k))
-                    ret = WritePrivateProfileString(Str2, "sd_enable", Str1, DesFile)
+                    KeyValue = CStr(sd_enable(k))
+                    ret = WritePrivateProfileString(AxisSection, "sd_enable", KeyValue, DesFile)
 
-                    Str1 = CStr(Speed_range(k))
-                    ret = WritePrivateProfileString(Str2, "Speed_range", Str1, DesFile)
+                    KeyValue = CStr(Speed_range(k))
+                    ret = WritePrivateProfileString(AxisSection, "Speed_range", KeyValue, DesFile)
 
-                    Str1 = CStr(Fix_speed_flag(k))
-                    ret = WritePrivateProfileString(Str2, "Fix_speed_flag", Str1, DesFile)
+                    KeyValue = CStr(Fix_speed_flag(k))
+                    ret = WritePrivateProfileString(AxisSection, "Fix_speed_flag", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_profile(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_profile", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_profile(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_profile", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_mode", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_mode", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_repeat_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_repeat_mode", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_repeat_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_repeat_mode", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_position_abs1(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_position_abs1", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_position_abs1(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_position_abs1", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_position_abs2(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_position_abs2", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_position_abs2(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_position_abs2", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_position_rel(k))
-                    ret = WritePrivateProfileString(Str2, " Single_axis_move_position_rel", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_position_rel(k))
+                    ret = WritePrivateProfileString(AxisSection, " Single_axis_move_position_rel", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_speed_min(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_speed_min", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_speed_min(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_speed_min", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_speed_max(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_speed_max", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_speed_max(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_speed_max", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_time_acc(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_time_acc", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_time_acc(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_time_acc", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_time_dec(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_time_dec", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_time_dec(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_time_dec", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_s_vsacc(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_s_vsacc", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_s_vsacc(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_s_vsacc", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_s_vsdec(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_s_vsdec", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_s_vsdec(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_s_vsdec", KeyValue, DesFile)
 
-                    Str1 = CStr(Single_axis_move_delay(k))
-                    ret = WritePrivateProfileString(Str2, "Single_axis_move_delay", Str1, DesFile)
+                    KeyValue = CStr(Single_axis_move_delay(k))
+                    ret = WritePrivateProfileString(AxisSection, "Single_axis_move_delay", KeyValue, DesFile)
 
-                    Str1 = CStr(Manual_Pulser_move_input_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Manual_Pulser_move_input_mode", Str1, DesFile)
+                    KeyValue = CStr(Manual_Pulser_move_input_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Manual_Pulser_move_input_mode", KeyValue, DesFile)
 
-                    Str1 = CStr(Manual_Pulser_move_input_inverse(k))
-                    ret = WritePrivateProfileString(Str2, "Manual_Pulser_move_input_inverse", Str1, DesFile)
+                    KeyValue = CStr(Manual_Pulser_move_input_inverse(k))
+                    ret = WritePrivateProfileString(AxisSection, "Manual_Pulser_move_input_inverse", KeyValue, DesFile)
 
                     ' Home_mode is written to both files, so both copies hold the same value at
                     ' save time.
-                    Str1 = CStr(Home_mode(k))
-                    ret = WritePrivateProfileString(Str2, "Home_mode", Str1, DesFile)
+                    KeyValue = CStr(Home_mode(k))
+                    ret = WritePrivateProfileString(AxisSection, "Home_mode", KeyValue, DesFile)
 
                 Next k
 
@@ -281,43 +281,43 @@ Partial Friend Class Operate54
 
         End Select
 
-        Dim a1, a2, a3, a4, a5 As Boolean
+        Dim homeOn, pulserOn, velocityOn, relativeOn, absoluteOn As Boolean
 
-        a1 = DBoolean1.GetState(0)
-        a2 = DBoolean1.GetState(1)
-        a3 = DBoolean1.GetState(2)
-        a4 = DBoolean1.GetState(3)
-        a5 = DBoolean1.GetState(4)
+        homeOn = DBoolean1.GetState(0)
+        pulserOn = DBoolean1.GetState(1)
+        velocityOn = DBoolean1.GetState(2)
+        relativeOn = DBoolean1.GetState(3)
+        absoluteOn = DBoolean1.GetState(4)
 
         ' The mode is read back from the switch, so the array follows whatever single state the
         ' switch holds. Only a pattern with exactly one state set changes the mode; any other
         ' pattern leaves the mode, the key captions and the speed profile command as they were.
-        If a1 = True And a2 = False And a3 = False And a4 = False And a5 = False Then
+        If homeOn = True And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = False Then
             Play_Key2.Text = "Home Move"
             Play_Key1.Text = "Home Move"
             Single_axis_move_mode(intChoiceAxisNo) = 4
             CMD_Speed_Profile.Enabled = False
 
-        ElseIf a1 = False And a2 = True And a3 = False And a4 = False And a5 = False Then
+        ElseIf homeOn = False And pulserOn = True And velocityOn = False And relativeOn = False And absoluteOn = False Then
             ' Mode 3 sets no captions, so Play_Key1 and Play_Key2 keep the text from the mode
             ' shown before.
             Single_axis_move_mode(intChoiceAxisNo) = 3
             CMD_Speed_Profile.Enabled = False
 
-        ElseIf a1 = False And a2 = False And a3 = True And a4 = False And a5 = False Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = True And relativeOn = False And absoluteOn = False Then
             Single_axis_move_mode(intChoiceAxisNo) = 2
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             CMD_Speed_Profile.Enabled = False
 
-        ElseIf a1 = False And a2 = False And a3 = False And a4 = True And a5 = False Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = True And absoluteOn = False Then
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             Single_axis_move_mode(intChoiceAxisNo) = 1
             ' The speed profile command is enabled only for modes 1 and 0; the other three modes
             ' disable it.
             CMD_Speed_Profile.Enabled = True
-        ElseIf a1 = False And a2 = False And a3 = False And a4 = False And a5 = True Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = True Then
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
             Single_axis_move_mode(intChoiceAxisNo) = 0

@@ -10,7 +10,6 @@ Partial Friend Class Operate54
         Dim feedbackPos As Double
         Dim targetPos As Double
         Dim tmpVel As Double
-        Dim tmpStr As String
 
         On Error GoTo Timer1Err
 
@@ -78,10 +77,9 @@ Partial Friend Class Operate54
             ' io_sts is reused here for the motion-done code. The I/O bits must be drawn before
             ' this line, because their raw value is overwritten. The next tick reads them again.
             io_sts = B_8154_motion_done(intChoiceAxisNo)
-            tmpStr = Check_io_sts(io_sts)
             ' The stop handler compares this text with "Wait INP", so the wording returned by
             ' Check_io_sts must stay the same.
-            Text7.Text = tmpStr
+            Text7.Text = Check_io_sts(io_sts)
 
             ' This auto-releases the move buttons when repeat mode 0 is selected and the done code
             ' is 0 or 16 to 21. It also requires Next_Card to be disabled, which marks a move as
@@ -242,15 +240,12 @@ Timer1Err:
     End Sub
     '06 PCI-8154 Save Parameter
     Private Sub Save_Config_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Save_Config.Click
-        Dim tmpStr As String
-
         ' This pauses timer polling while Save_Config54 writes the files.
         bolInRWData = True
 
         Save_Config54()
 
-        tmpStr = "Save to " & WinDir & "\8154.ini & 8154MC.ini"
-        MsgBox(tmpStr)
+        MsgBox("Save to " & WinDir & "\8154.ini & 8154MC.ini")
 
         bolInRWData = False
     End Sub

@@ -52,7 +52,7 @@ Partial Friend Class Operate54
 	End Sub
 
 	Private Sub DBoolean1_ButtonClick(ByVal sender As Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-		Dim XN, Plus, APlus, Neg, ANeg As Boolean
+		Dim homeOn, pulserOn, velocityOn, relativeOn, absoluteOn As Boolean
 		If DefInstance.IsInitializing = False Then Exit Sub
 		' para_flag is 1 while DisplayData fills the controls, so changes made during that fill
 		' are ignored.
@@ -71,36 +71,36 @@ Partial Friend Class Operate54
 		End If
 		' Only mode buttons 0 to 4 are read.
 		If e.buttonNo > 4 Then Exit Sub
-		XN = DBoolean1.GetState(0)
-		Plus = DBoolean1.GetState(1)
-		APlus = DBoolean1.GetState(2)
-		Neg = DBoolean1.GetState(3)
-		ANeg = DBoolean1.GetState(4)
+		homeOn = DBoolean1.GetState(0)
+		pulserOn = DBoolean1.GetState(1)
+		velocityOn = DBoolean1.GetState(2)
+		relativeOn = DBoolean1.GetState(3)
+		absoluteOn = DBoolean1.GetState(4)
 
 		' Exactly one mode button must be on. Any other mix matches no branch and leaves the axis
 		' mode unchanged. The codes are 4 home, 3 pulser, 2 continuous, 1 relative and 0
 		' two-position.
-		If XN = True And Plus = False And APlus = False And Neg = False And ANeg = False Then
+		If homeOn = True And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = False Then
 			CMD_Speed_Profile.Enabled = False
 			Play_Key2.Text = "Home Move-"
 			Play_Key1.Text = "Home Move+"
 			Single_axis_move_mode(intChoiceAxisNo) = 4
 			HomeMove54.DefInstance.ShowDialog()
-		ElseIf XN = False And Plus = True And APlus = False And Neg = False And ANeg = False Then
+		ElseIf homeOn = False And pulserOn = True And velocityOn = False And relativeOn = False And absoluteOn = False Then
 			CMD_Speed_Profile.Enabled = False
 			Single_axis_move_mode(intChoiceAxisNo) = 3
 			MPconfig54.DefInstance.ShowDialog()
-		ElseIf XN = False And Plus = False And APlus = True And Neg = False And ANeg = False Then
+		ElseIf homeOn = False And pulserOn = False And velocityOn = True And relativeOn = False And absoluteOn = False Then
 			CMD_Speed_Profile.Enabled = False
 			Single_axis_move_mode(intChoiceAxisNo) = 2
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
-		ElseIf XN = False And Plus = False And APlus = False And Neg = True And ANeg = False Then
+		ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = True And absoluteOn = False Then
 			CMD_Speed_Profile.Enabled = True
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
 			Single_axis_move_mode(intChoiceAxisNo) = 1
-		ElseIf XN = False And Plus = False And APlus = False And Neg = False And ANeg = True Then
+		ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = True Then
 			CMD_Speed_Profile.Enabled = True
 			Play_Key2.Text = "Move to Position2"
 			Play_Key1.Text = "Move to Position1"
