@@ -77,40 +77,40 @@ Partial Friend Class Operate58
         End If
         ' Only buttons 0 to 4 select a mode.
         If e.buttonNo > 4 Then Exit Sub
-        Dim sta1, sta2, sta3, sta4, sta5 As Boolean
-        sta1 = DBoolean1.GetState(0)
+        Dim homeOn, pulserOn, velocityOn, relativeOn, absoluteOn As Boolean
+        homeOn = DBoolean1.GetState(0)
 
-        sta2 = DBoolean1.GetState(1)
-        sta3 = DBoolean1.GetState(2)
-        sta4 = DBoolean1.GetState(3)
-        sta5 = DBoolean1.GetState(4)
+        pulserOn = DBoolean1.GetState(1)
+        velocityOn = DBoolean1.GetState(2)
+        relativeOn = DBoolean1.GetState(3)
+        absoluteOn = DBoolean1.GetState(4)
 
 
         ' Only an exact single selection changes the mode. Any other combination leaves
         ' Single_axis_move_mode and the labels as they were. Mode codes: 4 home, 3 pulser, 2
         ' continuous, 1 relative, 0 absolute.
-        If sta1 = True And sta2 = False And sta3 = False And sta4 = False And sta5 = False Then
+        If homeOn = True And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = False Then
             CMD_Speed_Profile.Enabled = False
             Play_Key2.Text = "Home Move-"
             Play_Key1.Text = "Home Move+"
             Single_axis_move_mode(intChoiceAxisNo) = 4
             ' Modal, so this handler waits until the home settings dialog is closed.
             HomeMove58.DefInstance.ShowDialog()
-        ElseIf sta1 = False And sta2 = True And sta3 = False And sta4 = False And sta5 = False Then
+        ElseIf homeOn = False And pulserOn = True And velocityOn = False And relativeOn = False And absoluteOn = False Then
             CMD_Speed_Profile.Enabled = False
             Single_axis_move_mode(intChoiceAxisNo) = 3
             MPconfig58.DefInstance.ShowDialog()
-        ElseIf sta1 = False And sta2 = False And sta3 = True And sta4 = False And sta5 = False Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = True And relativeOn = False And absoluteOn = False Then
             CMD_Speed_Profile.Enabled = False
             Single_axis_move_mode(intChoiceAxisNo) = 2
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
-        ElseIf sta1 = False And sta2 = False And sta3 = False And sta4 = True And sta5 = False Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = True And absoluteOn = False Then
             CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             Single_axis_move_mode(intChoiceAxisNo) = 1
-        ElseIf sta1 = False And sta2 = False And sta3 = False And sta4 = False And sta5 = True Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = True Then
             CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
@@ -185,10 +185,10 @@ Partial Friend Class Operate58
         S_Acceleration.Enabled = False
         S_Deceleration.Enabled = False
 
-        Dim sStatus As Integer
+        Dim motionDone As Integer
         ' The done status is read before any move command is sent, so the readiness check near the
         ' end reflects the axis as it was when the button was pressed.
-        sStatus = B_8158_motion_done(intChoiceAxisNo)
+        motionDone = B_8158_motion_done(intChoiceAxisNo)
         ' in_move stays 1 while a repeat move is running. Only releasing a move button (state 0
         ' above) clears it.
         If in_move <> 0 Then
@@ -454,12 +454,12 @@ Partial Friend Class Operate58
 
         ' This check runs after the move command has already been issued. On a failed check it
         ' only reports and releases both buttons.
-        Dim sts_value As Integer
-        Call B_8158_get_io_status(intChoiceAxisNo, sts_value)
-        ' (sts_value And &H20) is either 0 or 32, so "> 1" means that bit is set.
-        If ((sts_value And &H20) = 0 And sStatus = &H11) Or ((sts_value And &H20) > 1 And sStatus = &H12) Then
+        Dim ioStatus As Integer
+        Call B_8158_get_io_status(intChoiceAxisNo, ioStatus)
+        ' (ioStatus And &H20) is either 0 or 32, so "> 1" means that bit is set.
+        If ((ioStatus And &H20) = 0 And motionDone = &H11) Or ((ioStatus And &H20) > 1 And motionDone = &H12) Then
             Velocity58.DefInstance.TopMost = 0
-            MsgBox("Axis " & Str(intChoiceAxisNo) & " is Not Ready or In moving:" & Check_io_sts(sStatus))
+            MsgBox("Axis " & Str(intChoiceAxisNo) & " is Not Ready or In moving:" & Check_io_sts(motionDone))
             Velocity58.DefInstance.TopMost = 1
             DBoolean2.SetState(0, 0)
             DBoolean2.SetState(1, 0)

@@ -15,7 +15,7 @@ Partial Friend Class Operate58
 	''' </summary>
 	Public Sub Save_Config58()
 		Dim Data As String
-		Dim VerNo, DrvNo As Integer
+		Dim Driver_Version, Firmware_Version As Integer
 		Dim Dll_Version As Integer
         Dim SectionName, ItemName As String
         Dim ic, ir As Integer
@@ -30,7 +30,7 @@ Partial Friend Class Operate58
         '/////////////////////////////////////////////////////////////////////////////////////////////////////////////////
 		DesFile = WinDir & "\8158.ini"
 
-		B_8158_get_version(intChoiceCardNo, DrvNo, VerNo, Dll_Version)
+		B_8158_get_version(intChoiceCardNo, Firmware_Version, Driver_Version, Dll_Version)
 		'/////////////////////////////////////////////////////////////////////////////////////////////////////////////////
 		' MOTIONCREATOR version
 		'/////////////////////////////////////////////////////////////////////////////////////////////////////////////////
@@ -41,8 +41,8 @@ Partial Friend Class Operate58
 		lRet = WritePrivateProfileString(SectionName, ItemName, MOTIONCREATOR_Ver, DesFile)
 		SectionName = "System"
 		ItemName = "DRVIER_Ver"
-		' DRVIER_Ver holds VerNo, and the key is written with exactly this spelling.
-		Data = CStr(VerNo)
+		' DRVIER_Ver holds Driver_Version, and the key is written with exactly this spelling.
+		Data = CStr(Driver_Version)
 		lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
 		SectionName = "System"
 		ItemName = "DLL_Ver"
@@ -56,107 +56,107 @@ Partial Friend Class Operate58
                 ' The CardN section only receives FIRMWARE_Ver. Every per-axis value goes into the
                 ' AxisN sections.
                 SectionName = "Card" & CStr(ic)
-                B_8158_get_version(ic, DrvNo, VerNo, Dll_Version)
-                Data = CStr(DrvNo)
+                B_8158_get_version(ic, Firmware_Version, Driver_Version, Dll_Version)
+                Data = CStr(Firmware_Version)
                 ItemName = "FIRMWARE_Ver"
-                ' The value stored under FIRMWARE_Ver is DrvNo from this card's own version call.
+                ' The value stored under FIRMWARE_Ver is Firmware_Version from this card's own version
+                ' call.
                 lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                 ' Card ic owns the global axis numbers 8*ic to 8*ic+7, so card 2 writes sections
                 ' Axis16 to Axis23. Only cards whose status is True are written. Entries already
                 ' in the file for other cards stay as they were.
                 For ir = 8 * ic To 8 * ic + 7
-                    ItemName = "Axis" & CStr(ir)
+                    SectionName = "Axis" & CStr(ir)
                     Data = CStr(alm_logic(ir))
-                    SectionName = "ALM_logic"
-                    ' The axis name goes in as the section and the setting name as the key,
-                    ' despite the variable names. So each axis gets its own [AxisN] section with
-                    ' one key per setting.
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ALM_logic"
+                    ' The axis name goes in as the section and the setting name as the key, so
+                    ' each axis gets its own [AxisN] section with one key per setting.
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(alm_mode(ir))
-                    SectionName = "ALM_Mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ALM_Mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(inp_enable(ir))
-                    SectionName = "INP_Enable"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "INP_Enable"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(inp_logic(ir))
-                    SectionName = "INP_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "INP_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(LIMIT_Logic(ir))
-                    SectionName = "LIMIT_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "LIMIT_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(pcs_logic(ir))
-                    SectionName = "PCS_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "PCS_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(ltc_logic(ir))
-                    SectionName = "LTC_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "LTC_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(erc_logic(ir))
-                    SectionName = "ERC_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ERC_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(ERC_Pulse_Width(ir))
-                    SectionName = "ERC_Pulse_Width"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ERC_Pulse_Width"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(erc_mode(ir))
-                    SectionName = "ERC_Mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ERC_Mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(PLS_Iptmode(ir))
-                    SectionName = "PLS_Iptmode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "PLS_Iptmode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(PLS_logic(ir))
-                    SectionName = "PLS_logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "PLS_logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(PLS_outmode(ir))
-                    SectionName = "PLS_outmode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "PLS_outmode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(move_ratio(ir))
-                    SectionName = "Move_Ratio"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Move_Ratio"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(ltc_src(ir))
-                    SectionName = "LTC_Src"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "LTC_Src"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Feedback_Src(ir))
-                    SectionName = "Feedback_Src"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Feedback_Src"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Home_mode(ir))
-                    SectionName = "Home_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Home_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(org_logic(ir))
-                    SectionName = "ORG_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ORG_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(ez_logic(ir))
-                    SectionName = "EZ_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "EZ_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
 
                     Data = CStr(ez_count(ir))
-                    SectionName = "EZ_Count"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "EZ_Count"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(ERC_Out(ir))
-                    SectionName = "ERC_Out"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "ERC_Out"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(PLUS_Limit(ir))
-                    SectionName = "PLUS_Limit"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "PLUS_Limit"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(NEG_Limit(ir))
-                    SectionName = "NEG_Limit"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "NEG_Limit"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(FA_Speed(ir))
-                    SectionName = "FA_Speed"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "FA_Speed"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(sd_mode(ir))
-                    SectionName = "SD_Mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "SD_Mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(sd_logic(ir))
-                    SectionName = "SD_Logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "SD_Logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(sd_latch(ir))
-                    SectionName = "SD_Latch"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "SD_Latch"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(SVON_logic(ir))
-                    SectionName = "SVON_logic"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "SVON_logic"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Limit_mode(ir))
-                    SectionName = "Limit_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Limit_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                 Next ir
 			End If
 		Next ic
@@ -167,75 +167,75 @@ Partial Friend Class Operate58
 			If CARDS_PCI_8158_Status(ic) = True Then
                 SectionName = "Card" & CStr(ic)
 				For ir = 8 * ic To 8 * ic + 7
-					ItemName = "Axis" & CStr(ir)
+					SectionName = "Axis" & CStr(ir)
 					Data = CStr(int_factor(ir))
-					SectionName = "int_factor"
-					lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+					ItemName = "int_factor"
+					lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Soft_Limit_enable(ir))
-                    SectionName = "Soft_Limit_enable"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Soft_Limit_enable"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Soft_Limit_mode(ir))
-                    SectionName = "Soft_Limit_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Soft_Limit_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(sd_enable(ir))
-                    SectionName = "sd_enable"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "sd_enable"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Speed_range(ir))
-                    SectionName = "Speed_range"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Speed_range"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Fix_speed_flag(ir))
-                    SectionName = "Fix_speed_flag"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Fix_speed_flag"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_profile(ir))
-                    SectionName = "Single_axis_move_profile"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_profile"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_mode(ir))
-                    SectionName = "Single_axis_move_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_repeat_mode(ir))
-                    SectionName = "Single_axis_move_repeat_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_repeat_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_position_abs1(ir))
-                    SectionName = "Single_axis_move_position_abs1"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_position_abs1"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_position_abs2(ir))
-                    SectionName = "Single_axis_move_position_abs2"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_position_abs2"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_position_rel(ir))
-                    SectionName = " Single_axis_move_position_rel"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = " Single_axis_move_position_rel"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_speed_min(ir))
-                    SectionName = "Single_axis_move_speed_min"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_speed_min"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_speed_max(ir))
-                    SectionName = "Single_axis_move_speed_max"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_speed_max"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_time_acc(ir))
-                    SectionName = "Single_axis_move_time_acc"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_time_acc"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_time_dec(ir))
-                    SectionName = "Single_axis_move_time_dec"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_time_dec"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_s_vsacc(ir))
-                    SectionName = "Single_axis_move_s_vsacc"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_s_vsacc"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_s_vsdec(ir))
-                    SectionName = "Single_axis_move_s_vsdec"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_s_vsdec"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Single_axis_move_delay(ir))
-                    SectionName = "Single_axis_move_delay"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Single_axis_move_delay"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Manual_Pulser_move_input_mode(ir))
-                    SectionName = "Manual_Pulser_move_input_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Manual_Pulser_move_input_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     Data = CStr(Manual_Pulser_move_input_inverse(ir))
-                    SectionName = "Manual_Pulser_move_input_inverse"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Manual_Pulser_move_input_inverse"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                     ' Home_mode is stored in both files, so the two copies agree only as of the
                     ' last save.
                     Data = CStr(Home_mode(ir))
-                    SectionName = "Home_mode"
-                    lRet = WritePrivateProfileString(ItemName, SectionName, Data, DesFile)
+                    ItemName = "Home_mode"
+                    lRet = WritePrivateProfileString(SectionName, ItemName, Data, DesFile)
                 Next ir
 			End If
 		Next ic
@@ -247,11 +247,11 @@ Partial Friend Class Operate58
 	''' side effect it can rewrite Single_axis_move_mode from the button states.
 	''' </summary>
 	Private Sub DisplayData()
-		Dim FwdKey As Boolean
-		Dim HmKey As Boolean
-		Dim JgfKey As Boolean
-		Dim BwdKey As Boolean
-		Dim PTPKey As Boolean
+		Dim pulserOn As Boolean
+		Dim homeOn As Boolean
+		Dim relativeOn As Boolean
+		Dim velocityOn As Boolean
+		Dim absoluteOn As Boolean
 
         DBoolean1.InternalTest(144020276)
         DBoolean2.InternalTest(144020276)
@@ -295,36 +295,36 @@ Partial Friend Class Operate58
 		End Select
 
 		'set mode for WRITE
-		HmKey = CBool(DBoolean1.GetState(0))
-		FwdKey = CBool(DBoolean1.GetState(1))
-		BwdKey = CBool(DBoolean1.GetState(2))
-		JgfKey = CBool(DBoolean1.GetState(3))
-		PTPKey = CBool(DBoolean1.GetState(4))
+		homeOn = CBool(DBoolean1.GetState(0))
+		pulserOn = CBool(DBoolean1.GetState(1))
+		velocityOn = CBool(DBoolean1.GetState(2))
+		relativeOn = CBool(DBoolean1.GetState(3))
+		absoluteOn = CBool(DBoolean1.GetState(4))
 
 		' The mode is read back from the buttons and stored again: button index k gives mode 4
 		' minus k. A branch matches only when exactly one button is lit. With none or several lit,
 		' the mode and the button captions are left unchanged.
-		If HmKey = True And FwdKey = False And BwdKey = False And JgfKey = False And PTPKey = False Then
+		If homeOn = True And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = False Then
 			Play_Key2.Text = "Home Move"
 			Play_Key1.Text = "Home Move"
 			Single_axis_move_mode(intChoiceAxisNo) = 4
 			' CMD_Speed_Profile ends enabled only for modes 0 and 1.
 			CMD_Speed_Profile.Enabled = False
-		ElseIf HmKey = False And FwdKey = True And BwdKey = False And JgfKey = False And PTPKey = False Then
+		ElseIf homeOn = False And pulserOn = True And velocityOn = False And relativeOn = False And absoluteOn = False Then
 			' This branch leaves the Play_Key captions with whatever text they had before.
 			Single_axis_move_mode(intChoiceAxisNo) = 3                  'use pulser to move
 			CMD_Speed_Profile.Enabled = False
-		ElseIf HmKey = False And FwdKey = False And BwdKey = True And JgfKey = False And PTPKey = False Then
+		ElseIf homeOn = False And pulserOn = False And velocityOn = True And relativeOn = False And absoluteOn = False Then
 			Single_axis_move_mode(intChoiceAxisNo) = 2
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
 			CMD_Speed_Profile.Enabled = False
-		ElseIf HmKey = False And FwdKey = False And BwdKey = False And JgfKey = True And PTPKey = False Then
+		ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = True And absoluteOn = False Then
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
 			Single_axis_move_mode(intChoiceAxisNo) = 1
 			CMD_Speed_Profile.Enabled = True
-		ElseIf HmKey = False And FwdKey = False And BwdKey = False And JgfKey = False And PTPKey = True Then
+		ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = True Then
 			Play_Key2.Text = "Move to Position2"
 			Play_Key1.Text = "Move to Position1"
 			Single_axis_move_mode(intChoiceAxisNo) = 0
