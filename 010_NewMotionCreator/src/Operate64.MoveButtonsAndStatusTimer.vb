@@ -62,8 +62,8 @@ Private Sub CMDClearINT_Click(ByVal eventSender As System.Object, ByVal eventArg
     End Sub
 
 Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-        Dim test2 As Boolean
-        Dim test1, test3, test4, test5 As Boolean
+        Dim pulserOn As Boolean
+        Dim homeOn, velocityOn, relativeOn, absoluteOn As Boolean
         If Not DefInstance.IsInitializing Then
             Exit Sub
         End If
@@ -87,14 +87,14 @@ Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
         If e.buttonNo > 4 Then
             Exit Sub
         End If
-        test1 = DBoolean1.GetState(0)
-        test2 = DBoolean1.GetState(1)
-        test3 = DBoolean1.GetState(2)
-        test4 = DBoolean1.GetState(3)
-        test5 = DBoolean1.GetState(4)
+        homeOn = DBoolean1.GetState(0)
+        pulserOn = DBoolean1.GetState(1)
+        velocityOn = DBoolean1.GetState(2)
+        relativeOn = DBoolean1.GetState(3)
+        absoluteOn = DBoolean1.GetState(4)
         ' A mode is taken only when exactly one of the five buttons is down. The mode number is 4
         ' minus the button index: button 0 gives 4 (home), button 4 gives 0 (absolute).
-        If test1 And Not test2 And Not test3 And Not test4 And Not test5 Then
+        If homeOn And Not pulserOn And Not velocityOn And Not relativeOn And Not absoluteOn Then
             CMD_Speed_Profile.Enabled = False
             Play_Key2.Text = "Home Move-"
             Play_Key1.Text = "Home Move+"
@@ -105,14 +105,14 @@ Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
             grp_Single_axis_move_repeat_mode_0.Enabled = False
             grp_Single_axis_move_repeat_mode_1.Enabled = False
             grp_Single_axis_move_repeat_mode_0.Checked = True
-        ElseIf Not test1 And test2 And Not test3 And Not test4 And Not test5 Then
+        ElseIf Not homeOn And pulserOn And Not velocityOn And Not relativeOn And Not absoluteOn Then
             CMD_Speed_Profile.Enabled = False
             Single_axis_move_mode(intChoiceAxisNo) = 3
             Call MPconfig64.DefInstance.ShowDialog()
             grp_Single_axis_move_repeat_mode_0.Enabled = False
             grp_Single_axis_move_repeat_mode_1.Enabled = False
             grp_Single_axis_move_repeat_mode_0.Checked = True
-        ElseIf Not test1 And Not test2 And test3 And Not test4 And Not test5 Then
+        ElseIf Not homeOn And Not pulserOn And velocityOn And Not relativeOn And Not absoluteOn Then
             CMD_Speed_Profile.Enabled = False
             Single_axis_move_mode(intChoiceAxisNo) = 2
             Play_Key2.Text = "Backward Move"
@@ -120,7 +120,7 @@ Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
             grp_Single_axis_move_repeat_mode_0.Enabled = False
             grp_Single_axis_move_repeat_mode_1.Enabled = False
             grp_Single_axis_move_repeat_mode_0.Checked = True
-        ElseIf Not test1 And Not test2 And Not test3 And test4 And Not test5 Then
+        ElseIf Not homeOn And Not pulserOn And Not velocityOn And relativeOn And Not absoluteOn Then
             CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
@@ -128,7 +128,7 @@ Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxAD
             grp_Single_axis_move_repeat_mode_0.Enabled = True
             grp_Single_axis_move_repeat_mode_1.Enabled = True
             grp_Single_axis_move_repeat_mode_0.Checked = True
-        ElseIf Not test1 And Not test2 And Not test3 And Not test4 And test5 Then
+        ElseIf Not homeOn And Not pulserOn And Not velocityOn And Not relativeOn And absoluteOn Then
             CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
@@ -558,9 +558,7 @@ Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As S
         Command_Position.Text = Str(commandPos)
         Call B_8164_get_position(intChoiceAxisNo, feedbackPos)
         Text5_1.Text = Str(feedbackPos)
-        Dim Int_Position As Integer = errorCounter
-        Call B_8164_get_error_counter(intChoiceAxisNo, Int_Position)
-        errorCounter = Int_Position
+        Call B_8164_get_error_counter(intChoiceAxisNo, errorCounter)
         Text5_2.Text = Str(errorCounter)
         Call B_8164_get_target_pos(intChoiceAxisNo, targetPos)
         Text5_3.Text = Str(targetPos)

@@ -23,92 +23,92 @@ Partial Friend Class Operate64
         ' Each block writes 48 entries, so every per-axis array needs at least 48 elements or
         ' FilePut fails with the file still open. The byte size of each entry follows the declared
         ' type of the array.
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, hEvent64(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Int_count(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Event_int_factor(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Error_int_factor(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, alm_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, alm_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, inp_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, inp_enable(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, SVON_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, el_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, org_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ez_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ez_count(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, home_move_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ERC_output(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ltc_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, erc_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, ERC_time(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_enable(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, sd_latch(i))
         Next
 
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_output_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_input_source(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_input_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, Pulse_input_logic(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, move_ratio(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, INT_enable(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(3, int_factor(i))
         Next
 
@@ -118,60 +118,60 @@ Partial Friend Class Operate64
         DesFile = WinDir & "\8164MC.ini"
         FileOpen(1, DesFile, OpenMode.Binary)
         Seek(1, 1)
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Speed_range(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Fix_speed_flag(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_profile(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_repeat_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_position_abs1(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_position_abs2(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_position_rel(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_speed_min(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_speed_max(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_time_acc(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_time_dec(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_s_vsacc(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_s_vsdec(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Single_axis_move_delay(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Manual_Pulser_move_input_mode(i))
         Next
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, Manual_Pulser_move_input_inverse(i))
         Next
         ' home_move_mode is written into both files, so the second file keeps its own copy at this
         ' position in its layout.
-        For i = 0 To 47
+        For i = 0 To Max_Channel_8164 - 1
             FilePut(1, home_move_mode(i))
         Next
         ' The two-axis blocks write 12 entries each. Any array shorter than that stops the save
@@ -255,7 +255,7 @@ Partial Friend Class Operate64
     End Sub
 #End Region
     Private Sub DisplayData()
-        Dim war As Integer
+        Dim stateIndex As Integer
 
         DBoolean1.InternalTest(144020276)
         DBoolean2.InternalTest(144020276)
@@ -263,11 +263,11 @@ Partial Friend Class Operate64
         DBoolean4.InternalTest(144020276)
 
         ' The stored mode maps onto a button index in reverse: mode 4 selects state 0 and mode 0
-        ' selects state 4. For example, mode 1 gives war = 3, which selects state 3. A mode
+        ' selects state 4. For example, mode 1 gives stateIndex = 3, which selects state 3. A mode
         ' outside 0–4 matches no case and leaves the current button state as it is.
-        war = 4 - Single_axis_move_mode(intChoiceAxisNo)
+        stateIndex = 4 - Single_axis_move_mode(intChoiceAxisNo)
 
-        Select Case war
+        Select Case stateIndex
             Case 0
                 DBoolean1.SetState(0, -1)
                 DBoolean2.ControlMode = BelbeLia.enumCtrlMode.dbControl
@@ -294,36 +294,36 @@ Partial Friend Class Operate64
                 DBoolean2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFF8080)
                 DBoolean2.TopColor = System.Drawing.ColorTranslator.FromOle(&HFFC0C0)
         End Select
-        Dim TPBOOL, HomeBOOL, PulBOOL, FixBOOL, JogBOOL As Boolean
+        Dim absoluteOn, homeOn, relativeOn, velocityOn, pulserOn As Boolean
         ' The mode is read back from the buttons and stored again. For example, state 3 gives
-        ' PulBOOL and writes mode 1 again. If not exactly one state is set, no branch matches and
+        ' relativeOn and writes mode 1 again. If not exactly one state is set, no branch matches and
         ' the stored mode keeps its value.
-        HomeBOOL = DBoolean1.GetState(0)
-        JogBOOL = DBoolean1.GetState(1)
-        FixBOOL = DBoolean1.GetState(2)
-        PulBOOL = DBoolean1.GetState(3)
-        TPBOOL = DBoolean1.GetState(4)
-        If HomeBOOL = True And JogBOOL = False And FixBOOL = False And PulBOOL = False And TPBOOL = False Then
+        homeOn = DBoolean1.GetState(0)
+        pulserOn = DBoolean1.GetState(1)
+        velocityOn = DBoolean1.GetState(2)
+        relativeOn = DBoolean1.GetState(3)
+        absoluteOn = DBoolean1.GetState(4)
+        If homeOn = True And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = False Then
             Play_Key2.Text = "Home Move"
             Play_Key1.Text = "Home Move"
             Single_axis_move_mode(intChoiceAxisNo) = 4
             CMD_Speed_Profile.Enabled = False
-        ElseIf HomeBOOL = False And JogBOOL = True And FixBOOL = False And PulBOOL = False And TPBOOL = False Then
+        ElseIf homeOn = False And pulserOn = True And velocityOn = False And relativeOn = False And absoluteOn = False Then
             Single_axis_move_mode(intChoiceAxisNo) = 3
             CMD_Speed_Profile.Enabled = False
-        ElseIf HomeBOOL = False And JogBOOL = False And FixBOOL = True And PulBOOL = False And TPBOOL = False Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = True And relativeOn = False And absoluteOn = False Then
             Single_axis_move_mode(intChoiceAxisNo) = 2
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             CMD_Speed_Profile.Enabled = False
 
-        ElseIf HomeBOOL = False And JogBOOL = False And FixBOOL = False And PulBOOL = True And TPBOOL = False Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = True And absoluteOn = False Then
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             Single_axis_move_mode(intChoiceAxisNo) = 1
             CMD_Speed_Profile.Enabled = True
 
-        ElseIf HomeBOOL = False And JogBOOL = False And FixBOOL = False And PulBOOL = False And TPBOOL = True Then
+        ElseIf homeOn = False And pulserOn = False And velocityOn = False And relativeOn = False And absoluteOn = True Then
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"
             Single_axis_move_mode(intChoiceAxisNo) = 0
