@@ -53,7 +53,7 @@ Partial Friend Class Operate74
     End Sub
 	
 	Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-		Dim i1_Single_axis_move_mode, i2_Single_axis_move_mode, i3_Single_axis_move_mode, i4_Single_axis_move_mode, i5_Single_axis_move_mode As Boolean
+		Dim home_key, pulser_key, velocity_key, relative_key, absolute_key As Boolean
         If DefInstance.IsInitializing = False Then Exit Sub
         ' para_flag is 1 while DisplayData loads values, so programmatic state changes do not
         ' trigger mode dialogs.
@@ -74,35 +74,35 @@ Partial Friend Class Operate74
             Case Is > 4
                 Exit Sub
         End Select
-        i1_Single_axis_move_mode = DBoolean1.GetState(0)
-		i2_Single_axis_move_mode = DBoolean1.GetState(1)
-		i3_Single_axis_move_mode = DBoolean1.GetState(2)
-		i4_Single_axis_move_mode = DBoolean1.GetState(3)
-		i5_Single_axis_move_mode = DBoolean1.GetState(4)
+        home_key = DBoolean1.GetState(0)
+		pulser_key = DBoolean1.GetState(1)
+		velocity_key = DBoolean1.GetState(2)
+		relative_key = DBoolean1.GetState(3)
+		absolute_key = DBoolean1.GetState(4)
 		' Exactly one of the five mode buttons must be on. Any other combination leaves
 		' Single_axis_move_mode unchanged. Codes: home 4, pulser 3, velocity 2, relative 1,
 		' absolute 0.
-		If i1_Single_axis_move_mode And (Not i2_Single_axis_move_mode) And (Not i3_Single_axis_move_mode) And (Not i4_Single_axis_move_mode) And (Not i5_Single_axis_move_mode) Then
+		If home_key And (Not pulser_key) And (Not velocity_key) And (Not relative_key) And (Not absolute_key) Then
 			CMD_Speed_Profile.Enabled = False
 			Play_Key2.Text = "Home Move-"
 			Play_Key1.Text = "Home Move+"
 			Single_axis_move_mode(intChoiceAxisNo) = 4
 			Call HomeMove74.DefInstance.ShowDialog()
-		ElseIf (Not i1_Single_axis_move_mode) And i2_Single_axis_move_mode And (Not i3_Single_axis_move_mode) And (Not i4_Single_axis_move_mode) And (Not i5_Single_axis_move_mode) Then 
+		ElseIf (Not home_key) And pulser_key And (Not velocity_key) And (Not relative_key) And (Not absolute_key) Then 
 			CMD_Speed_Profile.Enabled = False
 			Single_axis_move_mode(intChoiceAxisNo) = 3
             Call MPconfig74.DefInstance.ShowDialog()
-        ElseIf (Not i1_Single_axis_move_mode) And (Not i2_Single_axis_move_mode) And i3_Single_axis_move_mode And (Not i4_Single_axis_move_mode) And (Not i5_Single_axis_move_mode) Then
+        ElseIf (Not home_key) And (Not pulser_key) And velocity_key And (Not relative_key) And (Not absolute_key) Then
 			CMD_Speed_Profile.Enabled = False
 			Single_axis_move_mode(intChoiceAxisNo) = 2
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
-        ElseIf (Not i1_Single_axis_move_mode) And (Not i2_Single_axis_move_mode) And (Not i3_Single_axis_move_mode) And i4_Single_axis_move_mode And (Not i5_Single_axis_move_mode) Then
+        ElseIf (Not home_key) And (Not pulser_key) And (Not velocity_key) And relative_key And (Not absolute_key) Then
 			CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
             Single_axis_move_mode(intChoiceAxisNo) = 1
-        ElseIf (Not i1_Single_axis_move_mode) And (Not i2_Single_axis_move_mode) And (Not i3_Single_axis_move_mode) And (Not i4_Single_axis_move_mode) And i5_Single_axis_move_mode Then
+        ElseIf (Not home_key) And (Not pulser_key) And (Not velocity_key) And (Not relative_key) And absolute_key Then
 			CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Move to Position2"
             Play_Key1.Text = "Move to Position1"

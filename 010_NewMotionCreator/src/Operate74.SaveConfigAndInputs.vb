@@ -3,9 +3,8 @@ Option Explicit On
 Partial Friend Class Operate74
 	Inherits System.Windows.Forms.Form
     Sub Save_Config74()
-        Dim retval As Integer
         Dim Section, KeyName, KeyValue As String 'Section name
-        Dim version, firmware_ver, dll_ver As Integer
+        Dim driver_ver, firmware_ver, dll_ver As Integer
         Dim i, j As Integer
         Dim ret As Long
         ' The cursor is restored only after both files are written, so the wait cursor stays up
@@ -18,14 +17,14 @@ Partial Friend Class Operate74
         DesFile = WinDir & "\8174.ini"
         ' The driver and DLL versions are read from the chosen card. Each present card's
         ' section below gets its own firmware_ver.
-        Call B_8174_get_version(intChoiceCardNo, firmware_ver, version, dll_ver)
+        Call B_8174_get_version(intChoiceCardNo, firmware_ver, driver_ver, dll_ver)
         Section = "System"
         KeyName = "MOTIONCREATOR_Ver"
         KeyValue = MOTIONCREATOR_Ver
         ret = WritePrivateProfileString(Section, KeyName, KeyValue, DesFile)
         ' Option Strict Off lets the Integer turn into a String here. Every array value below is
         ' written the same way.
-        KeyValue = version
+        KeyValue = driver_ver
         ' INI lookups match key names by spelling, so any reader must use these names exactly as
         ' written, DRVIER_Ver included.
         KeyName = "DRVIER_Ver"
@@ -37,7 +36,7 @@ Partial Friend Class Operate74
         For i = 0 To MAX_CARDS_PCI_8174 - 1
             If CARDS_PCI_8174_Status(i) Then
                 Section = "Card" & i
-                Call B_8174_get_version(i, firmware_ver, version, dll_ver)
+                Call B_8174_get_version(i, firmware_ver, driver_ver, dll_ver)
                 KeyValue = firmware_ver
                 KeyName = "FIRMWARE_Ver"
                 ret = WritePrivateProfileString(Section, KeyName, KeyValue, DesFile)
