@@ -32,8 +32,8 @@ Partial Friend Class Operate44
 	End Sub
 
 	Private Sub DBoolean1_ButtonClick(ByVal sender As System.Object, ByVal e As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-		Dim bolFunc As Boolean
-		Dim bolSensor As Boolean
+		Dim velocityOn As Boolean
+		Dim relativeOn As Boolean
 		' Events are ignored until Operate44_Load finishes, because IsInitializing turns True only
 		' there and goes back to False on close.
 		If DefInstance.IsInitializing = False Then
@@ -59,16 +59,16 @@ Partial Friend Class Operate44
 		If e.buttonNo > 2 Then
 			Exit Sub
 		End If
-		bolFunc = (DBoolean1.GetState(0) <> 0)
-		bolSensor = (DBoolean1.GetState(1) <> 0)
+		velocityOn = (DBoolean1.GetState(0) <> 0)
+		relativeOn = (DBoolean1.GetState(1) <> 0)
 		' If exactly one mode button is on, the move mode and the speed-profile button are set. If
 		' both or neither are on, nothing changes.
-		If bolFunc And (Not bolSensor) Then
+		If velocityOn And (Not relativeOn) Then
 			CMD_Speed_Profile.Enabled = False
 			Single_axis_move_mode(intChoiceAxisNo) = 1
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
-		ElseIf (Not bolFunc) And bolSensor Then
+		ElseIf (Not velocityOn) And relativeOn Then
 			CMD_Speed_Profile.Enabled = True
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
@@ -448,7 +448,7 @@ Timer1to:
 	''' </summary>
 	Public Sub Load_Config44()
 		Dim result As Long
-		Dim keyname As String
+		Dim section As String
 		Dim Keyvalue As String
 		Dim temp_axis_no As Integer
 		Dim i As Integer
@@ -475,27 +475,27 @@ Timer1to:
 
 		For i = 0 To MAX_CARDS_PCI_8144 - 1
 			If CARDS_PCI_8144_Status(i) Then
-				keyname = "Card" & CStr(i)
+				section = "Card" & CStr(i)
 				Keyvalue = New String(Chr(0), 255)
-				result = GetPrivateProfileString(keyname, "FIRMWARE_Ver", "0", Keyvalue, 256, DesFile)
+				result = GetPrivateProfileString(section, "FIRMWARE_Ver", "0", Keyvalue, 256, DesFile)
 
 				' Each card owns four consecutive axes. Card 1, for example, covers axes 4 to 7.
 				For temp_axis_no = (4 * i) To (4 * i + 3)
-					keyname = "Axis" + CStr(temp_axis_no)
+					section = "Axis" + CStr(temp_axis_no)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "LIMIT_Logic", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "LIMIT_Logic", "0", Keyvalue, 256, DesFile)
 					LIMIT_Logic(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "IO_sensitivity", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "IO_sensitivity", "0", Keyvalue, 256, DesFile)
 					io_sensitivity(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "PLS_output_logic", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "PLS_output_logic", "0", Keyvalue, 256, DesFile)
 					PLS_output_logic(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "ORG_Enable", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "ORG_Enable", "0", Keyvalue, 256, DesFile)
 					org_enable(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "PLS_outmode", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "PLS_outmode", "0", Keyvalue, 256, DesFile)
 					PLS_outmode(temp_axis_no) = CInt(Keyvalue)
 				Next
 			End If
@@ -506,38 +506,38 @@ Timer1to:
 		DesFile = WinDir + "\8144MC.ini"
 		For i = 0 To MAX_CARDS_PCI_8144 - 1
 			If CARDS_PCI_8144_Status(i) Then
-				keyname = "Card" & CStr(i)
+				section = "Card" & CStr(i)
 				Keyvalue = New String(Chr(0), 255)
-				result = GetPrivateProfileString(keyname, "di_int_factor", "0", Keyvalue, 256, DesFile)
+				result = GetPrivateProfileString(section, "di_int_factor", "0", Keyvalue, 256, DesFile)
 				di_int_factor(i) = CInt(Keyvalue)
 				For temp_axis_no = (4 * i) To (4 * i + 3)
-					keyname = "Axis" + CStr(temp_axis_no)
+					section = "Axis" + CStr(temp_axis_no)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "int_factor", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "int_factor", "0", Keyvalue, 256, DesFile)
 					int_factor(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_profile", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_profile", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_profile(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_mode", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_mode", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_mode(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_repeat_mode", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_repeat_mode", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_repeat_mode(temp_axis_no) = CInt(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_position_rel", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_position_rel", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_position_rel(temp_axis_no) = CDbl(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_speed_min", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_speed_min", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_speed_min(temp_axis_no) = CDbl(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_speed_max", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_speed_max", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_speed_max(temp_axis_no) = CDbl(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_time_acc", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_time_acc", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_time_acc(temp_axis_no) = CDbl(Keyvalue)
 					Keyvalue = New String(Chr(0), 255)
-					result = GetPrivateProfileString(keyname, "Single_axis_move_delay", "0", Keyvalue, 256, DesFile)
+					result = GetPrivateProfileString(section, "Single_axis_move_delay", "0", Keyvalue, 256, DesFile)
 					Single_axis_move_delay(temp_axis_no) = CDbl(Keyvalue)
 
 					PCI_8144.B_8144_set_limit_logic(temp_axis_no, LIMIT_Logic(temp_axis_no))

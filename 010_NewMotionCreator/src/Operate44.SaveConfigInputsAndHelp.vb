@@ -11,7 +11,7 @@ Partial Friend Class Operate44
     Public Sub Save_Config44()
         Dim I2, I3 As Integer
         Dim iResult As Long
-        Dim Config_key As String
+        Dim Config_section As String
         Dim Config_value As String
         Dim Cursor_temp As System.Windows.Forms.Cursor
 
@@ -35,55 +35,55 @@ Partial Friend Class Operate44
 
         For I2 = 0 To MAX_CARDS_PCI_8144 - 1
             If CARDS_PCI_8144_Status(I2) Then
-                Config_key = "Card" & CStr(I2)
+                Config_section = "Card" & CStr(I2)
                 Config_value = CStr(FIRMWARE_Ver)
-                iResult = WritePrivateProfileString(Config_key, "FIRMWARE_Ver", Config_value, DesFile)
+                iResult = WritePrivateProfileString(Config_section, "FIRMWARE_Ver", Config_value, DesFile)
 
                 ' Each card owns four consecutive axes: card 2 writes sections Axis8 to Axis11.
                 For I3 = 4 * I2 To 4 * I2 + 3
-                    Config_key = "Axis" & CStr(I3)
+                    Config_section = "Axis" & CStr(I3)
 
                     Config_value = CStr(LIMIT_Logic(I3))
-                    iResult = WritePrivateProfileString(Config_key, "LIMIT_Logic", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "LIMIT_Logic", Config_value, DesFile)
                     Config_value = CStr(io_sensitivity(I3))
-                    iResult = WritePrivateProfileString(Config_key, "IO_sensitivity", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "IO_sensitivity", Config_value, DesFile)
                     Config_value = CStr(PLS_output_logic(I3))
-                    iResult = WritePrivateProfileString(Config_key, "PLS_output_logic", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "PLS_output_logic", Config_value, DesFile)
                     Config_value = CStr(org_enable(I3))
-                    iResult = WritePrivateProfileString(Config_key, "ORG_Enable", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "ORG_Enable", Config_value, DesFile)
                     Config_value = CStr(PLS_outmode(I3))
-                    iResult = WritePrivateProfileString(Config_key, "PLS_outmode", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "PLS_outmode", Config_value, DesFile)
                 Next
             End If
         Next
         DesFile = WinDir & "\8144MC.ini"
         For I2 = 0 To MAX_CARDS_PCI_8144 - 1
             If CARDS_PCI_8144_Status(I2) Then
-                Config_key = "Card" & CStr(I2)
+                Config_section = "Card" & CStr(I2)
                 ' The key is the card number I2, not an axis number.
                 Config_value = CStr(di_int_factor(I2))
-                iResult = WritePrivateProfileString(Config_key, "di_int_factor", Config_value, DesFile)
+                iResult = WritePrivateProfileString(Config_section, "di_int_factor", Config_value, DesFile)
                 For I3 = 4 * I2 To 4 * I2 + 3
-                    Config_key = "Axis" & CStr(I3)
+                    Config_section = "Axis" & CStr(I3)
                     Config_value = CStr(int_factor(I3))
-                    iResult = WritePrivateProfileString(Config_key, "int_factor", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "int_factor", Config_value, DesFile)
 
                     Config_value = CStr(Single_axis_move_profile(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_profile", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_profile", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_mode(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_mode", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_mode", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_repeat_mode(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_repeat_mode", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_repeat_mode", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_position_rel(I3))
-                    iResult = WritePrivateProfileString(Config_key, " Single_axis_move_position_rel", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, " Single_axis_move_position_rel", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_speed_min(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_speed_min", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_speed_min", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_speed_max(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_speed_max", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_speed_max", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_time_acc(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_time_acc", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_time_acc", Config_value, DesFile)
                     Config_value = CStr(Single_axis_move_delay(I3))
-                    iResult = WritePrivateProfileString(Config_key, "Single_axis_move_delay", Config_value, DesFile)
+                    iResult = WritePrivateProfileString(Config_section, "Single_axis_move_delay", Config_value, DesFile)
                 Next
             End If
         Next
@@ -116,15 +116,15 @@ Partial Friend Class Operate44
         ' The mode is taken from the lamp, not the array, so the lamp and Single_axis_move_mode
         ' agree afterwards. If both states are set or both are clear, neither branch runs and the
         ' mode is kept.
-        Dim dbstatus1 As Boolean = (DBoolean1.GetState(0) <> 0)
-        Dim dbstatus2 As Boolean = (DBoolean1.GetState(1) <> 0)
+        Dim velocityOn As Boolean = (DBoolean1.GetState(0) <> 0)
+        Dim relativeOn As Boolean = (DBoolean1.GetState(1) <> 0)
         ' Only in mode 0 can the speed profile button be pressed.
-        If dbstatus1 And Not dbstatus2 Then
+        If velocityOn And Not relativeOn Then
             CMD_Speed_Profile.Enabled = False
             Single_axis_move_mode(intChoiceAxisNo) = 1
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
-        ElseIf Not dbstatus1 And dbstatus2 Then
+        ElseIf Not velocityOn And relativeOn Then
             CMD_Speed_Profile.Enabled = True
             Play_Key2.Text = "Backward Move"
             Play_Key1.Text = "Forward Move"
