@@ -22,15 +22,15 @@ Partial Friend Class Operate34
 		' No new move starts while the stop button is held down.
 		If play_key_s = True Then Exit Sub
 		
-		Dim bl_player As Boolean
-		Dim br_player As Boolean
+		Dim forwardOn As Boolean
+		Dim backwardOn As Boolean
 		
-		bl_player = DBoolean2.GetState(1)
-		br_player = DBoolean2.GetState(0)
+		forwardOn = DBoolean2.GetState(1)
+		backwardOn = DBoolean2.GetState(0)
 		
 		' State 1 alone runs the forward move (Move_Play 1) and state 0 alone the reverse move
 		' (Move_Play 2). Both set or neither set does nothing.
-		If bl_player = True And br_player = False Then
+		If forwardOn = True And backwardOn = False Then
             Move_Play(intChoiceAxisNo) = 1
 			
 			Select Case Move_Mode(intChoiceAxisNo)
@@ -148,7 +148,7 @@ Partial Friend Class Operate34
 			' Play is set for every mode, including 4 and values outside 1 to 5.
 			Play = True
 			
-		ElseIf bl_player = False And br_player = True Then 
+		ElseIf forwardOn = False And backwardOn = True Then 
 			
 			Move_Play(intChoiceAxisNo) = 2
 			Select Case Move_Mode(intChoiceAxisNo)

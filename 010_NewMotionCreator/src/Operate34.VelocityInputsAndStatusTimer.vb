@@ -447,7 +447,7 @@ Partial Friend Class Operate34
     End Sub
 
     Private Sub Display_INT_Status()
-        Dim Axis_Array As Integer
+        Dim int_axis As Integer
         Dim Status As Integer
         ' The interrupt status is read from INT_Axis34, but the stop below acts on
         ' intChoiceAxisNo.
@@ -465,14 +465,14 @@ Partial Friend Class Operate34
                 Call v_stop(intChoiceAxisNo, System.Math.Abs(MP_Deceleration(intChoiceAxisNo)))
                 Play = False
             End If
-            Axis_Array = INT_Axis34
+            int_axis = INT_Axis34
             Int_Occur_Lab.ForeColor = System.Drawing.ColorTranslator.FromOle(&HFF)
             Int_Occur_Lab.Text = "Yes"
             Int_Status.Text = " " & Hex(Status)
             INT_occur34 = False
-            Interrupt_Status(Axis_Array) = Status
+            Interrupt_Status(int_axis) = Status
             ' Kept so Clear_INT clears the same slot. Before any interrupt it is 0.
-            Current_INT_Axis = Axis_Array
+            Current_INT_Axis = int_axis
         End If
     End Sub
 
@@ -486,30 +486,30 @@ Partial Friend Class Operate34
     End Sub
 
     Private Sub DBoolean1_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As AxADUILib._DDBooleanEvents_ButtonClickEvent) Handles DBoolean1.ButtonClick
-        Dim Up_Boolean As Boolean
-		Dim Down_Boolean As Boolean
-		Dim Left_Boolean As Boolean
-		Dim Right_Boolean As Boolean
-		Dim Play_Boolean As Boolean
-		Play_Boolean = CBool(DBoolean1.GetState(4))
-		Right_Boolean = CBool(DBoolean1.GetState(3))
-		Left_Boolean = CBool(DBoolean1.GetState(2))
-		Down_Boolean = CBool(DBoolean1.GetState(1))
-		Up_Boolean = CBool(DBoolean1.GetState(0))
+        Dim homeOn As Boolean
+		Dim manualOn As Boolean
+		Dim velocityOn As Boolean
+		Dim relativeOn As Boolean
+		Dim absoluteOn As Boolean
+		absoluteOn = CBool(DBoolean1.GetState(4))
+		relativeOn = CBool(DBoolean1.GetState(3))
+		velocityOn = CBool(DBoolean1.GetState(2))
+		manualOn = CBool(DBoolean1.GetState(1))
+		homeOn = CBool(DBoolean1.GetState(0))
 		' A mode is chosen only when exactly one of the five DBoolean1 buttons is set. With none
 		' or several set, Move_Mode keeps its old value.
-		If (Play_Boolean = True) And (Right_Boolean = False) And (Left_Boolean = False) And (Down_Boolean = False) And (Up_Boolean = False) Then
+		If (absoluteOn = True) And (relativeOn = False) And (velocityOn = False) And (manualOn = False) And (homeOn = False) Then
             Move_Mode(intChoiceAxisNo) = ABSOLUTE_MODE
 			' Only modes 1 and 2 relabel the play keys. Modes 3 to 5 leave the previous captions.
 			Play_Key2.Text = "Move to Position2"
 			Play_Key1.Text = "Move to Position1"
-		ElseIf (Play_Boolean = False) And (Right_Boolean = True) And (Left_Boolean = False) And (Down_Boolean = False) And (Up_Boolean = False) Then 
+		ElseIf (absoluteOn = False) And (relativeOn = True) And (velocityOn = False) And (manualOn = False) And (homeOn = False) Then 
             Move_Mode(intChoiceAxisNo) = RELATIVE_MODE
 			Play_Key2.Text = "Backward Move"
 			Play_Key1.Text = "Forward Move"
-		ElseIf (Play_Boolean = False) And (Right_Boolean = False) And (Left_Boolean = True) And (Down_Boolean = False) And (Up_Boolean = False) Then 
+		ElseIf (absoluteOn = False) And (relativeOn = False) And (velocityOn = True) And (manualOn = False) And (homeOn = False) Then 
             Move_Mode(intChoiceAxisNo) = CONTINUOUS_MOVE_MODE
-		ElseIf (Play_Boolean = False) And (Right_Boolean = False) And (Left_Boolean = False) And (Down_Boolean = True) And (Up_Boolean = False) Then 
+		ElseIf (absoluteOn = False) And (relativeOn = False) And (velocityOn = False) And (manualOn = True) And (homeOn = False) Then 
             Move_Mode(intChoiceAxisNo) = MANUAL_MOVE_MODE
             ' Repeat mode is cleared first so Display_INT_Status will not stop this move with
             ' v_stop.
@@ -517,7 +517,7 @@ Partial Friend Class Operate34
             ' The manual move starts at once at MP_Max_vel. The other modes only set Move_Mode
             ' here.
             Call manu_move(intChoiceAxisNo, MP_Max_vel(intChoiceAxisNo))
-        ElseIf (Play_Boolean = False) And (Right_Boolean = False) And (Left_Boolean = False) And (Down_Boolean = False) And (Up_Boolean = True) Then 
+        ElseIf (absoluteOn = False) And (relativeOn = False) And (velocityOn = False) And (manualOn = False) And (homeOn = True) Then 
             Move_Mode(intChoiceAxisNo) = home_move_mode2
         End If
     End Sub
