@@ -21,7 +21,7 @@ Partial Friend Class Operate02
         ' cannot trail a shorter one.
         Dim tmp1 As String = New String(Chr(0), 255)
         Dim lret As Int64
-        Dim tmp2 As String
+        Dim SectionName As String
         lret = GetPrivateProfileString("System", "MOTIONCREATOR_Ver", "0", tmp1, 256, DesFile)
         tmp1 = New String(Chr(0), 255)
         lret = GetPrivateProfileString("System", "DRVIER_Ver", "0", tmp1, 256, DesFile)
@@ -34,97 +34,97 @@ Partial Friend Class Operate02
                 ' Card i owns axes 2*i and 2*i+1. For example, card 1 reads the Axis2 and Axis3
                 ' sections.
                 For k = 2 * i To 2 * i + 1
-                    tmp2 = "Axis" + CStr(k)
+                    SectionName = "Axis" + CStr(k)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "ALM_logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "ALM_logic", "0", tmp1, 256, DesFile)
                     ' Every key falls back to "0" when it is absent, so a missing entry gives 0.
                     ' Values must be numeric text, because CInt and CDbl throw on anything else.
                     alm_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "ALM_Mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "ALM_Mode", "0", tmp1, 256, DesFile)
                     alm_mode(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "INP_Enable", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "INP_Enable", "0", tmp1, 256, DesFile)
                     inp_enable(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "INP_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "INP_Logic", "0", tmp1, 256, DesFile)
                     inp_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "LIMIT_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "LIMIT_Logic", "0", tmp1, 256, DesFile)
                     LIMIT_Logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "PCS_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "PCS_Logic", "0", tmp1, 256, DesFile)
                     pcs_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "LTC_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "LTC_Logic", "0", tmp1, 256, DesFile)
                     ltc_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "ERC_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "ERC_Logic", "0", tmp1, 256, DesFile)
                     erc_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "ERC_Pulse_Width", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "ERC_Pulse_Width", "0", tmp1, 256, DesFile)
                     ERC_Pulse_Width(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "PLS_Iptmode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "PLS_Iptmode", "0", tmp1, 256, DesFile)
                     PLS_Iptmode(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "PLS_logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "PLS_logic", "0", tmp1, 256, DesFile)
                     PLS_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "PLS_outmode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "PLS_outmode", "0", tmp1, 256, DesFile)
                     PLS_outmode(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Move_Ratio", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Move_Ratio", "0", tmp1, 256, DesFile)
                     move_ratio(k) = CDbl(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "LTC_Src", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "LTC_Src", "0", tmp1, 256, DesFile)
                     ltc_src(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Feedback_Src", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Feedback_Src", "0", tmp1, 256, DesFile)
                     Feedback_Src(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Home_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Home_mode", "0", tmp1, 256, DesFile)
                     Home_mode(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "ORG_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "ORG_Logic", "0", tmp1, 256, DesFile)
                     org_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "EZ_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "EZ_Logic", "0", tmp1, 256, DesFile)
                     ez_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "EZ_Count", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "EZ_Count", "0", tmp1, 256, DesFile)
                     ez_count(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "ERC_Out", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "ERC_Out", "0", tmp1, 256, DesFile)
                     ERC_Out(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "PLUS_Limit", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "PLUS_Limit", "0", tmp1, 256, DesFile)
                     PLUS_Limit(k) = CDbl(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "NEG_Limit", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "NEG_Limit", "0", tmp1, 256, DesFile)
                     NEG_Limit(k) = CDbl(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "FA_Speed", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "FA_Speed", "0", tmp1, 256, DesFile)
                     FA_Speed(k) = CDbl(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "SD_Mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "SD_Mode", "0", tmp1, 256, DesFile)
                     sd_mode(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "SD_Logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "SD_Logic", "0", tmp1, 256, DesFile)
                     sd_logic(k) = CInt(tmp1)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "SD_Latch", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "SD_Latch", "0", tmp1, 256, DesFile)
                     sd_latch(k) = CInt(tmp1)
                     'CFG Setting
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "SVON_logic", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "SVON_logic", "0", tmp1, 256, DesFile)
                     ' SVON_logic and Limit_mode are only stored here. They reach the card in the
                     ' second pass.
                     SVON_logic(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Limit_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Limit_mode", "0", tmp1, 256, DesFile)
                     Limit_mode(k) = CInt(tmp1)
 
                     ' A missing or zero ratio is forced to 1, so set_move_ratio never receives 0.
@@ -143,102 +143,102 @@ Partial Friend Class Operate02
         For i = 0 To MAX_CARDS_PCI_8102 - 1
             If CARDS_PCI_8102_Status(i) Then
                 For k = 2 * i To 2 * i + 1
-                    tmp2 = "Axis" + CStr(k)
+                    SectionName = "Axis" + CStr(k)
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "int_factor", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "int_factor", "0", tmp1, 256, DesFile)
                     int_factor(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Soft_Limit_enable", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Soft_Limit_enable", "0", tmp1, 256, DesFile)
                     Soft_Limit_enable(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Soft_Limit_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Soft_Limit_mode", "0", tmp1, 256, DesFile)
                     Soft_Limit_mode(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "sd_enable", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "sd_enable", "0", tmp1, 256, DesFile)
                     sd_enable(k) = CInt(tmp1)
 
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Speed_range", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Speed_range", "0", tmp1, 256, DesFile)
                     Speed_range(k) = CDbl(tmp1)
                     If Speed_range(k) = 0 Then
                         Speed_range(k) = 100000
                     End If
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Fix_speed_flag", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Fix_speed_flag", "0", tmp1, 256, DesFile)
                     Fix_speed_flag(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
                     ' The single-axis and manual-pulser values below are only stored for later
                     ' moves. Nothing in this routine sends them to the card.
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_profile", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_profile", "0", tmp1, 256, DesFile)
                     Single_axis_move_profile(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_mode", "0", tmp1, 256, DesFile)
                     Single_axis_move_mode(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_repeat_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_repeat_mode", "0", tmp1, 256, DesFile)
                     Single_axis_move_repeat_mode(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_position_abs1", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_position_abs1", "0", tmp1, 256, DesFile)
                     Single_axis_move_position_abs1(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_position_abs2", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_position_abs2", "0", tmp1, 256, DesFile)
                     Single_axis_move_position_abs2(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_position_rel", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_position_rel", "0", tmp1, 256, DesFile)
                     Single_axis_move_position_rel(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_speed_min", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_speed_min", "0", tmp1, 256, DesFile)
                     Single_axis_move_speed_min(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_speed_max", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_speed_max", "0", tmp1, 256, DesFile)
                     Single_axis_move_speed_max(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_time_acc", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_time_acc", "0", tmp1, 256, DesFile)
                     Single_axis_move_time_acc(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_time_dec", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_time_dec", "0", tmp1, 256, DesFile)
                     Single_axis_move_time_dec(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_s_vsacc", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_s_vsacc", "0", tmp1, 256, DesFile)
                     Single_axis_move_s_vsacc(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_s_vsdec", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_s_vsdec", "0", tmp1, 256, DesFile)
                     Single_axis_move_s_vsdec(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Single_axis_move_delay", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Single_axis_move_delay", "0", tmp1, 256, DesFile)
                     Single_axis_move_delay(k) = CDbl(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Manual_Pulser_move_input_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Manual_Pulser_move_input_mode", "0", tmp1, 256, DesFile)
                     Manual_Pulser_move_input_mode(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
-                    lret = GetPrivateProfileString(tmp2, "Manual_Pulser_move_input_inverse", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Manual_Pulser_move_input_inverse", "0", tmp1, 256, DesFile)
                     Manual_Pulser_move_input_inverse(k) = CInt(tmp1)
 
                     tmp1 = New String(Chr(0), 255)
                     ' This overrides the Home_mode read from 8102.ini. When the key is absent
                     ' here, the default 0 replaces the earlier value, and this is the value
                     ' set_home_config receives.
-                    lret = GetPrivateProfileString(tmp2, "Home_mode", "0", tmp1, 256, DesFile)
+                    lret = GetPrivateProfileString(SectionName, "Home_mode", "0", tmp1, 256, DesFile)
                     Home_mode(k) = CInt(tmp1)
 
                     ' The signal-logic, pulse, ratio, latch, feedback, homing and limit settings

@@ -17,7 +17,7 @@ Partial Friend Class Operate02
         Dim cBuf As Long
 
         Dim i, j As Integer
-        Dim DummyStr, S As String
+        Dim SectionName, KeyName As String
 
         Dim Old_Cursor As System.Windows.Forms.Cursor = Cursor
         ' The wait cursor shows for the whole save, and Old_Cursor is put back at the end.
@@ -28,155 +28,155 @@ Partial Friend Class Operate02
         ' queried for its own firmware value.
         B_8102_get_version(intChoiceCardNo, firmwareVersion, driverVersion, dll_Version_No)
 
-        DummyStr = "System"
-        S = "MOTIONCREATOR_Ver"
+        SectionName = "System"
+        KeyName = "MOTIONCREATOR_Ver"
         ' Each write's result lands in cBuf and is not checked, so one failed write does not stop
         ' the later keys.
-        cBuf = WritePrivateProfileString(DummyStr, S, MOTIONCREATOR_Ver, DesFile)
+        cBuf = WritePrivateProfileString(SectionName, KeyName, MOTIONCREATOR_Ver, DesFile)
 
 
-        DummyStr = "System"
-        S = "DRVIER_Ver"
+        SectionName = "System"
+        KeyName = "DRVIER_Ver"
         ' With Option Strict Off the number becomes text implicitly. Fractional values follow the
         ' current culture's decimal separator.
         temp_short_str = driverVersion
-        cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+        cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-        DummyStr = "System"
-        S = "DLL_Ver"
+        SectionName = "System"
+        KeyName = "DLL_Ver"
         temp_short_str = dll_Version_No
-        cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+        cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
 
         For i = 0 To MAX_CARDS_PCI_8102 - 1
             If CARDS_PCI_8102_Status(i) = True Then
-                DummyStr = "Card" & i
-                S = "FIRMWARE_Ver"
+                SectionName = "Card" & i
+                KeyName = "FIRMWARE_Ver"
                 B_8102_get_version(i, firmwareVersion, driverVersion, dll_Version_No)
                 temp_short_str = firmwareVersion
-                cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
                 ' Card i owns axes 2*i and 2*i+1, so card 1 writes sections Axis2 and Axis3.
                 For j = (2 * i) To (2 * i + 1)
                     'ALARM
 
-                    DummyStr = "Axis" & j
+                    SectionName = "Axis" & j
 
-                    S = "ALM_logic"
+                    KeyName = "ALM_logic"
 
                     temp_short_str = alm_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "ALM_Mode"
+                    KeyName = "ALM_Mode"
 
                     temp_short_str = alm_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "INP_Enable"
+                    KeyName = "INP_Enable"
                     temp_short_str = inp_enable(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "INP_Logic"
+                    KeyName = "INP_Logic"
                     temp_short_str = inp_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "LIMIT_Logic"
+                    KeyName = "LIMIT_Logic"
                     temp_short_str = LIMIT_Logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "PCS_Logic"
+                    KeyName = "PCS_Logic"
                     temp_short_str = pcs_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "LTC_Logic"
+                    KeyName = "LTC_Logic"
                     temp_short_str = ltc_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "ERC_Logic"
+                    KeyName = "ERC_Logic"
                     temp_short_str = erc_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "ERC_Pulse_Width"
+                    KeyName = "ERC_Pulse_Width"
                     temp_short_str = ERC_Pulse_Width(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "PLS_Iptmode"
+                    KeyName = "PLS_Iptmode"
                     temp_short_str = PLS_Iptmode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "PLS_logic"
+                    KeyName = "PLS_logic"
                     temp_short_str = PLS_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "PLS_outmode"
+                    KeyName = "PLS_outmode"
                     temp_short_str = PLS_outmode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Move_Ratio"
+                    KeyName = "Move_Ratio"
                     temp_short_str = move_ratio(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "LTC_Src"
+                    KeyName = "LTC_Src"
                     temp_short_str = ltc_src(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Feedback_Src"
+                    KeyName = "Feedback_Src"
                     temp_short_str = Feedback_Src(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Home_mode"
+                    KeyName = "Home_mode"
                     temp_short_str = Home_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
                     'HOME
 
 
-                    S = "ORG_Logic"
+                    KeyName = "ORG_Logic"
                     temp_short_str = org_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "EZ_Logic"
+                    KeyName = "EZ_Logic"
                     temp_short_str = ez_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "EZ_Count"
+                    KeyName = "EZ_Count"
                     temp_short_str = ez_count(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str,
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str,
                                                         DesFile)
-                    S = "ERC_Out"
+                    KeyName = "ERC_Out"
                     temp_short_str = ERC_Out(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str,
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str,
                     DesFile)
 
-                    S = "PLUS_Limit"
+                    KeyName = "PLUS_Limit"
                     temp_short_str = PLUS_Limit(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "NEG_Limit"
+                    KeyName = "NEG_Limit"
                     temp_short_str = NEG_Limit(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "FA_Speed"
+                    KeyName = "FA_Speed"
                     temp_short_str = FA_Speed(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "SD_Mode"
+                    KeyName = "SD_Mode"
                     temp_short_str = sd_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "SD_Logic"
+                    KeyName = "SD_Logic"
                     temp_short_str = sd_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "SD_Latch"
+                    KeyName = "SD_Latch"
                     temp_short_str = sd_latch(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "SVON_logic"
+                    KeyName = "SVON_logic"
                     temp_short_str = SVON_logic(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Limit_mode"
+                    KeyName = "Limit_mode"
                     temp_short_str = Limit_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
                 Next j
             End If
         Next i
@@ -188,113 +188,113 @@ Partial Friend Class Operate02
 
         For i = 0 To MAX_CARDS_PCI_8102 - 1
             If CARDS_PCI_8102_Status(i) = True Then
-                DummyStr = "Card" & i
+                SectionName = "Card" & i
                 For j = 2 * i To 2 * i + 1
                     'Single Axis Move Parameters
-                    DummyStr = "Axis" & j
-                    S = "int_factor"
+                    SectionName = "Axis" & j
+                    KeyName = "int_factor"
 
                     temp_short_str = int_factor(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Soft_Limit_enable"
+                    KeyName = "Soft_Limit_enable"
 
                     temp_short_str = Soft_Limit_enable(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Soft_Limit_mode"
+                    KeyName = "Soft_Limit_mode"
 
                     temp_short_str = Soft_Limit_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "sd_enable"
+                    KeyName = "sd_enable"
 
                     temp_short_str = sd_enable(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Speed_range"
+                    KeyName = "Speed_range"
 
                     temp_short_str = Speed_range(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Fix_speed_flag"
+                    KeyName = "Fix_speed_flag"
 
                     temp_short_str = Fix_speed_flag(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_profile"
+                    KeyName = "Single_axis_move_profile"
 
                     temp_short_str = Single_axis_move_profile(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_mode"
+                    KeyName = "Single_axis_move_mode"
 
                     temp_short_str = Single_axis_move_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_repeat_mode"
+                    KeyName = "Single_axis_move_repeat_mode"
 
                     temp_short_str = Single_axis_move_repeat_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_position_abs1"
+                    KeyName = "Single_axis_move_position_abs1"
                     temp_short_str = Single_axis_move_position_abs1(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_position_abs2"
+                    KeyName = "Single_axis_move_position_abs2"
 
                     temp_short_str = Single_axis_move_position_abs2(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
                     ' This key is written with a leading space, so a reader must ask for the same
                     ' text to find it.
-                    S = " Single_axis_move_position_rel"
+                    KeyName = " Single_axis_move_position_rel"
                     temp_short_str = Single_axis_move_position_rel(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_speed_min"
+                    KeyName = "Single_axis_move_speed_min"
                     temp_short_str = Single_axis_move_speed_min(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_speed_max"
+                    KeyName = "Single_axis_move_speed_max"
                     temp_short_str = Single_axis_move_speed_max(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_time_acc"
+                    KeyName = "Single_axis_move_time_acc"
                     temp_short_str = Single_axis_move_time_acc(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_time_dec"
+                    KeyName = "Single_axis_move_time_dec"
                     temp_short_str = Single_axis_move_time_dec(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_s_vsacc"
+                    KeyName = "Single_axis_move_s_vsacc"
                     temp_short_str = Single_axis_move_s_vsacc(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_s_vsdec"
+                    KeyName = "Single_axis_move_s_vsdec"
                     temp_short_str = Single_axis_move_s_vsdec(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Single_axis_move_delay"
+                    KeyName = "Single_axis_move_delay"
                     temp_short_str = Single_axis_move_delay(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
                     'Manual Pulser Parameters
-                    S = "Manual_Pulser_move_input_mode"
+                    KeyName = "Manual_Pulser_move_input_mode"
                     temp_short_str = Manual_Pulser_move_input_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
-                    S = "Manual_Pulser_move_input_inverse"
+                    KeyName = "Manual_Pulser_move_input_inverse"
                     temp_short_str = Manual_Pulser_move_input_inverse(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
                     'Home Configuration Parameters
-                    S = "Home_mode"
+                    KeyName = "Home_mode"
                     ' Home_mode is also written to 8102.ini from the same array, so both files
                     ' hold the same value after a save.
                     temp_short_str = Home_mode(j)
-                    cBuf = WritePrivateProfileString(DummyStr, S, temp_short_str, DesFile)
+                    cBuf = WritePrivateProfileString(SectionName, KeyName, temp_short_str, DesFile)
 
 
                 Next j
