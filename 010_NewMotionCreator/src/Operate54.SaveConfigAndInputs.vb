@@ -396,8 +396,6 @@ Partial Friend Class Operate54
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         ' When para_flag is 1 the text stays in the box but is not copied to the array.
         If para_flag = 1 Then Exit Sub
 
@@ -405,8 +403,7 @@ Partial Friend Class Operate54
         ' TextChanged again, and the restored text is then numeric, so the second pass just stores
         ' the same value. IsNumeric and CDbl both follow the current culture's number format.
         If IsNumeric(Position1.Text) Then
-            temp = CDbl(Position1.Text)
-            Single_axis_move_position_abs1(intChoiceAxisNo) = temp
+            Single_axis_move_position_abs1(intChoiceAxisNo) = CDbl(Position1.Text)
         Else
             Position1.Text = Single_axis_move_position_abs1(intChoiceAxisNo)
         End If
@@ -423,13 +420,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(Position2.Text) Then
-            temp = CDbl(Position2.Text)
-            Single_axis_move_position_abs2(intChoiceAxisNo) = temp
+            Single_axis_move_position_abs2(intChoiceAxisNo) = CDbl(Position2.Text)
         Else
             Position2.Text = Single_axis_move_position_abs2(intChoiceAxisNo)
         End If
@@ -444,13 +438,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(Distance.Text) Then
-            temp = CDbl(Distance.Text)
-            Single_axis_move_position_rel(intChoiceAxisNo) = temp
+            Single_axis_move_position_rel(intChoiceAxisNo) = CDbl(Distance.Text)
         Else
             Distance.Text = Single_axis_move_position_rel(intChoiceAxisNo)
         End If
@@ -465,13 +456,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(Start_Velocity.Text) Then
-            temp = CDbl(Start_Velocity.Text)
-            Single_axis_move_speed_min(intChoiceAxisNo) = temp
+            Single_axis_move_speed_min(intChoiceAxisNo) = CDbl(Start_Velocity.Text)
         Else
             Start_Velocity.Text = Single_axis_move_speed_min(intChoiceAxisNo)
         End If
@@ -486,13 +474,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(Maximum_Velocity.Text) Then
-            temp = CDbl(Maximum_Velocity.Text)
-            Single_axis_move_speed_max(intChoiceAxisNo) = temp
+            Single_axis_move_speed_max(intChoiceAxisNo) = CDbl(Maximum_Velocity.Text)
         Else
             Maximum_Velocity.Text = Single_axis_move_speed_max(intChoiceAxisNo)
         End If
@@ -507,13 +492,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(T_Acceleration.Text) Then
-            temp = CDbl(T_Acceleration.Text)
-            Single_axis_move_time_acc(intChoiceAxisNo) = temp
+            Single_axis_move_time_acc(intChoiceAxisNo) = CDbl(T_Acceleration.Text)
         Else
             T_Acceleration.Text = Single_axis_move_time_acc(intChoiceAxisNo)
         End If
@@ -527,13 +509,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(T_Deceleration.Text) Then
-            temp = CDbl(T_Deceleration.Text)
-            Single_axis_move_time_dec(intChoiceAxisNo) = temp
+            Single_axis_move_time_dec(intChoiceAxisNo) = CDbl(T_Deceleration.Text)
         Else
             T_Deceleration.Text = Single_axis_move_time_dec(intChoiceAxisNo)
         End If
@@ -548,13 +527,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(S_Acceleration.Text) Then
-            temp = CDbl(S_Acceleration.Text)
-            Single_axis_move_s_vsacc(intChoiceAxisNo) = temp
+            Single_axis_move_s_vsacc(intChoiceAxisNo) = CDbl(S_Acceleration.Text)
         Else
             S_Acceleration.Text = Single_axis_move_s_vsacc(intChoiceAxisNo)
         End If
@@ -569,13 +545,10 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(S_Deceleration.Text) Then
-            temp = CDbl(S_Deceleration.Text)
-            Single_axis_move_s_vsdec(intChoiceAxisNo) = temp
+            Single_axis_move_s_vsdec(intChoiceAxisNo) = CDbl(S_Deceleration.Text)
         Else
             S_Deceleration.Text = Single_axis_move_s_vsdec(intChoiceAxisNo)
         End If
@@ -590,14 +563,11 @@ err_ndow:
         If Not DefInstance.IsInitializing Then Exit Sub
         On Error GoTo err_ndow
 
-        Dim temp As Double
-
         If para_flag = 1 Then Exit Sub
 
         If IsNumeric(Move_Delay.Text) Then
             ' The shown value is multiplied by 1000 before storing, e.g. 0.25 is stored as 250.
-            temp = CDbl(Move_Delay.Text) * 1000
-            Single_axis_move_delay(intChoiceAxisNo) = temp
+            Single_axis_move_delay(intChoiceAxisNo) = CDbl(Move_Delay.Text) * 1000
         Else
             ' Dividing by 1000 restores the shown unit, e.g. a stored 250 goes back into the box
             ' as 0.25.
