@@ -12,12 +12,12 @@ Partial Friend Class Operate64
 
     Sub Thread_repeat_mode_0()
 
-        Dim getTargetPosition As Double
-        Dim getPosition As Double
+        Dim targetPos As Double
+        Dim currentPos As Double
 
         ' Static values persist between calls. nextLeg is still set again before each move
-        ' loop, so only MotionDoneStatus carries over.
-        Static MotionDoneStatus, nextLeg As Integer
+        ' loop, so only motionDone carries over.
+        Static motionDone, nextLeg As Integer
         Do While 1
 
             Application.DoEvents()
@@ -36,10 +36,10 @@ Partial Friend Class Operate64
                                 ' entering, so setting it during a run does not pause the moves.
                                 Do While in_move > 0
                                     Application.DoEvents()
-                                    MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa)
                                     ' A done status of 0 is taken as "axis stopped". Any other
                                     ' value makes this pass do nothing, and the loop polls again.
-                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
+                                    If motionDone = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         ' The pause runs before every leg, including the first one
                                         ' when in_move starts at 1. Only a delay of zero or more
                                         ' moves in_move on to 3. The delay is a Double rounded to
@@ -71,9 +71,9 @@ Partial Friend Class Operate64
                                             ' start call compared with the current position. If
                                             ' the axis is already at the target, the two are equal
                                             ' and the direction is set to -1.
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -82,15 +82,15 @@ Partial Friend Class Operate64
                                             nextLeg = 1
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -103,9 +103,9 @@ Partial Friend Class Operate64
                                             nextLeg = 2
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -114,9 +114,9 @@ Partial Friend Class Operate64
                                             nextLeg = 2
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -134,8 +134,8 @@ Partial Friend Class Operate64
                                 nextLeg = 2
                                 Do While in_move > 0
                                     Application.DoEvents()
-                                    MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
-                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa)
+                                    If motionDone = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -166,7 +166,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -214,8 +214,8 @@ Partial Friend Class Operate64
                                 nextLeg = 1
                                 Do While in_move > 0
                                     Application.DoEvents()
-                                    MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
-                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa)
+                                    If motionDone = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -229,9 +229,9 @@ Partial Friend Class Operate64
                                             nextLeg = 1
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -240,15 +240,15 @@ Partial Friend Class Operate64
                                             nextLeg = 1
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs1(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
                                                 System.Threading.Thread.Sleep(Single_axis_move_delay(intChoiceAxisNoa))
@@ -261,9 +261,9 @@ Partial Friend Class Operate64
                                             nextLeg = 2
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_ta_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -272,9 +272,9 @@ Partial Friend Class Operate64
                                             nextLeg = 2
                                             If System.Threading.Interlocked.CompareExchange(in_move, 1, 3) <> 3 Then Exit Do
                                             B_8164_start_sa_move(intChoiceAxisNoa, Single_axis_move_position_abs2(intChoiceAxisNoa), Single_axis_move_speed_min(intChoiceAxisNoa), Single_axis_move_speed_max(intChoiceAxisNoa), Single_axis_move_time_acc(intChoiceAxisNoa), Single_axis_move_time_dec(intChoiceAxisNoa), Single_axis_move_s_vsacc(intChoiceAxisNoa), Single_axis_move_s_vsdec(intChoiceAxisNoa))
-                                            B_8164_get_target_pos(intChoiceAxisNoa, getTargetPosition)
-                                            B_8164_get_position(intChoiceAxisNoa, getPosition)
-                                            If getTargetPosition > getPosition Then
+                                            B_8164_get_target_pos(intChoiceAxisNoa, targetPos)
+                                            B_8164_get_position(intChoiceAxisNoa, currentPos)
+                                            If targetPos > currentPos Then
                                                 move_direction(intChoiceAxisNoa) = 1
                                             Else
                                                 move_direction(intChoiceAxisNoa) = -1
@@ -291,9 +291,9 @@ Partial Friend Class Operate64
                                 nextLeg = 1
                                 Do While in_move > 0
                                     Application.DoEvents()
-                                    MotionDoneStatus = B_8164_motion_done(intChoiceAxisNoa)
+                                    motionDone = B_8164_motion_done(intChoiceAxisNoa)
 
-                                    If MotionDoneStatus = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
+                                    If motionDone = 0 And nextLeg = 2 Then          'check the axis is not running and check first time
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
@@ -322,7 +322,7 @@ Partial Friend Class Operate64
                                                 move_direction(intChoiceAxisNoa) = -1
                                             End If
                                         End If
-                                    ElseIf MotionDoneStatus = 0 And nextLeg = 1 Then 'Back to original position
+                                    ElseIf motionDone = 0 And nextLeg = 1 Then 'Back to original position
                                         If in_move = 1 And Single_axis_move_delay(intChoiceAxisNoa) > 0 Then  '4/2002
 
                                             If Single_axis_move_delay(intChoiceAxisNoa) <> 0 Then
