@@ -14,11 +14,11 @@ Partial Friend Class twoaxisoperate02
         Dim lpFileName As String
         Dim CardName As String
         ' new add 2005/01/28 for FIRMWARE Ver
-        Dim IntFirmware As Integer
-        Dim TmpFirmware As Integer
+        Dim driverVer As Integer
+        Dim firmwareVer As Integer
         '-----------
         Dim Length1 As Long
-        Dim ret As Integer
+        Dim dllVer As Integer
 
         Dim OldCur As System.Windows.Forms.Cursor
         OldCur = Me.Cursor
@@ -30,22 +30,22 @@ Partial Friend Class twoaxisoperate02
         DesFile = WinDir & "\8102.ini"
 
         ' new addDll & Firmware Version 2005/01/28
-        B_8102_get_version(intChoiceCardNo, TmpFirmware, IntFirmware, ret)
+        B_8102_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
         '-------------------------------------------------
         pstrSection = "System"
         ' The three System values come from the version call made above for the selected card
-        ' (intChoiceCardNo); each card's FIRMWARE_Ver is read from that card below. IntFirmware
-        ' is written as DRVIER_Ver and ret as DLL_Ver. Changing a key spelling here adds a new key
-        ' and leaves the old one in the file.
+        ' (intChoiceCardNo); each card's FIRMWARE_Ver is read from that card below. driverVer
+        ' is written as DRVIER_Ver and dllVer as DLL_Ver. Changing a key spelling here adds a new
+        ' key and leaves the old one in the file.
         pstrValue = "MOTIONCREATOR_Ver"
         Length1 = WritePrivateProfileString(pstrSection, pstrValue, MOTIONCREATOR_Ver, DesFile)
 
-        Data = CStr(IntFirmware)
+        Data = CStr(driverVer)
         pstrSection = "System"
         pstrValue = "DRVIER_Ver"
         Length1 = WritePrivateProfileString(pstrSection, pstrValue, Data, DesFile)
 
-        Data = CStr(ret)      ' the dll  version
+        Data = CStr(dllVer)      ' the dll  version
         pstrSection = "System"
         pstrValue = "DLL_Ver"
         Length1 = WritePrivateProfileString(pstrSection, pstrValue, Data, DesFile)
@@ -58,9 +58,9 @@ Partial Friend Class twoaxisoperate02
 
                 'new add Firmware Version 8135 2005/01/28
                 CardName = "Card" & CStr(Dev)
-                B_8102_get_version(Dev, TmpFirmware, IntFirmware, ret)
+                B_8102_get_version(Dev, firmwareVer, driverVer, dllVer)
                 pstrSection = "FIRMWARE_Ver"
-                pstrValue = CStr(TmpFirmware)
+                pstrValue = CStr(firmwareVer)
                 Length1 = WritePrivateProfileString(CardName, pstrSection, pstrValue, DesFile)
                 '-----------------------------------------------------------
                 For Axis = 2 * Dev To 2 * Dev + 1
