@@ -10,10 +10,10 @@ Partial Friend Class twoaxisoperate54
     Public Sub Save_Config54()
         Dim ret As Long
         Dim msg, szSectionName, szValueName, Section As String
-        Dim sVal As Integer
-        Dim firmver As Integer
-        Dim drvver As Integer
-        Dim a1_0, a1_1 As Integer
+        Dim firmwareVer As Integer
+        Dim driverVer As Integer
+        Dim dllVer As Integer
+        Dim cardIndex, axisIndex As Integer
         Dim oldCursor As System.Windows.Forms.Cursor
 
         oldCursor = Me.Cursor
@@ -23,7 +23,7 @@ Partial Friend Class twoaxisoperate54
         '製作System欄位
         DesFile = WinDir & "\8154.ini"
         '讀取韌體版本
-        PCI_8154.B_8154_get_version(intChoiceCardNo, sVal, firmver, drvver)
+        PCI_8154.B_8154_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
         '將Motion Creator Pro Version 值寫入 INI 檔案
         szValueName = "MOTIONCREATOR_Ver"
         szSectionName = "System"
@@ -32,146 +32,146 @@ Partial Friend Class twoaxisoperate54
         ret = WritePrivateProfileString(szSectionName, szValueName, MOTIONCREATOR_Ver, DesFile)
 
         '將韌體版本 值寫入 INI 檔案
-        msg = CStr(firmver)
+        msg = CStr(driverVer)
         szSectionName = "System"
         szValueName = "DRVIER_Ver"
         ret = WritePrivateProfileString(szSectionName, szValueName, msg, DesFile)
 
         '將函數庫版本 值寫入 INI 檔案
-        msg = CStr(drvver)
+        msg = CStr(dllVer)
         szSectionName = "System"
         szValueName = "DLL_Ver"
         ret = WritePrivateProfileString(szSectionName, szValueName, msg, DesFile)
 
-        For a1_0 = 0 To MAX_CARDS_PCI_8154 - 1 '建立 Card欄位 (MAX_CARDS_PCI_8154)
+        For cardIndex = 0 To MAX_CARDS_PCI_8154 - 1 '建立 Card欄位 (MAX_CARDS_PCI_8154)
             ' Only cards whose status is True are written. Sections of absent cards keep whatever
             ' the file already held, because WritePrivateProfileString only touches the keys it is
             ' given.
-            If (CARDS_PCI_8154_Status(a1_0) = True) Then
-                Section = "Card" & CStr(a1_0)
+            If (CARDS_PCI_8154_Status(cardIndex) = True) Then
+                Section = "Card" & CStr(cardIndex)
                 szValueName = "FIRMWARE_Ver"
                 ' Each present card's FIRMWARE_Ver is the first output of B_8154_get_version for
                 ' that card.
-                PCI_8154.B_8154_get_version(a1_0, sVal, firmver, drvver)
-                szSectionName = CStr(sVal)
+                PCI_8154.B_8154_get_version(cardIndex, firmwareVer, driverVer, dllVer)
+                szSectionName = CStr(firmwareVer)
                 ret = WritePrivateProfileString(Section, szValueName, szSectionName, DesFile)
                 ' Card n owns axes 4n to 4n+3, so Card1 writes sections Axis4 to Axis7. Here
                 ' szValueName holds the INI section and szSectionName holds the key.
-                For a1_1 = 4 * a1_0 To 4 * a1_0 + 3
-                    szValueName = "Axis" & CStr(a1_1) '將 Axis 值寫入 INI 檔案
+                For axisIndex = 4 * cardIndex To 4 * cardIndex + 3
+                    szValueName = "Axis" & CStr(axisIndex) '將 Axis 值寫入 INI 檔案
 
-                    msg = CStr(alm_logic(a1_1))
+                    msg = CStr(alm_logic(axisIndex))
                     szSectionName = "ALM_logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(alm_mode(a1_1))
+                    msg = CStr(alm_mode(axisIndex))
                     szSectionName = "ALM_Mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(inp_enable(a1_1))
+                    msg = CStr(inp_enable(axisIndex))
                     szSectionName = "INP_Enable"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(inp_logic(a1_1))
+                    msg = CStr(inp_logic(axisIndex))
                     szSectionName = "INP_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(LIMIT_Logic(a1_1))
+                    msg = CStr(LIMIT_Logic(axisIndex))
                     szSectionName = "LIMIT_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(pcs_logic(a1_1))
+                    msg = CStr(pcs_logic(axisIndex))
                     szSectionName = "PCS_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(ltc_logic(a1_1))
+                    msg = CStr(ltc_logic(axisIndex))
                     szSectionName = "LTC_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(erc_logic(a1_1))
+                    msg = CStr(erc_logic(axisIndex))
                     szSectionName = "ERC_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(ERC_Pulse_Width(a1_1))
+                    msg = CStr(ERC_Pulse_Width(axisIndex))
                     szSectionName = "ERC_Pulse_Width"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(erc_mode(a1_1))
+                    msg = CStr(erc_mode(axisIndex))
                     szSectionName = "ERC_Mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(PLS_Iptmode(a1_1))
+                    msg = CStr(PLS_Iptmode(axisIndex))
                     szSectionName = "PLS_Iptmode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(PLS_logic(a1_1))
+                    msg = CStr(PLS_logic(axisIndex))
                     szSectionName = "PLS_logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(PLS_outmode(a1_1))
+                    msg = CStr(PLS_outmode(axisIndex))
                     szSectionName = "PLS_outmode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(move_ratio(a1_1))
+                    msg = CStr(move_ratio(axisIndex))
                     szSectionName = "Move_Ratio"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(ltc_src(a1_1))
+                    msg = CStr(ltc_src(axisIndex))
                     szSectionName = "LTC_Src"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(Feedback_Src(a1_1))
+                    msg = CStr(Feedback_Src(axisIndex))
                     szSectionName = "Feedback_Src"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/02/08 Add Home mode Store
-                    msg = CStr(Home_mode(a1_1))
+                    msg = CStr(Home_mode(axisIndex))
                     szSectionName = "Home_mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/06/18 Add ORG Logic Store
-                    msg = CStr(org_logic(a1_1))
+                    msg = CStr(org_logic(axisIndex))
                     szSectionName = "ORG_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/06/18 Add EZ Logic Store
-                    msg = CStr(ez_logic(a1_1))
+                    msg = CStr(ez_logic(axisIndex))
                     szSectionName = "EZ_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/06/18 Add EZ Count Store
-                    msg = CStr(ez_count(a1_1))
+                    msg = CStr(ez_count(axisIndex))
                     szSectionName = "EZ_Count"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/10/08 Add ERC Out Store
-                    msg = CStr(ERC_Out(a1_1))
+                    msg = CStr(ERC_Out(axisIndex))
                     szSectionName = "ERC_Out"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/10/08 Add PLUS Limit Store
-                    msg = CStr(PLUS_Limit(a1_1))
+                    msg = CStr(PLUS_Limit(axisIndex))
                     szSectionName = "PLUS_Limit"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2010/10/08 Add NEG Limit Store
-                    msg = CStr(NEG_Limit(a1_1))
+                    msg = CStr(NEG_Limit(axisIndex))
                     szSectionName = "NEG_Limit"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
                     '2010/12/15 Add FastActive Speed Store
-                    msg = CStr(FA_Speed(a1_1))
+                    msg = CStr(FA_Speed(axisIndex))
                     szSectionName = "FA_Speed"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(sd_mode(a1_1))
+                    msg = CStr(sd_mode(axisIndex))
                     szSectionName = "SD_Mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(sd_logic(a1_1))
+                    msg = CStr(sd_logic(axisIndex))
                     szSectionName = "SD_Logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(sd_latch(a1_1))
+                    msg = CStr(sd_latch(axisIndex))
                     szSectionName = "SD_Latch"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
-                    msg = CStr(SVON_logic(a1_1))
+                    msg = CStr(SVON_logic(axisIndex))
                     szSectionName = "SVON_logic"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     '2011/01/04 Add Limit Type Store
-                    msg = CStr(Limit_mode(a1_1))
+                    msg = CStr(Limit_mode(axisIndex))
                     szSectionName = "Limit_mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
@@ -180,75 +180,75 @@ Partial Friend Class twoaxisoperate54
         Next
         '***********************************************************
         DesFile = WinDir & "\8154MC.ini"
-        For a1_0 = 0 To MAX_CARDS_PCI_8154 - 1 '建立 Card欄位 (MAX_CARDS_PCI_8154)
-            If (CARDS_PCI_8154_Status(a1_0) = True) Then
-                Section = "Card" & CStr(a1_0)
+        For cardIndex = 0 To MAX_CARDS_PCI_8154 - 1 '建立 Card欄位 (MAX_CARDS_PCI_8154)
+            If (CARDS_PCI_8154_Status(cardIndex) = True) Then
+                Section = "Card" & CStr(cardIndex)
                 ' Same axis range as the first file: 4n to 4n+3 for card n.
-                For a1_1 = 4 * a1_0 To 4 * a1_0 + 3
-                    szValueName = "Axis" & CStr(a1_1) '將 Axis 值寫入 INI 檔案
+                For axisIndex = 4 * cardIndex To 4 * cardIndex + 3
+                    szValueName = "Axis" & CStr(axisIndex) '將 Axis 值寫入 INI 檔案
 
-                    msg = CStr(int_factor(a1_1))
+                    msg = CStr(int_factor(axisIndex))
                     szSectionName = "int_factor"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Soft_Limit_enable(a1_1))
+                    msg = CStr(Soft_Limit_enable(axisIndex))
                     szSectionName = "Soft_Limit_enable"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Soft_Limit_mode(a1_1))
+                    msg = CStr(Soft_Limit_mode(axisIndex))
                     szSectionName = "Soft_Limit_mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(sd_enable(a1_1))
+                    msg = CStr(sd_enable(axisIndex))
                     szSectionName = "sd_enable"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Speed_range(a1_1))
+                    msg = CStr(Speed_range(axisIndex))
                     szSectionName = "Speed_range"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Fix_speed_flag(a1_1))
+                    msg = CStr(Fix_speed_flag(axisIndex))
                     szSectionName = "Fix_speed_flag"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_profile(a1_1))
+                    msg = CStr(Single_axis_move_profile(axisIndex))
                     szSectionName = "Single_axis_move_profile"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_mode(a1_1))
+                    msg = CStr(Single_axis_move_mode(axisIndex))
                     szSectionName = "Single_axis_move_mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_repeat_mode(a1_1))
+                    msg = CStr(Single_axis_move_repeat_mode(axisIndex))
                     szSectionName = "Single_axis_move_repeat_mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_position_abs1(a1_1))
+                    msg = CStr(Single_axis_move_position_abs1(axisIndex))
                     szSectionName = "Single_axis_move_position_abs1"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_position_abs2(a1_1))
+                    msg = CStr(Single_axis_move_position_abs2(axisIndex))
                     szSectionName = "Single_axis_move_position_abs2"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_position_rel(a1_1))
+                    msg = CStr(Single_axis_move_position_rel(axisIndex))
                     szSectionName = " Single_axis_move_position_rel"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_speed_min(a1_1))
+                    msg = CStr(Single_axis_move_speed_min(axisIndex))
                     szSectionName = "Single_axis_move_speed_min"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_speed_max(a1_1))
+                    msg = CStr(Single_axis_move_speed_max(axisIndex))
                     szSectionName = "Single_axis_move_speed_max"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_time_acc(a1_1))
+                    msg = CStr(Single_axis_move_time_acc(axisIndex))
                     szSectionName = "Single_axis_move_time_acc"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_time_dec(a1_1))
+                    msg = CStr(Single_axis_move_time_dec(axisIndex))
                     szSectionName = "Single_axis_move_time_dec"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_s_vsacc(a1_1))
+                    msg = CStr(Single_axis_move_s_vsacc(axisIndex))
                     szSectionName = "Single_axis_move_s_vsacc"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
-                    msg = CStr(Single_axis_move_s_vsdec(a1_1))
+                    msg = CStr(Single_axis_move_s_vsdec(axisIndex))
                     szSectionName = "Single_axis_move_s_vsdec"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                     ' Single_axis_move_delay is written as stored, which is the box value times
                     ' 1000.
-                    msg = CStr(Single_axis_move_delay(a1_1))
+                    msg = CStr(Single_axis_move_delay(axisIndex))
                     szSectionName = "Single_axis_move_delay"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
 
                     '2010/01/08 Add Home mode Store
-                    msg = CStr(Home_mode(a1_1))
+                    msg = CStr(Home_mode(axisIndex))
                     szSectionName = "Home_mode"
                     ret = WritePrivateProfileString(szValueName, szSectionName, msg, DesFile)
                 Next
