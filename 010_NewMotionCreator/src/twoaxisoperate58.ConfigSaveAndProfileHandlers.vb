@@ -15,7 +15,7 @@ Partial Friend Class twoaxisoperate58
         Dim driverVer, dllVer, firmwareVer As Integer
         Dim axis_temp As Integer
         Dim oldCursor As System.Windows.Forms.Cursor
-        Dim Temp_name, Temp_svar As String
+        Dim keyName, section As String
         Dim Temp_val As Long
         Dim s As Integer
         ' The previous cursor is restored at the end rather than forcing the default one.
@@ -27,152 +27,152 @@ Partial Friend Class twoaxisoperate58
         ' is read per present card below and written under that card's section.
         Call B_8158_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
 
-        Temp_Svar = "System"
-        Temp_name = "MOTIONCREATOR_Ver"
+        section = "System"
+        keyName = "MOTIONCREATOR_Ver"
         ' The System section holds the tool version plus the driver and DLL versions read from the
         ' card query above.
-        Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, MOTIONCREATOR_Ver, DesFile)
+        Temp_val = WritePrivateProfileString(section, keyName, MOTIONCREATOR_Ver, DesFile)
 
         msg = CStr(driverVer)
-        Temp_Svar = "System"
-        Temp_name = "DRVIER_Ver"
-        Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+        section = "System"
+        keyName = "DRVIER_Ver"
+        Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
         msg = CStr(dllVer)
-        Temp_Svar = "System"
-        Temp_name = "DLL_Ver"
-        Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+        section = "System"
+        keyName = "DLL_Ver"
+        Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
         For s = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(s) Then
                 'Save System
-                Temp_Svar = "Card" & s
-                Temp_name = "FIRMWARE_Ver"
+                section = "Card" & s
+                keyName = "FIRMWARE_Ver"
                 Call B_8158_get_version(s, firmwareVer, driverVer, dllVer)
-                Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, CStr(firmwareVer), DesFile)
+                Temp_val = WritePrivateProfileString(section, keyName, CStr(firmwareVer), DesFile)
 
                 ' Card s owns axes 8*s through 8*s+7. For example, card 1 writes sections Axis8 to
                 ' Axis15. The per-axis arrays must therefore hold at least 8 * MAX_CARDS_PCI_8158
                 ' entries.
                 For axis_temp = 8 * s To 8 * s + 7
 
-                    Temp_Svar = "Axis" & axis_temp
+                    section = "Axis" & axis_temp
 
                     msg = CStr(alm_logic(axis_temp))
-                    Temp_name = "ALM_logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ALM_logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(alm_mode(axis_temp))
-                    Temp_name = "ALM_Mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ALM_Mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(inp_enable(axis_temp))
-                    Temp_name = "INP_Enable"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "INP_Enable"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(inp_logic(axis_temp))
-                    Temp_name = "INP_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "INP_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(LIMIT_Logic(axis_temp))
-                    Temp_name = "LIMIT_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "LIMIT_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(pcs_logic(axis_temp))
-                    Temp_name = "PCS_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "PCS_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(ltc_logic(axis_temp))
-                    Temp_name = "LTC_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "LTC_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(erc_logic(axis_temp))
-                    Temp_name = "ERC_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ERC_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(ERC_Pulse_Width(axis_temp))
-                    Temp_name = "ERC_Pulse_Width"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ERC_Pulse_Width"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(erc_mode(axis_temp))
-                    Temp_name = "ERC_Mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ERC_Mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(PLS_Iptmode(axis_temp))
-                    Temp_name = "PLS_Iptmode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "PLS_Iptmode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(PLS_logic(axis_temp))
-                    Temp_name = "PLS_logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "PLS_logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(PLS_outmode(axis_temp))
-                    Temp_name = "PLS_outmode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "PLS_outmode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(move_ratio(axis_temp))
-                    Temp_name = "Move_Ratio"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Move_Ratio"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(ltc_src(axis_temp))
-                    Temp_name = "LTC_Src"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "LTC_Src"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Feedback_Src(axis_temp))
-                    Temp_name = "Feedback_Src"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Feedback_Src"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Home_mode(axis_temp))
-                    Temp_name = "Home_mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Home_mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(org_logic(axis_temp))
-                    Temp_name = "ORG_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ORG_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(ez_logic(axis_temp))
-                    Temp_name = "EZ_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "EZ_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(ez_count(axis_temp))
-                    Temp_name = "EZ_Count"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "EZ_Count"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
                     msg = CStr(ERC_Out(axis_temp))
 
-                    Temp_name = "ERC_Out"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "ERC_Out"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(PLUS_Limit(axis_temp))
-                    Temp_name = "PLUS_Limit"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "PLUS_Limit"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(NEG_Limit(axis_temp))
-                    Temp_name = "NEG_Limit"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "NEG_Limit"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(FA_Speed(axis_temp))
-                    Temp_name = "FA_Speed"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "FA_Speed"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(sd_mode(axis_temp))
-                    Temp_name = "SD_Mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "SD_Mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(sd_logic(axis_temp))
-                    Temp_name = "SD_Logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "SD_Logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(sd_latch(axis_temp))
-                    Temp_name = "SD_Latch"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "SD_Latch"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(SVON_logic(axis_temp))
-                    Temp_name = "SVON_logic"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "SVON_logic"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Limit_mode(axis_temp))
-                    Temp_name = "Limit_mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Limit_mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
                 Next axis_temp
             End If
         Next s
@@ -181,96 +181,96 @@ Partial Friend Class twoaxisoperate58
         DesFile = WinDir & "\8158MC.ini"
         For s = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(s) Then
-                Temp_Svar = "Card" & s
+                section = "Card" & s
 
                 For axis_temp = 8 * s To ((8 * s) + 7)
-                    Temp_Svar = "Axis" & axis_temp
+                    section = "Axis" & axis_temp
 
                     msg = CStr(int_factor(axis_temp))
-                    Temp_name = "int_factor"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "int_factor"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
 
                     msg = CStr(Soft_Limit_enable(axis_temp))
-                    Temp_name = "Soft_Limit_enable"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Soft_Limit_enable"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Soft_Limit_mode(axis_temp))
-                    Temp_name = "Soft_Limit_mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Soft_Limit_mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(sd_enable(axis_temp))
-                    Temp_name = "sd_enable"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "sd_enable"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Speed_range(axis_temp))
-                    Temp_name = "Speed_range"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Speed_range"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Fix_speed_flag(axis_temp))
-                    Temp_name = "Fix_speed_flag"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Fix_speed_flag"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_profile(axis_temp))
-                    Temp_name = "Single_axis_move_profile"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_profile"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_mode(axis_temp))
-                    Temp_name = "Single_axis_move_mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_repeat_mode(axis_temp))
-                    Temp_name = "Single_axis_move_repeat_mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_repeat_mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
 
                     msg = CStr(Single_axis_move_position_abs1(axis_temp))
-                    Temp_name = "Single_axis_move_position_abs1"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_position_abs1"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
 
                     msg = CStr(Single_axis_move_position_abs2(axis_temp))
-                    Temp_name = "Single_axis_move_position_abs2"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_position_abs2"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_position_rel(axis_temp))
-                    Temp_name = " Single_axis_move_position_rel"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = " Single_axis_move_position_rel"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_speed_min(axis_temp))
-                    Temp_name = "Single_axis_move_speed_min"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_speed_min"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
 
                     msg = CStr(Single_axis_move_speed_max(axis_temp))
-                    Temp_name = "Single_axis_move_speed_max"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_speed_max"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_time_acc(axis_temp))
-                    Temp_name = "Single_axis_move_time_acc"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_time_acc"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
 
                     msg = CStr(Single_axis_move_time_dec(axis_temp))
-                    Temp_name = "Single_axis_move_time_dec"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_time_dec"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_s_vsacc(axis_temp))
-                    Temp_name = "Single_axis_move_s_vsacc"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_s_vsacc"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_s_vsdec(axis_temp))
-                    Temp_name = "Single_axis_move_s_vsdec"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_s_vsdec"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     msg = CStr(Single_axis_move_delay(axis_temp))
-                    Temp_name = "Single_axis_move_delay"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Single_axis_move_delay"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                     ' Home_mode is written to both files.
                     msg = CStr(Home_mode(axis_temp))
-                    Temp_name = "Home_mode"
-                    Temp_val = WritePrivateProfileString(Temp_Svar, Temp_name, msg, DesFile)
+                    keyName = "Home_mode"
+                    Temp_val = WritePrivateProfileString(section, keyName, msg, DesFile)
 
                 Next axis_temp
             End If
