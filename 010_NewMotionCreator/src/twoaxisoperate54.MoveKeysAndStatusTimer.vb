@@ -378,8 +378,8 @@ Partial Friend Class twoaxisoperate54
 	
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 
-        Dim intTemp, t1_mostatus As Integer
-        Dim dTemp As Double
+        Dim commandPos, t1_mostatus As Integer
+        Dim vel As Double
         On Error GoTo ErrHandler
 
         ' The panel is updated only when the chosen card type is PCI-8154.
@@ -432,20 +432,20 @@ Partial Friend Class twoaxisoperate54
             DBoolean8.SetState(1, 8192 And t1_mostatus) ' IPOS
             DBoolean8.SetState(0, 16384 And t1_mostatus) ' ORG
 
-                    B_8154_get_current_speed(intChoiceAxisNo1, dTemp)
+                    B_8154_get_current_speed(intChoiceAxisNo1, vel)
                     ' Multiplying by move_direction gives the chart a signed velocity, e.g. a
                     ' speed of 2000 on a downward move plots as -2000.
-                    velcityarray(0) = dTemp * move_direction(intChoiceAxisNo1)
+                    velcityarray(0) = vel * move_direction(intChoiceAxisNo1)
                     Show_Vel_1.Text = CStr(velcityarray(0))
-                    B_8154_get_current_speed(intChoiceAxisNo2, dTemp)
-                    velcityarray(1) = dTemp * move_direction(intChoiceAxisNo2)
+                    B_8154_get_current_speed(intChoiceAxisNo2, vel)
+                    velcityarray(1) = vel * move_direction(intChoiceAxisNo2)
                     Show_Vel_2.Text = CStr(velcityarray(1))
                     DChart1.PlotCharts(velcityarray, 2)
 
-                    B_8154_get_position(intChoiceAxisNo1, intTemp)
-                    Command_Position_1.Text = Str(intTemp)
-                    B_8154_get_position(intChoiceAxisNo2, intTemp)
-                    Command_Position_2.Text = Str(intTemp)
+                    B_8154_get_position(intChoiceAxisNo1, commandPos)
+                    Command_Position_1.Text = Str(commandPos)
+                    B_8154_get_position(intChoiceAxisNo2, commandPos)
+                    Command_Position_2.Text = Str(commandPos)
 
                     t1_mostatus = B_8154_motion_done(intChoiceAxisNo1)
                     txtMostat1.Text = Check_io_sts(t1_mostatus)
