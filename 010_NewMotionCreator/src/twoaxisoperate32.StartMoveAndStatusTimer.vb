@@ -286,7 +286,7 @@ Partial Friend Class twoaxisoperate32
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Dim int_pos As Integer
 
-        Dim dbl_st1 As Double
+        Dim vel As Double
 
         On Error GoTo Timer1_Tick_Error
 
@@ -326,16 +326,16 @@ Partial Friend Class twoaxisoperate32
 
         'if absolute move or relative velocity move has stopped then completes abs move and resets monitoring flags
 
-        Call B_8132_get_current_speed(intChoiceAxisNo1, dbl_st1)
+        Call B_8132_get_current_speed(intChoiceAxisNo1, vel)
         ' The card reports speed without a sign, so it is multiplied by move_direction to chart a
         ' signed velocity. For example, 3000 with direction -1 plots -3000. A move started outside
         ' stratmove keeps the sign of the last move.
-        velcityarray(0) = dbl_st1 * move_direction(intChoiceAxisNo1)
+        velcityarray(0) = vel * move_direction(intChoiceAxisNo1)
         Show_Vel_1.Text = velcityarray(0)
 
-        Call B_8132_get_current_speed(intChoiceAxisNo2, dbl_st1)
+        Call B_8132_get_current_speed(intChoiceAxisNo2, vel)
         ' Axis 2 uses its own direction, so the two traces can have opposite signs.
-        velcityarray(1) = dbl_st1 * move_direction(intChoiceAxisNo2)
+        velcityarray(1) = vel * move_direction(intChoiceAxisNo2)
         Show_Vel_2.Text = velcityarray(1)
 
         ' Both axes are plotted from one two-element array, with element 0 for axis 1 and element
