@@ -13,8 +13,8 @@ Partial Friend Class twoaxisoperate02
     ''' </summary>
     Public Sub Thread_repeat_mode_0()
 
-        Dim m_ab_position As Double
-        Dim m_ab_target_pos As Double
+        Dim currentPos As Double
+        Dim targetPos As Double
 
         Dim plusDirection As Integer
 
@@ -88,9 +88,9 @@ Partial Friend Class twoaxisoperate02
                                         ' start command. Target 5000 with position 1000 records 1.
                                         ' Target below or equal to position records -1, so a
                                         ' zero-length leg records -1.
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -99,9 +99,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 1
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -123,9 +123,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 2
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -134,9 +134,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 2
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -245,9 +245,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 1
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -256,9 +256,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 1
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs1(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -280,9 +280,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 2
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_ta_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
@@ -291,9 +291,9 @@ Partial Friend Class twoaxisoperate02
                                         nextLeg = 2
                                         If System.Threading.Interlocked.CompareExchange(in_move(thread_axis_no), 1, 3) <> 3 Then Exit While
                                         B_8102_start_sa_move(intChoiceAxisNoa(thread_axis_no), Single_axis_move_position_abs2(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_min(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_speed_max(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_acc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_time_dec(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsacc(intChoiceAxisNoa(thread_axis_no)), Single_axis_move_s_vsdec(intChoiceAxisNoa(thread_axis_no)))
-                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), m_ab_target_pos)
-                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), m_ab_position)
-                                        If (m_ab_target_pos > m_ab_position) Then
+                                        B_8102_get_target_pos(intChoiceAxisNoa(thread_axis_no), targetPos)
+                                        B_8102_get_position(intChoiceAxisNoa(thread_axis_no), currentPos)
+                                        If (targetPos > currentPos) Then
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = 1
                                         Else
                                             move_direction(intChoiceAxisNoa(thread_axis_no)) = -1
