@@ -15,7 +15,7 @@ Partial Friend Class twoaxisoperate58
 	''' </summary>
 	Public Sub Thread_repeat_mode_0()
 		Dim plusDirection, t As Integer
-		Dim pos_abs, start_pos As Double
+		Dim targetPos, currentPos As Double
 		Do 
 			Application.DoEvents()
 			If bolInRWData = True Then
@@ -64,9 +64,9 @@ Partial Friend Class twoaxisoperate58
 											' position read right after the start. A target equal
 											' to that position records -1. Example: an axis at 0
 											' moving to abs1 = 100 records 1.
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -75,9 +75,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 1
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -99,9 +99,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 2
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -110,9 +110,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 2
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -219,9 +219,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 1
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -230,9 +230,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 1
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs1(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -253,9 +253,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 2
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_ta_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
@@ -264,9 +264,9 @@ Partial Friend Class twoaxisoperate58
 											nextLeg0 = 2
 											If System.Threading.Interlocked.CompareExchange(in_move(t), 1, 3) <> 3 Then Exit Do
 											B_8158_start_sa_move(intChoiceAxisNoa(t), Single_axis_move_position_abs2(intChoiceAxisNoa(t)), Single_axis_move_speed_min(intChoiceAxisNoa(t)), Single_axis_move_speed_max(intChoiceAxisNoa(t)), Single_axis_move_time_acc(intChoiceAxisNoa(t)), Single_axis_move_time_dec(intChoiceAxisNoa(t)), Single_axis_move_s_vsacc(intChoiceAxisNoa(t)), Single_axis_move_s_vsdec(intChoiceAxisNoa(t)))
-											B_8158_get_target_pos(intChoiceAxisNoa(t), pos_abs)
-											B_8158_get_position(intChoiceAxisNoa(t), start_pos)
-											If pos_abs > start_pos Then
+											B_8158_get_target_pos(intChoiceAxisNoa(t), targetPos)
+											B_8158_get_position(intChoiceAxisNoa(t), currentPos)
+											If targetPos > currentPos Then
 												move_direction(intChoiceAxisNoa(t)) = 1
 											Else
 												move_direction(intChoiceAxisNoa(t)) = -1
