@@ -226,8 +226,8 @@ err_Distance2_TextChanged:
         DChart1.ClearPlots()
         ' The Y axis is made symmetric about zero, and Abs makes the sign of the argument
         ' irrelevant. Both 500 and -500 give a range of -500 to 500.
-        CType(DChart1.YAxis, DBGRAPHLib.IDAxis).Maximum = Math.Abs(DChartMax)
-        CType(DChart1.YAxis, DBGRAPHLib.IDAxis).Minimum = -1 * Math.Abs(DChartMax)
+        DChart1.YAxis.Maximum = Math.Abs(DChartMax)
+        DChart1.YAxis.Minimum = -1 * Math.Abs(DChartMax)
     End Sub
 
     ''' <summary>

@@ -528,9 +528,9 @@ Start_Velocity_1_TextChanged_Error:
         ' against 3000 calls DChartMaxMin(5000). If the other box holds text CDbl cannot read, the
         ' error message is shown instead.
         If CDbl(Maximum_Velocity_1.Text) > CDbl(Maximum_Velocity_2.Text) Then
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo1)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo1))
         Else
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo2)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo2))
         End If
 
         Exit Sub
@@ -630,9 +630,9 @@ Start_Velocity_2_TextChanged_Error:
         ' Same scaling rule as axis 1. The comparison reads both text boxes, but the values passed
         ' in come from the stored arrays.
         If CDbl(Maximum_Velocity_1.Text) > CDbl(Maximum_Velocity_2.Text) Then
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo1)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo1))
         Else
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo2)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo2))
         End If
 
         Exit Sub
