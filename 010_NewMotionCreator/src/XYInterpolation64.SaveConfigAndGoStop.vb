@@ -402,7 +402,7 @@ Partial Friend Class XYInterpolation64
 		
 		' The stop call uses the first axis with that axis's deceleration time. The index fits in
 		' a Short because axes run from 0 to 47.
-		Call B_8164_sd_stop(CType(intChoiceAxisNo1, Short), Single_axis_move_time_dec(intChoiceAxisNo1))
+		Call B_8164_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
 		' This re-enables exactly the controls that the GO handlers disabled.
 		cbo_Operation_Mode.Enabled = True
 		cbo_Operation_Mode_1.Enabled = True
