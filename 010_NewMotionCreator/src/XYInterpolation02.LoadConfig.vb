@@ -18,7 +18,7 @@ Partial Friend Class XYInterpolation02
         Dim SubKey As String
         Dim DefaultValue As String
 
-        Dim strPath As String
+        Dim strData As String
         Dim lLen As Long
         Dim CardId As Integer
 
@@ -34,7 +34,7 @@ Partial Friend Class XYInterpolation02
         DesFile = WinDir & "\8102.ini"
 
         ' 設定分割讀寫區段及鍵值內容預設內容
-        strPath = New String(Chr(0), 255)  '設定字串外型與長度
+        strData = New String(Chr(0), 255)  '設定字串外型與長度
 
 
         MainKey = "System"
@@ -44,29 +44,29 @@ Partial Friend Class XYInterpolation02
         ' when the file does not exist, so a missing setting reads as "0". A key that is present
         ' but empty returns an empty string instead of the default.
         lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-        strPath, 256, DesFile)
+        strData, 256, DesFile)
 
 
         '讀取字串 
 
-        strPath = New String(Chr(0), 255)  '設定字串外型與長度
+        strData = New String(Chr(0), 255)  '設定字串外型與長度
 
 
         MainKey = "System"
         SubKey = "DRVIER_Ver"
         DefaultValue = "0"
         lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-        strPath, 256, DesFile)
+        strData, 256, DesFile)
         '讀取字串
 
 
-        strPath = New String(Chr(0), 255)  '設定字串外型與長度
+        strData = New String(Chr(0), 255)  '設定字串外型與長度
 
         MainKey = "System"
         SubKey = "DLL_Ver"
         DefaultValue = "0"
         lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-        strPath, 256, DesFile)
+        strData, 256, DesFile)
 
         ' Only cards flagged True are read. A section in the file for a card that is not present
         ' is ignored.
@@ -74,7 +74,7 @@ Partial Friend Class XYInterpolation02
             If CARDS_PCI_8102_Status(CardId) = True Then
                 '設定分割讀寫區段及鍵值內容預設內容
                 '設定字串外型與長度
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
 
                 ' Card sections are named "Card" followed by the card number, for example "Card0".
                 ' Axis sections use the global axis number, so the second axis of card 1 is read
@@ -83,34 +83,34 @@ Partial Friend Class XYInterpolation02
                 SubKey = "FIRMWARE_Ver"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
+                strData, 256, DesFile)
                 '讀取字串
 
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
 
                 MainKey = "Card" & CardId
                 ' PIN23 and PIN57 are stored per card, not per axis.
                 SubKey = "PIN23"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
+                strData, 256, DesFile)
 
                 ' CInt converts the text only if it is numeric. A key that is present with an
                 ' empty or non-numeric value makes CInt throw an InvalidCastException, and nothing
                 ' here catches it, so loading stops at that key. A fractional value is rounded to
                 ' the nearest even integer, so "2.5" becomes 2.
-                PIN23(CardId) = CInt(strPath)
+                PIN23(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
 
                 MainKey = "Card" & CardId
                 SubKey = "PIN57"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
+                strData, 256, DesFile)
 
-                PIN57(CardId) = CInt(strPath)
+                PIN57(CardId) = CInt(strData)
 
                 ' Each card owns exactly two axes, numbered 2 * CardId and 2 * CardId + 1. Card 0
                 ' drives axes 0 and 1, and card 3 drives axes 6 and 7. Every array indexed by axis
@@ -118,281 +118,281 @@ Partial Friend Class XYInterpolation02
                 For axis = (2 * CardId) To (2 * CardId + 1)
                     '設定分割讀寫區段及鍵值內容預設內容
                     '設定字串外型與長度
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "ALM_logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    alm_logic(axis) = CInt(strPath)
+                    alm_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "ALM_Mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    alm_mode(axis) = CInt(strPath)
+                    alm_mode(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "INP_Enable"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    inp_enable(axis) = CInt(strPath)
+                    inp_enable(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "INP_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    inp_logic(axis) = CInt(strPath)
+                    inp_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "LIMIT_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    LIMIT_Logic(axis) = CInt(strPath)
+                    LIMIT_Logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "PCS_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    pcs_logic(axis) = CInt(strPath)
+                    pcs_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "LTC_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    ltc_logic(axis) = CInt(strPath)
+                    ltc_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "ERC_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    erc_logic(axis) = CInt(strPath)
+                    erc_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "ERC_Pulse_Width"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    ERC_Pulse_Width(axis) = CInt(strPath)
+                    ERC_Pulse_Width(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "PLS_Iptmode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    PLS_Iptmode(axis) = CInt(strPath)
+                    PLS_Iptmode(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "PLS_logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    PLS_logic(axis) = CInt(strPath)
+                    PLS_logic(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "PLS_outmode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    PLS_outmode(axis) = CInt(strPath)
+                    PLS_outmode(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Move_Ratio"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    move_ratio(axis) = CDbl(strPath)
+                    move_ratio(axis) = CDbl(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "LTC_Src"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    ltc_src(axis) = CInt(strPath)
+                    ltc_src(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Feedback_Src"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Feedback_Src(axis) = CInt(strPath)
+                    Feedback_Src(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Home_mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Home_mode(axis) = CInt(strPath)
+                    Home_mode(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "ORG_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    org_logic(axis) = CInt(strPath)
+                    org_logic(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "EZ_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    ez_logic(axis) = CInt(strPath)
+                    ez_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "EZ_Count"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    ez_count(axis) = CInt(strPath)
+                    ez_count(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "ERC_Out"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    ERC_Out(axis) = CInt(strPath)
+                    ERC_Out(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "PLUS_Limit"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
 
-                    PLUS_Limit(axis) = CDbl(strPath)
+                    PLUS_Limit(axis) = CDbl(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "NEG_Limit"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
 
-                    NEG_Limit(axis) = CDbl(strPath)
+                    NEG_Limit(axis) = CDbl(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "FA_Speed"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
 
-                    FA_Speed(axis) = CDbl(strPath)
+                    FA_Speed(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "SD_Mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    sd_mode(axis) = CInt(strPath)
+                    sd_mode(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "SD_Logic"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
 
-                    sd_logic(axis) = CInt(strPath)
+                    sd_logic(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "SD_Latch"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
 
-                    sd_latch(axis) = CInt(strPath)
+                    sd_latch(axis) = CInt(strData)
 
 
                     ' A missing or zero Move_Ratio is replaced by 1 before it reaches
@@ -423,439 +423,439 @@ Partial Friend Class XYInterpolation02
             If CARDS_PCI_8102_Status(CardId) = True Then
                 '設定分割讀寫區段及鍵值內容預設內容
                 '設定字串外型與長度
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_axis_select"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
+                strData, 256, DesFile)
                 ' The linear and circular axis-select values are integers, so the CInt rules above
                 ' apply to them.
-                Two_axis_linear_axis_select(CardId) = CInt(strPath)
+                Two_axis_linear_axis_select(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_profile"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_profile(CardId) = CInt(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_profile(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_mode"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
+                strData, 256, DesFile)
 
-                Two_axis_linear_move_mode(CardId) = CInt(strPath)
+                Two_axis_linear_move_mode(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_position1"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_position1(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_position1(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_position2"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_position2(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_position2(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_speed_min"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_speed_min(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_speed_min(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_speed_max"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_speed_max(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_speed_max(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_time_acc"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_time_acc(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_time_acc(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_time_dec"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_time_dec(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_time_dec(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_s_vsacc"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_s_vsacc(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_s_vsacc(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_linear_move_s_vsdec"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_linear_move_s_vsdec(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_linear_move_s_vsdec(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_axis_select"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_axis_select(CardId) = CInt(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_axis_select(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_profile"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_profile(CardId) = CInt(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_profile(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_mode"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_mode(CardId) = CInt(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_mode(CardId) = CInt(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_direction"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_direction(CardId) = CInt(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_direction(CardId) = CInt(strData)
 
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_end_pos1"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_end_pos1(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_end_pos1(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_end_pos2"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_end_pos2(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_end_pos2(CardId) = CDbl(strData)
 
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_center_pos1"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_center_pos1(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_center_pos1(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_center_pos2"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_center_pos2(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_center_pos2(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_speed_min"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_speed_min(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_speed_min(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_speed_max"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_speed_max(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_speed_max(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_time_acc"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_time_acc(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_time_acc(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_time_dec"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_time_dec(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_time_dec(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_s_vsacc"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_s_vsacc(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_s_vsacc(CardId) = CDbl(strData)
 
-                strPath = New String(Chr(0), 255)
+                strData = New String(Chr(0), 255)
                 MainKey = "Card" & CardId
                 SubKey = "Two_axis_circular_move_s_vsdec"
                 DefaultValue = "0"
                 lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                strPath, 256, DesFile)
-                Two_axis_circular_move_s_vsdec(CardId) = CDbl(strPath)
+                strData, 256, DesFile)
+                Two_axis_circular_move_s_vsdec(CardId) = CDbl(strData)
 
                 ' These are the same two axes per card as in the first file. All reads for an axis
                 ' finish before the card calls for that axis are made.
                 For axis = (2 * CardId) To (2 * CardId + 1)
                     '設定分割讀寫區段及鍵值內容預設內容
                     '設定字串外型與長度
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "int_factor"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    int_factor(axis) = CInt(strPath)
+                    int_factor(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Soft_Limit_enable"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Soft_Limit_enable(axis) = CInt(strPath)
+                    Soft_Limit_enable(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Soft_Limit_mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Soft_Limit_mode(axis) = CInt(strPath)
+                    Soft_Limit_mode(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "sd_enable"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    sd_enable(axis) = CInt(strPath)
+                    sd_enable(axis) = CInt(strData)
 
 
                     ' Speed_range is read as a Double, so the CDbl culture rule applies.
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Speed_range"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Speed_range(axis) = CDbl(strPath)
+                    Speed_range(axis) = CDbl(strData)
                     If Speed_range(axis) = 0 Then
                         Speed_range(axis) = 100000
                     End If
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Fix_speed_flag"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Fix_speed_flag(axis) = CInt(strPath)
+                    Fix_speed_flag(axis) = CInt(strData)
 
                     ' Single-axis move settings are kept per axis, so each of a card's two axes
                     ' has its own profile, mode, positions, speeds, times and delay.
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_profile"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_profile(axis) = CInt(strPath)
+                    Single_axis_move_profile(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_mode(axis) = CInt(strPath)
+                    Single_axis_move_mode(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_repeat_mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_repeat_mode(axis) = CInt(strPath)
+                    Single_axis_move_repeat_mode(axis) = CInt(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_position_abs1"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_position_abs1(axis) = CDbl(strPath)
+                    Single_axis_move_position_abs1(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_position_abs2"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_position_abs2(axis) = CDbl(strPath)
+                    Single_axis_move_position_abs2(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_position_rel"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_position_rel(axis) = CDbl(strPath)
+                    Single_axis_move_position_rel(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_speed_min"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_speed_min(axis) = CDbl(strPath)
+                    Single_axis_move_speed_min(axis) = CDbl(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_speed_max"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_speed_max(axis) = CDbl(strPath)
+                    Single_axis_move_speed_max(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_time_acc"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_time_acc(axis) = CDbl(strPath)
+                    Single_axis_move_time_acc(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_time_dec"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_time_dec(axis) = CDbl(strPath)
+                    Single_axis_move_time_dec(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_s_vsacc"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_s_vsacc(axis) = CDbl(strPath)
+                    Single_axis_move_s_vsacc(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_s_vsdec"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_s_vsdec(axis) = CDbl(strPath)
+                    Single_axis_move_s_vsdec(axis) = CDbl(strData)
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Single_axis_move_delay"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
-                    Single_axis_move_delay(axis) = CDbl(strPath)
+                    Single_axis_move_delay(axis) = CDbl(strData)
 
 
                     ' The manual pulser input mode and the inverse flag are loaded per axis here,
                     ' but no card call below uses them.
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Manual_Pulser_move_input_mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Manual_Pulser_move_input_mode(axis) = CInt(strPath)
+                    Manual_Pulser_move_input_mode(axis) = CInt(strData)
 
 
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Manual_Pulser_move_input_inverse"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Manual_Pulser_move_input_inverse(axis) = CInt(strPath)
+                    Manual_Pulser_move_input_inverse(axis) = CInt(strData)
 
 
                     ' Home_mode is read a second time, now from 8102MC.ini, and this value
                     ' replaces the one read from 8102.ini. This second value is the one passed to
                     ' B_8102_set_home_config below. When the key is absent from this file, the
                     ' axis is configured with Home_mode 0.
-                    strPath = New String(Chr(0), 255)
+                    strData = New String(Chr(0), 255)
                     MainKey = "Axis" & axis
                     SubKey = "Home_mode"
                     DefaultValue = "0"
                     lLen = GetPrivateProfileString(MainKey, SubKey, DefaultValue, _
-                    strPath, 256, DesFile)
+                    strData, 256, DesFile)
                     '讀取字串
 
-                    Home_mode(axis) = CInt(strPath)
+                    Home_mode(axis) = CInt(strData)
 
                     ' From here on, the settings loaded from both files are written to the card
                     ' for this axis. Each call is given the axis number computed by the loop,
