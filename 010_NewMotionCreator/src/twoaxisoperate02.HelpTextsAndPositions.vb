@@ -373,7 +373,7 @@ Partial Friend Class twoaxisoperate02
 
         ' Any runtime error in this handler shows the message box instead of propagating. That
         ' covers indexing the per-axis arrays with the chosen axis number and the CDbl conversion.
-        On Error GoTo para_text_Change
+        On Error GoTo ErrHandler
         ' While para_flag is 1, text changes are not stored. This lets the box be filled without
         ' writing back into the arrays.
         If para_flag = 1 Then Exit Sub
@@ -393,7 +393,7 @@ Partial Friend Class twoaxisoperate02
         Exit Sub
 
 
-para_text_Change:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
@@ -405,7 +405,7 @@ para_text_Change:
     Private Sub Position1_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position1_2.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        On Error GoTo para_text_Change
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
 
 
@@ -418,7 +418,7 @@ para_text_Change:
         Exit Sub
 
 
-para_text_Change:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
@@ -430,7 +430,7 @@ para_text_Change:
     Private Sub Position2_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position2_1.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        On Error GoTo para_text_Change
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
 
 
@@ -443,7 +443,7 @@ para_text_Change:
         Exit Sub
 
 
-para_text_Change:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
@@ -455,7 +455,7 @@ para_text_Change:
     Private Sub Position2_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position2_2.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
 
-        On Error GoTo para_text_Change
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
 
 
@@ -468,7 +468,7 @@ para_text_Change:
         Exit Sub
 
 
-para_text_Change:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub

@@ -384,7 +384,7 @@ Partial Friend Class twoaxisoperate02
 
         ' Any error in a poll jumps to the handler below, which clears timer1go. Without that, the
         ' guard would stay set and every later tick would exit early.
-        On Error GoTo PCI11msgT1
+        On Error GoTo ErrHandler
 
         If Not ChoiceCardType = "PCI-8102" Then Exit Sub
 
@@ -494,7 +494,7 @@ Partial Friend Class twoaxisoperate02
 
         Exit Sub
 
-PCI11msgT1:
+ErrHandler:
 
         timer1go = False
 
@@ -585,7 +585,7 @@ PCI11msgT1:
         ' Skipped during Load and while para_flag is 1, so the writes from DisplayData are not
         ' stored back.
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo PCI11msgsave_Velocity_1_textChanged
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         ' Non-numeric text is replaced by the stored value. That write fires this handler again,
         ' now with numeric text. Numeric text that fails conversion jumps to the message.
@@ -595,7 +595,7 @@ PCI11msgT1:
             Start_Velocity_1.Text = Single_axis_move_speed_min(intChoiceAxisNo1)
         End If
         Exit Sub
-PCI11msgsave_Velocity_1_textChanged:
+ErrHandler:
         MsgBox("Float Number required ")
     End Sub
 
