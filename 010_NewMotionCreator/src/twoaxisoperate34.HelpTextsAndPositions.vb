@@ -227,9 +227,9 @@ Partial Friend Class twoaxisoperate34
     ''' </summary>
     Private Sub Position1_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position1_1.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        ' Any runtime error after this point jumps to L0 and shows the same message, for example
-        ' an axis number outside the array bounds.
-        On Error GoTo L0
+        ' Any runtime error after this point jumps to ErrHandler and shows the same message, for
+        ' example an axis number outside the array bounds.
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         ' IsNumeric is False for empty text, so clearing the box also restores the stored value.
         If IsNumeric(Position1_1.Text) Then
@@ -241,14 +241,14 @@ Partial Friend Class twoaxisoperate34
             Position1_1.Text = OM_Position1(intChoiceAxisNo1)
         End If
         Exit Sub
-L0:
+ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
 
     Private Sub Position1_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position1_2.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         If IsNumeric(Position1_2.Text) Then
             OM_Position2(intChoiceAxisNo1) = CDbl(Position1_2.Text)
@@ -256,7 +256,7 @@ L0:
             Position1_2.Text = OM_Position2(intChoiceAxisNo1)
         End If
         Exit Sub
-L0:
+ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
@@ -266,7 +266,7 @@ L0:
     ''' </summary>
     Private Sub Position2_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position2_1.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         If IsNumeric(Position2_1.Text) Then
             OM_Position1(intChoiceAxisNo2) = CDbl(Position2_1.Text)
@@ -274,7 +274,7 @@ L0:
             Position2_1.Text = OM_Position1(intChoiceAxisNo2)
         End If
         Exit Sub
-L0:
+ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
@@ -282,7 +282,7 @@ L0:
 
     Private Sub Position2_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Position2_2.TextChanged
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         If IsNumeric(Position2_2.Text) Then
             OM_Position2(intChoiceAxisNo2) = CDbl(Position2_2.Text)
@@ -290,7 +290,7 @@ L0:
             Position2_2.Text = OM_Position2(intChoiceAxisNo2)
         End If
         Exit Sub
-L0:
+ErrHandler:
         MsgBox("Float Number required ")
 
     End Sub
