@@ -336,22 +336,22 @@ Partial Friend Class twoaxisoperate64
         ' CDbl fails on empty or non-numeric text, such as a box cleared before new text is typed.
         ' That jumps to the message, and the stored value keeps its old value. Parsing follows the
         ' current culture's decimal separator.
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_position_rel(intChoiceAxisNo1) = CDbl(Distance1.Text)
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
 
     Private Sub Distance2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Distance2.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_position_rel(intChoiceAxisNo2) = CDbl(Distance2.Text)
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
@@ -387,66 +387,66 @@ e_Renamed:
 
     Private Sub S_Acceleration_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Acceleration_1.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_s_vsacc(intChoiceAxisNo1) = CDbl(S_Acceleration_1.Text)
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
 
     Private Sub S_Deceleration_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Deceleration_1.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_s_vsdec(intChoiceAxisNo1) = CDbl(S_Deceleration_1.Text)
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
 
     Private Sub S_Acceleration_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Acceleration_2.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_s_vsacc(intChoiceAxisNo2) = CDbl(S_Acceleration_2.Text)
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
 
     Private Sub S_Deceleration_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles S_Deceleration_2.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_s_vsdec(intChoiceAxisNo2) = CDbl(S_Deceleration_2.Text)
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
     Private Sub Move_Delay_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Move_Delay_1.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         ' The text is multiplied by 1000 before it is stored. For example, "0.5" is stored as 500.
         Single_axis_move_delay(intChoiceAxisNo1) = CDbl(Move_Delay_1.Text) * 1000
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
 
     Private Sub Move_Delay_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Move_Delay_2.TextChanged
         If Me.DefInstance.IsInitializing = False Then Exit Sub
-        On Error GoTo e_Renamed
+        On Error GoTo ErrHandler
         If para_flag = 1 Then Exit Sub
         Single_axis_move_delay(intChoiceAxisNo2) = CDbl(Move_Delay_2.Text) * 1000
         Exit Sub
-e_Renamed:
+ErrHandler:
         MsgBox("Float Number required ")
         Exit Sub
     End Sub
