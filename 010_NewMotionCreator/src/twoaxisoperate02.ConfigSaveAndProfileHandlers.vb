@@ -343,13 +343,13 @@ ErrHandler:
     ''' returns Nothing.
     ''' </summary>
     Public Shared Function CopyArray(ByVal src As System.Array) As System.Array
-        Dim tempvar0 As System.Array
+        Dim dest As System.Array
         If src Is Nothing Then
-            tempvar0 = Nothing
+            dest = Nothing
         Else
-            tempvar0 = src.Clone
+            dest = src.Clone
         End If
-        Return tempvar0
+        Return dest
     End Function
 
     Private Sub btnClearPlots_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearPlots.Click
