@@ -355,7 +355,6 @@ Partial Friend Class twoaxisoperate58
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 		Dim position As Integer
 		Dim ists As Integer
-		Dim axis As Integer
 		Dim feedrate As Double
         ' Any card or control error still clears timer1go; otherwise every later tick would exit
         ' early.
@@ -366,8 +365,7 @@ Partial Friend Class twoaxisoperate58
 		' Reentrancy guard, so a slow tick is never overlapped by the next one.
 		If timer1go = True Then Exit Sub
 		timer1go = True
-        axis = intChoiceAxisNo1
-        PCI_8158.B_8158_get_io_status(axis, ists)
+        PCI_8158.B_8158_get_io_status(intChoiceAxisNo1, ists)
         ' IO bits 0..14 map onto indicator states 14..0 in reverse. Value 1 drives state 14 and
         ' 16384 drives state 0. Each state gets the masked value (for example 32), not 0/1.
         DBoolean5.SetState(14, 1 And ists)
@@ -385,8 +383,7 @@ Partial Friend Class twoaxisoperate58
         DBoolean5.SetState(2, 4096 And ists)
         DBoolean5.SetState(1, 8192 And ists)
         DBoolean5.SetState(0, 16384 And ists)
-        axis = intChoiceAxisNo2
-        PCI_8158.B_8158_get_io_status(axis, ists)
+        PCI_8158.B_8158_get_io_status(intChoiceAxisNo2, ists)
         DBoolean8.SetState(14, 1 And ists)
         DBoolean8.SetState(13, 2 And ists)
         DBoolean8.SetState(12, 4 And ists)
