@@ -64,7 +64,6 @@ Partial Friend Class fouraxisoperate54
 	''' </summary>
 	Private Sub Next_Axis_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis_2.Click
 		Dim Cnt As Integer
-		Dim state_check As Integer
 
         ' Combo and selection changes fire while the form is still loading. This keeps them from
         ' changing the picks before Load is done.
@@ -100,7 +99,6 @@ Partial Friend Class fouraxisoperate54
 	''' Stops whatever slot 1 is doing, whether it is a single move or a repeated one.
 	''' </summary>
 	Private Sub cmd_STOP_1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_1.Click
-		Dim state_check As Integer
 		
 		' Clearing both flags lets stratmove accept a new command for slot 1 and withdraws the
 		' repeat request that stratmove raised.
@@ -179,7 +177,6 @@ Partial Friend Class fouraxisoperate54
     ''' </summary>
     Private Sub Next_Card_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card_2.Click
 		Dim Cnt As Integer
-		Dim state_check As Integer
 
         If Not (DefInstance.IsInitializing) Then Exit Sub
 
@@ -253,11 +250,8 @@ Partial Friend Class fouraxisoperate54
     ''' though both are ByRef.
     ''' </summary>
     Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
-        Dim position, state_check As Double
-        Dim new_target_pos, new_position, init_move_speed As Double
-        Dim Temp_Si, DD, temp_repeat_mode, temp_integer As Integer
-        Dim current_state_check As Integer
-        Dim state As Short
+        Dim position As Double
+        Dim new_target_pos As Double
         ' Any Index other than 0, 1 or 2 reads slot 4's controls, but the repeat flags below only
         ' exist for 0 to 3.
         If Index = 0 Then

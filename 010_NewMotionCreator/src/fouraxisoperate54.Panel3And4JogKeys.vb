@@ -187,8 +187,6 @@ Partial Friend Class fouraxisoperate54
 	
 	Private Sub cmd_GO_UP_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_GO_UP_3.Click
 		
-		Dim n As Object
-		
 		' Selection, Save and Close stay disabled during the jog. In this file only cmd_STOP_3
 		' enables them again.
 		Next_Card_3.Enabled = False
@@ -206,8 +204,6 @@ Partial Friend Class fouraxisoperate54
 	
 	Private Sub cmd_GO_UP_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_GO_UP_4.Click
 		
-		Dim n As Object
-		
 		Next_Card_4.Enabled = False
 		Next_Axis_4.Enabled = False
 		Frame12.Enabled = False
@@ -220,8 +216,6 @@ Partial Friend Class fouraxisoperate54
 	End Sub
 	
 	Private Sub cmd_STOP_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_STOP_3.Click
-		
-		Dim n As Object
 		
 		' The slot's move flags are cleared before the card is told to stop.
 		in_move(2) = 0
@@ -247,8 +241,6 @@ Partial Friend Class fouraxisoperate54
 	
 	Private Sub cmd_STOP_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_STOP_4.Click
 		
-		Dim n As Object
-		
 		' Uses slot 3 here, while the card calls below use the axis number.
 		in_move(3) = 0
 		Thread3_go = 0
@@ -271,8 +263,6 @@ Partial Friend Class fouraxisoperate54
 	
 	Private Sub cmd_GO_DOWN_3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_GO_DOWN_3.Click
 		
-		Dim n As Object
-		
 		Next_Card_3.Enabled = False
 		Next_Axis_3.Enabled = False
 		Frame10.Enabled = False
@@ -285,8 +275,6 @@ Partial Friend Class fouraxisoperate54
 	End Sub
 	
 	Private Sub cmd_GO_DOWN_4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_GO_DOWN_4.Click
-		
-		Dim n As Object
 		
 		Next_Card_4.Enabled = False
 		Next_Axis_4.Enabled = False
@@ -301,8 +289,6 @@ Partial Friend Class fouraxisoperate54
 	
 	Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 		
-		Dim n As Object
-		
 		' Zeroes feedback position, command position, error counter and target position of the
 		' slot 3 axis. The card number is not passed.
 		Call B_8154_set_position(intChoiceAxisNo3, 0)
@@ -314,8 +300,6 @@ Partial Friend Class fouraxisoperate54
 	End Sub
 	
 	Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-		
-		Dim n As Object
 		
 		Call B_8154_set_position(intChoiceAxisNo4, 0)
 		Call B_8154_set_command(intChoiceAxisNo4, 0)

@@ -12,7 +12,7 @@ Partial Friend Class fouraxisoperate54
     Sub Save_Config54()
 
         Dim TempData As String
-        Dim VerData As Integer
+        Dim VerFirmware As Integer
         Dim VerDriver As Integer
         Dim VerLib As Integer
         Dim I As Integer, J As Integer
@@ -29,8 +29,8 @@ Partial Friend Class fouraxisoperate54
         DesFile = WinDir + "\8154.ini"
 
         ' VerDriver and VerLib are filled from the card chosen in intChoiceCardNo. Each active Card
-        ' section later gets VerData read from its own card.
-        B_8154_get_version(intChoiceCardNo, VerData, VerDriver, VerLib)
+        ' section later gets VerFirmware read from its own card.
+        B_8154_get_version(intChoiceCardNo, VerFirmware, VerDriver, VerLib)
 
         Dim Section As String, data As String, NumData As String
         Dim Tmp1 As Long
@@ -39,15 +39,13 @@ Partial Friend Class fouraxisoperate54
         data = "MOTIONCREATOR_Ver"
         Tmp1 = WritePrivateProfileString(Section, data, MOTIONCREATOR_Ver, DesFile)
         TempData = CStr(VerDriver)
-        ' In these two writes, data holds the section name and Section holds the key.
-        ' WritePrivateProfileString takes section, key, value in that order.
-        data = "System"
-        Section = "DRVIER_Ver"
-        Tmp1 = WritePrivateProfileString(data, Section, TempData, DesFile)
+        Section = "System"
+        data = "DRVIER_Ver"
+        Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
         TempData = CStr(VerLib)
-        data = "System"
-        Section = "DLL_Ver"
-        Tmp1 = WritePrivateProfileString(data, Section, TempData, DesFile)
+        Section = "System"
+        data = "DLL_Ver"
+        Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
 
         ' Only cards whose status entry is True get sections. Entries left from cards not present
         ' stay in the file untouched.
@@ -55,9 +53,9 @@ Partial Friend Class fouraxisoperate54
             If CARDS_PCI_8154_Status(I) Then
                 Section = "Card" & I
                 data = "FIRMWARE_Ver"
-                B_8154_get_version(I, VerData, VerDriver, VerLib)
+                B_8154_get_version(I, VerFirmware, VerDriver, VerLib)
                 ' Option Strict Off lets this Integer be converted to text implicitly.
-                NumData = VerData
+                NumData = VerFirmware
                 Tmp1 = WritePrivateProfileString(Section, data, NumData, DesFile)
                 For J = 4 * I To 4 * I + 3 'scan all axes in the card
                     Section = "Axis" & J

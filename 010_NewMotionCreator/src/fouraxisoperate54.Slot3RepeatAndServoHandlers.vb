@@ -416,7 +416,7 @@ Partial Friend Class fouraxisoperate54
     ''' too, so later get_target_pos reads agree with the zeroed counters.
     ''' </summary>
     Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
-        B_8154_set_position(intChoiceAxisNo1, CDbl(0))
+        B_8154_set_position(intChoiceAxisNo1, 0)
         B_8154_set_command(intChoiceAxisNo1, 0)
         B_8154_reset_error_counter(intChoiceAxisNo1)
         B_8154_reset_target_pos(intChoiceAxisNo1, 0)
@@ -426,7 +426,7 @@ Partial Friend Class fouraxisoperate54
     ''' Zeroes axis 2 in the same way as Button1_Click.
     ''' </summary>
     Private Sub Button2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button2.Click
-        B_8154_set_position(intChoiceAxisNo2, CDbl(0))
+        B_8154_set_position(intChoiceAxisNo2, 0)
         B_8154_set_command(intChoiceAxisNo2, 0)
         B_8154_reset_error_counter(intChoiceAxisNo2)
         B_8154_reset_target_pos(intChoiceAxisNo2, 0)
