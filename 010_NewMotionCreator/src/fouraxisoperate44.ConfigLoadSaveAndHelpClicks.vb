@@ -214,39 +214,38 @@ Partial Friend Class fouraxisoperate44
 
         Dim SubKey1 As String
         Dim SubKey2 As String
-        Dim VEL_CURVE_Ver As Integer
         Dim DLL_Ver As Integer
-        Dim Outmode As Integer
+        Dim DLL_Ver2 As Integer
+        Dim Driver_Ver As Integer
         Dim firmware_ver As Integer
         Dim axis_no As Integer
         Dim cardNo As Integer
 
 
         ' The System version values are read from the currently chosen card.
-        Call B_8144_get_version(intChoiceCardNo, VEL_CURVE_Ver, DLL_Ver, firmware_ver, Outmode)
+        Call B_8144_get_version(intChoiceCardNo, DLL_Ver, DLL_Ver2, firmware_ver, Driver_Ver)
 
         SubKey1 = "System"
         SubKey2 = "MOTIONCREATOR_Ver"
         RetVal = WritePrivateProfileString(SubKey1, SubKey2, MOTIONCREATOR_Ver, DesFile)
-        ' The key names must stay as Load_Config44 reads them. Outmode is stored under DRVIER_Ver,
-        ' VEL_CURVE_Ver under DLL_Ver, and the DLL_Ver variable under DLL_Ver2.
-        Tmp = CStr(Outmode)
+        ' The key names must stay as Load_Config44 reads them.
+        Tmp = CStr(Driver_Ver)
         SubKey1 = "System"
         SubKey2 = "DRVIER_Ver"
         RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
-        Tmp = CStr(VEL_CURVE_Ver)
+        Tmp = CStr(DLL_Ver)
         SubKey1 = "System"
         SubKey2 = "DLL_Ver"
         RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
 
-        Tmp = CStr(DLL_Ver)
+        Tmp = CStr(DLL_Ver2)
         SubKey1 = "System"
         SubKey2 = "DLL_Ver2"
         RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
         For cardNo = 0 To MAX_CARDS_PCI_8144 - 1
             If CARDS_PCI_8144_Status(cardNo) = True Then
                 SubKey1 = "Card" & CStr(cardNo)
-                Call B_8144_get_version(cardNo, VEL_CURVE_Ver, DLL_Ver, firmware_ver, Outmode)
+                Call B_8144_get_version(cardNo, DLL_Ver, DLL_Ver2, firmware_ver, Driver_Ver)
                 Tmp = CStr(firmware_ver)
                 SubKey2 = "FIRMWARE_Ver"
                 RetVal = WritePrivateProfileString(SubKey1, SubKey2, Tmp, DesFile)
@@ -429,7 +428,7 @@ ErrHand:
     Private Sub Next_Card_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Next_Card_1.Click
         If fouraxisoperate44.DefInstance.IsInitializing = False Then Exit Sub
 
-        Dim aaa As Integer
+        Dim ll As Integer
         ' para_flag is set first so that the TextChanged handlers ignore the values DisplayData
         ' puts into the fields. It is cleared only after DisplayData returns.
         para_flag = 1
@@ -442,7 +441,7 @@ ErrHand:
 
         ' Each pass advances again only if the current pair matches another panel's pair. With
         ' three passes, NextChoiceCardNo is called at most four times in all.
-        For aaa = 0 To 2
+        For ll = 0 To 2
             If intChoiceCardNo2 = intChoiceCardNo And intChoiceAxisNo2 = intChoiceAxisNo Then
                 NextChoiceCardNo(CARDS_PCI_8144_Status)
             ElseIf intChoiceCardNo3 = intChoiceCardNo And intChoiceAxisNo3 = intChoiceAxisNo Then

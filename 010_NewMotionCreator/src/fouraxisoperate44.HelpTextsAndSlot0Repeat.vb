@@ -9,7 +9,6 @@ Partial Friend Class fouraxisoperate44
     ''' -distance. It is a class field, not a local.
     ''' </summary>
     Private nextLeg0 As Integer
-    Private r As Integer
 
     Public WithEvents Distance4 As System.Windows.Forms.TextBox
     Public WithEvents Reset_RemainingPulse0 As System.Windows.Forms.Button
