@@ -5,8 +5,8 @@ Partial Friend Class fouraxisoperate58
 		Dim strTemp As String
 		Dim strTemp2 As String
 		Dim strTemp3 As String
-		Dim dwStatus As Integer
-		Dim i, j As Integer
+		Dim driverVer As Integer
+		Dim firmwareVer, dllVer As Integer
 		Dim n, m As Integer
 		Dim wLen As Long
 		Dim Cursor_Save As System.Windows.Forms.Cursor
@@ -17,9 +17,9 @@ Partial Friend Class fouraxisoperate58
 		Me.Cursor = Cursors.WaitCursor
 		
 		DesFile = WinDir & "\8158.ini"
-		' The version call fills i, dwStatus and j. dwStatus and j are written below as the driver
-		' and DLL versions; i, the firmware version, is read again for each card in the loop.
-		Call PCI_8158.B_8158_get_version(intChoiceCardNo, i, dwStatus, j)
+		' The version call fills firmwareVer, driverVer and dllVer. driverVer and dllVer are written
+		' below; firmwareVer is read again for each card in the loop.
+		Call PCI_8158.B_8158_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
 		strTemp2 = "System"
 		strTemp3 = "MOTIONCREATOR_Ver"
 		' The return value of each write replaces the last one in wLen and is not examined. A
@@ -29,11 +29,11 @@ Partial Friend Class fouraxisoperate58
 		
 		' Assigning the Integer to a String gives its decimal text, which is the form the INI
 		' value takes.
-		strTemp = dwStatus
+		strTemp = driverVer
 		strTemp2 = "System"
 		strTemp3 = "DRVIER_Ver"
 		wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
-		strTemp = j
+		strTemp = dllVer
 		strTemp2 = "System"
 		strTemp3 = "DLL_Ver"
 		wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
@@ -45,8 +45,8 @@ Partial Friend Class fouraxisoperate58
 			If CARDS_PCI_8158_Status(n) = True Then
 				strTemp2 = "Card" & CStr(n)
 				strTemp3 = "FIRMWARE_Ver"
-				Call PCI_8158.B_8158_get_version(n, i, dwStatus, j)
-				strTemp = CStr(i)
+				Call PCI_8158.B_8158_get_version(n, firmwareVer, driverVer, dllVer)
+				strTemp = CStr(firmwareVer)
 				wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
 				' Card n owns the eight axis sections 8n through 8n+7, so card 2 writes Axis16 to
 				' Axis23. Any change to the per-card axis count must also change the loop over
