@@ -195,7 +195,7 @@ Partial Friend Class fouraxisoperate34
         DesFile = WinDir & "\8134.par"
 
         Dim loop_count As Byte
-        Dim loop_sss As Byte
+        Dim loop_axis As Byte
         ' Dir finds no match when the file is absent, and then every axis gets the defaults below.
         If VB.Dir(DesFile, FileAttribute.Normal) <> "" Then
             FileOpen(2, DesFile, OpenMode.Input, OpenAccess.Read)
@@ -278,30 +278,30 @@ Partial Friend Class fouraxisoperate34
             End Try
         Else
             For loop_count = 0 To MAX_PCI_CARDS - 1
-                For loop_sss = 0 To 3
-                    Pos_Err_Range(loop_count * 4 + loop_sss) = 0
-                    Move_Mode(loop_count * 4 + loop_sss) = 0
-                    Repeat_Mode(loop_count * 4 + loop_sss) = 0
-                    Curve_Mode(loop_count * 4 + loop_sss) = 0
+                For loop_axis = 0 To 3
+                    Pos_Err_Range(loop_count * 4 + loop_axis) = 0
+                    Move_Mode(loop_count * 4 + loop_axis) = 0
+                    Repeat_Mode(loop_count * 4 + loop_axis) = 0
+                    Curve_Mode(loop_count * 4 + loop_axis) = 0
                     ' Servo on is the default for every axis when there is no parameter file.
-                    SVON_State(loop_count * 4 + loop_sss) = 1
+                    SVON_State(loop_count * 4 + loop_axis) = 1
 
-                    OM_Position1(loop_count * 4 + loop_sss) = 0
-                    OM_Position2(loop_count * 4 + loop_sss) = 0
-                    OM_Distance(loop_count * 4 + loop_sss) = 0
+                    OM_Position1(loop_count * 4 + loop_axis) = 0
+                    OM_Position2(loop_count * 4 + loop_axis) = 0
+                    OM_Distance(loop_count * 4 + loop_axis) = 0
 
-                    MP_Start_vel(loop_count * 4 + loop_sss) = 0
-                    MP_Max_vel(loop_count * 4 + loop_sss) = 0
-                    MP_Acceleration(loop_count * 4 + loop_sss) = 0
-                    MP_Deceleration(loop_count * 4 + loop_sss) = 0
-                    MP_S_Acceleration(loop_count * 4 + loop_sss) = 0
-                    MP_S_Deceleration(loop_count * 4 + loop_sss) = 0
-                    MP_Delay(loop_count * 4 + loop_sss) = 0
+                    MP_Start_vel(loop_count * 4 + loop_axis) = 0
+                    MP_Max_vel(loop_count * 4 + loop_axis) = 0
+                    MP_Acceleration(loop_count * 4 + loop_axis) = 0
+                    MP_Deceleration(loop_count * 4 + loop_axis) = 0
+                    MP_S_Acceleration(loop_count * 4 + loop_axis) = 0
+                    MP_S_Deceleration(loop_count * 4 + loop_axis) = 0
+                    MP_Delay(loop_count * 4 + loop_axis) = 0
 
                     ' Motion_Status and Interrupt_Status are reset only in this branch. When the
                     ' file exists they keep their current values.
-                    Motion_Status(loop_count * 4 + loop_sss) = 0
-                    Interrupt_Status(loop_count * 4 + loop_sss) = 0
+                    Motion_Status(loop_count * 4 + loop_axis) = 0
+                    Interrupt_Status(loop_count * 4 + loop_axis) = 0
                 Next
             Next
         End If
