@@ -19,14 +19,9 @@ Partial Friend Class fouraxisoperate58
     ''' </summary>
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 
-        Dim TempValue As String
-        Dim inputstatus, ioStatus, motionstatus, StopType As Integer
+        Dim ioStatus, motionstatus As Integer
         Dim feedbackPos As Integer
-        Dim fVelocity As Double
-        Dim tickdata As Double
-        Dim dValue As Double
         Dim dSpeed As Double
-        Dim iValue As Integer
 
         ' Any error from here on skips the rest of this tick and goes to errhandle. That handler
         ' only clears timer1go, so the next tick starts a full refresh again.
