@@ -130,7 +130,7 @@ T_Deceleration_2_Error:
     Sub Load_Config54()
 
         Dim i, nCardNo As Integer
-        Dim tempStr, ProfileStr, mesg As String
+        Dim ProfileStr, mesg As String
         Dim temp As Long
         Dim oldCursor As System.Windows.Forms.Cursor = Me.Cursor
 
@@ -154,7 +154,6 @@ T_Deceleration_2_Error:
         ' they already had.
         For nCardNo = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(nCardNo) = True Then
-                tempStr = "Card" & CStr(nCardNo)
                 ' Axis numbers are global across cards: card 2 covers axes 8 to 11. Every per-axis
                 ' array must hold at least 4 * MAX_CARDS_PCI_8154 entries.
                 For i = 4 * nCardNo To 4 * nCardNo + 3
@@ -292,7 +291,6 @@ T_Deceleration_2_Error:
         DesFile = WinDir & "\8154MC.ini"
         For nCardNo = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(nCardNo) = True Then
-                tempStr = "Card" & CStr(nCardNo)
                 For i = 4 * nCardNo To 4 * nCardNo + 3
                     mesg = "Axis" & CStr(i)
 
