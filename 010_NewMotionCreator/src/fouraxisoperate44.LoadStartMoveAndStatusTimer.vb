@@ -240,7 +240,6 @@ Partial Friend Class fouraxisoperate44
         Dim i_limits As Integer
         Dim i_state As Integer
         Dim i_pulse As Integer
-        Dim i_error As Short
         '===Warning re-entrant code!! Identified and prevent re-entrant code
         On Error GoTo Err
         If ChoiceCardType = "PCI-8144" Then
@@ -248,7 +247,7 @@ Partial Friend Class fouraxisoperate44
             If Not timer1go Then
                 timer1go = True
                 'Frame DBoolean5 (list of Axis1 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo1, i_limits)
+                Call PCI_8144.B_8144_get_mio_status(intChoiceAxisNo1, i_limits)
                 DBoolean5.SetState(6, i_limits And 1)
                 DBoolean5.SetState(5, i_limits And 2)
                 DBoolean5.SetState(4, i_limits And 4)
@@ -257,7 +256,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean5.SetState(1, i_limits And 32)
                 DBoolean5.SetState(0, i_limits And 64)
                 'Frame DBoolean8 (list of Axis2 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo2, i_limits)
+                Call PCI_8144.B_8144_get_mio_status(intChoiceAxisNo2, i_limits)
                 DBoolean8.SetState(6, i_limits And 1)
                 DBoolean8.SetState(5, i_limits And 2)
                 DBoolean8.SetState(4, i_limits And 4)
@@ -266,7 +265,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean8.SetState(1, i_limits And 32)
                 DBoolean8.SetState(0, i_limits And 64)
                 'Frame DBoolean9 (list of Axis3 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo3, i_limits)
+                Call PCI_8144.B_8144_get_mio_status(intChoiceAxisNo3, i_limits)
                 DBoolean9.SetState(6, i_limits And 1)
                 DBoolean9.SetState(5, i_limits And 2)
                 DBoolean9.SetState(4, i_limits And 4)
@@ -275,7 +274,7 @@ Partial Friend Class fouraxisoperate44
                 DBoolean9.SetState(1, i_limits And 32)
                 DBoolean9.SetState(0, i_limits And 64)
                 'Frame DBoolean10 (list of Axis4 LEDs)
-                i_error = PCI_8144.B_8144_get_mio_status(intChoiceAxisNo4, i_limits)
+                Call PCI_8144.B_8144_get_mio_status(intChoiceAxisNo4, i_limits)
                 DBoolean10.SetState(6, i_limits And 1)
                 DBoolean10.SetState(5, i_limits And 2)
                 DBoolean10.SetState(4, i_limits And 4)
@@ -285,28 +284,28 @@ Partial Friend Class fouraxisoperate44
                 DBoolean10.SetState(0, i_limits And 64)
 
                 'Frame DBoolean11 Axis1  (list of Axis1 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo1, i_gets_status)
+                Call PCI_8144.B_8144_motion_status(intChoiceAxisNo1, i_gets_status)
                 DBoolean11.SetState(4, Not i_gets_status And 1)
                 DBoolean11.SetState(3, i_gets_status And 2)
                 DBoolean11.SetState(2, i_gets_status And 4)
                 DBoolean11.SetState(1, i_gets_status And 8)
                 DBoolean11.SetState(0, i_gets_status And 16)
                 'Frame DBoolean12 Axis2  (list of Axis2 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo2, i_gets_status)
+                Call PCI_8144.B_8144_motion_status(intChoiceAxisNo2, i_gets_status)
                 DBoolean12.SetState(4, Not i_gets_status And 1)
                 DBoolean12.SetState(3, i_gets_status And 2)
                 DBoolean12.SetState(2, i_gets_status And 4)
                 DBoolean12.SetState(1, i_gets_status And 8)
                 DBoolean12.SetState(0, i_gets_status And 16)
                 'Frame DBoolean13 Axis3  (list of Axis3 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo3, i_gets_status)
+                Call PCI_8144.B_8144_motion_status(intChoiceAxisNo3, i_gets_status)
                 DBoolean13.SetState(4, Not i_gets_status And 1)
                 DBoolean13.SetState(3, i_gets_status And 2)
                 DBoolean13.SetState(2, i_gets_status And 4)
                 DBoolean13.SetState(1, i_gets_status And 8)
                 DBoolean13.SetState(0, i_gets_status And 16)
                 'Frame DBoolean14 Axis4  (list of Axis4 drive inputs ... INP, PEL, MEL, ORG, EZ)
-                i_error = PCI_8144.B_8144_motion_status(intChoiceAxisNo4, i_gets_status)
+                Call PCI_8144.B_8144_motion_status(intChoiceAxisNo4, i_gets_status)
                 DBoolean14.SetState(4, Not i_gets_status And 1)
                 DBoolean14.SetState(3, i_gets_status And 2)
                 DBoolean14.SetState(2, i_gets_status And 4)
