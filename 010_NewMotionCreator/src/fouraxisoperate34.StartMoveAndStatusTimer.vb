@@ -25,7 +25,6 @@ Partial Friend Class fouraxisoperate34
 			intChoiceAxisNoa(Index) = intChoiceAxisNo4
 			intSelectedIndexa(Index) = cbo_Operation_Mode_4.SelectedIndex
 		End If
-		Dim rc As Short
 		Dim commandPos1 As Double
 		Dim commandPos2 As Double
 		Dim feedbackPos1 As Double
@@ -49,21 +48,21 @@ Partial Friend Class fouraxisoperate34
 					If Curve_Mode(intChoiceAxisNoa(Index)) = 0 Then
 						'Moving
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) Then
-							rc = Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
 							' The direction is taken from the command position against the
 							' feedback position read just after the start. If they are equal, for
 							' example on a zero-length move, the direction is -1.
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
 							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
-							rc = Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							Call Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
 							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
@@ -74,18 +73,18 @@ Partial Friend Class fouraxisoperate34
 						' The symmetric S-curve call is used only when both the linear rates and
 						' the S rates match. Otherwise all four values go to the asymmetric call.
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) And MP_S_Deceleration(intChoiceAxisNoa(Index)) = MP_S_Acceleration(intChoiceAxisNoa(Index)) Then
-							rc = Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							Call Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
 							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
-							rc = Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
+							Call Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position1(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos1)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos1)
 							If commandPos1 > feedbackPos1 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
@@ -118,7 +117,7 @@ Partial Friend Class fouraxisoperate34
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) Then
 							' A relative move passes the distance unchanged for this direction. A
 							' negative OM_Distance moves backward.
-							rc = Pci_8134.start_r_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.start_r_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
 							' The sign of the distance gives the direction. A zero distance gives
 							' -1.
 							If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
@@ -127,7 +126,7 @@ Partial Friend Class fouraxisoperate34
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
-							rc = Pci_8134.start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index)))
+							Call Pci_8134.start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index)))
 							If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
@@ -137,7 +136,7 @@ Partial Friend Class fouraxisoperate34
 					Else
 						' Relative S-curve moves have no asymmetric variant. MP_Deceleration and
 						' MP_S_Deceleration are not used on this path.
-						rc = Pci_8134.start_rs_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
+						Call Pci_8134.start_rs_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * 1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
 						If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 							move_direction(intChoiceAxisNoa(Index)) = 1
 						Else
@@ -168,18 +167,18 @@ Partial Friend Class fouraxisoperate34
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) Then
 							' The second direction uses OM_Position2 as its absolute target, with
 							' the same profile choice as above.
-							rc = Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							Call Pci_8134.start_a_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
 							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
-							rc = Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							Call Pci_8134.start_ta_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
 							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
@@ -188,18 +187,18 @@ Partial Friend Class fouraxisoperate34
 						End If
 					Else
 						If MP_Deceleration(intChoiceAxisNoa(Index)) = MP_Acceleration(intChoiceAxisNoa(Index)) And MP_S_Deceleration(intChoiceAxisNoa(Index)) = MP_S_Acceleration(intChoiceAxisNoa(Index)) Then
-							rc = Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							Call Pci_8134.start_s_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
 							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							End If
 						Else
-							rc = Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))
-							rc = Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
-							rc = Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
+							Call Pci_8134.start_tas_move(intChoiceAxisNoa(Index), OM_Position2(intChoiceAxisNoa(Index)), MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_Deceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Deceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.get_command(intChoiceAxisNoa(Index), commandPos2)
+							Call Pci_8134.get_position(intChoiceAxisNoa(Index), feedbackPos2)
 							If commandPos2 > feedbackPos2 Then
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							Else
@@ -230,14 +229,14 @@ Partial Friend Class fouraxisoperate34
 							' The distance is negated, so the recorded direction is inverted too.
 							' For example, OM_Distance = 500 moves -500 with direction -1. A zero
 							' distance gives +1.
-							rc = Pci_8134.start_r_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
+							Call Pci_8134.start_r_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))))
 							If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							Else
 								move_direction(intChoiceAxisNoa(Index)) = 1
 							End If
 						Else
-							rc = Pci_8134.start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index)))
+							Call Pci_8134.start_t_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), MP_Acceleration(intChoiceAxisNoa(Index)), MP_Deceleration(intChoiceAxisNoa(Index)))
 							If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 								move_direction(intChoiceAxisNoa(Index)) = -1
 							Else
@@ -245,7 +244,7 @@ Partial Friend Class fouraxisoperate34
 							End If
 						End If
 					Else
-						rc = Pci_8134.start_rs_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
+						Call Pci_8134.start_rs_move(intChoiceAxisNoa(Index), OM_Distance(intChoiceAxisNoa(Index)) * -1, MP_Start_vel(intChoiceAxisNoa(Index)), MP_Max_vel(intChoiceAxisNoa(Index)), Math.Abs(MP_Acceleration(intChoiceAxisNoa(Index))), Math.Abs(MP_S_Acceleration(intChoiceAxisNoa(Index))))
 						If OM_Distance(intChoiceAxisNoa(Index)) > 0 Then
 							move_direction(intChoiceAxisNoa(Index)) = -1
 						Else
@@ -274,7 +273,6 @@ Partial Friend Class fouraxisoperate34
 	''' </summary>
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 		Dim feedbackPos As Integer         'Feedback position
-		Dim rc As Short
 		' Any runtime error jumps to oo, which clears timer1go. Without that reset, one failed
 		' tick would leave the guard set and stop all later polling.
 		On Error GoTo oo
@@ -299,28 +297,28 @@ Partial Friend Class fouraxisoperate34
 					ioStatus3 = 0
 					ioStatus4 = 0
 
-					rc = Pci_8134.get_io_status(intChoiceAxisNo1, ioStatus1) : process_io_status1(ioStatus1)
-					rc = Pci_8134.get_io_status(intChoiceAxisNo2, ioStatus2) : process_io_status2(ioStatus2)
-					rc = Pci_8134.get_io_status(intChoiceAxisNo3, ioStatus3) : process_io_status3(ioStatus3)
-					rc = Pci_8134.get_io_status(intChoiceAxisNo4, ioStatus4) : process_io_status4(ioStatus4)
+					Call Pci_8134.get_io_status(intChoiceAxisNo1, ioStatus1) : process_io_status1(ioStatus1)
+					Call Pci_8134.get_io_status(intChoiceAxisNo2, ioStatus2) : process_io_status2(ioStatus2)
+					Call Pci_8134.get_io_status(intChoiceAxisNo3, ioStatus3) : process_io_status3(ioStatus3)
+					Call Pci_8134.get_io_status(intChoiceAxisNo4, ioStatus4) : process_io_status4(ioStatus4)
 					Dim Current_Speed As Double
 					' The speed is multiplied by the direction recorded when the move started.
 					' Before any move on an axis, move_direction holds 0 for it, so that axis
 					' plots as 0.
-					rc = Pci_8134.B_8134_get_current_speed(intChoiceAxisNo1, Current_Speed) : velcityarray(0) = Current_Speed * move_direction(intChoiceAxisNo1) : Show_Vel_1.Text = CStr(velcityarray(0))
-					rc = Pci_8134.B_8134_get_current_speed(intChoiceAxisNo2, Current_Speed) : velcityarray(1) = Current_Speed * move_direction(intChoiceAxisNo2) : Show_Vel_2.Text = CStr(velcityarray(1))
-					rc = Pci_8134.B_8134_get_current_speed(intChoiceAxisNo3, Current_Speed) : velcityarray(2) = Current_Speed * move_direction(intChoiceAxisNo3) : Show_Vel_3.Text = CStr(velcityarray(2))
-					rc = Pci_8134.B_8134_get_current_speed(intChoiceAxisNo4, Current_Speed) : velcityarray(3) = Current_Speed * move_direction(intChoiceAxisNo4) : Show_Vel_4.Text = CStr(velcityarray(3))
+					Call Pci_8134.B_8134_get_current_speed(intChoiceAxisNo1, Current_Speed) : velcityarray(0) = Current_Speed * move_direction(intChoiceAxisNo1) : Show_Vel_1.Text = CStr(velcityarray(0))
+					Call Pci_8134.B_8134_get_current_speed(intChoiceAxisNo2, Current_Speed) : velcityarray(1) = Current_Speed * move_direction(intChoiceAxisNo2) : Show_Vel_2.Text = CStr(velcityarray(1))
+					Call Pci_8134.B_8134_get_current_speed(intChoiceAxisNo3, Current_Speed) : velcityarray(2) = Current_Speed * move_direction(intChoiceAxisNo3) : Show_Vel_3.Text = CStr(velcityarray(2))
+					Call Pci_8134.B_8134_get_current_speed(intChoiceAxisNo4, Current_Speed) : velcityarray(3) = Current_Speed * move_direction(intChoiceAxisNo4) : Show_Vel_4.Text = CStr(velcityarray(3))
 
 					' velcityarray is filled in slot order, so the four chart series map to slots
 					' one to four.
 					DChart1.PlotCharts(velcityarray, 4)
 					' The position text boxes show get_position, the feedback position, despite
 					' the Command_Position names.
-					rc = Pci_8134.get_position(intChoiceAxisNo1, feedbackPos) : Command_Position_1.Text = Str(feedbackPos)
-					rc = Pci_8134.get_position(intChoiceAxisNo2, feedbackPos) : Command_Position_2.Text = Str(feedbackPos)
-					rc = Pci_8134.get_position(intChoiceAxisNo3, feedbackPos) : Command_Position_3.Text = Str(feedbackPos)
-					rc = Pci_8134.get_position(intChoiceAxisNo4, feedbackPos) : Command_Position_4.Text = Str(feedbackPos)
+					Call Pci_8134.get_position(intChoiceAxisNo1, feedbackPos) : Command_Position_1.Text = Str(feedbackPos)
+					Call Pci_8134.get_position(intChoiceAxisNo2, feedbackPos) : Command_Position_2.Text = Str(feedbackPos)
+					Call Pci_8134.get_position(intChoiceAxisNo3, feedbackPos) : Command_Position_3.Text = Str(feedbackPos)
+					Call Pci_8134.get_position(intChoiceAxisNo4, feedbackPos) : Command_Position_4.Text = Str(feedbackPos)
 
 					' Controls are re-enabled only when the slot's repeat-off option is checked. A
 					' slot in repeat mode keeps its controls disabled.
