@@ -36,22 +36,22 @@ Partial Friend Class fouraxisoperate44
         RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
 
         strTmp = New String(Chr(0), 255)
-        StrDefault = "System"
+        SubKey = "System"
         strTmin = "DRVIER_Ver"
-        SubKey = "0"
-        RetVal = GetPrivateProfileString(StrDefault, strTmin, SubKey, strTmp, 256, DesFile)
+        StrDefault = "0"
+        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
 
         strTmp = New String(Chr(0), 255)
-        StrDefault = "System"
+        SubKey = "System"
         strTmin = "DLL_Ver"
-        SubKey = "0"
-        RetVal = GetPrivateProfileString(StrDefault, strTmin, SubKey, strTmp, 256, DesFile)
+        StrDefault = "0"
+        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
 
         strTmp = New String(Chr(0), 255)
-        StrDefault = "System"
+        SubKey = "System"
         strTmin = "DLL_Ver2"
-        SubKey = "0"
-        RetVal = GetPrivateProfileString(StrDefault, strTmin, SubKey, strTmp, 256, DesFile)
+        StrDefault = "0"
+        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
 
         ' Each card owns four consecutive axis numbers, 4 * card to 4 * card + 3. For example,
         ' card 2 has sections Axis8 to Axis11.
