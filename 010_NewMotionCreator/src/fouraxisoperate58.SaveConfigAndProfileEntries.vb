@@ -3,8 +3,8 @@ Partial Friend Class fouraxisoperate58
 	
 	Sub Save_Config58()
 		Dim strTemp As String
-		Dim strTemp2 As String
-		Dim strTemp3 As String
+		Dim Section As String
+		Dim KeyName As String
 		Dim driverVer As Integer
 		Dim firmwareVer, dllVer As Integer
 		Dim n, m As Integer
@@ -20,127 +20,127 @@ Partial Friend Class fouraxisoperate58
 		' The version call fills firmwareVer, driverVer and dllVer. driverVer and dllVer are written
 		' below; firmwareVer is read again for each card in the loop.
 		Call PCI_8158.B_8158_get_version(intChoiceCardNo, firmwareVer, driverVer, dllVer)
-		strTemp2 = "System"
-		strTemp3 = "MOTIONCREATOR_Ver"
+		Section = "System"
+		KeyName = "MOTIONCREATOR_Ver"
 		' The return value of each write replaces the last one in wLen and is not examined. A
 		' write that fails does not stop the remaining keys from being written.
-		wLen = WritePrivateProfileString(strTemp2, strTemp3, MOTIONCREATOR_Ver, DesFile)
+		wLen = WritePrivateProfileString(Section, KeyName, MOTIONCREATOR_Ver, DesFile)
 		
 		
 		' Assigning the Integer to a String gives its decimal text, which is the form the INI
 		' value takes.
 		strTemp = driverVer
-		strTemp2 = "System"
-		strTemp3 = "DRVIER_Ver"
-		wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+		Section = "System"
+		KeyName = "DRVIER_Ver"
+		wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 		strTemp = dllVer
-		strTemp2 = "System"
-		strTemp3 = "DLL_Ver"
-		wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+		Section = "System"
+		KeyName = "DLL_Ver"
+		wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 		
 		For n = 0 To MAX_CARDS_PCI_8158 - 1
 			' Only cards whose status flag is True are written. Sections for other cards keep
 			' whatever the file already held, because WritePrivateProfileString only adds or
 			' replaces the keys it is given.
 			If CARDS_PCI_8158_Status(n) = True Then
-				strTemp2 = "Card" & CStr(n)
-				strTemp3 = "FIRMWARE_Ver"
+				Section = "Card" & CStr(n)
+				KeyName = "FIRMWARE_Ver"
 				Call PCI_8158.B_8158_get_version(n, firmwareVer, driverVer, dllVer)
 				strTemp = CStr(firmwareVer)
-				wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+				wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 				' Card n owns the eight axis sections 8n through 8n+7, so card 2 writes Axis16 to
 				' Axis23. Any change to the per-card axis count must also change the loop over
 				' 8158MC.ini below.
 				For m = 8 * n To (8 * n + 7)
-					strTemp2 = "Axis" & CStr(m)
+					Section = "Axis" & CStr(m)
 					strTemp = alm_logic(m)
-					strTemp3 = "ALM_logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ALM_logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = alm_mode(m)
-					strTemp3 = "ALM_Mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ALM_Mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = inp_enable(m)
-					strTemp3 = "INP_Enable"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "INP_Enable"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = inp_logic(m)
-					strTemp3 = "INP_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "INP_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = LIMIT_Logic(m)
-					strTemp3 = "LIMIT_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "LIMIT_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = pcs_logic(m)
-					strTemp3 = "PCS_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "PCS_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = ltc_logic(m)
-					strTemp3 = "LTC_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "LTC_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = erc_logic(m)
-					strTemp3 = "ERC_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ERC_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = ERC_Pulse_Width(m)
-					strTemp3 = "ERC_Pulse_Width"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ERC_Pulse_Width"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = erc_mode(m)
-					strTemp3 = "ERC_Mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ERC_Mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = PLS_Iptmode(m)
-					strTemp3 = "PLS_Iptmode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "PLS_Iptmode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = PLS_logic(m)
-					strTemp3 = "PLS_logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "PLS_logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = PLS_outmode(m)
-					strTemp3 = "PLS_outmode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "PLS_outmode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = move_ratio(m)
-					strTemp3 = "Move_Ratio"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Move_Ratio"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = ltc_src(m)
-					strTemp3 = "LTC_Src"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "LTC_Src"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Feedback_Src(m)
-					strTemp3 = "Feedback_Src"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Feedback_Src"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Home_mode(m)
-					strTemp3 = "Home_mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Home_mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = org_logic(m)
-					strTemp3 = "ORG_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ORG_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = ez_logic(m)
-					strTemp3 = "EZ_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "EZ_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = ez_count(m)
-					strTemp3 = "EZ_Count"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "EZ_Count"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = ERC_Out(m)
-					strTemp3 = "ERC_Out"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "ERC_Out"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = PLUS_Limit(m)
-					strTemp3 = "PLUS_Limit"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "PLUS_Limit"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = NEG_Limit(m)
-					strTemp3 = "NEG_Limit"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "NEG_Limit"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = FA_Speed(m)
-					strTemp3 = "FA_Speed"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "FA_Speed"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = sd_mode(m)
-					strTemp3 = "SD_Mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "SD_Mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = sd_logic(m)
-					strTemp3 = "SD_Logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "SD_Logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = sd_latch(m)
-					strTemp3 = "SD_Latch"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "SD_Latch"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					
 					strTemp = SVON_logic(m)
-					strTemp3 = "SVON_logic"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "SVON_logic"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Limit_mode(m)
-					strTemp3 = "Limit_mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Limit_mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 				Next 
 			End If
 		Next 
@@ -153,71 +153,71 @@ Partial Friend Class fouraxisoperate58
 		' numbering as 8158.ini. Readers can match an axis across both files by section name.
 		For n = 0 To MAX_CARDS_PCI_8158 - 1
 			If CARDS_PCI_8158_Status(n) = True Then
-				strTemp2 = "Card" & CStr(n)
+				Section = "Card" & CStr(n)
 				For m = 8 * n To (8 * n + 7)
-					strTemp2 = "Axis" & CStr(m)
+					Section = "Axis" & CStr(m)
 					strTemp = int_factor(m)
-					strTemp3 = "int_factor"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "int_factor"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Soft_Limit_enable(m)
-					strTemp3 = "Soft_Limit_enable"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Soft_Limit_enable"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Soft_Limit_mode(m)
-					strTemp3 = "Soft_Limit_mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Soft_Limit_mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = sd_enable(m)
-					strTemp3 = "sd_enable"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "sd_enable"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Speed_range(m)
-					strTemp3 = "Speed_range"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Speed_range"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Fix_speed_flag(m)
-					strTemp3 = "Fix_speed_flag"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Fix_speed_flag"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_profile(m)
-					strTemp3 = "Single_axis_move_profile"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_profile"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_mode(m)
-					strTemp3 = "Single_axis_move_mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_repeat_mode(m)
-					strTemp3 = "Single_axis_move_repeat_mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_repeat_mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_position_abs1(m)
-					strTemp3 = "Single_axis_move_position_abs1"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_position_abs1"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_position_abs2(m)
-					strTemp3 = "Single_axis_move_position_abs2"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_position_abs2"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_position_rel(m)
-					strTemp3 = " Single_axis_move_position_rel"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = " Single_axis_move_position_rel"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_speed_min(m)
-					strTemp3 = "Single_axis_move_speed_min"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_speed_min"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_speed_max(m)
-					strTemp3 = "Single_axis_move_speed_max"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_speed_max"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_time_acc(m)
-					strTemp3 = "Single_axis_move_time_acc"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_time_acc"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_time_dec(m)
-					strTemp3 = "Single_axis_move_time_dec"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_time_dec"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_s_vsacc(m)
-					strTemp3 = "Single_axis_move_s_vsacc"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_s_vsacc"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_s_vsdec(m)
-					strTemp3 = "Single_axis_move_s_vsdec"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_s_vsdec"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					strTemp = Single_axis_move_delay(m)
-					strTemp3 = "Single_axis_move_delay"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Single_axis_move_delay"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					' Home_mode is written to both files, so a reader of either file sees the same
 					' value.
 					strTemp = Home_mode(m)
-					strTemp3 = "Home_mode"
-					wLen = WritePrivateProfileString(strTemp2, strTemp3, strTemp, DesFile)
+					KeyName = "Home_mode"
+					wLen = WritePrivateProfileString(Section, KeyName, strTemp, DesFile)
 					
 				Next 
 			End If
