@@ -16,7 +16,7 @@ Partial Friend Class fouraxisoperate44
         Dim Tmp As String, RetVal As Long
         Dim SubKey As String
         Dim SubKey1 As String
-        Dim strTmin As String
+        Dim KeyName As String
         Dim StrDefault As String
 
         Dim stOrgSave As System.Windows.Forms.Cursor
@@ -31,27 +31,27 @@ Partial Friend Class fouraxisoperate44
         'System
         strTmp = New String(Chr(0), 255)
         SubKey = "System"
-        strTmin = "MOTIONCREATOR_Ver"
+        KeyName = "MOTIONCREATOR_Ver"
         StrDefault = "0"
-        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
+        RetVal = GetPrivateProfileString(SubKey, KeyName, StrDefault, strTmp, 256, DesFile)
 
         strTmp = New String(Chr(0), 255)
         SubKey = "System"
-        strTmin = "DRVIER_Ver"
+        KeyName = "DRVIER_Ver"
         StrDefault = "0"
-        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
+        RetVal = GetPrivateProfileString(SubKey, KeyName, StrDefault, strTmp, 256, DesFile)
 
         strTmp = New String(Chr(0), 255)
         SubKey = "System"
-        strTmin = "DLL_Ver"
+        KeyName = "DLL_Ver"
         StrDefault = "0"
-        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
+        RetVal = GetPrivateProfileString(SubKey, KeyName, StrDefault, strTmp, 256, DesFile)
 
         strTmp = New String(Chr(0), 255)
         SubKey = "System"
-        strTmin = "DLL_Ver2"
+        KeyName = "DLL_Ver2"
         StrDefault = "0"
-        RetVal = GetPrivateProfileString(SubKey, strTmin, StrDefault, strTmp, 256, DesFile)
+        RetVal = GetPrivateProfileString(SubKey, KeyName, StrDefault, strTmp, 256, DesFile)
 
         ' Each card owns four consecutive axis numbers, 4 * card to 4 * card + 3. For example,
         ' card 2 has sections Axis8 to Axis11.
