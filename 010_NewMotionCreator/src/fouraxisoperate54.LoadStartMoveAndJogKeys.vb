@@ -268,10 +268,10 @@ Partial Friend Class fouraxisoperate54
             intSelectedIndexa(Index) = cbo_Operation_Mode_4.SelectedIndex
         End If
 
-        Dim temp_state As Integer
+        Dim motionDone As Integer
         ' The status is read before any command is issued, so the warning at the end reports the
         ' axis state from before this move.
-        temp_state = B_8154_motion_done(intChoiceAxisNoa(Index))
+        motionDone = B_8154_motion_done(intChoiceAxisNoa(Index))
         ' A slot with a repeat run in progress refuses new commands until its Stop handler clears
         ' in_move.
         If in_move(Index) <> 0 Then
@@ -447,8 +447,8 @@ Partial Friend Class fouraxisoperate54
         B_8154_get_io_status(intChoiceAxisNoa(Index), io_sts)
         ' And binds tighter than Or. The warning fires when bit &H20 is clear and the earlier
         ' status was &H11, or when the bit is set and the status was &H12.
-        If (io_sts And &H20) = 0 And temp_state = &H11 Or ((io_sts And &H20) > 1 And temp_state = &H12) Then
-            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(temp_state))
+        If (io_sts And &H20) = 0 And motionDone = &H11 Or ((io_sts And &H20) > 1 And motionDone = &H12) Then
+            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(motionDone))
         End If
 
     End Sub
