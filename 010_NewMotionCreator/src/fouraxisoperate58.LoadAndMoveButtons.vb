@@ -264,7 +264,7 @@ Partial Friend Class fouraxisoperate58
         Dim feedbackPos As Double
         ' The status is read before any move command is issued. The check at the end tests this
         ' earlier status.
-        Dim cur_sta As Integer = B_8158_motion_done(intChoiceAxisNoa(Index))
+        Dim motionDone As Integer = B_8158_motion_done(intChoiceAxisNoa(Index))
         Dim targetPos As Double
 
         ' A running repeat move blocks any new start on this slot until it is stopped.
@@ -458,8 +458,8 @@ Partial Friend Class fouraxisoperate58
 
         ' And binds tighter than Or, so this is (bit 5 clear And status 17) Or (bit 5 set And
         ' status 18). 2 ^ 5 is 32, so a set bit gives 32, which is greater than 1.
-        If (io_sts And 2 ^ 5) = 0 And cur_sta = 17 Or (io_sts And 2 ^ 5) > 1 And cur_sta = 18 Then
-            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(cur_sta))
+        If (io_sts And 2 ^ 5) = 0 And motionDone = 17 Or (io_sts And 2 ^ 5) > 1 And motionDone = 18 Then
+            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(motionDone))
             Exit Sub
         End If
     End Sub
