@@ -29,7 +29,7 @@ Partial Class fouraxisoperate58
     ''' </summary>
     Sub Thread_repeat_mode(ByVal i As Integer, ByRef go As Integer, ByRef plus As Integer)
         Dim plusDirection As Integer
-        Dim int_done As Integer
+        Dim motionDone As Integer
         Dim move_index As Integer
         Dim current_position As Double
         Dim target_position As Double
@@ -61,8 +61,8 @@ Partial Class fouraxisoperate58
                                 Application.DoEvents()
                                 ' A new leg is planned only when this returns 0; any other value
                                 ' just repeats the poll.
-                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
-                                If (int_done = 0 And move_index = 2) Then
+                                motionDone = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If (motionDone = 0 And move_index = 2) Then
                                     ' The delay is in milliseconds, since it goes to Thread.Sleep.
                                     ' It runs after each finished leg and before the next. CInt
                                     ' rounds half to even, so 2.5 gives 2, and a value above
@@ -115,7 +115,7 @@ Partial Class fouraxisoperate58
                                             move_direction(intChoiceAxisNoa(i)) = -1
                                         End If
                                     End If
-                                ElseIf int_done = 0 And move_index = 1 Then
+                                ElseIf motionDone = 0 And move_index = 1 Then
                                     If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
@@ -157,8 +157,8 @@ Partial Class fouraxisoperate58
                             move_index = 2
                             Do While in_move(i) > 0
                                 Application.DoEvents()
-                                int_done = B_8158_motion_done(intChoiceAxisNoa(i))
-                                If int_done = 0 And move_index = 2 Then
+                                motionDone = B_8158_motion_done(intChoiceAxisNoa(i))
+                                If motionDone = 0 And move_index = 2 Then
                                     If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
@@ -189,7 +189,7 @@ Partial Class fouraxisoperate58
                                             move_direction(intChoiceAxisNoa(i)) = -1
                                         End If
                                     End If
-                                ElseIf int_done = 0 And move_index = 1 Then
+                                ElseIf motionDone = 0 And move_index = 1 Then
                                     If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                         If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                             System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
@@ -230,8 +230,8 @@ Partial Class fouraxisoperate58
                         move_index = 1
                         Do While in_move(i) > 0
                             Application.DoEvents()
-                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
-                            If (int_done = 0) And move_index = 2 Then
+                            motionDone = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If (motionDone = 0) And move_index = 2 Then
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
@@ -264,7 +264,7 @@ Partial Class fouraxisoperate58
                                         move_direction(intChoiceAxisNoa(i)) = -1
                                     End If
                                 End If
-                            ElseIf int_done = 0 And move_index = 1 Then
+                            ElseIf motionDone = 0 And move_index = 1 Then
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
@@ -305,8 +305,8 @@ Partial Class fouraxisoperate58
                         move_index = 1
                         Do While in_move(i) > 0
                             Application.DoEvents()
-                            int_done = B_8158_motion_done(intChoiceAxisNoa(i))
-                            If int_done = 0 And move_index = 2 Then
+                            motionDone = B_8158_motion_done(intChoiceAxisNoa(i))
+                            If motionDone = 0 And move_index = 2 Then
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
@@ -335,7 +335,7 @@ Partial Class fouraxisoperate58
                                         move_direction(intChoiceAxisNoa(i)) = -1
                                     End If
                                 End If
-                            ElseIf int_done = 0 And move_index = 1 Then
+                            ElseIf motionDone = 0 And move_index = 1 Then
                                 If in_move(i) = 1 And Single_axis_move_delay(intChoiceAxisNoa(i)) > 0 Then
                                     If Single_axis_move_delay(intChoiceAxisNoa(i)) <> 0 Then
                                         System.Threading.Thread.Sleep(CInt(Single_axis_move_delay(intChoiceAxisNoa(i))))
