@@ -107,9 +107,7 @@ Partial Friend Class SpeedProfile02
 
     Public Sub show_Speed_Profile()
         Dim I0, I1, I2, I3, I4, I5, I6, I7, I8, I9, I10, I11, I12, I13, I14, I15, I16 As System.Drawing.Point
-        Dim dblStr As String = ""
 
-        Dim number_of_segments As Integer
         Dim a As Double
 
         ' With zero distance or zero computed Vmax there is no profile to plot.
@@ -130,8 +128,6 @@ Partial Friend Class SpeedProfile02
         ' Str puts a leading space before non-negative numbers. This sets DefInstance's title,
         ' which is this form only when it is the default instance.
         DefInstance.Text = "PCI-8102 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
-
-        Dim POS(1) As Double
 
         ' a is 1/16, so each curved segment is sampled at 17 points in 16 equal steps.
         a = 0.0625 'divide area to a parts
