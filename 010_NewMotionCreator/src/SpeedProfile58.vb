@@ -98,20 +98,16 @@ Partial Friend Class SpeedProfile58
 
     End Sub
     Public Sub show_Speed_Profile()
-        Dim i As Integer
-        Dim dblP() As Double
         Dim I0, I16, I1, I2 As Point
         Dim I9, I10, I3, I4 As Point
         Dim I11, I12 As Point
         Dim I13, I14, I5, I6 As Point
         Dim I15, I7, I8 As Point
-        Dim buf As String
         Dim dblStep As Double
         ' dblVmax stays 0 until Load stores a profile, so nothing is drawn when Load exited early.
         If SdblDistance = 0 Or dblVmax = 0 Then
             Exit Sub
         End If
-        buf = ""
 
         ' The window does not keep drawing made through CreateGraphics; any repaint erases the
         ' plot, which is why Activated draws again.
@@ -122,8 +118,6 @@ Partial Friend Class SpeedProfile58
         ' intCardNo comes from the field initializer only; Load refreshes the axis number but not
         ' the card number.
         DefInstance.Text = "PCI-8158 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
-
-        ReDim dblP(1)
 
         dblStep = 1 / 16.0
         pp.Color = Color.Red
