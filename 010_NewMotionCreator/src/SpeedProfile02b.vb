@@ -130,8 +130,6 @@ Partial Friend Class SpeedProfile02b
     Public Sub show_Speed_Profile()
 
         Dim i As Integer
-        Dim test As Integer = 0
-        Dim strTemp As String = ""
         datavalnum = 0
 
         ' With a distance of 0 or a dblVmax of 0, nothing is plotted and the graph keeps its
@@ -142,7 +140,6 @@ Partial Friend Class SpeedProfile02b
         ' each "=".
         SpeedProfile02b.DefInstance.Text = "PCI-8102 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
 
-        Dim dataval3(3) As Double
         Dim r As Double = 1 / 16
 
         ' Here we adjust line thickness.
@@ -411,7 +408,6 @@ Partial Friend Class SpeedProfile02b
             Pingju(15) = p16
             Pingju(16) = p17
 
-            Dim middle() As Point = Pingju
             ' Seventeen time/speed pairs (34 values) sample v = Vstart + VSvacc/Ta^2 * t^2 at t =
             ' k/16 of the part length, for k = 0..16. The part runs from 0 to Ta, so at k = 16 the
             ' rise is exactly VSvacc and the last pair equals Pend. Example: VSvacc 1000 and Ta
@@ -523,7 +519,6 @@ Partial Friend Class SpeedProfile02b
             Pingju(15) = p16
             Pingju(16) = p17
 
-            Dim middle() As Point = Pingju
             ' This mirrors the first curve. Values are measured down from Pend, with k counting 15
             ' to 1, as v = Vmax - VSvacc/Ta^2 * (Ta - t)^2. The part runs from Tacc - Ta to Tacc,
             ' so it is Ta long. It leaves the straight part with slope 2*VSvacc/Ta and meets Vmax
@@ -633,7 +628,6 @@ Partial Friend Class SpeedProfile02b
             Pingju(15) = p16
             Pingju(16) = p17
 
-            Dim middle() As Point = Pingju
             ' Deceleration mirrors acceleration. This curve falls VSvdec below Vmax over Td, with
             ' speed dropping as the square of the time since the constant-speed part ended.
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
@@ -741,7 +735,6 @@ Partial Friend Class SpeedProfile02b
             Pingju(15) = p16
             Pingju(16) = p17
 
-            Dim middle() As Point = Pingju
             ' The last curve is measured up from Pend (Vmin), with k counting 15 to 1. It
             ' therefore reaches Vmin with zero slope at the total move time.
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
