@@ -177,7 +177,6 @@ Partial Friend Class SpeedProfile32b
         Dim p15 As Point
         Dim p16 As Point
         Dim xaxnum As Integer
-        Dim strCurve_Mode As String = ""
         ' Reset first, because every piece appends at datavalnum.
         datavalnum = 0
         ' With no distance or no computed top speed there is nothing to plot, and the graph keeps
@@ -186,7 +185,6 @@ Partial Friend Class SpeedProfile32b
             Exit Sub
         End If
         DefInstance.Text = "PCI-8132 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
-        Dim drange(3) As Double
         ' Equal to 1/16, so each curved part is sampled at 16 equal time steps, giving 17 points
         ' including both ends.
         Dim AddDs As Double = 0.0625  '分割曲線
