@@ -102,7 +102,6 @@ Partial Friend Class SpeedProfile44b
         ' first so every plot starts from an empty buffer.
         If SdblDistance = 0 Or dblVmax = 0 Then Exit Sub
         Dim i As Int32
-        Dim shape2(), shape3(), shape4(), shape5() As Point
         ' This is the pixel frame for the Point arrays. originY is the y of zero speed and
         ' originX the x of time zero. Pixel y shrinks as speed grows.
         Const originY As Integer = 520
@@ -371,7 +370,6 @@ Partial Friend Class SpeedProfile44b
             P15 = New Point(x1 + (x2 - x1) * pp2Val * 15, y1 - ((dblVSvacc / Math.Pow(dblTa, 2)) * Math.Pow(pp2Val * 15 * (Pend(0) - Pstart(0)), 2)) * Pdiff(1))
             EndP = New Point(x2, y2)
             tempShape = {StartP, P1, P2, P3, P4, P5, P6, P7, P8, P9, P10, P11, P12, P13, P14, P15, EndP}
-            shape4 = tempShape
 
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
@@ -482,7 +480,6 @@ Partial Friend Class SpeedProfile44b
             P15 = New Point(x1 + (x2 - x1) * pp2Val * 15, y2 + ((dblVSvacc / Math.Pow(dblTa, 2)) * Math.Pow(pp2Val * 1 * (Pend(0) - Pstart(0)), 2)) * Pdiff(1))
             EndP = New Point(x2, y2)
             tempShape = {StartP, P1, P2, P3, P4, P5, P6, P7, P8, P9, P10, P11, P12, P13, P14, P15, EndP}
-            shape3 = tempShape
 
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
@@ -578,7 +575,6 @@ Partial Friend Class SpeedProfile44b
             P15 = New Point(x1 + (x2 - x1) * pp2Val * 15, y1 + ((dblVSvdec / Math.Pow(dblTd, 2)) * Math.Pow(pp2Val * 15 * (Pend(0) - Pstart(0)), 2)) * Pdiff(1))
             EndP = New Point(x2, y2)
             tempShape = {StartP, P1, P2, P3, P4, P5, P6, P7, P8, P9, P10, P11, P12, P13, P14, P15, EndP}
-            shape2 = tempShape
 
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
@@ -674,7 +670,6 @@ Partial Friend Class SpeedProfile44b
             P15 = New Point(x1 + (x2 - x1) * pp2Val * 15, y2 - ((dblVSvdec / Math.Pow(dblTd, 2)) * Math.Pow(pp2Val * 1 * (Pend(0) - Pstart(0)), 2)) * Pdiff(1))
             EndP = New Point(x2, y2)
             tempShape = {StartP, P1, P2, P3, P4, P5, P6, P7, P8, P9, P10, P11, P12, P13, P14, P15, EndP}
-            shape5 = tempShape
 
             dataval(datavalnum) = Pstart(0) * Pdiffval(0)
             dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
