@@ -162,18 +162,14 @@ Partial Friend Class SpeedProfile54b
         ' Returns before touching the axes or the graph when the requested distance or the planned
         ' top speed is 0.
         If SdblDistance = 0 Or dblVmax = 0 Then Exit Sub
-        Dim maxdattimer As Integer = 0
         Dim I0, I1, I9, I2, I10, I3, I11, I4, I12, I5, I13 As Point
         Dim I6, I14, I7, I15, I8, I16 As Point
         Dim curvePoints() As Point
 
         Dim SScale As Double
-        Dim buf As String
-        buf = ""
 
         '圖示座標軸
         DefInstance.Text = "PCI-8154 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
-        Dim idxval(3) As Double
         ' SScale is 1/16, the step between the 15 inner samples of each curved part.
         SScale = 0.0625
 
