@@ -114,7 +114,6 @@ Partial Friend Class SpeedProfile58b
 	Sub show_Speed_Profile()
 		Dim i As Integer
 		Dim point000, point001, point002, point003, point004, point005, point006, point007, point008, point009, point010, point011, point012, point013, point014, point015, point016 As System.Drawing.Point
-		Dim Mark As String
 		
 		datavalnum = 0
 		' With zero distance or zero returned Vmax, nothing is drawn and the chart keeps its
@@ -124,7 +123,6 @@ Partial Friend Class SpeedProfile58b
 		' Str pads non-negative numbers with a leading space.
 		DefInstance.Text = "PCI-8158 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
 		
-		Mark = ""
 		Dim t As Double
 
 		' Curved segments are sampled in 16 equal steps: 17 points, or 34 values, counting both
