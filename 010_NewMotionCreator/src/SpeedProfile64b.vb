@@ -153,7 +153,6 @@ Partial Friend Class SpeedProfile64b
         Dim Point16 As Point
         Dim Point17 As Point
         Dim ratio As Double
-        Dim strtemp As String = ""
 
 
         ' The buffer is rebuilt from the start on every call. If the early exit below is taken,
@@ -167,7 +166,6 @@ Partial Friend Class SpeedProfile64b
         DefInstance.Text = "PCI-8164 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
 
 
-        Dim p(3) As Double
         ' This is 1/16, so each curved segment is cut into 16 equal time steps, giving 17 points
         ' including both ends.
         ratio = 0.0625
