@@ -81,8 +81,6 @@ Partial Friend Class SpeedProfile74b
         ' plot stays on the graph.
         If SdblDistance = 0 Or dblVmax = 0 Then Exit Sub
         Dim i As Integer = 0
-        Dim k(3) As Double
-        Dim axis As String = ""
         ' 1/16: each curve is sampled at 16 equal steps, giving 15 inner points plus both ends.
         Dim position As Double = 0.0625
         pp.Color = Color.Red
@@ -321,7 +319,6 @@ Partial Friend Class SpeedProfile74b
         Dim I15 As New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
         Dim I16 As New Point(x2, y2)
         Dim linearray(16) As Point
-        Dim pointarray() As Point
         linearray(0) = I0
         linearray(1) = I1
         linearray(2) = I2
@@ -339,7 +336,6 @@ Partial Friend Class SpeedProfile74b
         linearray(14) = I14
         linearray(15) = I15
         linearray(16) = I16
-        pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
@@ -463,7 +459,6 @@ showprofile2:
         linearray(14) = I14
         linearray(15) = I15
         linearray(16) = I16
-        pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
@@ -588,7 +583,6 @@ showprofile4:
         linearray(14) = I14
         linearray(15) = I15
         linearray(16) = I16
-        pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
@@ -709,7 +703,6 @@ showprofile5:
         linearray(14) = I14
         linearray(15) = I15
         linearray(16) = I16
-        pointarray = linearray
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
