@@ -106,9 +106,9 @@ Partial Friend Class HomeMove54
         ' stored or sent.
         If HomeMove54.DefInstance.IsInitializing = False Then Exit Sub
 
-        ' Non-numeric text, or a count too large for CInt or a Short, jumps to L0 and shows the
-        ' message.
-        On Error GoTo L0
+        ' Non-numeric text, or a count too large for CInt or a Short, jumps to ErrHandler and shows
+        ' the message.
+        On Error GoTo ErrHandler
         If para_flag = 1 Then
             Exit Sub
         End If
@@ -119,7 +119,7 @@ Partial Friend Class HomeMove54
         Operate54a.ez_count(intChoiceAxisNo) = CInt(Text1.Text)
         B_8154_set_home_config(intChoiceAxisNo, Operate54a.Home_mode(intChoiceAxisNo), Operate54a.org_logic(intChoiceAxisNo), Operate54a.ez_logic(intChoiceAxisNo), Operate54a.ez_count(intChoiceAxisNo), Operate54a.ERC_Out(intChoiceAxisNo))
         Exit Sub
-L0:
+ErrHandler:
         MsgBox("Positive Integer Number required ")
 
     End Sub
