@@ -776,13 +776,13 @@ showprofile6:
 
     ''' <summary>
     ''' Reads the move settings from Operate74a, asks the driver for the planned profile, fills both
-    ''' parameter columns and draws. Any error jumps to L0.
+    ''' parameter columns and draws. Any error jumps to ErrHandler.
     ''' </summary>
     Private Sub SpeedProfile74b_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         intAxisNo = intChoiceAxisNo
         ' Text is converted to Double implicitly, so empty or non-numeric text raises and goes to
-        ' L0.
+        ' ErrHandler.
         SdblVmax = Operate74a.Maximum_Velocity.Text
         SdblVmin = Operate74a.Start_Velocity.Text
         SdblVSvacc = Operate74a.S_Acceleration.Text
@@ -900,7 +900,7 @@ showprofile6:
         End If
         txtMode.Text = strMode
         ' CInt rounds half to even and raises on values beyond the Integer range, which also lands
-        ' in L0. Velocities are shown as whole PPS, cut to 10 characters.
+        ' in ErrHandler. Velocities are shown as whole PPS, cut to 10 characters.
         txtVmax.Text = Mid(CStr(CInt(dblVmax)), 1, 10)
         txtVmin.Text = Mid(CStr(CInt(dblVmin)), 1, 10)
         txtVSvacc.Text = Mid(CStr(CInt(dblVSvacc)), 1, 10)
@@ -916,7 +916,7 @@ showprofile6:
         DefInstance.IsInitializing = True
         Exit Sub
 ' The message shows the description of the error that occurred.
-L0:
+ErrHandler:
         MsgBox(Err.Description)
     End Sub
 
@@ -926,7 +926,7 @@ L0:
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Not DefInstance.IsInitializing Then Exit Sub
-        On Error GoTo L0
+        On Error GoTo ErrHandler
         intAxisNo = intChoiceAxisNo
         ' These conversions run even in trapezoidal mode, where the disabled S boxes are still
         ' read, so their text must stay numeric.
@@ -1006,7 +1006,7 @@ L0:
         txtDistance.Text = Mid(CStr(CInt(SdblDistance)), 1, 10)
         show_Speed_Profile()
         Exit Sub
-L0:
+ErrHandler:
         MsgBox(Err.Description)
     End Sub
 
