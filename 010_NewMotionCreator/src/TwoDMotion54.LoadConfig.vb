@@ -21,7 +21,7 @@ Partial Friend Class TwoDMotion54
 		Dim lpReturnedString As String
 		Dim nsize As Long
 		Dim ax As Integer
-        Dim nfun As Integer
+        Dim card As Integer
 		Dim cur As System.Windows.Forms.Cursor
 		Dim keyName As String
 		' Saved so the caller's cursor comes back however loading ends.
@@ -51,15 +51,15 @@ Partial Friend Class TwoDMotion54
 		keyName = "DLL_Ver"
         nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
 		
-        For nfun = 0 To MAX_CARDS_PCI_8154 - 1
-            If CARDS_PCI_8154_Status(nfun) = True Then
-                section = "Card" & CStr(nfun)
+        For card = 0 To MAX_CARDS_PCI_8154 - 1
+            If CARDS_PCI_8154_Status(card) = True Then
+                section = "Card" & CStr(card)
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "FIRMWARE_Ver"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                 ' Each card covers only the first two of a block of four axis numbers. Card 0
                 ' reads Axis0 and Axis1, and card 1 reads Axis4 and Axis5.
-                For ax = 4 * nfun To 4 * nfun + 1
+                For ax = 4 * card To 4 * card + 1
                     section = "Axis" & CStr(ax)
                     lpReturnedString = New String(Chr(0), 255)
                     keyName = "ALM_logic"
@@ -219,70 +219,70 @@ Partial Friend Class TwoDMotion54
                 Next ax
             End If
 
-        Next nfun
+        Next card
 		
 		' Nothing is written to the hardware until this second file is read. This lets each axis
 		' get settings from both files in one pass below.
 		DesFile = WinDir & "\8154MC.ini"
 		
-        For nfun = 0 To MAX_CARDS_PCI_8154 - 1
-            If CARDS_PCI_8154_Status(nfun) = True Then
-                section = "Card" & CStr(nfun)
+        For card = 0 To MAX_CARDS_PCI_8154 - 1
+            If CARDS_PCI_8154_Status(card) = True Then
+                section = "Card" & CStr(card)
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_end_pos1"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                ' Circular-move values are stored once per card at index nfun. They are read but
+                ' Circular-move values are stored once per card at index card. They are read but
                 ' not sent to the card here.
-                Two_axis_circular_move_end_pos1(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_end_pos1(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_end_pos2"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_end_pos2(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_end_pos2(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_center_pos1"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_center_pos1(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_center_pos1(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_center_pos2"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_center_pos2(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_center_pos2(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_speed_min"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_speed_min(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_speed_min(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_speed_max"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_speed_max(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_speed_max(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_time_acc"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_time_acc(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_time_acc(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_time_dec"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_time_dec(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_time_dec(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_s_vsacc"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_s_vsacc(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_s_vsacc(card) = CDbl(lpReturnedString)
 
                 lpReturnedString = New String(Chr(0), 255)
                 keyName = "Two_axis_circular_move_s_vsdec"
                 nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
-                Two_axis_circular_move_s_vsdec(nfun) = CDbl(lpReturnedString)
+                Two_axis_circular_move_s_vsdec(card) = CDbl(lpReturnedString)
 
                 ' Same two axes per card as the first pass. The values read from 8154.ini for
                 ' these axes are still held in the arrays.
-                For ax = 4 * nfun To (4 * nfun + 1)
+                For ax = 4 * card To (4 * card + 1)
                     section = "Axis" & CStr(ax)
                     lpReturnedString = New String(Chr(0), 255)
                     keyName = "int_factor"
@@ -389,14 +389,14 @@ Partial Friend Class TwoDMotion54
                 Next ax
 
                 ' Interrupts are switched on for every installed card, whatever any file holds.
-                ' The flag sits at index 2 * nfun, so card 1 uses INT_enable(2), while
+                ' The flag sits at index 2 * card, so card 1 uses INT_enable(2), while
                 ' B_8154_int_control takes the card number itself.
-                INT_enable(2 * nfun) = 1
-                B_8154_int_control(nfun, INT_enable(2 * nfun))
+                INT_enable(2 * card) = 1
+                B_8154_int_control(card, INT_enable(2 * card))
 
             End If
 
-        Next nfun
+        Next card
 		
 		Finally
 		Me.Cursor = cur
