@@ -189,12 +189,12 @@ Partial Class TwoDMotion58
                                         ' start_tr_.
                                         If cbo_Operation_Mode.SelectedIndex = 0 Then
                                             PCI_8158.B_8158_start_ta_move_xy(intChoiceCardNo, _
-                                            Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), _
+                                            Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), Two_axis_circular_move_speed_min(intChoiceCardNo), _
                                             Two_axis_circular_move_speed_max(intChoiceCardNo), Two_axis_circular_move_time_acc(intChoiceCardNo), _
                                             Two_axis_circular_move_time_dec(intChoiceCardNo))
                                         Else
                                             PCI_8158.B_8158_start_tr_move_xy(intChoiceCardNo, _
-                                                Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), _
+                                                Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), Two_axis_circular_move_speed_min(intChoiceCardNo), _
                                                 Two_axis_circular_move_speed_max(intChoiceCardNo), Two_axis_circular_move_time_acc(intChoiceCardNo), _
                                                 Two_axis_circular_move_time_dec(intChoiceCardNo))
                                         End If
@@ -215,12 +215,12 @@ Partial Class TwoDMotion58
                                         ' including -1, selects start_sr_.
                                         If cbo_Operation_Mode.SelectedIndex = 0 Then
                                             PCI_8158.B_8158_start_sa_move_xy(intChoiceCardNo, _
-                                            Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), _
+                                            Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), Two_axis_circular_move_speed_min(intChoiceCardNo), _
                                             Two_axis_circular_move_speed_max(intChoiceCardNo), Two_axis_circular_move_time_acc(intChoiceCardNo), _
                                             Two_axis_circular_move_time_dec(intChoiceCardNo), Two_axis_circular_move_s_vsacc(intChoiceCardNo), Two_axis_circular_move_s_vsdec(intChoiceCardNo))
                                         Else
                                             PCI_8158.B_8158_start_sr_move_xy(intChoiceCardNo, _
-                                               Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), _
+                                               Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), Two_axis_circular_move_speed_min(intChoiceCardNo), _
                                                Two_axis_circular_move_speed_max(intChoiceCardNo), Two_axis_circular_move_time_acc(intChoiceCardNo), _
                                                Two_axis_circular_move_time_dec(intChoiceCardNo), Two_axis_circular_move_s_vsacc(intChoiceCardNo), Two_axis_circular_move_s_vsdec(intChoiceCardNo))
                                         End If
@@ -276,12 +276,12 @@ Partial Class TwoDMotion58
                                         If cbo_Operation_Mode.SelectedIndex = 0 Then
                                             PCI_8158.B_8158_start_ta_arc_xy(intChoiceCardNo, Two_axis_circular_move_center_pos1(intChoiceCardNo), _
                                             Two_axis_circular_move_center_pos2(intChoiceCardNo), Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), _
-                                            srtDIR, CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), Two_axis_circular_move_speed_max(intChoiceCardNo), _
+                                            srtDIR, Two_axis_circular_move_speed_min(intChoiceCardNo), Two_axis_circular_move_speed_max(intChoiceCardNo), _
                                             Two_axis_circular_move_time_acc(intChoiceCardNo), Two_axis_circular_move_time_dec(intChoiceCardNo))
                                         Else
                                             PCI_8158.B_8158_start_tr_arc_xy(intChoiceCardNo, Two_axis_circular_move_center_pos1(intChoiceCardNo), _
                                                 Two_axis_circular_move_center_pos2(intChoiceCardNo), Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), _
-                                                srtDIR, CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), Two_axis_circular_move_speed_max(intChoiceCardNo), _
+                                                srtDIR, Two_axis_circular_move_speed_min(intChoiceCardNo), Two_axis_circular_move_speed_max(intChoiceCardNo), _
                                                 Two_axis_circular_move_time_acc(intChoiceCardNo), Two_axis_circular_move_time_dec(intChoiceCardNo))
                                         End If
 
@@ -302,14 +302,14 @@ Partial Class TwoDMotion58
                                         If cbo_Operation_Mode.SelectedIndex = 0 Then
                                             PCI_8158.B_8158_start_sa_arc_xy(intChoiceCardNo, Two_axis_circular_move_center_pos1(intChoiceCardNo), _
                                             Two_axis_circular_move_center_pos2(intChoiceCardNo), Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), _
-                                            srtDIR, CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), Two_axis_circular_move_speed_max(intChoiceCardNo), _
+                                            srtDIR, Two_axis_circular_move_speed_min(intChoiceCardNo), Two_axis_circular_move_speed_max(intChoiceCardNo), _
                                             Two_axis_circular_move_time_acc(intChoiceCardNo), Two_axis_circular_move_time_dec(intChoiceCardNo), _
                                             Two_axis_circular_move_s_vsacc(intChoiceCardNo), Two_axis_circular_move_s_vsdec(intChoiceCardNo))
                                         Else
 
                                             PCI_8158.B_8158_start_sr_arc_xy(intChoiceCardNo, Two_axis_circular_move_center_pos1(intChoiceCardNo), _
                                                 Two_axis_circular_move_center_pos2(intChoiceCardNo), Two_axis_circular_move_end_pos1(intChoiceCardNo1), Two_axis_circular_move_end_pos2(intChoiceCardNo2), _
-                                                srtDIR, CDbl(Two_axis_circular_move_speed_min(intChoiceCardNo)), Two_axis_circular_move_speed_max(intChoiceCardNo), _
+                                                srtDIR, Two_axis_circular_move_speed_min(intChoiceCardNo), Two_axis_circular_move_speed_max(intChoiceCardNo), _
                                                 Two_axis_circular_move_time_acc(intChoiceCardNo), Two_axis_circular_move_time_dec(intChoiceCardNo), _
                                                 Two_axis_circular_move_s_vsacc(intChoiceCardNo), Two_axis_circular_move_s_vsdec(intChoiceCardNo))
                                         End If
