@@ -273,19 +273,19 @@ Partial Friend Class TwoDMotion32
 					Scope.PlotXY(TempPos, 0)
 				End If
 			ElseIf InterStart = True Then
-				' Point 0 is the start of the move; later ticks append the live position. k stops
-				' at 10000, after which each tick overwrites the last pair.
-				If k = 0 Then
+				' Point 0 is the start of the move; later ticks append the live position.
+				' pathPointCount stops at 10000, after which each tick overwrites the last pair.
+				If pathPointCount = 0 Then
 					PathPoints(0) = StartX
 					PathPoints(1) = StartY
 				Else
-					PathPoints(2 * k) = CurPosX
-					PathPoints(2 * k + 1) = CurPosY
+					PathPoints(2 * pathPointCount) = CurPosX
+					PathPoints(2 * pathPointCount + 1) = CurPosY
 					Scope.PlotXY(PathPoints, 1)
 				End If
-				If k < 10000 Then k += 1
-				' Grow by one pair so the next tick's index 2k and 2k+1 already exist.
-				ReDim Preserve PathPoints(2 * k + 1)
+				If pathPointCount < 10000 Then pathPointCount += 1
+				' Grow by one pair so the next tick's pair at 2 * pathPointCount already exists.
+				ReDim Preserve PathPoints(2 * pathPointCount + 1)
 			End If 'If OpMode = 2 Then ElseIf...
 		Else
 			Exit Sub
@@ -395,7 +395,7 @@ Partial Friend Class TwoDMotion32
 		If OpMode < 2 And Pci_8134.motion_done(4 * cardNo + 2 * Pair) <> 0 And Pci_8134.motion_done(4 * cardNo + 2 * Pair + 1) <> 0 Then
 			StartX = CurPosX
 			StartY = CurPosY
-			k = 0
+			pathPointCount = 0
 			ReDim PathPoints(1)
 			If hInterThread Then CloseHandle(hInterThread)
 			hInterThread = CreateThread(0, 0, InterRoutine, 0, 0, iThreadID)

@@ -17,7 +17,7 @@ Partial Friend Class TwoDMotion32
     Dim YRatio As Double
     Dim RoomFactor As Integer
     Dim PathPoints() As Integer
-    Dim k As Integer
+    Dim pathPointCount As Integer
     Dim StopButton As Object
     Dim RunButton As Boolean
     Dim ExFactor As Double
