@@ -26,7 +26,7 @@ Partial Friend Class TwoDMotion02
         Dim jogvel As Double
         Dim jogvm As Double
         Dim jogacc As Double
-        Dim inDemand1 As Boolean
+        Dim bolSvMoveSent As Boolean
         While True
 
             Application.DoEvents()
@@ -35,7 +35,7 @@ Partial Friend Class TwoDMotion02
                 JogStart = True
                 ' Reset only here, before a held jog starts, so each hold issues at most one
                 ' velocity move.
-                inDemand1 = False
+                bolSvMoveSent = False
                 ' An empty or non-numeric entry in any of these boxes keeps the previous values,
                 ' which are zero before the first read.
                 If IsNumeric(T_JogSVel.Text) AndAlso IsNumeric(T_JogMVel.Text) AndAlso IsNumeric(T_JogTacc.Text) AndAlso IsNumeric(T_Step.Text) Then
@@ -88,39 +88,39 @@ Partial Friend Class TwoDMotion02
                                 ' A velocity move is issued once per hold and is not gated on
                                 ' motion_done. The rest of this hold does not send another
                                 ' command.
-                                If inDemand1 = False Then
+                                If bolSvMoveSent = False Then
                                     B_8102_sv_move(intChoiceAxisNo1, jogvel, jogvm, jogacc, jogacc)
                                 End If
-                                inDemand1 = True
+                                bolSvMoveSent = True
                             End If
                         Case 6
                             If JogType = 1 And B_8102_motion_done(intChoiceAxisNo1) = 0 And B_8102_motion_done(intChoiceAxisNo2) = 0 Then
                                 B_8102_start_tr_move(intChoiceAxisNo2, StepSize, jogvel, jogvm, jogacc, jogacc)
                             ElseIf JogType = 2 Then
-                                If inDemand1 = False Then
+                                If bolSvMoveSent = False Then
                                     B_8102_sv_move(intChoiceAxisNo2, jogvel, jogvm, jogacc, jogacc)
                                 End If
-                                inDemand1 = True
+                                bolSvMoveSent = True
                             End If
                         Case 7
                             If JogType = 1 And B_8102_motion_done(intChoiceAxisNo1) = 0 And B_8102_motion_done(intChoiceAxisNo2) = 0 Then
                                 B_8102_start_tr_move(intChoiceAxisNo1, -StepSize, jogvel, jogvm, jogacc, jogacc)
                             ElseIf JogType = 2 Then
-                                If inDemand1 = False Then
+                                If bolSvMoveSent = False Then
                                     ' Reverse travel negates both velocities. The acceleration
                                     ' stays positive.
                                     B_8102_sv_move(intChoiceAxisNo1, -jogvel, -jogvm, jogacc, jogacc)
                                 End If
-                                inDemand1 = True
+                                bolSvMoveSent = True
                             End If
                         Case 8
                             If JogType = 1 And B_8102_motion_done(intChoiceAxisNo1) = 0 And B_8102_motion_done(intChoiceAxisNo2) = 0 Then
                                 B_8102_start_tr_move(intChoiceAxisNo2, -StepSize, jogvel, jogvm, jogacc, jogacc)
                             ElseIf JogType = 2 Then
-                                If inDemand1 = False Then
+                                If bolSvMoveSent = False Then
                                     B_8102_sv_move(intChoiceAxisNo2, -jogvel, -jogvm, jogacc, jogacc)
                                 End If
-                                inDemand1 = True
+                                bolSvMoveSent = True
                             End If
                     End Select
 
