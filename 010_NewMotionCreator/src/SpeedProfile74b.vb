@@ -82,7 +82,7 @@ Partial Friend Class SpeedProfile74b
         If SdblDistance = 0 Or dblVmax = 0 Then Exit Sub
         Dim i As Integer = 0
         ' 1/16: each curve is sampled at 16 equal steps, giving 15 inner points plus both ends.
-        Dim position As Double = 0.0625
+        Dim dblStep As Double = 0.0625
         pp.Color = Color.Red
         pp.Width = 2
         DefInstance.Text = "PCI-8174 Card Number = " & Str(intCardNo) & "      Axis Number = " & Str(intAxisNo)
@@ -302,21 +302,21 @@ Partial Friend Class SpeedProfile74b
         End If
 
         Dim I0 As New Point(x1, y1)
-        Dim I1 As New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y1 - dblVSvacc / (dblTa ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I2 As New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I3 As New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I4 As New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I5 As New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I6 As New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I7 As New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I8 As New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I9 As New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I10 As New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I11 As New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I12 As New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I13 As New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I14 As New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        Dim I15 As New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I1 As New Point(CInt(x1 + (x2 - x1) * dblStep * 1), CInt(y1 - dblVSvacc / (dblTa ^ 2) * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I2 As New Point(CInt(x1 + (x2 - x1) * dblStep * 2), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I3 As New Point(CInt(x1 + (x2 - x1) * dblStep * 3), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I4 As New Point(CInt(x1 + (x2 - x1) * dblStep * 4), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I5 As New Point(CInt(x1 + (x2 - x1) * dblStep * 5), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I6 As New Point(CInt(x1 + (x2 - x1) * dblStep * 6), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I7 As New Point(CInt(x1 + (x2 - x1) * dblStep * 7), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I8 As New Point(CInt(x1 + (x2 - x1) * dblStep * 8), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I9 As New Point(CInt(x1 + (x2 - x1) * dblStep * 9), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I10 As New Point(CInt(x1 + (x2 - x1) * dblStep * 10), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I11 As New Point(CInt(x1 + (x2 - x1) * dblStep * 11), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I12 As New Point(CInt(x1 + (x2 - x1) * dblStep * 12), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I13 As New Point(CInt(x1 + (x2 - x1) * dblStep * 13), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I14 As New Point(CInt(x1 + (x2 - x1) * dblStep * 14), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        Dim I15 As New Point(CInt(x1 + (x2 - x1) * dblStep * 15), CInt(y1 - dblVSvacc / dblTa ^ 2 * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
         Dim I16 As New Point(x2, y2)
         Dim linearray(16) As Point
         linearray(0) = I0
@@ -342,49 +342,49 @@ Partial Friend Class SpeedProfile74b
         ' Sample k of 1..15 sits at Pstart + k/16 of the span. The span equals Ta, so the velocity
         ' reduces to Vmin + VSvacc*(k/16)^2, a parabola from Vmin to Vmin + VSvacc. For example, k
         ' = 8 gives Vmin + VSvacc/4.
-        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 1) * Pdiffval(0)
-        dataval(datavalnum + 3) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 1) * Pdiffval(0)
+        dataval(datavalnum + 3) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 2) * Pdiffval(0)
-        dataval(datavalnum + 5) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
-        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 3) * Pdiffval(0)
-        dataval(datavalnum + 7) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 2) * Pdiffval(0)
+        dataval(datavalnum + 5) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 3) * Pdiffval(0)
+        dataval(datavalnum + 7) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 4) * Pdiffval(0)
-        dataval(datavalnum + 9) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 4) * Pdiffval(0)
+        dataval(datavalnum + 9) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 5) * Pdiffval(0)
-        dataval(datavalnum + 11) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 5) * Pdiffval(0)
+        dataval(datavalnum + 11) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 6) * Pdiffval(0)
-        dataval(datavalnum + 13) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 6) * Pdiffval(0)
+        dataval(datavalnum + 13) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 7) * Pdiffval(0)
-        dataval(datavalnum + 15) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 7) * Pdiffval(0)
+        dataval(datavalnum + 15) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 8) * Pdiffval(0)
-        dataval(datavalnum + 17) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 8) * Pdiffval(0)
+        dataval(datavalnum + 17) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 9) * Pdiffval(0)
-        dataval(datavalnum + 19) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 9) * Pdiffval(0)
+        dataval(datavalnum + 19) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 10) * Pdiffval(0)
-        dataval(datavalnum + 21) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 10) * Pdiffval(0)
+        dataval(datavalnum + 21) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 11) * Pdiffval(0)
-        dataval(datavalnum + 23) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 11) * Pdiffval(0)
+        dataval(datavalnum + 23) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 12) * Pdiffval(0)
-        dataval(datavalnum + 25) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 12) * Pdiffval(0)
+        dataval(datavalnum + 25) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 13) * Pdiffval(0)
-        dataval(datavalnum + 27) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 13) * Pdiffval(0)
+        dataval(datavalnum + 27) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 14) * Pdiffval(0)
-        dataval(datavalnum + 29) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 14) * Pdiffval(0)
+        dataval(datavalnum + 29) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 15) * Pdiffval(0)
-        dataval(datavalnum + 31) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 15) * Pdiffval(0)
+        dataval(datavalnum + 31) = Pstart(1) + dblVSvacc / (dblTa ^ 2) * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
         dataval(datavalnum + 32) = Pend(0) * Pdiffval(0)
         dataval(datavalnum + 33) = Pend(1) * Pdiffval(1)
         datavalnum += 34
@@ -425,21 +425,21 @@ showprofile2:
         End If
 
         I0 = New Point(x1, y1)
-        I1 = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y2 + dblVSvacc / (dblTa ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I2 = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I3 = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I4 = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I5 = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I6 = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I7 = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I8 = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I9 = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I10 = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I11 = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I12 = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I13 = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I14 = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I15 = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I1 = New Point(CInt(x1 + (x2 - x1) * dblStep * 1), CInt(y2 + dblVSvacc / (dblTa ^ 2) * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I2 = New Point(CInt(x1 + (x2 - x1) * dblStep * 2), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I3 = New Point(CInt(x1 + (x2 - x1) * dblStep * 3), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I4 = New Point(CInt(x1 + (x2 - x1) * dblStep * 4), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I5 = New Point(CInt(x1 + (x2 - x1) * dblStep * 5), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I6 = New Point(CInt(x1 + (x2 - x1) * dblStep * 6), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I7 = New Point(CInt(x1 + (x2 - x1) * dblStep * 7), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I8 = New Point(CInt(x1 + (x2 - x1) * dblStep * 8), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I9 = New Point(CInt(x1 + (x2 - x1) * dblStep * 9), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I10 = New Point(CInt(x1 + (x2 - x1) * dblStep * 10), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I11 = New Point(CInt(x1 + (x2 - x1) * dblStep * 11), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I12 = New Point(CInt(x1 + (x2 - x1) * dblStep * 12), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I13 = New Point(CInt(x1 + (x2 - x1) * dblStep * 13), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I14 = New Point(CInt(x1 + (x2 - x1) * dblStep * 14), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I15 = New Point(CInt(x1 + (x2 - x1) * dblStep * 15), CInt(y2 + dblVSvacc / dblTa ^ 2 * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
         I16 = New Point(x2, y2)
         ReDim linearray(16)
         linearray(0) = I0
@@ -462,53 +462,53 @@ showprofile2:
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
-        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 1) * Pdiffval(0)
+        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 1) * Pdiffval(0)
         ' This curve mirrors the first one, counted back from the top. The span is Tacc - (Tacc -
         ' Ta) = Ta, so sample k is Vmax - VSvacc*((16-k)/16)^2 and the curve flattens into Vmax.
         ' For example, k = 8 gives Vmax - VSvacc/4.
-        dataval(datavalnum + 3) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 3) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 2) * Pdiffval(0)
-        dataval(datavalnum + 5) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 2) * Pdiffval(0)
+        dataval(datavalnum + 5) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 3) * Pdiffval(0)
-        dataval(datavalnum + 7) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 3) * Pdiffval(0)
+        dataval(datavalnum + 7) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 4) * Pdiffval(0)
-        dataval(datavalnum + 9) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 4) * Pdiffval(0)
+        dataval(datavalnum + 9) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 5) * Pdiffval(0)
-        dataval(datavalnum + 11) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 5) * Pdiffval(0)
+        dataval(datavalnum + 11) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 6) * Pdiffval(0)
-        dataval(datavalnum + 13) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 6) * Pdiffval(0)
+        dataval(datavalnum + 13) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 7) * Pdiffval(0)
-        dataval(datavalnum + 15) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 7) * Pdiffval(0)
+        dataval(datavalnum + 15) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 8) * Pdiffval(0)
-        dataval(datavalnum + 17) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 8) * Pdiffval(0)
+        dataval(datavalnum + 17) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 9) * Pdiffval(0)
-        dataval(datavalnum + 19) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 9) * Pdiffval(0)
+        dataval(datavalnum + 19) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 10) * Pdiffval(0)
-        dataval(datavalnum + 21) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 10) * Pdiffval(0)
+        dataval(datavalnum + 21) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 11) * Pdiffval(0)
-        dataval(datavalnum + 23) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 11) * Pdiffval(0)
+        dataval(datavalnum + 23) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 12) * Pdiffval(0)
-        dataval(datavalnum + 25) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 12) * Pdiffval(0)
+        dataval(datavalnum + 25) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 13) * Pdiffval(0)
-        dataval(datavalnum + 27) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 13) * Pdiffval(0)
+        dataval(datavalnum + 27) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 14) * Pdiffval(0)
-        dataval(datavalnum + 29) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 14) * Pdiffval(0)
+        dataval(datavalnum + 29) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 15) * Pdiffval(0)
-        dataval(datavalnum + 31) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 15) * Pdiffval(0)
+        dataval(datavalnum + 31) = Pend(1) - dblVSvacc / (dblTa ^ 2) * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
         dataval(datavalnum + 32) = Pend(0) * Pdiffval(0)
         dataval(datavalnum + 33) = Pend(1) * Pdiffval(1)
         datavalnum += 34
@@ -549,21 +549,21 @@ showprofile4:
         End If
 
         I0 = New Point(x1, y1)
-        I1 = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y1 + dblVSvdec / (dblTd ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I2 = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I3 = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I4 = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I5 = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I6 = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I7 = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I8 = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I9 = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I10 = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I11 = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I12 = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I13 = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I14 = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I15 = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I1 = New Point(CInt(x1 + (x2 - x1) * dblStep * 1), CInt(y1 + dblVSvdec / (dblTd ^ 2) * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I2 = New Point(CInt(x1 + (x2 - x1) * dblStep * 2), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I3 = New Point(CInt(x1 + (x2 - x1) * dblStep * 3), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I4 = New Point(CInt(x1 + (x2 - x1) * dblStep * 4), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I5 = New Point(CInt(x1 + (x2 - x1) * dblStep * 5), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I6 = New Point(CInt(x1 + (x2 - x1) * dblStep * 6), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I7 = New Point(CInt(x1 + (x2 - x1) * dblStep * 7), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I8 = New Point(CInt(x1 + (x2 - x1) * dblStep * 8), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I9 = New Point(CInt(x1 + (x2 - x1) * dblStep * 9), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I10 = New Point(CInt(x1 + (x2 - x1) * dblStep * 10), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I11 = New Point(CInt(x1 + (x2 - x1) * dblStep * 11), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I12 = New Point(CInt(x1 + (x2 - x1) * dblStep * 12), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I13 = New Point(CInt(x1 + (x2 - x1) * dblStep * 13), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I14 = New Point(CInt(x1 + (x2 - x1) * dblStep * 14), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I15 = New Point(CInt(x1 + (x2 - x1) * dblStep * 15), CInt(y1 + dblVSvdec / dblTd ^ 2 * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
         I16 = New Point(x2, y2)
         ReDim linearray(16)
         linearray(0) = I0
@@ -586,51 +586,51 @@ showprofile4:
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
-        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 1) * Pdiffval(0)
+        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 1) * Pdiffval(0)
         ' The span is Td, so sample k is Vmax - VSvdec*(k/16)^2, leaving Vmax with zero slope.
-        dataval(datavalnum + 3) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 3) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 2) * Pdiffval(0)
-        dataval(datavalnum + 5) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 2) * Pdiffval(0)
+        dataval(datavalnum + 5) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 3) * Pdiffval(0)
-        dataval(datavalnum + 7) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 3) * Pdiffval(0)
+        dataval(datavalnum + 7) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 4) * Pdiffval(0)
-        dataval(datavalnum + 9) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 4) * Pdiffval(0)
+        dataval(datavalnum + 9) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 5) * Pdiffval(0)
-        dataval(datavalnum + 11) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 5) * Pdiffval(0)
+        dataval(datavalnum + 11) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 6) * Pdiffval(0)
-        dataval(datavalnum + 13) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 6) * Pdiffval(0)
+        dataval(datavalnum + 13) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 7) * Pdiffval(0)
-        dataval(datavalnum + 15) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 7) * Pdiffval(0)
+        dataval(datavalnum + 15) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 8) * Pdiffval(0)
-        dataval(datavalnum + 17) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 8) * Pdiffval(0)
+        dataval(datavalnum + 17) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 9) * Pdiffval(0)
-        dataval(datavalnum + 19) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 9) * Pdiffval(0)
+        dataval(datavalnum + 19) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 10) * Pdiffval(0)
-        dataval(datavalnum + 21) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 10) * Pdiffval(0)
+        dataval(datavalnum + 21) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 11) * Pdiffval(0)
-        dataval(datavalnum + 23) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 11) * Pdiffval(0)
+        dataval(datavalnum + 23) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 12) * Pdiffval(0)
-        dataval(datavalnum + 25) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 12) * Pdiffval(0)
+        dataval(datavalnum + 25) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 13) * Pdiffval(0)
-        dataval(datavalnum + 27) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 13) * Pdiffval(0)
+        dataval(datavalnum + 27) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 14) * Pdiffval(0)
-        dataval(datavalnum + 29) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 14) * Pdiffval(0)
+        dataval(datavalnum + 29) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 15) * Pdiffval(0)
-        dataval(datavalnum + 31) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 15) * Pdiffval(0)
+        dataval(datavalnum + 31) = Pstart(1) - dblVSvdec / (dblTd ^ 2) * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
         dataval(datavalnum + 32) = Pend(0) * Pdiffval(0)
         dataval(datavalnum + 33) = Pend(1) * Pdiffval(1)
         datavalnum += 34
@@ -669,21 +669,21 @@ showprofile5:
         End If
 
         I0 = New Point(x1, y1)
-        I1 = New Point(CInt(x1 + (x2 - x1) * position * 1), CInt(y2 - dblVSvdec / (dblTd ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I2 = New Point(CInt(x1 + (x2 - x1) * position * 2), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I3 = New Point(CInt(x1 + (x2 - x1) * position * 3), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I4 = New Point(CInt(x1 + (x2 - x1) * position * 4), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I5 = New Point(CInt(x1 + (x2 - x1) * position * 5), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I6 = New Point(CInt(x1 + (x2 - x1) * position * 6), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I7 = New Point(CInt(x1 + (x2 - x1) * position * 7), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I8 = New Point(CInt(x1 + (x2 - x1) * position * 8), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I9 = New Point(CInt(x1 + (x2 - x1) * position * 9), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I10 = New Point(CInt(x1 + (x2 - x1) * position * 10), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I11 = New Point(CInt(x1 + (x2 - x1) * position * 11), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I12 = New Point(CInt(x1 + (x2 - x1) * position * 12), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I13 = New Point(CInt(x1 + (x2 - x1) * position * 13), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I14 = New Point(CInt(x1 + (x2 - x1) * position * 14), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
-        I15 = New Point(CInt(x1 + (x2 - x1) * position * 15), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I1 = New Point(CInt(x1 + (x2 - x1) * dblStep * 1), CInt(y2 - dblVSvdec / (dblTd ^ 2) * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I2 = New Point(CInt(x1 + (x2 - x1) * dblStep * 2), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I3 = New Point(CInt(x1 + (x2 - x1) * dblStep * 3), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I4 = New Point(CInt(x1 + (x2 - x1) * dblStep * 4), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I5 = New Point(CInt(x1 + (x2 - x1) * dblStep * 5), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I6 = New Point(CInt(x1 + (x2 - x1) * dblStep * 6), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I7 = New Point(CInt(x1 + (x2 - x1) * dblStep * 7), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I8 = New Point(CInt(x1 + (x2 - x1) * dblStep * 8), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I9 = New Point(CInt(x1 + (x2 - x1) * dblStep * 9), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I10 = New Point(CInt(x1 + (x2 - x1) * dblStep * 10), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I11 = New Point(CInt(x1 + (x2 - x1) * dblStep * 11), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I12 = New Point(CInt(x1 + (x2 - x1) * dblStep * 12), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I13 = New Point(CInt(x1 + (x2 - x1) * dblStep * 13), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I14 = New Point(CInt(x1 + (x2 - x1) * dblStep * 14), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
+        I15 = New Point(CInt(x1 + (x2 - x1) * dblStep * 15), CInt(y2 - dblVSvdec / dblTd ^ 2 * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiff(1)))
         I16 = New Point(x2, y2)
         ReDim linearray(16)
         linearray(0) = I0
@@ -706,52 +706,52 @@ showprofile5:
         dataval(datavalnum) = Pstart(0) * Pdiffval(0)
         dataval(datavalnum + 1) = Pstart(1) * Pdiffval(1)
 
-        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 1) * Pdiffval(0)
+        dataval(datavalnum + 2) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 1) * Pdiffval(0)
         ' The span is Td, so sample k is Vmin + VSvdec*((16-k)/16)^2, landing on Vmin with zero
         ' slope.
-        dataval(datavalnum + 3) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 3) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 15) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 2) * Pdiffval(0)
-        dataval(datavalnum + 5) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 4) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 2) * Pdiffval(0)
+        dataval(datavalnum + 5) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 14) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 3) * Pdiffval(0)
-        dataval(datavalnum + 7) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 6) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 3) * Pdiffval(0)
+        dataval(datavalnum + 7) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 13) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 4) * Pdiffval(0)
-        dataval(datavalnum + 9) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 8) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 4) * Pdiffval(0)
+        dataval(datavalnum + 9) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 12) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 5) * Pdiffval(0)
-        dataval(datavalnum + 11) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 10) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 5) * Pdiffval(0)
+        dataval(datavalnum + 11) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 11) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 6) * Pdiffval(0)
-        dataval(datavalnum + 13) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 12) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 6) * Pdiffval(0)
+        dataval(datavalnum + 13) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 10) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 7) * Pdiffval(0)
-        dataval(datavalnum + 15) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 14) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 7) * Pdiffval(0)
+        dataval(datavalnum + 15) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 9) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 8) * Pdiffval(0)
-        dataval(datavalnum + 17) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 16) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 8) * Pdiffval(0)
+        dataval(datavalnum + 17) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 8) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 9) * Pdiffval(0)
-        dataval(datavalnum + 19) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 18) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 9) * Pdiffval(0)
+        dataval(datavalnum + 19) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 7) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 10) * Pdiffval(0)
-        dataval(datavalnum + 21) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 20) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 10) * Pdiffval(0)
+        dataval(datavalnum + 21) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 6) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 11) * Pdiffval(0)
-        dataval(datavalnum + 23) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 22) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 11) * Pdiffval(0)
+        dataval(datavalnum + 23) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 5) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 12) * Pdiffval(0)
-        dataval(datavalnum + 25) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 24) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 12) * Pdiffval(0)
+        dataval(datavalnum + 25) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 4) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 13) * Pdiffval(0)
-        dataval(datavalnum + 27) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 26) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 13) * Pdiffval(0)
+        dataval(datavalnum + 27) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 3) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 14) * Pdiffval(0)
-        dataval(datavalnum + 29) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 28) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 14) * Pdiffval(0)
+        dataval(datavalnum + 29) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 2) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
 
-        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * position * 15) * Pdiffval(0)
-        dataval(datavalnum + 31) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((position * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
+        dataval(datavalnum + 30) = (Pstart(0) + (Pend(0) - Pstart(0)) * dblStep * 15) * Pdiffval(0)
+        dataval(datavalnum + 31) = Pend(1) + dblVSvdec / (dblTd ^ 2) * ((dblStep * 1) * (Pend(0) - Pstart(0))) ^ 2 * Pdiffval(1)
         dataval(datavalnum + 32) = Pend(0) * Pdiffval(0)
         dataval(datavalnum + 33) = Pend(1) * Pdiffval(1)
         datavalnum += 34
