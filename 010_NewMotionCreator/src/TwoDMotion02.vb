@@ -27,7 +27,7 @@ Partial Friend Class TwoDMotion02
 		End Set
 	End Property
 	''' <summary>
-	''' True only from the end of JogWindow_Load until close, so handlers that check it ignore
+	''' True only from the end of TwoDMotion02_Load until close, so handlers that check it ignore
 	''' events raised while the form is being filled in.
 	''' </summary>
 	Public Property IsInitializing() As Boolean
@@ -71,7 +71,7 @@ Partial Friend Class TwoDMotion02
 	
 	
 	Private Sub Home_Forward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Home_Forward.Click
-		' Ignored until JogWindow_Load has finished.
+		' Ignored until TwoDMotion02_Load has finished.
 		If Not DefInstance.IsInitializing Then Exit Sub
 		' Homes only when motion_done reports 0, the value the timer treats as idle. HomeSel 0
 		' picks the X axis and 1 the next axis number, Y.
@@ -142,7 +142,7 @@ Partial Friend Class TwoDMotion02
 		DBoolean2.SetState(0, 0)
 	End Sub
 	
-	Private Sub JogWindow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub TwoDMotion02_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' Uses the last card, two axes per card. With MAX_CARDS_PCI_8102 = 4 this gives card 3 and
 		' axes 6 and 7.
 		intChoiceCardNo1 = MAX_CARDS_PCI_8102 - 1
@@ -207,7 +207,7 @@ Partial Friend Class TwoDMotion02
 		CmdX = T_CmdX.Text
 		CmdY = T_CmdY.Text
 
-        ' Both threads are aborted in JogWindow_Closed.
+        ' Both threads are aborted in TwoDMotion02_Closed.
         Thread_InterThread32.Start()
         Thread_JogThread32.Start()
 
@@ -215,7 +215,7 @@ Partial Friend Class TwoDMotion02
         DefInstance.IsInitializing = True
     End Sub
 	
-	Private Sub JogWindow_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub TwoDMotion02_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		' Both axes are ramped down before the threads are aborted.
 		Call B_8102_sd_stop(intChoiceAxisNo1, 0.1)
 		Call B_8102_sd_stop(intChoiceAxisNo2, 0.1)
@@ -335,7 +335,7 @@ Partial Friend Class TwoDMotion02
 	
 	
 	Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
-		' JogWindow_Closed clears the same two flags again.
+		' TwoDMotion02_Closed clears the same two flags again.
 		bolTwoDMotion02a = False
 		DefInstance.IsInitializing = False
 		Me.Close()
@@ -402,7 +402,7 @@ Partial Friend Class TwoDMotion02
 		End If
 	End Sub
 	
-	Private Sub JogWindow_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub TwoDMotion02_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		' Keys values for letters equal the uppercase ASCII codes, so Asc("E") matches the E key
 		' whatever the case.
 		Dim KeyCode As Integer = eventArgs.KeyCode
@@ -433,7 +433,7 @@ Partial Friend Class TwoDMotion02
 		End If
 	End Sub
 	
-	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+	Private Sub TwoDMotion02_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		
 		' In mode 2 a released jog key stops its axes even when another key press has cleared Jog.

@@ -60,7 +60,7 @@ Partial Friend Class TwoDMotion32
 		End If
 	End Sub
 
-	Private Sub JogWindow_KeyDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub TwoDMotion32_KeyDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		If OpMode <> 2 Then Exit Sub
 		' Held keys repeat KeyDown; this check keeps one jog thread per press.
@@ -102,7 +102,7 @@ Partial Friend Class TwoDMotion32
 		End Select
 	End Sub
 
-	Private Sub JogWindow_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+	Private Sub TwoDMotion32_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		If Jog = 0 And OpMode <> 2 Then Exit Sub
 		' Clearing Jog ends the thread loop. Step jogs just finish their last move; the four
@@ -333,7 +333,7 @@ Partial Friend Class TwoDMotion32
 		T_CardNo.Text = CStr(newScrollValue)
 	End Sub
 
-	Private Sub JogWindow_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub TwoDMotion32_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' The text boxes have already set the speeds, step and commands through their TextChanged
 		' handlers while the designer filled them in.
 		' The jog thread and the guards read this window through DefInstance.
@@ -360,7 +360,7 @@ Partial Friend Class TwoDMotion32
 		DefInstance.IsInitializing = True
 	End Sub
 
-	Private Sub JogWindow_Closed(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub TwoDMotion32_Closed(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		' Clearing Jog ends the jog thread loop; then both axes of the pair are stopped.
 		Jog = 0
 		Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)

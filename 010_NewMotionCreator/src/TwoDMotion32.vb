@@ -78,7 +78,7 @@ Partial Friend Class TwoDMotion32
 		End Set
 	End Property
 	''' <summary>
-	''' True only from the end of JogWindow_Load until close; the timer and guarded handlers do
+	''' True only from the end of TwoDMotion32_Load until close; the timer and guarded handlers do
 	''' nothing while it is False.
 	''' </summary>
 	Public Property IsInitializing() As Boolean

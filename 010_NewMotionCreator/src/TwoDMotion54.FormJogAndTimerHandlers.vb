@@ -125,7 +125,7 @@ Partial Friend Class TwoDMotion54
 		DBoolean2.SetState(0, False)
 	End Sub
 	
-	Private Sub JogWindow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub TwoDMotion54_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' The last card index is used, with its first two axes. Card number times 4 gives the
 		' first axis: with MAX_CARDS_PCI_8154 = 2 the card is 1 and the axes are 4 and 5.
 		intChoiceCardNo1 = MAX_CARDS_PCI_8154 - 1
@@ -191,7 +191,7 @@ Partial Friend Class TwoDMotion54
 		DefInstance.IsInitializing = True
 	End Sub
 	
-	Private Sub JogWindow_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub TwoDMotion54_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		' Both axes get a decelerated stop before the worker threads are aborted.
 		Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo1), 0.1)
 		Call PCI_8154.B_8154_sd_stop(CShort(intChoiceAxisNo2), 0.1)
@@ -372,7 +372,7 @@ Partial Friend Class TwoDMotion54
 		End If
 	End Sub
 	
-	Private Sub JogWindow_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub TwoDMotion54_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Jog = 0
 		Dim KeyCode As Integer = eventArgs.KeyCode
         If OpMode <> 2 Then
@@ -406,7 +406,7 @@ Partial Friend Class TwoDMotion54
         End Select
 	End Sub
 	
-	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+	Private Sub TwoDMotion54_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		
         'UPGRADE_WARNING: Couldn't resolve default property of object Jog. 按一下以取得詳細資訊: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'

@@ -116,7 +116,7 @@ Partial Friend Class TwoDMotion58
 		DBoolean2.SetState(0, False)
 	End Sub
 	
-	Private Sub JogWindow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub TwoDMotion58_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		intChoiceCardNo1 = MAX_CARDS_PCI_8158 - 1
 		' Each card is given 8 axis numbers. With MAX_CARDS_PCI_8158 = 4, the last card is 3 and
@@ -185,7 +185,7 @@ Partial Friend Class TwoDMotion58
 	''' Both axes are decelerated over 0.1 before the threads are aborted. Clearing IsInitializing
 	''' then makes the remaining handlers and the timer inert.
 	''' </summary>
-	Private Sub JogWindow_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub TwoDMotion58_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		Call PCI_8158.B_8158_sd_stop(intChoiceAxisNo1, 0.1)
 		Call PCI_8158.B_8158_sd_stop(intChoiceAxisNo2, 0.1)
 		Thread_InterThread32.Abort()
@@ -362,7 +362,7 @@ Partial Friend Class TwoDMotion58
 		End If
 	End Sub
 	
-	Private Sub JogWindow_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub TwoDMotion58_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		' Jog is cleared before the check below, so every key press replaces the current jog code.
 		' The codes are E=1, Q=2, Z=3, C=4 (both axes, as KeyUp shows), D=5, W=6, A=7 and X=8 (one
@@ -390,7 +390,7 @@ Partial Friend Class TwoDMotion58
 		End Select
 	End Sub
 	
-	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+	Private Sub TwoDMotion58_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		' No stop is sent outside mode 2 when no jog was active. In mode 2 a released jog key
 		' stops its axes even when another key press has already cleared Jog.

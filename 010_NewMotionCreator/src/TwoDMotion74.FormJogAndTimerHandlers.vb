@@ -131,7 +131,7 @@ Partial Class TwoDMotion74
 		DBoolean2.SetState(0, 0)
 	End Sub
 
-	Private Sub JogWindow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub TwoDMotion74_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' Both axes are taken from the last card: axis 4 * card and the one after it. With
 		' MAX_CARDS_PCI_8174 = 2 this gives card 1 and axes 4 and 5.
 		intChoiceCardNo1 = MAX_CARDS_PCI_8174 - 1
@@ -201,7 +201,7 @@ Partial Class TwoDMotion74
 		DefInstance.IsInitializing = True
 	End Sub
 
-	Private Sub JogWindow_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub TwoDMotion74_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		' Both axes are given a 0.1 slow-down stop before the jog and interpolation threads are
 		' aborted.
 		PCI_8174.B_8174_sd_stop(CShort(intChoiceAxisNo1), 0.1)
@@ -321,7 +321,7 @@ Partial Class TwoDMotion74
 	End Sub
 
 	Private Sub Close_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Close_Renamed.Click
-		' These are also cleared in JogWindow_Closed. Doing it before Close stops timer ticks and
+		' These are also cleared in TwoDMotion74_Closed. Doing it before Close stops timer ticks and
 		' handlers from acting during teardown.
 		bolTwoDMotion74a = False
 		DefInstance.IsInitializing = False
@@ -407,7 +407,7 @@ Partial Class TwoDMotion74
 		End If
 	End Sub
 
-	Private Sub JogWindow_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub TwoDMotion74_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Integer = eventArgs.KeyCode
 
 		' Any key press clears Jog first, so a key outside the list ends a running jog request.
@@ -443,7 +443,7 @@ Partial Class TwoDMotion74
 
 	End Sub
 
-	Private Sub JogWindow_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+	Private Sub TwoDMotion74_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 
 		If Jog <> 0 OrElse OpMode = 2 Then
