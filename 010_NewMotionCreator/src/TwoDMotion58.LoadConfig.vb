@@ -17,7 +17,7 @@ Partial Friend Class TwoDMotion58
     Public Sub Load_Config58()
         Dim Config As String
         Dim retVal As Long
-        Dim Axis_Str As String
+        Dim section As String
         Dim ax, card As Integer
 
         Dim OldCursor As System.Windows.Forms.Cursor
@@ -46,115 +46,115 @@ Partial Friend Class TwoDMotion58
         ' whatever values they already had.
         For card = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(card) Then
-                Axis_Str = "Card" & card
+                section = "Card" & card
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "FIRMWARE_Ver", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "FIRMWARE_Ver", "0", Config, 256, DesFile)
                 ' Axes are numbered eight per card, but only the first two are loaded. For
                 ' example, card 0 covers axes 0 and 1, and card 2 covers axes 16 and 17. Every
                 ' per-axis array needs at least 8 * (MAX_CARDS_PCI_8158 - 1) + 2 elements.
                 For ax = 8 * card To (8 * card + 1)
 
-                    Axis_Str = "Axis" & ax
+                    section = "Axis" & ax
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ALM_logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ALM_logic", "0", Config, 256, DesFile)
                     ' CInt and CDbl throw on text that is not numeric, and the rest of the load
                     ' then stops partway.
                     alm_logic(ax) = CInt(Config)
 
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ALM_Mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ALM_Mode", "0", Config, 256, DesFile)
                     alm_mode(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "INP_Enable", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "INP_Enable", "0", Config, 256, DesFile)
                     inp_enable(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "INP_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "INP_Logic", "0", Config, 256, DesFile)
                     inp_logic(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "LIMIT_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "LIMIT_Logic", "0", Config, 256, DesFile)
                     LIMIT_Logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "PCS_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PCS_Logic", "0", Config, 256, DesFile)
                     pcs_logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "LTC_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "LTC_Logic", "0", Config, 256, DesFile)
                     ltc_logic(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ERC_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Logic", "0", Config, 256, DesFile)
                     erc_logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ERC_Pulse_Width", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Pulse_Width", "0", Config, 256, DesFile)
                     ERC_Pulse_Width(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ERC_Mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Mode", "0", Config, 256, DesFile)
                     erc_mode(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "PLS_Iptmode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLS_Iptmode", "0", Config, 256, DesFile)
                     PLS_Iptmode(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "PLS_logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLS_logic", "0", Config, 256, DesFile)
                     PLS_logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "PLS_outmode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLS_outmode", "0", Config, 256, DesFile)
                     PLS_outmode(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Move_Ratio", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Move_Ratio", "0", Config, 256, DesFile)
                     move_ratio(ax) = CDbl(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "LTC_Src", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "LTC_Src", "0", Config, 256, DesFile)
                     ltc_src(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Feedback_Src", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Feedback_Src", "0", Config, 256, DesFile)
                     Feedback_Src(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Home_mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Home_mode", "0", Config, 256, DesFile)
                     Home_mode(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ORG_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ORG_Logic", "0", Config, 256, DesFile)
                     org_logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "EZ_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "EZ_Logic", "0", Config, 256, DesFile)
                     ez_logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "EZ_Count", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "EZ_Count", "0", Config, 256, DesFile)
                     ez_count(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "ERC_Out", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "ERC_Out", "0", Config, 256, DesFile)
                     ERC_Out(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "PLUS_Limit", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "PLUS_Limit", "0", Config, 256, DesFile)
                     PLUS_Limit(ax) = CDbl(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "NEG_Limit", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "NEG_Limit", "0", Config, 256, DesFile)
                     NEG_Limit(ax) = CDbl(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "FA_Speed", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "FA_Speed", "0", Config, 256, DesFile)
                     FA_Speed(ax) = CDbl(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "SD_Mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SD_Mode", "0", Config, 256, DesFile)
                     sd_mode(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "SD_Logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SD_Logic", "0", Config, 256, DesFile)
                     sd_logic(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "SD_Latch", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SD_Latch", "0", Config, 256, DesFile)
                     sd_latch(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "SVON_logic", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "SVON_logic", "0", Config, 256, DesFile)
                     SVON_logic(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Limit_mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Limit_mode", "0", Config, 256, DesFile)
                     Limit_mode(ax) = CInt(Config)
 
 
@@ -177,71 +177,71 @@ Partial Friend Class TwoDMotion58
         DesFile = WinDir & "\8158MC.ini"
         For card = 0 To MAX_CARDS_PCI_8158 - 1
             If CARDS_PCI_8158_Status(card) Then
-                Axis_Str = "Card" & card
+                section = "Card" & card
                 Config = New String(Chr(0), 255)
 
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_end_pos1", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_end_pos1", "0", Config, 256, DesFile)
                 ' The end and center positions use index 1 and 2 for the card's two axes.
                 Two_axis_circular_move_end_pos1(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_end_pos2", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_end_pos2", "0", Config, 256, DesFile)
                 Two_axis_circular_move_end_pos2(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_center_pos1", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_center_pos1", "0", Config, 256, DesFile)
                 Two_axis_circular_move_center_pos1(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_center_pos2", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_center_pos2", "0", Config, 256, DesFile)
                 Two_axis_circular_move_center_pos2(card) = CDbl(Config)
 
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_speed_min", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_speed_min", "0", Config, 256, DesFile)
                 Two_axis_circular_move_speed_min(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_speed_max", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_speed_max", "0", Config, 256, DesFile)
                 Two_axis_circular_move_speed_max(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_time_acc", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_time_acc", "0", Config, 256, DesFile)
                 Two_axis_circular_move_time_acc(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_time_dec", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_time_dec", "0", Config, 256, DesFile)
                 Two_axis_circular_move_time_dec(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_s_vsacc", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_s_vsacc", "0", Config, 256, DesFile)
                 Two_axis_circular_move_s_vsacc(card) = CDbl(Config)
                 Config = New String(Chr(0), 255)
-                retVal = GetPrivateProfileString(Axis_Str, "Two_axis_circular_move_s_vsdec", "0", Config, 256, DesFile)
+                retVal = GetPrivateProfileString(section, "Two_axis_circular_move_s_vsdec", "0", Config, 256, DesFile)
                 Two_axis_circular_move_s_vsdec(card) = CDbl(Config)
                 ' Hardware is written only in this second pass, after both files have been read.
                 ' Every setting from 8158.ini is already in place by then.
                 For ax = 8 * card To (8 * card + 1)
-                    Axis_Str = "Axis" & ax
+                    section = "Axis" & ax
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "int_factor", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "int_factor", "0", Config, 256, DesFile)
                     int_factor(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Soft_Limit_enable", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Soft_Limit_enable", "0", Config, 256, DesFile)
                     Soft_Limit_enable(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Soft_Limit_mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Soft_Limit_mode", "0", Config, 256, DesFile)
                     Soft_Limit_mode(ax) = CInt(Config)
 
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "sd_enable", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "sd_enable", "0", Config, 256, DesFile)
                     sd_enable(ax) = CInt(Config)
 
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Speed_range", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Speed_range", "0", Config, 256, DesFile)
                     Speed_range(ax) = CDbl(Config)
                     If Speed_range(ax) = 0 Then
                         Speed_range(ax) = 100000
                     End If
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Single_axis_move_profile", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Single_axis_move_profile", "0", Config, 256, DesFile)
                     Single_axis_move_profile(ax) = CInt(Config)
                     Config = New String(Chr(0), 255)
-                    retVal = GetPrivateProfileString(Axis_Str, "Home_mode", "0", Config, 256, DesFile)
+                    retVal = GetPrivateProfileString(section, "Home_mode", "0", Config, 256, DesFile)
                     ' This replaces the Home_mode read from 8158.ini before B_8158_set_home_config
                     ' uses it. A missing key here gives 0, not the earlier value.
                     Home_mode(ax) = CInt(Config)
