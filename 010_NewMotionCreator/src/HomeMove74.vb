@@ -90,7 +90,7 @@ Partial Friend Class HomeMove74
 		DBoolean1.ButtonNum = 13
 		DBoolean1.RadioButton = True
         ' Uses the same reversed mapping, so mode 9 lights button 3.
-        DBoolean1.SetState((12 - Operate74a.Home_mode(intChoiceAxisNo)), 1)
+        DBoolean1.SetState(12 - Operate74a.Home_mode(intChoiceAxisNo), 1)
 		
         grp_ERC_output_1.Checked = (Operate74a.ERC_Out(intChoiceAxisNo))
         grp_ERC_output_0.Checked = Not CBool(Operate74a.ERC_Out(intChoiceAxisNo))
