@@ -305,8 +305,8 @@ moveErr:
     ''' </summary>
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
 
-        Dim i As Integer
-        Dim Data(1) As Double
+        Dim pos As Integer
+        Dim chartData(1) As Double
         On Error GoTo errhandle
         ' Only a PCI-8154 card is polled.
         If ChoiceCardType <> "PCI-8154" Then Exit Sub
@@ -354,23 +354,24 @@ moveErr:
 
 
         '-----Show Chart data
-        ReDim Data(1)
-        ' The same variable i is reused, and each read overwrites the previous value before it is
-        ' shown.
-        B_8154_db52_get_master_position(intChoiceCardNo, i)
-        Get_Master_Position.Text = Str(i)
-        B_8154_db52_get_slave_position(intChoiceCardNo, i)
+        ReDim chartData(1)
+        ' The same variable pos is reused, and each read overwrites the previous value before it
+        ' is shown.
+        B_8154_db52_get_master_position(intChoiceCardNo, pos)
+        Get_Master_Position.Text = Str(pos)
+        B_8154_db52_get_slave_position(intChoiceCardNo, pos)
         ' The chart gets command in slot 0 and slave position in slot 1. The master position is
         ' shown as text only.
-        Data(1) = i
-        Get_Slave_Position.Text = Str(i)
-        B_8154_db52_get_command(intChoiceCardNo, i)
-        Data(0) = i
-        Get_Slave_Comm.Text = Str(i)
+        chartData(1) = pos
+        Get_Slave_Position.Text = Str(pos)
+        B_8154_db52_get_command(intChoiceCardNo, pos)
+        chartData(0) = pos
+        Get_Slave_Comm.Text = Str(pos)
 
         ' The Double array is passed as an Object for the ActiveX chart call.
-        ' The 2 matches the two values in Data. The Y axis is fixed to 0 through 100000 in Load.
-        DChart1.PlotCharts(Data, 2)
+        ' The 2 matches the two values in chartData. The Y axis is fixed to 0 through 100000 in
+        ' Load.
+        DChart1.PlotCharts(chartData, 2)
 
         '--------------------------------------------------Normal Interrupt 1
         If retwait_Normal1_interrupt = 0 Then
