@@ -72,12 +72,11 @@ Partial Friend Class DB8152Operate58
 		' 128 cam points; otherwise the first store throws. Only cards whose CARDS_PCI_8158_Status
 		' entry is True are read, and other slots keep their current values. A missing file,
 		' section or key yields the default given with that read.
-		Dim tableFile As String
+		Dim TmpStr As String
 		Dim ItemStr As String
 		Dim DefaultItemStr As String
 		Dim NetID As Integer
 		Dim DatanIndex As Integer
-		Dim temp As Integer
 		Dim IsSuccess As Long
 		Dim Card_name As String
 		Dim cPrevCursor As System.Windows.Forms.Cursor = Me.Cursor
@@ -98,69 +97,69 @@ Partial Friend Class DB8152Operate58
 				Card_name = "Card" & NetID
 				' A fresh 255-character buffer is made before every read, so each call has the
 				' full space for its result.
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				
 				ItemStr = "DB8152_emg_logic"
 				' DB8152_emg_logic alone defaults to 1; the other six logic levels default to 0.
 				DefaultItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
 				' CInt raises an exception for an entry that is not a number. The load then stops
 				' here, leaving later cards unread and the wait cursor in place.
-				DB8152_emg_logic(NetID) = CInt(tableFile)
+				DB8152_emg_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_ell_logic"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_ell_logic(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_ell_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_org_logic"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_org_logic(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_org_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_alm_logic"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_alm_logic(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_alm_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_inp_logic"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_inp_logic(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_inp_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_ez_logic"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_ez_logic(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_ez_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_erc_logic"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_erc_logic(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_erc_logic(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Slave_outmode"
 				DefaultItemStr = "4"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Slave_outmode(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Slave_outmode(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Master_Iptmode"
 				DefaultItemStr = "3"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Master_Iptmode(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Master_Iptmode(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Slave_Iptmode"
 				DefaultItemStr = "3"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Slave_Iptmode(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Slave_Iptmode(NetID) = CInt(TmpStr)
 				
 			End If
 		Next 
@@ -171,149 +170,149 @@ Partial Friend Class DB8152Operate58
 		For NetID = 0 To MAX_CARDS_PCI_8158 - 1
 			If CARDS_PCI_8158_Status(NetID) = True Then
 				Card_name = "Card" & NetID
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				
 				ItemStr = "DB8152_ERC_On"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_ERC_On(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_ERC_On(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Mode"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Mode(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Mode(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Slave_Motion_Mode"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Slave_Motion_Mode(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Slave_Motion_Mode(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_ECAM_Mode"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_ECAM_Mode(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_ECAM_Mode(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_SRST_Point"
 				DefaultItemStr = "100"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_SRST_Point(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_SRST_Point(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Distance"
 				DefaultItemStr = "10000"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Distance(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Distance(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Velocity"
 				DefaultItemStr = "1000"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Velocity(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Velocity(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_Int_timeout"
 				DefaultItemStr = "5000"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Int_timeout(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Int_timeout(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				' Interrupts 1 and 2 and the error interrupt default to enabled (1); interrupts 3
 				' and 4 default to disabled (0).
 				ItemStr = "DB8152_int1_enable"
 				DefaultItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int1_enable(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int1_enable(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int2_enable"
 				DefaultItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int2_enable(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int2_enable(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int3_enable"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int3_enable(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int3_enable(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int4_enable"
 				DefaultItemStr = "0"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int4_enable(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int4_enable(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_err_enable"
 				DefaultItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_err_enable(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_err_enable(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int1_factor"
 				DefaultItemStr = "12"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int1_factor(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int1_factor(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int2_factor"
 				DefaultItemStr = "13"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int2_factor(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int2_factor(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int3_factor"
 				DefaultItemStr = "2"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int3_factor(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int3_factor(NetID) = CInt(TmpStr)
 				
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				ItemStr = "DB8152_int4_factor"
 				DefaultItemStr = "3"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_int4_factor(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_int4_factor(NetID) = CInt(TmpStr)
 				
 				' Eight compare channels per card with six keys each gives 48 reads. Every key
 				' defaults to 0.
 				For DatanIndex = 0 To 7
 					ItemStr = "DB8152_cmp_enable" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_cmp_enable(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_cmp_enable(NetID, DatanIndex) = CInt(TmpStr)
 					
 					ItemStr = "DB8152_rcmpa" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_rcmpa(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_rcmpa(NetID, DatanIndex) = CInt(TmpStr)
 					
 					ItemStr = "DB8152_rcmpamode" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_rcmpamode(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_rcmpamode(NetID, DatanIndex) = CInt(TmpStr)
 					
 					ItemStr = "DB8152_rcmpb" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_rcmpb(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_rcmpb(NetID, DatanIndex) = CInt(TmpStr)
 					
 					ItemStr = "DB8152_rcmpbmode" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_rcmpbmode(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_rcmpbmode(NetID, DatanIndex) = CInt(TmpStr)
 					
 					ItemStr = "DB8152_cmp_logic" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_cmp_logic(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_cmp_logic(NetID, DatanIndex) = CInt(TmpStr)
 					
 				Next 
 				
@@ -321,38 +320,38 @@ Partial Friend Class DB8152Operate58
 				' 127 default to 0, and the count defaults to 1. Together these give a one-point
 				' table.
 				ItemStr = "DB8152_Ecam_Table_Master0"
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				DefaultItemStr = "360"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Ecam_Table_Master(NetID, 0) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Ecam_Table_Master(NetID, 0) = CInt(TmpStr)
 				
 				ItemStr = "DB8152_Ecam_Table_Slave0"
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				DefaultItemStr = "20000"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Ecam_Table_Slave(NetID, 0) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Ecam_Table_Slave(NetID, 0) = CInt(TmpStr)
 				
 				' Starts at 1 because point 0 was read above with its own defaults.
 				For DatanIndex = 1 To 127
 					ItemStr = "DB8152_Ecam_Table_Master" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_Ecam_Table_Master(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_Ecam_Table_Master(NetID, DatanIndex) = CInt(TmpStr)
 					
 					ItemStr = "DB8152_Ecam_Table_Slave" & DatanIndex
-					tableFile = New String((Chr(0)), 255)
+					TmpStr = New String((Chr(0)), 255)
 					DefaultItemStr = "0"
-					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-					DB8152_Ecam_Table_Slave(NetID, DatanIndex) = CInt(tableFile)
+					IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+					DB8152_Ecam_Table_Slave(NetID, DatanIndex) = CInt(TmpStr)
 				Next 
 				
 				
 				ItemStr = "DB8152_Ecam_Table_Count"
-				tableFile = New String((Chr(0)), 255)
+				TmpStr = New String((Chr(0)), 255)
 				DefaultItemStr = "1"
-				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, tableFile, 255 + 1, DesFile)
-				DB8152_Ecam_Table_Count(NetID) = CInt(tableFile)
+				IsSuccess = GetPrivateProfileString(Card_name, ItemStr, DefaultItemStr, TmpStr, 255 + 1, DesFile)
+				DB8152_Ecam_Table_Count(NetID) = CInt(TmpStr)
 			End If
 		Next 
 		
@@ -370,9 +369,8 @@ Partial Friend Class DB8152Operate58
 		Dim card_name As String
 		Dim nID As Integer
 		Dim index As Integer
-		Dim tableFile As String
+		Dim TmpStr As String
 		Dim ItemStr As String
-		Dim temp As Integer
 		Dim IsSuccess As Long
 		Dim cPrevCursor As System.Windows.Forms.Cursor = Me.Cursor
 		
@@ -386,45 +384,45 @@ Partial Friend Class DB8152Operate58
 			If CARDS_PCI_8158_Status(nID) = True Then
 				card_name = "Card" & nID
 				
-				tableFile = CStr(DB8152_emg_logic(nID))
+				TmpStr = CStr(DB8152_emg_logic(nID))
 				ItemStr = "DB8152_emg_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_ell_logic(nID))
+				TmpStr = CStr(DB8152_ell_logic(nID))
 				ItemStr = "DB8152_ell_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_org_logic(nID))
+				TmpStr = CStr(DB8152_org_logic(nID))
 				ItemStr = "DB8152_org_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_alm_logic(nID))
+				TmpStr = CStr(DB8152_alm_logic(nID))
 				ItemStr = "DB8152_alm_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_inp_logic(nID))
+				TmpStr = CStr(DB8152_inp_logic(nID))
 				ItemStr = "DB8152_inp_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_ez_logic(nID))
+				TmpStr = CStr(DB8152_ez_logic(nID))
 				ItemStr = "DB8152_ez_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_erc_logic(nID))
+				TmpStr = CStr(DB8152_erc_logic(nID))
 				ItemStr = "DB8152_erc_logic"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_Slave_outmode(nID))
+				TmpStr = CStr(DB8152_Slave_outmode(nID))
 				ItemStr = "DB8152_Slave_outmode"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_Master_Iptmode(nID))
+				TmpStr = CStr(DB8152_Master_Iptmode(nID))
 				ItemStr = "DB8152_Master_Iptmode"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
-				tableFile = CStr(DB8152_Slave_Iptmode(nID))
+				TmpStr = CStr(DB8152_Slave_Iptmode(nID))
 				ItemStr = "DB8152_Slave_Iptmode"
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 			End If
 		Next 
@@ -438,114 +436,114 @@ Partial Friend Class DB8152Operate58
 				card_name = "Card" & nID
 				
 				ItemStr = "DB8152_ERC_On"
-				tableFile = CStr(DB8152_ERC_On(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_ERC_On(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_Mode"
-				tableFile = CStr(DB8152_Mode(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_Mode(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_Slave_Motion_Mode"
-				tableFile = CStr(DB8152_Slave_Motion_Mode(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_Slave_Motion_Mode(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_ECAM_Mode"
-				tableFile = CStr(DB8152_ECAM_Mode(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_ECAM_Mode(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_SRST_Point"
-				tableFile = CStr(DB8152_SRST_Point(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_SRST_Point(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_Distance"
-				tableFile = CStr(DB8152_Distance(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_Distance(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_Velocity"
-				tableFile = CStr(DB8152_Velocity(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_Velocity(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_Int_timeout"
-				tableFile = CStr(DB8152_Int_timeout(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_Int_timeout(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int1_enable"
-				tableFile = CStr(DB8152_int1_enable(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int1_enable(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int2_enable"
-				tableFile = CStr(DB8152_int2_enable(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int2_enable(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int3_enable"
-				tableFile = CStr(DB8152_int3_enable(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int3_enable(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int4_enable"
-				tableFile = CStr(DB8152_int4_enable(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int4_enable(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_err_enable"
-				tableFile = CStr(DB8152_err_enable(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_err_enable(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int1_factor"
-				tableFile = CStr(DB8152_int1_factor(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int1_factor(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int2_factor"
-				tableFile = CStr(DB8152_int2_factor(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int2_factor(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int3_factor"
-				tableFile = CStr(DB8152_int3_factor(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int3_factor(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				ItemStr = "DB8152_int4_factor"
-				tableFile = CStr(DB8152_int4_factor(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_int4_factor(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				
 				For index = 0 To 7
 					ItemStr = "DB8152_cmp_enable" & index
-					tableFile = CStr(DB8152_cmp_enable(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_cmp_enable(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 					
 					ItemStr = "DB8152_rcmpa" & index
-					tableFile = CStr(DB8152_rcmpa(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_rcmpa(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 					
 					ItemStr = "DB8152_rcmpamode" & index
-					tableFile = CStr(DB8152_rcmpamode(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_rcmpamode(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 					
 					ItemStr = "DB8152_rcmpb" & index
-					tableFile = CStr(DB8152_rcmpb(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_rcmpb(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 					
 					ItemStr = "DB8152_rcmpbmode" & index
-					tableFile = CStr(DB8152_rcmpbmode(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_rcmpbmode(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 					
 					ItemStr = "DB8152_cmp_logic" & index
-					tableFile = CStr(DB8152_cmp_logic(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_cmp_logic(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				Next index
 				
 				' All 128 points are written whatever DB8152_Ecam_Table_Count says. Unused points
 				' are stored too, so they reload as they were and not as defaults.
 				For index = 0 To 127
 					ItemStr = "DB8152_Ecam_Table_Master" & index
-					tableFile = CStr(DB8152_Ecam_Table_Master(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_Ecam_Table_Master(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 					
 					ItemStr = "DB8152_Ecam_Table_Slave" & index
-					tableFile = CStr(DB8152_Ecam_Table_Slave(nID, index))
-					IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+					TmpStr = CStr(DB8152_Ecam_Table_Slave(nID, index))
+					IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 				Next index
 				
 				ItemStr = "DB8152_Ecam_Table_Count"
-				tableFile = CStr(DB8152_Ecam_Table_Count(nID))
-				IsSuccess = WritePrivateProfileString(card_name, ItemStr, tableFile, DesFile)
+				TmpStr = CStr(DB8152_Ecam_Table_Count(nID))
+				IsSuccess = WritePrivateProfileString(card_name, ItemStr, TmpStr, DesFile)
 			End If
 		Next 
 		
