@@ -15,7 +15,7 @@ Partial Class DB8152EcamTab58
         ' This sends the follower's command value as the table's first follower position, index 0,
         ' before the table itself is sent. Because of that order, a throw anywhere further down
         ' leaves the card holding the new command value without the matching table.
-        PCI_8158.B_8158_db52_set_command(CShort(intChoiceCardNo), DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0))
+        PCI_8158.B_8158_db52_set_command(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, 0))
         ' table128_58 is filled field by field straight after Dim, with no New. That only works if
         ' it is a Structure, whose fields start at zero. If it were a class, the first assignment
         ' below would hit a null reference.
@@ -295,10 +295,10 @@ Partial Class DB8152EcamTab58
         ' The card gets the master struct, the follower struct and a separate length. All 128
         ' slots of each struct are filled above no matter what that length is. With a length of
         ' 20, slots 1 to 20 hold the table, and slots 21 to 128 still carry whatever the arrays
-        ' hold from index 20 to 127. CShort throws an OverflowException for a count or card number
-        ' outside -32768 to 32767. In that case no table is built, even though the command value
-        ' was already sent on the earlier call.
-        PCI_8158.B_8158_db52_build_ecam_table(CShort(intChoiceCardNo), MasterAxis, SlaveAxis, CShort(DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)))
+        ' hold from index 20 to 127. The conversion to Short throws an OverflowException for a
+        ' count or card number outside -32768 to 32767. In that case no table is built, even
+        ' though the command value was already sent on the earlier call.
+        PCI_8158.B_8158_db52_build_ecam_table(intChoiceCardNo, MasterAxis, SlaveAxis, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo))
 
     End Sub
   
