@@ -4,7 +4,7 @@ Partial Friend Class DB8152EcamTab54
     Inherits System.Windows.Forms.Form
 
     Private Sub DataCompositor()
-        Dim iCtn, iPass, j, i As Integer
+        Dim iCtn, iPass, swap_temp, i As Integer
         Dim iInOrder As Integer = 0
 
         ' At most 129 passes; each pass does a forward and a backward bubble sweep, then removes
@@ -17,13 +17,13 @@ Partial Friend Class DB8152EcamTab54
                     ' counts comparisons made since the last swap.
                     iInOrder = 0 'Bug repair, to ensure cyclically implemented. 2010/06/24
                     ' Change the Master and Slave points at the same time when change the value in Master array.
-                    j = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn)
+                    swap_temp = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn)
                     DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1)
-                    DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) = j
+                    DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) = swap_temp
 
-                    j = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn)
+                    swap_temp = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn)
                     DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1)
-                    DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1) = j
+                    DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1) = swap_temp
                 Else
                     iInOrder = iInOrder + 1
                 End If
@@ -33,13 +33,13 @@ Partial Friend Class DB8152EcamTab54
                 If DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) > DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) Then
                     iInOrder = 0 'Bug repair, to ensure cyclically implemented. 2010/06/24
                     ' Change the Master and Slave points at the same time when change the value in Master array.
-                    j = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn)
+                    swap_temp = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn)
                     DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1)
-                    DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) = j
+                    DB8152Operate54a.DB8152_Ecam_Table_Master(intChoiceCardNo, iCtn + 1) = swap_temp
 
-                    j = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn)
+                    swap_temp = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn)
                     DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn) = DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1)
-                    DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1) = j
+                    DB8152Operate54a.DB8152_Ecam_Table_Slave(intChoiceCardNo, iCtn + 1) = swap_temp
                 Else
                     iInOrder = iInOrder + 1
                 End If
