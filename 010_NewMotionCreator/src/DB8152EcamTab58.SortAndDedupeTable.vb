@@ -9,16 +9,16 @@ Partial Friend Class DB8152EcamTab58
     ''' </summary>
     Private Sub DataCompositor()
         Dim i As Integer
-        Dim j As Integer
-        Dim count As Integer
+        Dim iPass As Integer
+        Dim iInOrder As Integer
         Dim k As Integer, swap_temp As Integer
-        count = 0
-        For j = 0 To 128
+        iInOrder = 0
+        For iPass = 0 To 128
             '------从小到大排序
             For i = 1 To DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2
                 ' Comparisons start at index 1, so point 0 never moves while sorting.
                 If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
-                    count = 0
+                    iInOrder = 0
                     swap_temp = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = swap_temp
@@ -27,13 +27,13 @@ Partial Friend Class DB8152EcamTab58
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = swap_temp
                 Else
-                    count = count + 1
+                    iInOrder = iInOrder + 1
                 End If
             Next i
             '------反向遍历排序
             For i = DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) - 2 To 1 Step -1
                 If DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) > DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) Then
-                    count = 0
+                    iInOrder = 0
                     swap_temp = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i)
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1)
                     DB8152Operate58a.DB8152_Ecam_Table_Master(intChoiceCardNo, i + 1) = swap_temp
@@ -41,7 +41,7 @@ Partial Friend Class DB8152EcamTab58
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i) = DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1)
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, i + 1) = swap_temp
                 Else
-                    count = count + 1
+                    iInOrder = iInOrder + 1
                 End If
             Next i
             '------删除重复的点
@@ -60,11 +60,11 @@ Partial Friend Class DB8152EcamTab58
                     DB8152Operate58a.DB8152_Ecam_Table_Slave(intChoiceCardNo, DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo)) = 0
                 End If
             Next i
-            ' count resets on every swap and carries across rounds, so the loop ends after 2*Count
-            ' in-order comparisons in a row. With Count 10, each pass makes 8 compares and each
-            ' round 16, so the second swap-free round reaches 32 >= 20.
-            If (count >= (DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) * 2)) Then Exit For
-        Next j
+            ' iInOrder resets on every swap and carries across rounds, so the loop ends after
+            ' 2*Count in-order comparisons in a row. With Count 10, each pass makes 8 compares and
+            ' each round 16, so the second swap-free round reaches 32 >= 20.
+            If (iInOrder >= (DB8152Operate58a.DB8152_Ecam_Table_Count(intChoiceCardNo) * 2)) Then Exit For
+        Next iPass
     End Sub
 
 
