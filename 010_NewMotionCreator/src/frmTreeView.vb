@@ -42,7 +42,6 @@ Partial Public Class frmTreeView
     ''' the order of the model nodes under Motion.
     ''' </summary>
     Private Sub frmTreeView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Node_Root As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
         Dim i As Integer
         Dim j As Integer
         Dim Node_Motion As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
@@ -77,8 +76,6 @@ Partial Public Class frmTreeView
 
         ' 產生根節點
         MakeItemRoot("FENVEVIA", 0)
-
-        Node_Root = TreeView1.SelectedNode ' 現在是根節點
 
         ' 產生第一層子節點
         MakeItem("Motion", 0)
@@ -585,7 +582,6 @@ Partial Public Class frmTreeView
         If m_IsInitializing = False Then Return
         Dim strSub() As String
         Dim i As Integer
-        Dim j As Boolean = False
         Dim strFullPath As String
         ' Display FullPath
 
