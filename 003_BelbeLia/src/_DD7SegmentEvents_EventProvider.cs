@@ -50,7 +50,7 @@ namespace BelbeLia{
         // the next add tries the lookup again.
         m_ConnectionPointContainer.FindConnectionPoint(ref g, out pcpTemp);
 
-        m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)pcpTemp;
+        m_ConnectionPoint = pcpTemp;
 
         // A fresh list is made only together with a fresh connection point. Sinks advised on an
         // earlier, released connection point never end up in it.

@@ -39,7 +39,7 @@ internal sealed partial class _DDBooleanEvents_EventProvider : _DDBooleanEvents_
         // m_ConnectionPoint then stays null and the list is not created, so the add fails before
         // Advise.
         m_ConnectionPointContainer.FindConnectionPoint(ref guid, out pCP);
-        m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint) (pCP));
+        m_ConnectionPoint = pCP;
         // One entry per Advise call, each holding the cookie needed to Unadvise it later.
         this.m_aEventSinkHelpers = new System.Collections.ArrayList();
     }
