@@ -881,10 +881,7 @@ namespace AxADUILib
 			{
 				throw new InvalidActiveXStateException("GetPointerValue", ActiveXInvokeKind.MethodInvoke);
 			}
-			// The control's return value is cast to double. The cast throws InvalidCastException
-			// if the returned value is not a boxed double.
-			double result = (double)ocx.GetPointerValue(pointerNumber);
-			return result;
+			return ocx.GetPointerValue(pointerNumber);
 		}
 		/// <summary>
 		/// Unlike the Color properties, both colours here are passed as raw uint values with no
