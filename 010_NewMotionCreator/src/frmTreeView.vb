@@ -507,7 +507,6 @@ Partial Public Class frmTreeView
         Dim Parent_Node As System.Windows.Forms.TreeNode
 
         With TreeView1
-            Parent_Node = New System.Windows.Forms.TreeNode
             New_Node = New System.Windows.Forms.TreeNode(strNewItem)
 
             ' The parent has to be captured before the selection moves to the new node. It is
