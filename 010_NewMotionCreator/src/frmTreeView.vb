@@ -552,7 +552,6 @@ Partial Public Class frmTreeView
         ' 新增根節點
         With TreeView1
             New_Node = New System.Windows.Forms.TreeNode(strNewItem)
-            Selected_Node = .SelectedNode
             ' These set the control-wide default image, which every node without its own index
             ' shows.
             .ImageIndex = intNewItemImage  ' 設定節點的圖標號碼
