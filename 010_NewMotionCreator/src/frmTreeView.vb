@@ -44,31 +44,31 @@ Partial Public Class frmTreeView
     Private Sub frmTreeView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim j As Integer
-        Dim Node_Motion As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8132 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8132_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8132_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8134 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8134_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8134_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8102 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8102_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8102_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8144 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8144_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8144_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8164 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8164_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8164_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8158 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8158_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8158_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8154 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8154_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8154_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8174 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8174_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8174_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
+        Dim Node_Motion As System.Windows.Forms.TreeNode
+        Dim Node_8132 As System.Windows.Forms.TreeNode
+        Dim Node_8132_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8132_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8134 As System.Windows.Forms.TreeNode
+        Dim Node_8134_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8134_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8102 As System.Windows.Forms.TreeNode
+        Dim Node_8102_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8102_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8144 As System.Windows.Forms.TreeNode
+        Dim Node_8144_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8144_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8164 As System.Windows.Forms.TreeNode
+        Dim Node_8164_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8164_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8158 As System.Windows.Forms.TreeNode
+        Dim Node_8158_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8158_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8154 As System.Windows.Forms.TreeNode
+        Dim Node_8154_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8154_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8174 As System.Windows.Forms.TreeNode
+        Dim Node_8174_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8174_Functions As System.Windows.Forms.TreeNode
 
         ' This also removes the sample nodes that InitializeComponent puts in the tree, so only
         ' cards reported by the globals appear.
