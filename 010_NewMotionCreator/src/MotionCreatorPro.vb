@@ -31,7 +31,6 @@ Public Class MotionCreatorPro
         Dim Dpci8144 As String
         Dim Dpci8158 As String
         Dim Dpci8154 As String
-        Dim line As Integer
         Dim cardCount As Short
 
         foundDll = ""
@@ -189,8 +188,7 @@ Public Class MotionCreatorPro
             DesFile = Microsoft.VisualBasic.Left(WinDir, Size_Renamed) & "\8174.DLL"
             foundDll = Dir(DesFile, FileAttribute.Normal)
             If foundDll <> "" Then
-                line = &H1999
-                B_8174_initial(Total_CARDS_PCI_8174, 0, line)
+                B_8174_initial(Total_CARDS_PCI_8174, 0, &H1999)
                 Total_CARDS_PCI_8174 = CARDS_Status(Total_CARDS_PCI_8174, MAX_CARDS_PCI_8174, CARDS_PCI_8174_Status)
             Else
                 Total_CARDS_PCI_8174 = 0
