@@ -60,7 +60,7 @@ Partial Friend Class TwoDMotion32
 		End If
 	End Sub
 
-	Private Sub JogWindow_KeyDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+	Private Sub TwoDMotion32_KeyDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		If OpMode <> 2 Then Exit Sub
 		' Held keys repeat KeyDown; this check keeps one jog thread per press.
@@ -102,7 +102,7 @@ Partial Friend Class TwoDMotion32
 		End Select
 	End Sub
 
-	Private Sub JogWindow_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+	Private Sub TwoDMotion32_KeyUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Integer = eventArgs.KeyCode
 		If Jog = 0 And OpMode <> 2 Then Exit Sub
 		' Clearing Jog ends the thread loop. Step jogs just finish their last move; the four
@@ -273,19 +273,19 @@ Partial Friend Class TwoDMotion32
 					Scope.PlotXY(TempPos, 0)
 				End If
 			ElseIf InterStart = True Then
-				' Point 0 is the start of the move; later ticks append the live position. k stops
-				' at 10000, after which each tick overwrites the last pair.
-				If k = 0 Then
+				' Point 0 is the start of the move; later ticks append the live position.
+				' pathPointCount stops at 10000, after which each tick overwrites the last pair.
+				If pathPointCount = 0 Then
 					PathPoints(0) = StartX
 					PathPoints(1) = StartY
 				Else
-					PathPoints(2 * k) = CurPosX
-					PathPoints(2 * k + 1) = CurPosY
+					PathPoints(2 * pathPointCount) = CurPosX
+					PathPoints(2 * pathPointCount + 1) = CurPosY
 					Scope.PlotXY(PathPoints, 1)
 				End If
-				If k < 10000 Then k += 1
-				' Grow by one pair so the next tick's index 2k and 2k+1 already exist.
-				ReDim Preserve PathPoints(2 * k + 1)
+				If pathPointCount < 10000 Then pathPointCount += 1
+				' Grow by one pair so the next tick's pair at 2 * pathPointCount already exists.
+				ReDim Preserve PathPoints(2 * pathPointCount + 1)
 			End If 'If OpMode = 2 Then ElseIf...
 		Else
 			Exit Sub
@@ -333,7 +333,7 @@ Partial Friend Class TwoDMotion32
 		T_CardNo.Text = CStr(newScrollValue)
 	End Sub
 
-	Private Sub JogWindow_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+	Private Sub TwoDMotion32_Load(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' The text boxes have already set the speeds, step and commands through their TextChanged
 		' handlers while the designer filled them in.
 		' The jog thread and the guards read this window through DefInstance.
@@ -360,7 +360,7 @@ Partial Friend Class TwoDMotion32
 		DefInstance.IsInitializing = True
 	End Sub
 
-	Private Sub JogWindow_Closed(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+	Private Sub TwoDMotion32_Closed(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 		' Clearing Jog ends the jog thread loop; then both axes of the pair are stopped.
 		Jog = 0
 		Pci_8134.v_stop(4 * cardNo + 2 * Pair, 0.1)
@@ -395,7 +395,7 @@ Partial Friend Class TwoDMotion32
 		If OpMode < 2 And Pci_8134.motion_done(4 * cardNo + 2 * Pair) <> 0 And Pci_8134.motion_done(4 * cardNo + 2 * Pair + 1) <> 0 Then
 			StartX = CurPosX
 			StartY = CurPosY
-			k = 0
+			pathPointCount = 0
 			ReDim PathPoints(1)
 			If hInterThread Then CloseHandle(hInterThread)
 			hInterThread = CreateThread(0, 0, InterRoutine, 0, 0, iThreadID)

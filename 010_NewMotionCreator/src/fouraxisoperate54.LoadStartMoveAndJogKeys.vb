@@ -64,7 +64,6 @@ Partial Friend Class fouraxisoperate54
 	''' </summary>
 	Private Sub Next_Axis_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis_2.Click
 		Dim Cnt As Integer
-		Dim state_check As Integer
 
         ' Combo and selection changes fire while the form is still loading. This keeps them from
         ' changing the picks before Load is done.
@@ -100,7 +99,6 @@ Partial Friend Class fouraxisoperate54
 	''' Stops whatever slot 1 is doing, whether it is a single move or a repeated one.
 	''' </summary>
 	Private Sub cmd_STOP_1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_STOP_1.Click
-		Dim state_check As Integer
 		
 		' Clearing both flags lets stratmove accept a new command for slot 1 and withdraws the
 		' repeat request that stratmove raised.
@@ -179,7 +177,6 @@ Partial Friend Class fouraxisoperate54
     ''' </summary>
     Private Sub Next_Card_2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Card_2.Click
 		Dim Cnt As Integer
-		Dim state_check As Integer
 
         If Not (DefInstance.IsInitializing) Then Exit Sub
 
@@ -253,11 +250,8 @@ Partial Friend Class fouraxisoperate54
     ''' though both are ByRef.
     ''' </summary>
     Public Sub stratmove(ByRef Index As Integer, ByRef plus As Integer)
-        Dim position, state_check As Double
-        Dim new_target_pos, new_position, init_move_speed As Double
-        Dim Temp_Si, DD, temp_repeat_mode, temp_integer As Integer
-        Dim current_state_check As Integer
-        Dim state As Short
+        Dim position As Double
+        Dim new_target_pos As Double
         ' Any Index other than 0, 1 or 2 reads slot 4's controls, but the repeat flags below only
         ' exist for 0 to 3.
         If Index = 0 Then
@@ -274,10 +268,10 @@ Partial Friend Class fouraxisoperate54
             intSelectedIndexa(Index) = cbo_Operation_Mode_4.SelectedIndex
         End If
 
-        Dim temp_state As Integer
+        Dim motionDone As Integer
         ' The status is read before any command is issued, so the warning at the end reports the
         ' axis state from before this move.
-        temp_state = B_8154_motion_done(intChoiceAxisNoa(Index))
+        motionDone = B_8154_motion_done(intChoiceAxisNoa(Index))
         ' A slot with a repeat run in progress refuses new commands until its Stop handler clears
         ' in_move.
         If in_move(Index) <> 0 Then
@@ -453,8 +447,8 @@ Partial Friend Class fouraxisoperate54
         B_8154_get_io_status(intChoiceAxisNoa(Index), io_sts)
         ' And binds tighter than Or. The warning fires when bit &H20 is clear and the earlier
         ' status was &H11, or when the bit is set and the status was &H12.
-        If (io_sts And &H20) = 0 And temp_state = &H11 Or ((io_sts And &H20) > 1 And temp_state = &H12) Then
-            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(temp_state))
+        If (io_sts And &H20) = 0 And motionDone = &H11 Or ((io_sts And &H20) > 1 And motionDone = &H12) Then
+            MsgBox("Axis " & Str(intChoiceAxisNoa(Index)) & " is Not Ready or In moving:" & Check_io_sts(motionDone))
         End If
 
     End Sub

@@ -12,7 +12,7 @@ Partial Friend Class fouraxisoperate54
     Sub Save_Config54()
 
         Dim TempData As String
-        Dim VerData As Integer
+        Dim VerFirmware As Integer
         Dim VerDriver As Integer
         Dim VerLib As Integer
         Dim I As Integer, J As Integer
@@ -29,129 +29,127 @@ Partial Friend Class fouraxisoperate54
         DesFile = WinDir + "\8154.ini"
 
         ' VerDriver and VerLib are filled from the card chosen in intChoiceCardNo. Each active Card
-        ' section later gets VerData read from its own card.
-        B_8154_get_version(intChoiceCardNo, VerData, VerDriver, VerLib)
+        ' section later gets VerFirmware read from its own card.
+        B_8154_get_version(intChoiceCardNo, VerFirmware, VerDriver, VerLib)
 
-        Dim Section As String, data As String, NumData As String
+        Dim Section As String, KeyName As String, NumData As String
         Dim Tmp1 As Long
 
         Section = "System"
-        data = "MOTIONCREATOR_Ver"
-        Tmp1 = WritePrivateProfileString(Section, data, MOTIONCREATOR_Ver, DesFile)
+        KeyName = "MOTIONCREATOR_Ver"
+        Tmp1 = WritePrivateProfileString(Section, KeyName, MOTIONCREATOR_Ver, DesFile)
         TempData = CStr(VerDriver)
-        ' In these two writes, data holds the section name and Section holds the key.
-        ' WritePrivateProfileString takes section, key, value in that order.
-        data = "System"
-        Section = "DRVIER_Ver"
-        Tmp1 = WritePrivateProfileString(data, Section, TempData, DesFile)
+        Section = "System"
+        KeyName = "DRVIER_Ver"
+        Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
         TempData = CStr(VerLib)
-        data = "System"
-        Section = "DLL_Ver"
-        Tmp1 = WritePrivateProfileString(data, Section, TempData, DesFile)
+        Section = "System"
+        KeyName = "DLL_Ver"
+        Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
 
         ' Only cards whose status entry is True get sections. Entries left from cards not present
         ' stay in the file untouched.
         For I = 0 To MAX_CARDS_PCI_8154 - 1
             If CARDS_PCI_8154_Status(I) Then
                 Section = "Card" & I
-                data = "FIRMWARE_Ver"
-                B_8154_get_version(I, VerData, VerDriver, VerLib)
+                KeyName = "FIRMWARE_Ver"
+                B_8154_get_version(I, VerFirmware, VerDriver, VerLib)
                 ' Option Strict Off lets this Integer be converted to text implicitly.
-                NumData = VerData
-                Tmp1 = WritePrivateProfileString(Section, data, NumData, DesFile)
+                NumData = VerFirmware
+                Tmp1 = WritePrivateProfileString(Section, KeyName, NumData, DesFile)
                 For J = 4 * I To 4 * I + 3 'scan all axes in the card
                     Section = "Axis" & J
                     TempData = CStr(alm_logic(J))
-                    data = "ALM_logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ALM_logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(alm_mode(J))
-                    data = "ALM_Mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ALM_Mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(inp_enable(J))
-                    data = "INP_Enable"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "INP_Enable"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(inp_logic(J))
-                    data = "INP_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "INP_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(LIMIT_Logic(J))
-                    data = "LIMIT_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "LIMIT_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(pcs_logic(J))
-                    data = "PCS_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "PCS_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(ltc_logic(J))
-                    data = "LTC_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "LTC_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(erc_logic(J))
-                    data = "ERC_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ERC_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(ERC_Pulse_Width(J))
-                    data = "ERC_Pulse_Width"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ERC_Pulse_Width"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(erc_mode(J))
-                    data = "ERC_Mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ERC_Mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(PLS_Iptmode(J))
-                    data = "PLS_Iptmode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "PLS_Iptmode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(PLS_logic(J))
-                    data = "PLS_logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "PLS_logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(PLS_outmode(J))
-                    data = "PLS_outmode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "PLS_outmode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(move_ratio(J))
-                    data = "Move_Ratio"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Move_Ratio"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(ltc_src(J))
-                    data = "LTC_Src"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "LTC_Src"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Feedback_Src(J))
-                    data = "Feedback_Src"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Feedback_Src"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Home_mode(J))
-                    data = "Home_mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Home_mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(org_logic(J))
-                    data = "ORG_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ORG_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(ez_logic(J))
-                    data = "EZ_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "EZ_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(ez_count(J))
-                    data = "EZ_Count"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "EZ_Count"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(ERC_Out(J))
-                    data = "ERC_Out"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "ERC_Out"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(PLUS_Limit(J))
-                    data = "PLUS_Limit"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "PLUS_Limit"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(NEG_Limit(J))
-                    data = "NEG_Limit"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "NEG_Limit"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(FA_Speed(J))
-                    data = "FA_Speed"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "FA_Speed"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
 
                     ' The SD values are written alongside the other signal settings in the same
                     ' Axis section.
                     TempData = CStr(sd_mode(J))
-                    data = "SD_Mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "SD_Mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(sd_logic(J))
-                    data = "SD_Logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "SD_Logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(sd_latch(J))
-                    data = "SD_Latch"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "SD_Latch"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
 
                     TempData = CStr(SVON_logic(J))
-                    data = "SVON_logic"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "SVON_logic"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Limit_mode(J))
-                    data = "Limit_mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Limit_mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
 
 
                 Next J
@@ -169,69 +167,69 @@ Partial Friend Class fouraxisoperate54
                 For J = 4 * I To 4 * I + 3 'scan all axes in the card
                     Section = "Axis" & J
                     TempData = CStr(int_factor(J))
-                    data = "int_factor"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "int_factor"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Soft_Limit_enable(J))
-                    data = "Soft_Limit_enable"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Soft_Limit_enable"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Soft_Limit_mode(J))
-                    data = "Soft_Limit_mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Soft_Limit_mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(sd_enable(J))
-                    data = "sd_enable"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "sd_enable"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Speed_range(J))
-                    data = "Speed_range"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Speed_range"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Fix_speed_flag(J))
-                    data = "Fix_speed_flag"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Fix_speed_flag"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_profile(J))
-                    data = "Single_axis_move_profile"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_profile"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_mode(J))
-                    data = "Single_axis_move_mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_repeat_mode(J))
-                    data = "Single_axis_move_repeat_mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_repeat_mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_position_abs1(J))
-                    data = "Single_axis_move_position_abs1"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_position_abs1"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_position_abs2(J))
-                    data = "Single_axis_move_position_abs2"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_position_abs2"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_position_rel(J))
-                    data = " Single_axis_move_position_rel"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = " Single_axis_move_position_rel"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_speed_min(J))
-                    data = "Single_axis_move_speed_min"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_speed_min"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_speed_max(J))
-                    data = "Single_axis_move_speed_max"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_speed_max"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_time_acc(J))
-                    data = "Single_axis_move_time_acc"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_time_acc"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_time_dec(J))
-                    data = "Single_axis_move_time_dec"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_time_dec"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_s_vsacc(J))
-                    data = "Single_axis_move_s_vsacc"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_s_vsacc"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     TempData = CStr(Single_axis_move_s_vsdec(J))
-                    data = "Single_axis_move_s_vsdec"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_s_vsdec"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
                     ' Written in the units held in the array, i.e. 1000 times what Move_Delay
                     ' boxes show.
                     TempData = CStr(Single_axis_move_delay(J))
-                    data = "Single_axis_move_delay"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Single_axis_move_delay"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
 
 
                     TempData = CStr(Home_mode(J))
-                    data = "Home_mode"
-                    Tmp1 = WritePrivateProfileString(Section, data, TempData, DesFile)
+                    KeyName = "Home_mode"
+                    Tmp1 = WritePrivateProfileString(Section, KeyName, TempData, DesFile)
 
                 Next J
             End If

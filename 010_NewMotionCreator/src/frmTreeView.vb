@@ -42,34 +42,33 @@ Partial Public Class frmTreeView
     ''' the order of the model nodes under Motion.
     ''' </summary>
     Private Sub frmTreeView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Node_Root As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
         Dim i As Integer
         Dim j As Integer
-        Dim Node_Motion As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8132 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8132_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8132_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8134 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8134_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8134_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8102 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8102_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8102_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8144 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8144_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8144_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8164 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8164_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8164_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8158 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8158_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8158_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8154 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8154_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8154_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8174 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8174_Hardware As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
-        Dim Node_8174_Functions As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode
+        Dim Node_Motion As System.Windows.Forms.TreeNode
+        Dim Node_8132 As System.Windows.Forms.TreeNode
+        Dim Node_8132_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8132_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8134 As System.Windows.Forms.TreeNode
+        Dim Node_8134_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8134_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8102 As System.Windows.Forms.TreeNode
+        Dim Node_8102_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8102_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8144 As System.Windows.Forms.TreeNode
+        Dim Node_8144_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8144_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8164 As System.Windows.Forms.TreeNode
+        Dim Node_8164_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8164_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8158 As System.Windows.Forms.TreeNode
+        Dim Node_8158_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8158_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8154 As System.Windows.Forms.TreeNode
+        Dim Node_8154_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8154_Functions As System.Windows.Forms.TreeNode
+        Dim Node_8174 As System.Windows.Forms.TreeNode
+        Dim Node_8174_Hardware As System.Windows.Forms.TreeNode
+        Dim Node_8174_Functions As System.Windows.Forms.TreeNode
 
         ' This also removes the sample nodes that InitializeComponent puts in the tree, so only
         ' cards reported by the globals appear.
@@ -77,8 +76,6 @@ Partial Public Class frmTreeView
 
         ' 產生根節點
         MakeItemRoot("FENVEVIA", 0)
-
-        Node_Root = TreeView1.SelectedNode ' 現在是根節點
 
         ' 產生第一層子節點
         MakeItem("Motion", 0)
@@ -510,7 +507,6 @@ Partial Public Class frmTreeView
         Dim Parent_Node As System.Windows.Forms.TreeNode
 
         With TreeView1
-            Parent_Node = New System.Windows.Forms.TreeNode
             New_Node = New System.Windows.Forms.TreeNode(strNewItem)
 
             ' The parent has to be captured before the selection moves to the new node. It is
@@ -556,7 +552,6 @@ Partial Public Class frmTreeView
         ' 新增根節點
         With TreeView1
             New_Node = New System.Windows.Forms.TreeNode(strNewItem)
-            Selected_Node = .SelectedNode
             ' These set the control-wide default image, which every node without its own index
             ' shows.
             .ImageIndex = intNewItemImage  ' 設定節點的圖標號碼
@@ -585,7 +580,6 @@ Partial Public Class frmTreeView
         If m_IsInitializing = False Then Return
         Dim strSub() As String
         Dim i As Integer
-        Dim j As Boolean = False
         Dim strFullPath As String
         ' Display FullPath
 

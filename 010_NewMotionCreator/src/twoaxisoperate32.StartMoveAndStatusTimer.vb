@@ -286,7 +286,7 @@ Partial Friend Class twoaxisoperate32
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         Dim int_pos As Integer
 
-        Dim dbl_st1 As Double
+        Dim vel As Double
 
         On Error GoTo Timer1_Tick_Error
 
@@ -326,16 +326,16 @@ Partial Friend Class twoaxisoperate32
 
         'if absolute move or relative velocity move has stopped then completes abs move and resets monitoring flags
 
-        Call B_8132_get_current_speed(intChoiceAxisNo1, dbl_st1)
+        Call B_8132_get_current_speed(intChoiceAxisNo1, vel)
         ' The card reports speed without a sign, so it is multiplied by move_direction to chart a
         ' signed velocity. For example, 3000 with direction -1 plots -3000. A move started outside
         ' stratmove keeps the sign of the last move.
-        velcityarray(0) = dbl_st1 * move_direction(intChoiceAxisNo1)
+        velcityarray(0) = vel * move_direction(intChoiceAxisNo1)
         Show_Vel_1.Text = velcityarray(0)
 
-        Call B_8132_get_current_speed(intChoiceAxisNo2, dbl_st1)
+        Call B_8132_get_current_speed(intChoiceAxisNo2, vel)
         ' Axis 2 uses its own direction, so the two traces can have opposite signs.
-        velcityarray(1) = dbl_st1 * move_direction(intChoiceAxisNo2)
+        velcityarray(1) = vel * move_direction(intChoiceAxisNo2)
         Show_Vel_2.Text = velcityarray(1)
 
         ' Both axes are plotted from one two-element array, with element 0 for axis 1 and element
@@ -528,9 +528,9 @@ Start_Velocity_1_TextChanged_Error:
         ' against 3000 calls DChartMaxMin(5000). If the other box holds text CDbl cannot read, the
         ' error message is shown instead.
         If CDbl(Maximum_Velocity_1.Text) > CDbl(Maximum_Velocity_2.Text) Then
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo1)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo1))
         Else
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo2)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo2))
         End If
 
         Exit Sub
@@ -630,9 +630,9 @@ Start_Velocity_2_TextChanged_Error:
         ' Same scaling rule as axis 1. The comparison reads both text boxes, but the values passed
         ' in come from the stored arrays.
         If CDbl(Maximum_Velocity_1.Text) > CDbl(Maximum_Velocity_2.Text) Then
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo1)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo1))
         Else
-            Call DChartMaxMin(CDbl(MP_Max_vel(intChoiceAxisNo2)))
+            Call DChartMaxMin(MP_Max_vel(intChoiceAxisNo2))
         End If
 
         Exit Sub
