@@ -10,14 +10,6 @@ Public Class LedButtonTests
 		P = fixture
 	End Sub
 
-	''' <summary>Clicks the LED key at the middle of the caption label's width, halfway down the key.</summary>
-	Private Sub ClickUnder(ByVal led As AxADUILib.AxDBoolean, ByVal caption As Control)
-		P.Run(Sub()
-			      Dim x = led.PointToClient(caption.PointToScreen(New Drawing.Point(caption.Width \ 2, 0))).X
-			      ProgramFixture.Mouse(led.Controls(0), MouseButtons.Left, x, led.Height \ 2)
-		      End Sub)
-	End Sub
-
 	<Fact>
 	Public Sub Operate32AbsoluteModeThenMoveToPosition1ReachesPosition1()
 		P.OpenNode("PCI-8132\Functions\1-Axes Operate")
@@ -32,8 +24,8 @@ Public Class LedButtonTests
 			      Operate32a.Acceleration.Text = "0.1"
 			      Operate32a.Deceleration.Text = "0.1"
 		      End Sub)
-		ClickUnder(Operate32a.DBoolean1, Operate32a.Label15)
-		ClickUnder(Operate32a.DBoolean2, Operate32a.Play_Key1)
+		P.ClickUnder(Operate32a.DBoolean1, Operate32a.Label15)
+		P.ClickUnder(Operate32a.DBoolean2, Operate32a.Play_Key1)
 		P.WaitFor(15000, Function() PCI_8132.B_8132_get_position(0, pos) = 0 AndAlso pos = target)
 		Assert.Equal(target, pos)
 	End Sub
@@ -42,25 +34,25 @@ Public Class LedButtonTests
 	Public Sub DB8152Operate58RunModeReturnsToEcamAndForwardThenBackwardMovesTheSlaveThereAndBack()
 		P.OpenNode("PCI-8158\Functions\DB8152-ECAM")
 		Dim f = DB8152Operate58a
-		ClickUnder(f.DBoolean6, f.Label21)
-		ClickUnder(f.DBoolean6, f.Label22)
+		P.ClickUnder(f.DBoolean6, f.Label21)
+		P.ClickUnder(f.DBoolean6, f.Label22)
 		P.Run(Sub() Assert.True(f.GroupECAM.Enabled AndAlso Not f.GroupSlave_Motion.Enabled))
-		ClickUnder(f.DBoolean6, f.Label21)
+		P.ClickUnder(f.DBoolean6, f.Label21)
 		P.Run(Sub() Assert.True(f.GroupSlave_Motion.Enabled AndAlso Not f.GroupECAM.Enabled))
-		ClickUnder(f.DBoolean1, f.Label16)
+		P.ClickUnder(f.DBoolean1, f.Label16)
 		Dim card = CShort(intChoiceCardNo), start, pos As Integer
 		PCI_8158.B_8158_db52_get_slave_position(card, start)
 		P.Run(Sub()
 			      f.Distance.Text = "2000"
 			      f.Velocity.Text = "5000"
 		      End Sub)
-		ClickUnder(f.DBoolean2, f.Play_Key1)
+		P.ClickUnder(f.DBoolean2, f.Play_Key1)
 		P.WaitFor(15000, Function() PCI_8158.B_8158_db52_get_slave_position(card, pos) = 0 AndAlso pos = start + 2000)
 		Assert.Equal(start + 2000, pos)
-		ClickUnder(f.DBoolean2, f.Play_Key1)
-		ClickUnder(f.DBoolean2, f.Play_Key2)
+		P.ClickUnder(f.DBoolean2, f.Play_Key1)
+		P.ClickUnder(f.DBoolean2, f.Play_Key2)
 		P.WaitFor(15000, Function() PCI_8158.B_8158_db52_get_slave_position(card, pos) = 0 AndAlso pos = start)
 		Assert.Equal(start, pos)
-		ClickUnder(f.DBoolean2, f.Play_Key2)
+		P.ClickUnder(f.DBoolean2, f.Play_Key2)
 	End Sub
 End Class

@@ -73,6 +73,14 @@ Public Class ProgramFixture
 		Next
 	End Sub
 
+	''' <summary>Clicks the LED key at the middle of the caption label's width, halfway down the key.</summary>
+	Public Sub ClickUnder(ByVal led As AxADUILib.AxDBoolean, ByVal caption As Control)
+		Run(Sub()
+			    Dim x = led.PointToClient(caption.PointToScreen(New Drawing.Point(caption.Width \ 2, 0))).X
+			    Mouse(led.Controls(0), MouseButtons.Left, x, led.Height \ 2)
+		    End Sub)
+	End Sub
+
 	Public Sub Dispose() Implements IDisposable.Dispose
 		Run(Sub() Main.Close())
 	End Sub

@@ -10,14 +10,6 @@ Public Class SpeedProfileTests
 		P = fixture
 	End Sub
 
-	''' <summary>Clicks the LED key at the middle of the caption label's width, halfway down the key.</summary>
-	Private Sub ClickUnder(ByVal led As AxADUILib.AxDBoolean, ByVal caption As Control)
-		P.Run(Sub()
-			      Dim x = led.PointToClient(caption.PointToScreen(New Drawing.Point(caption.Width \ 2, 0))).X
-			      ProgramFixture.Mouse(led.Controls(0), MouseButtons.Left, x, led.Height \ 2)
-		      End Sub)
-	End Sub
-
 	<Fact>
 	Public Sub Profile32bTimeAxisReachesTheEndOfAMoveOfMoreThan40s()
 		P.OpenNode("PCI-8132\Functions\1-Axes Operate")
@@ -28,7 +20,7 @@ Public Class SpeedProfileTests
 			      Operate32a.Deceleration.Text = "0.1"
 			      Operate32a.Distance.Text = "1006000"
 		      End Sub)
-		ClickUnder(Operate32a.DBoolean1, Operate32a.Label16)
+		P.ClickUnder(Operate32a.DBoolean1, Operate32a.Label16)
 		Try
 			P.Run(Sub()
 				      Operate32a.CMD_Speed_Profile.PerformClick()
@@ -39,7 +31,7 @@ Public Class SpeedProfileTests
 				      Operate32a.CMD_Speed_Profile.PerformClick()
 			      End Sub)
 		Finally
-			ClickUnder(Operate32a.DBoolean1, Operate32a.Label16)
+			P.ClickUnder(Operate32a.DBoolean1, Operate32a.Label16)
 		End Try
 	End Sub
 
@@ -51,7 +43,7 @@ Public Class SpeedProfileTests
 			      Operate64a.Maximum_Velocity.Text = ""
 			      Operate64a.Distance.Text = "1000"
 		      End Sub)
-		ClickUnder(Operate64a.DBoolean1, Operate64a.Label16)
+		P.ClickUnder(Operate64a.DBoolean1, Operate64a.Label16)
 		Try
 			P.Run(Sub()
 				      Operate64a.CMD_Speed_Profile.PerformClick()
@@ -59,7 +51,7 @@ Public Class SpeedProfileTests
 				      Operate64a.CMD_Speed_Profile.PerformClick()
 			      End Sub)
 		Finally
-			ClickUnder(Operate64a.DBoolean1, Operate64a.Label16)
+			P.ClickUnder(Operate64a.DBoolean1, Operate64a.Label16)
 			P.Run(Sub() Operate64a.Maximum_Velocity.Text = "5000")
 		End Try
 	End Sub
