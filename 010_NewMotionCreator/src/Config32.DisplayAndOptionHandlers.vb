@@ -309,9 +309,13 @@ Partial Friend Class Config32
         If INT_Factor_IEL.CheckState = System.Windows.Forms.CheckState.Checked Then INT_factor_320(intChoiceAxisNo) = INT_factor_320(intChoiceAxisNo) + &H1
         If INT_Factor_OMF.CheckState = System.Windows.Forms.CheckState.Checked Then INT_factor_320(intChoiceAxisNo) = INT_factor_320(intChoiceAxisNo) + &H40
         If INT_Factor_RDY.CheckState = System.Windows.Forms.CheckState.Checked Then INT_factor_320(intChoiceAxisNo) = INT_factor_320(intChoiceAxisNo) + &H800000
-        Save_Config32()
-        ' The message gives the path built from WinDir. It is shown after Save_Config32 returns.
-        MsgBox("Save to " + WinDir + "\8132.cfg")
+        Try
+            Save_Config32()
+            ' The message gives the path built from WinDir. It is shown after Save_Config32 returns.
+            MsgBox("Save to " + WinDir + "\8132.cfg")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub HM_ORG_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HM_ORG.CheckedChanged

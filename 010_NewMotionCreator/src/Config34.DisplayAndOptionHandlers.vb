@@ -329,9 +329,12 @@ Partial Friend Class Config34
 			INT_factor_340(intChoiceAxisNo) = INT_factor_340(intChoiceAxisNo) + 8388608
 		End If
 		
-		Save_Config34()
-		
-		MsgBox("Save to " & WinDir & "\8134.cfg")
+		Try
+			Save_Config34()
+			MsgBox("Save to " & WinDir & "\8134.cfg")
+		Catch ex As Exception
+			MsgBox(ex.Message)
+		End Try
 		
 	End Sub
 	Private Sub HM_ORG_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HM_ORG.CheckedChanged

@@ -251,26 +251,30 @@ Partial Friend Class Operate32
     Private Sub Memorize_Parameter_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Memorize_Parameter.Click
         Dim temp1 As Byte
         DesFile = WinDir + "\8132.par"
-        FileOpen(2, DesFile, OpenMode.Output)
-        For temp1 = 0 To MAX_PCI_CARDS - 1
-            PrintLine(2, Pos_Err_Range(temp1 * 2 + 0), Pos_Err_Range(temp1 * 2 + 1))
-            PrintLine(2, Move_Mode(temp1 * 2 + 0), Move_Mode(temp1 * 2 + 1))
-            PrintLine(2, Repeat_Mode(temp1 * 2 + 0), Repeat_Mode(temp1 * 2 + 1))
-            PrintLine(2, Curve_Mode(temp1 * 2 + 0), Curve_Mode(temp1 * 2 + 1))
-            PrintLine(2, SVON_State(temp1 * 2 + 0), SVON_State(temp1 * 2 + 1))
-            PrintLine(2, OM_Position1(temp1 * 2 + 0), OM_Position1(temp1 * 2 + 1))
-            PrintLine(2, OM_Position2(temp1 * 2 + 0), OM_Position2(temp1 * 2 + 1))
-            PrintLine(2, OM_Distance(temp1 * 2 + 0), OM_Distance(temp1 * 2 + 1))
-            PrintLine(2, MP_Start_vel(temp1 * 2 + 0), MP_Start_vel(temp1 * 2 + 1))
-            PrintLine(2, MP_Max_vel(temp1 * 2 + 0), MP_Max_vel(temp1 * 2 + 1))
-            PrintLine(2, MP_Acceleration(temp1 * 2 + 0), MP_Acceleration(temp1 * 2 + 1))
-            PrintLine(2, MP_Deceleration(temp1 * 2 + 0), MP_Deceleration(temp1 * 2 + 1))
-            PrintLine(2, MP_S_Acceleration(temp1 * 2 + 0), MP_S_Acceleration(temp1 * 2 + 1))
-            PrintLine(2, MP_S_Deceleration(temp1 * 2 + 0), MP_S_Deceleration(temp1 * 2 + 1))
-            PrintLine(2, MP_Delay(temp1 * 2 + 0), MP_Delay(temp1 * 2 + 1))
-        Next
-        FileClose(2)
-        MsgBox("Save to " + WinDir + "\" + "8132.par")
+        Try
+            FileOpen(2, DesFile, OpenMode.Output)
+            For temp1 = 0 To MAX_PCI_CARDS - 1
+                PrintLine(2, Pos_Err_Range(temp1 * 2 + 0), Pos_Err_Range(temp1 * 2 + 1))
+                PrintLine(2, Move_Mode(temp1 * 2 + 0), Move_Mode(temp1 * 2 + 1))
+                PrintLine(2, Repeat_Mode(temp1 * 2 + 0), Repeat_Mode(temp1 * 2 + 1))
+                PrintLine(2, Curve_Mode(temp1 * 2 + 0), Curve_Mode(temp1 * 2 + 1))
+                PrintLine(2, SVON_State(temp1 * 2 + 0), SVON_State(temp1 * 2 + 1))
+                PrintLine(2, OM_Position1(temp1 * 2 + 0), OM_Position1(temp1 * 2 + 1))
+                PrintLine(2, OM_Position2(temp1 * 2 + 0), OM_Position2(temp1 * 2 + 1))
+                PrintLine(2, OM_Distance(temp1 * 2 + 0), OM_Distance(temp1 * 2 + 1))
+                PrintLine(2, MP_Start_vel(temp1 * 2 + 0), MP_Start_vel(temp1 * 2 + 1))
+                PrintLine(2, MP_Max_vel(temp1 * 2 + 0), MP_Max_vel(temp1 * 2 + 1))
+                PrintLine(2, MP_Acceleration(temp1 * 2 + 0), MP_Acceleration(temp1 * 2 + 1))
+                PrintLine(2, MP_Deceleration(temp1 * 2 + 0), MP_Deceleration(temp1 * 2 + 1))
+                PrintLine(2, MP_S_Acceleration(temp1 * 2 + 0), MP_S_Acceleration(temp1 * 2 + 1))
+                PrintLine(2, MP_S_Deceleration(temp1 * 2 + 0), MP_S_Deceleration(temp1 * 2 + 1))
+                PrintLine(2, MP_Delay(temp1 * 2 + 0), MP_Delay(temp1 * 2 + 1))
+            Next
+            FileClose(2)
+            MsgBox("Save to " + WinDir + "\" + "8132.par")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Next_Axis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis.Click

@@ -285,32 +285,36 @@ Partial Friend Class Operate34
         Dim X As Integer
         DesFile = WinDir & "\8134.par"
 
-        ' OpenMode.Output replaces the whole file, so every axis is always rewritten. File number
-        ' 2 is also used by Load and must not be open elsewhere.
-        FileOpen(2, DesFile, OpenMode.Output)
+        Try
+            ' OpenMode.Output replaces the whole file, so every axis is always rewritten. File number
+            ' 2 is also used by Load and must not be open elsewhere.
+            FileOpen(2, DesFile, OpenMode.Output)
 
-        For X = 0 To MAX_PCI_CARDS - 1
-            PrintLine(2, Pos_Err_Range(X * 4 + 0), Pos_Err_Range(X * 4 + 1), Pos_Err_Range(X * 4 + 2), Pos_Err_Range(X * 4 + 3)) 'Range of position error check
-            ' Move_Mode is saved, but Load resets it to zero after reading.
-            PrintLine(2, Move_Mode(X * 4 + 0), Move_Mode(X * 4 + 1), Move_Mode(X * 4 + 2), Move_Mode(X * 4 + 3))
-            PrintLine(2, Repeat_Mode(X * 4 + 0), Repeat_Mode(X * 4 + 1), Repeat_Mode(X * 4 + 2), Repeat_Mode(X * 4 + 3)) ' Repeat Mode
-            PrintLine(2, Curve_Mode(X * 4 + 0), Curve_Mode(X * 4 + 1), Curve_Mode(X * 4 + 2), Curve_Mode(X * 4 + 3)) 'S - Curve
-            PrintLine(2, SVON_State(X * 4 + 0), SVON_State(X * 4 + 1), SVON_State(X * 4 + 2), SVON_State(X * 4 + 3)) 'SVON
-            PrintLine(2, OM_Position1(X * 4 + 0), OM_Position1(X * 4 + 1), OM_Position1(X * 4 + 2), OM_Position1(X * 4 + 3)) 'Start Position
-            PrintLine(2, OM_Position2(X * 4 + 0), OM_Position2(X * 4 + 1), OM_Position2(X * 4 + 2), OM_Position2(X * 4 + 3)) 'End Position
-            PrintLine(2, OM_Distance(X * 4 + 0), OM_Distance(X * 4 + 1), OM_Distance(X * 4 + 2), OM_Distance(X * 4 + 3)) 'Distance
-            PrintLine(2, MP_Start_vel(X * 4 + 0), MP_Start_vel(X * 4 + 1), MP_Start_vel(X * 4 + 2), MP_Start_vel(X * 4 + 3)) 'Start velocity
-            PrintLine(2, MP_Max_vel(X * 4 + 0), MP_Max_vel(X * 4 + 1), MP_Max_vel(X * 4 + 2), MP_Max_vel(X * 4 + 3)) 'Maximum velocity
-            PrintLine(2, MP_Acceleration(X * 4 + 0), MP_Acceleration(X * 4 + 1), MP_Acceleration(X * 4 + 2), MP_Acceleration(X * 4 + 3)) 'Acceleration Rate
-            PrintLine(2, MP_Deceleration(X * 4 + 0), MP_Deceleration(X * 4 + 1), MP_Deceleration(X * 4 + 2), MP_Deceleration(X * 4 + 3)) 'Deceleration Rate
-            PrintLine(2, MP_S_Acceleration(X * 4 + 0), MP_S_Acceleration(X * 4 + 1), MP_S_Acceleration(X * 4 + 2), MP_S_Acceleration(X * 4 + 3))
-            PrintLine(2, MP_S_Deceleration(X * 4 + 0), MP_S_Deceleration(X * 4 + 1), MP_S_Deceleration(X * 4 + 2), MP_S_Deceleration(X * 4 + 3))
-            PrintLine(2, MP_Delay(X * 4 + 0), MP_Delay(X * 4 + 1), MP_Delay(X * 4 + 2), MP_Delay(X * 4 + 3))
-        Next
+            For X = 0 To MAX_PCI_CARDS - 1
+                PrintLine(2, Pos_Err_Range(X * 4 + 0), Pos_Err_Range(X * 4 + 1), Pos_Err_Range(X * 4 + 2), Pos_Err_Range(X * 4 + 3)) 'Range of position error check
+                ' Move_Mode is saved, but Load resets it to zero after reading.
+                PrintLine(2, Move_Mode(X * 4 + 0), Move_Mode(X * 4 + 1), Move_Mode(X * 4 + 2), Move_Mode(X * 4 + 3))
+                PrintLine(2, Repeat_Mode(X * 4 + 0), Repeat_Mode(X * 4 + 1), Repeat_Mode(X * 4 + 2), Repeat_Mode(X * 4 + 3)) ' Repeat Mode
+                PrintLine(2, Curve_Mode(X * 4 + 0), Curve_Mode(X * 4 + 1), Curve_Mode(X * 4 + 2), Curve_Mode(X * 4 + 3)) 'S - Curve
+                PrintLine(2, SVON_State(X * 4 + 0), SVON_State(X * 4 + 1), SVON_State(X * 4 + 2), SVON_State(X * 4 + 3)) 'SVON
+                PrintLine(2, OM_Position1(X * 4 + 0), OM_Position1(X * 4 + 1), OM_Position1(X * 4 + 2), OM_Position1(X * 4 + 3)) 'Start Position
+                PrintLine(2, OM_Position2(X * 4 + 0), OM_Position2(X * 4 + 1), OM_Position2(X * 4 + 2), OM_Position2(X * 4 + 3)) 'End Position
+                PrintLine(2, OM_Distance(X * 4 + 0), OM_Distance(X * 4 + 1), OM_Distance(X * 4 + 2), OM_Distance(X * 4 + 3)) 'Distance
+                PrintLine(2, MP_Start_vel(X * 4 + 0), MP_Start_vel(X * 4 + 1), MP_Start_vel(X * 4 + 2), MP_Start_vel(X * 4 + 3)) 'Start velocity
+                PrintLine(2, MP_Max_vel(X * 4 + 0), MP_Max_vel(X * 4 + 1), MP_Max_vel(X * 4 + 2), MP_Max_vel(X * 4 + 3)) 'Maximum velocity
+                PrintLine(2, MP_Acceleration(X * 4 + 0), MP_Acceleration(X * 4 + 1), MP_Acceleration(X * 4 + 2), MP_Acceleration(X * 4 + 3)) 'Acceleration Rate
+                PrintLine(2, MP_Deceleration(X * 4 + 0), MP_Deceleration(X * 4 + 1), MP_Deceleration(X * 4 + 2), MP_Deceleration(X * 4 + 3)) 'Deceleration Rate
+                PrintLine(2, MP_S_Acceleration(X * 4 + 0), MP_S_Acceleration(X * 4 + 1), MP_S_Acceleration(X * 4 + 2), MP_S_Acceleration(X * 4 + 3))
+                PrintLine(2, MP_S_Deceleration(X * 4 + 0), MP_S_Deceleration(X * 4 + 1), MP_S_Deceleration(X * 4 + 2), MP_S_Deceleration(X * 4 + 3))
+                PrintLine(2, MP_Delay(X * 4 + 0), MP_Delay(X * 4 + 1), MP_Delay(X * 4 + 2), MP_Delay(X * 4 + 3))
+            Next
 
-        FileClose(2)
+            FileClose(2)
 
-        MsgBox("Save to " & WinDir & "\8134.par")
+            MsgBox("Save to " & WinDir & "\8134.par")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Next_Axis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Next_Axis.Click

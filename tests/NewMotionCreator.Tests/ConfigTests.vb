@@ -40,4 +40,25 @@ Public Class ConfigTests
 		Assert.True(box12)
 		Assert.False(box11)
 	End Sub
+
+	''' <summary>Config32's Save and Operate34's Memorize, with their file's place in the system folder taken by a folder (a file that cannot be written), show the error and leave the screen open instead of throwing out of the click.</summary>
+	<Fact>
+	Public Sub SavesThatCannotWriteTheirFileShowTheErrorAndKeepTheScreenOpen()
+		Dim blocked = {WinDir & "/8132.cfg", WinDir & "/8134.par"}
+		For Each f In blocked
+			IO.File.Delete(f)
+			IO.Directory.CreateDirectory(f)
+		Next
+		Try
+			P.OpenNode("PCI-8132\Hardware\Card 0\Axis 0")
+			P.Run(Sub() Config32a.Save_Config.PerformClick())
+			P.OpenNode("PCI-8134\Functions\1-Axes Operate")
+			P.Run(Sub() Operate34a.Memorize_Parameter.PerformClick())
+			Assert.True(CBool(P.Main.Invoke(Function() Operate34a.Visible)))
+		Finally
+			For Each f In blocked
+				IO.Directory.Delete(f)
+			Next
+		End Try
+	End Sub
 End Class
