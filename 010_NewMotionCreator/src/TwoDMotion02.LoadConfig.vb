@@ -256,6 +256,7 @@ Partial Friend Class TwoDMotion02
                     sd_latch(ii) = CInt(MotionInitStr)
 
 
+                    MotionInitStr = New String(Chr(0), 255)
                     DefaultStr = "0"
                     key = "Limit_mode"
                     ret_Val = GetPrivateProfileString(Section, key, DefaultStr, MotionInitStr, 256, DesFile)

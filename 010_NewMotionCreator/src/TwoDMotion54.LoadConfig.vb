@@ -202,10 +202,12 @@ Partial Friend Class TwoDMotion54
                     sd_latch(ax) = CInt(lpReturnedString)
 
 
+                    lpReturnedString = New String(Chr(0), 255)
                     keyName = "SVON_logic"
                     nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     SVON_logic(ax) = CInt(lpReturnedString)
 
+                    lpReturnedString = New String(Chr(0), 255)
                     keyName = "Limit_mode"
                     nsize = GetPrivateProfileString(section, keyName, "0", lpReturnedString, 256, DesFile)
                     Limit_mode(ax) = CInt(lpReturnedString)
