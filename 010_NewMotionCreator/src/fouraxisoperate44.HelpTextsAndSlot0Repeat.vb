@@ -141,6 +141,11 @@ Partial Friend Class fouraxisoperate44
     ''' does not leave a commanded move running.
     ''' </summary>
     Private Sub fouraxisoperate44_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+        ' The repeat loops are ended first, so none takes a stopped axis as done and starts a leg.
+        in_move(0) = 0
+        in_move(1) = 0
+        in_move(2) = 0
+        in_move(3) = 0
         B_8144_emg_stop(intChoiceAxisNo1) '----Stop
         B_8144_emg_stop(intChoiceAxisNo2) '----Stop
         B_8144_emg_stop(intChoiceAxisNo3) '----Stop

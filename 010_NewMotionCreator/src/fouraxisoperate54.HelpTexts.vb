@@ -358,7 +358,13 @@ Err_Position2_2_Change:
 
   Private Sub fouraxisoperate54_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
 
-    ' The four stop commands are issued first, so every axis has been told to slow down before any
+    ' The repeat loops are ended first, so none takes a stopped axis as done and starts a leg.
+    in_move(0) = 0
+    in_move(1) = 0
+    in_move(2) = 0
+    in_move(3) = 0
+
+    ' The four stop commands are issued next, so every axis has been told to slow down before any
     ' worker thread is ended. Each axis slows using its own stored deceleration time.
     PCI_8154.B_8154_sd_stop(intChoiceAxisNo1, Single_axis_move_time_dec(intChoiceAxisNo1))
     PCI_8154.B_8154_sd_stop(intChoiceAxisNo2, Single_axis_move_time_dec(intChoiceAxisNo2))

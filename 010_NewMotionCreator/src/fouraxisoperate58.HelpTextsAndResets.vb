@@ -350,6 +350,11 @@ ErrHandler:
     End Sub
 
     Private Sub fouraxisoperate58_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Closed
+        ' The repeat loops are ended first, so none takes a stopped axis as done and starts a leg.
+        in_move(0) = 0
+        in_move(1) = 0
+        in_move(2) = 0
+        in_move(3) = 0
         ' Each axis is slowed to a stop using its own stored deceleration time, not a shared
         ' value. This handler has no error handling. An out-of-range axis index or a failing call
         ' skips every later line, including the thread aborts and the flag resets.

@@ -178,6 +178,11 @@ ErrorHandler:
 
     'UPGRADE_WARNING: Event fouraxisoperate64.Closed may fire when form is initialized.
     Private Sub fouraxisoperate64_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+        ' The repeat loops are ended first, so none takes a stopped axis as done and starts a leg.
+        in_move(0) = 0
+        in_move(1) = 0
+        in_move(2) = 0
+        in_move(3) = 0
         ' Each axis is stopped with the deceleration time stored for that axis. The Integer index
         ' is narrowed to Short for the card call, so an axis number outside the Short range raises an
         ' overflow here.

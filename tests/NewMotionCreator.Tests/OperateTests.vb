@@ -41,4 +41,35 @@ Public Class OperateTests
 		PCI_8164.B_8164_get_io_status(3, io3)
 		Assert.Equal({0, 0}, {io2 And &H2000, io3 And &H2000})
 	End Sub
+
+	<Theory, InlineData(44), InlineData(54), InlineData(58), InlineData(64)>
+	Public Sub FourAxisOperateClosedDuringARepeatMoveLeavesTheAxisStopped(ByVal card As Integer)
+		P.OpenNode("PCI-81" & card & "\Functions\4-Axes Operate")
+		Dim f As Form = Nothing
+		Dim typed = {"Distance4", "100000", "Start_Velocity_4", "1000", "Maximum_Velocity_4", "100000", "T_Acceleration_4", "0.01", "T_Deceleration_4", "0", "Move_Delay_4", "0"}
+		P.Run(Sub()
+			      f = System.Windows.Forms.Application.OpenForms("fouraxisoperate" & card)
+			      For i = 0 To typed.Length - 1 Step 2
+				      For Each c In f.Controls.Find(typed(i), True) : c.Text = typed(i + 1) : Next
+			      Next
+			      CType(f.Controls.Find("Repeat_Mode_ON_4", True)(0), RadioButton).Checked = True
+			      CType(f.Controls.Find("cmd_GO_UP_4", True)(0), Button).PerformClick()
+		      End Sub)
+		Threading.Thread.Sleep(500)
+		P.Run(Sub() f.Close())
+		Dim position = Function() As Double
+			               Dim d As Double, n As Integer
+			               Select Case card
+				               Case 44 : PCI_8144.B_8144_get_command(3, n) : Return n
+				               Case 54 : PCI_8154.B_8154_get_command(3, d)
+				               Case 58 : PCI_8158.B_8158_get_command(3, d)
+				               Case Else : PCI_8164.B_8164_get_command(3, n) : Return n
+			               End Select
+			               Return d
+		               End Function
+		Threading.Thread.Sleep(200)
+		Dim stopped = position()
+		Threading.Thread.Sleep(300)
+		Assert.Equal(stopped, position())
+	End Sub
 End Class
