@@ -281,6 +281,10 @@ Partial Friend Class XYInterpolation02
             intChoiceAxisNo = intChoiceAxisNo1
 
             moveMode = cbo_Operation_Mode_1.SelectedIndex
+            If Not (IsNumeric(Pos_Center_X.Text) And IsNumeric(Pos_Center_Y.Text)) Then
+                MsgBox("Float Number required ")
+                Exit Sub
+            End If
             dblCenterX = CDbl(Pos_Center_X.Text)
             dblCenterY = CDbl(Pos_Center_Y.Text)
 

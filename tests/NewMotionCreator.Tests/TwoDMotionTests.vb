@@ -114,4 +114,23 @@ Public Class TwoDMotionTests
 		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, x) = 0 AndAlso x > startX)
 		Assert.True(x > startX)
 	End Sub
+
+	''' <summary>GO of the 8102 XY screen in arc mode with the centre box emptied is refused with the box's message and moves nothing; the screen's keys come back.</summary>
+	<Fact>
+	Public Sub XYInterpolation02ArcGoWithAnEmptyCentreIsRefused()
+		P.OpenNode("PCI-8102\Functions\XY-Interpolation")
+		Dim startX, x As Double
+		P.WaitFor(10000, Function() _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(0) = 0 AndAlso _8102_Compare_Triggerx64.HSL_Motion.B_8102_motion_done(1) = 0)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, startX)
+		P.Run(Sub()
+			      XYInterpolation02a.cbo_Operation_Mode.SelectedIndex = 1
+			      XYInterpolation02a.Distance1.Text = "100"
+			      XYInterpolation02a.Pos_Center_X.Text = ""
+			      XYInterpolation02a.cmd_GO_UP.PerformClick()
+		      End Sub)
+		P.WaitFor(3000, Function() XYInterpolation02a.cmd_GO_UP.Enabled)
+		_8102_Compare_Triggerx64.HSL_Motion.B_8102_get_position(0, x)
+		Assert.Equal(startX, x)
+		Assert.True(CBool(P.Main.Invoke(Function() XYInterpolation02a.cmd_GO_UP.Enabled)))
+	End Sub
 End Class
