@@ -385,7 +385,7 @@ Partial Friend Class twoaxisoperate64
 				End If
 			End If
 		ElseIf cbo_Operation_Mode.SelectedIndex = 1 Then
-			' XY mode needs both axes idle, but only the pressed side's in_move is checked.
+			' XY mode needs both axes idle and neither side's repeat cycle running.
 			If B_8164_motion_done(intChoiceAxisNo1) <> 0 Then
 				MsgBox("Axis" & CStr(intChoiceAxisNo1) & " is Not Ready or In moving")
 				Exit Sub
@@ -394,7 +394,7 @@ Partial Friend Class twoaxisoperate64
 				MsgBox("Axis" & CStr(intChoiceAxisNo2) & " is Not Ready or In moving")
 				Exit Sub
 			End If
-			If in_move(Index) <> 0 Then
+			If in_move(0) <> 0 Or in_move(1) <> 0 Then
 				MsgBox("In repreat mode moving")
 				Exit Sub
 			End If
