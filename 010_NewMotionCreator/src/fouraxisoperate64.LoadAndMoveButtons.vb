@@ -508,7 +508,7 @@ Partial Friend Class fouraxisoperate64
                 MsgBox("Axis" & CStr(intChoiceAxisNo1) & " is Not Ready or In moving")
             ElseIf B_8164_motion_done(intChoiceAxisNo2) <> 0 Then
                 MsgBox("Axis" & CStr(intChoiceAxisNo2) & " is Not Ready or In moving")
-            ElseIf in_move(Index) Then
+            ElseIf in_move(Index) Or in_move(0) Or in_move(1) Then
                 MsgBox("In repreat mode moving")
             Else
                 ' The move runs on axis 1's card. Speed, acceleration, deceleration and profile
