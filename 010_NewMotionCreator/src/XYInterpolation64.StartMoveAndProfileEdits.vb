@@ -189,8 +189,10 @@ Partial Friend Class XYInterpolation64
 			
 			intChoiceCardNo = intChoiceCardNo1
 			intChoiceAxisNo = intChoiceAxisNo1
-			' CDbl raises an error on empty or non-numeric text. This Sub has no handler, so that
-			' error leaves it before any move starts.
+			If Not (IsNumeric(Pos_Center_X.Text) And IsNumeric(Pos_Center_Y.Text)) Then
+				MsgBox("Float Number required ")
+				Exit Sub
+			End If
 			dblCenterX = CDbl(Pos_Center_X.Text)
 			dblCenterY = CDbl(Pos_Center_Y.Text)
 			' The direction is taken from the radio button at start time, not only from the

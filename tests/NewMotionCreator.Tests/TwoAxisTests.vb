@@ -84,4 +84,23 @@ Public Class TwoAxisTests
 		      End Sub)
 		Assert.Equal({x0 - 1000, y0}, {x, y})
 	End Sub
+
+	''' <summary>XYInterpolation64 GO in arc mode with the centre box emptied is refused with the box's message and moves nothing.</summary>
+	<Fact>
+	Public Sub XYInterpolation64ArcGoWithAnEmptyCentreIsRefused()
+		P.OpenNode("PCI-8164\Functions\XY-Interpolation")
+		Dim x0, x As Double
+		PCI_8164.B_8164_get_position(0, x0)
+		P.Run(Sub()
+			      XYInterpolation64a.cbo_Operation_Mode.SelectedIndex = 1
+			      XYInterpolation64a.Distance1.Text = "1000"
+			      XYInterpolation64a.Pos_Center_X.Text = ""
+			      XYInterpolation64a.cmd_GO_UP.PerformClick()
+			      XYInterpolation64a.cmd_STOP.PerformClick()
+			      XYInterpolation64a.cbo_Operation_Mode.SelectedIndex = 0
+		      End Sub)
+		Threading.Thread.Sleep(500)
+		PCI_8164.B_8164_get_position(0, x)
+		Assert.Equal(x0, x)
+	End Sub
 End Class
