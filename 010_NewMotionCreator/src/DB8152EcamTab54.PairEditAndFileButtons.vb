@@ -16,13 +16,14 @@ Partial Class DB8152EcamTab54
 
         ' An out-of-range master jumps to ECAM_SET_ERROR, which also skips the DisplayData
         ' refresh.
-        If Not IsNumeric(Set_Master_axis.Text) OrElse Not IsNumeric(Set_Slave_axis.Text) Then
+        If Not IsNumeric(Set_Master_axis.Text) OrElse Not IsNumeric(Set_Slave_axis.Text) _
+            OrElse Math.Abs(CDbl(Set_Slave_axis.Text)) > Integer.MaxValue Then
             MsgBox("Set_Master_axis / Set_Slave_axis Error !!!")
             GoTo ECAM_SET_ERROR
-        ElseIf CInt(Set_Master_axis.Text) <= 0 Then
+        ElseIf Math.Round(CDbl(Set_Master_axis.Text)) <= 0 Then
             MsgBox("Set_Master_axis <= 0 !!!")
             GoTo ECAM_SET_ERROR
-        ElseIf CInt(Set_Master_axis.Text) > 16383 Then
+        ElseIf Math.Round(CDbl(Set_Master_axis.Text)) > 16383 Then
             MsgBox("Set_Master_axis > 16383 !!!")
             GoTo ECAM_SET_ERROR
         End If

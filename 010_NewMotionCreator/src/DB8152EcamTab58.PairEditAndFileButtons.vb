@@ -16,18 +16,20 @@ Partial Friend Class DB8152EcamTab58
         Dim temp_slave As Integer
 
 
-        ' Text that is not a number gets a message. Valid masters are 1 to 16383.
-        If Not IsNumeric(Set_Master_axis.Text) OrElse Not IsNumeric(Set_Slave_axis.Text) Then
+        ' Text that is not a number, or a slave past the Integer range, gets a message. Valid masters
+        ' are 1 to 16383.
+        If Not IsNumeric(Set_Master_axis.Text) OrElse Not IsNumeric(Set_Slave_axis.Text) _
+            OrElse Math.Abs(CDbl(Set_Slave_axis.Text)) > Integer.MaxValue Then
             MsgBox("Set_Master_axis / Set_Slave_axis Error !!!")
             Exit Sub
         End If
 
-        If CInt(Set_Master_axis.Text) <= 0 Then
+        If Math.Round(CDbl(Set_Master_axis.Text)) <= 0 Then
             MsgBox("Set_Master_axis <= 0 !!!")
             Exit Sub
         End If
 
-        If CInt(Set_Master_axis.Text) > 16383 Then
+        If Math.Round(CDbl(Set_Master_axis.Text)) > 16383 Then
             MsgBox("Set_Master_axis > 16383 !!!")
             Exit Sub
         End If

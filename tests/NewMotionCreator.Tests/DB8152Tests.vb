@@ -52,4 +52,24 @@ Public Class DB8152Tests
 		key(40)
 		Assert.Equal(start + 2000, pos)
 	End Sub
+
+	''' <summary>A pair added on the 8154 cam table joins it; a master or slave past the Integer range is refused with a message and leaves the table as it was.</summary>
+	<Fact>
+	Public Sub EcamTab54AddTakesAPairAndRefusesNumbersPastTheIntegerRange()
+		P.OpenNode("PCI-8154\Functions\DB8152-ECAM")
+		Dim counts As New List(Of Integer)
+		P.Run(Sub()
+			      Dim tab As New DB8152EcamTab54
+			      tab.Show()
+			      counts.Add(DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo))
+			      For Each pair In {({"12345", "50"}), ({"1e10", "50"}), ({"12000", "99999999999"})}
+				      tab.Set_Master_axis.Text = pair(0)
+				      tab.Set_Slave_axis.Text = pair(1)
+				      tab.Button1.PerformClick()
+				      counts.Add(DB8152Operate54a.DB8152_Ecam_Table_Count(intChoiceCardNo))
+			      Next
+			      tab.Close()
+		      End Sub)
+		Assert.Equal({counts(0), counts(0) + 1, counts(0) + 1, counts(0) + 1}, counts)
+	End Sub
 End Class
